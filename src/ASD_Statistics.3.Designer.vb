@@ -1,0 +1,4 @@
+Partial Class ASD_Statistics
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

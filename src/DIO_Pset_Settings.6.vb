@@ -1,0 +1,4 @@
+Partial Class DIO_Pset_Settings
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

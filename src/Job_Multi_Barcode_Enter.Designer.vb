@@ -1,0 +1,4 @@
+Partial Class Job_Multi_Barcode_Enter
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

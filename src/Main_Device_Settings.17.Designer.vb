@@ -1,0 +1,4 @@
+Partial Class Main_Device_Settings
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

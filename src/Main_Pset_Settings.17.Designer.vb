@@ -1,0 +1,4 @@
+Partial Class Main_Pset_Settings
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

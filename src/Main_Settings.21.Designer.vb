@@ -1,0 +1,6 @@
+Imports DevExpress.LookAndFeel
+
+Partial Class Main_Settings
+    Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
+
+End Class

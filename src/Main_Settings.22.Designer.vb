@@ -1,0 +1,4 @@
+Partial Class Main_Settings
+    Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
+
+End Class

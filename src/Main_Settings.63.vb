@@ -1,0 +1,263 @@
+Imports System.Data.Common
+Imports System.Data.SQLite
+Imports DevExpress.XtraBars.FluentDesignSystem
+
+Partial Public Class Main_Settings
+    Inherits FluentDesignForm
+    Implements IDisposable
+
+#Region "do not remove this part code"
+    ''' <summary>
+    ''' Saves every row of the table as one transaction, so the file gets all rows or none. Returns
+    ''' True only after the commit succeeds.
+    ''' </summary>
+    Private Function Store_Barcode_Scanner_Data_To_Database(ByVal table As DataTable) As Boolean
+
+        Dim retval As Boolean
+
+        Dim completedWOErrors As Boolean
+
+        Dim sqliteDatabasLocation As String =
+        "Data Source=" + After_Settings_Path + "\Hardware_Settings\Barcode_Scanner.s3db"
+
+        Dim conn As New SQLiteConnection(sqliteDatabasLocation)
+
+        Try
+            conn.Open()
+        Catch ex As Exception
+            completedWOErrors = False
+        End Try
+
+        Dim cmd As DbCommand = conn.CreateCommand
+        Dim t As SQLiteTransaction
+
+        t = conn.BeginTransaction()
+
+        Try
+            Dim sql As String
+
+            sql = dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(955924)
+
+            cmd.CommandText = sql
+
+            Dim p As DbParameter
+
+            ' Creates eleven parameters once and reuses them for every row. Column c of each row
+            ' fills parameter c, so the table's column order must match the command's parameter
+            ' order.
+            For x As Integer = 0 To 10
+                p = cmd.CreateParameter
+                cmd.Parameters.Add(p)
+            Next
+
+            ' With 3 rows, c1x is 2 and the insert runs three times. With an empty table, nothing
+            ' runs, the empty commit succeeds, and the function returns True.
+            Dim c1x As Integer = table.Rows.Count - 1
+
+            Dim r As Integer = 0
+            Dim c As Integer = 0
+
+            For r = 0 To c1x
+
+                For c = 0 To 10
+                    ' Every value is saved as encrypted text, whatever its column type. A table
+                    ' with fewer than eleven columns throws here, and the whole save is rolled
+                    ' back.
+                    cmd.Parameters(c).Value = Str_Encrypt(table.Rows(r).ItemArray(c).ToString())
+                Next
+
+                cmd.ExecuteNonQuery()
+            Next
+
+            t.Commit()
+
+            completedWOErrors = True
+
+        Catch ex As Exception
+            ' Undoes any rows already written, so a failed save leaves the file as it was.
+            t.Rollback()
+            completedWOErrors = False
+        End Try
+
+        ' Cleanup errors are swallowed, so the result reflects only the save.
+        Try
+            cmd.Dispose()
+            t.Dispose()
+        Catch ex As Exception
+        End Try
+
+        Try
+            conn.Close()
+            conn.Dispose()
+        Catch ex As Exception
+        End Try
+
+        retval = completedWOErrors
+
+        Return retval
+
+    End Function
+    Private Function Store_Card_Reader_Data_To_Database(ByVal table As DataTable) As Boolean
+
+        Dim retval As Boolean
+
+        Dim completedWOErrors As Boolean
+
+        Dim sqliteDatabasLocation As String =
+        "Data Source=" + After_Settings_Path + "\Hardware_Settings\Legic_IP_Card_Reader.s3db"
+
+        Dim conn As New SQLiteConnection(sqliteDatabasLocation)
+
+        Try
+            conn.Open()
+        Catch ex As Exception
+            completedWOErrors = False
+        End Try
+
+        Dim cmd As DbCommand = conn.CreateCommand
+        Dim t As SQLiteTransaction
+
+        t = conn.BeginTransaction()
+
+        Try
+            Dim sql As String
+
+            sql = RmfdNRDyWebGySZVCsi6(956052)
+
+            cmd.CommandText = sql
+
+            Dim p As DbParameter
+
+            For x As Integer = 0 To 10
+                p = cmd.CreateParameter
+                cmd.Parameters.Add(p)
+            Next
+
+            Dim c1x As Integer = table.Rows.Count - 1
+
+            Dim r As Integer = 0
+            Dim c As Integer = 0
+
+            For r = 0 To c1x
+
+                For c = 0 To 10
+                    cmd.Parameters(c).Value = Str_Encrypt(table.Rows(r).ItemArray(c).ToString())
+                Next
+
+                cmd.ExecuteNonQuery()
+            Next
+
+            t.Commit()
+
+            completedWOErrors = True
+
+        Catch ex As Exception
+            t.Rollback()
+            completedWOErrors = False
+        End Try
+
+        Try
+            cmd.Dispose()
+            t.Dispose()
+        Catch ex As Exception
+        End Try
+
+        Try
+            conn.Close()
+            conn.Dispose()
+        Catch ex As Exception
+        End Try
+
+        retval = completedWOErrors
+
+        Return retval
+
+    End Function
+    ''' <summary>
+    ''' Same pattern as the other saves, but with seven columns (0 to 6).
+    ''' </summary>
+    Private Function Store_IO_Box_Data_To_Database(ByVal table As DataTable) As Boolean
+
+        Dim retval As Boolean
+
+        Dim completedWOErrors As Boolean = False
+
+        Dim sqliteDatabasLocation As String
+
+        sqliteDatabasLocation =
+        "Data Source=" + After_Settings_Path + "\Hardware_Settings\IO_Boxes.s3db"
+
+        Dim conn As New SQLiteConnection(sqliteDatabasLocation)
+
+        Dim trans As SQLiteTransaction
+
+        Dim x As Integer
+
+        Try
+            conn.Open()
+        Catch ex As Exception
+            completedWOErrors = False
+        End Try
+
+        Dim cmd As DbCommand = conn.CreateCommand
+
+        trans = conn.BeginTransaction
+
+        Try
+            cmd.CommandText = RmfdNRDyWebGySZVCsi6(1160866)
+
+            Dim param As DbParameter
+
+            Dim rowPrr As Integer
+
+            ' Seven parameters, matching columns 0 through 6 of each row.
+            For rowPrr = 0 To 6
+
+                param = cmd.CreateParameter
+                cmd.Parameters.Add(param)
+
+            Next
+
+            Dim rowz As Integer
+
+            rowz = table.Rows.Count 'exact number of elements
+
+            Dim x1xr As Integer
+            x1xr = rowz - 1
+
+            For x = 0 To x1xr
+
+                For z As Integer = 0 To 6
+                    cmd.Parameters(z).Value = Str_Encrypt(table.Rows(x).ItemArray(z).ToString())
+                Next
+                cmd.ExecuteNonQuery()
+            Next
+
+            trans.Commit()
+            completedWOErrors = True
+
+        Catch ec As Exception
+            trans.Rollback()
+            completedWOErrors = False
+        End Try
+
+        Try
+            cmd.Dispose()
+            trans.Dispose()
+        Catch ex As Exception
+        End Try
+
+        Try
+            conn.Close()
+            conn.Dispose()
+        Catch ex As Exception
+        End Try
+
+        retval = completedWOErrors
+
+        Return retval
+
+    End Function
+#End Region
+
+End Class

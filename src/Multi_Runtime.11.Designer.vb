@@ -1,0 +1,5 @@
+Partial Class Multi_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+
+End Class

@@ -1,0 +1,143 @@
+Imports DevExpress.Utils
+Imports DevExpress.XtraGrid.Views.Grid
+
+Partial Public Class Multi_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub Change_User_FlyoutPanel_ButtonClick(sender As Object, e As FlyoutPanelButtonClickEventArgs) Handles Change_User_FlyoutPanel.ButtonClick
+        Dim Tag_Value = e.Button.Tag
+
+        If Tag_Value = 1 Then
+            Dim User_Name = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("姓名"))
+            If User_Name.Contains("'") Then
+                User_Name = User_Name.Replace("'", "''")
+            End If
+
+            Dim User_Role = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("角色"))
+
+            Dim User_DataRow = User_DataTable.Select("姓名='" & User_Name & "'")
+
+            Dim User_Select_DataRow = User_List_DataTable.Select("工號='admin'")
+
+            Dim User_Equal = (User_Name.ToLower = "管理員")
+            If User_Equal = True Then
+                Initial_User("Administrator", "", "系統管理員", CInt("0"), rm.GetString("Administrator"), "", "", "初始設定", True)
+
+                Me.Message_AlertControl.AutoFormDelay = 2000
+
+                Me.Message_AlertControl.Show(Me, rm.GetString("登入管理系統"), Format(Date.Now, "yyyy年M月dd日 ( dddd ) HH:mm:ss") & vbCrLf & rm.GetString("已開啟"), Image_Library.Get_Message_Image_01)
+
+                Me.Change_User_FlyoutPanel.HidePopup()
+                Me.Enabled = True
+            Else
+                If User_DataRow.Length = 1 Then
+                    Dim Select_Count = User_Select_DataRow.Length - 1
+                    For i As Integer = 0 To Select_Count
+                        User_Select_DataRow(i)("帳號啟用狀態") = False
+                    Next
+
+                    Dim Select_Name = User_DataRow(0)("姓名").ToString
+                    If Select_Name.Contains("'") Then
+                        Select_Name = Select_Name.Replace("'", "''")
+                    End If
+
+                    Dim Name_Select_DataRow = User_List_DataTable.Select("姓名='" & Select_Name & "'")
+                    If Name_Select_DataRow.Length = 1 Then
+                        Name_Select_DataRow(0)("帳號啟用狀態") = True
+                    End If
+
+                    Initial_User(User_DataRow(0)("姓名").ToString, User_DataRow(0)("頭像").ToString, User_DataRow(0)("職銜").ToString, CInt(User_DataRow(0)("工號").ToString),
+                                 User_DataRow(0)("角色").ToString, User_DataRow(0)("密碼").ToString, User_DataRow(0)("隨機碼").ToString, User_DataRow(0)("登入模式").ToString, True)
+
+                    Me.Message_AlertControl.AutoFormDelay = 2000
+
+                    Me.Message_AlertControl.Show(Me, rm.GetString("登入管理系統"), Format(Date.Now, "yyyy年M月dd日 ( dddd ) HH:mm:ss") & vbCrLf & rm.GetString("已開啟"), Image_Library.Get_Message_Image_01)
+
+                    Me.Change_User_FlyoutPanel.HidePopup()
+                    Me.Enabled = True
+                Else
+                    Me.Message_AlertControl.AutoFormDelay = 5000
+
+                    Me.Message_AlertControl.Show(Me, rm.GetString("登入管理系統"), Format(Date.Now, "yyyy年M月dd日 ( dddd ) HH:mm:ss") & vbCrLf & rm.GetString("已關閉，已關閉所有帳戶"), Image_Library.Get_Message_Image_01)
+                End If
+            End If
+        ElseIf Tag_Value = 2 Then
+            Me.Change_User_FlyoutPanel.HidePopup()
+            Me.Enabled = True
+        End If
+    End Sub
+
+    Private Sub Change_User_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Change_User_GridView.DoubleClick
+        Dim Select_Row = Me.Change_User_GridView.FocusedRowHandle
+
+        If Select_Row > -1 Then
+
+            Dim User_Name = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("姓名"))
+            If User_Name.Contains("'") Then
+                User_Name = User_Name.Replace("'", "''")
+            End If
+
+            Dim User_Role = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("角色"))
+
+            Dim User_DataRow = User_DataTable.Select("姓名='" & User_Name & "'")
+
+            Dim User_Select_DataRow = User_List_DataTable.Select("工號='admin'")
+
+            Dim User_Equal = (User_Name.ToLower = "管理員")
+
+            If User_Equal = True Then
+                Initial_User("Administrator", "", "系統管理員", CInt("0"), rm.GetString("Administrator"), "", "", "初始設定", True)
+
+                Me.Message_AlertControl.AutoFormDelay = 2000
+
+                Me.Message_AlertControl.Show(Me, rm.GetString("登入管理系統"), Format(Date.Now, "yyyy年M月dd日 ( dddd ) HH:mm:ss") & vbCrLf & rm.GetString("已開啟"), Image_Library.Get_Message_Image_01)
+
+                Me.Change_User_FlyoutPanel.HidePopup()
+                Me.Enabled = True
+            Else
+
+                If User_DataRow.Length = 1 Then
+                    Dim Select_Count = User_Select_DataRow.Length - 1
+                    For i As Integer = 0 To Select_Count
+                        User_Select_DataRow(i)("帳號啟用狀態") = False
+                    Next
+
+                    Dim Select_Name = User_DataRow(0)("姓名").ToString
+                    If Select_Name.Contains("'") Then
+                        Select_Name = Select_Name.Replace("'", "''")
+                    End If
+
+                    Dim Name_Select_DataRow = User_List_DataTable.Select("姓名='" & Select_Name & "'")
+                    If Name_Select_DataRow.Length = 1 Then
+                        Name_Select_DataRow(0)("帳號啟用狀態") = True
+                    End If
+
+                    Initial_User(User_DataRow(0)("姓名").ToString, User_DataRow(0)("頭像").ToString, User_DataRow(0)("職銜").ToString, CInt(User_DataRow(0)("工號").ToString),
+                                 User_DataRow(0)("角色").ToString, User_DataRow(0)("密碼").ToString, User_DataRow(0)("隨機碼").ToString, User_DataRow(0)("登入模式").ToString, True)
+
+                    Me.Message_AlertControl.AutoFormDelay = 2000
+
+                    Me.Message_AlertControl.Show(Me, rm.GetString("登入管理系統"), Format(Date.Now, "yyyy年M月dd日 ( dddd ) HH:mm:ss") & vbCrLf & rm.GetString("已開啟"), Image_Library.Get_Message_Image_01)
+
+                    Me.Change_User_FlyoutPanel.HidePopup()
+                    Me.Enabled = True
+
+                Else
+
+                    Me.Message_AlertControl.AutoFormDelay = 5000
+
+                    Me.Message_AlertControl.Show(Me, rm.GetString("登入管理系統"), Format(Date.Now, "yyyy年M月dd日 ( dddd ) HH:mm:ss") & vbCrLf & rm.GetString("已關閉，已關閉所有帳戶"), Image_Library.Get_Message_Image_01)
+
+                End If
+
+            End If
+
+        End If
+
+    End Sub
+
+    Private Sub User_LabelControl_DoubleClick(sender As Object, e As EventArgs)
+
+    End Sub
+
+End Class

@@ -1,0 +1,42 @@
+Partial Class Multi_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents Device_Information_Card_Reader_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Device_Information_Card_Reader_Name_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Card_Reader_Parameter_MemoEdit As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents Device_Information_Card_Reader_Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents Device_Information_Card_Reader_Name_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Card_Reader_Parameter_MemoEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Tool_Name_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Tool_Name_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_IO_Box_Root_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Device_Information_IO_Box_Name_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_IO_Box_Type_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_IO_Box_Parameter_MemoEdit As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents Device_Information_IO_Box_Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents Device_Information_IO_Box_Name_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_IO_Box_Type_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_IO_Box_Parameter_MemoEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Position_Module_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Device_Information_Position_Module_Name_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Position_Module_Type_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Position_Module_Parameter_MemoEdit As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents Device_Information_Position_Module_Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents Device_Information_Position_Module_Name_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Position_Module_Type_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Position_Module_Parameter_MemoEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Tower_Light_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Device_Information_Tower_Light_Name_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Tower_Light_Type_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Tower_Light_Parameter_MemoEdit As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents Device_Information_Tower_Light_Root As DevExpress.XtraLayout.LayoutControlGroup
+    Friend WithEvents Device_Information_Tower_Light_Name_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Tower_Light_Type_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Device_Information_Tower_Light_Parameter_MemoEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+
+    Friend WithEvents Device_Information_Measure_Module_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Friend WithEvents Device_Information_Measure_Module_Name_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Measure_Module_Type_TextEdit As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Device_Information_Measure_Module_Parameter_MemoEdit As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents Device_Information_Measure_Module_Root As DevExpress.XtraLayout.LayoutControlGroup
+End Class

@@ -1,0 +1,4 @@
+Partial Class Multi_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

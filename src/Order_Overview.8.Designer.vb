@@ -1,0 +1,4 @@
+Partial Class Order_Overview
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+End Class

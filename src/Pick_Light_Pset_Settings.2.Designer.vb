@@ -1,0 +1,4 @@
+Partial Class Pick_Light_Pset_Settings
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,89 @@
+Partial Public Class Position_Module
+
+    Implements IDisposable
+
+    Public Property code As Integer
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GC.SuppressFinalize(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Clears Close_Signal, sets First_Start, then acts by type: 0 serial, 1 TCP, 2 to 4 background
+    ''' worker. Any other type does nothing.
+    ''' </summary>
+    Public Sub Start_Work()
+
+        Close_Signal = False
+        First_Start = True
+
+        Select Case Position_Module_Type
+            Case 0
+                Close_Signal = False
+                First_Start = True
+                Position_Module_Serial_Port_Communication = New IO.Ports.SerialPort
+                Position_Module_Serial_Port_Communication.PortName = Position_Module_Serial_Port_Name
+                Position_Module_Serial_Port_Communication.BaudRate = Position_Module_Serial_Port_BaudRate
+                Position_Module_Serial_Port_Communication.Parity = Position_Module_Serial_Port_Parity
+                Position_Module_Serial_Port_Communication.DataBits = Position_Module_Serial_Port_DataBits
+                Position_Module_Serial_Port_Communication.StopBits = Position_Module_Serial_Port_StopBits
+
+                Try
+                    If Position_Module_Serial_Port_Communication.IsOpen Then
+                        Position_Module_Serial_Port_Communication.Close()
+                    End If
+                    Position_Module_Serial_Port_Communication.Open()
+                Catch ex As Exception
+                    ' Code 1 marks a failed open, and the reconnect timer is enabled.
+                    code = 1
+                    ReconnectTimer.Enabled = True
+                End Try
+
+                Try
+                    ' The keep-alive frame is sent only when the port actually opened.
+                    If Position_Module_Serial_Port_Communication.IsOpen Then
+                        Keep_Alive_Timer.Dispose()
+                        Send_Data(Keep_Alive_Bytes, 8)
+                    End If
+                Catch ex As Exception
+                End Try
+
+            Case 1
+                Try
+                    ' An unparsable address raises FormatException, which is swallowed, so no
+                    ' endpoints or sockets are built.
+                    Position_Module_IP_Connect = Net.IPAddress.Parse(Position_Module_IP_Address)
+
+                    For i = 0 To Sensor_Count - 1
+                        ' Each sensor gets the base port plus its index, so a base of "5000" with
+                        ' three sensors gives 5000, 5001 and 5002. The three arrays must hold at
+                        ' least Sensor_Count entries.
+                        Position_Module_Sensor_Port_Connect(i) = CInt(Position_Module_Port) + i
+                        Position_Module_Sensor_Connect(i) = New Net.IPEndPoint(Position_Module_IP_Connect, Position_Module_Sensor_Port_Connect(i))
+                        ' Sockets are only created here, not connected.
+                        Position_Module_Sensor_Socket(i) = New Net.Sockets.Socket(Position_Module_Sensor_Connect(i).AddressFamily, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
+                    Next
+                Catch ex As FormatException
+                End Try
+
+                Try
+                    ' Started whether or not the endpoints above were built.
+                    Keep_Alive_Timer.Start()
+                Catch ex As Exception
+                End Try
+
+            Case 2, 3, 4
+                Close_Signal = False
+                First_Start = True
+                Try
+                    ' RunWorkerAsync throws if the worker is already busy; that is swallowed, so a
+                    ' repeated start leaves the running worker alone.
+                    Position_Module_Connect_BackgroundWorker.RunWorkerAsync()
+                Catch ex As Exception
+                End Try
+        End Select
+
+    End Sub
+
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class Standard_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

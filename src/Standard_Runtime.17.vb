@@ -1,0 +1,220 @@
+Imports System.Data.SQLite
+
+Partial Public Class Standard_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Function Read_Hotspot_Tool_Work_From_DB(ByVal Name As String) As Boolean
+        Dim Result As Boolean = False
+        Dim sql_Connection As SQLiteConnection
+
+        Dim sql_Connection_String As String = My.Resources.Data_Source & Settings_Path & My.Resources.DB_File_Name
+        sql_Connection = New SQLiteConnection(sql_Connection_String)
+        ' A failed open is swallowed here; the State check below decides the outcome, so False
+        ' means either no matching record or a database that could not be opened.
+        Try
+            sql_Connection.Open()
+        Catch ex As Exception
+        End Try
+        Dim b_IsConnOpen As Boolean = (sql_Connection.State = ConnectionState.Open)
+        If b_IsConnOpen Then
+            Dim DB_DataSet As DataSet
+            Dim DB_DataAdapter As SQLiteDataAdapter
+            Dim SqlCommandString As String
+            Dim SqlCommand As SQLiteCommand
+
+            ' Single quotes in the name are doubled so that a name with an apostrophe stays inside
+            ' the quoted SQL literal.
+            SqlCommandString = My.Resources.SELECT_OS_File_Output_Work_WHERE_Name & Replace(Name, "'", "''") & My.Resources.Query_End
+
+            DB_DataSet = New DataSet()
+            DB_DataAdapter = New SQLiteDataAdapter()
+
+            SqlCommand = New SQLiteCommand(SqlCommandString, sql_Connection)
+            DB_DataAdapter.SelectCommand = SqlCommand
+            DB_DataAdapter.Fill(DB_DataSet)
+
+            ' After Fill, table 0 holds the query result, so a name with no record gives a row
+            ' count of 0 and a result of False.
+            Dim rowCount As Integer = DB_DataSet.Tables(0).Rows.Count
+
+            Dim BOB As Boolean = (rowCount > 0)
+
+            If BOB Then
+                Result = True
+            Else
+                Result = False
+            End If
+            DB_DataAdapter.SelectCommand.Dispose()
+            DB_DataAdapter.Dispose()
+            DB_DataSet.Dispose()
+        Else
+            Result = False
+        End If
+
+        ' This runs whether or not the open succeeded, and any error from closing is ignored so it
+        ' cannot replace the result.
+        Try
+            sql_Connection.Close()
+            sql_Connection.Dispose()
+        Catch ex As Exception
+        End Try
+        Return Result
+    End Function
+
+    Private Sub Create_Tool_DataTable()
+        ' Any previous table is disposed and replaced, so its rows are lost and callers must take
+        ' the new instance from the field.
+        Dim b_Tool_DataTable_Exists As Boolean = (Not Tool_DataTable Is Nothing)
+        If b_Tool_DataTable_Exists Then Tool_DataTable.Dispose()
+        Tool_DataTable = New DataTable()
+        Tool_DataTable.Columns.Add(My.Resources.Tool_Name, GetType(String))
+        Tool_DataTable.Columns.Add(My.Resources.Tool_Index, GetType(Short))
+        Tool_DataTable.Columns.Add(My.Resources.Product_Name, GetType(String))
+        Tool_DataTable.Columns.Add(My.Resources.Property_System_Comments, GetType(String))
+        Tool_DataTable.Columns.Add(My.Resources.cn_post_processing, GetType(String))
+        Tool_DataTable.Columns.Add(My.Resources.Pattern_Model_ID, GetType(Short))
+        Tool_DataTable.Columns.Add(My.Resources.Selected_Pattern_Model, GetType(Short))
+        Tool_DataTable.Columns.Add(My.Resources.Height, GetType(Short))
+        Tool_DataTable.Columns.Add(My.Resources.Selected_Datagrid_Cell_Dictionary, GetType(String))
+        Tool_DataTable.Columns.Add(My.Resources.Height_Table, GetType(String))
+        Tool_DataTable.Columns.Add(My.Resources.Tool_Comments, GetType(String))
+
+    End Sub
+
+    Private Function Read_Barcode_Scanner_Data_From_DB() As DataTable
+        ' If the database cannot be opened, this empty table with no columns is returned instead
+        ' of query results.
+        Dim Result As New DataTable
+        Dim SQL_String As String
+
+        Dim sql_Connection_String As String = My.Resources.Data_Source & Settings_Path & My.Resources.DB_File_Name
+        Dim sql_Connection As New SQLiteConnection(sql_Connection_String)
+        Try
+            sql_Connection.Open()
+        Catch ex As Exception
+        End Try
+        Dim b_IsConnOpen As Boolean = (sql_Connection.State = ConnectionState.Open)
+        If b_IsConnOpen Then
+            SQL_String = My.Resources.SELECT_Barcode_Scanner_Output_Work_Table
+
+            Dim DB_DataSet As New DataSet
+            Dim DB_DataAdapter As SQLiteDataAdapter
+
+            DB_DataAdapter = New SQLiteDataAdapter()
+
+            Dim SqlCommand As New SQLiteCommand(SQL_String, sql_Connection)
+            DB_DataAdapter.SelectCommand = SqlCommand
+            DB_DataAdapter.Fill(DB_DataSet)
+
+            Result = DB_DataSet.Tables(0)
+
+            DB_DataAdapter.SelectCommand.Dispose()
+            DB_DataAdapter.Dispose()
+            DB_DataSet.Dispose()
+        End If
+
+        Try
+            sql_Connection.Close()
+            sql_Connection.Dispose()
+        Catch ex As Exception
+        End Try
+        Return Result
+    End Function
+
+    Private Function Read_Barcode_Scanner_Data_From_DT(ByVal table As DataTable, ByVal Name As String) As String()
+        Dim Result As String()
+
+        Dim row_array As DataRow()
+        Dim b_Is_only_One_Row As Boolean
+
+        Dim Column_Count As Integer
+        Dim Counter As Integer
+        ' The filter appends SELECT_by_Name after the name, so a name that already contains that
+        ' text is first passed through DeleteRowData.
+        If Name.Contains(My.Resources.SELECT_by_Name) Then
+            Name = DeleteRowData(Name, My.Resources.SELECT_by_Name, My.Resources.CR)
+        End If
+        row_array = table.Select(My.Resources.Select_Name_Filter & Name & My.Resources.SELECT_by_Name)
+
+        ' Settings are returned only when exactly one row matches; zero or several matches give a
+        ' one-element array holding NO_Value_Found.
+        b_Is_only_One_Row = (row_array.Length = 1)
+        If b_Is_only_One_Row Then
+            ' The result has one entry per column, in column order, and each value is converted
+            ' with ToString, so a DBNull becomes an empty string.
+            ReDim Result(row_array(0).ItemArray.Length - 1)
+            Column_Count = row_array(0).ItemArray.Length - 1
+            For Counter = 0 To Column_Count Step 1
+                Result(Counter) = row_array(0).ItemArray(Counter).ToString()
+            Next
+        Else
+            ReDim Result(0)
+            Result(0) = My.Resources.NO_Value_Found
+        End If
+        Return Result
+    End Function
+
+    Private Sub Create_Barcode_Scanner_DataTable()
+
+        ' Any previous table is disposed and replaced, so its rows are lost and callers must take
+        ' the new instance from the field.
+        Dim b_Barcode_Scanner_DataTable_Exists As Boolean = (Not Barcode_Scanner_DataTable Is Nothing)
+        If b_Barcode_Scanner_DataTable_Exists Then Barcode_Scanner_DataTable.Dispose()
+        Barcode_Scanner_DataTable = New DataTable()
+
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Tool_Name, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Top_Index, GetType(Short))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Parameter_Value, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Parameter_Name, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.New_line_Char_Includes, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Column_Name, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Property_Name, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Barcode_Prefix, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Barcode_Suffix, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Barcode_Length, GetType(String))
+        Barcode_Scanner_DataTable.Columns.Add(My.Resources.Barcode_Comments, GetType(String))
+
+    End Sub
+
+    Private Function Read_Card_Reader_Data_From_DB() As DataTable
+        ' If the database cannot be opened, this empty table with no columns is returned.
+        Dim Result As New DataTable
+
+        Dim sql_Connection_String As String = My.Resources.Data_Source & Settings_Path & My.Resources.DB_File_Name
+        Dim sql_Connection As New SQLiteConnection(sql_Connection_String)
+
+        Try
+            sql_Connection.Open()
+        Catch ex As Exception
+        End Try
+        Dim b_IsConnOpen As Boolean = (sql_Connection.State = ConnectionState.Open)
+
+        If b_IsConnOpen Then
+            Dim DB_DataSet As DataSet
+            Dim DB_DataAdapter As SQLiteDataAdapter
+            Dim SqlCommandString As String
+            Dim SqlCommand As SQLiteCommand
+
+            SqlCommandString = My.Resources.SELECT_Query
+            DB_DataSet = New DataSet()
+
+            DB_DataAdapter = New SQLiteDataAdapter()
+            SqlCommand = New SQLiteCommand(SqlCommandString, sql_Connection)
+            DB_DataAdapter.SelectCommand = SqlCommand
+            DB_DataAdapter.Fill(DB_DataSet)
+
+            Result = DB_DataSet.Tables(0)
+            DB_DataAdapter.SelectCommand.Dispose()
+            DB_DataAdapter.Dispose()
+            DB_DataSet.Dispose()
+        End If
+
+        Try
+            sql_Connection.Close()
+            sql_Connection.Dispose()
+        Catch ex As Exception
+        End Try
+        Return Result
+    End Function
+
+End Class

@@ -1,0 +1,99 @@
+Imports System.Data.SQLite
+Imports DevExpress.Utils.HTML
+Imports DevExpress.XtraCharts
+Imports DevExpress.XtraPrinting.Native
+Imports DevExpress.XtraRichEdit.Fields.Expression
+
+Partial Public Class Standard_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    ''' <summary>
+    ''' Builds the table only once. Rows.Add fills columns by position, so the column order here
+    ''' must match the field order of the incoming array.
+    ''' </summary>
+    Private Sub Create_Pset01_Detail_DataTable()
+        ' A second call leaves the existing table and its rows untouched. It also skips
+        ' Create_Curve_DataTable.
+        If Pset01_Detail_DataTable IsNot Nothing Then Return
+
+        Pset01_Detail_DataTable = New DataTable()
+        Pset01_Detail_DataTable.Columns.Add("Merge_Result_ID", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("PLC_Program_Batch_Number", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Vehicle_ID", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("VIN_Number", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Motor_Serial_Number", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Engine_Number", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Torque_ID", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Torque_File_Name", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Batch", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_ID", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Cycle", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Subgroup_ID", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Controller_Name", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Program_Number", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Controller_SW_Version", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tool_Serial_Number", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tool_Cal_Due_Date", GetType(String))
+        ' This is the only non-string column. A field that cannot convert to Short, such as empty
+        ' or non-numeric text, makes Rows.Add throw, and the row is rejected.
+        Pset01_Detail_DataTable.Columns.Add("Tool_Channel_ID", GetType(Short))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Id_Count", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Target_Angle", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Final_Target_Torque", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Torque_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Angle_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Error_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Rundown_Angle_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Current_Monitoring_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Self_Tap_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Prevail_Torque_Monitor_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Prevail_Torque_Compensate_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Error_Code", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Starting_Angle", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Final_Angle", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Final_Torque", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Torque_Delta", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Torque_To_Yield", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Time", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Date", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Tightening_Hour_Time", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Self_Tap_Starting_Torque", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Self_Tap_Torque", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Self_Tap_Angle", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Prevail_Torque_Compensate", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Prevail_Torque", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Prevail_Torque_Completed_Status", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("Rundown_Angle", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("ResultValid", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("INSP_Whl_IP_Torque", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("INSP_Whl_IP_Angle", GetType(String))
+        Pset01_Detail_DataTable.Columns.Add("INSP_Whl_Assy_Torque", GetType(String))
+
+        ' The curve table is created only on the first call, together with this one.
+        Create_Curve_DataTable()
+    End Sub
+
+    ''' <summary>
+    ''' Needs at least 36 elements with none Nothing. A shorter array or a Nothing element throws,
+    ''' and the function returns False. The 36 values fill the first 36 columns in order. The later
+    ''' columns, from Tightening_Error_Code on, are left DBNull.
+    ''' </summary>
+    Private Function Store_Pset01_Data_To_DataTable(ByVal Tightening_Detail_Data As String()) As Boolean
+        ' Starting at False means any exception path reports the row as not stored. The caller
+        ' gets no exception detail.
+        Store_Pset01_Data_To_DataTable = False
+
+        Try
+            ' Null characters are removed before trimming because Trim does not strip them. For
+            ' example, "AB \0\0" becomes "AB " and then "AB". Trimming first would leave it
+            ' unchanged.
+            Pset01_Detail_DataTable.Rows.Add(Tightening_Detail_Data(0).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(1).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(2).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(3).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(4).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(5).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(6).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(7).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(8).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(9).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(10).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(11).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(12).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(13).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(14).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(15).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(16).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(17).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(18).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(19).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(20).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(21).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(22).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(23).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(24).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(25).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(26).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(27).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(28).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(29).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(30).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(31).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(32).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(33).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(34).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(35).Replace(vbNullChar, String.Empty).Trim)
+
+            Store_Pset01_Data_To_DataTable = True
+        Catch ex As Exception
+            Store_Pset01_Data_To_DataTable = False
+        End Try
+    End Function
+
+End Class

@@ -1,0 +1,207 @@
+Imports DevExpress.Utils
+
+Partial Public Class Statistics
+    Inherits DevExpress.XtraEditors.XtraForm
+
+#Region "   New"
+
+#Region "       Jsons Auswertung"
+
+    ''' <summary>
+    ''' Returns the grid filter expression. Each switched-off or empty filter first becomes "1=1" so
+    ''' the parts can always be joined with " And ".
+    ''' </summary>
+    Private Function Torque_Analysis_Search_String() As String
+
+        Dim Search_String As String = ""
+
+        ' Each filter panel's first context button must be a CheckContextButton, or the cast
+        ' throws.
+        Dim Date_CheckButton As CheckContextButton = CType(Statistics_View_Torque_Analysis_Date_Filter.ContextButtons(0), CheckContextButton)
+        Dim Line_CheckButton As CheckContextButton = CType(Statistics_View_Torque_Analysis_Line_Filter.ContextButtons(0), CheckContextButton)
+        Dim App_ID_CheckButton As CheckContextButton = CType(Statistics_View_Torque_Analysis_App_ID_Filter.ContextButtons(0), CheckContextButton)
+        Dim Result_CheckButton As CheckContextButton = CType(Statistics_View_Torque_Analysis_Result_Filter.ContextButtons(0), CheckContextButton)
+
+        Dim Anzug_res As String = ""
+        Dim Date_String As String = ""
+        Dim Line_res As String = ""
+        Dim App_ID_res As String = ""
+        Dim Result_res As String = ""
+
+        ' Today's range is the fallback if the selected index is outside 0 to 8.
+        Dim Date_From As String = Format(Now, "yyyy-MM-dd") & " 00:00:00"
+        Dim Date_To As String = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+        ' The checked items arrive as one comma-separated string, which is split on "," below.
+        Dim Anzug_Text As String = CStr(Statistics_View_Torque_Analysis_Step_CheckedComboBoxEdit.Properties.GetCheckedItems)
+
+        Dim Prozess_Array As String() = {}
+        Dim Schritt_Array As String() = {}
+
+        Dim Date_time As Date
+        Dim Day_of_week As Integer
+
+        Dim Line_Text As String = ""
+        Dim Line_Array As String() = {}
+
+        Dim App_ID_Text As String = ""
+        Dim App_ID_Array As String() = {}
+
+        Dim Result_Text As String = ""
+        Dim Result_Array As String() = {}
+
+        If Anzug_Text <> "" Then
+            Prozess_Array = Anzug_Text.Split(",")
+            If Prozess_Array.Length > 0 Then
+                Anzug_Text = ""
+                For i = 0 To Prozess_Array.Length - 1
+                    Schritt_Array = Prozess_Array(i).Split(":")
+                    ' Each checked item must contain ":". Only the part after the first colon is
+                    ' kept, e.g. "P1: 12" becomes '12'.
+                    Anzug_Text = Anzug_Text & "'" & Replace(Schritt_Array(1).Trim, "'", "''") & "',"
+                Next
+                ' Drops the trailing comma, e.g. "'12','15'," becomes "'12','15'".
+                Anzug_Text = Strings.Left(Anzug_Text, Len(Anzug_Text) - 1)
+                Anzug_res = "[Anzugs-Nr] IN ( " & Anzug_Text & " )"
+            Else
+                Anzug_res = "1=1"
+            End If
+        Else
+            Anzug_res = "1=1"
+        End If
+
+        If Date_CheckButton.Checked Then
+
+            Select Case Statistics_View_Torque_Analysis_ComboBox.SelectedIndex
+                Case 0 'Heute
+                    Date_From = Format(Now, "yyyy-MM-dd") & " 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 1 'Diese Woche
+                    ' With Monday as day 1, this is the number of days since Monday. On a
+                    ' Wednesday it is 3 - 1 = 2, so the range starts on Monday.
+                    Day_of_week = Weekday(Now, vbMonday) - 1
+                    Date_time = Now
+                    Date_From = Format(Date_time.AddDays(0 - Day_of_week), "yyyy-MM-dd") & " 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 2 'Dieser Monat
+                    Date_From = Format(Now, "yyyy-MM") & "-01 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 3 'Dieses Jahr
+                    Date_From = Format(Now, "yyyy") & "-01-01 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 4 'Letzte 7 Tage
+                    Date_time = Now
+                    ' -6 because today counts as well, giving seven calendar days. The same
+                    ' applies to -29, -89 and -364.
+                    Date_From = Format(Date_time.AddDays(-6), "yyyy-MM-dd") & " 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 5 'Letzte 30 Tage
+                    Date_time = Now
+                    Date_From = Format(Date_time.AddDays(-29), "yyyy-MM-dd") & " 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 6 'Letzte 90 Tage
+                    Date_time = Now
+                    Date_From = Format(Date_time.AddDays(-89), "yyyy-MM-dd") & " 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 7 'Letzte 365 Tage
+                    Date_time = Now
+                    Date_From = Format(Date_time.AddDays(-364), "yyyy-MM-dd") & " 00:00:00"
+                    Date_To = Format(Now, "yyyy-MM-dd") & " 23:59:59"
+
+                Case 8 'Benutzerdefiniert
+                    ' The custom range takes the date edits' text as displayed. Quotes are doubled
+                    ' so the text stays inside the string literal.
+                    Date_From = Replace(Statistics_View_Torque_Analysis_Date_From_DateEdit.Text, "'", "''")
+                    Date_To = Replace(Statistics_View_Torque_Analysis_Date_To_DateEdit.Text, "'", "''")
+
+            End Select
+
+            ' The bounds are inclusive. Preset ranges end at 23:59:59 so the whole current day is
+            ' included.
+            Date_String = "[Datum] >= '" & Date_From & "' And [Datum] <= '" & Date_To & "'"
+
+        Else
+            Date_String = "1=1"
+        End If
+
+        If Line_CheckButton.Checked Then
+            Line_Text = CStr(Statistics_View_Torque_Analysis_Line_ID_CheckedComboBoxEdit.Properties.GetCheckedItems)
+            If Line_Text <> "" Then
+                Line_Array = Line_Text.Split(",")
+                If Line_Array.Length > 0 Then
+                    Line_Text = ""
+                    For i = 0 To Line_Array.Length - 1
+                        Line_Text = Line_Text & "'" & Replace(Line_Array(i).Trim, "'", "''") & "',"
+                    Next
+                    Line_Text = Strings.Left(Line_Text, Line_Text.Length - 1)
+                End If
+                Line_res = "[LineID] IN ( " & Line_Text & " )"
+            Else
+                Line_res = "1=1"
+            End If
+        Else
+            Line_res = "1=1"
+        End If
+
+        If App_ID_CheckButton.Checked Then
+            App_ID_Text = CStr(Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.GetCheckedItems)
+            If App_ID_Text <> "" Then
+                App_ID_Array = App_ID_Text.Split(",")
+                If App_ID_Array.Length > 0 Then
+                    App_ID_Text = ""
+                    For i = 0 To App_ID_Array.Length - 1
+                        App_ID_Text = App_ID_Text & "'" & Replace(App_ID_Array(i).Trim, "'", "''") & "',"
+                    Next
+                    App_ID_Text = Strings.Left(App_ID_Text, App_ID_Text.Length - 1)
+                End If
+                App_ID_res = "[ProductionSiteNumber] IN ( " & App_ID_Text & " )"
+            Else
+                App_ID_res = "1=1"
+            End If
+        Else
+            App_ID_res = "1=1"
+        End If
+
+        If Result_CheckButton.Checked Then
+            Result_Text = CStr(Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.Properties.GetCheckedItems)
+            If Result_Text <> "" Then
+                Result_Array = Result_Text.Split(",")
+                If Result_Array.Length > 0 Then
+                    Result_Text = ""
+                    For i = 0 To Result_Array.Length - 1
+                        Result_Text = Result_Text & "'" & Replace(Result_Array(i), "'", "''") & "',"
+                    Next
+                    Result_Text = Strings.Left(Result_Text, Result_Text.Length - 1)
+                End If
+                Result_res = "[Ergebnis] IN ( " & Result_Text & " )"
+            Else
+                Result_res = "1=1"
+            End If
+        Else
+            Result_res = "1=1"
+        End If
+
+        Search_String = Date_String & " And " & Line_res & " And " & App_ID_res & " And " & Result_res & " And " & Anzug_res
+        ' Strips every "1=1 And " so switched-off filters leave no trace. The item condition comes
+        ' last, so if it is "1=1" it stays (nothing follows it) and the result is never empty.
+        ' With every filter off, the result is just "1=1".
+        Search_String = Replace(Search_String, "1=1 And ", "")
+
+        Torque_Analysis_Search_String = Search_String
+
+    End Function
+
+
+#End Region
+
+#End Region
+
+
+End Class

@@ -1,0 +1,70 @@
+Imports System.ComponentModel
+
+Partial Public Class Statistics
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub Search_Torque_Analysis_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+        Dim Cmd As String
+        Dim Data_Table As DataTable
+        Dim Need_Read_DB As Boolean
+        Dim New_DataTable As DataTable
+        Dim DR As DataRow
+        Dim New_Row As DataRow
+
+        Cmd = e.Argument.ToString()
+
+        Data_Table = Read_Job_Result_Data_From_DB(Cmd)
+        Need_Read_DB = (Data_Table.Rows.Count > 0)
+
+        ' An empty result leaves the display as it is; the ribbon is still re-enabled when the
+        ' worker completes.
+        If Not Need_Read_DB Then
+            Exit Sub
+        End If
+
+        ' Clone copies only the schema, with no rows, so the column types can still be changed
+        ' before any data is added.
+        New_DataTable = Data_Table.Clone()
+        New_DataTable.Columns(0).DataType = GetType(String)
+        New_DataTable.Columns(1).DataType = GetType(Single)
+        New_DataTable.Columns(2).DataType = GetType(Single)
+        New_DataTable.Columns(3).DataType = GetType(Single)
+        New_DataTable.Columns(4).DataType = GetType(Single)
+        New_DataTable.Columns(5).DataType = GetType(Single)
+        New_DataTable.Columns(6).DataType = GetType(Single)
+        New_DataTable.Columns(7).DataType = GetType(Single)
+        New_DataTable.Columns(8).DataType = GetType(Single)
+        New_DataTable.Columns(9).DataType = GetType(String)
+        New_DataTable.Columns(10).DataType = GetType(String)
+        New_DataTable.Columns(11).DataType = GetType(String)
+
+        For Each DR In Data_Table.Rows
+            New_Row = New_DataTable.NewRow()
+            New_Row("Data_Time") = CStr(DR("Data_Time"))
+            ' CSng and CStr throw on a DBNull field, which ends the search with an error.
+            New_Row("Torque_Value") = CSng(DR("Torque_Value"))
+            New_Row("Torque_Value_1") = CSng(DR("Torque_Value_1"))
+            New_Row("Torque_Value_2") = CSng(DR("Torque_Value_2"))
+            New_Row("Degree_Value") = CSng(DR("Degree_Value"))
+            New_Row("Clamp_Force_Value") = CSng(DR("Clamp_Force_Value"))
+            New_Row("Rundown_Value") = CSng(DR("Rundown_Value"))
+            New_Row("Gradient_Value") = CSng(DR("Gradient_Value"))
+            New_Row("Torque_Status") = CStr(DR("Torque_Status"))
+            New_Row("Degree_Status") = CStr(DR("Degree_Status"))
+            New_Row("Gradient_Status") = CStr(DR("Gradient_Status"))
+            New_DataTable.Rows.Add(New_Row)
+        Next
+
+        ' DoWork runs off the UI thread, so the display is marshalled to it, and the worker waits
+        ' until it returns.
+        Invoke(New EventHandler(AddressOf Torque_Analysis_Display), New_DataTable)
+    End Sub
+
+    ''' <summary>
+    ''' This runs after every search, including an early exit or an error, so the ribbon is always
+    ''' enabled again.
+    ''' </summary>
+    Private Sub Search_Torque_Analysis_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+        Me.RibbonControl.Enabled = True
+    End Sub
+End Class

@@ -1,0 +1,32 @@
+Partial Class Statistics
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private WithEvents Statistics_View_DataTable_User_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_DataTable_User_CheckedComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents Statistics_View_DataTable_Job_Name_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_DataTable_Job_Name_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private WithEvents Statistics_View_DataTable_Job_Name_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_GridControl As DevExpress.XtraGrid.GridControl
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_ID_GridColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_Code_GridColumn As DevExpress.XtraGrid.Columns.GridColumn
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Private WithEvents RepositoryItemButtonEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Private WithEvents RepositoryItemTextEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_RepositoryItemMemoExEdit As DevExpress.XtraEditors.Repository.RepositoryItemMemoExEdit
+    Private WithEvents Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private WithEvents Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents Statistics_View_DataTable_Work_Time_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_DataTable_Work_Time__LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_DataTable_Work_Time_CheckedComboBoxEdit As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private WithEvents Statistics_View_DataTable_Work_Time_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_DataTable_Work_Time_CheckedComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents Statistics_View_DataTable_Job_Result_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_DataTable_Job_Result_LayoutControl As DevExpress.XtraLayout.LayoutControl
+End Class

@@ -1,0 +1,41 @@
+Partial Class Statistics
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private WithEvents Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private WithEvents Statistics_View_DataTable_Job_Result_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+
+
+    Private WithEvents Statistics_View_DataTable_Sort_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_DataTable_Sort_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_DataTable_Sort_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
+    Private WithEvents Statistics_View_DataTable_Sort_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_DataTable_Sort_ComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+
+
+    Private WithEvents Statistics_View_DataTable_GridView_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_DataTable_GridView_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_DataTable_GridView_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
+    Private WithEvents Statistics_View_DataTable_GridView_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_DataTable_GridView_ComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents Statistics_View_DataTable_GridView_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+
+
+    Private WithEvents Statistics_View_DataTable_Date_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_DataTable_User_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_DataTable_Job_Name_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_DataTable_Job_Barcode_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_DataTable_Pset_Type_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_DataTable_Work_Time_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_DataTable_Job_Result_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_DataTable_Sort_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+
+    Private WithEvents Statistics_View_Yield_Analysis_NavBarGroupControlContainer As DevExpress.XtraNavBar.NavBarGroupControlContainer
+    Private WithEvents Statistics_View_Yield_Analysis_AccordionControl As DevExpress.XtraBars.Navigation.AccordionControl
+    Private WithEvents Statistics_View_Yield_Analysis_Date_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_Yield_Analysis_Date_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_Yield_Analysis_Start_DateEdit As DevExpress.XtraEditors.DateEdit
+    Private WithEvents Statistics_View_Yield_Analysis_End_DateEdit As DevExpress.XtraEditors.DateEdit
+    Private WithEvents Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
+
+End Class

@@ -1,0 +1,36 @@
+Partial Class Statistics
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private WithEvents Statistics_View_Torque_Analysis_Result_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_Torque_Analysis_Result_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private WithEvents Statistics_View_Torque_Analysis_Result_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents Statistics_View_Torque_Analysis_Tool_Select_AccordionContentContainer As DevExpress.XtraBars.Navigation.AccordionContentContainer
+    Private WithEvents Statistics_View_Torque_Analysis_Tool_Select_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private WithEvents Statistics_View_Torque_Analysis_Tool_Select_LayoutControlGroup As DevExpress.XtraLayout.LayoutControlGroup
+    Private WithEvents Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
+    Private WithEvents Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+
+    Private WithEvents Statistics_View_Torque_Analysis_Date_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_Torque_Analysis_User_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_Torque_Analysis_App_ID_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+    Private WithEvents Statistics_View_Torque_Analysis_Result_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
+
+    Private WithEvents Statistics_View_Yield_Analysis_NavBarGroup As DevExpress.XtraNavBar.NavBarGroup
+
+    Private WithEvents Statistics_View_Torque_Analysis_NavBarGroup As DevExpress.XtraNavBar.NavBarGroup
+
+    Private WithEvents Statistics_View_NavigationFrame As DevExpress.XtraBars.Navigation.NavigationFrame
+    Private WithEvents Statistics_View_DataTable_NavigationPage As DevExpress.XtraBars.Navigation.NavigationPage
+    Private WithEvents Statistics_View_DataTable_XtraTabControl As DevExpress.XtraTab.XtraTabControl
+    Private WithEvents Statistics_View_Yield_Analysis_NavigationPage As DevExpress.XtraBars.Navigation.NavigationPage
+    Private WithEvents Statistics_View_Yield_Analysis_XtraTabControl As DevExpress.XtraTab.XtraTabControl
+    Private WithEvents Statistics_View_Torque_Analysis_NavigationPage As DevExpress.XtraBars.Navigation.NavigationPage
+    Private WithEvents Statistics_View_Torque_Analysis_XtraTabControl As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents NavigationPage1 As DevExpress.XtraBars.Navigation.NavigationPage
+    Private WithEvents Export_Data_Format_FlyoutPanel As DevExpress.Utils.FlyoutPanel
+    Private WithEvents Export_Data_Format_FlyoutPanel_LayoutControl As DevExpress.XtraLayout.LayoutControl
+    Private WithEvents Export_Data_Format_Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
+End Class

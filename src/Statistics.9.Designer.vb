@@ -1,0 +1,4 @@
+Partial Class Statistics
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

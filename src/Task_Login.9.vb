@@ -1,0 +1,3 @@
+Partial Public Class Task_Login
+    Inherits DevExpress.XtraEditors.XtraForm
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class Tower_Light_Test
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

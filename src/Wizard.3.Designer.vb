@@ -1,0 +1,4 @@
+Partial Class Wizard
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class
