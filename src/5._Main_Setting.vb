@@ -11,7 +11,7 @@ Partial Public Class Main_Settings
 
 
 
-    Private Sub NavigationFrame_SelectedPageChanged(sender As Object, e As DevExpress.XtraBars.Navigation.SelectedPageChangedEventArgs)
+    Private Sub NavigationFrame_SelectedPageChanged(sender As Object, e As DevExpress.XtraBars.Navigation.SelectedPageChangedEventArgs) Handles NavigationFrame.SelectedPageChanged
         Dim NavigationPage As DevExpress.XtraBars.Navigation.NavigationPage = CType(e.Page, DevExpress.XtraBars.Navigation.NavigationPage)
         Dim NavigationPage_Name As String = CStr(NavigationPage.Tag)
 

@@ -20,7 +20,7 @@ Partial Public Class ASD
         First_Start = False
         ' Stops any pending reconnect while the worker opens the link. RunWorkerAsync throws if
         ' the worker is still busy, and that is logged below.
-        Reconnect_Timer.Enabled = False
+        ReconnectTimer.Enabled = False
         Try
             Start_Connect_BackgroundWorker.RunWorkerAsync()
 
@@ -35,7 +35,7 @@ Partial Public Class ASD
         ' Set first so that other code can see the stop is intentional.
         Close_Signal = True
         First_Start = False
-        Reconnect_Timer.Enabled = False
+        ReconnectTimer.Enabled = False
         ' Both timers are stopped before the disconnect, so neither fires during shutdown.
         Timeout_Timer.Enabled = False
         Try

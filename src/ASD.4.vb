@@ -180,7 +180,7 @@ Partial Public Class ASD
             input(2) = Auto_Manual_Signal
             ' The worker gets the array as channel, bolt size, mode. If it is still busy, this
             ' send is dropped and only logged.
-            Send_Internal_To_ASD_Start_Loading_BackgroundWorker.RunWorkerAsync(input)
+            Send_Bolt_BackgroundWorker.RunWorkerAsync(input)
         Catch ex As Exception
             logger.Error(Functions.ExceptionText(ex))
         End Try

@@ -12,7 +12,7 @@ Partial Public Class ASD
     ''' write fails, 2 when the EP I/O-control write fails, and stays unset when an exception is
     ''' caught.
     ''' </summary>
-    Private Sub Send_Bolt_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Send_Bolt_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Send_Bolt_BackgroundWorker.DoWork
         ' Cancellation is checked only on entry. None of the polling loops below looks at
         ' CancellationPending again.
         If Send_Bolt_BackgroundWorker.CancellationPending Then Exit Sub

@@ -77,7 +77,7 @@ Partial Public Class ASD_Statistics
 
     End Function
 
-    Private Sub Start_Search_BarButtonItem_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Start_Search_BarButtonItem_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles Start_Search_BarButtonItem.ItemClick
         Try
             Me.Search_BackgroundWorker.RunWorkerAsync()
 
@@ -193,12 +193,13 @@ Partial Public Class ASD_Statistics
         DataSet_Copy = DataSet.Copy
 
         ' Only the parent table is bound. Child rows are reached through the ASD_Files relation.
-        Me.ASD_Grid_Control.DataSource = DataSet.Tables(0)
+        Me.ASD_GridControl.DataSource = DataSet.Tables(0)
 
     End Sub
 
-    Private Sub Export_Data_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Export_Data_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Export_Data_BarButtonItem.ItemClick
 
+        Me.Export_Data_Format_FlyoutPanel.ShowPopup()
 
     End Sub
 

@@ -5,7 +5,7 @@ Partial Class ASD_Statistics
     ''' Asks for a file name in the format picked in the combo box, writes the grid there, then
     ''' closes the format panel.
     ''' </summary>
-    Private Sub Export_Data_Format_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Export_Data_Format_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Export_Data_Format_Confirm_SimpleButton.Click
         Dim Export_GridControl As DevExpress.XtraGrid.GridControl = Me.ASD_GridControl
 
         Dim Export_Dialog As New System.Windows.Forms.SaveFileDialog()
@@ -78,16 +78,16 @@ Partial Class ASD_Statistics
         Export_Dialog.Dispose()
     End Sub
 
-    Private Sub Export_Data_Format_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Export_Data_Format_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Export_Data_Format_Cancel_SimpleButton.Click
         Me.Export_Data_Format_FlyoutPanel.HidePopup()
     End Sub
 
-    Private Sub Print_Data_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Print_Data_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Print_Data_BarButtonItem.ItemClick
         Dim Export_GridControl As DevExpress.XtraGrid.GridControl = Me.ASD_GridControl
         Export_GridControl.ShowPrintPreview()
     End Sub
 
-    Private Sub Show_Keyboard_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Show_Keyboard_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Show_Keyboard_BarButtonItem.ItemClick
 
     End Sub
 

@@ -134,7 +134,7 @@ Public Class Audio_Test
         ' the prompt and Stop_Work.
         result1 = (Not Me.Close_Signal)
         If result1 Then
-            result2 = (XtraMessageBox.Show(rm.GetString("Common_Exit_Caption"), rm.GetString("Common_Exit_Message"), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK)
+            result2 = (XtraMessageBox.Show(rm.GetString("Common_Exit_Caption"), rm.GetString("Common_Exit_Message"), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK)
             If Not result2 Then
                 ' Cancelling keeps the form open and the unit running.
                 e.Cancel = True

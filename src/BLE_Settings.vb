@@ -58,7 +58,7 @@ Public Class BLE_Settings
         If Error_Msg Then
             If (XtraMessageBox.Show(rm.GetString("Bluetooth_Disconnect_1"), _
                                      rm.GetString("Bluetooth_Tip_2"), _
-                                     MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK) Then
+                                     MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK) Then
                 ' Confirming the close returns the address passed to the constructor; cancelling
                 ' keeps the dialog open.
                 MAC_Address = Last_MAC_Address

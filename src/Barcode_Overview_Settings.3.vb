@@ -9,7 +9,7 @@ Partial Public Class Barcode_Overview_Settings
     Private WithEvents Barcode_GridControl As DevExpress.XtraGrid.GridControl
     Private WithEvents Barcode_GridView As DevExpress.XtraGrid.Views.Grid.GridView
 
-    Private Sub Barcode_GridView_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+    Private Sub Barcode_GridView_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles Barcode_GridView.CellValueChanged
 
         Dim intFocusedRow = e.RowHandle
         Dim intFocusedColumn = e.Column.VisibleIndex
@@ -55,7 +55,7 @@ Partial Public Class Barcode_Overview_Settings
             ' A long value keeps its leftmost characters. For example, "1234567" with length 5
             ' becomes "12345", and length 0 leaves "".
             If intBarcodeMaxLength < intLastCellLength Then
-                strLastCellValue = Left(strLastCellValue, intBarcodeMaxLength)
+                strLastCellValue = Strings.Left(strLastCellValue, intBarcodeMaxLength)
 
                 Dim rowCut = Barcode_After_DataTable.Select("BARCODE_ID = " & (intFocusedRow + 1).ToString())
                 If rowCut.Length = 1 Then
@@ -128,7 +128,7 @@ Partial Public Class Barcode_Overview_Settings
     ''' This applies the focused row's length limit and mode to the shared editor and the columns.
     ''' It is needed because both are shared across all rows.
     ''' </summary>
-    Private Sub Barcode_GridView_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
+    Private Sub Barcode_GridView_FocusedRowChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles Barcode_GridView.FocusedRowChanged
         Dim blnFocusedRow As Boolean
 
         Dim blnValidIndex As Boolean
@@ -222,7 +222,7 @@ Partial Public Class Barcode_Overview_Settings
     ''' Barcode_After_DataTable must be assigned before the form loads. The length handler writes
     ''' padded and trimmed values straight into this table.
     ''' </summary>
-    Private Sub Barcode_Load(sender As Object, e As EventArgs)
+    Private Sub Barcode_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Barcode_GridControl.DataSource() = Barcode_After_DataTable
     End Sub
 

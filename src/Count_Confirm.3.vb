@@ -63,7 +63,7 @@ Partial Public Class Count_Confirm
 #End Region
 
 #Region "Card Reader Code"
-    Private Sub Permission_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Permission_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim Card_Reader_Status As Boolean = Card_Reader_Used
         If Card_Reader_Status = True Then
             Try
@@ -84,7 +84,8 @@ Partial Public Class Count_Confirm
                 User_Card_No = card_no
                 ' Invoke runs Card_Reader_Done on the form's UI thread and waits for it to finish,
                 ' so the controls can be updated from this handler.
-                Me.Invoke(New EventHandler(AddressOf Card_Reader_Done))
+                ' Sender and EventArgs both given: Mono's Invoke passes the arguments as they are.
+                Me.Invoke(New EventHandler(AddressOf Card_Reader_Done), Me, EventArgs.Empty)
         End Select
     End Sub
     Private Sub Card_Reader_Done(ByVal sender As Object, ByVal e As EventArgs)

@@ -51,7 +51,7 @@ Partial Public Class Count_Confirm
         End Try
 
     End Function
-    Private Sub Permission_User_Name_TextEdit_Enter(sender As Object, e As EventArgs)
+    Private Sub Permission_User_Name_TextEdit_Enter(sender As Object, e As EventArgs) Handles Permission_User_Name_TextEdit.Enter
         Dim Editor As TextEdit
         Dim IsDefaultText As Boolean
         Editor = sender
@@ -63,7 +63,7 @@ Partial Public Class Count_Confirm
         End If
         Editor.BackColor = Color.Empty
     End Sub
-    Private Sub Permission_User_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Permission_User_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Permission_User_Name_TextEdit.Leave
         Dim Editor As TextEdit
         Dim IsEmpty As Boolean
         Editor = sender
@@ -75,7 +75,7 @@ Partial Public Class Count_Confirm
             Editor.Properties.Appearance.ForeColor = Color.Silver
         End If
     End Sub
-    Private Sub Permission_Password_TextEdit_Enter(sender As Object, e As EventArgs)
+    Private Sub Permission_Password_TextEdit_Enter(sender As Object, e As EventArgs) Handles Permission_Password_TextEdit.Enter
         Dim Editor As TextEdit
         Dim IsDefaultText As Boolean
         Editor = sender
@@ -88,7 +88,7 @@ Partial Public Class Count_Confirm
         End If
         Editor.BackColor = Color.Empty
     End Sub
-    Private Sub Permission_Password_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Permission_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Permission_Password_TextEdit.Leave
         Dim Editor As TextEdit
         Dim IsEmpty As Boolean
         Editor = sender
@@ -101,7 +101,7 @@ Partial Public Class Count_Confirm
             Editor.Properties.PasswordChar = Nothing
         End If
     End Sub
-    Private Sub Permission_Password_TextEdit_ButtonClick(sender As Object, e As Controls.ButtonPressedEventArgs)
+    Private Sub Permission_Password_TextEdit_ButtonClick(sender As Object, e As Controls.ButtonPressedEventArgs) Handles Permission_Password_TextEdit.ButtonClick
         Dim Editor As TextEdit
         Dim IsVisible As Boolean
         Editor = sender
@@ -112,7 +112,7 @@ Partial Public Class Count_Confirm
             Editor.Properties.PasswordChar = "*"
         End If
     End Sub
-    Private Sub Permission_Confrim_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Permission_Confrim_SimpleButton_Click(sender As Object, e As EventArgs) Handles Permission_Confrim_SimpleButton.Click
         Dim Applicant_Name As String
         Dim Confirm_Count_Table, dt1 As DataTable
         Dim User_Permission_Confirm As Integer
@@ -123,7 +123,7 @@ Partial Public Class Count_Confirm
             Applicant_Name = "超级用户"
             Permission_User_Name_TextEdit.Properties.Appearance.BackColor = Color.LightGreen
             Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.LightGreen
-            Permission_Message_LabelControl.Text = rm.GetString("Permission_Confrim_Success")
+            Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Permission_Confrim_Success")
             Login_Signal = True
             Try
                 If Pr IsNot Nothing Then
@@ -146,12 +146,12 @@ Partial Public Class Count_Confirm
             If User_Permission_Confirm = 0 Then
                 Permission_User_Name_TextEdit.Properties.Appearance.BackColor = Color.LightCoral
                 Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.LightCoral
-                Permission_Message_LabelControl.Text = rm.GetString("Permission_Confrim_Fail")
+                Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Permission_Confrim_Fail")
                 Login_Signal = False
             ElseIf User_Permission_Confirm = 2 Then
                 Permission_User_Name_TextEdit.Properties.Appearance.BackColor = Color.LightGreen
                 Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.LightGreen
-                Permission_Message_LabelControl.Text = rm.GetString("Permission_Confrim_Success")
+                Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Permission_Confrim_Success")
                 Login_Signal = True
                 Try
                     If Pr IsNot Nothing Then

@@ -7,8 +7,6 @@ Partial Public Class Count_Confirm
     'User Access for Engg Login
 
     'Key Board
-    Public Declare Function Wow64DisableWow64FsRedirection Lib "kernel32" (ByRef oldvalue As Long) As Boolean
-    Public Declare Function Wow64EnableWow64FsRedirection Lib "kernel32" (ByRef oldvalue As Long) As Boolean
     'Key Board
 
 #Region "OnScreen Keyboard"
@@ -33,7 +31,7 @@ Partial Public Class Count_Confirm
         Exit Sub
     End Sub
 
-    Private Sub Permission_Keyboard_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Permission_Keyboard_SimpleButton_Click(sender As Object, e As EventArgs) Handles Permission_Keyboard_SimpleButton.Click
         Dim oldstate As Long
         Dim is64BitOperatingSystem As Boolean = Environment.Is64BitOperatingSystem
 
@@ -50,7 +48,7 @@ Partial Public Class Count_Confirm
     End Sub
 #End Region
 
-    Private Sub Permission_User_Name_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Permission_User_Name_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Permission_User_Name_TextEdit.KeyPress
         If e.KeyChar <> Chr(13S) Then Exit Sub
 
         Dim Dt As DataTable

@@ -12,7 +12,7 @@ Partial Public Class Count_Confirm
 
 #Region "Scan Card"
 
-    Private Sub Permission_Password_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Permission_Password_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Permission_Password_TextEdit.KeyPress
         ' Only the Enter key starts a check, so typing in the password box has no other effect.
         If e.KeyChar = ChrW(Keys.Return) Then
             ' The service user name matches in any letter case; the password must match exactly.
@@ -102,7 +102,7 @@ Partial Public Class Count_Confirm
 #End Region
 
 #Region "Timer Counting"
-    Private Sub Close_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Close_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Close_Timer.Elapsed
         Try
             ' The reference is cleared after deleting so that a later tick does not delete the
             ' file again.
@@ -130,7 +130,7 @@ Partial Public Class Count_Confirm
 
 #Region "Operation Mode"
 
-    Private Sub Permission_Activated(sender As Object, e As EventArgs)
+    Private Sub Permission_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Permission_Confrim_SimpleButton.Focus()
     End Sub
 

@@ -5,6 +5,11 @@ Public Class CurveDataSynchronizer
     Private ReadOnly _sqliteConnStr As String
     Private ReadOnly _sqlServerConnStr As String
 
+    Public Sub New(ByVal sqliteFilePath As String, ByVal sqlServerConnStr As String)
+        _sqliteConnStr = $"Data Source={sqliteFilePath};Version=3;"
+        _sqlServerConnStr = sqlServerConnStr
+    End Sub
+
     ''' <summary>
     ''' 单次上传：读取 SQLite 未上传数据并 bulk copy 到 SQL Server，
     ''' 成功后在 SQLite 中标记为已上传。
@@ -164,12 +169,14 @@ Public Class CurveDataSynchronizer
 
             Using cmd As New SQLiteCommand(sql, conn)
                 cmd.Parameters.Add("@sqlRowUpdatedAt", DbType.Int64)
+                cmd.Parameters.Add("@seq", DbType.String)
 
                 ' Each UPDATE runs on its own, outside the SQL Server transaction. If one fails
                 ' after the commit, the rows not yet marked stay pending locally even though they
                 ' are already on the server.
                 For Each row As DataRow In dt.Rows
                     cmd.Parameters("@sqlRowUpdatedAt").Value = CLng(row("RowUpdatedAt"))
+                    cmd.Parameters("@seq").Value = CStr(row("SequenceId"))
                     cmd.ExecuteNonQuery()
                 Next
             End Using

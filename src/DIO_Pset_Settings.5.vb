@@ -9,7 +9,7 @@ Partial Public Class DIO_Pset_Settings
     ''' indexes 0, 1 and 3. The check reads SelectedIndex, not the text, so it depends on the order
     ''' of items in the list rather than on their captions.
     ''' </summary>
-    Private Sub Output7_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output7_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output7_Select_ComboBoxEdit.TextChanged
         ' The sender must be a ComboBoxEdit. Any other sender throws InvalidCastException here.
         Dim Output7_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output7_ComboBoxEdit_SelectIndex As Integer = Output7_ComboBoxEdit.SelectedIndex
@@ -29,7 +29,7 @@ Partial Public Class DIO_Pset_Settings
     ''' delay item. Reordering the mode list items therefore changes the behaviour of every one of
     ''' them together.
     ''' </summary>
-    Private Sub Output8_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output8_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output8_Select_ComboBoxEdit.TextChanged
         Dim Output8_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output8_ComboBoxEdit_SelectIndex As Integer = Output8_ComboBoxEdit.SelectedIndex
         Select Case Output8_ComboBoxEdit_SelectIndex
@@ -41,7 +41,7 @@ Partial Public Class DIO_Pset_Settings
         End Select
         Return
     End Sub
-    Private Sub Output9_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output9_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output9_Select_ComboBoxEdit.TextChanged
         Dim Output9_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output9_ComboBoxEdit_SelectIndex As Integer = Output9_ComboBoxEdit.SelectedIndex
         Select Case Output9_ComboBoxEdit_SelectIndex
@@ -53,7 +53,7 @@ Partial Public Class DIO_Pset_Settings
         End Select
         Return
     End Sub
-    Private Sub Output10_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output10_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output10_Select_ComboBoxEdit.TextChanged
         Dim Output10_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output10_ComboBoxEdit_SelectIndex As Integer = Output10_ComboBoxEdit.SelectedIndex
         Select Case Output10_ComboBoxEdit_SelectIndex
@@ -79,7 +79,7 @@ Partial Public Class DIO_Pset_Settings
     End Sub
 
 
-    Private Sub Output12_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output12_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output12_Select_ComboBoxEdit.TextChanged
         Dim Output12_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output12_ComboBoxEdit_SelectIndex As Integer = Output12_ComboBoxEdit.SelectedIndex
         Select Case Output12_ComboBoxEdit_SelectIndex
@@ -91,7 +91,7 @@ Partial Public Class DIO_Pset_Settings
         End Select
         Return
     End Sub
-    Private Sub Output13_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output13_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output13_Select_ComboBoxEdit.TextChanged
         Dim Output13_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output13_ComboBoxEdit_SelectIndex As Integer = Output13_ComboBoxEdit.SelectedIndex
         Select Case Output13_ComboBoxEdit_SelectIndex
@@ -103,7 +103,7 @@ Partial Public Class DIO_Pset_Settings
         End Select
         Return
     End Sub
-    Private Sub Output14_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output14_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output14_Select_ComboBoxEdit.TextChanged
         Dim Output14_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output14_ComboBoxEdit_SelectIndex As Integer = Output14_ComboBoxEdit.SelectedIndex
         Select Case Output14_ComboBoxEdit_SelectIndex
@@ -115,7 +115,7 @@ Partial Public Class DIO_Pset_Settings
         End Select
         Return
     End Sub
-    Private Sub Output15_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output15_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output15_Select_ComboBoxEdit.TextChanged
         Dim Output15_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output15_ComboBoxEdit_SelectIndex As Integer = Output15_ComboBoxEdit.SelectedIndex
         Select Case Output15_ComboBoxEdit_SelectIndex
@@ -127,7 +127,7 @@ Partial Public Class DIO_Pset_Settings
         End Select
         Return
     End Sub
-    Private Sub Output16_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Output16_Select_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Output16_Select_ComboBoxEdit.TextChanged
         Dim Output16_ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Dim Output16_ComboBoxEdit_SelectIndex As Integer = Output16_ComboBoxEdit.SelectedIndex
         Select Case Output16_ComboBoxEdit_SelectIndex

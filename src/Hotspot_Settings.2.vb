@@ -82,7 +82,7 @@ Partial Public Class Hotspot_Settings
         Me.Position_Module_Sensor_Count = Position_Module_Sensor_Count
         Me.Position_Module_Zero_Data = Position_Module_Zero_Data
 
-        Pic_Path = INI_Read("Path", "Picture_Path", "", Application.StartupPath & "\Setting.ini")
+        Pic_Path = INI.GetStrFromINI("Path", "Picture_Path", "", Application.StartupPath & "\Setting.ini")
         Pic_Path_Empty = (Trim(Pic_Path) = "")
         If Pic_Path_Empty Then
             Pic_Path = ""
@@ -227,6 +227,7 @@ Partial Public Class Hotspot_Settings
                 ' Example: pset 3, slot 12 gives "Hotspot_0312". Values of 100 or more print three
                 ' digits, so the tag loses its fixed width.
                 New_Hotspot_Oval.Tag = "Hotspot_" & Pset_ID.ToString("00") & Hotspot_ID.ToString("00")
+                New_Hotspot_Oval.Name = "PSET_" & Pset_ID.ToString("000000000") & Hotspot_ID.ToString("000")
                 New_Hotspot_Oval.Size = New Size(Read_Width, Read_Height)
                 New_Hotspot_Oval.Location = New Point(Read_X, Read_Y)
                 ' Ovals start in the OK colour with a transparent fill, so the picture shows

@@ -13,7 +13,7 @@ Partial Class Hotspot_Settings
     ''' Panel size is read before the form height and side menu are changed at the end of this
     ''' method, so it holds the panel size at that moment.
     ''' </summary>
-    Private Sub Hotspot_Settings_Load(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Screen_Background_Width = Hotspot_Settings_Picture_SidePanel.Width
         Screen_Background_Height = Hotspot_Settings_Picture_SidePanel.Height
         ' A value of 0 hides every position and offset field, the key control group and the keypad

@@ -4,7 +4,7 @@ Imports Microsoft.VisualBasic.PowerPacks
 Partial Public Class Hotspot_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Hotspot_Settings_Hotspot_ID_SpinEdit_Spin(sender As Object, e As DevExpress.XtraEditors.Controls.SpinEventArgs)
+    Private Sub Hotspot_Settings_Hotspot_ID_SpinEdit_Spin(sender As Object, e As DevExpress.XtraEditors.Controls.SpinEventArgs) Handles Hotspot_Settings_Hotspot_ID_SpinEdit.Spin
         Dim se As DevExpress.XtraEditors.SpinEdit = DirectCast(sender, DevExpress.XtraEditors.SpinEdit)
         ' Marking the event handled stops the editor's own step, so the clamped index chosen below
         ' is the only change.
@@ -39,9 +39,9 @@ Partial Public Class Hotspot_Settings
         Current_Hotspot_Oval = Hotspot_Data_Oval(Oval_Index - 1)
 
         Dim oval As OvalShape = Hotspot_Data_Oval(Oval_Index - 1)
-        ' The hotspot ID is characters 16 to 18 of the shape name, converted implicitly; a shorter
+        ' The hotspot ID is characters 15 to 17 of the shape name (as Mid(Name, 15, 3) reads it elsewhere), converted implicitly; a shorter
         ' or non-numeric name throws here.
-        Dim Hotspot_ID As Integer = oval.Name.Substring(15, 3)
+        Dim Hotspot_ID As Integer = oval.Name.Substring(14, 3)
 
         Dim Hotspot_Data() As String = Read_Hotspot_Data_From_DT(Hotspot_DataTable, Pset_ID, Hotspot_ID)
 
@@ -65,7 +65,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_Hotspot_ID_SpinEdit_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Hotspot_ID_SpinEdit_EditValueChanged(sender As Object, e As EventArgs) Handles Hotspot_Settings_Hotspot_ID_SpinEdit.EditValueChanged
         EmptySpaceItem6.Text = rm.GetString("Hotspot_ID") + Hotspot_Settings_Hotspot_ID_SpinEdit.Value.ToString + " "
     End Sub
 
@@ -77,7 +77,7 @@ Partial Public Class Hotspot_Settings
         ' While WhetherMoved is set, dragging is disabled.
         If Not WhetherMoved Then
             Dim oval As OvalShape = DirectCast(sender, OvalShape)
-            Dim Hotspot_ID As Integer = oval.Name.Substring(15, 3)
+            Dim Hotspot_ID As Integer = oval.Name.Substring(14, 3)
 
             Dim Hotspot_Data() As String = Read_Hotspot_Data_From_DT(Hotspot_DataTable, Pset_ID, Hotspot_ID)
 
@@ -118,7 +118,7 @@ Partial Public Class Hotspot_Settings
         Hotspot_Size(3) = Height
     End Sub
 
-    Private Sub Hotspot_Settings_Hotspot_Left_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Hotspot_Left_TextEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Settings_Hotspot_Left_TextEdit.Leave
         Dim te As DevExpress.XtraEditors.TextEdit = DirectCast(sender, DevExpress.XtraEditors.TextEdit)
         Dim WhetherOval_Select As Boolean = Not Current_Hotspot_Oval Is Nothing
 
@@ -133,7 +133,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_Hotspot_Top_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Hotspot_Top_TextEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Settings_Hotspot_Top_TextEdit.Leave
         Dim te As DevExpress.XtraEditors.TextEdit = DirectCast(sender, DevExpress.XtraEditors.TextEdit)
         Dim WhetherOval_Select As Boolean = Not Current_Hotspot_Oval Is Nothing
 
@@ -147,7 +147,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_Hotspot_Width_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Hotspot_Width_TextEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Settings_Hotspot_Width_TextEdit.Leave
         Dim te As DevExpress.XtraEditors.TextEdit = DirectCast(sender, DevExpress.XtraEditors.TextEdit)
         Dim WhetherOval_Select As Boolean = Not Current_Hotspot_Oval Is Nothing
 
@@ -175,7 +175,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_Hotspot_Height_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Hotspot_Height_TextEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Settings_Hotspot_Height_TextEdit.Leave
         Dim te As DevExpress.XtraEditors.TextEdit = DirectCast(sender, DevExpress.XtraEditors.TextEdit)
         Dim WhetherOval_Select As Boolean = Not Current_Hotspot_Oval Is Nothing
 

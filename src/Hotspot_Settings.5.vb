@@ -48,11 +48,11 @@ Partial Public Class Hotspot_Settings
         End With
     End Sub
 
-    Private Sub Hotspot_Settings_New_Hotspot_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_New_Hotspot_SimpleButton_Click(sender As Object, e As EventArgs) Handles Hotspot_Settings_New_Hotspot_SimpleButton.Click
         Add_Hotspot(0, 0)
     End Sub
 
-    Private Sub Hotspot_Settings_ContextMenuStrip_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub Hotspot_Settings_ContextMenuStrip_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles Hotspot_Settings_ContextMenuStrip.ItemClicked
         Dim Whether_Condition_True As Boolean
         Select Case CInt(e.ClickedItem.Tag)
             Case 1
@@ -88,7 +88,7 @@ Partial Public Class Hotspot_Settings
         End Select
     End Sub
 
-    Private Sub Hotspot_Settings_ContextMenuStrip_Opened(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_ContextMenuStrip_Opened(sender As Object, e As EventArgs) Handles Hotspot_Settings_ContextMenuStrip.Opened
         Dim Whether_Condition_True As Boolean
         Dim Whether_Moved_Successed As Boolean
         ' The cursor is captured when the menu opens, so "add" places the spot where the menu was
@@ -114,7 +114,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_Picture_SidePanel_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Picture_SidePanel_DoubleClick(sender As Object, e As EventArgs) Handles Hotspot_Settings_Picture_SidePanel.DoubleClick
         Dim Whether_Condition_True As Boolean
         Dim Whether_Double_Click_Add As Boolean
         Dim X As Integer
@@ -187,7 +187,7 @@ Partial Public Class Hotspot_Settings
         Hotspot_Add_Oval = New Microsoft.VisualBasic.PowerPacks.OvalShape
         Hotspot_Data_ShapeContainer.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Hotspot_Add_Oval})
         Hotspot_Add_Oval.Location = New Point(X, Y)
-        Hotspot_Add_Oval.Name = "PSET_" & Pset_ID.ToString & Hotspot_Current_Count.ToString
+        Hotspot_Add_Oval.Name = "PSET_" & Pset_ID.ToString("000000000") & Hotspot_Current_Count.ToString("000")
         Hotspot_Add_Oval.Size = New Size(Hotspot_Oval_Size_Temp(0), Hotspot_Oval_Size_Temp(1))
 
         Select_Hotspot_Data = Current_Hotspot_Status
@@ -249,7 +249,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_Close_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Close_SimpleButton_Click(sender As Object, e As EventArgs) Handles Hotspot_Settings_Close_SimpleButton.Click
         Close_Windows()
     End Sub
 End Class

@@ -116,7 +116,7 @@ Partial Public Class Hotspot_Settings
     End Sub
 
     ' Start_Run_Timer Timer
-    Private Sub Start_Run_Timer_Elapsed(sender As System.Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Start_Run_Timer_Elapsed(sender As System.Object, e As System.Timers.ElapsedEventArgs) Handles Start_Run_Timer.Elapsed
         Dim Used_Position_Module As Integer
         Dim Position_Module_Para() As String
         Dim Data_Check As Boolean
@@ -181,7 +181,7 @@ Partial Public Class Hotspot_Settings
         End Select
     End Sub
     ' Read_Position_Value_Timer Timer
-    Private Sub Read_Position_Value_Timer_Elapsed(sender As System.Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Read_Position_Value_Timer_Elapsed(sender As System.Object, e As System.Timers.ElapsedEventArgs) Handles Read_Position_Value_Timer.Elapsed
         Try
             ' Position_Current_Value stays Nothing until the first code-61 reading, and the Try
             ' keeps that quiet.

@@ -3,7 +3,7 @@ Imports System.Resources
 Partial Public Class Hotspot_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Hotspot_Settings_Save_Value_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Save_Value_SimpleButton_Click(sender As Object, e As EventArgs) Handles Hotspot_Settings_Save_Value_SimpleButton.Click
         Dim Parameter_Setting As String
         Dim Type_Value As String
         ' Slot 6 holds the position as four comma-separated integers, so Position_Current_Value
@@ -23,7 +23,7 @@ Partial Public Class Hotspot_Settings
         Hide_Save_Status_Timer.Enabled = True
     End Sub
 
-    Private Sub Hotspot_Settings_Save_Offset_Value_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Save_Offset_Value_SimpleButton_Click(sender As Object, e As EventArgs) Handles Hotspot_Settings_Save_Offset_Value_SimpleButton.Click
         Dim Parameter_Setting As String
         ' Slot 7 is rewritten whole, so all four fields are sent even though only the offset
         ' changed. Here the first field comes from Hotspot_Settings_Value_TextEdit.
@@ -34,14 +34,14 @@ Partial Public Class Hotspot_Settings
         Hide_Save_Status_Timer.Enabled = True
     End Sub
 
-    Private Sub Hide_Save_Status_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Hide_Save_Status_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Hide_Save_Status_Timer.Elapsed
         ' Disabling the timer first makes the notice hide once per save. The next save turns the
         ' timer on again.
         Me.Hide_Save_Status_Timer.Enabled = False
         Me.Hotspot_Settings_Save_Status_FlyoutPanel.Hide()
     End Sub
 
-    Private Sub Hotspot_Settings_Status_ToggleSwitch_Toggled(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Status_ToggleSwitch_Toggled(sender As Object, e As EventArgs) Handles Hotspot_Settings_Status_ToggleSwitch.Toggled
         Dim ohow As Boolean
 
         Dim switch As DevExpress.XtraEditors.ToggleSwitch
@@ -85,7 +85,7 @@ Partial Public Class Hotspot_Settings
 
     End Sub
 
-    Private Sub Hotspot_Settings_Start_ColorEdit_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Start_ColorEdit_EditValueChanged(sender As Object, e As EventArgs) Handles Hotspot_Settings_Start_ColorEdit.EditValueChanged
         Dim ColorEdit_Sender As DevExpress.XtraEditors.ColorEdit
         ColorEdit_Sender = CType(sender, DevExpress.XtraEditors.ColorEdit)
         ' The colour is kept as decimal ARGB text and later read back through FromHtml. For
@@ -102,7 +102,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_OK_ColorEdit_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_OK_ColorEdit_EditValueChanged(sender As Object, e As EventArgs) Handles Hotspot_Settings_OK_ColorEdit.EditValueChanged
         Dim ColorEdit_Sender As DevExpress.XtraEditors.ColorEdit
         ColorEdit_Sender = CType(sender, DevExpress.XtraEditors.ColorEdit)
         Hotspot_OK_Color = ColorEdit_Sender.Color.ToArgb.ToString
@@ -138,7 +138,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_NG_ColorEdit_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_NG_ColorEdit_EditValueChanged(sender As Object, e As EventArgs) Handles Hotspot_Settings_NG_ColorEdit.EditValueChanged
         Dim ColorEdit_Sender As DevExpress.XtraEditors.ColorEdit
         ColorEdit_Sender = CType(sender, DevExpress.XtraEditors.ColorEdit)
         Hotspot_NG_Color = ColorEdit_Sender.Color.ToArgb.ToString
@@ -172,7 +172,7 @@ Partial Public Class Hotspot_Settings
         End If
     End Sub
 
-    Private Sub Hotspot_Settings_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Settings_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Settings_Type_ComboBoxEdit.Leave
         Dim Combo_Edit As DevExpress.XtraEditors.ComboBoxEdit
         Combo_Edit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
 
@@ -185,7 +185,7 @@ Partial Public Class Hotspot_Settings
     ''' The first close request is cancelled and handed to Close_Windows. Only once
     ''' Close_Windows_Signal is set does the close go ahead and end the helper process.
     ''' </summary>
-    Private Sub Hotspot_Settings_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Hotspot_Settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If Not Close_Windows_Signal Then
             e.Cancel = True
             Call Close_Windows()

@@ -1,7 +1,7 @@
 Partial Public Class Hotspot_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Hotspot_Settings_Pset_ID_TextEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Hotspot_Settings_Pset_ID_TextEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Hotspot_Settings_Pset_ID_TextEdit.ButtonClick
         Dim OldValue As Long
         Dim Wow64 As Boolean = Environment.Is64BitOperatingSystem
         Dim disableState As Boolean

@@ -609,7 +609,13 @@ Public Class IO_Box_16
         If Receive_Byte_Num > 0 Then
             ' The whole 501-byte buffer is decoded here, so bytes left over from a longer earlier
             ' reply are included in this text.
-            strOutput = Encoding.UTF8.GetString(IO_Box_BteAccept).TrimEnd(New Char(0) {}).Replace("", "").Substring(1)
+            Try
+                strOutput = Encoding.UTF8.GetString(IO_Box_BteAccept).TrimEnd(New Char(0) {}).Replace("", "").Substring(1)
+            Catch ex As ArgumentException
+                ' The Replace pair above is blank, and an empty old value throws; the text is then
+                ' taken without that replacement so the frame below is still read.
+                strOutput = Encoding.UTF8.GetString(IO_Box_BteAccept).TrimEnd(New Char(0) {}).Substring(1)
+            End Try
             strArray = strOutput.Trim.Split(","c)
 
             If Receive_Byte_Num >= 15 Then

@@ -7,7 +7,7 @@ Partial Public Class IO_Box_Test
     ''' Module_Type picks exactly one of the four module fields to create and start. Any value
     ''' outside 0 to 3 starts nothing, and closing then stops nothing either.
     ''' </summary>
-    Private Sub IO_Box_Test_Load(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Load(sender As Object, e As EventArgs) Handles Me.Load
         Select Case Module_Type
             Case 0
                 IO_Box_V1 = New IO_Box(Input_Delay, Input_Type)
@@ -37,7 +37,7 @@ Partial Public Class IO_Box_Test
     ''' Close_Delay. The timer then disposes the form. Any close after that skips straight to
     ''' Dispose.
     ''' </summary>
-    Private Sub IO_Box_Test_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub IO_Box_Test_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Not Close_Signal Then
             ' OK goes on with the shutdown. Cancel only keeps the form open.
             If DevExpress.XtraEditors.XtraMessageBox.Show(rm.GetString("Closing_Confirm"), CStr(rm.GetString("Delete_Confirm")), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
@@ -83,13 +83,13 @@ Partial Public Class IO_Box_Test
         End If
     End Sub
 
-    Private Sub Close_Delay_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Close_Delay_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Close_Delay.Elapsed
         ' The timer is turned off first so that it disposes the form only once.
         Close_Delay.Enabled = False
         Me.Dispose()
     End Sub
 
-    Private Sub IO_Box_Test_All_Output_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_All_Output_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_All_Output_SimpleButton.Click
         Dim SimpleButton_Item As SimpleButton
         SimpleButton_Item = CType(sender, SimpleButton)
         Dim Current_Mode As String
@@ -140,7 +140,7 @@ Partial Public Class IO_Box_Test
         End Select
     End Sub
 
-    Private Sub IO_Box_Test_Output1_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output1_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output1_SimpleButton.Click
         Dim SimpleButton_Item As SimpleButton
         SimpleButton_Item = CType(sender, SimpleButton)
         Dim Current_Mode As String

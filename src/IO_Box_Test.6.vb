@@ -8,7 +8,7 @@ Partial Public Class IO_Box_Test
     ''' the output text, a click sends 1 and shows the release text. On the release text, a click
     ''' sends 0 and restores the output text.
     ''' </summary>
-    Private Sub IO_Box_Test_Output2_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output2_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output2_SimpleButton.Click
         Dim op As String
         Dim keepout As Boolean
         Dim sb As DevExpress.XtraEditors.SimpleButton
@@ -40,7 +40,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Same toggle as the channel 2 handler, for channel 3.
     ''' </summary>
-    Private Sub IO_Box_Test_Output3_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output3_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output3_SimpleButton.Click
         Dim sb As DevExpress.XtraEditors.SimpleButton
         Dim op As String
         Dim keepout As Boolean
@@ -63,7 +63,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Same toggle as the channel 2 handler, for channel 4.
     ''' </summary>
-    Private Sub IO_Box_Test_Output4_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output4_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output4_SimpleButton.Click
         Dim sb As DevExpress.XtraEditors.SimpleButton
         Dim op As String
         Dim keepout As Boolean
@@ -86,7 +86,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Same toggle as the channel 2 handler, for channel 5.
     ''' </summary>
-    Private Sub IO_Box_Test_Output5_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output5_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output5_SimpleButton.Click
         Dim sb As DevExpress.XtraEditors.SimpleButton
         Dim op As String
         Dim keepout As Boolean
@@ -109,7 +109,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Same toggle as the channel 2 handler, for channel 6.
     ''' </summary>
-    Private Sub IO_Box_Test_Output6_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output6_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output6_SimpleButton.Click
         Dim sb As DevExpress.XtraEditors.SimpleButton
         Dim op As String
         Dim keepout As Boolean
@@ -155,7 +155,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Same toggle as the channel 2 handler, for channel 8.
     ''' </summary>
-    Private Sub IO_Box_Test_Output8_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output8_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output8_SimpleButton.Click
         Dim sb As DevExpress.XtraEditors.SimpleButton
         Dim op As String
         Dim keepout As Boolean
@@ -201,7 +201,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Same toggle as the channel 2 handler, for channel 10.
     ''' </summary>
-    Private Sub IO_Box_Test_Output10_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output10_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output10_SimpleButton.Click
         Dim sb As DevExpress.XtraEditors.SimpleButton
         Dim op As String
         Dim keepout As Boolean
@@ -247,7 +247,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Same toggle as the channel 2 handler, for channel 12.
     ''' </summary>
-    Private Sub IO_Box_Test_Output12_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output12_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output12_SimpleButton.Click
         Dim sb As DevExpress.XtraEditors.SimpleButton
         Dim op As String
         Dim keepout As Boolean

@@ -6,7 +6,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Output13
     ''' </summary>
-    Private Sub IO_Box_Test_Output13_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output13_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output13_SimpleButton.Click
         Dim _AddressName, _Tyep As String
         Dim b As SimpleButton
         Dim _IO_Box_Output_OFF_Active As Boolean
@@ -45,7 +45,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Output14
     ''' </summary>
-    Private Sub IO_Box_Test_Output14_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output14_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output14_SimpleButton.Click
         Dim _AddressName, _Tyep As String
         Dim b As SimpleButton
         Dim _IO_Box_Output_OFF_Active As Boolean
@@ -74,7 +74,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Output15
     ''' </summary>
-    Private Sub IO_Box_Test_Output15_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output15_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output15_SimpleButton.Click
         Dim _AddressName, _Tyep As String
         Dim b As SimpleButton
         Dim _IO_Box_Output_OFF_Active As Boolean
@@ -102,7 +102,7 @@ Partial Public Class IO_Box_Test
     ''' <summary>
     ''' Output16
     ''' </summary>
-    Private Sub IO_Box_Test_Output16_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_Output16_SimpleButton_Click(sender As Object, e As EventArgs) Handles IO_Box_Test_Output16_SimpleButton.Click
         Dim _AddressName, _Tyep As String
         Dim b As SimpleButton
         Dim _IO_Box_Output_OFF_Active As Boolean

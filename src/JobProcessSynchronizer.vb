@@ -218,14 +218,14 @@ Public Class JobProcessSynchronizer
                 "UPDATE JobProcess SET Synced = 1 WHERE ID = @ID;"
 
             Using cmd As New SQLiteCommand(sqlUpdate, conn)
-                cmd.Parameters.Add("@id", DbType.Int64)
+                cmd.Parameters.Add("@ID", DbType.Int64)
 
                 ' Rows are marked only after the remote commit. If this loop fails partway, the
                 ' unmarked rows keep Synced = 0 and are uploaded again on the next round.
                 For Each r As DataRow In dt.Rows
                     ' ID must be non-null, or CLng throws after the remote commit has already
                     ' happened.
-                    cmd.Parameters("@id").Value = CLng(r("ID"))
+                    cmd.Parameters("@ID").Value = CLng(r("ID"))
                     cmd.ExecuteNonQuery()
                 Next
             End Using

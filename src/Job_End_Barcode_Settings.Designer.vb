@@ -41,7 +41,7 @@ Partial Class Job_End_Barcode_Settings
         Me.LayoutControl.Controls.Add(Me.Custom_Barcode_MemoEdit)
         Me.LayoutControl.Controls.Add(Me.Barcode_Type_ComboBoxEdit)
         resources.ApplyResources(Me.LayoutControl, "LayoutControl")
-        Me.LayoutControl.LookAndFeel.SkinName = Global.Resources.SkinName.LayoutControl
+        Me.LayoutControl.LookAndFeel.SkinName = "WXI"
         Me.LayoutControl.LookAndFeel.UseDefaultLookAndFeel = False
         Me.LayoutControl.Name = "LayoutControl"
         Me.LayoutControl.Root = Me.Root

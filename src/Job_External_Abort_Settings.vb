@@ -13,7 +13,7 @@ Public Class Job_External_Abort_Settings
 
     Private rm As ResourceManager
 
-    Private Sub TELVIRIX_Background_Settings_Load(sender As Object, e As EventArgs)
+    Private Sub TELVIRIX_Background_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 

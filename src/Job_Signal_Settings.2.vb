@@ -8,7 +8,7 @@ Partial Public Class Job_Signal_Settings
     ''' Builds the saved settings string and asks for confirmation. The fields are assigned before
     ''' the prompt, so they hold the new text even when the user cancels.
     ''' </summary>
-    Private Sub Job_Inpos_Selection_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Job_Inpos_Selection_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
         Dim User_Comfirmed As Boolean
 
@@ -87,7 +87,7 @@ Partial Public Class Job_Signal_Settings
     End Sub
 
 
-    Private Sub Finished_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Finished_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Finished_Output_Type_ComboBoxEdit.SelectedIndexChanged
 
         Dim Eco As DevExpress.XtraEditors.ComboBoxEdit = sender
         ' Only index 2 shows the bits selector. Any other index, including -1, hides it.
@@ -101,7 +101,7 @@ Partial Public Class Job_Signal_Settings
 
     End Sub
 
-    Private Sub Unfinished_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Unfinished_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Unfinished_Output_Type_ComboBoxEdit.SelectedIndexChanged
 
         Dim Eco As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim User_Choose_Channel As Boolean = (Eco.SelectedIndex = 2)
@@ -114,7 +114,7 @@ Partial Public Class Job_Signal_Settings
 
     End Sub
 
-    Private Sub Job_Run_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Job_Run_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Run_Output_Type_ComboBoxEdit.SelectedIndexChanged
 
         Dim Eco As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim User_Choose_Channel As Boolean = (Eco.SelectedIndex = 2)

@@ -32,7 +32,7 @@ Partial Public Class Job_Signal_Settings
 
 #Region "[Inpos Selection]"
 
-    Private Sub Job_Inpos_Selection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Job_Inpos_Selection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Display_Job_Inpos_Selection_Data()
     End Sub
 

@@ -112,7 +112,7 @@ Partial Public Class Login
 
         Return Reval
     End Function
-    Private Sub Login_User_Name_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Login_User_Name_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Login_User_Name_ComboBoxEdit.ButtonClick
         If Remote_DataBase_Type = 0 Then
 
         End If

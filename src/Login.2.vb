@@ -25,8 +25,8 @@ Partial Public Class Login
 
 		' 在 InitializeComponent() 調用之後加入任何初始化設定。
 		Me.Login_Information_Reserve = Login_Information_Reserve
-		Settings_Path = GetINIString("Path", "Settings_Path", "Setting\Settings.db", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
-		Pic_Path = GetINIString("Path", "Pic_Path", "Pic", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
+		Settings_Path = INI.GetStrFromINI("Path", "Settings_Path", "Setting\Settings.db", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
+		Pic_Path = INI.GetStrFromINI("Path", "Pic_Path", "Pic", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
 		' A blank or whitespace-only value in the ini file falls back to the default relative
 		' path.
 		Dim Settings_Path_Empty As Boolean = Trim(Settings_Path) = ""
@@ -38,7 +38,7 @@ Partial Public Class Login
 			Pic_Path = "Pic"
 		End If
 
-		Log_Path = GetINIString("Path", "Log_Path", "Log", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
+		Log_Path = INI.GetStrFromINI("Path", "Log_Path", "Log", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
 		Dim Log_Path_Empty As Boolean = Trim(Log_Path) = ""
 		If Log_Path_Empty Then
 			Log_Path = "Log"
@@ -72,23 +72,23 @@ Partial Public Class Login
 				' The Bitmap copy lets the file stream be closed; an image from Image.FromStream
 				' needs its stream open for as long as it is used.
 				Dim Logo_Image As Image = New Bitmap(Image.FromStream(Logo_Stream))
-				Logo_PictureEdit.Image = Logo_Image
+				Login_Logo_PictureEdit.Image = Logo_Image
 				Logo_Stream.Close()
 				Logo_Stream.Dispose()
 			Else
 				' The built-in logo is shown only when Pic.ini enables it; otherwise the picture
 				' box keeps its designer image.
-				Dim Pic_Path_INI As String = GetINIString("StationLogo", "Enable", "0", Application.StartupPath & "\Setting\Pic.ini")
+				Dim Pic_Path_INI As String = INI.GetStrFromINI("StationLogo", "Enable", "0", Application.StartupPath & "\Setting\Pic.ini")
 				Dim Pic_Path_INI_Lower As String = Pic_Path_INI.ToLower()
 				If Pic_Path_INI_Lower = "1" Then
-					Logo_PictureEdit.Image = My.Resources.Default_Logo
+					Login_Logo_PictureEdit.Image = My.Resources.Default_Logo
 				End If
 			End If
 		Else
-			Dim Pic_Path_INI As String = GetINIString("StationLogo", "Enable", "0", Application.StartupPath & "\Setting\Pic.ini")
+			Dim Pic_Path_INI As String = INI.GetStrFromINI("StationLogo", "Enable", "0", Application.StartupPath & "\Setting\Pic.ini")
 			Dim Pic_Path_INI_Lower As String = Pic_Path_INI.ToLower()
 			If Pic_Path_INI_Lower = "1" Then
-				Logo_PictureEdit.Image = My.Resources.Default_Logo
+				Login_Logo_PictureEdit.Image = My.Resources.Default_Logo
 			End If
 		End If
 
@@ -103,7 +103,9 @@ Partial Public Class Login
 		User_DataTable = Read_User_Data_From_DB()
 		' Admin names go in first; the next two passes add rows again, so one name can appear up
 		' to three times.
-		Dim User_Data_Rows() As DataRow = User_DataTable.Select("Level like '%admin%'")
+		' The user read selects only Name and Password, so each filter runs only when its
+		' column is there.
+		Dim User_Data_Rows() As DataRow = If(User_DataTable.Columns.Contains("Level"), User_DataTable.Select("Level like '%admin%'"), New DataRow() {})
 		Dim has_User_Data As Boolean = User_Data_Rows.Length > 0
 		If has_User_Data Then
 			Dim User_Data_Max_Index As Integer = User_Data_Rows.Length - 1
@@ -112,7 +114,7 @@ Partial Public Class Login
 			Next
 		End If
 		' The filter "True" matches every row.
-		Dim User_Name_Rows() As DataRow = User_DataTable.Select("True")
+		Dim User_Name_Rows() As DataRow = If(User_DataTable.Columns.Contains("Name"), User_DataTable.Select("True"), New DataRow() {})
 		Dim has_User_Name As Boolean = User_Name_Rows.Length > 0
 		If has_User_Name Then
 			Dim User_Name_Max_Index As Integer = User_Name_Rows.Length - 1
@@ -121,7 +123,7 @@ Partial Public Class Login
 			Next
 		End If
 		' Only NULL is excluded; an empty Card_ID string still counts as a card.
-		Dim User_Card_Data_Rows() As DataRow = User_DataTable.Select("Card_ID IS NOT NULL")
+		Dim User_Card_Data_Rows() As DataRow = If(User_DataTable.Columns.Contains("Card_ID"), User_DataTable.Select("Card_ID IS NOT NULL"), New DataRow() {})
 		Dim Program_User_Card_Data_Used As Boolean = User_Card_Data_Rows.Length > 0
 		If Program_User_Card_Data_Used Then
 			Dim User_Card_Data_Max_Index As Integer = User_Card_Data_Rows.Length - 1
@@ -164,8 +166,12 @@ Partial Public Class Login
 			Dim Sqlite_Ds As DataSet = New DataSet
 			Dim Card_Reader_DA As SQLiteDataAdapter = New SQLiteDataAdapter()
 			Card_Reader_DA.SelectCommand = New SQLiteCommand(Card_Reader_Data_Sql, User_Database_Connect)
-			Card_Reader_DA.Fill(Sqlite_Ds)
-			Card_Reader_DT = Sqlite_Ds.Tables(0)
+			' A settings database without the table (a new, empty file) means no reader.
+			Try
+				Card_Reader_DA.Fill(Sqlite_Ds)
+				Card_Reader_DT = Sqlite_Ds.Tables(0)
+			Catch ex As SQLiteException
+			End Try
 		End If
 		Try
 			User_Database_Connect.Close()
@@ -180,19 +186,21 @@ Partial Public Class Login
 		SearchData = table.Select("Card_Reader_Name='" & Name & "'")
 		' Zero matches and duplicate names are both treated as not found.
 		Dim SearchData_Row_Is_One As Boolean = SearchData.Length = 1
+		Dim Card_Reader_Data() As String
 		Select Case SearchData_Row_Is_One
 			Case True
 				' ReDim takes an upper bound, so the array has one slot per column.
-				ReDim Read_Card_Reader_Data_From_DT(SearchData(0).ItemArray.Length - 1)
+				ReDim Card_Reader_Data(SearchData(0).ItemArray.Length - 1)
 				Dim SearchData_Column_Len As Integer = SearchData(0).ItemArray.Length - 1
 				Dim i As Integer = 0
 				While i <= SearchData_Column_Len
-					Read_Card_Reader_Data_From_DT(i) = SearchData(0).ItemArray(i).ToString
+					Card_Reader_Data(i) = SearchData(0).ItemArray(i).ToString
 					i += 1
 				End While
 			Case Else
-				ReDim Read_Card_Reader_Data_From_DT(0)
-				Read_Card_Reader_Data_From_DT(0) = ""
+				ReDim Card_Reader_Data(0)
+				Card_Reader_Data(0) = ""
 		End Select
+		Return Card_Reader_Data
 	End Function
 End Class

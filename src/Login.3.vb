@@ -33,8 +33,12 @@ Partial Public Class Login
             User_Adapter = New SQLiteDataAdapter
 
             User_Adapter.SelectCommand = New SQLiteCommand(SQL, DBConn)
-            User_Adapter.Fill(User_DataSet)
-            Type_DataTable = User_DataSet.Tables(0)
+            ' A user database without the table (a new, empty file) lists nobody.
+            Try
+                User_Adapter.Fill(User_DataSet)
+                Type_DataTable = User_DataSet.Tables(0)
+            Catch ex As SQLiteException
+            End Try
 
         End If
 
@@ -49,7 +53,7 @@ Partial Public Class Login
 
     End Function
 
-    Private Sub Login_Load(sender As Object, e As EventArgs)
+    Private Sub Login_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim Login_Select As Integer
         Dim Read_Remote_Database_Select As Boolean
@@ -128,7 +132,8 @@ Partial Public Class Login
             Case 10
 
                 '顯示讀取卡號
-                BeginInvoke(New EventHandler(AddressOf Card_Reader_Done), card_no)
+                ' Sender and EventArgs both given: Mono's Invoke passes the arguments as they are.
+                BeginInvoke(New EventHandler(AddressOf Card_Reader_Done), card_no, EventArgs.Empty)
 
         End Select
 

@@ -25,7 +25,13 @@ Partial Public Class Login
             Dim ds As New DataSet
             Dim da As New SQLiteDataAdapter
             da.SelectCommand = New SQLiteCommand(Sql_Select, cn)
-            da.Fill(ds)
+            da.SelectCommand.Parameters.AddWithValue("@Card_ID", User_Card_No)
+            ' A user database without the table (a new, empty file) knows no card.
+            Try
+                da.Fill(ds)
+            Catch ex As SQLiteException
+                ds.Tables.Add(New DataTable)
+            End Try
             Dim login_chk As Integer = ds.Tables(0).Rows.Count
             If login_chk = 1 Then
                 User_Name = ds.Tables(0).Rows(0).ItemArray(1).ToString()
@@ -89,7 +95,14 @@ Partial Public Class Login
             Dim ds As New DataSet
             Dim da As New SQLiteDataAdapter
             da.SelectCommand = New SQLiteCommand(Sql_Select, cn)
-            da.Fill(ds)
+            da.SelectCommand.Parameters.AddWithValue("@Name", User_Name)
+            da.SelectCommand.Parameters.AddWithValue("@Password", User_Password)
+            ' A user database without the table (a new, empty file) knows no user.
+            Try
+                da.Fill(ds)
+            Catch ex As SQLiteException
+                ds.Tables.Add(New DataTable)
+            End Try
             Dim login_chk As Integer = ds.Tables(0).Rows.Count
             If login_chk = 1 Then
                 Me.User_Name = ds.Tables(0).Rows(0).ItemArray(1).ToString()

@@ -7,7 +7,7 @@ Partial Public Class Login
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "MouseEnter"
-    Private Sub Login_User_Password_TextEdit_Enter(sender As Object, e As EventArgs)
+    Private Sub Login_User_Password_TextEdit_Enter(sender As Object, e As EventArgs) Handles Login_User_Password_TextEdit.Enter
         Dim _Sender As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
         ' The placeholder is stored as real text. It is cleared only while it still equals the
         ' localized caption, so a typed password survives re-entry.
@@ -22,7 +22,7 @@ Partial Public Class Login
 #End Region
 
 #Region "MousleLeave"
-    Private Sub Login_User_Password_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Login_User_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Login_User_Password_TextEdit.Leave
         Dim _Sender As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
         ' On leaving an empty box, the placeholder returns and PasswordChar is cleared so the
         ' caption stays readable.
@@ -36,7 +36,7 @@ Partial Public Class Login
 #End Region
 
 #Region "ButtonEdit"
-    Private Sub Login_User_Password_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Login_User_Password_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Login_User_Password_TextEdit.ButtonClick
         ' Button 2 switches to system masking. Another button masks with '*' only if its caption
         ' matches the configured one. Any other button does nothing.
         If e.Button.Index = 2 Then
@@ -49,12 +49,12 @@ Partial Public Class Login
     End Sub
 #End Region
 
-    Private Sub Login_Activated(sender As Object, e As EventArgs)
+    Private Sub Login_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Login_User_Name_ComboBoxEdit.Focus()
     End Sub
 
 #Region "Private "
-    Private Sub Login_In_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Login_In_SimpleButton_Click(sender As Object, e As EventArgs) Handles Login_In_SimpleButton.Click
         If (MySettingVal.User_User_Controller_Enable = True) Then
             ' Monitor mode accepts only the single account from settings. Both name and password
             ' must match exactly.
@@ -134,7 +134,7 @@ Partial Public Class Login
 
     End Sub
 
-    Private Sub Login_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Login_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Login_Cancel_SimpleButton.Click
         Try
             Dim _IsRunning As Boolean = (Not Pr Is Nothing)
             If _IsRunning Then
@@ -150,7 +150,7 @@ Partial Public Class Login
     End Sub
 
 #Region "OnScreen_Keyboard"
-    Private Sub Login_Keyboard_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Login_Keyboard_SimpleButton_Click(sender As Object, e As EventArgs) Handles Login_Keyboard_SimpleButton.Click
         Dim isWoW As Boolean
         Dim oldValueIsWoW As Long
         Dim isDisabledWoW As Boolean = False

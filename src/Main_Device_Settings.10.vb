@@ -25,27 +25,27 @@ Partial Public Class Main_Device_Settings
         End Select
     End Sub
 
-    Private Sub Barcode_Scanner_IP_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_IP_TextEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_IP_TextEdit.Leave
         Dim sd As TextEdit = CType(sender, TextEdit)
         Barcode_Scanner_IP = sd.Text
     End Sub
 
-    Private Sub Barcode_Scanner_Port_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_Port_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Port_SpinEdit.Leave
         Dim sd As SpinEdit = CType(sender, SpinEdit)
         Barcode_Scanner_Port = sd.Value.ToString
     End Sub
 
-    Private Sub Barcode_Scanner_Read_Start_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_Read_Start_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Read_Start_SpinEdit.Leave
         Dim sd As SpinEdit = CType(sender, SpinEdit)
         Barcode_Scanner_Properties_Array(0) = sd.Value.ToString
     End Sub
 
-    Private Sub Barcode_Scanner_Read_Length_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_Read_Length_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Read_Length_SpinEdit.Leave
         Dim sd As SpinEdit = CType(sender, SpinEdit)
         Barcode_Scanner_Properties_Array(1) = sd.Value.ToString
     End Sub
 
-    Private Sub Barcode_Scanner_Test_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_Test_SimpleButton_Click(sender As Object, e As EventArgs) Handles Barcode_Scanner_Test_SimpleButton.Click
         ' Type 0 has nothing to test. Type 1 passes six empty serial fields; any other type passes
         ' all eight stored serial and network values.
         Dim Temp_Barcode_Reader_Mode As Integer = Barcode_Scanner_Type
@@ -59,7 +59,7 @@ Partial Public Class Main_Device_Settings
             Next
             ' The two parts are joined with one fixed separator character, so whatever splits this
             ' string must use the same character.
-            Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & Chr(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
+            Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & ChrW(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
             Dim Test_As_Barcode_Reader As New Barcode_Sanner_Test(Device_Name, Temp_Properties, Barcode_Scanner_Type, Barcode_Scanner_Properties)
             Test_As_Barcode_Reader.ShowDialog()
         Else
@@ -71,17 +71,17 @@ Partial Public Class Main_Device_Settings
             Temp_Properties(4) = Barcode_Scanner_StopBits
             ' Built from the stored read-line slots rather than the editors, so it reflects only
             ' values committed on Leave.
-            Barcode_Scanner_ReadLine = Serial_Input_Temp(0) & Chr(((100 + 5 + 1) * 101) + 1) & Serial_Input_Temp(1)
+            Barcode_Scanner_ReadLine = Serial_Input_Temp(0) & ChrW(((100 + 5 + 1) * 101) + 1) & Serial_Input_Temp(1)
             Temp_Properties(5) = Barcode_Scanner_ReadLine
             Temp_Properties(6) = Barcode_Scanner_IP
             Temp_Properties(7) = Barcode_Scanner_Port
-            Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & Chr(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
+            Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & ChrW(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
             Dim Test As New Barcode_Sanner_Test(Device_Name, Temp_Properties, Barcode_Scanner_Type, Barcode_Scanner_Properties)
             Test.ShowDialog()
         End If
     End Sub
 
-    Private Sub Barcode_Scanner_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Barcode_Scanner_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Barcode_Scanner_Mode_ComboBoxEdit.ButtonClick
         ' Tag 1 closes without testing and tag 2 runs the test; any other tag does nothing. A tag
         ' that cannot convert to an integer throws here.
         Dim Button_Tag As Integer = CInt(e.Button.Tag)
@@ -96,7 +96,7 @@ Partial Public Class Main_Device_Settings
                 For i As Integer = 0 To 5
                     Temp_Properties(i) = ""
                 Next
-                Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & Chr(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
+                Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & ChrW(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
                 Dim Test_As_Barcode_Reader As New Barcode_Sanner_Test(Device_Name, Temp_Properties, Barcode_Scanner_Type, Barcode_Scanner_Properties)
                 Test_As_Barcode_Reader.ShowDialog()
             Else
@@ -106,11 +106,11 @@ Partial Public Class Main_Device_Settings
                 Temp_Properties(2) = Barcode_Scanner_Parity
                 Temp_Properties(3) = Barcode_Scanner_DataBits
                 Temp_Properties(4) = Barcode_Scanner_StopBits
-                Barcode_Scanner_ReadLine = Serial_Input_Temp(0) & Chr(((100 + 5 + 1) * 101) + 1) & Serial_Input_Temp(1)
+                Barcode_Scanner_ReadLine = Serial_Input_Temp(0) & ChrW(((100 + 5 + 1) * 101) + 1) & Serial_Input_Temp(1)
                 Temp_Properties(5) = Barcode_Scanner_ReadLine
                 Temp_Properties(6) = Barcode_Scanner_IP
                 Temp_Properties(7) = Barcode_Scanner_Port
-                Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & Chr(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
+                Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & ChrW(((100 + 5 + 1) * 101) + 1) & Barcode_Scanner_Properties_Array(1)
                 Dim Test As New Barcode_Sanner_Test(Device_Name, Temp_Properties, Barcode_Scanner_Type, Barcode_Scanner_Properties)
                 Test.ShowDialog()
             End If

@@ -6,7 +6,7 @@ Partial Public Class Main_Device_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "Reader"
-    Private Sub Card_Reader_Mode_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_Mode_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Card_Reader_Mode_ComboBoxEdit.TextChanged
         ' While Initial_Signal is False, mode changes leave the layout as it is.
         If Initial_Signal Then
             Dim Mode As ComboBoxEdit
@@ -58,14 +58,14 @@ Partial Public Class Main_Device_Settings
     End Sub
 
 
-    Private Sub Card_Reader_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Card_Reader_Mode_ComboBoxEdit.Leave
         Dim Reader_Mode As ComboBoxEdit
         Reader_Mode = CType(sender, ComboBoxEdit)
         ' SelectedIndex is -1 when nothing is selected, which gives a type of -1.
         Card_Reader_Type = Reader_Mode.SelectedIndex
     End Sub
 
-    Private Sub Card_Reader_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Card_Reader_PortName_ComboBoxEdit.Leave
         Dim Reader_PortName As ComboBoxEdit
         Reader_PortName = CType(sender, ComboBoxEdit)
         Card_Reader_PortName = Reader_PortName.Text
@@ -77,25 +77,25 @@ Partial Public Class Main_Device_Settings
         Card_Reader_BaudRate = Reader_BaudRate.Text
     End Sub
 
-    Private Sub Card_Reader_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Card_Reader_Parity_ComboBoxEdit.Leave
         Dim Reader_Parity As ComboBoxEdit
         Reader_Parity = CType(sender, ComboBoxEdit)
         Card_Reader_Parity = Reader_Parity.Text
     End Sub
 
-    Private Sub Card_Reader_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Card_Reader_DataBits_ComboBoxEdit.Leave
         Dim Reader_DataBits As ComboBoxEdit
         Reader_DataBits = CType(sender, ComboBoxEdit)
         Card_Reader_DataBits = Reader_DataBits.Text
     End Sub
 
-    Private Sub Card_Reader_StopBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_StopBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Card_Reader_StopBits_ComboBoxEdit.Leave
         Dim Reader_StopBits As ComboBoxEdit
         Reader_StopBits = CType(sender, ComboBoxEdit)
         Card_Reader_StopBits = Reader_StopBits.Text
     End Sub
 
-    Private Sub Card_Reader_ReadLine_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_ReadLine_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Card_Reader_ReadLine_ComboBoxEdit.Leave
         Dim Reader_ReadLine As ComboBoxEdit
         Reader_ReadLine = CType(sender, ComboBoxEdit)
         ' The line ending is kept as the preset's index rather than its text. With no selection
@@ -112,7 +112,7 @@ Partial Public Class Main_Device_Settings
         Serial_Input_Temp(1) = Reader_Custom_ReadLine.Text
     End Sub
 
-    Private Sub Card_Reader_ReadLine_ComboBoxEdit_LayoutControlItem_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Card_Reader_ReadLine_ComboBoxEdit_LayoutControlItem_TextChanged(sender As Object, e As EventArgs) Handles Card_Reader_ReadLine_ComboBoxEdit.SelectedIndexChanged
         Dim Reader_ReadLine As ComboBoxEdit
         Dim Temp As Boolean
         Reader_ReadLine = CType(sender, ComboBoxEdit)
@@ -165,7 +165,7 @@ Partial Public Class Main_Device_Settings
         frm.ShowDialog()
     End Sub
 
-    Private Sub Card_Reader_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Card_Reader_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Card_Reader_Mode_ComboBoxEdit.ButtonClick
         Dim Selection As Integer
         Selection = CInt(e.Button.Index)
         ' Only the button at index 2 opens the test dialog. Clicks on the other buttons are

@@ -51,7 +51,7 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub IO_Box_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles DIO_Type_ComboBoxEdit.SelectedIndexChanged
         ' Only acts once the settings have been displayed, so programmatic index changes during
         ' loading keep the stored values.
         Dim Access_OK As Boolean = Device_Settings_Displayed
@@ -103,32 +103,32 @@ Partial Public Class Main_Device_Settings
         IO_Box_Module_Type = ID.SelectedIndex
     End Sub
 
-    Private Sub IO_Box_IP_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub IO_Box_IP_TextEdit_Leave(sender As Object, e As EventArgs) Handles DIO_IP_TextEdit.Leave
         Dim ID As DevExpress.XtraEditors.TextEdit = sender
         IO_Box_IP = ID.Text
     End Sub
 
-    Private Sub IO_Box_Port_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Port_SpinEdit_Leave(sender As Object, e As EventArgs) Handles DIO_Port_SpinEdit.Leave
         Dim ID As DevExpress.XtraEditors.SpinEdit = sender
         IO_Box_Port = ID.Value.ToString
     End Sub
 
-    Private Sub IO_Box_Input_Delay_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Input_Delay_SpinEdit_Leave(sender As Object, e As EventArgs) Handles DIO_Input_Delay_SpinEdit.Leave
         Dim ID As DevExpress.XtraEditors.SpinEdit = sender
         IO_Box_Input_Delay = ID.Value
     End Sub
 
-    Private Sub IO_Box_Input_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Input_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles DIO_Input_Type_ComboBoxEdit.Leave
         Dim ID As DevExpress.XtraEditors.ComboBoxEdit = sender
         IO_Box_Input_Type = ID.SelectedIndex
     End Sub
 
-    Private Sub IO_Box_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub IO_Box_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles DIO_PortName_ComboBoxEdit.Leave
         Dim ID As DevExpress.XtraEditors.ComboBoxEdit = sender
         IO_Box_PortName = ID.Text
     End Sub
 
-    Private Sub IO_Box_Test_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub IO_Box_Test_SimpleButton_Click(sender As Object, e As EventArgs) Handles DIO_Test_SimpleButton.Click
         'Show the IO Box Test
         Dim Current_IO_Box_Test As New IO_Box_Test(IO_Box_IP, IO_Box_Port, IO_Box_PortName, IO_Box_Input_Delay.ToString, IO_Box_Module_Type, IO_Box_Input_Type)
         ' The test window is opened without blocking and gets the field values as they are at the
@@ -136,7 +136,7 @@ Partial Public Class Main_Device_Settings
         Current_IO_Box_Test.Show()
     End Sub
 
-    Private Sub IO_Box_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub IO_Box_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles DIO_Type_ComboBoxEdit.ButtonClick
         Dim TemplateButtonIndex As Integer 'Button in ButtonClick event
         TemplateButtonIndex = e.Button.Index
         Select Case TemplateButtonIndex

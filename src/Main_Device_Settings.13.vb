@@ -13,7 +13,7 @@ Partial Public Class Main_Device_Settings
     ''' Text is matched exactly and case-sensitively against "232", "TCP" and "485". Any other text
     ''' leaves every item's visibility as it was.
     ''' </summary>
-    Private Sub Protocol_Module_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Protocol_Module_Type_ComboBoxEdit.TextChanged
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Dim _Value As String = ComboBoxEdit.Text
         ' For "232" every item in this group is hidden, including the serial fields and the
@@ -51,37 +51,37 @@ Partial Public Class Main_Device_Settings
     ''' The fields below are filled only when a control loses focus. A value typed but never left
     ''' stays unrecorded, and a field whose control was never visited stays Nothing.
     ''' </summary>
-    Private Sub Protocol_Module_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_Type_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Protocol_Module_Type = ComboBoxEdit.Text
     End Sub
-    Private Sub Protocol_Module_IP_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_IP_TextEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_IP_TextEdit.Leave
         Dim TextEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
         Protocol_Module_IP = TextEdit.Text
     End Sub
-    Private Sub Protocol_Module_Port_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_Port_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_Port_SpinEdit.Leave
         Dim SpinEdit As DevExpress.XtraEditors.SpinEdit = CType(sender, DevExpress.XtraEditors.SpinEdit)
         ' SpinEdit.Value is a Decimal, so the text follows the current culture's number format,
         ' e.g. 502 becomes "502".
         Protocol_Module_Port = SpinEdit.Value.ToString()
     End Sub
-    Private Sub Protocol_Module_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_PortName_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Protocol_Module_PortName = ComboBoxEdit.Text
     End Sub
-    Private Sub Protocol_Module_BaudRate_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_BaudRate_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_BaudRate_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Protocol_Module_BaudRate = ComboBoxEdit.Text
     End Sub
-    Private Sub Protocol_Module_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_Parity_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Protocol_Module_Parity = ComboBoxEdit.Text
     End Sub
-    Private Sub Protocol_Module_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_DataBits_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Protocol_Module_DataBits = ComboBoxEdit.Text
     End Sub
-    Private Sub Protocol_Module_StopBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Protocol_Module_StopBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Protocol_Module_StopBits_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Protocol_Module_StopBits = ComboBoxEdit.Text
     End Sub

@@ -7,7 +7,7 @@ Partial Public Class Main_Device_Settings
 #End Region
 
 #Region "八倍抗雷器烟雾预警器模块事件实现区"
-    Private Sub Position_Module_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Position_Module_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Position_Module_Type_ComboBoxEdit.TextChanged
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         ' Only the items named in a case change visibility; the rest keep what the previous
         ' selection left. With no selection (-1) or an index above 4, nothing changes and the old
@@ -74,7 +74,7 @@ Partial Public Class Main_Device_Settings
         Position_Module_Type = Select_ComboBoxEdit.SelectedIndex
     End Sub
 
-    Private Sub Position_Module_PortName_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_PortName_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_PortName_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         ' The parameter array must already exist. It is created only when the type selection
         ' changes, so this runs after that.
@@ -91,17 +91,17 @@ Partial Public Class Main_Device_Settings
         Position_Module_Communication_Parameter(2) = Select_ComboBoxEdit.Text
     End Sub
 
-    Private Sub Position_Module_DataBits_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_DataBits_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_DataBits_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Position_Module_Communication_Parameter(3) = Select_ComboBoxEdit.Text
     End Sub
 
-    Private Sub Position_Module_StopBits_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_StopBits_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_StopBits_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Position_Module_Communication_Parameter(4) = Select_ComboBoxEdit.Text
     End Sub
 
-    Private Sub Position_Module_IP_TextEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_IP_TextEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_IP_TextEdit.Leave
         Dim Select_TextEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
         ' Writes slot 0, which the port name field also writes.
         Position_Module_Communication_Parameter(0) = Select_TextEdit.Text
@@ -113,35 +113,35 @@ Partial Public Class Main_Device_Settings
         Position_Module_Communication_Parameter(1) = Select_SpinEdit.Value.ToString
     End Sub
 
-    Private Sub Position_Module_Sensor_Count_SpinEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_Sensor_Count_SpinEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Sensor_Count_SpinEdit.Leave
         Dim Select_SpinEdit As DevExpress.XtraEditors.SpinEdit = CType(sender, DevExpress.XtraEditors.SpinEdit)
         ' CInt rounds the spin value to the nearest whole number, with halves going to the even
         ' number, so 2.5 gives 2.
         Position_Module_Sensor_Count = CInt(Select_SpinEdit.Value)
     End Sub
 
-    Private Sub Position_Module_Display_Mode_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_Display_Mode_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Display_Mode_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         ' SelectedIndex is stored as is, so no selection is saved as -1.
         Position_Module_Display_Sensor_Data = Select_ComboBoxEdit.SelectedIndex
     End Sub
 
-    Private Sub Position_Module_Error_Display_Mode_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_Error_Display_Mode_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Error_Display_Mode_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Position_Module_Error_Display_Mode = Select_ComboBoxEdit.SelectedIndex
     End Sub
 
-    Private Sub Position_Module_ControlPanel_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_ControlPanel_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_ControlPanel_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Position_Module_ControlPanel_Mode = Select_ComboBoxEdit.SelectedIndex
     End Sub
 
-    Private Sub Position_Module_Work_Mode_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_Work_Mode_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Work_Mode_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Position_Module_Work_Mode = Select_ComboBoxEdit.SelectedIndex
     End Sub
 
-    Private Sub Position_Module_Test_SimpleButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_Test_SimpleButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Test_SimpleButton.Click
         Dim Display_Type_Info As String = Position_Module_Communication_Parameter(0)
         Dim Loop_Index As Integer
         ' Element 0 is always taken, even when empty, and later slots join with "-" only when
@@ -159,7 +159,7 @@ Partial Public Class Main_Device_Settings
         _Position_Module_Test.ShowDialog()
     End Sub
 
-    Private Sub Position_Module_Confirm_Zero_SimpleButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Position_Module_Confirm_Zero_SimpleButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Confirm_Zero_SimpleButton.Click
         Dim Display_Type_Info As String = Position_Module_Communication_Parameter(0)
         Dim Loop_Index As Integer
         ' Builds the same joined string as the test button, so both dialogs get identical

@@ -11,7 +11,7 @@ Partial Public Class Main_Device_Settings
     'Tower Light
 #Region "Position Module"
 
-    Private Sub Position_Module_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Position_Module_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Position_Module_Type_ComboBoxEdit.ButtonClick
         ' The button Tag must convert to an integer. Tag 1 does nothing here.
         Dim Button_Index As Integer = CInt(e.Button.Tag)
         Select Case Button_Index
@@ -169,7 +169,7 @@ Partial Public Class Main_Device_Settings
 
 
     End Sub
-    Private Sub Tower_Light_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Tower_Light_Type_ComboBoxEdit.TextChanged
         Dim cbo As DevExpress.XtraEditors.ComboBoxEdit
         Dim index As Integer
         Dim Initial_Signal_Temp As Boolean
@@ -210,7 +210,7 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub Tower_Light_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tower_Light_Type_ComboBoxEdit.Leave
         Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Dim index As Integer = cbo.SelectedIndex
         ' The type is stored only on Leave, not on TextChanged, so the test dialogs use the last
@@ -225,14 +225,14 @@ Partial Public Class Main_Device_Settings
 
     End Sub
 
-    Private Sub Tower_Light_Buzzer_Used_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Buzzer_Used_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tower_Light_Buzzer_Used_ComboBoxEdit.Leave
         Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
 
         ' With nothing selected this stores "-1".
         Tower_Light_Properties_Array(1) = cbo.SelectedIndex.ToString
     End Sub
 
-    Private Sub Tower_Light_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Tower_Light_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Tower_Light_Type_ComboBoxEdit.ButtonClick
         Dim Button_Index As Integer = CInt(e.Button.Tag)
         Select Case Button_Index
             Case 1
@@ -257,7 +257,7 @@ Partial Public Class Main_Device_Settings
 
     End Sub
 
-    Private Sub Tower_Light_Test_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Test_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tower_Light_Test_SimpleButton.Click
         Dim Test_Form As Tower_Light_Test
 
         ' Get data from Array for coding

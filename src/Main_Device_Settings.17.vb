@@ -39,7 +39,7 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub Measure_Module_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Measure_Module_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Measure_Module_Type_ComboBoxEdit.TextChanged
         ' While Initial_Signal is False, selection changes leave the layout and the stored
         ' properties untouched.
         If Initial_Signal Then
@@ -72,13 +72,13 @@ Partial Public Class Main_Device_Settings
 
     End Sub
 
-    Private Sub Measure_Module_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Measure_Module_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Measure_Module_Type_ComboBoxEdit.Leave
         Dim combo_box_edit As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         ' SelectedIndex is -1 when nothing is selected, and that value is stored as the type.
         Measure_Module_Type = combo_box_edit.SelectedIndex
     End Sub
 
-    Private Sub Measure_Module_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Measure_Module_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Measure_Module_PortName_ComboBoxEdit.Leave
         Dim combo_box_edit As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         ' Only the text at the moment focus leaves is kept. Typing that hasn't left the field is
         ' not stored.
@@ -93,7 +93,7 @@ Partial Public Class Main_Device_Settings
         device_test_form.ShowDialog()
     End Sub
 
-    Private Sub Measure_Module_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Measure_Module_Type_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Measure_Module_Type_ComboBoxEdit.ButtonClick
         ' Open measure module test form
         Select Case e.Button.Index
             Case 1
@@ -163,7 +163,7 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub Socket_Tray_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Socket_Tray_Type_ComboBoxEdit.TextChanged
         If Initial_Signal Then
             Dim combo_box_edit As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
 
@@ -190,12 +190,12 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub Socket_Tray_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Socket_Tray_Type_ComboBoxEdit.Leave
         Dim combo_box_edit As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Socket_Tray_Type = combo_box_edit.SelectedIndex
     End Sub
 
-    Private Sub Socket_Tray_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Socket_Tray_PortName_ComboBoxEdit.Leave
         Dim combo_box_edit As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Socket_Tray_Properties = combo_box_edit.Text
     End Sub

@@ -1,7 +1,7 @@
 Partial Public Class Main_Device_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Socket_Tray_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Socket_Tray_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Socket_Tray_Type_ComboBoxEdit.ButtonClick
         Dim Button_Index As Integer
         ' The button's Tag must convert to an integer. Tag 3 opens the test, tag 2 opens the
         ' settings, and tag 1 does nothing.
@@ -76,7 +76,7 @@ Partial Public Class Main_Device_Settings
         End If
 
     End Sub
-    Private Sub ASD_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub ASD_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles ASD_Type_ComboBoxEdit.TextChanged
         ' Returns while Initial_Signal is False, so type changes made before it is set leave
         ' ASD_Properties and the layout as they are.
         If Initial_Signal = False Then Return
@@ -97,14 +97,14 @@ Partial Public Class Main_Device_Settings
         End Select
     End Sub
 
-    Private Sub ASD_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub ASD_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles ASD_Type_ComboBoxEdit.Leave
         Dim This_Control As DevExpress.XtraEditors.ComboBoxEdit
         This_Control = sender
         ' ASD_Type changes only when the combo loses focus. TextChanged updates only the layout
         ' and properties.
         ASD_Type = This_Control.SelectedIndex
     End Sub
-    Private Sub ASD_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub ASD_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles ASD_PortName_ComboBoxEdit.Leave
         Dim This As DevExpress.XtraEditors.ComboBoxEdit
         This = sender
         ASD_Properties = This.Text
@@ -114,7 +114,7 @@ Partial Public Class Main_Device_Settings
         This_TextEdit = sender
         ASD_Properties = This_TextEdit.Text
     End Sub
-    Private Sub ASD_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub ASD_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ASD_Type_ComboBoxEdit.ButtonClick
         Dim Button_Index As Integer
         Button_Index = e.Button.Tag
         Select Case Button_Index
@@ -125,7 +125,7 @@ Partial Public Class Main_Device_Settings
                 frm_Socket_Tray_Test.ShowDialog()
         End Select
     End Sub
-    Private Sub ASD_Test_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub ASD_Test_SimpleButton_Click(sender As Object, e As EventArgs) Handles ASD_Test_SimpleButton.Click
         Dim frm_Socket_Tray_Test As ASD_Test = New ASD_Test(Device_Name, ASD_Type, ASD_Properties)
         frm_Socket_Tray_Test.ShowDialog()
     End Sub
@@ -166,7 +166,7 @@ Partial Public Class Main_Device_Settings
             End Select
         End If
     End Sub
-    Private Sub Vision_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Vision_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Vision_Type_ComboBoxEdit.TextChanged
         If Initial_Signal = False Then Return
         Dim This_Type As DevExpress.XtraEditors.ComboBoxEdit
         This_Type = sender
@@ -177,13 +177,13 @@ Partial Public Class Main_Device_Settings
         End Select
     End Sub
 
-    Private Sub Vision_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Vision_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Vision_Type_ComboBoxEdit.Leave
         Dim This As DevExpress.XtraEditors.ComboBoxEdit
         This = sender
         ' Vision_Type changes only when the combo loses focus.
         Vision_Type = This.SelectedIndex
     End Sub
-    Private Sub Vision_IP_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Vision_IP_TextEdit_Leave(sender As Object, e As EventArgs) Handles Vision_IP_TextEdit.Leave
         Dim This_TextEdit As DevExpress.XtraEditors.TextEdit
         This_TextEdit = sender
         Vision_Properties = This_TextEdit.Text
@@ -199,7 +199,7 @@ Partial Public Class Main_Device_Settings
                 frm_Socket_Tray_Test.ShowDialog()
         End Select
     End Sub
-    Private Sub Vision_Test_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Vision_Test_SimpleButton_Click(sender As Object, e As EventArgs) Handles Vision_Test_SimpleButton.Click
         Dim frm_Socket_Tray_Test As Vision_Test = New Vision_Test(Device_Name, Vision_Type, Vision_Properties)
         frm_Socket_Tray_Test.ShowDialog()
     End Sub

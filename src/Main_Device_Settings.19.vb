@@ -29,7 +29,7 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub Audio_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Audio_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Audio_Type_ComboBoxEdit.TextChanged
         Dim Tmp_ComboBoxEdit As ComboBoxEdit
         Dim SelectI As Integer
         If Initial_Signal Then
@@ -42,18 +42,18 @@ Partial Public Class Main_Device_Settings
     ''' The type and port fields update only when their editors lose focus. The test dialog and
     ''' saves read these fields.
     ''' </summary>
-    Private Sub Audio_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Audio_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Audio_Type_ComboBoxEdit.Leave
         Dim Tmp_ComboBoxEdit As ComboBoxEdit
         Tmp_ComboBoxEdit = sender
         Audio_Type = Tmp_ComboBoxEdit.SelectedIndex
     End Sub
-    Private Sub Audio_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Audio_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Audio_PortName_ComboBoxEdit.Leave
         Dim Tmp_ComboBoxEdit As ComboBoxEdit
         Tmp_ComboBoxEdit = sender
         Audio_Properties = Get_ComboBox_CheckBox_Str_Value(Tmp_ComboBoxEdit)
     End Sub
 
-    Private Sub Audio_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Audio_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Audio_Type_ComboBoxEdit.ButtonClick
         Dim ButtonClick_Value As Integer
         Dim Audio_Test_Form As Audio_Test
         ' The button Tag must convert to an integer. Tags 1 and 2 both open the same test dialog.
@@ -66,7 +66,7 @@ Partial Public Class Main_Device_Settings
             Audio_Test_Form.ShowDialog()
         End If
     End Sub
-    Private Sub Audio_Test_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Audio_Test_SimpleButton_Click(sender As Object, e As EventArgs) Handles Audio_Test_SimpleButton.Click
         Dim Audio_Test_Form As Audio_Test
         Audio_Test_Form = New Audio_Test(Device_Name, Audio_Type, Audio_Properties)
         Audio_Test_Form.ShowDialog()
@@ -98,7 +98,7 @@ Partial Public Class Main_Device_Settings
             End If
         End If
     End Sub
-    Private Sub Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Confirm_SimpleButton.Click
         Dim M_Result As XtraMessageBoxArgs
         Dim Initial_Value As Integer
         Dim IP_Str() As String
@@ -111,7 +111,7 @@ Partial Public Class Main_Device_Settings
             Try
                 ' RunWorkerAsync throws while the worker is still busy. Swallowing the error means
                 ' a repeat click during a save is ignored.
-                BackgroundWorker1.RunWorkerAsync()
+                Store_Database_BackgroundWorker.RunWorkerAsync()
             Catch ex As Exception
             End Try
             Exit Sub
@@ -169,7 +169,7 @@ Partial Public Class Main_Device_Settings
         End If
 
         Try
-            BackgroundWorker1.RunWorkerAsync()
+            Store_Database_BackgroundWorker.RunWorkerAsync()
         Catch ex As Exception
         End Try
     End Sub

@@ -1,7 +1,7 @@
 Partial Public Class Main_Device_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Device_Settings_Load(sender As Object, e As EventArgs)
+    Private Sub Device_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Initial_Signal = True
 

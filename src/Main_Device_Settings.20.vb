@@ -9,7 +9,7 @@ Partial Public Class Main_Device_Settings
     ''' Device_Type outside 0 to 11 matches no case, so nothing is written and the form still closes
     ''' as saved.
     ''' </summary>
-    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Store_Database_BackgroundWorker.DoWork
 
         '先更新配置文件到數據表 根據設備類型來匹配對應的設備執行對應操作 區分為當前作業設備 不選擇不匹配
         Select Case Device_Type
@@ -102,7 +102,7 @@ Partial Public Class Main_Device_Settings
     ''' without asking for confirmation. Reversing the two lines would show the cancel prompt after
     ''' a successful save.
     ''' </summary>
-    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As ComponentModel.RunWorkerCompletedEventArgs) Handles Store_Database_BackgroundWorker.RunWorkerCompleted
         Device_Result = 1
         Me.Close()
     End Sub
@@ -112,7 +112,7 @@ Partial Public Class Main_Device_Settings
         Me.Dispose()
     End Sub
 
-    Private Sub Device_Settings_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Device_Settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' Any close that does not come from a finished save asks for confirmation. OK marks the
         ' result as 2 and disposes the form, while Cancel sets e.Cancel to keep the window open.

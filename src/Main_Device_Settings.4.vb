@@ -8,7 +8,7 @@ Partial Class Main_Device_Settings
     ''' It only acts after Initial_Signal is set and when that character matches the language file's
     ''' Test_Connect_Char, so the Select blocks below only ever see that one character.
     ''' </summary>
-    Private Sub Tool_Type_ComboBoxEdit_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tool_Type_ComboBoxEdit_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tool_Type_ComboBoxEdit.TextChanged
 
         ' Text changes made before Initial_Signal is set, such as while the form is loading, leave
         ' the layout untouched.
@@ -19,7 +19,7 @@ Partial Class Main_Device_Settings
             ' gives "", which reaches only the Else branches.
             Dim TestButtonText As String = Microsoft.VisualBasic.Right(TestConnectButton.Text, 1)
 
-            If TestButtonText = DMSkin.Main_Language.IniReadValue("Content", "Test_Connect_Char") Then
+            If TestButtonText = INI.GetStrFromINI("Content", "Test_Connect_Char", "", Application.StartupPath & INI.IniPath) Then
 
                 ' The serial number field is hidden for every tool type, and nothing in this
                 ' handler shows it again.
@@ -213,8 +213,8 @@ Partial Class Main_Device_Settings
                         Retry_Count_SpinEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
                         ' Both values are reread from the System section on every qualifying text
                         ' change, replacing anything typed into them since.
-                        Retry_Count_SpinEdit.Value = IniReadValue("System", "NB_Retry_Count")
-                        Tool_NB_Number_SpinEdit.Value = IniReadValue("System", "NB_Number")
+                        Retry_Count_SpinEdit.Value = INI.GetStrFromINI("System", "NB_Retry_Count", "0", Application.StartupPath & INI.IniPath)
+                        Tool_NB_Number_SpinEdit.Value = INI.GetStrFromINI("System", "NB_Number", "0", Application.StartupPath & INI.IniPath)
                     Case Else
                         Tool_NB_Number_SpinEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                         Retry_Count_SpinEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never

@@ -4,23 +4,23 @@ Partial Public Class Main_Device_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "Tool Parameters Code"
-    Private Sub Tool_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tool_Type_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Tool_Type = ComboBoxEdit.Text
     End Sub
 
-    Private Sub Tool_Serial_No_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_Serial_No_TextEdit_Leave(sender As Object, e As EventArgs) Handles Tool_Serial_No_TextEdit.Leave
         Dim TextEdit As DevExpress.XtraEditors.TextEdit = sender
         Tool_Serial = TextEdit.Text
     End Sub
 
-    Private Sub Tool_ID_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_ID_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Tool_ID_SpinEdit.Leave
         Dim SpinEdit As DevExpress.XtraEditors.SpinEdit = sender
         ' The SpinEdit Decimal is narrowed to Integer here; fractional values are rounded.
         Tool_ID = SpinEdit.Value
     End Sub
 
-    Private Sub Tool_Enable_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_Enable_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tool_Enable_Mode_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         ' Stores the list position, not the text, so the item order in the combo box defines the
         ' saved values. No selection gives -1.
@@ -37,8 +37,9 @@ Partial Public Class Main_Device_Settings
         Tool_Starting_Conditions_DataTable.Columns.Add("Criteria", GetType(String))
 
         ' Split keeps empty entries, so each blank slot becomes a blank row and "" gives one blank
-        ' row. CInt throws on a non-numeric entry. Codes other than 1 and 2 add no row, so "1,,2"
-        ' gives rows 1 Star_X, 2 blank, 3 Q_X, but "1,3" gives only one row.
+        ' row. Val reads a non-numeric entry (such as the placeholder a blank value is replaced
+        ' with) as 0. Codes other than 1 and 2 add no row, so "1,,2" gives rows 1 Star_X, 2 blank,
+        ' 3 Q_X, but "1,3" gives only one row.
         Dim SP() As String = Tool_Starting_Conditions.Split(","c)
         Dim T_Add As Boolean
 
@@ -46,7 +47,7 @@ Partial Public Class Main_Device_Settings
             T_Add = Trim(SP(i)) <> ""
 
             If T_Add Then
-                Select Case CInt(SP(i))
+                Select Case Val(SP(i))
                     Case 1
                         Tool_Starting_Conditions_DataTable.Rows.Add(Tool_Starting_Conditions_DataTable.Rows.Count + 1, rm.GetString("Star_X"))
                     Case 2
@@ -60,11 +61,11 @@ Partial Public Class Main_Device_Settings
         Me.Tool_Starting_Conditions_Data_GridControl.DataSource = Tool_Starting_Conditions_DataTable
     End Sub
 
-    Private Sub Tool_Starting_Conditions_Add_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tool_Starting_Conditions_Add_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tool_Starting_Conditions_Add_SimpleButton.Click
         Add_Tool_Starting_Conditions(Tool_Starting_Conditions_DataTable)
     End Sub
 
-    Private Sub Tool_Starting_Conditions_Delete_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tool_Starting_Conditions_Delete_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tool_Starting_Conditions_Delete_SimpleButton.Click
         Dim GridView As DevExpress.XtraGrid.Views.Grid.GridView = Tool_Starting_Conditions_Data_GridControl.MainView
         Dim ID As Integer = GridView.GetRowCellValue(GridView.FocusedRowHandle, "ID")
         ' The last remaining row is never deleted, so the grid always keeps at least one row.
@@ -109,7 +110,7 @@ Partial Public Class Main_Device_Settings
     ''' Rebuilds Tool_Starting_Conditions from the grid when the popup closes; an empty table yields
     ''' "".
     ''' </summary>
-    Private Sub Tool_Starting_Conditions_PopupControlContainer_CloseUp(sender As Object, e As EventArgs)
+    Private Sub Tool_Starting_Conditions_PopupControlContainer_CloseUp(sender As Object, e As EventArgs) Handles Tool_Starting_Conditions_PopupControlContainer.CloseUp
         Dim check As Boolean = Tool_Starting_Conditions_DataTable.Rows.Count > 0
 
         If check Then
@@ -145,7 +146,7 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub Tool_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tool_PortName_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Tool_Communication_Parameter(0) = ComboBoxEdit.Text
     End Sub
@@ -155,12 +156,12 @@ Partial Public Class Main_Device_Settings
         Tool_Communication_Parameter(1) = ComboBoxEdit.Text
     End Sub
 
-    Private Sub Tool_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tool_Parity_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Tool_Communication_Parameter(2) = ComboBoxEdit.Text
     End Sub
 
-    Private Sub Tool_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tool_DataBits_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Tool_Communication_Parameter(3) = ComboBoxEdit.Text
     End Sub
@@ -170,17 +171,17 @@ Partial Public Class Main_Device_Settings
         Tool_Communication_Parameter(4) = ComboBoxEdit.Text
     End Sub
 
-    Private Sub Tool_IP_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_IP_TextEdit_Leave(sender As Object, e As EventArgs) Handles Tool_IP_TextEdit.Leave
         Dim TextEdit As DevExpress.XtraEditors.TextEdit = sender
         Tool_Communication_Parameter(0) = TextEdit.Text
     End Sub
 
-    Private Sub Tool_Port_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_Port_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Tool_Port_SpinEdit.Leave
         Dim SpinEdit As DevExpress.XtraEditors.SpinEdit = sender
         Tool_Communication_Parameter(1) = SpinEdit.Value.ToString
     End Sub
 
-    Private Sub Tool_Bluetooth_Address_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Tool_Bluetooth_Address_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Tool_Bluetooth_Address_ButtonEdit.ButtonClick
         ' The last character of the tool type picks the device picker: "2" opens BLE_Settings, "1"
         ' opens the 32feet.NET dialog. Any other type makes the button do nothing.
         Select Case Strings.Right(Tool_Type_ComboBoxEdit.Text, 1)
@@ -204,12 +205,12 @@ Partial Public Class Main_Device_Settings
         End Select
     End Sub
 
-    Private Sub Tool_Tightening_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_Tightening_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tool_Tightening_Mode_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Tool_Tightening_Mode = ComboBoxEdit.SelectedIndex
     End Sub
 
-    Private Sub Tool_Torque_Curve_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Tool_Torque_Curve_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tool_Torque_Curve_ComboBoxEdit.Leave
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Tool_Torque_Curve_Mode = ComboBoxEdit.SelectedIndex
     End Sub

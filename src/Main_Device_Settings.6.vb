@@ -9,7 +9,7 @@ Partial Public Class Main_Device_Settings
     'Select Tool IO Box
 #Region " Tool [Combo Box] "
 
-    Private Sub Tool_Module_Input_Select_ComboBoxEdit_Leave(sender As Object, e As System.EventArgs)
+    Private Sub Tool_Module_Input_Select_ComboBoxEdit_Leave(sender As Object, e As System.EventArgs) Handles Tool_Module_Input_Select_ComboBoxEdit.Leave
         Dim ChildControl As ComboBoxEdit = CType(sender, ComboBoxEdit)
         ' Slot 2 holds the input module index as text, and is "-1" when nothing is selected.
         Tool_Communication_Parameter(2) = ChildControl.SelectedIndex.ToString
@@ -27,7 +27,7 @@ Partial Public Class Main_Device_Settings
     ''' "no channel", so "Input 1" sits at index 1. Box types 0 and 1 give 8 channels and type 2
     ''' gives 16. Any other type leaves only the blank item.
     ''' </summary>
-    Private Sub Tool_Inpos_Module_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Tool_Inpos_Module_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Tool_Inpos_Module_ComboBoxEdit.TextChanged
 
         Dim ChildControl As ComboBoxEdit = CType(sender, ComboBoxEdit)
 
@@ -70,7 +70,7 @@ Partial Public Class Main_Device_Settings
         End If
     End Sub
 
-    Private Sub Tool_Inpos_PopupControlContainer_CloseUp(sender As Object, e As EventArgs)
+    Private Sub Tool_Inpos_PopupControlContainer_CloseUp(sender As Object, e As EventArgs) Handles Tool_Inpos_PopupControlContainer.CloseUp
 
         ' Comma-joined record: popup text, input, output and error output indexes, length, width.
         ' The indexes count the blank item, so 0 means unassigned and 3 means channel 3.
@@ -78,7 +78,7 @@ Partial Public Class Main_Device_Settings
 
     End Sub
 
-    Private Sub Tool_Test_Connect_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tool_Test_Connect_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tool_Test_Connect_SimpleButton.Click
         Try
             ' RunWorkerAsync throws while the worker is still busy. The empty Catch swallows that,
             ' and the buttons are disabled only after a successful start.
@@ -96,7 +96,7 @@ Partial Public Class Main_Device_Settings
 
 #Region " Tool Connecting [Back Ground Worker] "
 
-    Private Sub Tool_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Tool_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Tool_Type_ComboBoxEdit.ButtonClick
         Try
             Tool_Connect_BackgroundWorker.RunWorkerAsync(Tool_Type_ComboBoxEdit.Text)
 
@@ -107,11 +107,11 @@ Partial Public Class Main_Device_Settings
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub Tool_Calibration_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tool_Calibration_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tool_Calibration_Settings_SimpleButton.Click
         Dim Tool_Calibration_Settings_Form As New Tool_Calibration_Settings()
         Tool_Calibration_Settings_Form.ShowDialog()
     End Sub
-    Private Sub Tool_Socket_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tool_Socket_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tool_Socket_Settings_SimpleButton.Click
         Dim Socket_Form As Socket_Management
         ' The table is read back after the dialog closes and before Dispose, so changes made in
         ' the dialog are kept.

@@ -26,7 +26,7 @@ Partial Public Class Main_Device_Settings
     ''' settings, read start, read length, read line and the test button. Ethernet shows the IP,
     ''' port, read line and the test button. Both USB modes hide them all.
     ''' </summary>
-    Private Sub Barcode_Scanner_Mode_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_Mode_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Barcode_Scanner_Mode_ComboBoxEdit.TextChanged
         ' Visibility only changes while Initial_Signal is True. Otherwise the handler returns
         ' without touching the layout, and the rows keep whatever visibility they already had.
         Dim Current_State As Boolean = Initial_Signal
@@ -181,37 +181,37 @@ Partial Public Class Main_Device_Settings
     ''' A value is saved only when focus leaves the editor, so a change made without leaving the
     ''' control is not stored.
     ''' </summary>
-    Private Sub Barcode_Scanner_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Mode_ComboBoxEdit.Leave
         Dim senderComboBox_Mode As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         ' This stores the item's position, not its text, so reordering the list changes which type
         ' each saved number means. With no item selected the value is -1.
         Barcode_Scanner_Type = senderComboBox_Mode.SelectedIndex
     End Sub
 
-    Private Sub Barcode_Scanner_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_PortName_ComboBoxEdit.Leave
         Dim senderComboBox_PortName As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         ' EditValue goes through CStr, so the value the editor holds is stored, which can differ
         ' from its displayed text.
         Barcode_Scanner_PortName = CStr(senderComboBox_PortName.EditValue)
     End Sub
 
-    Private Sub Barcode_Scanner_BaudRate_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_BaudRate_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_BaudRate_ComboBoxEdit.Leave
         Dim senderComboBox_BaudRate As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         ' The displayed text is stored as typed, with no check that it is a valid rate.
         Barcode_Scanner_BaudRate = senderComboBox_BaudRate.Text
     End Sub
 
-    Private Sub Barcode_Scanner_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_Parity_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Parity_ComboBoxEdit.Leave
         Dim senderComboBox_Parity As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Barcode_Scanner_Parity = senderComboBox_Parity.Text
     End Sub
 
-    Private Sub Barcode_Scanner_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_DataBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_DataBits_ComboBoxEdit.Leave
         Dim senderComboBox_DataBits As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Barcode_Scanner_DataBits = CStr(senderComboBox_DataBits.EditValue)
     End Sub
 
-    Private Sub Barcode_Scanner_StopBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Barcode_Scanner_StopBits_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_StopBits_ComboBoxEdit.Leave
         Dim senderComboBox_StopBits As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
         Barcode_Scanner_StopBits = senderComboBox_StopBits.Text
     End Sub

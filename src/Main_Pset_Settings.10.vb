@@ -7,7 +7,7 @@ Partial Public Class Main_Pset_Settings
     ''' Grows or shrinks the stored hotspots to match the spin value. It runs only when the tree has
     ''' a focused node. If the value equals the stored length, only Pset_Hotspot_Count changes.
     ''' </summary>
-    Private Sub Pset_Type01_Hotspot_Count_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Hotspot_Count_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_Hotspot_Count_SpinEdit.Leave
         Hotspot_Create_In_Progress = False
 
         Dim Spin As DevExpress.XtraEditors.SpinEdit = sender
@@ -138,7 +138,7 @@ Partial Public Class Main_Pset_Settings
         End If
     End Sub
 
-    Private Sub Pset_Type01_NG_Count_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_NG_Count_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_NG_Count_SpinEdit.Leave
         Dim Spin As DevExpress.XtraEditors.SpinEdit = sender
         Dim PsetType01_TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
 
@@ -149,7 +149,7 @@ Partial Public Class Main_Pset_Settings
         Pset_Properties_Array(0) = Spin.Value.ToString
     End Sub
 
-    Private Sub Pset_Type01_NG_Action_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_NG_Action_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_NG_Action_ComboBoxEdit.Leave
         Dim Combo As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim PsetType01_TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
 
@@ -159,7 +159,7 @@ Partial Public Class Main_Pset_Settings
         Pset_Properties_Array(1) = (Combo.SelectedIndex).ToString
     End Sub
 
-    Private Sub Pset_Type01_Position_Control_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Position_Control_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_Position_Control_ComboBoxEdit.Leave
         Dim Combo As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim PsetType01_TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
 
@@ -183,14 +183,14 @@ Partial Public Class Main_Pset_Settings
     Private Sub ASD_Selection_PopupControlContainer_BeforePopup(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ASD_Selection_PopupControlContainer.BeforePopup
     End Sub
 
-    Private Sub ASD_Selection_PopupControlContainer_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ASD_Selection_PopupControlContainer_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles ASD_Selection_PopupControlContainer.CloseUp
         ' EditValue is set to the same text so that Text and EditValue agree after the popup
         ' closes.
         Pset_Type01_ASD_Selection_TextEdit.Text = ASD_Selection_TextEdit.Text
         Pset_Type01_ASD_Selection_TextEdit.EditValue = Pset_Type01_ASD_Selection_TextEdit.Text
     End Sub
 
-    Private Sub ASD_Module_Selection_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub ASD_Module_Selection_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles ASD_Module_Selection_ComboBoxEdit.Leave
         Dim Combo As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim PsetType01_TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
 
@@ -200,7 +200,7 @@ Partial Public Class Main_Pset_Settings
         Pset_Properties_Array(4) = Combo.Text
     End Sub
 
-    Private Sub ASD_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub ASD_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles ASD_Mode_ComboBoxEdit.Leave
         Dim Combo As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim PsetType01_TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
 
@@ -210,7 +210,7 @@ Partial Public Class Main_Pset_Settings
         Pset_Properties_Array(5) = (Combo.SelectedIndex).ToString
     End Sub
 
-    Private Sub ASD_Channel_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub ASD_Channel_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles ASD_Channel_ComboBoxEdit.Leave
         Dim Combo As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim PsetType01_TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
 
@@ -232,7 +232,7 @@ Partial Public Class Main_Pset_Settings
         Pset_Screen_Background_Height = Height
     End Sub
 
-    Private Sub Pset_Type01_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_Help_Document_ButtonEdit.Leave
         Dim Button As DevExpress.XtraEditors.ButtonEdit = sender
 
         ' The path is stored exactly as typed, and it is not checked here.
@@ -240,7 +240,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Pset_Type01_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_Help_Video_ButtonEdit.Leave
         Dim Button As DevExpress.XtraEditors.ButtonEdit = sender
 
         Pset_Help_Video = Button.Text

@@ -2,7 +2,7 @@ Partial Public Class Main_Pset_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "Gemeinsame Eigenschaften"
-    Private Sub Pset_Type01_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type01_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type01_Help_Document_ButtonEdit.ButtonClick
         Dim GET_sender As DevExpress.XtraEditors.ButtonEdit = sender
         ' Buttons are told apart by their Tag text. A button whose Tag is Nothing throws here.
         Dim Button As String = e.Button.Tag.ToString()
@@ -36,7 +36,7 @@ Partial Public Class Main_Pset_Settings
         End If
     End Sub
 
-    Private Sub Pset_Type01_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type01_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type01_Help_Video_ButtonEdit.ButtonClick
         Dim GET_sender As DevExpress.XtraEditors.ButtonEdit = sender
         Dim Button As String = e.Button.Tag.ToString()
 
@@ -78,7 +78,7 @@ Partial Public Class Main_Pset_Settings
         Pset_Display_Message = GET_sender.EditValue
     End Sub
 
-    Private Sub Pset_Type01_Multi_Tool_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Multi_Tool_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_Multi_Tool_Mode_ComboBoxEdit.Leave
         Dim GET_sender As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim Overview_TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
 
@@ -89,7 +89,7 @@ Partial Public Class Main_Pset_Settings
         Pset_Multi_Device = GET_sender.SelectedIndex.ToString
     End Sub
 
-    Private Sub Pset_Type01_Multi_Tool_Mode_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Multi_Tool_Mode_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Pset_Type01_Multi_Tool_Mode_ComboBoxEdit.SelectedIndexChanged
         Dim GET_sender As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim Overview_TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
 
@@ -107,7 +107,7 @@ Partial Public Class Main_Pset_Settings
         End Select
     End Sub
 
-    Private Sub Hotspot_Tool_Name_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Tool_Name_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Tool_Name_ComboBoxEdit.Leave
         Dim GET_sender As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim Hotspot_TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Focused_Node As DevExpress.XtraTreeList.Nodes.TreeListNode = Hotspot_TreeList.FocusedNode
@@ -127,7 +127,7 @@ Partial Public Class Main_Pset_Settings
         Hotspot_Single_Data_Transfer(Pset_ID, Element_Index, 4, GET_sender.Value.ToString)
     End Sub
 
-    Private Sub Hotspot_Pset_ID_SpinEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Hotspot_Pset_ID_SpinEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Hotspot_Pset_ID_SpinEdit.ButtonClick
         ' CInt of a Nothing Tag gives 0, which falls through to Case Else and does nothing.
         Dim Button_No As Integer = CInt(e.Button.Tag)
 
@@ -159,10 +159,10 @@ Partial Public Class Main_Pset_Settings
 Finish:
     End Sub
 
-    Private Sub Hotspot_Pset_ID_SpinEdit_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Pset_ID_SpinEdit_DoubleClick(sender As Object, e As EventArgs) Handles Hotspot_Pset_ID_SpinEdit.DoubleClick
     End Sub
 
-    Private Sub Hotspot_Threshold_Torque_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Threshold_Torque_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Threshold_Torque_SpinEdit.Leave
         Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim Overview_TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Focused_Node As DevExpress.XtraTreeList.Nodes.TreeListNode = Overview_TreeList.FocusedNode
@@ -175,7 +175,7 @@ Finish:
         Hotspot_Properties_Transfer(Pset_ID, Element_Index)
     End Sub
 
-    Private Sub Hotspot_Torque_Control_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Torque_Control_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Torque_Control_ComboBoxEdit.Leave
         Dim GET_sender As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim Overview_TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Focused_Node As DevExpress.XtraTreeList.Nodes.TreeListNode = Overview_TreeList.FocusedNode
@@ -199,7 +199,7 @@ Finish:
         Hotspot_Properties_Transfer(Pset_ID, Element_Index)
     End Sub
 
-    Private Sub Hotspot_Max_Torque_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Max_Torque_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Max_Torque_SpinEdit.Leave
         Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim Overview_TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Focused_Node As DevExpress.XtraTreeList.Nodes.TreeListNode = Overview_TreeList.FocusedNode

@@ -18,7 +18,7 @@ Partial Public Class Main_Pset_Settings
 
     '***** 熱點設定 *****
     '最小力矩
-    Private Sub Hotspot_Min_Torque_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Min_Torque_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Min_Torque_SpinEdit.Leave
         Dim SC As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -38,7 +38,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Hotspot_Angle_Control_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Angle_Control_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Angle_Control_ComboBoxEdit.Leave
         Dim BE As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -56,7 +56,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
     '目標角度
-    Private Sub Hotspot_Target_Angle_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Target_Angle_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Target_Angle_SpinEdit.Leave
         Dim SC As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -73,7 +73,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
     '最大角度
-    Private Sub Hotspot_Max_Angle_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Max_Angle_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Max_Angle_SpinEdit.Leave
         Dim SC As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -88,7 +88,7 @@ Partial Public Class Main_Pset_Settings
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
     End Sub
     '最小角度
-    Private Sub Hotspot_Min_Angle_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Min_Angle_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Min_Angle_SpinEdit.Leave
         Dim SC As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -104,7 +104,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Hotspot_Torque_Rate_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Torque_Rate_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Torque_Rate_SpinEdit.Leave
         Dim SC As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -169,7 +169,7 @@ Partial Public Class Main_Pset_Settings
                                              Me.Device_DataTable(8),
                                              Me.Hotspot_Socket_Tray_Properties)
 
-        st.Starting_Condition_Settings()
+        st.ShowDialog()
 
         ' The dialog's results are copied back before sending, so the form keeps the same strings
         ' the tool received. All three are sent even if the dialog changed nothing.
@@ -207,7 +207,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
     '力矩單位
-    Private Sub Hotspot_Torque_Value_Unit_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Torque_Value_Unit_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Torque_Value_Unit_ComboBoxEdit.Leave
         Dim CBE As ComboBoxEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
         Dim Node As TreeListNode
@@ -222,7 +222,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Hotspot_Starting_Condition_Settings_All_Signal_CheckEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Hotspot_Starting_Condition_Settings_All_Signal_CheckEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Starting_Condition_Settings_All_Signal_CheckEdit.Leave
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
         Dim Hotspot_ID As Integer
@@ -239,12 +239,12 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
     '選擇SOCKET
-    Private Sub Socket_Selection_PopupControlContainer_Popup(sender As Object, e As EventArgs)
+    Private Sub Socket_Selection_PopupControlContainer_Popup(sender As Object, e As EventArgs) Handles Socket_Selection_PopupControlContainer.Popup
 
     End Sub
 
     '顯示SOCKET
-    Private Sub Socket_Selection_PopupControlContainer_BeforePopup(sender As Object, e As CancelEventArgs)
+    Private Sub Socket_Selection_PopupControlContainer_BeforePopup(sender As Object, e As CancelEventArgs) Handles Socket_Selection_PopupControlContainer.BeforePopup
         Dim Socket() As String
         ' The stored format is "name,reminderIndex", as built in CloseUp. An empty or comma-free
         ' string splits into one part and falls back to the defaults.
@@ -281,7 +281,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
     '結合所選的SOCKET
-    Private Sub Socket_Selection_PopupControlContainer_CloseUp(sender As Object, e As EventArgs)
+    Private Sub Socket_Selection_PopupControlContainer_CloseUp(sender As Object, e As EventArgs) Handles Socket_Selection_PopupControlContainer.CloseUp
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
         Dim Node As TreeListNode
         Dim Hotspot_ID As Integer

@@ -114,7 +114,7 @@ Partial Public Class Main_Pset_Settings
     ''' Edits are copied into the fields only when focus leaves an editor, so a value still being
     ''' typed is not kept yet.
     ''' </summary>
-    Private Sub Pset_Type02_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type02_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type02_Name_TextEdit.Leave
         Select Case True
             Case True
                 Dim This_TextEdit As TextEdit = sender
@@ -123,7 +123,7 @@ Partial Public Class Main_Pset_Settings
         End Select
 
     End Sub
-    Private Sub Pset_Type02_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_Type02_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type02_Background_Settings_SimpleButton.Click
         '------------------------------------------------------------------------------------------------
         Dim Background_Settings As New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
         Background_Settings.ShowDialog()
@@ -159,7 +159,7 @@ Partial Public Class Main_Pset_Settings
         End Select
 
     End Sub
-    Private Sub Pset_Type02_Delay_TimeSpanEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type02_Delay_TimeSpanEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type02_Delay_TimeSpanEdit.Leave
 
         Select Case True
             Case True
@@ -198,7 +198,7 @@ Partial Public Class Main_Pset_Settings
         End Select
 
     End Sub
-    Private Sub Pset_Type02_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type02_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type02_Help_Document_ButtonEdit.Leave
         Select Case True
             Case True
                 Dim this_ButtonEdit As ButtonEdit = sender
@@ -207,7 +207,7 @@ Partial Public Class Main_Pset_Settings
         End Select
 
     End Sub
-    Private Sub Pset_Type02_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type02_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type02_Help_Video_ButtonEdit.Leave
         Select Case True
             Case True
                 Dim this_ButtonEdit As ButtonEdit = sender
@@ -216,7 +216,7 @@ Partial Public Class Main_Pset_Settings
         End Select
     End Sub
 
-    Private Sub Pset_Type02_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type02_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type02_Help_Document_ButtonEdit.ButtonClick
         Dim This_ButtonEdit As ButtonEdit = sender
         ' Every editor button needs a Tag: "0" browses for a file and "1" opens it.
         Dim Button_Tag As String = e.Button.Tag.ToString
@@ -261,7 +261,7 @@ Partial Public Class Main_Pset_Settings
         End Select
 
     End Sub
-    Private Sub Pset_Type02_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type02_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type02_Help_Video_ButtonEdit.ButtonClick
         Dim This_ButtonEdit As ButtonEdit = sender
         Dim Button_Tag As String = e.Button.Tag.ToString
         Select Case True
@@ -299,7 +299,7 @@ Partial Public Class Main_Pset_Settings
         End Select
 
     End Sub
-    Private Sub Pset_Type02_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type02_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type02_Display_Message_MemoEdit.Leave
         Select Case True
             Case True
                 Dim This_MemoEdit As MemoEdit = sender

@@ -85,15 +85,15 @@ Partial Public Class Main_Pset_Settings
     ''' Each Leave handler copies an editor's value into its field, so an edit is only kept once
     ''' focus leaves that editor.
     ''' </summary>
-    Private Sub Pset_Type03_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Name_TextEdit.Leave
         Dim Pset_Type03_Name_TextEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
         Pset_Name = Pset_Type03_Name_TextEdit.Text
     End Sub
-    Private Sub Pset_Type03_Barcode_Select_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Barcode_Select_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Barcode_Select_ComboBoxEdit.Leave
         Dim Pset_Type03_Barcode_Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Pset_Barcode_Select = Pset_Type03_Barcode_Select_ComboBoxEdit.SelectedIndex
     End Sub
-    Private Sub Pset_Type03_Barcode_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Barcode_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type03_Barcode_Settings_SimpleButton.Click
         Dim Pset_Type03_Barcode_Settings_Form As New Barcode_Overview_Settings(Barcode_DataTable)
         Pset_Type03_Barcode_Settings_Form.ShowDialog()
         ' The table is replaced with the dialog's result however the dialog was closed.
@@ -119,11 +119,11 @@ Partial Public Class Main_Pset_Settings
         End If
 
     End Sub
-    Private Sub Pset_Type03_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Device_Type_ComboBoxEdit.Leave
         Dim Pset_Type03_Device_Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Pset_Device_Name = Pset_Type03_Device_Type_ComboBoxEdit.Text
     End Sub
-    Private Sub Pset_Type03_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type03_Background_Settings_SimpleButton.Click
         Dim Pset_Type03_Background_Settings_Frm As New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
         Pset_Type03_Background_Settings_Frm.ShowDialog()
 
@@ -143,7 +143,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Pset_Type03_Data_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Data_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Data_Type_ComboBoxEdit.Leave
         Dim Pset_Type03_Data_Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Pset_Properties_Array(0) = Pset_Type03_Data_Type_ComboBoxEdit.SelectedIndex.ToString
         Dim Data_Type As Integer = Pset_Type03_Data_Type_ComboBoxEdit.SelectedIndex
@@ -179,7 +179,7 @@ Partial Public Class Main_Pset_Settings
                 Pset_Properties_Array(1) = ""
         End Select
     End Sub
-    Private Sub Pset_Type03_Data_Name_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Data_Name_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Data_Name_ButtonEdit.Leave
         Dim Pset_Type03_Data_Name_ButtonEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
         ' Only types 0 to 2 take the typed text into element 1. For types 3 and 4 it is set by the
         ' dialogs.
@@ -194,7 +194,7 @@ Partial Public Class Main_Pset_Settings
 
 
     End Sub
-    Private Sub Pset_Type03_Data_Name_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type03_Data_Name_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type03_Data_Name_ButtonEdit.ButtonClick
         Dim Pset_Type03_Data_Name_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         ' The type is taken from element 0 rather than the editor, so it matches the last value
         ' that was stored. Types 0 to 2 open nothing.
@@ -212,12 +212,12 @@ Partial Public Class Main_Pset_Settings
                 Pset_Properties_Array(1) = Pset_Type03_Data_Name_ButtonEdit_Set_Form.Check_Table_Properties
         End Select
     End Sub
-    Private Sub Pset_Type03_Data_Check_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Data_Check_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Data_Check_ComboBoxEdit.Leave
         Dim Pset_Type03_Data_Check_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         ' With nothing selected this stores "-1", which loads back as no selection.
         Pset_Properties_Array(2) = Pset_Type03_Data_Check_ComboBoxEdit.SelectedIndex.ToString
     End Sub
-    Private Sub Pset_Type03_Screen_Enter_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Screen_Enter_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Screen_Enter_ComboBoxEdit.Leave
         Dim Pset_Type03_Screen_Enter_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Pset_Properties_Array(3) = Pset_Type03_Screen_Enter_ComboBoxEdit.SelectedIndex.ToString
     End Sub
@@ -231,11 +231,11 @@ Partial Public Class Main_Pset_Settings
         Pset_Screen_Background_Height = Height
     End Sub
 
-    Private Sub Pset_Type03_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Help_Document_ButtonEdit.Leave
         Dim Pset_Type03_Help_Document_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         Pset_Help_Document = Pset_Type03_Help_Document_ButtonEdit.Text
     End Sub
-    Private Sub Pset_Type03_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type03_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type03_Help_Video_ButtonEdit.Leave
         Dim Pset_Type03_Help_Video_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         Pset_Help_Video = Pset_Type03_Help_Video_ButtonEdit.Text
     End Sub

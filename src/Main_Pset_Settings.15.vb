@@ -65,7 +65,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Pset_Type03_Help_Video_ButtonEdit_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type03_Help_Video_ButtonEdit_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type03_Help_Video_ButtonEdit.ButtonClick
 
         Dim MyBase_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = sender
         Dim MyEvent_Button_Click_Number As String = e.Button.Index.ToString()
@@ -110,7 +110,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Pset_Type03_Display_Message_MemoEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Pset_Type03_Display_Message_MemoEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Pset_Type03_Display_Message_MemoEdit.Leave
 
         Dim MyBase_Textbox As DevExpress.XtraEditors.MemoEdit = sender
         ' The message is stored only when focus leaves the memo, so text still being typed is not
@@ -234,7 +234,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Pset_Type04_Background_Settings_SimpleButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Pset_Type04_Background_Settings_SimpleButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Pset_Type04_Background_Settings_SimpleButton.Click
 
         ' The dialog gets the current image name and Pset_ID. Its result is read only after it
         ' closes.
@@ -275,7 +275,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Pset_Type04_Help_Document_ButtonEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Pset_Type04_Help_Document_ButtonEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Pset_Type04_Help_Document_ButtonEdit.Leave
 
         Dim MyBase_Textbox As DevExpress.XtraEditors.ButtonEdit = sender
         Pset_Help_Document = MyBase_Textbox.Text
@@ -283,7 +283,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
 
-    Private Sub Pset_Type04_Help_Video_ButtonEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Pset_Type04_Help_Video_ButtonEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Pset_Type04_Help_Video_ButtonEdit.Leave
 
         Dim MyBase_Textbox As DevExpress.XtraEditors.ButtonEdit = sender
         Pset_Help_Video = MyBase_Textbox.Text
@@ -295,7 +295,7 @@ Partial Public Class Main_Pset_Settings
     ''' This handler is the Type04 copy of the Type03 document handler. Browsing updates the Type04
     ''' box and Pset_Help_Document.
     ''' </summary>
-    Private Sub Pset_Type04_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type04_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type04_Help_Document_ButtonEdit.ButtonClick
 
         Dim MyBase_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = sender
         Dim MyEvent_Button_Click_Number As String = e.Button.Index.ToString()

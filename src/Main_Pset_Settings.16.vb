@@ -18,7 +18,7 @@ Partial Public Class Main_Pset_Settings
 #End Region
 
 #Region "Pset Type Digital Input & Sensor Gauge 04 Include 'Screen Background , "
-    Private Sub Pset_Type04_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type04_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type04_Help_Video_ButtonEdit.ButtonClick
         Dim ButtonEdit As DevExpress.XtraEditors.ButtonEdit
         ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         ' Every button on the edit needs a Tag. Only "Search" and "View" act, and other tags do
@@ -146,17 +146,17 @@ Partial Public Class Main_Pset_Settings
         Return Temp_Handling_Type
     End Function
 
-    Private Sub Pset_Type05_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Name_TextEdit.Leave
         Dim name_TextEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
         Pset_Name = CStr(name_TextEdit.Text)
     End Sub
 
-    Private Sub Pset_Type05_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Device_Type_ComboBoxEdit.Leave
         Dim DeviceType_ComboBox As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Pset_Device_Name = CStr(DeviceType_ComboBox.Text)
     End Sub
 
-    Private Sub Pset_Type05_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type05_Background_Settings_SimpleButton.Click
         Dim BackGround_CNF As Background_Settings
         BackGround_CNF = New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
         BackGround_CNF.ShowDialog()
@@ -173,13 +173,13 @@ Partial Public Class Main_Pset_Settings
         End Select
     End Sub
 
-    Private Sub Pset_Type05_IO_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_IO_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_IO_Type_ComboBoxEdit.Leave
         Dim IO_Type_Combobox As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         ' With nothing selected, SelectedIndex is -1, which is stored as "-1".
         Pset_Properties_Array(0) = IO_Type_Combobox.SelectedIndex.ToString()
     End Sub
 
-    Private Sub Pset_Type05_IO_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_IO_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type05_IO_Settings_SimpleButton.Click
         ' This uses the device name stored when the combo last lost focus, not necessarily the
         ' text shown now.
         Dim IO_box_type As Integer = Read_IO_Box_Type_From_DT(Device_DataTable(3), Pset_Device_Name)
@@ -212,17 +212,17 @@ Partial Public Class Main_Pset_Settings
         Pset_Screen_Background_Height = Height
     End Sub
 
-    Private Sub Pset_Type05_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Help_Document_ButtonEdit.Leave
         Dim Help_Document_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         Pset_Help_Document = CStr(Help_Document_ButtonEdit.Text)
     End Sub
 
-    Private Sub Pset_Type05_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Help_Video_ButtonEdit.Leave
         Dim Help_Video_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         Pset_Help_Video = CStr(Help_Video_ButtonEdit.Text)
     End Sub
 
-    Private Sub Pset_Type05_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type05_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type05_Help_Document_ButtonEdit.ButtonClick
         Dim ButtonEdit As DevExpress.XtraEditors.ButtonEdit
         ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         Dim Button_Text As String

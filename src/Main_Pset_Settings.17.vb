@@ -54,7 +54,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
     '***************************************************************************************************************************************
-    Private Sub Pset_Type05_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type05_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Display_Message_MemoEdit.Leave
         Dim Sender_MemoEdit As DevExpress.XtraEditors.MemoEdit = CType(sender, DevExpress.XtraEditors.MemoEdit)
         If True Then
             Pset_Display_Message = Sender_MemoEdit.Text
@@ -111,13 +111,13 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
     '**************************************************************************************************************************************
-    Private Sub Pset_Type06_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type06_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type06_Name_TextEdit.Leave
         Dim Sender_Textedit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
 
         Pset_Name = Sender_Textedit.Text
     End Sub
 
-    Private Sub Pset_Type06_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type06_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type06_Device_Type_ComboBoxEdit.Leave
         Dim Sender_Textedit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
 
         Pset_Device_Name = Sender_Textedit.Text
@@ -142,7 +142,7 @@ Partial Public Class Main_Pset_Settings
         End Select
     End Sub
 
-    Private Sub Pset_Type06_Pick_Light_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type06_Pick_Light_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type06_Pick_Light_Type_ComboBoxEdit.Leave
         Dim Sender_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         If True Then
             ' With nothing selected, SelectedIndex is -1, so "-1" is stored as the type.
@@ -151,7 +151,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Pset_Type06_Pick_Light_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_Type06_Pick_Light_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type06_Pick_Light_Settings_SimpleButton.Click
         '显示拣货灯设置参数
         Dim Pick_Light_Pset_Settings As New Pick_Light_Pset_Settings(CInt(Me.Pset_Properties_Array(0)), Me.Pset_Properties_Array(1))
         Pick_Light_Pset_Settings.ShowDialog()
@@ -186,7 +186,7 @@ Partial Public Class Main_Pset_Settings
 
     '-------------------------------------------------------------------------------------------------
     'Set the help document path
-    Private Sub Pset_Type06_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type06_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type06_Help_Document_ButtonEdit.Leave
         Dim Sender_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         If True Then
             Pset_Help_Document = Sender_ButtonEdit.Text
@@ -195,7 +195,7 @@ Partial Public Class Main_Pset_Settings
 
     '-------------------------------------------------------------------------------------------------
     'Set the help video path
-    Private Sub Pset_Type06_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type06_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type06_Help_Video_ButtonEdit.Leave
         Dim Sender_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         If True Then
             Pset_Help_Video = Sender_ButtonEdit.Text
@@ -203,7 +203,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
     '--------------------------------------------------------------------------------------------------
-    Private Sub Pset_Type06_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type06_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type06_Help_Document_ButtonEdit.ButtonClick
         Dim Sender_TextEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         Dim Button_Name As String
         Button_Name = e.Button.Tag.ToString
@@ -238,7 +238,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
     '---------------------------------------------------------------------------------------------------
-    Private Sub Pset_Type06_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Pset_Type06_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type06_Help_Video_ButtonEdit.ButtonClick
         Dim Sender_TextEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         Dim Button_Name As String
         Button_Name = e.Button.Tag.ToString

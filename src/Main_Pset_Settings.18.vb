@@ -15,7 +15,7 @@ Partial Public Class Main_Pset_Settings
     '*********************
     '   Pset_ID = 7
     '*********************
-    Private Sub Pset_Type06_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type06_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type06_Display_Message_MemoEdit.Leave
         Dim MemoEdit As DevExpress.XtraEditors.MemoEdit = sender
         Pset_Display_Message = MemoEdit.Text
     End Sub
@@ -93,11 +93,11 @@ Partial Public Class Main_Pset_Settings
         End If
 
     End Sub
-    Private Sub Pset_Type07_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Name_TextEdit.Leave
         Dim Pset_Name_TextEdit As DevExpress.XtraEditors.TextEdit = sender
         Pset_Name = Pset_Name_TextEdit.Text
     End Sub
-    Private Sub Pset_Type07_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Device_Type_ComboBoxEdit.Leave
         Dim Pset_Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Pset_Device_Name = Pset_Type_ComboBoxEdit.Text
     End Sub
@@ -105,29 +105,29 @@ Partial Public Class Main_Pset_Settings
     ''' Each editor copies its value into the fields only on Leave, so an edit still focused at save
     ''' time is not kept. An empty combo selection stores "-1".
     ''' </summary>
-    Private Sub Pset_Type07_Vision_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Type_ComboBoxEdit.Leave
         Dim Pset_Vision_Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
 
         Pset_Properties_Array(0) = Pset_Vision_Type_ComboBoxEdit.SelectedIndex.ToString
     End Sub
-    Private Sub Pset_Type07_Vision_Remote_Save_Path_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Remote_Save_Path_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Remote_Save_Path_ButtonEdit.Leave
         Dim Pset_Save_Path_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = sender
         ' The path must contain no comma. One extra field makes the next load fall back to
         ' defaults.
         Pset_Properties_Array(1) = Pset_Save_Path_ButtonEdit.Text
     End Sub
-    Private Sub Pset_Type07_Vision_Save_Path_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Save_Path_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Save_Path_ButtonEdit.Leave
         Dim Pset_Save_Path_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = sender
         Pset_Properties_Array(2) = Pset_Save_Path_ButtonEdit.Text
     End Sub
-    Private Sub Pset_Type07_Vision_Remote_Save_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Pset_Type07_Vision_Remote_Save_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Pset_Type07_Vision_Remote_Save_Path_ButtonEdit.ButtonClick
         Dim oFTP_User_Settings = New FTP_User_Settings
 
         oFTP_User_Settings.ShowDialog()
         ' A form shown with ShowDialog is not disposed on closing, so it is disposed here.
         oFTP_User_Settings.Dispose()
     End Sub
-    Private Sub Pset_Type07_Vision_Save_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Pset_Type07_Vision_Save_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Pset_Type07_Vision_Save_Path_ButtonEdit.ButtonClick
         Dim Pset_Save_Path_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = sender
         ' Tag 2 opens the FTP settings and tag 1 the folder browser. Any other tag does nothing,
         ' and so does no tag, which converts to 0.
@@ -154,12 +154,12 @@ Partial Public Class Main_Pset_Settings
 
         End If
     End Sub
-    Private Sub Pset_Type07_Vision_Start_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Start_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Start_Mode_ComboBoxEdit.Leave
         Dim Pset_Vision_Start_Mode_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
 
         Pset_Properties_Array(3) = Pset_Vision_Start_Mode_ComboBoxEdit.SelectedIndex.ToString
     End Sub
-    Private Sub Pset_Type07_Vision_Start_Delay_TimeSpanEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Start_Delay_TimeSpanEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Start_Delay_TimeSpanEdit.Leave
         Dim Pset_Vision_Start_Delay_TimeSpanEdit As DevExpress.XtraEditors.TimeSpanEdit = sender
         Dim Value As TimeSpan
         Value = Pset_Vision_Start_Delay_TimeSpanEdit.TimeSpan
@@ -167,18 +167,18 @@ Partial Public Class Main_Pset_Settings
         ' "1.02:00:00".
         Pset_Properties_Array(4) = Value.ToString
     End Sub
-    Private Sub Pset_Type07_Vision_Finish_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Finish_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Finish_Mode_ComboBoxEdit.Leave
         Dim Pset_Vision_Finish_Mode_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Pset_Properties_Array(5) = Pset_Vision_Finish_Mode_ComboBoxEdit.SelectedIndex.ToString
 
     End Sub
-    Private Sub Pset_Type07_Vision_Finish_Delay_TimeSpanEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Finish_Delay_TimeSpanEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Finish_Delay_TimeSpanEdit.Leave
         Dim Pset_Vision_Start_Delay_TimeSpanEdit As DevExpress.XtraEditors.TimeSpanEdit = sender
         Dim Value As TimeSpan
         Value = Pset_Vision_Start_Delay_TimeSpanEdit.TimeSpan
         Pset_Properties_Array(6) = Value.ToString
     End Sub
-    Private Sub Pset_Type07_Vision_Delete_Interval_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Vision_Delete_Interval_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Vision_Delete_Interval_SpinEdit.Leave
 
         Dim Pset_Type01_Connect_Count_SpinEdit As SpinEdit = sender
         ' Value is a Decimal formatted by the current culture. The text must contain no comma, or
@@ -192,12 +192,12 @@ Partial Public Class Main_Pset_Settings
 
 
     End Sub
-    Private Sub Pset_Type07_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Help_Video_ButtonEdit.Leave
         Dim Pset_Type_ComboBoxEdit As DevExpress.XtraEditors.ButtonEdit = sender
         Pset_Help_Video = Pset_Type_ComboBoxEdit.Text
 
     End Sub
-    Private Sub Pset_Type07_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Pset_Type07_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Pset_Type07_Help_Document_ButtonEdit.ButtonClick
         Dim ButtonEdit As DevExpress.XtraEditors.ButtonEdit = sender
         ' Every button needs a Tag, and one without a Tag throws here. "delete" picks a file and
         ' "" opens the current file in the viewer.

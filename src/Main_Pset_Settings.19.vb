@@ -7,7 +7,7 @@ Imports System.Resources
 Partial Public Class Main_Pset_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Pset_Type07_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Pset_Type07_Help_Video_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Pset_Type07_Help_Video_ButtonEdit.ButtonClick
         Dim edit As ButtonEdit = CType(sender, ButtonEdit)
         ' Each button's Tag must be "Open" or "Play"; a button with any other tag does nothing.
         Dim ItemName As String = e.Button.Tag.ToString()
@@ -36,7 +36,7 @@ Partial Public Class Main_Pset_Settings
                 End If
         End Select
     End Sub
-    Private Sub Pset_Type07_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type07_Display_Message_MemoEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type07_Display_Message_MemoEdit.Leave
         Dim edit As MemoEdit = CType(sender, MemoEdit)
         ' The message is stored only when focus leaves the memo, not on each keystroke.
         Pset_Display_Message = edit.EditValue

@@ -7,7 +7,6 @@ Imports System.Resources
 Partial Public Class Main_Pset_Settings
     Inherits XtraForm
 
-    Private Store_Database_BackgroundWorker As New BackgroundWorker
     Private Pset_Type As Integer = 0
     Private Pset_Barcode_Select As Integer = 0
     Private Pset_Device_Name As String = ""
@@ -24,7 +23,7 @@ Partial Public Class Main_Pset_Settings
     ''' Upper bound 7 gives eight selectors, indexed 0 to 7.
     ''' </summary>
     Private Pset_Type_Barcode_Select_ComboBoxEdit(7) As ComboBoxEdit
-    Private Device_Result As Integer = 0
+    Public Device_Result As Integer = 0
     Private Hotspot_Starting_Condition_Properties As String = ""
     Private Hotspot_Starting_Condition_Output_Properties As String = ""
     Private Hotspot_Socket_Tray_Properties As String = ""

@@ -9,7 +9,7 @@ Partial Public Class Main_Pset_Settings
     ''' Handles the confirm click. The duplicate-name check runs before any Pset_Type branch, so a
     ''' duplicate name stops every kind of step before any data goes back to the main screen.
     ''' </summary>
-    Private Sub Confirm_SimpleButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Confirm_SimpleButton_Click(sender As System.Object, e As System.EventArgs) Handles Confirm_SimpleButton.Click
         '기존 PSET 이름 존재 확인.'
         If Read_Pset_Name_Exist(Pset_DataTable, Pset_ID, Pset_Name) = True Then
             'PSET 이름 중복 write'

@@ -19,7 +19,7 @@ Partial Public Class Main_Pset_Settings
     ''' other than DialogResult.OK in Device_Result is treated as closing without saving, and the
     ''' user has to confirm leaving.
     ''' </summary>
-    Private Sub Device_Settings_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub Device_Settings_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' A form that ends with DialogResult.OK skips the prompt entirely. Any path that saves the
         ' data must therefore set Device_Result to OK before closing, or the user is asked about
         ' unsaved changes after a successful save.

@@ -6,7 +6,7 @@ Imports DevExpress.XtraReports.UI
 Partial Public Class Main_Pset_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Pset_Settings_Load(sender As Object, e As EventArgs)
+    Private Sub Pset_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Values outside 0 to 6 load no type-specific data.
         Select Case Pset_Type

@@ -166,7 +166,7 @@ Finish_Load:
 
     End Sub
 
-    Private Sub Display_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Display_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Display_Delay_Timer.Elapsed
 
         ' Stopping the timer first makes the initial display run once per load.
         Enable_Timer(Display_Delay_Timer, False)
@@ -183,7 +183,7 @@ Finish_Load:
         Exit Sub
     End Sub
 
-    Private Sub Pset_Node_Change_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Pset_Node_Change_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Pset_Node_Change_Delay_Timer.Elapsed
 
         Dim PSet_TreeList As TreeList
         Dim Focussed_Node As TreeListNode

@@ -9,7 +9,7 @@ Partial Public Class Main_Pset_Settings
     ''' Fires before focus moves, so FocusedNode is still the node being left. The values saved here
     ''' belong to that node, before FocusedNodeChanged loads the next one into the same controls.
     ''' </summary>
-    Private Sub Pset_Type01_Overview_TreeList_BeforeFocusNode(sender As Object, e As BeforeFocusNodeEventArgs)
+    Private Sub Pset_Type01_Overview_TreeList_BeforeFocusNode(sender As Object, e As BeforeFocusNodeEventArgs) Handles Pset_Type01_Overview_TreeList.BeforeFocusNode
         ' Does nothing until Pset_Displayed is set, so filling the tree while the form loads sends
         ' no data on.
         If Pset_Displayed = True Then
@@ -79,7 +79,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
 
 
-    Private Sub Pset_Type01_Overview_TreeList_FocusedNodeChanged(sender As Object, e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs)
+    Private Sub Pset_Type01_Overview_TreeList_FocusedNodeChanged(sender As Object, e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles Pset_Type01_Overview_TreeList.FocusedNodeChanged
         If Pset_Displayed = True Then
             Dim TreeFocus As TreeList
             TreeFocus = DirectCast(sender, TreeList)

@@ -134,7 +134,7 @@ Partial Public Class Main_Pset_Settings
         End Select
     End Sub
 
-    Private Sub Pset_Type01_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_Name_TextEdit.Leave
         Dim Name_TextEdit As DevExpress.XtraEditors.TextEdit = sender
         ' The form's Tag must hold the TreeList, or the cast fails.
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Tag

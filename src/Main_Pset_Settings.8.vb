@@ -12,7 +12,7 @@ Partial Public Class Main_Pset_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "Function Region"
-    Private Sub Tool_Select_PopupControlContainer_BeforePopup(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub Tool_Select_PopupControlContainer_BeforePopup(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Tool_Select_PopupControlContainer.BeforePopup
         ' Stored order matches the slots: entry 0 goes to box 1 and entry 7 to box 8. Empty
         ' entries survive the split, so "A,,B" puts B in box 3.
         Dim tmp_Tool_Ary() As String = Pset_Device_Name.Split(",")
@@ -69,7 +69,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Tool_Select_PopupControlContainer_CloseUp(sender As Object, e As EventArgs)
+    Private Sub Tool_Select_PopupControlContainer_CloseUp(sender As Object, e As EventArgs) Handles Tool_Select_PopupControlContainer.CloseUp
         ' Always writes eight fields, blanks included. For example, only box 1 set to "T1" gives
         ' "T1,,,,,,,". The popup's split relies on this fixed layout. A name containing a comma
         ' would shift every later slot on reload.
@@ -90,7 +90,7 @@ Partial Public Class Main_Pset_Settings
     ''' box's position in Tool_Selection_ComboBoxEdit, which must hold eight boxes. Otherwise the
     ''' box compares against itself and always reports a repeat.
     ''' </summary>
-    Private Sub Tool_Selection_1_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs)
+    Private Sub Tool_Selection_1_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles Tool_Selection_1_ComboBoxEdit.Closed
         Dim Self_Index As Integer = 0
         Dim i As Integer
         Dim cb As ComboBoxEdit
@@ -122,7 +122,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Tool_Selection_2_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs)
+    Private Sub Tool_Selection_2_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles Tool_Selection_2_ComboBoxEdit.Closed
         ' Same check as box 1, with 1 as this box's slot in the array.
         Dim Self_Index As Integer = 1
         Dim i As Integer
@@ -152,7 +152,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Tool_Selection_3_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs)
+    Private Sub Tool_Selection_3_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles Tool_Selection_3_ComboBoxEdit.Closed
         ' Same check as box 1, with 2 as this box's slot in the array.
         Dim Self_Index As Integer = 2
         Dim i As Integer
@@ -181,7 +181,7 @@ Partial Public Class Main_Pset_Settings
 
     End Sub
 
-    Private Sub Tool_Selection_4_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs)
+    Private Sub Tool_Selection_4_ComboBoxEdit_Closed(sender As Object, e As DevExpress.XtraEditors.Controls.ClosedEventArgs) Handles Tool_Selection_4_ComboBoxEdit.Closed
         ' Same check as box 1, with 3 as this box's slot in the array.
         Dim Self_Index As Integer = 3
         Dim i As Integer

@@ -48,7 +48,7 @@ Partial Public Class Main_Pset_Settings
     ''' <summary>
     ''' Same check as selector 5, with index 5 for selector 6.
     ''' </summary>
-    Private Sub Tool_Selection_6_ComboBoxEdit_Closed(sender As Object, e As ClosedEventArgs)
+    Private Sub Tool_Selection_6_ComboBoxEdit_Closed(sender As Object, e As ClosedEventArgs) Handles Tool_Selection_6_ComboBoxEdit.Closed
         Dim limit As Integer = 5
         Dim edit As ComboBoxEdit
         Dim msgbox_args As XtraMessageBoxArgs
@@ -82,7 +82,7 @@ Partial Public Class Main_Pset_Settings
     ''' <summary>
     ''' Same check as selector 5, with index 6 for selector 7.
     ''' </summary>
-    Private Sub Tool_Selection_7_ComboBoxEdit_Closed(sender As Object, e As ClosedEventArgs)
+    Private Sub Tool_Selection_7_ComboBoxEdit_Closed(sender As Object, e As ClosedEventArgs) Handles Tool_Selection_7_ComboBoxEdit.Closed
         Dim limit As Integer = 6
         Dim edit As ComboBoxEdit
         Dim msgbox_args As XtraMessageBoxArgs
@@ -116,7 +116,7 @@ Partial Public Class Main_Pset_Settings
     ''' <summary>
     ''' Same check as selector 5, with index 7 for selector 8.
     ''' </summary>
-    Private Sub Tool_Selection_8_ComboBoxEdit_Closed(sender As Object, e As ClosedEventArgs)
+    Private Sub Tool_Selection_8_ComboBoxEdit_Closed(sender As Object, e As ClosedEventArgs) Handles Tool_Selection_8_ComboBoxEdit.Closed
         Dim limit As Integer = 7
         Dim edit As ComboBoxEdit
         Dim msgbox_args As XtraMessageBoxArgs
@@ -185,7 +185,7 @@ Partial Public Class Main_Pset_Settings
         End If
     End Sub
 
-    Private Sub Pset_Type01_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type01_Background_Settings_SimpleButton.Click
         Dim device_treelist As DevExpress.XtraTreeList.TreeList
         Dim device_isSelected As Boolean
         Dim hotspot_count_isValid As Boolean

@@ -23,7 +23,7 @@ Partial Public Class Main_Settings
             Dim Setting_Data(dr(0).ItemArray.Length - 1) As String
 
             For i = 0 To dr(0).ItemArray.Length - 1
-                Setting_Data(i) = dr(0).ItemArray.Item(i).ToString
+                Setting_Data(i) = dr(0).ItemArray(i).ToString
             Next
 
             Return Setting_Data
@@ -49,7 +49,7 @@ Partial Public Class Main_Settings
 
             Dim Setting_Data(dr.Length - 1) As String
             For i = 0 To dr.Length - 1
-                Setting_Data(i) = dr(i).ItemArray.Item(0).ToString
+                Setting_Data(i) = dr(i).ItemArray(0).ToString
             Next
 
             Return Setting_Data

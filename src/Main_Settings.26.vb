@@ -183,7 +183,7 @@ Partial Public Class Main_Settings
     ''' Each page handler sets all four ribbon groups, so only the group for the selected page stays
     ''' visible. The station, local and remote database pages show none.
     ''' </summary>
-    Private Sub Station_AccordionControlElement_Click(sender As Object, e As EventArgs)
+    Private Sub Station_AccordionControlElement_Click(sender As Object, e As EventArgs) Handles Station_AccordionControlElement.Click
 
         Hardware_RibbonPageGroup.Visible = False
         Pset_RibbonPageGroup.Visible = False
@@ -193,7 +193,7 @@ Partial Public Class Main_Settings
         Me.NavigationFrame.SelectedPage = Station_NavigationPage
 
     End Sub
-    Private Sub Hardware_AccordionControlElement_Click(sender As Object, e As EventArgs)
+    Private Sub Hardware_AccordionControlElement_Click(sender As Object, e As EventArgs) Handles Hardware_AccordionControlElement.Click
 
         Hardware_RibbonPageGroup.Visible = True
         Pset_RibbonPageGroup.Visible = False
@@ -204,7 +204,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Pset_AccordionControlElement_Click(sender As Object, e As EventArgs)
+    Private Sub Pset_AccordionControlElement_Click(sender As Object, e As EventArgs) Handles Pset_AccordionControlElement.Click
 
         Hardware_RibbonPageGroup.Visible = False
         Pset_RibbonPageGroup.Visible = True
@@ -214,7 +214,7 @@ Partial Public Class Main_Settings
         Me.NavigationFrame.SelectedPage = Pset_NavigationPage
 
     End Sub
-    Private Sub Job_AccordionControlElement_Click(sender As Object, e As EventArgs)
+    Private Sub Job_AccordionControlElement_Click(sender As Object, e As EventArgs) Handles Job_AccordionControlElement.Click
 
         Hardware_RibbonPageGroup.Visible = False
         Pset_RibbonPageGroup.Visible = False
@@ -224,7 +224,7 @@ Partial Public Class Main_Settings
         Me.NavigationFrame.SelectedPage = Job_NavigationPage
 
     End Sub
-    Private Sub User_AccordionControlElement_Click(sender As Object, e As EventArgs)
+    Private Sub User_AccordionControlElement_Click(sender As Object, e As EventArgs) Handles User_AccordionControlElement.Click
 
         Hardware_RibbonPageGroup.Visible = False
         Pset_RibbonPageGroup.Visible = False
@@ -235,7 +235,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Local_Database_AccordionControlElement_Click(sender As Object, e As EventArgs)
+    Private Sub Local_Database_AccordionControlElement_Click(sender As Object, e As EventArgs) Handles Local_Database_AccordionControlElement.Click
 
         Hardware_RibbonPageGroup.Visible = False
         Pset_RibbonPageGroup.Visible = False
@@ -245,7 +245,7 @@ Partial Public Class Main_Settings
         Me.NavigationFrame.SelectedPage = Local_Database_NavigationPage
 
     End Sub
-    Private Sub Remote_Database_AccordionControlElement_Click(sender As Object, e As EventArgs)
+    Private Sub Remote_Database_AccordionControlElement_Click(sender As Object, e As EventArgs) Handles Remote_Database_AccordionControlElement.Click
 
         Hardware_RibbonPageGroup.Visible = False
         Pset_RibbonPageGroup.Visible = False

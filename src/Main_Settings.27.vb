@@ -5,13 +5,9 @@ Partial Public Class Main_Settings
 
 #Region "System Parameters"
 
-    Private Property Add_Hardware_FlyoutPanel As FlyoutPanel
-    Private Property Delete_User_FlyoutPanel As FlyoutPanel
-    Private Property Copy_Pset_FlyoutPanel As FlyoutPanel
-    Private Property Copy_Job_FlyoutPanel As FlyoutPanel
 #End Region
 
-    Private Sub TELVIRIX_Settings_Load(sender As Object, e As EventArgs)
+    Private Sub TELVIRIX_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Copy duplicates each table's columns and rows, so edits made in this window change only
         ' the Settings_ tables and leave the source tables as they were. If any source table is

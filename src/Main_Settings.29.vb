@@ -44,7 +44,7 @@ Partial Public Class Main_Settings
     Private Sub Display_User_Data(Role As String)
 
         'User data source
-        Data.Display_Data_In_Grid(User_Data_GridControl, Settings_User_DataTable)
+        Display_Data_In_Grid(User_Data_GridControl, Settings_User_DataTable)
 
     End Sub
 
@@ -256,7 +256,7 @@ Partial Public Class Main_Settings
 
         ' A Nothing parent makes the job a root node; column 0 holds the job ID and column 1 the
         ' job name from Job_Record(1).
-        JobNode = tl.AppendNode(New Object() {Job_ID, Job_Record(1)}, N0, C_TLFileNode)
+        JobNode = tl.AppendNode(New Object() {Job_ID, Job_Record(1)}, N0, Settings_Job_Node_Level)
 
         If Focus_Signal Then
 
@@ -305,7 +305,7 @@ Partial Public Class Main_Settings
 
             ' The step is added under Job_Node, with the step ID in column 0 and Step_Record(2) as
             ' its text.
-            ApplyNode = tl.AppendNode(New Object() {Step_ID, Step_Record(2)}, Job_Node, C_TLFileNode)
+            ApplyNode = tl.AppendNode(New Object() {Step_ID, Step_Record(2)}, Job_Node, Settings_Process_Node_Level)
 
             If Focus_Signal Then
 

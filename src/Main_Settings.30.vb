@@ -13,7 +13,7 @@ Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
     'Grid Focus Checking
-    Private Sub Job_Overview_TreeList_BeforeFocusNode(sender As Object, e As DevExpress.XtraTreeList.BeforeFocusNodeEventArgs)
+    Private Sub Job_Overview_TreeList_BeforeFocusNode(sender As Object, e As DevExpress.XtraTreeList.BeforeFocusNodeEventArgs) Handles Job_Overview_TreeList.BeforeFocusNode
         ' Nothing is gathered or shown while job settings are not displayed.
         Dim Settings_Display As Boolean = Settings_Job_Displayed
 
@@ -115,7 +115,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Overview_TreeList_FocusedNodeChanged(sender As Object, e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs)
+    Private Sub Job_Overview_TreeList_FocusedNodeChanged(sender As Object, e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles Job_Overview_TreeList.FocusedNodeChanged
         Dim Settings_Display As Boolean = Settings_Job_Displayed
 
         If (Settings_Display = True) Then

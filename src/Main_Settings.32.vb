@@ -8,7 +8,7 @@ Partial Public Class Main_Settings
 
 #Region "Main Tool Bar"
     'Main Tool Bar
-    Private Sub Factory_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Factory_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Factory_Name_TextEdit.Leave
         Factory_Name = CType(sender, TextEdit).Text.Trim
     End Sub
     Private Sub Plant_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Plant_Name_TextEdit.Leave
@@ -71,12 +71,12 @@ Partial Public Class Main_Settings
 #End Region
 
 #Region "Station Settings Page"
-    Private Sub Station_Name_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Name_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Station_Name_ButtonEdit.Leave
         ' The cast works because ButtonEdit derives from TextEdit.
         Station_Single_Data_Transfer("Station_Name", CType(sender, TextEdit).Text.Trim)
     End Sub
 
-    Private Sub Station_Name_ButtonEdit_ButtonPressed(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Station_Name_ButtonEdit_ButtonPressed(sender As Object, e As ButtonPressedEventArgs) Handles Station_Name_ButtonEdit.ButtonPressed
         Dim Logo_Settings As New Logo_Settings(Settings_Station_Logo)
         Logo_Settings.ShowDialog()
         ' The logo is read back and saved however the dialog was closed.
@@ -85,7 +85,7 @@ Partial Public Class Main_Settings
         Logo_Settings.Dispose()
     End Sub
 
-    Private Sub Station_Start_Select_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Start_Select_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Start_Select_Mode_ComboBoxEdit.Leave
         ' Stores the item index, not the text, so the saved value depends on the order of the
         ' items in the list.
         Station_Single_Data_Transfer("Station_Start_Select_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
@@ -94,7 +94,7 @@ Partial Public Class Main_Settings
     ''' Each case sets only some of the layout items. An item a case does not touch keeps whatever
     ''' state an earlier selection left it in, and an index outside 0 to 6 changes nothing.
     ''' </summary>
-    Private Sub Station_Start_Select_Mode_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Station_Start_Select_Mode_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Station_Start_Select_Mode_ComboBoxEdit.TextChanged
         Select Case CType(sender, ComboBoxEdit).SelectedIndex
             Case 0
                 Station_Start_Select_Device_ComboBoxEdit.Properties.Buttons(1).Visible = False
@@ -118,7 +118,7 @@ Partial Public Class Main_Settings
                 Job_Cycle_Mode_ComboBoxEdit_LayoutControlItem.Enabled = False
         End Select
     End Sub
-    Private Sub Station_Start_Select_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Station_Start_Select_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Station_Start_Select_Mode_ComboBoxEdit.ButtonClick
         Dim Button_Tag As Object = e.Button.Tag
         Dim Err_Type As Boolean
         ' A button with tag 1 returns at once. Only tag 2 opens the barcode dialog, and any other
@@ -138,12 +138,12 @@ Partial Public Class Main_Settings
         Station_Single_Data_Transfer("Station_Start_Select_Device", CType(sender, ComboBoxEdit).Text.Trim)
     End Sub
 
-    Private Sub Station_Login_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Login_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Login_Mode_ComboBoxEdit.Leave
         ' Saved as "index-user". For example, index 0 with user ADMIN gives "0-ADMIN", and with no
         ' user chosen it gives "0-".
         Station_Single_Data_Transfer("Station_Login_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString + "-" + Settings_Default_User)
     End Sub
-    Private Sub Station_Login_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Station_Login_Mode_ComboBoxEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Station_Login_Mode_ComboBoxEdit.ButtonClick
         ' The default user can only be picked while the first login mode is selected.
         Dim Default_UserCome As Boolean = CType(sender, ComboBoxEdit).SelectedIndex = 0
         If Default_UserCome Then
@@ -160,25 +160,25 @@ Partial Public Class Main_Settings
             End Select
         End If
     End Sub
-    Private Sub Station_Login_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Login_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Login_Device_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("Login_Device", CType(sender, ComboBoxEdit).Text.Trim)
     End Sub
-    Private Sub Station_Barcode_Check_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Barcode_Check_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Barcode_Check_Mode_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("Station_Barcode_Check_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
     End Sub
 
-    Private Sub Station_Order_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Order_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Order_Mode_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("Station_Order_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
     End Sub
 
-    Private Sub Station_Language_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Language_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Language_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("Station_Language", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
     End Sub
 
-    Private Sub Station_Tower_Light_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Tower_Light_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Tower_Light_Device_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("Station_Tower_Light_Device", CType(sender, ComboBoxEdit).Text.Trim)
     End Sub
-    Private Sub Station_TroubleShooting_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_TroubleShooting_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_TroubleShooting_Mode_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("TroubleShooting_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
     End Sub
     Private Sub Station_Login_Information_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Login_Information_ComboBoxEdit.Leave

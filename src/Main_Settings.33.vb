@@ -11,31 +11,31 @@ Partial Public Class Main_Settings
         Station_Single_Data_Transfer("Main_View", value.SelectedIndex.ToString)
     End Sub
 
-    Private Sub Station_Main_View_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Station_Main_View_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Station_Main_View_ComboBoxEdit.TextChanged
         ' Text changes made while App_Run_Signal is False do not mark a restart.
         If App_Run_Signal = True Then
             Restart_App_Signal = True
         End If
     End Sub
-    Private Sub Station_Job_Information_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Job_Information_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Job_Information_ComboBoxEdit.Leave
         Dim value As DevExpress.XtraEditors.ComboBoxEdit
         value = CType(sender, ComboBoxEdit)
         Station_Single_Data_Transfer("Job_Information_Mode", value.SelectedIndex.ToString)
     End Sub
 
-    Private Sub Station_Multi_User_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Multi_User_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Multi_User_ComboBoxEdit.Leave
         Dim value As DevExpress.XtraEditors.ComboBoxEdit
         value = CType(sender, ComboBoxEdit)
         Station_Single_Data_Transfer("Multi_User_Mode", value.SelectedIndex.ToString)
     End Sub
 
-    Private Sub Station_Default_Job_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Default_Job_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Default_Job_ComboBoxEdit.Leave
         Dim value As DevExpress.XtraEditors.ComboBoxEdit
         value = CType(sender, ComboBoxEdit)
         Station_Single_Data_Transfer("Default_Job", value.SelectedIndex.ToString)
     End Sub
 
-    Private Sub Station_Settings_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Station_Settings_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Station_Settings_Path_ButtonEdit.ButtonClick
         Dim value As DevExpress.XtraEditors.ButtonEdit
         Dim FolderBrowserDialog1 As New FolderBrowserDialog
         value = CType(sender, ButtonEdit)
@@ -51,7 +51,7 @@ Partial Public Class Main_Settings
         End If
         FolderBrowserDialog1.Dispose()
     End Sub
-    Private Sub Station_Data_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Station_Data_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Station_Data_Path_ButtonEdit.ButtonClick
         Dim value As DevExpress.XtraEditors.ButtonEdit
         ' Tag 1 opens the folder picker and Tag 2 opens the backup dialog. A missing Tag becomes 0
         ' and does nothing.
@@ -76,7 +76,7 @@ Partial Public Class Main_Settings
                 backup_page.Dispose()
         End Select
     End Sub
-    Private Sub Station_Pic_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Station_Pic_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Station_Pic_Path_ButtonEdit.ButtonClick
         Dim value As DevExpress.XtraEditors.ButtonEdit
         Dim FolderBrowserDialog1 As New FolderBrowserDialog
         value = CType(sender, ButtonEdit)
@@ -92,7 +92,7 @@ Partial Public Class Main_Settings
         FolderBrowserDialog1.Dispose()
     End Sub
 
-    Private Sub Station_Log_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Station_Log_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Station_Log_Path_ButtonEdit.ButtonClick
         Dim value As DevExpress.XtraEditors.ButtonEdit
         Select Case CInt(e.Button.Tag)
             Case 2
@@ -114,7 +114,7 @@ Partial Public Class Main_Settings
                 FolderBrowserDialog1.Dispose()
         End Select
     End Sub
-    Private Sub Station_Startup_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Startup_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Startup_ComboBoxEdit.Leave
         Dim value As DevExpress.XtraEditors.ComboBoxEdit
 
         value = CType(sender, ComboBoxEdit)
@@ -200,7 +200,7 @@ Partial Public Class Main_Settings
 
     End Function
 
-    Private Sub Station_Screen_Protect_TimeSpanEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Station_Screen_Protect_TimeSpanEdit_Leave(sender As Object, e As EventArgs) Handles Station_Screen_Protect_TimeSpanEdit.Leave
         Dim Value As DevExpress.XtraEditors.TimeSpanEdit
         Value = CType(sender, TimeSpanEdit)
         ' TimeSpan.ToString gives the constant format, e.g. five minutes is stored as "00:05:00".

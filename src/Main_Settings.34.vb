@@ -1,7 +1,7 @@
 Partial Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
-    Private Sub Add_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Add_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Add_Hardware_BarButtonItem.ItemClick
         ' The case numbers follow the order of the hardware type list, not the order of the table
         ' fields; Case 9 is ASD. Reordering the list means remapping every case. If nothing is
         ' selected (-1) or the index is above 11, no case matches, the name keeps its previous

@@ -19,7 +19,7 @@ Partial Public Class Main_Settings
     ''' name from the configurations that use it, removes its type-specific and master rows, and
     ''' refreshes the matching selection list.
     ''' </summary>
-    Private Sub Delete_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Delete_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Delete_Hardware_BarButtonItem.ItemClick
 
 
         ' The focused row is read only when the master table has rows. Otherwise a warning is

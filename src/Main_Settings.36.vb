@@ -9,7 +9,7 @@ Partial Class Main_Settings
     ''' when the dialog returns 1. Results 0 and 2 leave every table as it was. A type outside 0 to
     ''' 11 matches no case, so nothing opens.
     ''' </summary>
-    Private Sub Edit_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Edit_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Edit_Hardware_BarButtonItem.ItemClick
         ' With zero rows there is no device to edit, so a warning is shown instead of a dialog.
         If Settings_Device_DataTable.Rows.Count > 0 Then
             Dim view As GridView = Device_GridView

@@ -13,7 +13,7 @@ Partial Public Class Main_Settings
     ''' then the device entry is added. Nothing is added when the table is empty, when the user
     ''' declines, or when the type is over its limit.
     ''' </summary>
-    Private Sub Copy_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Copy_Hardware_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Copy_Hardware_BarButtonItem.ItemClick
         '複製使用者選取的設備設定
 
         Dim new_name As String

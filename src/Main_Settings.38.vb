@@ -15,7 +15,7 @@ Partial Public Class Main_Settings
     ''' if it has one, then close the panel and re-enable the ribbon. A refused add returns before
     ''' anything is written, so the tables stay as they were.
     ''' </summary>
-    Private Sub Add_Hardware_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Add_Hardware_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_Hardware_Confirm_SimpleButton.Click
         '确认添加新Hardware
         Dim Device_Number As Integer
         Dim Device_Sequence As Integer

@@ -15,7 +15,7 @@ Partial Public Class Main_Settings
     ''' <summary>
     ''' The grid is enabled again so the device list can be used after the add panel closes.
     ''' </summary>
-    Private Sub Add_Hardware_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Add_Hardware_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_Hardware_Cancel_SimpleButton.Click
         Add_Hardware_PanelControl.Hide()
         Hardware_GridControl.Enabled = True
     End Sub
@@ -25,7 +25,7 @@ Partial Public Class Main_Settings
     ''' localized label plus the current row count + 1, so with two IO rows the text becomes "IO 3".
     ''' The number comes from the row count only, not from the names already in use.
     ''' </summary>
-    Private Sub Hardware_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Hardware_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Add_Hardware_Type_ComboBoxEdit.SelectedIndexChanged
         Dim ComboBox As DevExpress.XtraEditors.ComboBoxEdit = sender
         Select Case ComboBox.SelectedIndex
             Case 0 'Tool Center

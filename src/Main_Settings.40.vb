@@ -7,7 +7,7 @@ Partial Class Main_Settings
     ''' tables are stored back only when the result is 1, and the dialog is disposed on every normal
     ''' return path.
     ''' </summary>
-    Private Sub Hardware_Data_GridView_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Hardware_Data_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Hardware_Data_GridView.DoubleClick
         Dim TestForm As DevExpress.XtraGrid.Views.Grid.GridView
         Dim Tower_Light_Form As Main_Device_Settings
         Dim Protocol_LoadForm As Main_Device_Settings

@@ -12,7 +12,7 @@ Partial Public Class Main_Settings
 
 #Region "4.程式集選單"
 
-    Private Sub Add_Pset_Confirm_SimpleButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Add_Pset_Confirm_SimpleButton_Click(sender As System.Object, e As System.EventArgs) Handles Add_Pset_Confirm_SimpleButton.Click
         '---資訊訊息視窗實體---
         Dim Simple_MessageBox As New DevExpress.XtraEditors.XtraMessageBoxArgs
         '---檢查名稱是否重複---
@@ -99,14 +99,14 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Add_Pset_Cancel_SimpleButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Add_Pset_Cancel_SimpleButton_Click(sender As System.Object, e As System.EventArgs) Handles Add_Pset_Cancel_SimpleButton.Click
 
         Set_Form_Main_ModeSelector_Menu_Lock(Me)
         Add_Pset_Type_ComboBoxEdit.Enabled = True
 
     End Sub
 
-    Private Sub Delete_Pset_BarButtonItem_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Delete_Pset_BarButtonItem_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Delete_Pset_BarButtonItem.ItemClick
 
         '---判斷參考資料是否為空值---
         Dim Local_Pset_Data_Count As Integer = CInt(Settings_Pset_DataTable.Rows.Count())

@@ -24,7 +24,7 @@ Partial Public Class Main_Settings
     ''' Opens the focused parameter set in Main_Pset_Settings and, on result 1, rebinds the grid to
     ''' the returned tables.
     ''' </summary>
-    Private Sub Edit_Pset_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Edit_Pset_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Edit_Pset_BarButtonItem.ItemClick
         ' An empty table shows a warning instead of reading the focused row. The table must
         ' already be loaded, because Nothing here throws.
         Dim Can_Edit As Boolean = Settings_Pset_DataTable.Rows.Count > 0
@@ -182,7 +182,7 @@ Partial Public Class Main_Settings
     ''' Prepares copying the focused set: fills the ID list with free numbers and opens the copy
     ''' flyout with the source name.
     ''' </summary>
-    Private Sub Copy_Pset_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Copy_Pset_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Copy_Pset_BarButtonItem.ItemClick
         Dim Can_Edit As Boolean = Settings_Pset_DataTable.Rows.Count > 0
         If Not Can_Edit Then
             Dim Message_Args As New XtraMessageBoxArgs()
@@ -227,13 +227,13 @@ Partial Public Class Main_Settings
         Copy_Pset_Flyout_Panel.Visible = False
     End Sub
 
-    Private Sub Copy_Pset_ID_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Copy_Pset_ID_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Copy_Pset_ID_ComboBoxEdit.SelectedIndexChanged
         ' Each change of the selected ID resets the name box to the source set's name, so any
         ' typed name is replaced.
         Copy_Pset_Name_TextEdit.Text = Settings_Copy_Pset_Name
     End Sub
 
-    Private Sub Copy_Pset_FlyoutPanel_Showing(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs)
+    Private Sub Copy_Pset_FlyoutPanel_Showing(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs) Handles Copy_Pset_FlyoutPanel.Showing
         Copy_Pset_Name_TextEdit.Text = Settings_Copy_Pset_Name
     End Sub
 

@@ -15,7 +15,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub Copy_Pset_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Copy_Pset_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Copy_Pset_Confirm_SimpleButton.Click
         Dim Pset_Data_GridView As DevExpress.XtraGrid.Views.Grid.GridView = Me.Pset_Data_GridView
         Dim New_Pset_ID As Integer
         Dim New_Pset_Name As String
@@ -87,7 +87,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub Copy_Pset_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Copy_Pset_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Copy_Pset_Cancel_SimpleButton.Click
         '關閉複製Pset panel
         Copy_Pset_PanelControl.Hide()
         Pset_Data_PanelControl.Enabled = True
@@ -98,7 +98,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub Pset_Data_GridView_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs)
+    Private Sub Pset_Data_GridView_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles Pset_Data_GridView.FocusedRowObjectChanged
         ' A negative handle means the focus is not on a data row. The fields are then reset, and a
         ' type of -1 matches no operation mode in the double-click handler.
         Dim Grid_Row_flag As Boolean = e.FocusedRowHandle >= 0
@@ -120,7 +120,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub Pset_Data_GridView_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Pset_Data_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Pset_Data_GridView.DoubleClick
         Dim Pset_Data_GridView As DevExpress.XtraGrid.Views.Grid.GridView
         Dim Focused_Row_Index As Integer
         Dim Focused_Row_Flag As Boolean

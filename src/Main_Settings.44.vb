@@ -38,7 +38,7 @@ Partial Public Class Main_Settings
 #Region "Pset Data GridView"
 
     'Event - When Pset Data grid/form data has been changed.
-    Private Sub Pset_Data_GridView_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+    Private Sub Pset_Data_GridView_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles Pset_Data_GridView.CellValueChanged
 
         'Check if the data in row name has been changed.
         If e.Column Is DirectCast(sender, ColumnView).Columns(2) Then
@@ -118,7 +118,7 @@ Partial Public Class Main_Settings
     End Sub
 
     'Event - When Pset Data grid/form data is in changing.
-    Private Sub Pset_Data_GridView_CellValueChanging(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+    Private Sub Pset_Data_GridView_CellValueChanging(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles Pset_Data_GridView.CellValueChanging
 
         'Set the value if the current cell has been changed to 'Pset Name'.
         If e.Column.Tag = 2 Then
@@ -132,7 +132,7 @@ Partial Public Class Main_Settings
     End Sub
 
     'Event - When Pset Data grid/form data will be showed up.
-    Private Sub Pset_Data_GridView_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs)
+    Private Sub Pset_Data_GridView_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles Pset_Data_GridView.CustomColumnDisplayText
 
         'If the display data is Pset Status, set the name into readable format
         'to increase user readability (instead of showing only integer value).
@@ -186,7 +186,7 @@ Partial Public Class Main_Settings
 #Region "Add Job Setting"
 
     'Event - When Add Job button is clicked.
-    Private Sub Add_Job_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Add_Job_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Add_Job_BarButtonItem.ItemClick
 
         'Setting for Non Used Job.
         Dim TMP_Count_ID As Integer = 0

@@ -14,7 +14,7 @@ Partial Public Class Main_Settings
             Dim Column_Text As String = Current_Row.Tag.ToString
 
             Select Case Column_Text
-                Case "Part Details"
+                Case "Step"
                     ' The number field must hold a number, or CInt throws before anything is
                     ' stored or the panel closes.
                     Dim Job_Node As Integer = CInt(Add_Job_Number_TextEdit.Text)
@@ -68,7 +68,7 @@ Partial Public Class Main_Settings
                     Add_Job_FlyoutPanel.HidePopup()
                     RibbonControl.Enabled = True
 
-                Case "Job Details"
+                Case "Job"
                     Dim Job_Node_Text As String = Add_Job_Number_TextEdit.Text
                     Dim Job_Code_Text As String = Add_Job_Name_TextEdit.Text.Trim
 
@@ -108,7 +108,7 @@ Partial Public Class Main_Settings
                     ' The third argument is True only for a Job Details parent. Parts and entries
                     ' added to an empty tree pass False.
                     Create_Job_Node(Job_Selection_TreeList, CInt(Job_Node_Text), True)
-                    NavigationFrame.SelectedPageIndex = 0
+                    Job_Detail_NavigationFrame.SelectedPageIndex = 0
                     ' This branch starts the delay timer instead of re-enabling
                     ' Add_Job_BarButtonItem.
                     Job_Node_Change_Delay_Timer.Enabled = True
@@ -152,7 +152,7 @@ Partial Public Class Main_Settings
             Settings_Job_Displayed = False
             Job_Selection_TreeList.Enabled = False
             Create_Job_Node(Job_Selection_TreeList, Job_Node, False)
-            NavigationFrame.SelectedPageIndex = 0
+            Job_Detail_NavigationFrame.SelectedPageIndex = 0
             Add_Job_BarButtonItem.Enabled = True
             Add_Job_FlyoutPanel.HidePopup()
             RibbonControl.Enabled = True
@@ -160,7 +160,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Add_Job_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Add_Job_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_Job_Cancel_SimpleButton.Click
         ' Cancel stores nothing and leaves the text fields as they are.
         Add_Job_FlyoutPanel.HidePopup()
         RibbonControl.Enabled = True

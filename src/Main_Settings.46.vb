@@ -27,7 +27,7 @@ Partial Public Class Main_Settings
     ''' job, and a step node deletes the job that owns it. Nothing happens when no node is focused
     ''' or the user answers No.
     ''' </summary>
-    Private Sub Delete_Job_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Delete_Job_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Delete_Job_BarButtonItem.ItemClick
         Dim Job_TreeList As DevExpress.XtraTreeList.TreeList = Me.TreeList1
         Dim Job_Node_Selected As DevExpress.XtraTreeList.Nodes.TreeListNode
         Dim Node_Selected_String As String
@@ -37,7 +37,7 @@ Partial Public Class Main_Settings
             ' The focused node must carry a Tag. Only the tags "Job_Node" and "Step_Node" lead to
             ' a deletion; any other tag leaves everything as it is.
             Node_Selected_String = Job_Node_Selected.Tag.ToString()
-            If Node_Selected_String = "Job_Node" Then
+            If Node_Selected_String = "Job" Then
                 Dim args As New DevExpress.XtraEditors.XtraMessageBoxArgs
                 Dim result As DialogResult
 
@@ -120,7 +120,7 @@ Partial Public Class Main_Settings
                     If Jobs_Found Then
                         Job_Detail_NavigationFrame.SelectedPageIndex = 0
                     Else
-                        NavigationFrame.SelectedPageIndex = 2
+                        Job_Detail_NavigationFrame.SelectedPageIndex = 2
                     End If
                 End If
             ElseIf Node_Selected_String = "Step_Node" Then
@@ -190,7 +190,7 @@ Partial Public Class Main_Settings
 
                     Jobs_Found = Job_TreeList.Nodes.Count > 0
                     If Jobs_Found Then
-                        NavigationFrame.SelectedPageIndex = 0
+                        Job_Detail_NavigationFrame.SelectedPageIndex = 0
                     Else
                         Job_Detail_NavigationFrame.SelectedPageIndex = 2
                     End If

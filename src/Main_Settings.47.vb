@@ -6,7 +6,7 @@ Partial Public Class Main_Settings
 
     '<--- Language --->'
 
-    Private Sub Copy_Job_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Copy_Job_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Copy_Job_BarButtonItem.ItemClick
         'Check if there is a job to copy
         Dim Error_Flag As Boolean = Settings_Job_DataTable.Rows.Count > 0
 
@@ -62,12 +62,12 @@ Partial Public Class Main_Settings
     ''' The name is a resource prefix followed by the newly chosen job id. It is rewritten every
     ''' time the selection changes, which replaces any name the user typed.
     ''' </summary>
-    Private Sub Copy_Job_ID_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Copy_Job_ID_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Copy_Job_ID_ComboBoxEdit.SelectedIndexChanged
         'Name the copy after the selected job id
         Copy_Job_Name_TextEdit.Text = rm.GetString("cas_CopyFROM") & Copy_Job_ID_ComboBoxEdit.Text
     End Sub
 
-    Private Sub Copy_Job_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Copy_Job_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Copy_Job_Confirm_SimpleButton.Click
         'When user is completed, add the copied job and its steps to the settings control.
         Dim TL As TreeList = CType(Settings_control, DevExpress.XtraTreeList.TreeList)
 
@@ -253,7 +253,7 @@ Partial Public Class Main_Settings
     ''' Nothing is written to the tables. The id list is rebuilt from the job table the next time
     ''' the panel opens.
     ''' </summary>
-    Private Sub Copy_Job_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Copy_Job_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Copy_Job_Cancel_SimpleButton.Click
         'Go back to Settings control without saving the content of the Copy Job Flyout Panel.
         Copy_Job_FlyoutPanel.HidePopup()
         RibbonControl.Enabled = True

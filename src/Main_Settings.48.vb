@@ -26,7 +26,7 @@ Partial Public Class Main_Settings
     ''' Adds a blank step either at the end of the focused job or before or after the focused step,
     ''' then rebuilds the job and adds its tree node.
     ''' </summary>
-    Private Sub Insert_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Insert_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Insert_Step_BarButtonItem.ItemClick
         Dim Step_TreeList As DevExpress.XtraTreeList.TreeList
         Dim Node_Present As Boolean
         Dim focusedNode As TreeListNode
@@ -98,7 +98,7 @@ Partial Public Class Main_Settings
                 Step_Create_In_Progress = False
                 Job_Node_Change_Delay_Timer.Enabled = True
 
-            Case "Job Step"
+            Case "Step"
                 'Currently a Step Node is Selected; Inserting a new Step into Selected Step Parent
                 Step_Create_In_Progress = True
 
@@ -161,7 +161,7 @@ Partial Public Class Main_Settings
     ''' Deletes the focused step after a Yes/No confirmation. It removes the row and the node, then
     ''' runs Job_Step_Count_Change and Step_ID_Check for the job.
     ''' </summary>
-    Private Sub Delete_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Delete_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Delete_Step_BarButtonItem.ItemClick
         Dim Step_TreeList As DevExpress.XtraTreeList.TreeList
         Dim Node_Present As Boolean
         Dim focusedNode As TreeListNode
@@ -187,7 +187,7 @@ Partial Public Class Main_Settings
             ' Job nodes cannot be deleted here; the button does nothing for them.
             Case "Job"
                 Exit Sub
-            Case "Job Step"
+            Case "Step"
                 confirmdMsg = New XtraMessageBoxArgs
                 confirmdMsg.Caption = rm.GetString("deleteStep")
                 confirmdMsg.Text = rm.GetString("")
@@ -231,7 +231,7 @@ Partial Public Class Main_Settings
     ''' After confirmation, duplicates the focused step's field values as a new step placed right
     ''' after it.
     ''' </summary>
-    Private Sub Copy_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Copy_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Copy_Step_BarButtonItem.ItemClick
         Dim Step_TreeList As DevExpress.XtraTreeList.TreeList
         Dim Node_Present As Boolean
         Dim focusedNode As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -271,7 +271,7 @@ Partial Public Class Main_Settings
             ' Job nodes cannot be copied; the button does nothing for them.
             Case "Job"
                 Exit Sub
-            Case "Job Step"
+            Case "Step"
                 param_Job_ID = CInt(focusedNode.ParentNode.GetValue("ID").ToString())
                 param_Step_ID = CInt(focusedNode.GetValue("ID").ToString())
 

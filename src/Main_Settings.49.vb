@@ -18,7 +18,7 @@ Partial Public Class Main_Settings
     ''' Runs once per arm: it switches itself off first. The node's Tag decides whether a job or a
     ''' step is shown, and the tree and displayed flag are restored at the end.
     ''' </summary>
-    Private Sub Job_Node_Change_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Job_Node_Change_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Job_Node_Change_Delay_Timer.Elapsed
         Dim TreeList_Temp As DevExpress.XtraTreeList.TreeList
         Dim Focused_Node_Not_Null As Boolean
         Dim str_Level As String
@@ -63,7 +63,7 @@ Partial Public Class Main_Settings
         TreeList_Temp.Enabled = True
     End Sub
 
-    Private Sub Job_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Job_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Job_Name_TextEdit.Leave
         Dim Job_Name_TextEdit_Temp As DevExpress.XtraEditors.TextEdit
         Dim Job_Node_Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -95,7 +95,7 @@ Partial Public Class Main_Settings
     ''' Makes the number of step records and step nodes for the focused job match the spin value. It
     ''' adds steps past the old count or removes them from the end.
     ''' </summary>
-    Private Sub Job_Step_Count_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Job_Step_Count_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Job_Step_Count_SpinEdit.Leave
         Dim Job_Step_Count_SpinEdit_Temp As DevExpress.XtraEditors.SpinEdit
         Dim TreeList_Temp As DevExpress.XtraTreeList.TreeList
         Dim Job_Node_Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -204,7 +204,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Cycle_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Job_Cycle_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Job_Cycle_Mode_ComboBoxEdit.Leave
         Dim Job_Cycle_Mode_ComboBoxEdit_Temp As DevExpress.XtraEditors.ComboBoxEdit
         Dim TreeList_Temp As DevExpress.XtraTreeList.TreeList
         Dim Job_Node_Node As DevExpress.XtraTreeList.Nodes.TreeListNode
@@ -227,7 +227,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Barcode_Settings_PopupControlContainer_BeforePopup(sender As Object, e As CancelEventArgs)
+    Private Sub Job_Barcode_Settings_PopupControlContainer_BeforePopup(sender As Object, e As CancelEventArgs) Handles Job_Barcode_Settings_PopupControlContainer.BeforePopup
     End Sub
 
     ''' <summary>
@@ -296,7 +296,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Identification_Code_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Job_Identification_Code_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Job_Identification_Code_ComboBoxEdit.SelectedIndexChanged
         Dim ComboBox_Temp As DevExpress.XtraEditors.ComboBoxEdit
         ComboBox_Temp = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         ' Copies the value of the combo that raised the event into

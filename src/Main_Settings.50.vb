@@ -12,7 +12,7 @@ Partial Public Class Main_Settings
 
 #Region "Job Settings"
 
-    Private Sub Job_Barcode_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Job_Barcode_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Job_Barcode_Settings_SimpleButton.Click
         Dim BarcodeNameList As String()
         Dim HasBarcodeName As Boolean
         Dim Barcode_Overview_Settings As New Barcode_Overview_Settings(Settings_Barcode_DataTable)
@@ -51,7 +51,7 @@ Partial Public Class Main_Settings
         Call Free_Forminstance(Barcode_Overview_Settings)
     End Sub
 
-    Private Sub Job_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Job_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Job_Type_ComboBoxEdit.Leave
         Dim SettingsCheckEdit As ComboBoxEdit = sender
         Dim TextBoxValue As Integer
 
@@ -103,7 +103,7 @@ Partial Public Class Main_Settings
         End Select
     End Sub
 
-    Private Sub Job_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Job_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Job_Type_ComboBoxEdit.ButtonClick
         Dim Index As Integer
         Dim Job_End_Barcode_Settings As Job_End_Barcode_Settings
         Dim JobTypeComboBoxEdit As ComboBoxEdit
@@ -150,7 +150,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Signal_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Job_Signal_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Job_Signal_Device_ComboBoxEdit.Leave
         Dim SettingsCheckEdit As ComboBoxEdit = sender
         Dim TextBoxValue As Integer
 
@@ -180,7 +180,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Signal_Device_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Job_Signal_Device_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Job_Signal_Device_ComboBoxEdit.ButtonClick
         Dim Index As Integer
 
         Dim Job_Signal_Settings As Job_Signal_Settings
@@ -230,7 +230,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Step_Start_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Job_Step_Start_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Job_Step_Start_ComboBoxEdit.Leave
         Dim SettingsCheckEdit As ComboBoxEdit = sender
         Dim TextBoxValue As Integer
 
@@ -261,7 +261,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Excel_Ouput_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Job_Excel_Ouput_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Job_Excel_Ouput_ComboBoxEdit.Leave
         Dim SettingsCheckEdit As ComboBoxEdit = sender
         Dim TextBoxValue As Integer
 
@@ -293,7 +293,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Job_Excel_Ouput_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Job_Excel_Ouput_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Job_Excel_Ouput_ComboBoxEdit.ButtonClick
         Dim Index As Integer
 
         Dim Job_Excel_Output_Settings As Job_Excel_Output_Settings

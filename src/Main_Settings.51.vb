@@ -23,7 +23,7 @@ Partial Public Class Main_Settings
 
 #Region "Job Properties"
 
-    Private Sub Job_Picture_Settings_SimpleButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Job_Picture_Settings_SimpleButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Job_Picture_Settings_SimpleButton.Click
 
         Dim Dialog As New Job_Picture_Settings(Settings_Job_Initial_Video, Settings_Job_OK_Picture, Settings_Job_NG_Picture, Settings_Job_Data_Reserve)
         Dialog.ShowDialog()
@@ -61,7 +61,7 @@ Partial Public Class Main_Settings
         Dialog.Dispose()
 
     End Sub
-    Private Sub Job_External_Abort_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Job_External_Abort_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Job_External_Abort_ComboBoxEdit.Leave
 
         Dim ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
 
@@ -85,7 +85,7 @@ Partial Public Class Main_Settings
         End If
 
     End Sub
-    Private Sub Job_External_Abort_ComboBoxEdit_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Job_External_Abort_ComboBoxEdit_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Job_External_Abort_ComboBoxEdit.ButtonClick
 
         Dim Job_ID As Integer = Job_External_Abort_ComboBoxEdit.SelectedIndex
         Select Case Job_ID
@@ -116,7 +116,7 @@ Partial Public Class Main_Settings
 #Region "Step Properties"
 
 
-    Private Sub Step_Name_TextEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Step_Name_TextEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Step_Name_TextEdit.Leave
 
         Dim TextEdit As DevExpress.XtraEditors.TextEdit = sender
 
@@ -145,7 +145,7 @@ Partial Public Class Main_Settings
         End If
 
     End Sub
-    Private Sub Step_Screen_Message_MemoEdit_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Step_Screen_Message_MemoEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Step_Screen_Message_MemoEdit.Leave
 
         Dim MemoEdit As DevExpress.XtraEditors.MemoEdit = sender
 

@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
-    Private Sub Step_Choose_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Step_Choose_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Step_Choose_ButtonEdit.ButtonClick
         Dim Sender_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = DirectCast(sender, DevExpress.XtraEditors.ButtonEdit)
         ' Only buttons 1 and 2 do anything; index 0 and any other index fall through with no
         ' action.

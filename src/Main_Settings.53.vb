@@ -8,7 +8,7 @@ Partial Public Class Main_Settings
 
     'Settingsgrid_master_view_grid dataTable
 
-    Private Sub Step_Choose_ButtonEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Step_Choose_ButtonEdit_Click(sender As Object, e As EventArgs) Handles Step_Choose_ButtonEdit.Click
         Dim Editor As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
         ' The popup opens first and the preset is then pre-checked from the editor text, so the
         ' list is already populated and visible when the item is chosen.
@@ -55,7 +55,7 @@ Partial Public Class Main_Settings
         End Try
     End Sub
 
-    Private Sub Pset_List_Select_FlyoutPanel_ButtonClick(sender As Object, e As DevExpress.Utils.FlyoutPanelButtonClickEventArgs)
+    Private Sub Pset_List_Select_FlyoutPanel_ButtonClick(sender As Object, e As DevExpress.Utils.FlyoutPanelButtonClickEventArgs) Handles Pset_List_Select_FlyoutPanel.ButtonClick
         Dim varButtonIndex As Integer = CInt(e.Button.Tag)
 
         If CInt(varButtonIndex) = 1 Then
@@ -81,7 +81,7 @@ Partial Public Class Main_Settings
         Pset_List_Select_FlyoutPanel.HidePopup()
     End Sub
 
-    Private Sub Pset_List_Select_FlyoutPanel_Shown(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs)
+    Private Sub Pset_List_Select_FlyoutPanel_Shown(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs) Handles Pset_List_Select_FlyoutPanel.Shown
         Dim varLatestRow As TreeList = Job_Overview_TreeList
 
         ' The ribbon is hidden and the tree disabled while the popup is open, so the focused step
@@ -91,7 +91,7 @@ Partial Public Class Main_Settings
         varLatestRow.Enabled = False
     End Sub
 
-    Private Sub Pset_List_Select_FlyoutPanel_Hidden(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs)
+    Private Sub Pset_List_Select_FlyoutPanel_Hidden(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs) Handles Pset_List_Select_FlyoutPanel.Hidden
         Dim varPsetNameEdit As DevExpress.XtraEditors.ButtonEdit = Step_Choose_ButtonEdit
         Dim varSelectTreeListView As TreeList = Job_Overview_TreeList
 
@@ -135,7 +135,7 @@ Partial Public Class Main_Settings
         RibbonControl.Visible = True
     End Sub
 
-    Private Sub Step_Work_Time_TimeSpanEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Step_Work_Time_TimeSpanEdit_Leave(sender As Object, e As EventArgs) Handles Step_Work_Time_TimeSpanEdit.Leave
 
         Dim varTimeSpanEdit As DevExpress.XtraEditors.TimeSpanEdit = CType(sender, DevExpress.XtraEditors.TimeSpanEdit)
         Dim varLatestRow As TreeList = Job_Overview_TreeList
@@ -164,7 +164,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Step_Over_Time_Action_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Step_Over_Time_Action_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Step_Over_Time_Action_ComboBoxEdit.Leave
         Dim varComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Dim varLatestRow As TreeList = Job_Overview_TreeList
 
@@ -185,7 +185,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Step_Finish_Delay_TimeSpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Step_Finish_Delay_TimeSpinEdit_Leave(sender As Object, e As EventArgs) Handles Step_Finish_Delay_TimeSpinEdit.Leave
         Dim varTimeSpanEdit As DevExpress.XtraEditors.TimeSpanEdit = CType(sender, DevExpress.XtraEditors.TimeSpanEdit)
         Dim varLatestRow As TreeList = Job_Overview_TreeList
 
@@ -207,7 +207,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub Step_Data_Export_Signal_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Step_Data_Export_Signal_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Step_Data_Export_Signal_ComboBoxEdit.Leave
         Dim varComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Dim varLatestRow As TreeList = Job_Overview_TreeList
 

@@ -10,7 +10,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
-    Private Sub Step_Start_Signal_DropDownButton_Click(sender As Object, e As EventArgs)
+    Private Sub Step_Start_Signal_DropDownButton_Click(sender As Object, e As EventArgs) Handles Step_Start_Signal_DropDownButton.Click
 
         Dim selected_node As TreeListNode
         Dim Step_Selected As Boolean
@@ -40,7 +40,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Audio_Selection_PopupControlContainer_BeforePopup(sender As Object, e As CancelEventArgs)
+    Private Sub Audio_Selection_PopupControlContainer_BeforePopup(sender As Object, e As CancelEventArgs) Handles Audio_Selection_PopupControlContainer.BeforePopup
 
         Dim Display_Style_Load_Selected_Array() As String
         Dim Audio_Mode_Array() As String
@@ -104,7 +104,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Audio_Selection_PopupControlContainer_CloseUp(sender As Object, e As EventArgs)
+    Private Sub Audio_Selection_PopupControlContainer_CloseUp(sender As Object, e As EventArgs) Handles Audio_Selection_PopupControlContainer.CloseUp
 
         Dim selected_node As TreeListNode
         Dim Step_Selected As Boolean
@@ -136,7 +136,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Add_User_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Add_User_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Add_User_BarButtonItem.ItemClick
 
         Dim User_ID As Integer
         ' The proposed ID is the row count plus one, so 4 users give 5. This matches existing IDs
@@ -144,11 +144,12 @@ Partial Public Class Main_Settings
         User_ID = Settings_User_DataTable.Rows.Count + 1
         User_ID_Entry.Text = rm.GetString("Add_User_Text") & User_ID.ToString
         User_Enter_GroupControl.Enabled = False
+        Add_User_FlyoutPanel.ShowPopup()
 
     End Sub
 
 
-    Private Sub Edit_User_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Edit_User_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Edit_User_BarButtonItem.ItemClick
 
         Dim Selected_Row_Status As Boolean
         Dim User_Data_Edit_View As GridView
@@ -211,7 +212,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Delete_User_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Delete_User_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Delete_User_BarButtonItem.ItemClick
 
         Dim User_Data_Edit_View As GridView
         Dim Selected_Row_Status As Boolean

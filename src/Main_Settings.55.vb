@@ -6,7 +6,7 @@ Imports System.Resources
 Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
-    Private Sub Copy_User_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Copy_User_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Copy_User_BarButtonItem.ItemClick
 
         ' An empty table has no focused user to copy.
         Dim rows_count As Boolean = Settings_User_DataTable.Rows.Count > 0
@@ -56,7 +56,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Add_User_FlyoutPanel_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Add_User_FlyoutPanel_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_User_FlyoutPanel_Confirm_SimpleButton.Click
 
         Dim is_name_not_exist As Boolean = Not Read_User_Name_Exist(Settings_User_DataTable, Add_User_FlyoutPanel_User_Name_TextEdit.Text)
 
@@ -102,13 +102,13 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub Add_User_FlyoutPanel_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Add_User_FlyoutPanel_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_User_FlyoutPanel_Cancel_SimpleButton.Click
         Add_User_FlyoutPanel.Close()
 
         Add_User_FlyoutPanel.Enabled = True
     End Sub
 
-    Private Sub User_Data_GridView_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs)
+    Private Sub User_Data_GridView_FocusedRowObjectChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs) Handles User_Data_GridView.FocusedRowObjectChanged
 
         Dim Settings_User_GridView = CType(sender, GridView)
 
@@ -175,7 +175,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub User_Data_GridView_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+    Private Sub User_Data_GridView_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles User_Data_GridView.CellValueChanged
 
         ' Only the column shown at visible position 1 is treated as the name column, so moving or
         ' hiding columns changes which edits are checked.
@@ -255,7 +255,7 @@ Partial Public Class Main_Settings
 
     End Sub
 
-    Private Sub User_Data_GridView_CellValueChanging(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+    Private Sub User_Data_GridView_CellValueChanging(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles User_Data_GridView.CellValueChanging
 
         Dim valid_data_entry As Boolean = CType(e.Column, DevExpress.XtraGrid.Columns.GridColumn).VisibleIndex = 1
 

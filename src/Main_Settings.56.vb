@@ -26,7 +26,7 @@ Partial Public Class Main_Settings
         ' Saves the index as text. It is -1 when nothing is selected.
         Local_Database_Single_Data_Transfer(0, "Local_Database_Type", Selecte_index.ToString)
     End Sub
-    Private Sub Local_Database_Server_Address_ButtonEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Local_Database_Server_Address_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_Server_Address_ButtonEdit.Leave
         ' ButtonEdit derives from TextEdit, so the cast to TextEdit succeeds.
         Dim senders As TextEdit
         If sender IsNot Nothing Then
@@ -34,7 +34,7 @@ Partial Public Class Main_Settings
             Local_Database_Single_Data_Transfer(0, "Local_Database_Server_Address", senders.Text)
         End If
     End Sub
-    Private Sub Local_Database_Server_Address_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Local_Database_Server_Address_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Local_Database_Server_Address_ButtonEdit.ButtonClick
         ' Inputs are locked before the worker starts so the values DoWork reads cannot change
         ' mid-test. RunWorkerCompleted unlocks them.
         Local_Database_Type_ComboBoxEdit.Enabled = False
@@ -143,21 +143,21 @@ Partial Public Class Main_Settings
         Local_Database_TableName_ComboBoxEdit.Enabled = True
     End Sub
 #End Region
-    Private Sub Local_Database_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Local_Database_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_Name_TextEdit.Leave
         Dim senders As TextEdit
         If sender IsNot Nothing Then
             senders = sender
             Local_Database_Single_Data_Transfer(0, "Local_Database_Name", senders.Text)
         End If
     End Sub
-    Private Sub Local_Database_Table_Name_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Local_Database_Table_Name_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_TableName_ComboBoxEdit.Leave
         ' ComboBoxEdit derives from TextEdit, so this cast gives access to Text.
         Dim senders As TextEdit
         senders = sender
         Local_Database_Single_Data_Transfer(0, "Local_Database_Table_Name", senders.Text)
     End Sub
 
-    Private Sub Local_Database_Table_Name_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Local_Database_Table_Name_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Local_Database_TableName_ComboBoxEdit.ButtonClick
         Dim Temp_Index As Integer
         Temp_Index = e.Button.Index.ToString
         Select Case Temp_Index

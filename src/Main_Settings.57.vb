@@ -12,7 +12,7 @@ Partial Public Class Main_Settings
     ''' Result codes for the completed handler: 0 means an unsupported connect type, 1 means table
     ''' names were loaded into TableName_Array, and 2 means no table was found.
     ''' </summary>
-    Private Sub Read_TableName_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Read_TableName_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Read_TableName_BackgroundWorker.DoWork
         ' The argument is converted to Integer from its string form, so it must be numeric. Only 1
         ' reads the database.
         Dim Connect_Type As Integer = e.Argument.ToString
@@ -46,7 +46,7 @@ Partial Public Class Main_Settings
         e.Result = 1
     End Sub
 
-    Private Sub Read_TableName_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Read_TableName_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Read_TableName_BackgroundWorker.RunWorkerCompleted
         Select Case CInt(e.Result)
             Case 0
                 XtraMessageBox.Show(rm.GetString("未找到相关信息"), rm.GetString("提示"), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -112,14 +112,14 @@ Partial Public Class Main_Settings
         Return DataTable1
     End Function
 
-    Private Sub Local_Database_User_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Local_Database_User_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_User_Name_TextEdit.Leave
         Dim TextEdit1 As DevExpress.XtraEditors.TextEdit
         TextEdit1 = sender
         ' Saved when focus leaves the box, so a value typed but never left is not stored.
         Local_Database_Single_Data_Transfer(0, "LocalDatabase_UserName", (TextEdit1).Text)
     End Sub
 
-    Private Sub Local_Database_Password_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Local_Database_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_Password_TextEdit.Leave
         Dim TextEdit1 As DevExpress.XtraEditors.TextEdit
         TextEdit1 = sender
         Local_Database_Single_Data_Transfer(0, "LocalDatabase_Password", (TextEdit1).Text)
@@ -127,7 +127,7 @@ Partial Public Class Main_Settings
 
 #End Region
 
-    Private Sub Remote_Database_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Database_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Database_Type_ComboBoxEdit.Leave
         Dim ComboBoxEdit1 As DevExpress.XtraEditors.ComboBoxEdit
         Dim SelectIndex As Integer
 

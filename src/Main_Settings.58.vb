@@ -5,7 +5,7 @@ Partial Public Class Main_Settings
 
     ' Remote Settings - Database
     ' Remote Setting - Remote Database - Database Type Dropdown Menu
-    Private Sub Remote_Database_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Remote_Database_Type_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Remote_Database_Type_ComboBoxEdit.ButtonClick
         ' Each editor button's Tag must hold an integer string. Only tag 2 clears the text, and
         ' any other tag leaves it.
         Dim Remote_Database_Select_Type As Integer = CInt(CType(e.Button, DevExpress.XtraEditors.Controls.EditorButton).Tag.ToString)
@@ -29,25 +29,25 @@ Partial Public Class Main_Settings
         Remote_Database_Single_Data_Transfer(0, db_Settings_Table_Data_Col(0), Spedit.Text)
     End Sub
 
-    Private Sub Remote_Database_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Database_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Database_Name_TextEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.TextEdit = sender
 
         Remote_Database_Single_Data_Transfer(0, db_Settings_Table_Data_Col(1), Spedit.Text)
     End Sub
 
-    Private Sub Remote_Database_User_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Database_User_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Database_User_Name_TextEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.TextEdit = sender
 
         Remote_Database_Single_Data_Transfer(0, db_Settings_Table_Data_Col(2), Spedit.Text)
     End Sub
 
-    Private Sub Remote_Database_Password_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Database_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Database_Password_TextEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.TextEdit = sender
 
         Remote_Database_Single_Data_Transfer(0, db_Settings_Table_Data_Col(3), Spedit.Text)
     End Sub
 
-    Private Sub Remote_Addition_Data1_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Addition_Data1_TextEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Addition_Data1_TextEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.TextEdit = sender
 
         ' Slot 0 is shared with the substring dropdown and slot 1 with the start spin edit, so
@@ -56,14 +56,14 @@ Partial Public Class Main_Settings
         Remote_Addition_Data_Manage()
     End Sub
 
-    Private Sub Remote_Addition_Data2_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Addition_Data2_TextEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Addition_Data2_TextEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.TextEdit = sender
 
         Remote_Addition_Data_Array(1) = Spedit.Text
         Remote_Addition_Data_Manage()
     End Sub
 
-    Private Sub Remote_Barcode_Substring_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Barcode_Substring_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Barcode_Substring_ComboBoxEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.ComboBoxEdit = sender
 
         ' Stores the selected index, not the text, as the first part.
@@ -71,14 +71,14 @@ Partial Public Class Main_Settings
         Remote_Addition_Data_Manage()
     End Sub
 
-    Private Sub Remote_Barcode_Substring_Start_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Barcode_Substring_Start_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Barcode_Substring_Start_SpinEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.SpinEdit = sender
 
         Remote_Addition_Data_Array(1) = Spedit.Value.ToString
         Remote_Addition_Data_Manage()
     End Sub
 
-    Private Sub Remote_Barcode_Substring_Length_SpinEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Barcode_Substring_Length_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Barcode_Substring_Length_SpinEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.SpinEdit = sender
 
         Remote_Addition_Data_Array(2) = Spedit.Value.ToString
@@ -113,7 +113,7 @@ Partial Public Class Main_Settings
     End Sub
 
     ' Remote Settings - Web Serice - Web Address
-    Private Sub Remote_Web_Address_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Web_Address_TextEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Web_Address_TextEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.TextEdit = sender
 
         Remote_Database_Single_Data_Transfer(0, db_Settings_Table_Data_Col(204), CStr(Spedit.Text))
@@ -121,7 +121,7 @@ Partial Public Class Main_Settings
 
     ' Vision Inspection on Settings
     ' Remot Settings - Vision Inspection - Tool Type
-    Private Sub Remote_Vision_Inspection_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Remote_Vision_Inspection_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Vision_Inspection_ComboBoxEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim Select_Type As Integer = CInt(Spedit.SelectedIndex)
         ' Written through dbConnection to table_Name_Array(0) directly, not through
@@ -131,7 +131,7 @@ Partial Public Class Main_Settings
     End Sub
 
     ' Save Data from Main Page to Local Database
-    Private Sub Save_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Save_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Save_BarButtonItem.ItemClick
         Dim User_Input_Bol(5) As Boolean
         Dim Error_Bol As Boolean
         Dim ii As Integer
@@ -157,7 +157,7 @@ Partial Public Class Main_Settings
     End Sub
 
     ' Save Data TextEdi to Local Database
-    Private Sub Save_User_Settings_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Save_User_Settings_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Save_User_Settings_BarButtonItem.ItemClick
         Try
             UnlockLayoutUpdate(Me.FluentDesignFormControl2, False)
             Waiting_Form(Me, False)
@@ -166,7 +166,7 @@ Partial Public Class Main_Settings
         End Try
     End Sub
 
-    Private Sub Recover_Settings_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Recover_Settings_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Recover_Settings_BarButtonItem.ItemClick
         Dim msgBoxArg As New DevExpress.XtraEditors.XtraMessageBoxArgs()
 
         Dim IsAnswerYes As Boolean
@@ -196,7 +196,7 @@ Partial Public Class Main_Settings
         Me.HotSpotTimer.Enabled = True
     End Sub
 
-    Private Sub Show_Keyboard_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Show_Keyboard_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Show_Keyboard_BarButtonItem.ItemClick
         Dim sw As Boolean
         Dim Wow64Value As Long
         Dim Wow64RedirectionDisabled As Boolean

@@ -11,7 +11,7 @@ Partial Public Class Main_Settings
     ''' back over Settings_Path, sets e.Result to 0 and ends the method. Because this runs on the
     ''' worker thread, the pauses below hold up only this thread and not the screen.
     ''' </summary>
-    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Store_Database_BackgroundWorker.DoWork
         Dim Backup_Settings_Path As String
         Dim Signal_Index As Integer
         Dim Store_Result As Integer

@@ -20,7 +20,7 @@ Partial Public Class Main_Settings
     ''' and 2 record and copy any changed folders, and 1 also asks before closing. Any other code
     ''' only re-enables the controls.
     ''' </summary>
-    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Store_Database_BackgroundWorker.RunWorkerCompleted
 
         ' Convert.ToInt16 turns a Nothing result into 0, so that case shows the database message.
         ' A value outside the Int16 range throws OverflowException.

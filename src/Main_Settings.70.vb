@@ -19,7 +19,7 @@ Imports DevExpress.XtraGrid.Columns
 Partial Public Class Main_Settings
     Inherits FluentDesignForm
 
-    Private Sub Reload_Timer_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Reload_Timer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Reload_Timer.Elapsed
         ' Disabled first so one timer tick performs exactly one reload.
         Reload_Timer.Enabled = False
         Settings_User_DataTable = User_DataTable.Copy
@@ -111,7 +111,7 @@ Partial Public Class Main_Settings
         Settings_AccordionControl.SelectedElement = Factory_AccordionControlElement
     End Sub
 
-    Private Sub TELVIRIX_Settings_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub TELVIRIX_Settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If Not Finish_Signal Then
             Dim msgDlg As New XtraMessageBoxArgs
             msgDlg.Caption = rm.GetString("Exit_Caption")
@@ -145,14 +145,14 @@ Partial Public Class Main_Settings
         End If
     End Sub
 
-    Private Sub About_System_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub About_System_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles About_System_BarButtonItem.ItemClick
         Dim TELVIRIX_About As New AboutBox
         TELVIRIX_About.ShowDialog()
         ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
         TELVIRIX_About.Dispose()
     End Sub
 
-    Private Sub RibbonControl_EnabledChanged(sender As Object, e As EventArgs)
+    Private Sub RibbonControl_EnabledChanged(sender As Object, e As EventArgs) Handles RibbonControl.EnabledChanged
         If RibbonControl.Enabled Then
             RibbonControl.Enabled = True
         Else

@@ -6,15 +6,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
-    Private Property Station_Start_Select_Mode_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Private Property Station_Start_Select_Device_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Private Property Station_Login_Device_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Private Property Station_Settings_Path_ButtonEdit As DevExpress.XtraEditors.ButtonEdit
-    Private Property Station_Tower_Light_Device_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Private Property Station_Main_View_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Private Property Station_Job_Information_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Private Property Job_Signal_Device_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Private Property Job_Overview_TreeList As DevExpress.XtraTreeList.TreeList
 
     ' 顯示Station資料
     Private Sub Display_Station_Data()

@@ -23,7 +23,7 @@ Partial Public Class Main_Settings
     ''' nothing. A new name is accepted only when Check_Device_Name returns False; otherwise the
     ''' user is warned and the old name is written back.
     ''' </summary>
-    Private Sub Hardware_Data_GridView_CellValueChanged(sender As Object, e As CellValueChangedEventArgs)
+    Private Sub Hardware_Data_GridView_CellValueChanged(sender As Object, e As CellValueChangedEventArgs) Handles Hardware_Data_GridView.CellValueChanged
         If e.Column.Tag = 2 Then
             If e.Value.ToString <> Settings_Current_Device_Old_Name Then
                 If Not Check_Device_Name(Settings_Device_DataTable, e.Value.ToString) Then
@@ -118,7 +118,7 @@ Partial Public Class Main_Settings
     ''' to the rename calls. Settings_Current_Device_Name changes only after a rename is accepted,
     ''' so a rejected edit leaves the old name valid.
     ''' </summary>
-    Private Sub Hardware_Data_GridView_CellValueChanging(sender As Object, e As CellValueChangedEventArgs)
+    Private Sub Hardware_Data_GridView_CellValueChanging(sender As Object, e As CellValueChangedEventArgs) Handles Hardware_Data_GridView.CellValueChanging
         If e.Column.Tag = 2 Then
             Settings_Current_Device_Old_Name = Settings_Current_Device_Name
         End If
@@ -127,7 +127,7 @@ Partial Public Class Main_Settings
     ''' Device_Type holds an integer code that is shown as a localized name. A code outside 0 to 11
     ''' keeps its default text.
     ''' </summary>
-    Private Sub Hardware_Data_GridView_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs)
+    Private Sub Hardware_Data_GridView_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles Hardware_Data_GridView.CustomColumnDisplayText
         If e.Column.FieldName = "Device_Type" Then
             Select Case CInt(e.Value)
                 Case 0
@@ -157,7 +157,7 @@ Partial Public Class Main_Settings
             End Select
         End If
     End Sub
-    Private Sub Hardware_Settings_GroupControl_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs)
+    Private Sub Hardware_Settings_GroupControl_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles Hardware_Settings_GroupControl.CustomButtonClick
         ' Each click flips the find panel between always shown and hidden.
         Dim Is_Show_Find As Boolean = Not Hardware_Data_GridView.OptionsFind.AlwaysVisible
         If Is_Show_Find Then
@@ -166,7 +166,7 @@ Partial Public Class Main_Settings
             Hardware_Data_GridView.OptionsFind.AlwaysVisible = False
         End If
     End Sub
-    Private Sub Add_Pset_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Add_Pset_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Add_Pset_BarButtonItem.ItemClick
         Add_Pset_ID_ComboBoxEdit.Properties.Items.Clear()
         ' Offers every pset ID from 1 to 200 as text, for example i = 0 gives "1" and i = 199
         ' gives "200".
@@ -186,7 +186,7 @@ Partial Public Class Main_Settings
         Add_Pset_FlyoutPanel.BringToFront()
         Add_Pset_FlyoutPanel.ShowPopup(False)
     End Sub
-    Private Sub Add_Pset_ID_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Add_Pset_ID_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Add_Pset_ID_ComboBoxEdit.SelectedIndexChanged
         ' The default name is the localized pset prefix followed by the chosen ID, for example ID
         ' "7" gives the prefix followed by "7".
         Add_Pset_Name_TextEdit.Text = rm.GetString("Setting_Pset") & Add_Pset_ID_ComboBoxEdit.Text

@@ -191,8 +191,8 @@ Partial Public Class Multi_Runtime
     End Function
 
     ''' <summary>
-    ''' With exactly one row, this returns every column of that row as text, and the "Name" header
-    ''' is replaced. With zero or several rows it returns only {"Name"}. A row with 5 columns gives
+    ''' With exactly one row, this returns every column of that row as text, and the no-row header
+    ''' is replaced. With zero or several rows it returns only {NumberDisplayName}. A row with 5 columns gives
     ''' an array of 5 strings, indexes 0 to 4.
     ''' </summary>
     Private Function Read_Station_Data_From_DT(table As DataTable) As String()
@@ -205,7 +205,7 @@ Partial Public Class Multi_Runtime
         Dim Daten(0) As String
 
         'Header
-        Daten(0) = "Name"
+        Daten(0) = NumberDisplayName
         If STATION_TABLE.Length = 1 Then
             Dim anzahl As Integer = STATION_TABLE(0).ItemArray.Length - 1
             Dim count As Integer = 0

@@ -116,12 +116,12 @@ Partial Public Class Multi_Runtime
             For i As Integer = 0 To rows(0).ItemArray.Length - 1
                 ' DBNull fields become empty strings, so a missing value cannot be told apart from
                 ' an empty one.
-                Read_Job_Data_From_DT(i) = rows(0).ItemArray(i).ToString
+                Read_Job_Data_From_DT.SetValue(rows(0).ItemArray(i).ToString, i)
             Next
 
         Else
             Read_Job_Data_From_DT = New String(0) {}
-            Read_Job_Data_From_DT(0) = "EMPTY"
+            Read_Job_Data_From_DT.SetValue("EMPTY", 0)
         End If
     End Function
 
@@ -224,12 +224,12 @@ Partial Public Class Multi_Runtime
             Read_Step_Data_From_DT = New String(rows(0).ItemArray.Length - 1) {}
 
             For i As Integer = 0 To rows(0).ItemArray.Length - 1
-                Read_Step_Data_From_DT(i) = rows(0).ItemArray(i).ToString
+                Read_Step_Data_From_DT.SetValue(rows(0).ItemArray(i).ToString, i)
             Next
 
         Else
             Read_Step_Data_From_DT = New String(0) {}
-            Read_Step_Data_From_DT(0) = "EMPTY"
+            Read_Step_Data_From_DT.SetValue("EMPTY", 0)
         End If
     End Function
 
@@ -250,12 +250,12 @@ Partial Public Class Multi_Runtime
                 ' Takes the sixth column of every row for the recipe and trims it, so the result
                 ' has one entry per matching step, in the order Select returns them. Zero matches
                 ' give a single "EMPTY" entry.
-                Read_Step_Properties_From_DT(i) = rows(i).ItemArray(5).ToString.Trim
+                Read_Step_Properties_From_DT.SetValue(rows(i).ItemArray(5).ToString.Trim, i)
             Next
 
         Else
             Read_Step_Properties_From_DT = New String(0) {}
-            Read_Step_Properties_From_DT(0) = "EMPTY"
+            Read_Step_Properties_From_DT.SetValue("EMPTY", 0)
         End If
     End Function
 

@@ -90,7 +90,7 @@ Partial Public Class Multi_Runtime
 
     ''' <summary>
     ''' Returns every field of the row as text only when exactly one row has this ID. No match or a
-    ''' duplicate ID gives the one-element array {"NULL"}, so callers test for that value.
+    ''' duplicate ID gives the one-element array {NumberDisplayName}, so callers test for that value.
     ''' </summary>
     Private Function Read_Barcode_Rule_Data_From_DT(ByVal table As DataTable, ByVal ID As Integer) As String()
         Dim tempDataRows As DataRow()
@@ -110,7 +110,7 @@ Partial Public Class Multi_Runtime
             Return tempDataStringArray
         End If
         ReDim tempDataStringArray(0)
-        tempDataStringArray(0) = "NULL"
+        tempDataStringArray(0) = NumberDisplayName
         Return tempDataStringArray
     End Function
 #End Region

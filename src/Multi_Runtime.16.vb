@@ -94,7 +94,7 @@ Partial Public Class Multi_Runtime
             Barcode_Main_Display_DataTable.Columns.Add("Barcode", GetType(String))
             Barcode_Main_Display_DataTable.Columns.Add("DBResult", GetType(String))
 
-            Barcode_Main_Display_Grid.DataSource = Barcode_Main_Display_DataTable
+            Barcode_Main_Display_GridControl.DataSource = Barcode_Main_Display_DataTable
 
         Catch ex As Exception
 
@@ -199,7 +199,7 @@ Partial Public Class Multi_Runtime
             Device_Status_DataTable.Columns.Add("DeviceConnectStatus", GetType(Int32))
             Device_Status_DataTable.Columns.Add("DeviceEnableStatus", GetType(Int32))
 
-            Display_Device_Status_grid.DataSource = Device_Status_DataTable
+            Device_Status_GridControl.DataSource = Device_Status_DataTable
 
         Catch ex As Exception
 
@@ -253,7 +253,7 @@ Partial Public Class Multi_Runtime
             Job_Barcode_Select_DataTable.Columns.Add("Barcode_Data", GetType(String))
             Job_Barcode_Select_DataTable.Columns.Add("Select_Barcode_Check", GetType(Int16))
 
-            Auto_Change_Job_grid.DataSource = Job_Barcode_Select_DataTable
+            Select_Job_GridControl.DataSource = Job_Barcode_Select_DataTable
         Catch ex As Exception
 
         End Try

@@ -26,7 +26,7 @@ Partial Public Class Multi_Runtime
 
 #End Region
 #Region "Start Tool"
-    Private Sub Tool_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Tool_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Tool_Start_BackgroundWorker.DoWork
         Dim u As Integer 'Loop Variable
         Dim m As Integer
         Dim param As String
@@ -216,7 +216,7 @@ Partial Public Class Multi_Runtime
     End Sub
 
 
-    Private Sub Tool_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Tool_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Tool_Start_BackgroundWorker.RunWorkerCompleted
     End Sub
 
 #End Region

@@ -162,11 +162,11 @@ Partial Public Class Multi_Runtime
             ' document is linked.
             If Tool_In_Used(toolNo) > 0 Then
 
-                If TabbedView1.Documents.Count > 0 Then
+                If WidgetView.Documents.Count > 0 Then
 
-                    For i As Integer = 0 To TabbedView1.Documents.Count - 1
+                    For i As Integer = 0 To WidgetView.Documents.Count - 1
 
-                        Dim document As DevExpress.XtraBars.Docking2010.Views.BaseDocument = TabbedView1.Documents(i)
+                        Dim document As DevExpress.XtraBars.Docking2010.Views.BaseDocument = WidgetView.Documents(i)
 
                         ' A Tag that isn't an integer throws, and no later documents are checked.
                         If Tool_In_Used(toolNo) = CInt(document.Tag.ToString) Then

@@ -90,9 +90,9 @@ Partial Public Class Multi_Runtime
             ' Zero or less in Tool_In_Used means no job is running, so nothing is shown.
             Dim WorkingOrder As Boolean = Tool_In_Used(Workstation) > 0
             If WorkingOrder = True Then
-                If TabbedView1.Documents.Count > 0 Then
-                    For i As Integer = 0 To TabbedView1.Documents.Count - 1
-                        Dim Doc As BaseDocument = TabbedView1.Documents(i)
+                If WidgetView.Documents.Count > 0 Then
+                    For i As Integer = 0 To WidgetView.Documents.Count - 1
+                        Dim Doc As BaseDocument = WidgetView.Documents(i)
                         ' Each caption is looked up through SQL, so the cost grows with the number
                         ' of open documents.
                         Dim find_wip As Boolean = Tool_In_Used(Workstation) = SQL_search_Wip_fit_this_Document(Doc.Caption.ToString)

@@ -68,19 +68,19 @@ Partial Public Class Multi_Runtime
                 If System.IO.File.Exists(ProductPicFullName) Then
                     Dim FS As New System.IO.FileStream(ProductPicFullName, IO.FileMode.Open, IO.FileAccess.Read)
                     Dim bitm As Image = System.Drawing.Image.FromStream(FS)
-                    PictureEdit1.Image = bitm
+                    Logo_PictureEdit.Image = bitm
                     FS.Close()
                     FS.Dispose()
                 Else
                     Dim Default_Logo_Setting As String = GetSetting("", "", "", Application.StartupPath & "")
                     If Default_Logo_Setting.ToLower = "" Then
-                        PictureEdit1.Image = My.Resources.Logo
+                        Logo_PictureEdit.Image = My.Resources.Logo
                     End If
                 End If
             Else
                 Dim Default_Logo_Setting As String = GetSetting("", "", "", Application.StartupPath & "")
                 If Default_Logo_Setting.ToLower = "" Then
-                    PictureEdit1.Image = My.Resources.Logo
+                    Logo_PictureEdit.Image = My.Resources.Logo
                 End If
             End If
             ' Only 0 disables adding and removing users; any other value enables both buttons.
@@ -92,7 +92,7 @@ Partial Public Class Multi_Runtime
                 User_Remove_SimpleButton.Enabled = True
             End If
             ' This worker and the tower light worker start only when the station row exists.
-            Station_Start_BackgroundWorker.RunWorkerAsync()
+            IO_Box_Start_BackgroundWorker.RunWorkerAsync()
             If Station_Login_Device <> NumberDisplayName Then
                 Dim Card_Reader_Data As String() = Read_Card_Reader_Data_From_DT(Card_Reader_DataTable, Station_Login_Device)
                 If Card_Reader_Data(0) <> NumberDisplayName Then
@@ -126,8 +126,8 @@ Partial Public Class Multi_Runtime
             Select Case Local_DatabaseType
                 Case DatabaseType(1)
                     Local_conn_Sql = New SqlClient.SqlConnection With {.ConnectionString = "Server=" & Local_DataSource & ";Database=" & Local_InitialCatalog & ";User Id=" & Local_UserID & ";Password=" & Local_Password & ";"}
-                    Local_DataBase_Timer.Interval = 5000
-                    Local_DataBase_Timer.Enabled = True
+                    Local_DataBase_Upload_Timer.Interval = 5000
+                    Local_DataBase_Upload_Timer.Enabled = True
                 Case DatabaseType(2)
             End Select
         End If
@@ -146,9 +146,9 @@ Partial Public Class Multi_Runtime
         End If
         ' These workers start whether or not a station row was found. RunWorkerAsync throws if a
         ' worker is still busy, so this method must not run twice while they are busy.
-        Remote_DataBase_BackgroundWorker.RunWorkerAsync()
-        Job_Start_BackgroundWorker.RunWorkerAsync()
-        Barcode_Start_BackgroundWorker.RunWorkerAsync()
+        Position_Module_Start_BackgroundWorker.RunWorkerAsync()
+        Socket_Tray_Start_BackgroundWorker.RunWorkerAsync()
+        Barcode_Scanner_Start_BackgroundWorker.RunWorkerAsync()
         Audio_Start_BackgroundWorker.RunWorkerAsync()
         ' The tables must exist before the job loop adds rows to them.
         Create_Select_Job_List_DataTable()

@@ -51,12 +51,12 @@ Partial Public Class Multi_Runtime
             In_Used = Tool_In_Used(Count) > 0
             Dim Group_In_Used As Boolean
             If In_Used Then
-                Group_In_Used = Me.gcAuthorityForms_Multi.Documents.Count > 0
+                Group_In_Used = Me.WidgetView.Documents.Count > 0
             End If
             If Group_In_Used Then
-                For i As Integer = 0 To Me.gcAuthorityForms_Multi.Documents.Count - 1
+                For i As Integer = 0 To Me.WidgetView.Documents.Count - 1
                     Dim each_authority_form As DevExpress.XtraBars.Docking2010.Views.BaseDocument
-                    each_authority_form = Me.gcAuthorityForms_Multi.Documents(i)
+                    each_authority_form = Me.WidgetView.Documents(i)
                     Dim Is_Current As Boolean
                     ' CInt throws on a non-numeric Tag, and the outer Try then ends the search
                     ' silently.

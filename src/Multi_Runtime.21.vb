@@ -87,7 +87,7 @@ Partial Public Class Multi_Runtime
                 ' the single argument as sender with EventArgs.Empty, so the handler receives the
                 ' original payload array. Exceptions, such as those from a form without a window
                 ' handle, are dropped.
-                Me.Invoke(New System.EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
+                Me.Invoke(New System.EventHandler(AddressOf Tool_2_Job_Aborted_Display), New Object() {sender})
             Catch ex As Exception
             End Try
         End If

@@ -35,7 +35,7 @@ Partial Public Class Multi_Runtime
     Private Sub Tool_2_Starting_Conditions_Unfinished_Event(ByVal sender As Object, ByVal e As System.EventArgs)
         ' The sender is an object array: element 0 is the station index into the Tool_ arrays and
         ' element 1 is the station ID. The display handler also reads element 4.
-        Dim Object_Array() = sender  '转为数组类型
+        Dim Object_Array() As Object = CType(sender, Object())  '转为数组类型
         Dim Tool_index As Integer = CInt(Object_Array(0))
         Dim Tool_ID_current As Integer = CInt(Object_Array(1))
         ' Events whose ID does not match the ID recorded at that index are ignored, so an event
@@ -97,7 +97,7 @@ Partial Public Class Multi_Runtime
     Private Sub Tool_2_Starting_Conditions_Unfinished_Display(ByVal sender As Object, ByVal e As System.EventArgs)
         '记录需要禁止开始的工单
 
-        Dim Object_Array() = sender  '转为数组类型
+        Dim Object_Array() As Object = CType(sender, Object())  '转为数组类型
         Dim Tool_index As Integer = CInt(Object_Array(0))
         Dim Run_status As Boolean
         Dim Packing_Run_Status As Boolean
@@ -114,11 +114,11 @@ Partial Public Class Multi_Runtime
             Packing_Run_Status = Tool_In_Used(Tool_index_packing) > 0
             If Packing_Run_Status = True Then
                 ' With no open order tabs there is nothing to block.
-                Run_status = TabbedView1.Documents.Count > 0
+                Run_status = WidgetView.Documents.Count > 0
                 If Run_status = True Then
                     '循环所有工单
-                    For max_num = 0 To TabbedView1.Documents.Count - 1
-                        Order_Document = TabbedView1.Documents(max_num)
+                    For max_num = 0 To WidgetView.Documents.Count - 1
+                        Order_Document = WidgetView.Documents(max_num)
                         ' Each tab's Tag must parse as an integer order number. A non-numeric Tag
                         ' throws, which ends the loop silently through the outer Catch.
                         Order_Matched = Tool_In_Used(Tool_index_packing) = CInt(Order_Document.Tag.ToString)
@@ -143,7 +143,7 @@ Partial Public Class Multi_Runtime
     ''' Marks the station as connected with an error. Its enable state is left unchanged.
     ''' </summary>
     Private Sub Tool_2_Supplier_Code_Error_Event(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim Object_Array() = sender  '转为数组类型
+        Dim Object_Array() As Object = CType(sender, Object())  '转为数组类型
         Dim Tool_Index As Integer = CInt(Object_Array(0))
         Dim Tool_ID_current As Integer = CInt(Object_Array(1))
         If Tool_ID_current = Tool_ID(Tool_Index) Then
@@ -155,7 +155,7 @@ Partial Public Class Multi_Runtime
 
 
     Private Sub Tool_3_Connected_Event(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim Object_Array() = sender  '转为数组类型
+        Dim Object_Array() As Object = CType(sender, Object())  '转为数组类型
         Dim Tool_index As Integer = CInt(Object_Array(0))
         Dim Tool_ID_current As Integer = CInt(Object_Array(1))
         Dim tool_type_current As String
@@ -184,7 +184,7 @@ Partial Public Class Multi_Runtime
 
     End Sub
     Private Sub Tool_3_Disconnected_Event(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim Object_Array() = sender  '转为数组类型
+        Dim Object_Array() As Object = CType(sender, Object())  '转为数组类型
         Dim Tool_Index As Integer = CInt(Object_Array(0))
         Dim Tool_ID_current As Integer = CInt(Object_Array(1))
         Dim tool_type_current As String
@@ -215,7 +215,7 @@ Partial Public Class Multi_Runtime
     '使能事件
     Private Sub Tool_3_Enable_Event(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Enable and disable events change only the enable state, never the connection state.
-        Dim Object_Array() = sender  '转为数组类型
+        Dim Object_Array() As Object = CType(sender, Object())  '转为数组类型
         Dim Tool_Index As Integer = CInt(Object_Array(0))
         Dim Tool_ID_current As Integer = CInt(Object_Array(1))
 
@@ -224,7 +224,7 @@ Partial Public Class Multi_Runtime
         End If
     End Sub
     Private Sub Tool_3_Disable_Event(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim Object_Array() = sender  '转为数组类型
+        Dim Object_Array() As Object = CType(sender, Object())  '转为数组类型
         Dim Tool_index As Integer = CInt(Object_Array(0))
         Dim Tool_ID_current As Integer = CInt(Object_Array(1))
         If Tool_ID_current = Tool_ID(Tool_index) Then

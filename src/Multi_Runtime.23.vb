@@ -116,16 +116,16 @@ Partial Public Class Multi_Runtime
 
             Dim Main_Form As Order_Overview
 
-            If Me.TabbedView1.Documents.Count > 0 Then
-                Total_Pallet = Me.TabbedView1.Documents.Count - 1
+            If Me.WidgetView.Documents.Count > 0 Then
+                Total_Pallet = Me.WidgetView.Documents.Count - 1
                 For Pallet_Row_No = 0 To Total_Pallet
-                    Dim Document As BaseDocument = Me.TabbedView1.Documents(Pallet_Row_No)
+                    Dim Document As BaseDocument = Me.WidgetView.Documents(Pallet_Row_No)
                     ' Each document's Tag must hold an integer order number. Only the first
                     ' matching document receives the data.
                     Panel_Status = CBool(Tool_In_Used(Tool) = CInt(Document.Tag.ToString()))
                     If Panel_Status Then
 
-                        Main_Form = CType(Document.Form, Order_Overview)
+                        Main_Form = CType(Document.Control, Order_Overview)
 
                         Main_Form.Tool_Data_Import(Tool_Data_List)
 
@@ -164,7 +164,7 @@ Partial Public Class Multi_Runtime
                 Case 0
 
                     Try
-                        Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), sender)
                     Catch ex As Exception
                     End Try
             End Select

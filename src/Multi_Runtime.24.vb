@@ -85,10 +85,10 @@ Partial Public Class Multi_Runtime
             ' tool has no run started.
             Dim startedFrom As Boolean = Tool_In_Used(toolIndex) > 0
             If startedFrom Then
-                Dim hasDocuments As Boolean = DocumentManager3.Documents.Count > 0
+                Dim hasDocuments As Boolean = WidgetView.Documents.Count > 0
                 If hasDocuments Then
-                    For index = 0 To DocumentManager3.Documents.Count - 1
-                        Dim documentChild As BaseDocument = DocumentManager3.Documents.Item(index)
+                    For index = 0 To WidgetView.Documents.Count - 1
+                        Dim documentChild As BaseDocument = WidgetView.Documents.Item(index)
                         ' A document's caption must be the run number as text. A caption that is
                         ' not numeric throws in CInt, which ends the whole search through the
                         ' outer Catch.

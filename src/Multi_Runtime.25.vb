@@ -35,7 +35,7 @@ Partial Public Class Multi_Runtime
                             ' in the Catch.
                             Dim Compare_Box As Boolean = (Tool_In_Used(Tool_Index) = System.Convert.ToInt32(document_Order.ToString))
                             If Compare_Box = True Then
-                                Overview = document_Order
+                                Overview = document_Order.Control
                                 Dim firstName() As String = {}
                                 Sub_UpDate_Overview_Form(Overview, False, firstName, Tool_Name)
                                 ' Only the first document whose number matches is refreshed.

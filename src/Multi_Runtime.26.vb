@@ -29,9 +29,9 @@ Partial Public Class Multi_Runtime
             ' Slot 3 is the fourth tool, because slots are zero-based.
             Dim Tool_Index As Integer = 3
 
-            For i = 0 To Me.DockManager1.Documents.Count - 1
+            For i = 0 To Me.WidgetView.Documents.Count - 1
 
-                Dim doc = DockManager1.Documents(i)
+                Dim doc = WidgetView.Documents(i)
                 Dim enabled As Boolean = False
                 Dim Used As Boolean = False
 
@@ -44,7 +44,7 @@ Partial Public Class Multi_Runtime
                     ' slot.
                     enabled = Tool_In_Used(Tool_Index) = doc.Tag.ToString
                     If enabled Then
-                        order = doc
+                        order = doc.Control
                         order.Order_Refresh(False, data)
                     End If
                 End If
@@ -99,7 +99,7 @@ Partial Public Class Multi_Runtime
         End If
 
         Try
-            Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+            Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), sender)
 
         Catch ex As Exception
         End Try
@@ -185,9 +185,9 @@ Partial Public Class Multi_Runtime
             ' This is the fixed slot for the fourth tool, whatever tool_index the event carries.
             x = 3
 
-            For i = 0 To Me.DockManager1.Documents.Count - 1
+            For i = 0 To Me.WidgetView.Documents.Count - 1
 
-                Dim doc = DockManager1.Documents(i)
+                Dim doc = WidgetView.Documents(i)
                 Dim enabled As Boolean = False
                 Dim Used As Boolean = False
 
@@ -196,7 +196,7 @@ Partial Public Class Multi_Runtime
                 If Used Then
                     enabled = Tool_In_Used(x) = doc.Tag.ToString
                     If enabled Then
-                        Dim order As Order_Overview = doc
+                        Dim order As Order_Overview = doc.Control
                         ' Parms(3) carries the starting-condition item to add.
                         Dim item = Parms(3)
                         order.AddStatusItem(True, item)

@@ -190,7 +190,7 @@ Partial Public Class Multi_Runtime
             Select Case Tool_Index
                 Case 0
                     Try
-                        BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
+                        BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), New Object() {sender})
                     Catch ex As Exception
                     End Try
             End Select

@@ -74,13 +74,13 @@ Partial Class Multi_Runtime
             ' Zero-based, so 4 is the fifth slot.
             Dim Tool_Number As Integer = 4
             If Tool_In_Used(Tool_Number) > 0 Then
-                If TabbedView1.Documents.Count > 0 Then
+                If WidgetView.Documents.Count > 0 Then
                     Dim doc As BaseDocument
                     Dim Parameters() As String
                     Dim Overview As Order_Overview
                     ' Only the first tab whose Tag matches is updated.
-                    For i = 0 To TabbedView1.Documents.Count - 1
-                        doc = TabbedView1.Documents(i)
+                    For i = 0 To WidgetView.Documents.Count - 1
+                        doc = WidgetView.Documents(i)
                         ' The Tag must hold digits as text. Otherwise the conversion throws, and
                         ' the catch below ends the update with the screen unchanged.
                         Tool_Index_Update = (Tool_In_Used(Tool_Number) = CInt(doc.Tag.ToString()))

@@ -4,28 +4,32 @@ Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub Initial_Display()
-        Station_Name_Label.Text = Station_Name
+        Station_Name_LabelControl.Text = Station_Name
     End Sub
 
 
-    Private Sub Multi_Runtime_Load(sender As Object, e As EventArgs)
+    Private Sub Multi_Runtime_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         App_Run_Signal = True
 
         Time_Signal = True
 
-        Realtime_Infor_GridControl.RefreshDataSource()
+        Device_Status_GridControl.Refresh()
 
         Size_Change()
 
         Font_Change()
 
-        Store_Sqlite_Timer.Enabled = True
-
         Store_Sqlite_Signal = True
 
+        Store_Sqlite_Database_BackgroundWorker.RunWorkerAsync()
+
+        Device_Status_Scanner.Enabled = True
+
         ' RunWorkerAsync throws if the worker is still busy, so it must run once per worker.
-        Tool_Task_BackgroundWorker.RunWorkerAsync()
+        Tool_Start_BackgroundWorker.RunWorkerAsync()
+
+        Update_Time_BackgroundWorker.RunWorkerAsync()
 
         bindsource.RaiseListChangedEvents = True
 
@@ -36,7 +40,7 @@ Partial Public Class Multi_Runtime
         FirstRun_Timer.Enabled = True
     End Sub
 
-    Private Sub FirstRun_Timer_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub FirstRun_Timer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles FirstRun_Timer.Elapsed
 
         ' Disabled first so the timer acts only once. A System.Timers.Timer repeats by default,
         ' which would resend the tower state on every interval.
@@ -69,7 +73,7 @@ Partial Public Class Multi_Runtime
         Tower_Light_Work(Tower_Light_Status)
     End Sub
 
-    Private Sub Multi_Runtime_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub Multi_Runtime_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
 
         Outlook_Title_Label.Dispose()
 

@@ -42,11 +42,11 @@ Partial Public Class Multi_Runtime
             Dim Tool_Index As Integer = 4
             Dim In_Used As Boolean = Tool_In_Used(Tool_Index) > 0
             If Not In_Used Then Return
-            Dim Has_Documents As Boolean = Tool_6_Order_Overview.Documents.Count > 0
+            Dim Has_Documents As Boolean = WidgetView.Documents.Count > 0
             If Not Has_Documents Then Return
-            Dim Doc_Count As Integer = Tool_6_Order_Overview.Documents.Count - 1
+            Dim Doc_Count As Integer = WidgetView.Documents.Count - 1
             For i As Integer = 0 To Doc_Count
-                Dim doc As BaseDocument = Tool_6_Order_Overview.Documents(i)
+                Dim doc As BaseDocument = WidgetView.Documents(i)
                 ' Document captions must parse as integers. A non-numeric caption makes CInt
                 ' throw, the Catch ends the search, and no record is written.
                 Dim Doc_ToolID_Matched As Boolean = Tool_In_Used(Tool_Index) = CInt(doc.Caption.ToString)

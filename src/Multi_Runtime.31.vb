@@ -102,7 +102,7 @@ Partial Public Class Multi_Runtime
 
             If index = 0 Then
                 Try
-                    Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), New Object() {sender})
                 Catch ex As Exception
                 End Try
             End If

@@ -163,7 +163,7 @@ Partial Public Class Multi_Runtime
         ' Only slot 0 starts an abort display. Aborts from other slots are ignored.
         If True = bState AndAlso tIdx = 0 Then
             Try
-                Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), sender)
             Catch err As Exception
             End Try
         End If

@@ -115,15 +115,15 @@ Partial Public Class Multi_Runtime
             isin = Tool_In_Used(tool_num) > 0
 
             If isin Then
-                hasdocs = Me.DocumentManager1.View.Documents.Count > 0
+                hasdocs = Me.DocumentManager.View.Documents.Count > 0
                 If hasdocs Then
                     ' The index of the last document is fixed before the loop. For 3 documents,
                     ' indexes 0 to 2 are checked.
-                    Docnum = Me.DocumentManager1.View.Documents.Count - 1
+                    Docnum = Me.DocumentManager.View.Documents.Count - 1
                     DocumentNum1 = 0
 
                     While (DocumentNum1 <= Docnum)
-                        Tool_Order_Docs = Me.DocumentManager1.View.Documents(DocumentNum1)
+                        Tool_Order_Docs = Me.DocumentManager.View.Documents(DocumentNum1)
                         ' The document's ControlName must be the assigned order number as text. A
                         ' non-numeric name throws, which ends the search without showing anything.
                         isequal = Tool_In_Used(tool_num) = CInt(Tool_Order_Docs.ControlName.ToString)

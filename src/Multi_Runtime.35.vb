@@ -12,10 +12,10 @@ Partial Public Class Multi_Runtime
             Dim Order_Overflow_Bls As Boolean = Tool_In_Used(Tool_Used_Index) > 0
             If Order_Overflow_Bls Then '需要上料工具 且 上料未满足
                 '状态提示
-                Dim Document_Bls As Boolean = TabbedView1.Documents.Count > 0
+                Dim Document_Bls As Boolean = WidgetView.Documents.Count > 0
                 If Document_Bls Then
-                    For Document_Index As Integer = 0 To TabbedView1.Documents.Count - 1
-                        Dim Document As DevExpress.XtraBars.Docking2010.Views.BaseDocument = TabbedView1.Documents(Document_Index)
+                    For Document_Index As Integer = 0 To WidgetView.Documents.Count - 1
+                        Dim Document As DevExpress.XtraBars.Docking2010.Views.BaseDocument = WidgetView.Documents(Document_Index)
                         ' Tag must hold an integer. One that doesn't parse throws, ends the loop
                         ' and is dropped by the empty Catch, so no view is told.
                         Dim Tool_In_Used_Bls As Boolean = Tool_In_Used(Tool_Used_Index) = CInt(Document.Tag.ToString) '工具7是否使用

@@ -97,7 +97,7 @@ Partial Public Class Multi_Runtime
                     ' BeginInvoke queues the handler on the UI thread and returns at once; the
                     ' payload is passed through as sender. If the call fails, the notice is
                     ' dropped.
-                    Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), sender)
                 Catch ex As Exception
 
                 End Try

@@ -9,7 +9,7 @@ Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
 
-    Private Sub Barcode_Scanner_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Barcode_Scanner_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Barcode_Scanner_Start_BackgroundWorker.RunWorkerCompleted
         ' Results 0 and 1 lock input and show only the first header button. Result 2 unlocks
         ' everything and sets the connect status to 1. Any other result leaves the controls
         ' unchanged.
@@ -95,7 +95,7 @@ Partial Public Class Multi_Runtime
         End Select
     End Sub
 
-    Private Sub Barcode_ButtonEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Barcode_ButtonEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Barcode_ButtonEdit.KeyPress
         ' Chr(13) is the Enter key, so a code is submitted only on Enter.
         Dim Current_Result As Boolean = e.KeyChar = Chr(13)
 
@@ -123,7 +123,7 @@ Partial Public Class Multi_Runtime
     End Sub
 
 
-    Private Sub Barcode_ButtonEdit_DoubleClick(sender As Object, e As System.EventArgs)
+    Private Sub Barcode_ButtonEdit_DoubleClick(sender As Object, e As System.EventArgs) Handles Barcode_ButtonEdit.DoubleClick
 
         ' The receive status is saved and set to 101 while the dialog is open. Both branches below
         ' restore it, so the dialog result cannot leave it stuck at 101.
@@ -167,7 +167,7 @@ Partial Public Class Multi_Runtime
 
     End Sub
 
-    Private Sub Barcode_Main_Display_MemoEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Barcode_Main_Display_MemoEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Barcode_Main_Display_MemoEdit.KeyPress
         Dim Current_Result As Boolean = e.KeyChar = Chr(13)
         If Current_Result = True Then
             ' Only this path trims the text. The button-edit and header-button submits pass the
@@ -179,7 +179,7 @@ Partial Public Class Multi_Runtime
         End If
     End Sub
 
-    Private Sub Barcode_Main_Display_GroupControl_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs)
+    Private Sub Barcode_Main_Display_GroupControl_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles Barcode_Main_Display_GroupControl.CustomButtonClick
         Dim button As DevExpress.XtraEditors.ButtonPanel.IButtonProperties = e.Button.Properties
 
         Select Case CInt(button.Tag)

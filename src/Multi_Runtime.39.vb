@@ -19,7 +19,7 @@ Partial Public Class Multi_Runtime
 
 #Region "Barcode 專用"
 
-    Private Sub Barcode_Main_Display_MemoEdit_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Barcode_Main_Display_MemoEdit_DoubleClick(sender As Object, e As EventArgs) Handles Barcode_Main_Display_MemoEdit.DoubleClick
         Dim Last_Barcode_Receive_Status As Integer
 
         ' Status 101 routes codes scanned while the dialog is open into it (see
@@ -49,14 +49,14 @@ Partial Public Class Multi_Runtime
                         Try
                             ' RunWorkerAsync throws if the worker is still busy; the exception is
                             ' swallowed, so no second transfer starts.
-                            BackgroundWorker_Data_Transfer.RunWorkerAsync()
+                            Search_Barcode_BackgroundWorker.RunWorkerAsync()
                         Catch ex As Exception
                         End Try
                     Case 2
 
                     Case 3
                         Try
-                            BackgroundWorker_Data_Transfer.RunWorkerAsync()
+                            Search_Barcode_BackgroundWorker.RunWorkerAsync()
                         Catch ex As Exception
                         End Try
                 End Select
@@ -93,7 +93,7 @@ Partial Public Class Multi_Runtime
 
                         Case 1
                             Try
-                                BackgroundWorker_Data_Transfer.RunWorkerAsync()
+                                Search_Barcode_BackgroundWorker.RunWorkerAsync()
                             Catch ex As Exception
                             End Try
                         Case 2
@@ -119,7 +119,7 @@ Partial Public Class Multi_Runtime
 
                                     Case 3
                                         Try
-                                            BackgroundWorker_Data_Transfer.RunWorkerAsync()
+                                            Search_Barcode_BackgroundWorker.RunWorkerAsync()
                                         Catch ex As Exception
                                         End Try
                                 End Select

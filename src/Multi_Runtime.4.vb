@@ -36,7 +36,7 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub Device_Status_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Device_Status_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Device_Status_Scanner.Elapsed
         If Tool_Name IsNot Nothing AndAlso Tool_Name.Length > 0 Then
             ' "無" in the first slot means no tools are configured, and the whole tool section is
             ' skipped.
@@ -62,7 +62,7 @@ Partial Public Class Multi_Runtime
 
                 ' The grid is refreshed only while the navigation bar is visible and the first
                 ' page is shown.
-                If NavBarControl.Visible And Main_NavigationFrame.SelectedPageIndex = 0 Then
+                If Device_Status_GridControl.Visible And Runtime_NavigationFrame.SelectedPageIndex = 0 Then
                     ' -1 means no station is selected. Any other value is an index into
                     ' Tool_In_Used.
                     If Device_Status_Index > -1 Then
@@ -211,7 +211,7 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     ''' <param name="date_time"></param>
     Private Sub Update_Datetime(date_time As String)
-        Datetime_RibbonPage.Text = date_time
+        Datetime_LabelControl.Text = date_time
     End Sub
 #End Region
 

@@ -8,7 +8,7 @@ Partial Public Class Multi_Runtime
     ''' Current_Barcode_Selected_ID and Current_Store_Barcode, and e.Result reports the outcome;
     ''' with no match the ID is -1.
     ''' </summary>
-    Private Sub Search_Barcode_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Search_Barcode_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Search_Barcode_BackgroundWorker.DoWork
         Dim Search_Result_F As Boolean = False
         Dim Record_Amount As Integer
         Dim Row_Index As Integer

@@ -8,7 +8,7 @@ Imports DevExpress.XtraPrinting.Native
 Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Search_Barcode_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Search_Barcode_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Search_Barcode_BackgroundWorker.RunWorkerCompleted
         Dim Id_Temp_Array() As Integer  'This array stores the Job IDs returned from "Read_Job_ID_From_DT"
         Dim Confirmed_Job_ID As Integer
         Dim Job_Data_Array() As String
@@ -43,16 +43,16 @@ Partial Public Class Multi_Runtime
             Case -1
                 Barcode_ButtonEdit.Text = ""
                 Barcode_Main_Display_MemoEdit.Text = ""
-                Message_FlyoutPanel_LabelControl.Text = rm.GetString("")
+                Bottom_Message_LabelControl.Text = rm.GetString("")
                 Bottom_Message_LabelControl.Appearance.BackColor = Color.Yellow
-                Message_FlyoutPanel_LabelControl.Appearance.ForeColor = Color.Black
-                Message_FlyoutPanel.ShowPopup()
+                Bottom_Message_LabelControl.Appearance.ForeColor = Color.Black
+                Bottom_Message_FlyoutPanel.ShowPopup()
 
             Case 0
-                Message_FlyoutPanel_LabelControl.Text = rm.GetString("")
-                Message_FlyoutPanel_LabelControl.Appearance.BackColor = Color.Yellow
-                Message_FlyoutPanel_LabelControl.Appearance.ForeColor = Color.Black
-                Message_FlyoutPanel.ShowPopup()
+                Bottom_Message_LabelControl.Text = rm.GetString("")
+                Bottom_Message_LabelControl.Appearance.BackColor = Color.Yellow
+                Bottom_Message_LabelControl.Appearance.ForeColor = Color.Black
+                Bottom_Message_FlyoutPanel.ShowPopup()
 
             Case 1
                 Id_Temp_Array = Read_Job_ID_From_DT(Job_DataTable, Current_Barcode_Selected_ID)
@@ -219,8 +219,8 @@ Partial Public Class Multi_Runtime
                                 Barcode_Main_Display_MemoEdit.Text = ""
                                 Bottom_Message_LabelControl.Text = rm.GetString("")
                                 Bottom_Message_LabelControl.Appearance.BackColor = Color.Red
-                                Message_FlyoutPanel_LabelControl.Appearance.ForeColor = Color.Black
-                                Message_FlyoutPanel.ShowPopup()
+                                Bottom_Message_LabelControl.Appearance.ForeColor = Color.Black
+                                Bottom_Message_FlyoutPanel.ShowPopup()
                                 Barcode_Default_Signal = False
                                 Barcode_Receive_Status = Last_Barcode_Receive_Status
                                 Job_Multi_Barcode_Enter.Dispose()
@@ -271,18 +271,18 @@ Partial Public Class Multi_Runtime
                     Else
                         Barcode_ButtonEdit.Text = ""
                         Barcode_Main_Display_MemoEdit.Text = ""
-                        Message_FlyoutPanel_LabelControl.Text = rm.GetString("")
-                        Message_FlyoutPanel_LabelControl.Appearance.BackColor = Color.Yellow
+                        Bottom_Message_LabelControl.Text = rm.GetString("")
+                        Bottom_Message_LabelControl.Appearance.BackColor = Color.Yellow
                         Bottom_Message_LabelControl.Appearance.ForeColor = Color.Black
-                        Message_FlyoutPanel.ShowPopup()
+                        Bottom_Message_FlyoutPanel.ShowPopup()
                     End If
                 Else
                     Barcode_ButtonEdit.Text = ""
                     Barcode_Main_Display_MemoEdit.Text = ""
-                    Message_FlyoutPanel_LabelControl.Text = rm.GetString("")
+                    Bottom_Message_LabelControl.Text = rm.GetString("")
                     Bottom_Message_LabelControl.Appearance.BackColor = Color.Yellow
-                    Message_FlyoutPanel_LabelControl.Appearance.ForeColor = Color.Black
-                    Message_FlyoutPanel.ShowPopup()
+                    Bottom_Message_LabelControl.Appearance.ForeColor = Color.Black
+                    Bottom_Message_FlyoutPanel.ShowPopup()
                 End If
         End Select
 

@@ -25,7 +25,7 @@ Partial Public Class Multi_Runtime
     '============================================================================================================
     '	IO Box Start
     '============================================================================================================
-    Private Sub IO_Box_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub IO_Box_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles IO_Box_Start_BackgroundWorker.DoWork
 
         'IO Box Name
         IO_Box_Name = Read_IO_Box_Name_From_DT(Device_DataTable)
@@ -88,7 +88,7 @@ Partial Public Class Multi_Runtime
         End If
 
     End Sub
-    Private Sub IO_Box_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub IO_Box_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles IO_Box_Start_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 
@@ -326,7 +326,7 @@ Partial Public Class Multi_Runtime
     '============================================================================================================
 
     'Cycle for IO BOX Output Data Set
-    Private Sub IO_Box_Cycle_Output_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub IO_Box_Cycle_Output_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles IO_Box_Cycle_Output_BackgroundWorker.DoWork
         Dim Sensor_Connected As Boolean
         Dim Stop_Signal As Boolean
 
@@ -351,7 +351,7 @@ Partial Public Class Multi_Runtime
         End While
 
     End Sub
-    Private Sub IO_Box_Cycle_Output_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub IO_Box_Cycle_Output_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles IO_Box_Cycle_Output_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 

@@ -95,7 +95,7 @@ Partial Public Class Multi_Runtime
     ''' <summary>
     ''' Silences the buzzer once the timer elapses.
     ''' </summary>
-    Private Sub Buzzer_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Buzzer_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Buzzer_Timer.Elapsed
         ' Disables the timer first, so each start silences the buzzer only once.
         Buzzer_Timer.Enabled = False
         ' Only the device name is checked against "HW" here, not the station device.

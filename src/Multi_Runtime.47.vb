@@ -55,12 +55,12 @@ Partial Public Class Multi_Runtime
                 ' The flag is set before the cycle output worker starts. If that worker is already
                 ' running, the start is ignored.
                 IO_Box_Cycle_Output_Signal = True
-                Socket_Tray_Write_Cycle_Output_Signal_BackgroundWorker.RunWorkerAsync()
+                IO_Box_Cycle_Output_BackgroundWorker.RunWorkerAsync()
             Catch ex As Exception
             End Try
         End If
     End Sub
-    Private Sub Socket_Tray_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Socket_Tray_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Socket_Tray_Start_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 

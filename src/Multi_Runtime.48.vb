@@ -3,7 +3,7 @@ Imports System.Threading
 Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Local_DataBase_Upload_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Local_DataBase_Upload_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Local_DataBase_Upload_BackgroundWorker.DoWork
         ' 啟動本地資料庫備份
         Dim Sql_connstring As String
         Sql_connstring = Local_conn_Sql.ConnectionString
@@ -76,7 +76,7 @@ Partial Public Class Multi_Runtime
         End Try
     End Sub
 
-    Private Sub Local_DataBase_Upload_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Local_DataBase_Upload_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Local_DataBase_Upload_BackgroundWorker.RunWorkerCompleted
         Dim Result As Object = e.Result
         If Result = 1 Then
             logger.Information("本地資料庫 資料上傳 Job_Data Rowid:" & Job_Data_Rowid.ToString & "(共" & Job_Data_Row_Count.ToString & "筆)   Pset01_Data Rowid:" & Pset01_Data_Rowid.ToString & "(共" & Pset01_Data_Row_Count.ToString & "筆)  Curve_Data Rowid:" & Curve_Data_Rowid.ToString & "(共" & Curve_Data_Row_Count.ToString & "筆) Successfully")
@@ -84,14 +84,14 @@ Partial Public Class Multi_Runtime
             logger.Information("本地資料庫 資料上傳 Job_Data Rowid:" & Job_Data_Rowid.ToString & "   Pset01_Data Rowid:" & Pset01_Data_Rowid.ToString & "  Curve_Data Rowid:" & Curve_Data_Rowid.ToString)
         End If
         ' The timer is re-enabled on every outcome, including an error or no data.
-        Me.Timer1.Enabled = True
+        Me.Local_DataBase_Upload_Timer.Enabled = True
     End Sub
 
-    Private Sub Local_DataBase_Curve_Upload_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Local_DataBase_Curve_Upload_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Local_DataBase_Curve_Upload_BackgroundWorker.DoWork
 
     End Sub
 
-    Private Sub Local_DataBase_Curve_Upload_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Local_DataBase_Curve_Upload_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Local_DataBase_Curve_Upload_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 

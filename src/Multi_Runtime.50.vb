@@ -22,7 +22,7 @@ Imports ComboBox = System.Windows.Forms.ComboBox
 Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Select_Job_DropDownButton_Click(sender As Object, e As EventArgs)
+    Private Sub Select_Job_DropDownButton_Click(sender As Object, e As EventArgs) Handles Select_Job_DropDownButton.Click
 
         ' The Operator role skips both the module setting and the login dialog.
         Dim Reader_Data_Temp As String = User_Role
@@ -321,13 +321,13 @@ Partial Public Class Multi_Runtime
 
     End Sub
 
-    Private Sub Select_Job_PopupControlContainer_CloseUp(sender As Object, e As EventArgs)
+    Private Sub Select_Job_PopupControlContainer_CloseUp(sender As Object, e As EventArgs) Handles Select_Job_PopupControlContainer.CloseUp
         ' With the popup detached on close, it is attached again only by the click handler, after
         ' the role and login checks.
         Select_Job_DropDownButton.DropDownControl = Nothing
     End Sub
 
-    Private Sub Select_Job_PopupControlContainer_Popup(sender As Object, e As EventArgs)
+    Private Sub Select_Job_PopupControlContainer_Popup(sender As Object, e As EventArgs) Handles Select_Job_PopupControlContainer.Popup
 
         Dim Task_None_Select As Boolean = False
 
@@ -349,7 +349,7 @@ Partial Public Class Multi_Runtime
 
     End Sub
 
-    Private Sub Select_Job_GridView_RowClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs)
+    Private Sub Select_Job_GridView_RowClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles Select_Job_GridView.RowClick
 
         ' The ID_Text cell value is converted implicitly to Integer. The popup later maps this job
         ' ID back to row handle ID - 1.

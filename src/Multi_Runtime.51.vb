@@ -100,7 +100,7 @@ Partial Public Class Multi_Runtime
     ''' Same slot placement as the double-click, but the operation is first read from the focused
     ''' row.
     ''' </summary>
-    Private Sub Confirm_Select_Job_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Confirm_Select_Job_SimpleButton_Click(sender As Object, e As EventArgs) Handles Confirm_Select_Job_SimpleButton.Click
         Dim Document_Code As String
         Dim Sta As Integer
         Dim T_Add As Boolean

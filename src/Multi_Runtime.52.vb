@@ -1,7 +1,7 @@
 Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 #Region "--- Device Information ---"
-    Private Sub RepositoryItemPopupContainerEdit1_BeforePopup(sender As Object, e As EventArgs)
+    Private Sub RepositoryItemPopupContainerEdit1_BeforePopup(sender As Object, e As EventArgs) Handles RepositoryItemPopupContainerEdit1.BeforePopup
         Dim index As Integer
         Dim selected As String
         index = CInt(Device_Status_GridView.GetFocusedRowCellValue("Device_Type"))

@@ -19,7 +19,7 @@ Partial Public Class Multi_Runtime
     End Sub
 
 #Region "Button Click"
-    Private Sub Historical_Statistics_DropDownButton_Click(sender As Object, e As EventArgs)
+    Private Sub Historical_Statistics_DropDownButton_Click(sender As Object, e As EventArgs) Handles Historical_Statistics_DropDownButton.Click
         Dim Mode_String As String = User_Role
         Dim Module_Enable_Value As Integer
 
@@ -113,10 +113,10 @@ Partial Public Class Multi_Runtime
         User_List_DataTable.Rows.Add(Master_Signal, User_Name, User_CN_Name, User_Role, User_Card_No)
     End Sub
 
-    Private Sub Change_User_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Change_User_SimpleButton_Click(sender As Object, e As EventArgs) Handles Change_User_SimpleButton.Click
         ' While any document is open in the dock manager, the operator change is refused and
         ' nothing else runs.
-        Dim User_Exist_Signal As Boolean = Me.User_Management_DockManager.Documents.Count > 0
+        Dim User_Exist_Signal As Boolean = Me.WidgetView.Documents.Count > 0
         Dim Single_User_Mode_Signal As Boolean
         Dim Dockcontrol_Loading_Signal As Boolean
         Dim Drop_Form_Loading_Signal As Boolean

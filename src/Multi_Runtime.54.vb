@@ -136,7 +136,7 @@ Partial Public Class Multi_Runtime
 
     End Sub
 
-    Private Sub User_LabelControl_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub User_LabelControl_DoubleClick(sender As Object, e As EventArgs) Handles User_LabelControl.DoubleClick
 
     End Sub
 

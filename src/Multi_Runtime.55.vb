@@ -15,7 +15,7 @@ Partial Public Class Multi_Runtime
 
 #Region "Login"
 
-    Private Sub Login_User_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Login_User_SimpleButton_Click(sender As Object, e As EventArgs) Handles Login_User_SimpleButton.Click
         ' The dialog is disposed at the end of this block, so every value it returns is read
         ' inside it.
         Using Task_Login As New Task_Login(Logo_PictureEdit.Image, User_DataTable, Station_Login_Device, Card_Reader_DataTable, -1, User_List_DataTable)
@@ -57,17 +57,17 @@ Partial Public Class Multi_Runtime
 
 #Region "登入者列表"
 
-    Private Sub User_List_DropDownButton_ShowDropDownControl(sender As Object, e As ShowDropDownControlEventArgs)
+    Private Sub User_List_DropDownButton_ShowDropDownControl(sender As Object, e As ShowDropDownControlEventArgs) Handles User_List_DropDownButton.ShowDropDownControl
 
         User_List_GridControl.Visible = False
         User_List_PopupContainerControl.Visible = True
 
     End Sub
 
-    Private Sub RepositoryItemPopupContainerEdit2_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub RepositoryItemPopupContainerEdit2_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RepositoryItemPopupContainerEdit2.ButtonClick
 
         ' Logout is refused while any tabbed document is open.
-        Dim is_Opened_Document = TabbedView1.Documents.Count > 0
+        Dim is_Opened_Document = WidgetView.Documents.Count > 0
 
         If is_Opened_Document = True Then
 
@@ -131,7 +131,7 @@ Partial Public Class Multi_Runtime
 
     End Sub
 
-    Private Sub User_List_GridView_CustomDrawRowIndicator(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs)
+    Private Sub User_List_GridView_CustomDrawRowIndicator(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles User_List_GridView.CustomDrawRowIndicator
 
         ' '自動編號在RowIndicator
 

@@ -8,7 +8,7 @@ Partial Public Class Multi_Runtime
     ''' for confirmation. It then opens the settings dialog, either directly or after an extra
     ''' login, and finally requires a fresh login or offers a restart.
     ''' </summary>
-    Private Sub User_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub User_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles User_Settings_SimpleButton.Click
         ' Any control left in Runtime_Panel counts as work in progress, so settings stay
         ' closed until the panel is empty.
         Dim Display_Setting_Try As Boolean = Runtime_Panel.Controls.Count > 0

@@ -47,9 +47,9 @@ Imports HslControls
 Partial Class Multi_Runtime
    Inherits DevExpress.XtraEditors.XtraForm
 
-   Private Sub Parameter_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+   Private Sub Parameter_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Parameter_Settings_SimpleButton.Click
        ' Any open tabbed MDI page blocks the settings. Even a single page is enough to refuse.
-       Dim Status As Boolean = Me.XtraTabbedMdiManager1.Pages.Count > 0
+       Dim Status As Boolean = Me.MdiChildren.Length > 0
        '权限控制
        If Status Then
            XtraMessageBox.Show(rm.GetString("String_354846"), rm.GetString("String_23108"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -58,7 +58,7 @@ Partial Class Multi_Runtime
 
        ' The popup is hidden before the confirmation box so it does not stay over the modal
        ' prompt.
-       Me.PopupControlContainer1.HidePopup()
+       Me.System_Settings_PopupControlContainer.HidePopup()
 
        ' Cancel or closing the box leaves everything untouched. No device has been stopped at
        ' this point.
@@ -164,7 +164,7 @@ Partial Class Multi_Runtime
                    ' App_Run_Signal and Main_Timer stay off for the whole time the modal settings
                    ' dialog is open, while every device above is stopped.
                    App_Run_Signal = False
-                   Me.Main_Timer.Enabled = False
+                   Me.Device_Status_Scanner.Enabled = False
 
                    ' The third argument is always 0 here. The Using block disposes the dialog
                    ' after its result has been read.
@@ -184,7 +184,7 @@ Partial Class Multi_Runtime
                            App_Run_Signal = True
                            Call Me.Size_Change()
                            Call Me.Font_Change()
-                           Me.Main_Timer.Enabled = True
+                           Me.Device_Status_Scanner.Enabled = True
                        Else
                            'Application Restart
                            If XtraMessageBox.Show(rm.GetString("String_24020"), rm.GetString("String_23108"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
@@ -303,7 +303,7 @@ Partial Class Multi_Runtime
                                ' The main timer is off from here until the reload below
                                ' completes. It stays off if the restart prompt does not return
                                ' OK.
-                               Me.Main_Timer.Enabled = False
+                               Me.Device_Status_Scanner.Enabled = False
 
                                Using vCurrent_Settings As New Main_Settings(User_Name, User_Role, 0)
                                    vCurrent_Settings.ShowDialog()
@@ -316,7 +316,7 @@ Partial Class Multi_Runtime
                                        App_Run_Signal = True
                                        Call Me.Size_Change()
                                        Call Me.Font_Change()
-                                       Me.Main_Timer.Enabled = True
+                                       Me.Device_Status_Scanner.Enabled = True
                                    Else
                                        'Application Restart
                                        If XtraMessageBox.Show(rm.GetString("String_24020"), rm.GetString("String_23108"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
@@ -410,7 +410,7 @@ Partial Class Multi_Runtime
                        Current_User_Role = User_Role
                        Current_User_Level = User_Level
                        App_Run_Signal = False
-                       Me.Main_Timer.Enabled = False
+                       Me.Device_Status_Scanner.Enabled = False
 
                        Using vCurrent_Settings As New Main_Settings(User_Name, User_Role, 0)
                            vCurrent_Settings.ShowDialog()

@@ -21,10 +21,10 @@ Partial Public Class Multi_Runtime
     ''' best-effort basis and then hands the actual shutdown to a timer. Nothing is stopped unless
     ''' the operator confirms.
     ''' </summary>
-    Private Sub Close_System_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Close_System_SimpleButton_Click(sender As Object, e As EventArgs) Handles Close_System_SimpleButton.Click
 
         ' The popup is hidden first so it does not stay open behind the confirmation dialog.
-        Close_System_PopupContainerControl.HidePopup()
+        System_Settings_PopupControlContainer.HidePopup()
 
         ' Answering No, or closing the dialog, leaves everything running and changes no state.
         If MessageBox.Show(rm.GetString("Attention"), rm.GetString("Exit Multi-Runtime ?"), MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Yes Then
@@ -136,13 +136,13 @@ Partial Public Class Multi_Runtime
                         Store_Sqlite_Signal = False
 
                         ' Shutdown continues on the timer rather than inside this click handler.
-                        Close_System_Timer.Enabled = True
+                        Exit_Timer.Enabled = True
 
                     Catch ex As Exception
 
                         ' The timer is also started from the outer Catch, so an unexpected error
                         ' still leads to shutdown.
-                        Close_System_Timer.Enabled = True
+                        Exit_Timer.Enabled = True
 
                     End Try
 
@@ -362,7 +362,7 @@ Partial Public Class Multi_Runtime
 
                                 Store_Sqlite_Signal = False
 
-                                Close_System_Timer.Enabled = True
+                                Exit_Timer.Enabled = True
 
                             Catch ex As Exception
 

@@ -25,7 +25,7 @@ Partial Public Class Multi_Runtime
     ''' Runs when the exit timer fires; drops the station's hardware references and then closes the
     ''' form.
     ''' </summary>
-    Private Sub Exit_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Exit_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Exit_Timer.Elapsed
         ' Turned off first so the timer stops raising Elapsed while the form is closing.
         sender.Enabled = False
         Try

@@ -40,25 +40,6 @@ Partial Public Class Multi_Runtime
         If WidgetView.Documents.Count < 4 Then
             ' The caption joins the task ID and the caption with a dash. For example, Task_ID 2
             ' with caption "Line A" gives "2-Line A".
-            Document = TryCast(WidgetView.AddDocument(Task_ID.ToString & "-" & Caption, Nothing), Widget.Document)
-            ' Tag carries the task ID. The slot search below reads it back with CInt, so it must
-            ' stay an Integer.
-            Document.Tag = Task_ID
-            Document.Properties.AllowClose = DevExpress.Utils.DefaultBoolean.True
-            Dim Button_Image_Options As New CustomHeaderButtonImageOptions()
-            Dim Button_Appearance As New DevExpress.Utils.SerializableAppearanceObject()
-            Button_Image_Options.SvgImage = My.Resources.DragGrayDots
-            Button_Image_Options.SvgImageSize = New Size(15, 15)
-            Button_Appearance.Font = New Font("Microsoft Sans Serif", 9.0F, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-            Button_Appearance.ForeColor = Color.Red
-            ' The Use flags must be set, or the font and fore color in this appearance are not
-            ' applied to the button.
-            Button_Appearance.Options.UseFont = True
-            Button_Appearance.Options.UseForeColor = True
-            ' The button text joins User_Name with a fixed label, so each panel's stop button
-            ' shows which user it belongs to.
-            Document.CustomHeaderButtons.AddRange(New DevExpress.XtraBars.Docking2010.IButton() {
-            New CustomHeaderButton(User_Name & "-自動回船停止", True, Button_Image_Options, DevExpress.XtraBars.Docking2010.ButtonStyle.PushButton, "", -1, True, Nothing, True, False, True, Button_Appearance, Nothing, -1)})
             ' New DataTable(3) {} has an upper bound of 3, so it holds four tables at indexes 0 to
             ' 3. Order_Overview receives them by position, so the order Pset, Hotspot, Job, Step
             ' must stay as it is.
@@ -78,7 +59,25 @@ Partial Public Class Multi_Runtime
             Device_DataTable(3) = IO_Box_DataTable.Copy
             Device_DataTable(4) = Audio_DataTable.Copy
             ' Job_ID is passed as text. The form's own icon is handed over as a bitmap.
-            WidgetView.AddDocument(New Order_Overview(Order_DataTable, Device_DataTable, User_DataTable, Task_ID, Station_Order_Mode, User_Name, User_Role, Job_ID.ToString, Job_Code, Job_Extra_Code, Station_Name, Station_Login_Device, Me.Icon.ToBitmap), Nothing)
+            Document = TryCast(WidgetView.AddDocument(New Order_Overview(Order_DataTable, Device_DataTable, User_DataTable, Task_ID, Station_Order_Mode, User_Name, User_Role, Job_ID.ToString, Job_Code, Job_Extra_Code, Station_Name, Station_Login_Device, Me.Icon.ToBitmap), Task_ID.ToString & "-" & Caption), Widget.Document)
+            ' Tag carries the task ID. The slot search below reads it back with CInt, so it must
+            ' stay an Integer.
+            Document.Tag = Task_ID
+            Document.Properties.AllowClose = DevExpress.Utils.DefaultBoolean.True
+            Dim Button_Image_Options As New CustomHeaderButtonImageOptions()
+            Dim Button_Appearance As New DevExpress.Utils.SerializableAppearanceObject()
+            Button_Image_Options.SvgImage = My.Resources.DragGrayDots
+            Button_Image_Options.SvgImageSize = New Size(15, 15)
+            Button_Appearance.Font = New Font("Microsoft Sans Serif", 9.0F, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+            Button_Appearance.ForeColor = Color.Red
+            ' The Use flags must be set, or the font and fore color in this appearance are not
+            ' applied to the button.
+            Button_Appearance.Options.UseFont = True
+            Button_Appearance.Options.UseForeColor = True
+            ' The button text joins User_Name with a fixed label, so each panel's stop button
+            ' shows which user it belongs to.
+            Document.CustomHeaderButtons.AddRange(New DevExpress.XtraBars.Docking2010.IButton() {
+            New CustomHeaderButton(User_Name & "-自動回船停止", True, Button_Image_Options, DevExpress.XtraBars.Docking2010.ButtonStyle.PushButton, "", -1, True, Nothing, True, False, True, Button_Appearance, Nothing, -1)})
             ' Task_ID selects which set of Task_n handlers is attached. An ID outside 1 to 4 gets
             ' no handlers but still goes through the slot search below.
             Select Case Task_ID
@@ -89,119 +88,121 @@ Partial Public Class Multi_Runtime
                     ' GetEvent returns Nothing for an unknown name, and the next AddEventHandler
                     ' call then throws. Each handler must fit the EventHandler signature, or
                     ' AddEventHandler throws an ArgumentException.
-                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Task_Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Ready_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Ready_Event))
-                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Task_Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Finish_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Finish_Event))
-                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("DataTable_Upload_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("Task_DataTable_Upload", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     DataTable_Upload_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_DataTable_Upload_Event))
-                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Start_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Start_Used_Event))
-                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Standby_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Standby_Used_Event))
-                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Stop_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Stop_Used_Event))
-                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Enable_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Enable_Send_Event))
-                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Parameter_Transfer_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Parameter_Transfer_Event))
-                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Flash_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Flash_Send_Event))
-                    Dim Tool_Abort_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Abort_Job_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Abort_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Abort_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Abort_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Abort_Job_Event))
-                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Finish_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tool_Finish_Job_Event))
-                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     IO_Box_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_IO_Box_Output_Send_Event))
-                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tower_Light_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Tower_Light_Output_Send_Event))
                     Dim Audio_Act_Info As EventInfo = Order.GetType.GetEvent("Audio_Act_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Audio_Act_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_1_Audio_Act_Event))
                 Case 2
                     Dim Order As Order_Overview = CType(Document.Control, Order_Overview)
-                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Task_Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Ready_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Ready_Event))
-                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Task_Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Finish_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Finish_Event))
-                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("DataTable_Upload_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("Task_DataTable_Upload", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     DataTable_Upload_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_DataTable_Upload_Event))
-                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Start_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Start_Used_Event))
-                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Standby_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Standby_Used_Event))
-                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Stop_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Stop_Used_Event))
-                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Enable_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Enable_Send_Event))
-                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Parameter_Transfer_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Parameter_Transfer_Event))
-                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Flash_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Flash_Send_Event))
-                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Abort_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Abort_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Tool_Abort_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Abort_Job_Event))
+                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Finish_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tool_Finish_Job_Event))
-                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     IO_Box_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_IO_Box_Output_Send_Event))
-                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tower_Light_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Tower_Light_Output_Send_Event))
                     Dim Audio_Act_Info As EventInfo = Order.GetType.GetEvent("Audio_Act_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Audio_Act_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_2_Audio_Act_Event))
                 Case 3
                     Dim Order As Order_Overview = CType(Document.Control, Order_Overview)
-                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Task_Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Ready_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Ready_Event))
-                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Task_Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Finish_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Finish_Event))
-                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("DataTable_Upload_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("Task_DataTable_Upload", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     DataTable_Upload_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_DataTable_Upload_Event))
-                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Start_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Start_Used_Event))
-                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Standby_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Standby_Used_Event))
-                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Stop_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Stop_Used_Event))
-                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Enable_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Enable_Send_Event))
-                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Parameter_Transfer_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Parameter_Transfer_Event))
-                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Flash_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Flash_Send_Event))
-                    Dim Tool_Abort_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Abort_Job_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Abort_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Abort_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Abort_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Abort_Job_Event))
-                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Finish_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tool_Finish_Job_Event))
-                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     IO_Box_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_IO_Box_Output_Send_Event))
-                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tower_Light_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Tower_Light_Output_Send_Event))
                     Dim Audio_Act_Info As EventInfo = Order.GetType.GetEvent("Audio_Act_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Audio_Act_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_3_Audio_Act_Event))
                 Case 4
                     Dim Order As Order_Overview = CType(Document.Control, Order_Overview)
-                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Ready_Info As EventInfo = Order.GetType.GetEvent("Task_Ready_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Ready_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Ready_Event))
-                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Finish_Info As EventInfo = Order.GetType.GetEvent("Task_Finish_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Finish_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Finish_Event))
-                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("DataTable_Upload_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim DataTable_Upload_Info As EventInfo = Order.GetType.GetEvent("Task_DataTable_Upload", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     DataTable_Upload_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_DataTable_Upload_Event))
-                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Start_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Start_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Start_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Start_Used_Event))
-                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Standby_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Standby_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Standby_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Standby_Used_Event))
-                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Stop_Used_Info As EventInfo = Order.GetType.GetEvent("Tool_Stop_Used", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Stop_Used_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Stop_Used_Event))
-                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Enable_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Enable_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Enable_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Enable_Send_Event))
-                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Parameter_Transfer_Info As EventInfo = Order.GetType.GetEvent("Tool_Parameter_Transfer", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Parameter_Transfer_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Parameter_Transfer_Event))
-                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Flash_Send_Info As EventInfo = Order.GetType.GetEvent("Tool_Flash_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Flash_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Flash_Send_Event))
-                    Dim Tool_Abort_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Abort_Job_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Abort_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Abort_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Abort_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Abort_Job_Event))
-                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tool_Finish_Job_Info As EventInfo = Order.GetType.GetEvent("Tool_Finish_Job", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tool_Finish_Job_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tool_Finish_Job_Event))
-                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim IO_Box_Output_Send_Info As EventInfo = Order.GetType.GetEvent("IO_Box_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     IO_Box_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_IO_Box_Output_Send_Event))
-                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                    Dim Tower_Light_Output_Send_Info As EventInfo = Order.GetType.GetEvent("Tower_Light_Output_Send", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Tower_Light_Output_Send_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Tower_Light_Output_Send_Event))
                     Dim Audio_Act_Info As EventInfo = Order.GetType.GetEvent("Audio_Act_Event", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                     Audio_Act_Info.AddEventHandler(Order, New EventHandler(AddressOf Task_4_Audio_Act_Event))

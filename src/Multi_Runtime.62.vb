@@ -3,7 +3,6 @@ Imports System.Security.Cryptography
 Imports TELVIRIX.Core
 Imports HslCommunication
 Imports Core
-Imports Interop.MSScriptControl
 Imports Newtonsoft.Json
 Imports DevExpress.XtraBars.Docking2010.Base
 Imports DevExpress.XtraEditors.Filtering
@@ -130,7 +129,7 @@ Partial Public Class Multi_Runtime
                                     Tower_Light_Green_Status = 0
                                     Tower_Light_Buzzer_Status = 1
 
-                                    Tower_Light_Timer.Enabled = True
+                                    Buzzer_Timer.Enabled = True
 
                                 Case 1
                                     Tower_Light_Red_Status = 1
@@ -155,7 +154,7 @@ Partial Public Class Multi_Runtime
                                     ' Type 3 drives the buzzer with 2 instead of 1.
                                     Tower_Light_Buzzer_Status = 2
 
-                                    Tower_Light_Timer.Enabled = True
+                                    Buzzer_Timer.Enabled = True
 
                             End Select
 
@@ -230,7 +229,7 @@ Partial Public Class Multi_Runtime
     ''' 0, and the panel is disposed on the fifth tick. A count of 0 shows -1 and is disposed on the
     ''' first tick.
     ''' </summary>
-    Private Sub Task_1_Dispose_Delay_Elapsed(sender As Object, e As EventArgs)
+    Private Sub Task_1_Dispose_Delay_Elapsed(sender As Object, e As EventArgs) Handles Task_1_Dispose_Delay.Elapsed
         Dim Check As Boolean
         Dim TaskCount As Integer
         Dim C As Integer

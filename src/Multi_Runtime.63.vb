@@ -51,17 +51,17 @@ Partial Public Class Multi_Runtime
                             ' start event turns it back on.
                             Task_Tool_Inpos_Cycle_Scanner_1.Enabled = True
 
-                            Dim Is_Has_Document As Boolean = Me.DocumentManager1.View.Documents.Count > 0
+                            Dim Is_Has_Document As Boolean = Me.DocumentManager.View.Documents.Count > 0
                             If Is_Has_Document Then
-                                Dim Document_Count As Integer = Me.DocumentManager1.View.Documents.Count - 1
+                                Dim Document_Count As Integer = Me.DocumentManager.View.Documents.Count - 1
                                 Dim I1 As Integer = 0
                                 Do While I1 <= Document_Count
                                     ' The Tag must parse as an integer, and 1 marks an order view.
                                     ' Only the first order view gets the message.
-                                    Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager1.View.Documents(I1).Tag.ToString) = 1
+                                    Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager.View.Documents(I1).Tag.ToString) = 1
                                     If Is_Order_Document Then
                                         'Số Đơn hàng
-                                        Dim Goc_1 As Order_Overview = CType(Me.DocumentManager1.View.Documents(I1).Control, Order_Overview)
+                                        Dim Goc_1 As Order_Overview = CType(Me.DocumentManager.View.Documents(I1).Control, Order_Overview)
                                         Call Goc_1.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), True)
                                         Exit Do
                                     End If
@@ -97,7 +97,7 @@ Partial Public Class Multi_Runtime
     ''' Each tick handles only the first tool whose in-use value is 1, then leaves through Exit For.
     ''' Tools whose start value was not 1 are never polled.
     ''' </summary>
-    Private Sub Task_Tool_Inpos_Cycle_Scanner_1_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Task_Tool_Inpos_Cycle_Scanner_1_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Task_Tool_Inpos_Cycle_Scanner_1.Elapsed
         'Kiểm tra value 
         Dim Tool_Index_Count As Integer = Tool_In_Used.Length - 1
         For Tool_Index As Integer = 0 To Tool_Index_Count
@@ -122,16 +122,16 @@ Partial Public Class Multi_Runtime
                                 IO_Box_Output_Value(IBox_Detecting_Target_Index, Tool_Inpos_Output(Tool_Index) - 1) = 0
 
                                 'Kiểm tra các Pallette đang có trong ô Target đặt sản phẩm
-                                Dim Is_Update As Boolean = Me.DocumentManager1.View.Documents.Count > 0
+                                Dim Is_Update As Boolean = Me.DocumentManager.View.Documents.Count > 0
                                 If Is_Update Then
                                     'Nếu đã có sự thay đổi và vẫn còn là 1 đơn hàng đang được xử lý từ trước đến nay thì phải kiểm tra yều cầu bổ sung Tool đến Pallette đó
-                                    Dim Document_Count As Integer = Me.DocumentManager1.View.Documents.Count - 1
+                                    Dim Document_Count As Integer = Me.DocumentManager.View.Documents.Count - 1
                                     Dim Document_Index As Integer = 0
                                     Do While Document_Index <= Document_Count
-                                        Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager1.View.Documents(Document_Index).Tag.ToString) = 1
+                                        Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager.View.Documents(Document_Index).Tag.ToString) = 1
                                         If Is_Order_Document Then
                                             'Số Đơn hàng
-                                            Dim Goc_1 As Order_Overview = CType(Me.DocumentManager1.View.Documents(Document_Index).Control, Order_Overview)
+                                            Dim Goc_1 As Order_Overview = CType(Me.DocumentManager.View.Documents(Document_Index).Control, Order_Overview)
                                             Call Goc_1.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), False)
                                             Exit Do
                                         End If
@@ -142,15 +142,15 @@ Partial Public Class Multi_Runtime
                                 IO_Box_Output_Value(IBox_Detecting_Target_Index, Tool_Inpos_Output(Tool_Index) - 1) = 1
 
                                 'Kiểm tra các Pallette đang có trong ô Target đặt sản phẩm
-                                Dim Is_Update As Boolean = Me.DocumentManager1.View.Documents.Count > 0
+                                Dim Is_Update As Boolean = Me.DocumentManager.View.Documents.Count > 0
                                 If Is_Update Then
-                                    Dim Document_Count As Integer = Me.DocumentManager1.View.Documents.Count - 1
+                                    Dim Document_Count As Integer = Me.DocumentManager.View.Documents.Count - 1
                                     Dim Document_Index As Integer = 0
                                     Do While Document_Index <= Document_Count
-                                        Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager1.View.Documents(Document_Index).Tag.ToString) = 1
+                                        Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager.View.Documents(Document_Index).Tag.ToString) = 1
                                         If Is_Order_Document Then
                                             'Số Đơn hàng
-                                            Dim Goc_1 As Order_Overview = CType(Me.DocumentManager1.View.Documents(Document_Index).Control, Order_Overview)
+                                            Dim Goc_1 As Order_Overview = CType(Me.DocumentManager.View.Documents(Document_Index).Control, Order_Overview)
                                             Call Goc_1.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), True)
                                             Exit Do
                                         End If

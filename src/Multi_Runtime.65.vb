@@ -76,25 +76,25 @@ Partial Public Class Multi_Runtime
                                         Tower_Light_Green_Status = 0
                                         Tower_Light_Buzzer_Status = 1
                                         ' Only the count-0 branch starts the buzzer timer.
-                                        Tower_Light_Buzzer_Timer.Enabled = True
+                                        Buzzer_Timer.Enabled = True
                                     Case 1
                                         Tower_Light_Red_Status = 1
                                         Tower_Light_Yellow_Status = 0
                                         Tower_Light_Green_Status = 0
                                         Tower_Light_Buzzer_Status = 1
-                                        Tower_Light_Buzzer_Timer.Enabled = True
+                                        Buzzer_Timer.Enabled = True
                                     Case 2
                                         Tower_Light_Red_Status = 1
                                         Tower_Light_Yellow_Status = 1
                                         Tower_Light_Green_Status = 0
                                         Tower_Light_Buzzer_Status = 1
-                                        Tower_Light_Buzzer_Timer.Enabled = True
+                                        Buzzer_Timer.Enabled = True
                                     Case 3
                                         Tower_Light_Red_Status = 1
                                         Tower_Light_Yellow_Status = 1
                                         Tower_Light_Green_Status = 0
                                         Tower_Light_Buzzer_Status = 2
-                                        Tower_Light_Buzzer_Timer.Enabled = True
+                                        Buzzer_Timer.Enabled = True
                                 End Select
                                 Dim Status_Array_2(4) As Integer
                                 Status_Array_2(0) = Tower_Light_Red_Status
@@ -146,7 +146,7 @@ Partial Public Class Multi_Runtime
         End If
     End Sub
 
-    Private Sub Task_2_Dispose_Delay_Elapsed(sender As Object, e As EventArgs)
+    Private Sub Task_2_Dispose_Delay_Elapsed(sender As Object, e As EventArgs) Handles Task_2_Dispose_Delay.Elapsed
         Dim Documents_Count As Boolean = WidgetView.Documents.Count > 0
         If Documents_Count = True Then
             ' The upper bound is fixed before the loop. The Exit For below stops the loop straight

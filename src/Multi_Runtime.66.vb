@@ -12,7 +12,7 @@ Partial Public Class Multi_Runtime
 
     'Arraylist = Station für Werkzeug 
 
-    Private Sub Task_Tool_Inpos_Cycle_Scanner_2_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Task_Tool_Inpos_Cycle_Scanner_2_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Task_Tool_Inpos_Cycle_Scanner_2.Elapsed
         For Tool = 0 To Tool_In_Used.Length - 1
 
             If Tool_In_Used(Tool) = 2 Then

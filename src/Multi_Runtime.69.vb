@@ -15,7 +15,7 @@ Partial Public Class Multi_Runtime
     ''' panel and stops this timer. If no panel has tag 3, nothing is counted and the timer keeps
     ''' running.
     ''' </summary>
-    Private Sub Task_3_Dispose_Delay_Elapsed(sender As Object, e As System.EventArgs)
+    Private Sub Task_3_Dispose_Delay_Elapsed(sender As Object, e As System.EventArgs) Handles Task_3_Dispose_Delay.Elapsed
         If WidgetView.Documents.Count > 0 Then
             For index As Integer = 0 To WidgetView.Documents.Count - 1 Step 1
                 ' Panels are matched by a numeric Tag, so every document's Tag must parse as an
@@ -110,7 +110,7 @@ Partial Public Class Multi_Runtime
     ''' The input channel high means the tool is in position: close the output and hide the panel
     ''' message. Input low keeps the output on and the message shown.
     ''' </summary>
-    Private Sub Task_Tool_Inpos_Cycle_Scanner_3_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Task_Tool_Inpos_Cycle_Scanner_3_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Task_Tool_Inpos_Cycle_Scanner_3.Elapsed
         For j As Integer = 0 To Tool_In_Used.Length - 1 Step 1
             Dim Flag As Boolean = Tool_In_Used(j) = 3
             If Flag Then

@@ -22,7 +22,7 @@ Partial Public Class Multi_Runtime
         Rows = table.Select("Name like '" & Name & " " & "-" & "'")
 
         ' Data is returned only when exactly one row matches. Zero or several matches both give
-        ' the single-element "No Data" marker.
+        ' the single-element NumberDisplayName marker.
         Valid = Rows.Length = 1
         If Valid Then
             ReDim Data(Rows(0).ItemArray.Length - 1)
@@ -34,7 +34,7 @@ Partial Public Class Multi_Runtime
             Next
         Else
             ReDim Data(0)
-            Data(0) = "No Data"
+            Data(0) = NumberDisplayName
         End If
 
         Return Data
@@ -110,7 +110,7 @@ Partial Public Class Multi_Runtime
 
     ''' <summary>
     ''' Same matching rule as the barcode scanner: an exact "&lt;name without spaces&gt; -" match on
-    ''' a single row, otherwise "No Data".
+    ''' a single row, otherwise NumberDisplayName.
     ''' </summary>
     Private Function Read_Card_Reader_Data_From_DT(ByVal table As DataTable, ByVal Name As String) As String()
         Dim Rows As DataRow()
@@ -133,7 +133,7 @@ Partial Public Class Multi_Runtime
             Next
         Else
             ReDim Data(0)
-            Data(0) = "No Data"
+            Data(0) = NumberDisplayName
         End If
 
         Return Data
@@ -221,7 +221,7 @@ Partial Public Class Multi_Runtime
             Next
         Else
             ReDim Data(0)
-            Data(0) = "No Data"
+            Data(0) = NumberDisplayName
         End If
 
         Return Data

@@ -162,15 +162,15 @@ Partial Public Class Multi_Runtime
         Task_4_Dispose_Delay.Enabled = False
         Dim data() As Integer = CType(sender, Integer())
         Task_4_Finish_Count = data(1)
-        If DockManager_Multi_Task.Documents.Count > 0 Then
-            For Index = 0 To DockManager_Multi_Task.Documents.Count - 1
-                Dim this_active = DockManager_Multi_Task.Documents(Index)
+        If WidgetView.Documents.Count > 0 Then
+            For Index = 0 To WidgetView.Documents.Count - 1
+                Dim this_active = WidgetView.Documents(Index)
                 ' Tabs are matched by their Tag parsed as an integer, and 4 marks task 4.
                 If CInt(this_active.Tag.ToString) = 4 Then
                     Task_4_Name = this_active.Caption
                     ' The tooltip reads as caption, text 70011, count, then the suffix, for
                     ' example "Name" plus the text plus "3" plus the suffix.
-                    this_active.ToolTipTitle = Task_4_Name & LanguageChange.Text(70011) & Task_4_Finish_Count.ToString & LangPack.Array19(1)    'Name Count
+                    Task_4_ToolTip_Title = Task_4_Name & LanguageChange.Text(70011) & Task_4_Finish_Count.ToString & LangPack.Array19(1)    'Name Count
                     Task_4_Dispose_Delay.Enabled = True
                     ' Any count other than 0 or 5 only updates the tooltip and leaves the lamps as
                     ' they were.

@@ -148,7 +148,7 @@ Partial Public Class Multi_Runtime
     ''' Only the first position whose stored tool value equals 4 is checked on each tick. When
     ''' its input reads 1 the output and message are cleared; otherwise both are held on.
     ''' </summary>
-    Private Sub Task_Tool_Inpos_Cycle_Scanner_4_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Task_Tool_Inpos_Cycle_Scanner_4_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Task_Tool_Inpos_Cycle_Scanner_4.Elapsed
         Dim Registry_Active As Boolean
         Dim Module_Active As Boolean
         Dim Tool_Inpos_Input_Status As Boolean

@@ -120,7 +120,7 @@ Partial Public Class Multi_Runtime
     End Sub
     '====================== False Positive =========================
 
-    Private Sub WidgetView_DocumentClosing(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.Views.DocumentCancelEventArgs)
+    Private Sub WidgetView_DocumentClosing(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.Views.DocumentCancelEventArgs) Handles WidgetView.DocumentClosing
 
         ' Both answers cancel the view's own close. On Yes, closing goes only through the hosted
         ' panel's FormClose.
@@ -137,7 +137,7 @@ Partial Public Class Multi_Runtime
             Exit Sub
         End If
     End Sub
-    Private Sub WidgetView_DocumentActivated(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.Views.DocumentEventArgs)
+    Private Sub WidgetView_DocumentActivated(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.Views.DocumentEventArgs) Handles WidgetView.DocumentActivated
 
     End Sub
     Private Sub WidgetView_DocumentRemoved(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.Views.DocumentEventArgs) Handles WidgetView.DocumentRemoved
@@ -165,7 +165,7 @@ Partial Public Class Multi_Runtime
             End If
         End If
     End Sub
-    Private Sub WidgetView_EndDragging(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub WidgetView_EndDragging(ByVal sender As Object, ByVal e As EventArgs) Handles WidgetView.EndDragging
         '這裡只記錄目前位在左方四邊型標籤頁面的位置
         Dim temp_int, x, y As Integer
         ' The slots are rebuilt from scratch as four zeros, so any cell left without a document

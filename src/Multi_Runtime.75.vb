@@ -101,7 +101,7 @@ Partial Public Class Multi_Runtime
 
     End Sub
 
-    Private Sub Store_Sqlite_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Store_Sqlite_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Store_Sqlite_Database_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 

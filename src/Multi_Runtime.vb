@@ -1,3 +1,4 @@
+Imports System.ComponentModel
 Imports DevExpress.XtraBars
 Imports System.Data.SqlClient
 Imports System.Drawing.Text

@@ -6,7 +6,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Order_Overview
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private Sub Restart_Step_Timer_Elapsed(sender As Object, e As EventArgs)
+    Private Sub Restart_Step_Timer_Elapsed(sender As Object, e As EventArgs) Handles Restart_Step_Timer.Elapsed
         Dim i As Integer
 
         ' The count rises on every tick for any pset type. It is appended to the restart message
@@ -99,8 +99,8 @@ Partial Public Class Order_Overview
 
                 If Exists_Signal Then
                     Current_Step_Properties_PicFile = Image.FromFile(Full_File_Name)
-                    Width = Pset_Type01_Picture_PanelControl.Width
-                    Height = Pset_Type01_Picture_PanelControl.Height
+                    Width = Pset_Type01_Guidance_Panel.Width
+                    Height = Pset_Type01_Guidance_Panel.Height
 
                     ' The picture is copied into a bitmap the size of the panel so the source can
                     ' be disposed at once. Disposing it releases the file lock that Image.FromFile
@@ -112,11 +112,11 @@ Partial Public Class Order_Overview
                     Current_Step_Properties_PicFile.Dispose()
                     GC.Collect()
 
-                    Pset_Type01_Picture_PanelControl.BackgroundImage = Resize_Bitmap
-                    Pset_Type01_Picture_PanelControl.BackgroundImageLayout = ImageLayout.Stretch
+                    Pset_Type01_Guidance_Panel.BackgroundImage = Resize_Bitmap
+                    Pset_Type01_Guidance_Panel.BackgroundImageLayout = ImageLayout.Stretch
                 Else
-                    Pset_Type01_Picture_PanelControl.BackgroundImage = Nothing
-                    Pset_Type01_Picture_PanelControl.BackgroundImageLayout = ImageLayout.Stretch
+                    Pset_Type01_Guidance_Panel.BackgroundImage = Nothing
+                    Pset_Type01_Guidance_Panel.BackgroundImageLayout = ImageLayout.Stretch
                 End If
             Case 1
 
@@ -191,7 +191,7 @@ Partial Public Class Order_Overview
                 Pset_Type01_Tool_Name_LayoutControlItem.AppearanceItemCaption.BackColor = Color.Red
                 Pset_Type01_Tool1_Enable_Status_EmptySpaceItem.AppearanceItemCaption.BackColor = Color.DimGray
 
-                Pset_Type01_Picture_PanelControl.BackgroundImage = Nothing
+                Pset_Type01_Guidance_Panel.BackgroundImage = Nothing
             Case 1
 
         End Select

@@ -44,7 +44,7 @@ Partial Public Class Order_Overview
     ''' result, which is passed back as e.Result. The I/O, tool and store steps only happen when the
     ''' current Pset type is 0.
     ''' </summary>
-    Private Sub Pset_Finish_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Pset_Finish_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Pset_Finish_BackgroundWorker.DoWork
         Dim Param() As Object = e.Argument
         Dim Pset_Result As Boolean = Param(1)
         e.Result = Pset_Result

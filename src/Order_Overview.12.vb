@@ -27,7 +27,7 @@ Partial Public Class Order_Overview
     ''' on to the job-finish worker. Only Pset type 0 resets the tool signals and routes the step.
     ''' Any other type only clears Current_Pset_Status.
     ''' </summary>
-    Private Sub Pset_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Pset_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Pset_Finish_BackgroundWorker.RunWorkerCompleted
         Dim Modbus_IP_TCP_Connect_Signal As Boolean = e.Result
         Dim Pset_Type As Integer
         Dim Job_Status As Boolean

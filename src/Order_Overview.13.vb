@@ -14,7 +14,7 @@ Partial Public Class Order_Overview
 
 #End Region
 
-    Private Sub Job_Finish_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Job_Finish_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Job_Finish_BackgroundWorker.DoWork
         Dim SFC_Code As String
         Dim Task_Data_Table As DataTable
         Task_End_Datetime = Now
@@ -159,7 +159,7 @@ Partial Public Class Order_Overview
 
     End Sub
 
-    Private Sub Job_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Job_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Job_Finish_BackgroundWorker.RunWorkerCompleted
         Dim Job_Result As Boolean = e.Result
         If (Job_Result) Then
             Status_PictureEdit.Image = Job_Finish_Image

@@ -4,7 +4,7 @@ Imports System.ComponentModel
 Partial Public Class Order_Overview
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private Sub Release_Tool_Timer_Elapsed(sender As Object, e As EventArgs)
+    Private Sub Release_Tool_Timer_Elapsed(sender As Object, e As EventArgs) Handles Release_Tool_Timer.Elapsed
         Me.Pset_Type01_Cycle_Scanner.Enabled = False
         ' If the new step already uses the released tool, no stop is sent and the release index
         ' goes back to -1.
@@ -24,7 +24,7 @@ Partial Public Class Order_Overview
     ''' to the next step and 2 repeats the current one. Any other value runs no step and leaves
     ''' e.Result unset.
     ''' </summary>
-    Private Sub Step_Change_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Step_Change_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Step_Change_BackgroundWorker.DoWork
         Me.Hide_Status_FlyPanel_Timer.Enabled = False
         Current_Step_Restart_Count = 0
         Step_Read_Signal = True
@@ -81,7 +81,7 @@ Partial Public Class Order_Overview
         End Select
     End Sub
 
-    Private Sub Step_Change_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Step_Change_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Step_Change_BackgroundWorker.RunWorkerCompleted
         ' A step with properties of 0 or less keeps its Pset type and does not touch the Standby
         ' button.
         Dim Std_Step = Current_Step_Properties > 0

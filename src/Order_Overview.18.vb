@@ -206,7 +206,7 @@ Partial Public Class Order_Overview
                     ' Only the first signal of steps 1 and 2 stops the tool and the tightening
                     ' scanner. Later calls just return 5 or 6.
                     Current_Tool_Stop_Work_Signal = True
-                    Tighten_Cycle_Scanner.Enabled = False
+                    Pset_Type01_Cycle_Scanner.Enabled = False
                     Status = 1
                 Else
                     Status = 5
@@ -215,7 +215,7 @@ Partial Public Class Order_Overview
             Case 2
                 If First_Signal = True Then
                     Current_Tool_Stop_Work_Signal = True
-                    Tighten_Cycle_Scanner.Enabled = False
+                    Pset_Type01_Cycle_Scanner.Enabled = False
                     Status = 2
                 Else
                     Status = 6

@@ -20,7 +20,7 @@ Partial Public Class Order_Overview
                 ' The flag is cleared here, so one forced signal restarts the status timer only
                 ' once.
                 If Current_Force_Tool_Signal = True Then
-                    Tool_Status_Timer.Enabled = True
+                    Tool_Status_Scanner.Enabled = True
                     Current_Force_Tool_Signal = False
                 End If
 

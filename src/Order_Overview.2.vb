@@ -29,7 +29,7 @@ Partial Public Class Order_Overview
 
 #Region "Program Close"
 
-    Public Sub Dispose() Implements System.IDisposable.Dispose
+    Public Overloads Sub Dispose() Implements System.IDisposable.Dispose
         CType(Pset_Type01_NavigationPage, Control).BackgroundImage.Dispose()
         Job_NavigationPage.BackgroundImage.Dispose()
         Step_NavigationPage.BackgroundImage.Dispose()
@@ -47,7 +47,7 @@ Partial Public Class Order_Overview
         Pset_Type01_All_DataTable.Dispose()
         Pset01_Detail_DataTable.Dispose()
 
-        Job_Cycle_Scanner.Dispose()
+        Step_Start_Timer.Dispose()
         Work_Time_Display_Timer.Dispose()
         Step_Cycle_Scanner.Dispose()
         Pset_Type01_Cycle_Scanner.Dispose()
@@ -74,7 +74,7 @@ Partial Public Class Order_Overview
 
     Private Sub Initial_Timer()
 
-        With Job_Cycle_Scanner
+        With Step_Start_Timer
             .Enabled = False
         End With
 
@@ -110,7 +110,7 @@ Partial Public Class Order_Overview
             .Enabled = False
         End With
 
-        Job_Cycle_Scanner.Interval = 500
+        Step_Start_Timer.Interval = 500
         Work_Time_Display_Timer.Interval = 1000
         Step_Cycle_Scanner.Interval = 500
         Pset_Type01_Cycle_Scanner.Interval = 500
@@ -120,7 +120,7 @@ Partial Public Class Order_Overview
         Restart_Step_Timer.Interval = 5000
         Release_Tool_Timer.Interval = 2000
 
-        Job_Cycle_Scanner.SynchronizingObject = Me
+        Step_Start_Timer.SynchronizingObject = Me
         Work_Time_Display_Timer.SynchronizingObject = Me
         Step_Cycle_Scanner.SynchronizingObject = Me
         Pset_Type01_Cycle_Scanner.SynchronizingObject = Me
@@ -173,7 +173,7 @@ Partial Public Class Order_Overview
 
 #Region "Page Load"
 
-    Private Sub Order_Overview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Order_Overview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim Result_Code1 As Boolean = Me.Dispose_Signal = False
 
@@ -182,7 +182,7 @@ Partial Public Class Order_Overview
             'Enable Initial_Timer.
             Call Enable_AllTimers(Me, True)
 
-            Job_Cycle_Scanner.Enabled = True
+            Step_Start_Timer.Enabled = True
 
             Call Create_Pset01_All_DataTable()
 

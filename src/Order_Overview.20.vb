@@ -124,7 +124,7 @@ Partial Public Class Order_Overview
 
                 'Stop the tool until the next hotspot is ready
                 Current_IO_Stop_Work_Signal = True
-                Tool_Timer.Enabled = False
+                Pset_Type01_Cycle_Scanner.Enabled = False
                 Current_Tool_Ready_Signal = False
                 Current_Tool_Final_Enable = False
                 Current_Tool_Final_Disable = False
@@ -198,12 +198,12 @@ Partial Public Class Order_Overview
 
                         Current_Pset_Status = False
                         Current_Tool_Stop_Work_Signal = True
-                        Tool_Timer.Enabled = False
+                        Pset_Type01_Cycle_Scanner.Enabled = False
 
                         ' RunWorkerAsync throws if the worker is still running, so a busy worker
                         ' skips this job update.
-                        If Not Job_BackgroundWorker.IsBusy Then
-                            Job_BackgroundWorker.RunWorkerAsync(New Object() {Current_Job_Code, False})
+                        If Not Job_Finish_BackgroundWorker.IsBusy Then
+                            Job_Finish_BackgroundWorker.RunWorkerAsync(New Object() {Current_Job_Code, False})
                         End If
 
                         Job_Timer.Enabled = False
@@ -302,11 +302,11 @@ Partial Public Class Order_Overview
                         Case ""
 
                         Case ""
-                            Message_FlyoutPanel.OwnerControl = Hotspot_PanelControl
-                            Message_LabelControl.Text = rm.GetString("")
-                            Message_LabelControl.Appearance.BackColor = Color.White
+                            Bottom_Message_FlyoutPanel.OwnerControl = Hotspot_PanelControl
+                            Bottom_Message_LabelControl.Text = rm.GetString("")
+                            Bottom_Message_LabelControl.Appearance.BackColor = Color.White
                             Bottom_Message_LabelControl.Appearance.ForeColor = Color.Black
-                            Message_FlyoutPanel.ShowPopup()
+                            Bottom_Message_FlyoutPanel.ShowPopup()
                     End Select
 
                 ' Action 3 only shows the message; the tool is not disabled here.
@@ -315,11 +315,11 @@ Partial Public Class Order_Overview
                         Case ""
 
                         Case ""
-                            Message_FlyoutPanel.OwnerControl = Hotspot_PanelControl
-                            Message_LabelControl.Text = rm.GetString("")
+                            Bottom_Message_FlyoutPanel.OwnerControl = Hotspot_PanelControl
+                            Bottom_Message_LabelControl.Text = rm.GetString("")
                             Bottom_Message_LabelControl.Appearance.BackColor = Color.Red
-                            Message_LabelControl.Appearance.ForeColor = Color.Black
-                            Message_FlyoutPanel.ShowPopup()
+                            Bottom_Message_LabelControl.Appearance.ForeColor = Color.Black
+                            Bottom_Message_FlyoutPanel.ShowPopup()
                     End Select
             End Select
         End If

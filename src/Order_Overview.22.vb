@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Order_Overview
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private Sub Pset_Type01_Cycle_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Pset_Type01_Cycle_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Pset_Type01_Cycle_Scanner.Elapsed
         Dim Tool_Index As Integer = Current_Tool_Index
         If Not Current_Tool_Stop_Work_Signal Then
             Select Case Current_Tool_Connect_Status
@@ -155,16 +155,16 @@ Partial Public Class Order_Overview
         Starting_Condition_Detect = Detect_Flag
 
     End Function
-    Private Sub Hide_Pset_Type01_Disable_Reason_Timer_Elapsed(sender As System.Object, e As System.EventArgs)
+    Private Sub Hide_Pset_Type01_Disable_Reason_Timer_Elapsed(sender As System.Object, e As System.EventArgs) Handles Hide_Pset_Type01_Disable_Reason_Timer.Elapsed
         ' Disabling first makes this a one-shot hide.
         Hide_Pset_Type01_Disable_Reason_Timer.Enabled = False
         flyPanel_Pset_Type01_ToolStatus.HidePopup()
     End Sub
-    Private Sub Hide_Status_FlyPanel_Timer_Elapsed(sender As System.Object, e As System.EventArgs)
+    Private Sub Hide_Status_FlyPanel_Timer_Elapsed(sender As System.Object, e As System.EventArgs) Handles Hide_Status_FlyPanel_Timer.Elapsed
         Hide_Status_FlyPanel_Timer.Enabled = False
         Status_FlyPanel.HidePopup()
     End Sub
-    Private Sub Pset_Type01_Tool1_Connect_Status_EmptySpaceItem_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Pset_Type01_Tool1_Connect_Status_EmptySpaceItem_DoubleClick(sender As Object, e As EventArgs) Handles Pset_Type01_Tool1_Connect_Status_EmptySpaceItem.DoubleClick
 
         Tool_Information_Tool_ID_TextEdit.Text = Current_Tool_ID.ToString
         Tool_Information_Tool_Type_TextEdit.Text = Current_Tool_Type

@@ -5,7 +5,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class Order_Overview
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private Sub Pset_Type01_Tool1_Enable_Status_EmptySpaceItem_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Pset_Type01_Tool1_Enable_Status_EmptySpaceItem_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles Pset_Type01_Tool1_Enable_Status_EmptySpaceItem.DoubleClick
         Dim User_Screen_Access_num As Integer
         Dim Login As Task_Login
         Dim Login_Signal As Boolean
@@ -47,7 +47,7 @@ Partial Public Class Order_Overview
     ''' Records the next bolt as a 26-field string array and hands it to Tool_Data_Display. The
     ''' three branches build the same layout, so a change to one field must be made in all three.
     ''' </summary>
-    Private Sub Next_Bolt_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Next_Bolt_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Next_Bolt_BarButtonItem.ItemClick
         Dim Current_Role As String = User_Role
         Dim User_Screen_Access_num As Integer
         Dim Login As Task_Login
@@ -178,7 +178,7 @@ Partial Public Class Order_Overview
     ''' Matches the exact, case-sensitive status text. Any other value keeps the grid's default
     ''' appearance.
     ''' </summary>
-    Private Sub Pset_Type01_Result_GridView_RowCellStyle(sender As Object, e As RowCellStyleEventArgs)
+    Private Sub Pset_Type01_Result_GridView_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles Pset_Type01_Result_GridView.RowCellStyle
         If e.CellValue.ToString() = "Completed" Then
             e.Appearance.BackColor = Color.GreenYellow
             e.Appearance.ForeColor = Color.Green
@@ -193,7 +193,7 @@ Partial Public Class Order_Overview
     ''' <summary>
     ''' Same colour rules as the Pset_Type01 result grid, so the two handlers must change together.
     ''' </summary>
-    Private Sub Show_Job_Result_Pset_Type01_GridView_RowCellStyle(sender As Object, e As RowCellStyleEventArgs)
+    Private Sub Show_Job_Result_Pset_Type01_GridView_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles Show_Job_Result_Pset_Type01_GridView.RowCellStyle
         If e.CellValue.ToString() = "Completed" Then
             e.Appearance.BackColor = Color.GreenYellow
             e.Appearance.ForeColor = Color.Green

@@ -22,14 +22,14 @@ Partial Public Class Order_Overview
     ''' The page's Tag selects the branch: 1 is the job page, 2 the help page and 3 the video page.
     ''' Any other Tag leaves the header button unchanged, and a non-numeric Tag makes CInt throw.
     ''' </summary>
-    Private Sub Pset_Type01_Guide_XtraTabControl_SelectedPageChanged(sender As Object, e As TabPageChangedEventArgs)
+    Private Sub Pset_Type01_Guide_XtraTabControl_SelectedPageChanged(sender As Object, e As TabPageChangedEventArgs) Handles Pset_Type01_Guide_XtraTabControl.SelectedPageChanged
         Dim Tag As Integer = CInt(e.Page.Tag)
         Select Case Tag
             Case 1
                 CType(CType(Me, Order_Overview).Pset_Type01_Guide_XtraTabControl.CustomHeaderButtons(0), DevExpress.XtraEditors.Controls.EditorButton).Visible = False
                 ' The job page hides the header button and unloads any help PDF, so the viewer
                 ' does not keep showing the last document.
-                Pset_Type01_Help_PdfViewer.CloseDocument()
+                Pset_Type01_PdfViewer.CloseDocument()
             Case 2 'Help
                 Pset_Type01_Guide_XtraTabControl.CustomHeaderButtons(0).Visible = True
 
@@ -37,7 +37,7 @@ Partial Public Class Order_Overview
                 ' so a missing file leaves a visible but disabled button.
                 If File.Exists(Current_Pset_Help_Document) Then
                     CType(Me, Order_Overview).Pset_Type01_Guide_XtraTabControl.CustomHeaderButtons(0).Enabled = True
-                    Pset_Type01_Help_PdfViewer.LoadDocument(Current_Pset_Help_Document)
+                    Pset_Type01_PdfViewer.LoadDocument(Current_Pset_Help_Document)
                 Else
                     CType(Me, Order_Overview).Pset_Type01_Guide_XtraTabControl.CustomHeaderButtons(0).Enabled = False
                 End If
@@ -45,7 +45,7 @@ Partial Public Class Order_Overview
                 CType(CType(Me, Order_Overview).Pset_Type01_Guide_XtraTabControl.CustomHeaderButtons(0), DevExpress.XtraEditors.Controls.EditorButton).Visible = True
                 ' The PDF is closed on the video page too. Button state then follows only whether
                 ' the video file exists.
-                Pset_Type01_Help_PdfViewer.CloseDocument()
+                Pset_Type01_PdfViewer.CloseDocument()
 
                 If File.Exists(Current_Pset_Help_Video) Then
                     CType(Pset_Type01_Guide_XtraTabControl.CustomHeaderButtons(0), DevExpress.XtraEditors.Controls.EditorButton).Enabled = True
@@ -55,7 +55,7 @@ Partial Public Class Order_Overview
         End Select
     End Sub
 
-    Private Sub Pset_Type01_Guide_XtraTabControl_CustomHeaderButtonClick(sender As Object, e As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs)
+    Private Sub Pset_Type01_Guide_XtraTabControl_CustomHeaderButtonClick(sender As Object, e As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs) Handles Pset_Type01_Guide_XtraTabControl.CustomHeaderButtonClick
         Dim Footer_mode As Boolean
 
         ' Only an explicit Yes counts as confirmation. No leaves Footer_mode False and nothing

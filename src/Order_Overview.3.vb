@@ -131,22 +131,22 @@ Partial Public Class Order_Overview
         Side_Panel.Size = New Size(Me.Width / 6, Me.Height)
         ' Both title panels share one seventeenth of the height, so 340 px gives 20.
         Step_Title_Panel.Height = Me.Height / 17
-        Step_Title_Back_Panel.Height = Me.Height / 17
+        Step_Title_Panel.Height = Me.Height / 17
     End Sub
 
     Private Sub Pset_Type01_Guidance_Back_Panel_SizeChanged(sender As Object, e As EventArgs)
 
         ' Uses the same restart pattern, so the hotspot moves only after the guidance panel stops
         ' resizing.
-        Size_HotSpot_Timer.Enabled = False
-        Size_HotSpot_Timer.Enabled = True
+        Guidance_Size_Changed_Timer.Enabled = False
+        Guidance_Size_Changed_Timer.Enabled = True
 
     End Sub
 
-    Private Sub Guidance_Size_Changed_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Guidance_Size_Changed_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Guidance_Size_Changed_Timer.Elapsed
 
         ' Stops the timer so the hotspot is moved once per burst of size changes.
-        Size_HotSpot_Timer.Enabled = False
+        Guidance_Size_Changed_Timer.Enabled = False
         Move_Guidance_Hotspot()
 
     End Sub

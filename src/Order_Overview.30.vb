@@ -122,9 +122,7 @@ Partial Public Class Order_Overview
 
         If (Current_Job_Excel_Output_Signal = 3) Then
 
-            ' The license context has to be set before the ExcelPackage is created, because EPPlus
-            ' rejects packages made without it.
-            ExcelPackage.LicenseContext = OfficeOpenXml.LicenseContext.Commercial
+            ' EPPlus 4.5 (the version used) has no license context to set.
 
             '檢查Pset_Type01_All_DataTable裡面是否有資料
             If Pset_Type01_All_DataTable IsNot Nothing Then
@@ -134,7 +132,7 @@ Partial Public Class Order_Overview
 
                     Try
                         '宣告一個QueueEF.xlsx檔案package
-                        Using package As ExcelPackage = New ExcelPackage(My.Application.Info.DirectoryPath & "\Template\QueueEF.xlsx")
+                        Using package As ExcelPackage = New ExcelPackage(New System.IO.FileInfo(My.Application.Info.DirectoryPath & "\Template\QueueEF.xlsx"))
 
                             '讀取第一個worksheet
                             Dim worksheet As ExcelWorksheet = package.Workbook.Worksheets(0)
@@ -193,7 +191,7 @@ Partial Public Class Order_Overview
                             Temp_Excel_Output_Name = Current_Job_Code & "_" & Format(Now, "yyyyMMddHHmm")
                             ' The name has minute resolution, so two outputs for the same job code
                             ' within one minute get the same file name.
-                            package.SaveAs(Current_Job_Excel_Output_Path & "\Data\" & Temp_Excel_Output_Name & ".xlsx")
+                            package.SaveAs(New System.IO.FileInfo(Current_Job_Excel_Output_Path & "\Data\" & Temp_Excel_Output_Name & ".xlsx"))
                         End Using
                     Catch ex As Exception
                     End Try

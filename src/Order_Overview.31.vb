@@ -13,7 +13,7 @@ Partial Public Class Order_Overview
     ''' Moves the job back one step by passing 0 to the worker. Administrators skip the login, and
     ''' other users follow User_Module_Enable_Array(1).
     ''' </summary>
-    Private Sub Last_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Last_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Last_Step_BarButtonItem.ItemClick
         Dim User_Module_Enable As Integer
         Dim Role As String
         Dim Task_Login_Thd As Task_Login
@@ -95,7 +95,7 @@ Partial Public Class Order_Overview
     ''' Same flow as the previous-step handler, but it passes 1 to the worker and reads setting
     ''' index 2. Index 2 is also passed to Task_Login.
     ''' </summary>
-    Private Sub Next_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Next_Step_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Next_Step_BarButtonItem.ItemClick
         Dim User_Module_Enable As Integer
         Dim Role As String
 

@@ -7,7 +7,7 @@ Partial Public Class Order_Overview
     ''' User_Module_Enable_Array decides: 0 asks for a login first, 1 skips it, and any other value
     ''' does nothing.
     ''' </summary>
-    Private Sub Redo_Step_BarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Redo_Step_BarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles Redo_Step_BarButtonItem.ItemClick
         If User_Role = "" Then
             If Not Step_Read_Signal Then
                 ' The step is redone only while Step_Read_Signal is off and a step ID above zero
@@ -92,8 +92,7 @@ Partial Public Class Order_Overview
         End If
     End Sub
 
-    Private Sub Job_Result_BarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
-
+    Private Sub Job_Result_BarButtonItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles Show_Job_Result_BarButtonItem.ItemClick
     End Sub
 
 End Class

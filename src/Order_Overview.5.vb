@@ -9,7 +9,7 @@ Partial Public Class Order_Overview
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub Step_Start_Timer_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Step_Start_Timer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Step_Start_Timer.Elapsed
         Button_Display(False)
         Step_Read_Signal = True
         ' The timer is stopped so it cannot fire with the old interval while the new step loads.

@@ -62,7 +62,7 @@ Partial Public Class Order_Overview
         End If
     End Sub
 
-    Private Sub Abort_Job_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Abort_Job_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Abort_Job_BackgroundWorker.DoWork
         Dim Current_Step_ID As Integer = Me.Current_Step_ID
         Dim Current_Job_Step_Count As Integer = Me.Current_Job_Step_Count
         Dim Step_ID_Index As Integer = Current_Step_ID
@@ -74,7 +74,7 @@ Partial Public Class Order_Overview
             Check_Array(1) = 2
             ' Invoke waits for the UI thread, so all step marks are applied before the timers
             ' stop.
-            Me.Invoke(Sub() AccordionControlElement_Pic_Change(Check_Array))
+            Me.Invoke(Sub() AccordionControlElement_Pic_Change(Check_Array, Nothing))
             Step_ID_Index = Step_ID_Index + 1
         End While
         Me.Step_Start_Timer.Enabled = False

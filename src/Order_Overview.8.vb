@@ -54,7 +54,7 @@ Partial Public Class Order_Overview
         'CE  Send Tool IO Stop Work Signal.  
         Current_IO_Stop_Work_Signal = True
         ' The accordion is not re-enabled in this method.
-        AccordionControl1.Enabled = False
+        AccordionControl.Enabled = False
         i = 0
         ' Invoke blocks until the picture update has run on the UI thread. It passes the step ID
         ' with 0 as a two-element integer array.
@@ -90,9 +90,9 @@ Partial Public Class Order_Overview
             ' 2500.
             Dim enable_S_Delay As Boolean = S_Delay.TotalMilliseconds > 0
             If enable_S_Delay Then
-                Finish_Delay_Timer.Interval = S_Delay.TotalMilliseconds
+                Release_Tool_Timer.Interval = S_Delay.TotalMilliseconds
             Else
-                Finish_Delay_Timer.Interval = 1000
+                Release_Tool_Timer.Interval = 1000
             End If
 
             ' Field 10 holds "device,mode,volume". Any other part count clears device and mode and
@@ -125,7 +125,7 @@ Partial Public Class Order_Overview
     ''' <summary>
     ''' This runs off the UI thread and writes the shared redo count and result ID fields.
     ''' </summary>
-    Private Sub Pset_Start_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Pset_Start_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Pset_Start_BackgroundWorker.DoWork
         Dim Redo_Signal As Boolean = False
         ' Only 0 (read) and 1 (increment) are handled. Any other value leaves
         ' Current_Pset_Redo_Count unchanged with Redo_Signal False, and a Nothing argument throws.

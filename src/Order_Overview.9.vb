@@ -16,7 +16,7 @@ Partial Public Class Order_Overview
     ''' controls directly, so the worker must have been started from the UI thread for this event to
     ''' arrive there.
     ''' </summary>
-    Private Sub Pset_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Pset_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Pset_Start_BackgroundWorker.RunWorkerCompleted
 
         ' Result must be a non-empty numeric value; Nothing or text throws here. If the worker
         ' ended with an error, reading e.Result throws as well. Codes outside 0 to 7 match no case
@@ -184,7 +184,7 @@ Partial Public Class Order_Overview
                 Current_Step_Message_LabelControl.Text = rm.GetString("Restart_Count") & Current_Step_Restart_Count.ToString
 
                 ' This case leaves Standby_Signal unchanged while the restart timer runs.
-                Step_Restart_Timer.Enabled = True
+                Restart_Step_Timer.Enabled = True
 
             Case 5
 

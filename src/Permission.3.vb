@@ -46,7 +46,7 @@ Partial Public Class Permission
         Read_User_Data_From_DB = Users_DT
     End Function
 
-    Private Sub Permission_Load(sender As Object, e As EventArgs)
+    Private Sub Permission_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Card_Reader_Used Then
             Try
                 ' The settings array needs at least 11 entries, with entries 1 as an integer and 3
@@ -72,7 +72,8 @@ Partial Public Class Permission
                 User_Card_No = card_no
                 ' The reader event may arrive off the UI thread, so the result is handled through
                 ' Invoke on the form's thread, which also blocks this handler until it finishes.
-                Me.Invoke(New EventHandler(AddressOf Card_Reader_Done))
+                ' Sender and EventArgs both given: Mono's Invoke passes the arguments as they are.
+                Me.Invoke(New EventHandler(AddressOf Card_Reader_Done), Me, EventArgs.Empty)
         End Select
     End Sub
 
@@ -82,17 +83,17 @@ Partial Public Class Permission
         ' 0 and 1 are failures and 2 is success; any other result changes nothing.
         Select Case I
             Case 0
-                Permission_User_Name_TextEdit.Properties.Appearance.BackColor = Color.Red
+                Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.Red
                 Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.Red
                 Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Login_Status_0_str", CultureInfo)
                 Login_Signal = False
             Case 1
-                Permission_User_Name_TextEdit.Properties.Appearance.BackColor = Color.Red
+                Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.Red
                 Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.Red
                 Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("User_Card_No_Not_Found_Error_Str", CultureInfo)
                 Login_Signal = False
             Case 2
-                Permission_User_Name_TextEdit.Properties.Appearance.BackColor = Color.White
+                Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.White
                 Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.White
                 Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Login_Status_2_str", CultureInfo)
                 Login_Signal = True
@@ -109,7 +110,7 @@ Partial Public Class Permission
                 End Try
 
                 Me.Close()
-                Permission_Login_SimpleButton.Enabled = True
+                Permission_Confrim_SimpleButton.Enabled = True
         End Select
 
     End Sub

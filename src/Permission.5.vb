@@ -117,7 +117,7 @@ Partial Public Class Permission
         End If
         Text_Edit_Control.BackColor = Color.White
     End Sub
-    Private Sub Permission_User_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Permission_User_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Permission_User_Name_ComboBoxEdit.Leave
         Dim Text_Edit_Control As DevExpress.XtraEditors.TextEdit
         Text_Edit_Control = sender
         Dim Compare_Result As Boolean
@@ -127,7 +127,7 @@ Partial Public Class Permission
             Text_Edit_Control.Properties.Appearance.ForeColor = Color.Gray
         End If
     End Sub
-    Private Sub Permission_Password_TextEdit_Enter(sender As Object, e As EventArgs)
+    Private Sub Permission_Password_TextEdit_Enter(sender As Object, e As EventArgs) Handles Permission_Password_TextEdit.Enter
         Dim Text_Edit_Control As DevExpress.XtraEditors.TextEdit
         Text_Edit_Control = sender
         Dim Compare_Result As Boolean
@@ -139,7 +139,7 @@ Partial Public Class Permission
         End If
         Text_Edit_Control.BackColor = Color.White
     End Sub
-    Private Sub Permission_Password_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Permission_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Permission_Password_TextEdit.Leave
         Dim Text_Edit_Control As DevExpress.XtraEditors.TextEdit
         Text_Edit_Control = sender
         Dim Compare_Result As Boolean
@@ -150,7 +150,7 @@ Partial Public Class Permission
             Text_Edit_Control.Properties.PasswordChar = vbNullChar
         End If
     End Sub
-    Private Sub Permission_Password_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub Permission_Password_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Permission_Password_TextEdit.ButtonClick
         Dim Text_Edit_Control As DevExpress.XtraEditors.TextEdit
         Text_Edit_Control = sender
         Dim Compare_Result As Boolean

@@ -6,19 +6,19 @@ Imports DevExpress.XtraEditors
 Partial Public Class Permission
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Permission_Confrim_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Permission_Confrim_SimpleButton_Click(sender As Object, e As EventArgs) Handles Permission_Confrim_SimpleButton.Click
 
-        Dim Password_Verify As Boolean = Trim(Permission_Role_ComboBoxEdit.Text) = "Engineering" And Permission_Password_TextEdit.Text = "<ENGINEER_PASSWORD>"
+        Dim Password_Verify As Boolean = Trim(Permission_User_Name_ComboBoxEdit.Text) = "Engineering" And Permission_Password_TextEdit.Text = "<ENGINEER_PASSWORD>"
 
         If Not Password_Verify Then
 
-            Dim Login_Result As Integer = Manual_Input_Login(Permission_Role_ComboBoxEdit.Text, Permission_Password_TextEdit.Text)
+            Dim Login_Result As Integer = Manual_Input_Login(Permission_User_Name_ComboBoxEdit.Text, Permission_Password_TextEdit.Text)
 
             Select Case Login_Result
 
                 Case 0
 
-                    Permission_Role_ComboBoxEdit.Properties.Appearance.BackColor = Color.Red
+                    Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.Red
                     Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.Red
 
                     Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Login_Failed", CultureInfo)
@@ -27,7 +27,7 @@ Partial Public Class Permission
 
                 Case 1
 
-                    Permission_Role_ComboBoxEdit.Properties.Appearance.BackColor = Color.Red
+                    Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.Red
                     Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.Red
 
                     Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Password_Incorrect", CultureInfo)
@@ -36,7 +36,7 @@ Partial Public Class Permission
 
                 Case 2
 
-                    Permission_Role_ComboBoxEdit.Properties.Appearance.BackColor = Color.LawnGreen
+                    Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.LawnGreen
                     Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.LawnGreen
 
                     Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Login_Successful", CultureInfo)
@@ -57,7 +57,7 @@ Partial Public Class Permission
                     End Try
 
                     Me.Hide()
-                    Me.Owner.Enabled = True
+                    If Me.Owner IsNot Nothing Then Me.Owner.Enabled = True
 
             End Select
 
@@ -76,7 +76,7 @@ Partial Public Class Permission
 
         Me.User_Module_Display = "P,IP,Q,IVI,AD,CON,MN,M,R,T"
 
-        Permission_Role_ComboBoxEdit.Properties.Appearance.BackColor = Color.LawnGreen
+        Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.LawnGreen
         Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.LawnGreen
 
         Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Login_Successful", CultureInfo)
@@ -97,11 +97,11 @@ Partial Public Class Permission
         End Try
 
         Me.Hide()
-        Me.Owner.Enabled = True
+        If Me.Owner IsNot Nothing Then Me.Owner.Enabled = True
 
     End Sub
 
-    Private Sub Permission_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Permission_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Permission_Cancel_SimpleButton.Click
 
         Dim Confirm As DevExpress.XtraEditors.XtraMessageBoxArgs
         Dim Result As DialogResult
@@ -159,7 +159,7 @@ Partial Public Class Permission
 
     End Sub
 
-    Private Sub Permission_Keyboard_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Permission_Keyboard_SimpleButton_Click(sender As Object, e As EventArgs) Handles Permission_Keyboard_SimpleButton.Click
 
         Dim Is64Bit As Boolean = Environment.Is64BitOperatingSystem
 

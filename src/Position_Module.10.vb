@@ -6,16 +6,16 @@ Partial Public Class Position_Module
         Over1_Timer.Enabled = False
         Thread_Method_Set(Handle_Other_Data, True)
     End Sub
-    Private Sub Over2_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Over2_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Over2_Timer.Elapsed
         Thread_Method_Set(Over2_Timer, False)
         ReconnectTimer.Enabled = True
     End Sub
-    Private Sub Over3_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Over3_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Over3_Timer.Elapsed
         Over3_Timer.Enabled = False
         Thread_Method_Set(Send_AGV_To_Do, True)
         Reconnect_CMD_Timer.Enabled = True
     End Sub
-    Private Sub Over4_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Over4_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Over4_Timer.Elapsed
         Over4_Timer.Enabled = False
         Thread_Method_Set(Send_AGV_Data_To_Client, False)
         Reconnect_CMD_Timer.Enabled = True

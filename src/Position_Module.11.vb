@@ -11,7 +11,7 @@ Partial Public Class Position_Module
     ''' Reads one frame of four sensor readings, then fills Output_Value and, in Run_Mode 1,
     ''' In_Position.
     ''' </summary>
-    Private Sub Position_Module_Serial_Port_Communication_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs)
+    Private Sub Position_Module_Serial_Port_Communication_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles Position_Module_Serial_Port_Communication.DataReceived 
         Dim Receive_num As Integer
 
         If Close_Signal = False Then
@@ -255,7 +255,7 @@ Partial Public Class Position_Module
     ''' Sends the 8-byte keep-alive frame on each tick. Send errors are swallowed so the timer
     ''' thread keeps running.
     ''' </summary>
-    Private Sub Over_Timer_Elapsed(sender As Object, e As ElapsedEventArgs) '发送保活
+    Private Sub Over_Timer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Over_Timer.Elapsed '发送保活
         Try
 
             Send_Data(Keep_Alive_Bytes, 8)

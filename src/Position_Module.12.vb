@@ -10,7 +10,7 @@ Imports System.Management
 Partial Public Class Position_Module
     Implements IDisposable
 
-    Private Sub Keep_Alive_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Keep_Alive_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Keep_Alive_Timer.Elapsed
         ' The timer is switched off before sending, so each Elapsed sends one keep-alive; a failed
         ' send is ignored and the timer stays off.
         Keep_Alive_Timer.Enabled = False

@@ -2,7 +2,6 @@ Partial Public Class Position_Module
 
     Implements IDisposable
 
-    Public Property code As Integer
 
     Public Sub Dispose() Implements IDisposable.Dispose
         GC.SuppressFinalize(Me)
@@ -69,6 +68,11 @@ Partial Public Class Position_Module
                 Try
                     ' Started whether or not the endpoints above were built.
                     Keep_Alive_Timer.Start()
+                Catch ex As Exception
+                End Try
+                ' Connect the sensor sockets (as ReconnectTimer does for this type).
+                Try
+                    Position_Module_Connect_BackgroundWorker.RunWorkerAsync()
                 Catch ex As Exception
                 End Try
 

@@ -1,3 +1,4 @@
+Imports Position_Module_Type_Class = TELVIRIX.Position_Module.Module_Type
 Imports System.IO.Ports
 
 Partial Public Class Position_Module
@@ -20,7 +21,7 @@ Partial Public Class Position_Module
     ''' Runs when Exit_Timer fires, which Stop_Work enables only for Error_Code_95. Each branch
     ''' disables Exit_Timer first, so the handler acts once per enable.
     ''' </summary>
-    Private Sub Exit_Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub Exit_Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Exit_Timer.Elapsed
         Dim State As Boolean
         Select Case Position_Module_Type
             Case Position_Module_Type_Class.Error_Code_95

@@ -15,7 +15,7 @@ Partial Public Class Position_Module
     ''' On failure it sets code to 1 and enables a retry timer: Position_Module_Modbus_Timer for the
     ''' single serial port and the Modbus links, and ReconnectTimer for the V3 ports and sockets.
     ''' </summary>
-    Private Sub Position_Module_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Position_Module_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Position_Module_Connect_BackgroundWorker.DoWork
         Select Case Position_Module_Type
             Case Module_Type.Serial_Port
                 Try

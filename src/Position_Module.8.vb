@@ -132,7 +132,7 @@ Partial Public Class Position_Module
         Next
     End Sub
 
-    Private Sub Position_Module_Stop_Connect_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Position_Module_Stop_Connect_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Position_Module_Stop_Connect_BackgroundWorker.RunWorkerCompleted
         ' Connection checks resume only after the loop has released every connection.
         Connect_Check_Timer.Enabled = True
     End Sub

@@ -8,7 +8,7 @@ Imports TELVIRIX.SerialHandle
 
 Partial Public Class Position_Module : Implements IDisposable
 
-    Private Sub ReconnectTimer_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub ReconnectTimer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles ReconnectTimer.Elapsed
         ' Disabling the timer first stops further Elapsed events from starting a second reconnect
         ' while this one runs.
         ReconnectTimer.Enabled = False

@@ -103,7 +103,7 @@ Partial Public Class Position_Module_Test
     ''' Closing is always cancelled here unless Dispose_Signal is set. The form only goes away
     ''' through Dispose.
     ''' </summary>
-    Private Sub Position_Module_Test_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Position_Module_Test_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim YesNoResult As Boolean
 
         If Dispose_Signal = True Then
@@ -131,13 +131,13 @@ Partial Public Class Position_Module_Test
         End If
 
     End Sub
-    Private Sub Exit_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Exit_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Exit_Timer.Elapsed
         Exit_Timer.Enabled = False
         Dispose_Signal = True
         Me.Dispose()
     End Sub
 
-    Private Sub Position_Module_Test_Zero_Mode_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Position_Module_Test_Zero_Mode_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Position_Module_Test_Zero_Mode_ComboBoxEdit.SelectedIndexChanged
         Dim Temp_ComboBox As ComboBoxEdit
 
         ' Load_Signal keeps selection changes made during loading from being sent to the module.
@@ -185,7 +185,7 @@ Partial Public Class Position_Module_Test
         End If
     End Sub
 
-    Private Sub Clear_Zero_Data_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Clear_Zero_Data_SimpleButton_Click(sender As Object, e As EventArgs) Handles Clear_Zero_Data_SimpleButton.Click
         Dim XtraMessageBox_Test As XtraMessageBoxArgs
         Dim Dialog_Result As Boolean
 

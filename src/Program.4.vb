@@ -10,7 +10,7 @@ Partial Module Program
     ''' table's structure is read once before any column is added. The structure table is not
     ''' refreshed inside a loop, so every lookup compares against the state from before this run.
     ''' </summary>
-    Private Sub Check_Result_Database_Structure_BackgroundWorker_DoWork(sender As Object, e As Object)
+    Private Sub Check_Result_Database_Structure_BackgroundWorker_DoWork(sender As Object, e As Object) Handles Check_Result_Database_Structure_BackgroundWorker.DoWork
 
         Dim Job_Process_Data_Table As DataTable
         Dim Pset01_Detail_Data_Table As DataTable

@@ -7,7 +7,7 @@ Partial Module Program
     ''' Runs on a background worker against the temporary result database only. Each table is
     ''' checked separately. Missing columns are added and no column is ever removed or renamed.
     ''' </summary>
-    Private Sub Check_Temp_Result_Database_Structure_BackgroundWorker_DoWork(sender As Object, e As Object)
+    Private Sub Check_Temp_Result_Database_Structure_BackgroundWorker_DoWork(sender As Object, e As Object) Handles Check_Temp_Result_Database_Structure_BackgroundWorker.DoWork
         Dim Job_Process_Data_Database_Structure As DataTable = Get_Result_Database_Structure(TempResultDatabasePath, Result_Job_Process_Data_Database_TableName)
         ' The per-name scan runs only when the table has fewer columns than expected. A table that
         ' already has 29 or more columns is not inspected.

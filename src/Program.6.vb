@@ -26,7 +26,7 @@ Partial Module Program
     ''' provides Local_DataBase.db3 under Settings_Path when that file is absent. The sender and e
     ''' arguments are never read.
     ''' </summary>
-    Private Sub Check_Settings_Database_Structure_BackgroundWorker_DoWork(sender As Object, e As Object)
+    Private Sub Check_Settings_Database_Structure_BackgroundWorker_DoWork(sender As Object, e As Object) Handles Check_Settings_Database_Structure_BackgroundWorker.DoWork
 
 
 

@@ -20,7 +20,7 @@ Partial Module Program
             FileCopy(MyProductPath & "\" & Settings_DB_Name & ".db", Settings_Path & "\" & Settings_DB_Name & ".db")
         End If
         Dim File_Reset As SQLiteConnection
-        Dim Database_Path = "Data Source=" & Settings_Path & "\" & Settings_DB_Name & ".db"
+        Dim Database_Path As String = "Data Source=" & Settings_Path & "\" & Settings_DB_Name & ".db"
         File_Reset = New SQLiteConnection(Database_Path)
         Try
             File_Reset.Open()
@@ -76,7 +76,7 @@ Partial Module Program
         Add_Settings_Database_Column = False
         Dim Sql_Search As String
         Dim Connection As SQLiteConnection
-        Dim Database_Path = "Data Source=" & Settings_Path & "\" & Settings_DB_Name & ".db"
+        Dim Database_Path As String = "Data Source=" & Settings_Path & "\" & Settings_DB_Name & ".db"
         Connection = New SQLiteConnection(Database_Path)
         Dim Command As SQLiteCommand
         Try
@@ -106,7 +106,7 @@ Partial Module Program
         Update_New_Settings_Column_Database = False
         Dim Sql_Search As String, Sql_Code As String
         Dim Connection As SQLiteConnection
-        Dim Database_Path = "Data Source=" & Settings_Path & "\" & Settings_DB_Name & ".db"
+        Dim Database_Path As String = "Data Source=" & Settings_Path & "\" & Settings_DB_Name & ".db"
         Connection = New SQLiteConnection(Database_Path)
         Dim Command As SQLiteCommand
         Try

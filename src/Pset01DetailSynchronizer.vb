@@ -69,7 +69,7 @@ Public Class Pset01DetailSynchronizer
         Using sqliteConn As New SQLiteConnection(_sqliteConnStr)
             sqliteConn.Open()
             Dim sql = $"
-                SELECT  AutoIncrement, Id_Machine, Id_Detail, Id_Step_Machine, Content_Detail, IDCode, Code_WorkOrder, 
+                SELECT  [AutoIncrement], Id_Machine, Id_Detail, Id_Step_Machine, Content_Detail, IDCode, Code_WorkOrder, 
                         Product_Code, LOT_NO, Result, Time_Start_Detail, Complete_Time, Tong_Time, Operatior1, Operator2
                 FROM tBH_Pset01_DetaileSensorLog
                 WHERE StatusUp = 0

@@ -5,6 +5,11 @@ Public Class Pset03DetailSynchronizer
     Private ReadOnly _sqliteConnStr As String
     Private ReadOnly _sqlServerConnStr As String
 
+    Public Sub New(ByVal sqliteFilePath As String, ByVal sqlServerConnStr As String)
+        _sqliteConnStr = $"Data Source={sqliteFilePath};Version=3;"
+        _sqlServerConnStr = sqlServerConnStr
+    End Sub
+
     Public Sub SyncOnce(Optional maxCount As Integer = 1000)
         Dim dt = LoadPendingFromSqlite(maxCount)
         Dim noData = (dt Is Nothing OrElse dt.Rows.Count = 0)
@@ -162,11 +167,13 @@ SET IsUploaded = 1
 WHERE Number = @Number AND Day = @Day" '@對抗sql注入
 
             Using cmd As New SQLiteCommand(sql, sqliteConn)
-                cmd.Parameters.Add("@operatedtime", DbType.Int64)
+                cmd.Parameters.Add("@Number", DbType.String)
+                cmd.Parameters.Add("@Day", DbType.String)
 
 
                 For Each rowSource As DataRow In dt.Rows
-                    cmd.Parameters("@operatedtime").Value = CLng(rowSource("operatedtime"))
+                    cmd.Parameters("@Number").Value = rowSource("Number")
+                    cmd.Parameters("@Day").Value = rowSource("Day")
                     cmd.ExecuteNonQuery()
                 Next
             End Using

@@ -1,7 +1,7 @@
 Partial Public Class Socket_Tray_Test
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Socket_Tray_Test_Load(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_Test_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' 0 opens a digital I/O box and 1 opens a serial socket tray; any other value opens
         ' nothing.
         Select Case Socket_Tray_Type

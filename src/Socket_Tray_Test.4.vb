@@ -6,7 +6,7 @@ Partial Public Class Socket_Tray_Test
     Private Function Read_IO_Box_Data_From_DT(table As DataTable, Name As String) As String()
         ' Matching rows are looked up by Name, and the result is each column of that row as a
         ' string.
-        Dim rows = table.Select("([Name] = '" & Name & "'")
+        Dim rows = table.Select("([Name] = '" & Name & "')")
         ' Zero matches and duplicate matches both give the one-element message array instead
         ' of row data.
         Dim flag As Boolean = rows.Length = 1
@@ -89,7 +89,7 @@ Partial Public Class Socket_Tray_Test
         End If
     End Sub
 
-    Private Sub Socket_Tray_Input_No_SpintEdit_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_Input_No_SpintEdit_EditValueChanged(sender As Object, e As EventArgs) Handles Socket_Tray_Input_No_SpintEdit.EditValueChanged
         Dim spinEdit As DevExpress.XtraEditors.SpinEdit = DirectCast(sender, DevExpress.XtraEditors.SpinEdit)
         ' Edits made while the tray is disconnected are dropped and are not sent again when it
         ' connects.
@@ -153,7 +153,7 @@ Partial Public Class Socket_Tray_Test
         Next
     End Sub
 
-    Private Sub Socket_Tray_Test_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Socket_Tray_Test_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim flag As Boolean = MessageBox.Show(rm.GetString(""), rm.GetString(""), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK
         If Not flag Then
             ' Cancelling keeps the form open and stops nothing.

@@ -27,14 +27,14 @@ Public Class SplashScreen
             Else
                 ' With no logo file, the built-in logo is set only when the station's logo setting
                 ' reads "lcm" in any case; otherwise the designer's image stays.
-                Dim _Text As String = INI.GetStrFromINI("D:\Station_Info.ini", "Station_Info", "Station_Logo", $"{Application.StartupPath}\File\Parameter.ini")
+                Dim _Text As String = INI.GetStrFromINI("Station_Info", "Station_Logo", $"{Application.StartupPath}\File\Parameter.ini", "D:\Station_Info.ini")
                 Dim _station_name As String = _Text.ToLower
                 If _station_name = "lcm" Then
                     Main_Logo_PictureEdit.Image = My.Resources.BMS_Logo
                 End If
             End If
         Else
-            Dim _Text As String = INI.GetStrFromINI("D:\Station_Info.ini", "Station_Info", "Station_Logo", $"{Application.StartupPath}\File\Parameter.ini")
+            Dim _Text As String = INI.GetStrFromINI("Station_Info", "Station_Logo", $"{Application.StartupPath}\File\Parameter.ini", "D:\Station_Info.ini")
             Dim _station_name As String = _Text.ToLower
             If _station_name = "lcm" Then
                 Main_Logo_PictureEdit.Image = My.Resources.BMS_Logo

@@ -18,12 +18,12 @@ Partial Public Class Standard_Runtime
         Tool_Connect_Status(ID) = 0
 
         DeviceType = Tool_Type(ID)
-        If DeviceType <> VISION Then Exit Sub
+        If DeviceType <> Vision_Tool_Type Then Exit Sub
 
         ' The bound comes from Tool_Name, so Tool_Type and Tool_Connect_Status must be at least as
         ' long.
         For n = 0 To Tool_Name.Length - 1
-            If Tool_Type(n) = VISION Then
+            If Tool_Type(n) = Vision_Tool_Type Then
                 Tool_Connect_Status(n) = 0
             End If
         Next

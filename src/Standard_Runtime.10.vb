@@ -34,7 +34,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Calc_Sigama_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Calc_Sigama_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Calc_Sigama_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 

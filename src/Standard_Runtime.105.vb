@@ -151,7 +151,7 @@ Partial Public Class Standard_Runtime
 #End Region
 
 #Region "Redisplay Oval Events"
-    Private Sub Redisplay_Oval_Timer_5_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Redisplay_Oval_Timer_5_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Redisplay_Oval_Timer_5.Elapsed
         Dim ID As Integer
         Dim Current_Tool As Integer
         Dim Tool_Index As Integer

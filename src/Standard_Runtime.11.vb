@@ -12,7 +12,7 @@ Partial Public Class Standard_Runtime
     ' Define Tower_Light Parameter
 
 
-    Private Sub First_Run_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub First_Run_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles First_Run_Timer.Elapsed
 
         ' Disabling first keeps the timer from raising Elapsed again while this one-time startup
         ' work runs.

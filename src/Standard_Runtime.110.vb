@@ -242,7 +242,7 @@ Partial Public Class Standard_Runtime
     ''' <summary>
     ''' Runs on a System.Timers thread, not the UI thread.
     ''' </summary>
-    Private Sub Redisplay_Oval_Timer_6_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Redisplay_Oval_Timer_6_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Redisplay_Oval_Timer_6.Elapsed
         Dim i, j, j_max, Tool_ID As Integer
         Dim Index As Integer 'index of current hotspot to be displayed in ID array
         Dim Is_Exist As Boolean

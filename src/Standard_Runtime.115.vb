@@ -81,8 +81,8 @@ Partial Public Class Standard_Runtime
 
                 ' RunWorkerAsync throws if the worker is still busy, so a second abort while it
                 ' runs starts nothing.
-                If Not Me.Tool_7_BackgroundWorker.IsBusy Then
-                    Me.Tool_7_BackgroundWorker.RunWorkerAsync("Abort")
+                If Not Me.Pset_Finish_BackgroundWorker.IsBusy Then
+                    Me.Pset_Finish_BackgroundWorker.RunWorkerAsync("Abort")
                 End If
 
             Case 2
@@ -106,8 +106,8 @@ Partial Public Class Standard_Runtime
 
                 Current_Step_Data = Me.Tool_7_Data_MemoEdit.Text
 
-                If Not Me.Tool_7_BackgroundWorker.IsBusy Then
-                    Me.Tool_7_BackgroundWorker.RunWorkerAsync("Abort")
+                If Not Me.Pset_Finish_BackgroundWorker.IsBusy Then
+                    Me.Pset_Finish_BackgroundWorker.RunWorkerAsync("Abort")
                 End If
 
             Case 3
@@ -141,7 +141,7 @@ Partial Public Class Standard_Runtime
                 End Select
 
                 If Not Pset_Finish_BackgroundWorker.IsBusy Then
-                    Me.Tool_7_BackgroundWorker.RunWorkerAsync("Abort")
+                    Me.Pset_Finish_BackgroundWorker.RunWorkerAsync("Abort")
                 End If
 
             Case 4
@@ -167,7 +167,7 @@ Partial Public Class Standard_Runtime
                         Current_Step_Data = "Output Aborted"
                 End Select
 
-                If Not Me.Tool_7_BackgroundWorker.IsBusy Then
+                If Not Me.Pset_Finish_BackgroundWorker.IsBusy Then
                     Pset_Finish_BackgroundWorker.RunWorkerAsync("Abort")
                 End If
 
@@ -192,8 +192,8 @@ Partial Public Class Standard_Runtime
                     Current_Step_Data = "Pick Light Bit: " & Current_Pset_Pick_Light_Bit_Select.ToString() & ", Count: " & Current_Pset_Pick_Light_Count.ToString() & " - Aborted"
                 End If
 
-                If Not Me.Tool_7_BackgroundWorker.IsBusy Then
-                    Me.Tool_7_BackgroundWorker.RunWorkerAsync("Abort")
+                If Not Me.Pset_Finish_BackgroundWorker.IsBusy Then
+                    Me.Pset_Finish_BackgroundWorker.RunWorkerAsync("Abort")
                 End If
 
             Case 6
@@ -221,8 +221,8 @@ Partial Public Class Standard_Runtime
                     Current_Step_Data = "Aborted"
                 End If
 
-                If Not Me.Tool_7_BackgroundWorker.IsBusy Then
-                    Me.Tool_7_BackgroundWorker.RunWorkerAsync("Abort")
+                If Not Me.Pset_Finish_BackgroundWorker.IsBusy Then
+                    Me.Pset_Finish_BackgroundWorker.RunWorkerAsync("Abort")
                 End If
         End Select
 

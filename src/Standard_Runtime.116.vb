@@ -95,10 +95,10 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
 
-    Private Sub Redisplay_Oval_Timer_7_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Redisplay_Oval_Timer_7_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Redisplay_Oval_Timer_7.Elapsed
         ' The timer stays off while drawing and is turned back on only when drawing fails. It
         ' retries on its interval until the marker is drawn.
-        RedisplayOvalTimer7.Enabled = False
+        Redisplay_Oval_Timer_7.Enabled = False
         logger.Write("Redisplay_Oval_Timer_7_Elapsed")
         Dim tool_Index As Integer = DLL_Number.Barcode_Runtime
         Dim hotspot_Index As Integer = 0
@@ -120,7 +120,7 @@ Partial Public Class Standard_Runtime
         ' timer stays off.
         Dim is_oval_good As Boolean = Display_Hotspot_Oval_7(Current_Hotspot_ID(hotspot_Index))
         If is_oval_good = False Then
-            RedisplayOvalTimer7.Enabled = True
+            Redisplay_Oval_Timer_7.Enabled = True
         End If
     End Sub
 

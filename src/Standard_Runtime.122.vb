@@ -97,7 +97,7 @@ Partial Public Class Standard_Runtime
         LabelControl11.Appearance.BackColor = Alert_No
         Send_To_Barcode_Machine_Status_FlyPanel.ShowPopup()
     End Sub
-    Private Sub Hide_Status_FlyPanel_Timer_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Hide_Status_FlyPanel_Timer_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Hide_Status_FlyPanel_Timer.Elapsed
         ' The timer is turned off first, so each start hides the panel only once.
         Hide_Status_FlyPanel_Timer.Enabled = False
         Send_To_Barcode_Machine_Status_FlyPanel.Hide()

@@ -35,7 +35,7 @@ Imports DevExpress.Pdf
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Tower_Light_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Tower_Light_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Tower_Light_Start_BackgroundWorker.DoWork
         Try
             Tower_Light = New Tower_Light(Tower_Light_Device_Type, Tower_Light_Serial_PortName, 0)
             ' The handler is attached before Start_Work so that events raised while starting are
@@ -46,7 +46,7 @@ Partial Public Class Standard_Runtime
         End Try
     End Sub
 
-    Private Sub Tower_Light_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Tower_Light_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Tower_Light_Start_BackgroundWorker.RunWorkerCompleted
     End Sub
 
     Private Sub Tower_Light_CodeChangeCatched(c As Integer, Device_Index As Integer)

@@ -16,7 +16,7 @@ Partial Public Class Standard_Runtime
     ''' IO_Box_Output_Final_Signal is also set, and only to boxes marked connected, repeating about
     ''' every 50 ms.
     ''' </summary>
-    Private Sub IO_Box_Cycle_Output_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub IO_Box_Cycle_Output_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles IO_Box_Cycle_Output_BackgroundWorker.DoWork
         Do While IO_Box_Cycle_Output_Signal = True
             If IO_Box_Output_Final_Signal = True Then
                 ' IO_Box_Connected_Status must have at least as many entries as IO_Box.
@@ -29,7 +29,7 @@ Partial Public Class Standard_Runtime
             Thread.Sleep(50)
         Loop
     End Sub
-    Private Sub IO_Box_Cycle_Output_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub IO_Box_Cycle_Output_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles IO_Box_Cycle_Output_BackgroundWorker.RunWorkerCompleted
 
     End Sub
     ''' <summary>

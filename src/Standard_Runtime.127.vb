@@ -27,7 +27,7 @@ Partial Public Class Standard_Runtime
     ''' 3 resets the counter. Either action runs only after a Yes and either a granted login or
     ''' module rights. Tag 1 and any other tag do nothing.
     ''' </summary>
-    Private Sub ASD_Manual_Start_SpinEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub ASD_Manual_Start_SpinEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ASD_Manual_Start_SpinEdit.ButtonClick
 
         ' Tag is an Object, so the comparisons below are late-bound. A Tag that cannot convert to
         ' a number throws here.

@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub ASD_Data_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub ASD_Data_SimpleButton_Click(sender As Object, e As EventArgs) Handles ASD_Data_SimpleButton.Click
 
         Dim ASD_Status As ASD_Statistics
 
@@ -23,7 +23,7 @@ Partial Public Class Standard_Runtime
                 ' The handler is attached before Start_Vision_Camera so that connection events
                 ' raised while the camera starts are not lost. Types other than 0 leave
                 ' Vision(Index) as Nothing.
-                AddHandler Vision(Index).CodeChangedEvent, AddressOf Vision_CodeChangeCatched
+                AddHandler Vision(Index).CodeChanged, AddressOf Vision_CodeChangeCatched
 
                 Start_Vision_Camera(Vision(Index))
 

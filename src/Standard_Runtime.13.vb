@@ -377,11 +377,11 @@ Partial Public Class Standard_Runtime
                             Case 1
                                 Current_Step_Work_Time = Work_Time_Array(0)
                                 Current_Step_Over_Time_Action = 0
-                                Work_Time_Target = TimeSpan.Parse(Current_Step_Work_Time)
+                                Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
                             Case 2
                                 Current_Step_Work_Time = Work_Time_Array(0)
                                 Current_Step_Over_Time_Action = CInt(Work_Time_Array(1))
-                                Work_Time_Target = TimeSpan.Parse(Current_Step_Work_Time)
+                                Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
                         End Select
 
                         Current_Step_Finish_Delay = Step_Array(7)
@@ -391,9 +391,9 @@ Partial Public Class Standard_Runtime
                         ' uses 1000 ms.
                         Finish_Delay_Time = TimeSpan.Parse(Current_Step_Finish_Delay)
                         If Finish_Delay_Time.TotalMilliseconds > 0 Then
-                            Step_Finish_Delay_Timer.Interval = Finish_Delay_Time.TotalMilliseconds
+                            Step_Delay_Timer.Interval = Finish_Delay_Time.TotalMilliseconds
                         Else
-                            Step_Finish_Delay_Timer.Interval = 1000
+                            Step_Delay_Timer.Interval = 1000
                         End If
 
                         Audio_Array = Step_Array(10).Split(CChar(","))
@@ -450,7 +450,7 @@ Partial Public Class Standard_Runtime
                                         ' RunWorkerAsync throws if the worker is already busy.
                                         ' That exception is swallowed, so a worker that is still
                                         ' running is left as it is and not restarted.
-                                        Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                        Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                     Catch ex As Exception
                                     End Try
                             End Select
@@ -510,7 +510,7 @@ Partial Public Class Standard_Runtime
                                     Device_Status_XtraTabPage.PageVisible = False
                                     Clear_Device_Status()
                                     Try
-                                        Pset1_Work_BackgroundWorker.RunWorkerAsync(0)
+                                        Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                                     Catch ex As Exception
                                     End Try
 
@@ -527,7 +527,7 @@ Partial Public Class Standard_Runtime
                                         Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("<status key 1>", CultureInfo), Device_Status_NG_Byte)
                                     End If
                                     Try
-                                        Pset2_Work_BackgroundWorker.RunWorkerAsync(0)
+                                        Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                     Catch ex As Exception
                                     End Try
 
@@ -539,7 +539,7 @@ Partial Public Class Standard_Runtime
                                     Device_Status_XtraTabPage.PageVisible = False
                                     Clear_Device_Status()
                                     Try
-                                        Pset3_Work_BackgroundWorker.RunWorkerAsync(0)
+                                        Data_Output_BackgroundWorker.RunWorkerAsync(0)
                                     Catch ex As Exception
                                     End Try
 
@@ -551,7 +551,7 @@ Partial Public Class Standard_Runtime
                                     IO_Status_XtraTabPage.PageVisible = False
                                     Clear_Device_Status()
                                     Try
-                                        Pset4_Work_BackgroundWorker.RunWorkerAsync(0)
+                                        IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                     Catch ex As Exception
                                     End Try
 
@@ -563,7 +563,7 @@ Partial Public Class Standard_Runtime
                                     Device_Status_XtraTabPage.PageVisible = False
                                     Clear_Device_Status()
                                     Try
-                                        Pset5_Work_BackgroundWorker.RunWorkerAsync(0)
+                                        Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                     Catch ex As Exception
                                     End Try
 
@@ -611,18 +611,18 @@ Partial Public Class Standard_Runtime
                         Next
                     End If
 
-                    ' Clear requires Pset01_Overview_DataTable to exist already. This branch does
+                    ' Clear requires Tightening_Overview_DataTable to exist already. This branch does
                     ' not create it.
-                    Pset01_Overview_DataTable.Clear()
+                    Tightening_Overview_DataTable.Clear()
                     Insert_Not_Finish_Job_Data()
 
                     ' Start type 0 selects the job immediately. Start type 1 waits for
-                    ' Step_Start_Signal_Timer. Start type 2 leaves the job unselected.
+                    ' Job_Step_Select_Timer. Start type 2 leaves the job unselected.
                     Select Case Current_Job_Step_Start_Type
                         Case 0
                             Current_Job_Selected = True
                         Case 1
-                            Step_Start_Signal_Timer.Enabled = True
+                            Job_Step_Select_Timer.Enabled = True
                         Case 2
                     End Select
             End Select

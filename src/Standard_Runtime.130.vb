@@ -19,7 +19,7 @@ Partial Public Class Standard_Runtime
     ''' elapsed time counts ticks rather than reading the clock. On each tick it colours the time
     ''' caption and, once over the target, applies the configured over-time action.
     ''' </summary>
-    Private Sub Work_Time_Display_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Work_Time_Display_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Work_Time_Display_Timer.Elapsed
         Work_Time_Real = Work_Time_Real.AddSeconds(1)
         ' The display is refreshed after the increment, so the shown time includes this second.
         Invoke_Thread_Work_Timer()

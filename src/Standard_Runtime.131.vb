@@ -27,7 +27,7 @@ Partial Public Class Standard_Runtime
     ''' Acts only during a job. A running timer may be stopped; a stopped one may be re-enabled.
     ''' Neither time value is changed here.
     ''' </summary>
-    Private Sub Current_Work_Time_Display_SimpleLabelItem_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Current_Work_Time_Display_SimpleLabelItem_DoubleClick(sender As Object, e As EventArgs) Handles Current_Work_Time_Display_SimpleLabelItem.DoubleClick
         Dim XMB As XtraMessageBoxArgs
         Dim yes_no As Boolean
         Dim Timer_Enabled As Boolean
@@ -74,7 +74,7 @@ Partial Public Class Standard_Runtime
     ''' Argument 0 only reloads the count. Any other value leaves it as it was, but the result ID is
     ''' still reloaded.
     ''' </summary>
-    Private Sub Tool_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Tool_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Tool_Connect_BackgroundWorker.DoWork
         Dim Result As Integer
 10:     Result = CInt(e.Argument.ToString)
 
@@ -93,7 +93,7 @@ Partial Public Class Standard_Runtime
     ''' Step IDs start at 1, so step N uses Step_Device_Name(N - 1). NoDevice is True when that
     ''' entry is not "NONE", and only then are the step's tools checked.
     ''' </summary>
-    Private Sub Tool_Connect_BackgroundWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Tool_Connect_BackgroundWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Tool_Connect_BackgroundWorker.RunWorkerCompleted
         Dim Pic_Name As String
         Dim NoDevice As Boolean
 
@@ -204,7 +204,7 @@ Partial Public Class Standard_Runtime
     ''' Any type above 0 creates and pools a scanner, but only type 1 reports 1. Other types leave
     ''' the text box read-only.
     ''' </summary>
-    Private Sub Barcode_Scanner_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Barcode_Scanner_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Barcode_Scanner_Start_BackgroundWorker.DoWork
         Dim Device_Type As Integer
 
 10:     Device_Type = e.Argument
@@ -237,7 +237,7 @@ Partial Public Class Standard_Runtime
     ''' <summary>
     ''' Reading e.Result throws if DoWork raised an exception.
     ''' </summary>
-    Private Sub Barcode_Scanner_Start_BackgroundWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Barcode_Scanner_Start_BackgroundWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Barcode_Scanner_Start_BackgroundWorker.RunWorkerCompleted
         Dim Connection_Result As Integer
 10:     Connection_Result = e.Result
 20:     If Connection_Result = 1 Then

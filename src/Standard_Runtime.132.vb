@@ -48,7 +48,7 @@ Partial Public Class Standard_Runtime
 Break_Func:
     End Sub
 
-    Private Sub Barcode_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Barcode_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Barcode_TextEdit.KeyPress
         ' Chr(13) is the Enter key. Only device type 1 takes typed codes; other types ignore them.
         If e.KeyChar = Chr(13) Then
             If Barcode_Scanner_Device_Type = 1 Then

@@ -10,7 +10,7 @@ Partial Public Class Standard_Runtime
     ''' matches wins. If Barcode_Right is already True on entry, no row is checked, so the caller
     ''' has to clear it before each search.
     ''' </summary>
-    Private Sub Search_Barcode_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Search_Barcode_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Search_Barcode_BackgroundWorker.DoWork
         Dim identify As String = ""
         ' In mode 5 the code tested is one entry of the multi-barcode array. Otherwise it is
         ' Current_Barcode, but only for database type 0; any other type leaves identify empty.

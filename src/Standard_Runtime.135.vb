@@ -11,7 +11,7 @@ Partial Public Class Standard_Runtime
     ''' settings, extra barcodes, position check, finish outputs, pictures and first step. Check
     ''' mode 1 checks the barcode against the database and hands over to Barcode_Operate.
     ''' </summary>
-    Private Sub Search_Barcode_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Search_Barcode_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Search_Barcode_BackgroundWorker.RunWorkerCompleted
         Enter_Signal = False
         If Barcode_Right Then
             Select Case Station_Barcode_Check_Mode
@@ -335,12 +335,12 @@ Partial Public Class Standard_Runtime
                             If Not Job_In_Position Then
                                 If Current_Job_Signal_Device <> "" Then
                                     If Current_Job_Inpos_Lose_Action > 0 Then
-                                        ' A detected part starts Job_Inpos_Timer. A failed
+                                        ' A detected part starts Job_Cycle_Scanner. A failed
                                         ' check stops the load before any outputs are set or
                                         ' pages shown.
                                         If Job_Inpos_Detect(Current_Job_Signal_Device, Current_Job_Inpos_Selection_In_Used, Current_Job_Inpos_Selection_Value) Then
                                             Job_In_Position = True
-                                            Job_Inpos_Timer.Enabled = True
+                                            Job_Cycle_Scanner.Enabled = True
                                         Else
                                             Job_In_Position = False
                                             Job_Status_LabelControl.Text = rm.GetString("", CultureInfo)
@@ -739,7 +739,7 @@ Partial Public Class Standard_Runtime
                                                             ' while the worker is still busy. The exception is
                                                             ' swallowed, so a running worker is left as it is.
                                                             Try
-                                                                Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                                Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                     End Select
@@ -783,7 +783,7 @@ Partial Public Class Standard_Runtime
                                                                 Barcode_Receive_Status = 888
                                                             Case 2, 3, 4, 5
                                                                 Try
-                                                                    Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                                    Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                         End Select
@@ -813,14 +813,14 @@ Partial Public Class Standard_Runtime
                                                                     Next
                                                                 End If
                                                                 Try
-                                                                    Pset_Type0_BackgroundWorker.RunWorkerAsync(0)
+                                                                    Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                             Case 1
                                                                 Hide_Pset_Pages()
                                                                 Clear_Device_Status()
                                                                 Try
-                                                                    Pset_Type1_BackgroundWorker.RunWorkerAsync(0)
+                                                                    Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                             Case 2
@@ -830,35 +830,35 @@ Partial Public Class Standard_Runtime
                                                                     Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                                                                 End If
                                                                 Try
-                                                                    Pset_Type2_BackgroundWorker.RunWorkerAsync(0)
+                                                                    Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                             Case 3
                                                                 Hide_Pset_Pages()
                                                                 Clear_Device_Status()
                                                                 Try
-                                                                    Pset_Type3_BackgroundWorker.RunWorkerAsync(0)
+                                                                    Data_Output_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                             Case 4
                                                                 Hide_Pset_Pages()
                                                                 Clear_Device_Status()
                                                                 Try
-                                                                    Pset_Type4_BackgroundWorker.RunWorkerAsync(0)
+                                                                    IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                             Case 5
                                                                 Hide_Pset_Pages()
                                                                 Clear_Device_Status()
                                                                 Try
-                                                                    Pset_Type5_BackgroundWorker.RunWorkerAsync(0)
+                                                                    Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                             Case 6
                                                                 Hide_Pset_Pages()
                                                                 Clear_Device_Status()
                                                                 Try
-                                                                    Pset_Type6_BackgroundWorker.RunWorkerAsync(0)
+                                                                    Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                                                                 Catch ex As Exception
                                                                 End Try
                                                         End Select
@@ -900,13 +900,13 @@ Partial Public Class Standard_Runtime
                                             Current_Step_Code = Current_Job_Code
                                     End Select
                                     ' Start type 0 marks the job selected and type 1 enables
-                                    ' Step_Start_Timer. Type 2, like any other value, sets
+                                    ' Job_Step_Select_Timer. Type 2, like any other value, sets
                                     ' nothing here.
                                     Select Case Current_Job_Step_Start_Type
                                         Case 0
                                             Current_Job_Selected = True
                                         Case 1
-                                            Step_Start_Timer.Enabled = True
+                                            Job_Step_Select_Timer.Enabled = True
                                         Case 2
                                     End Select
                             End Select
@@ -1011,7 +1011,7 @@ Partial Public Class Standard_Runtime
                     Next
                 End If
                 Try
-                    Pset_Type0_BackgroundWorker.RunWorkerAsync(0)
+                    Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                 Catch ex As Exception
                 End Try
             Case 1
@@ -1019,7 +1019,7 @@ Partial Public Class Standard_Runtime
                 Hide_Pset_Pages()
                 Clear_Device_Status()
                 Try
-                    Pset_Type1_BackgroundWorker.RunWorkerAsync(0)
+                    Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                 Catch ex As Exception
                 End Try
             Case 2
@@ -1030,35 +1030,35 @@ Partial Public Class Standard_Runtime
                     Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                 End If
                 Try
-                    Pset_Type2_BackgroundWorker.RunWorkerAsync(0)
+                    Data_Input_BackgroundWorker.RunWorkerAsync(0)
                 Catch ex As Exception
                 End Try
             Case 3
                 Hide_Pset_Pages()
                 Clear_Device_Status()
                 Try
-                    Pset_Type3_BackgroundWorker.RunWorkerAsync(0)
+                    Data_Output_BackgroundWorker.RunWorkerAsync(0)
                 Catch ex As Exception
                 End Try
             Case 4
                 Hide_Pset_Pages()
                 Clear_Device_Status()
                 Try
-                    Pset_Type4_BackgroundWorker.RunWorkerAsync(0)
+                    IO_Work_BackgroundWorker.RunWorkerAsync(0)
                 Catch ex As Exception
                 End Try
             Case 5
                 Hide_Pset_Pages()
                 Clear_Device_Status()
                 Try
-                    Pset_Type5_BackgroundWorker.RunWorkerAsync(0)
+                    Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                 Catch ex As Exception
                 End Try
             Case 6
                 Hide_Pset_Pages()
                 Clear_Device_Status()
                 Try
-                    Pset_Type6_BackgroundWorker.RunWorkerAsync(0)
+                    Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                 Catch ex As Exception
                 End Try
         End Select

@@ -344,7 +344,7 @@ Partial Public Class Standard_Runtime
                                 Job_In_Position = True
                                 ' The timer is only switched on here, once the part has been
                                 ' confirmed in position.
-                                Job_Inpos_Timer.Enabled = True
+                                Job_Cycle_Scanner.Enabled = True
                             Else
                                 Job_In_Position = False
                                 Job_Status_LabelControl.Text = rm.GetString("", CultureInfo)
@@ -663,9 +663,9 @@ Partial Public Class Standard_Runtime
                             ' given a zero interval.
                             Dim Finish_Delay As TimeSpan = TimeSpan.Parse(Current_Step_Finish_Delay)
                             If Finish_Delay.TotalMilliseconds > 0 Then
-                                Step_Finish_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
+                                Step_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
                             Else
-                                Step_Finish_Delay_Timer.Interval = 1000
+                                Step_Delay_Timer.Interval = 1000
                             End If
 
                             ' Field 10 is "device,mode,volume". Any count other than three means
@@ -730,7 +730,7 @@ Partial Public Class Standard_Runtime
                                                     ' RunWorkerAsync throws if the worker is still busy.
                                                     ' The catch then leaves the running instance alone
                                                     ' instead of starting a second one.
-                                                    Job_Abort_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                    Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                         End Select
@@ -775,7 +775,7 @@ Partial Public Class Standard_Runtime
                                                     Next
                                                 End If
                                                 Try
-                                                    Tightening_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                    Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 1
@@ -786,7 +786,7 @@ Partial Public Class Standard_Runtime
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Manual_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                    Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 2
@@ -802,7 +802,7 @@ Partial Public Class Standard_Runtime
                                                     Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                                                 End If
                                                 Try
-                                                    Device_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                    Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 3
@@ -894,7 +894,7 @@ Partial Public Class Standard_Runtime
                                                     Barcode_Receive_Status = 888
                                                 Case 2, 3, 4, 5
                                                     Try
-                                                        Job_Abort_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                        Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                             End Select
@@ -925,7 +925,7 @@ Partial Public Class Standard_Runtime
                                                         Next
                                                     End If
                                                     Try
-                                                        Tightening_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                        Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 1
@@ -936,7 +936,7 @@ Partial Public Class Standard_Runtime
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Manual_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                        Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 2
@@ -950,7 +950,7 @@ Partial Public Class Standard_Runtime
                                                         Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                                                     End If
                                                     Try
-                                                        Device_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                        Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 3
@@ -1046,12 +1046,12 @@ Partial Public Class Standard_Runtime
                         End Select
 
                         ' Start type 0 marks the job as selected straight away, 1 starts
-                        ' Job_Start_Timer, and 2 leaves the start to some other trigger.
+                        ' Job_Step_Select_Timer, and 2 leaves the start to some other trigger.
                         Select Case Current_Job_Step_Start_Type
                             Case 0
                                 Current_Job_Selected = True
                             Case 1
-                                Job_Start_Timer.Enabled = True
+                                Job_Step_Select_Timer.Enabled = True
                             Case 2
                         End Select
                 End Select

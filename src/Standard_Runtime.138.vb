@@ -65,7 +65,7 @@ Partial Public Class Standard_Runtime
 
     End Function
 
-    Private Sub Barcode_TextEdit_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Barcode_TextEdit_DoubleClick(sender As Object, e As EventArgs) Handles Barcode_TextEdit.DoubleClick
         Dim Manual_Finished As Boolean
         Dim Temp_1 As Integer
         Dim temp_2 As Integer
@@ -104,7 +104,7 @@ Partial Public Class Standard_Runtime
 
                         Case 1
                             Try
-                                Job_Start_BackgroundWorker.RunWorkerAsync()
+                                Search_Barcode_BackgroundWorker.RunWorkerAsync()
                             Catch ex As Exception
 
                             End Try
@@ -112,7 +112,7 @@ Partial Public Class Standard_Runtime
 
                         Case 3
                             Try
-                                Job_Start_BackgroundWorker.RunWorkerAsync()
+                                Search_Barcode_BackgroundWorker.RunWorkerAsync()
                             Catch ex As Exception
 
                             End Try
@@ -136,7 +136,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Job_Extra_Abort_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Job_Extra_Abort_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Job_Extra_Abort_BackgroundWorker.DoWork
         Dim Port_Name As String
         Dim Job_Extra_Abort_String_1() As String
         Dim job_extra_path_string() As String
@@ -200,8 +200,8 @@ Partial Public Class Standard_Runtime
 
                     If Trim(Job_External_Path) <> "" Then
                         ' The path is polled every 2000 ms while a job runs.
-                        Job_External_Abort_Timer.Interval = 2000
-                        Job_External_Abort_Timer.Enabled = True
+                        Job_Abort_Scan.Interval = 2000
+                        Job_Abort_Scan.Enabled = True
                     End If
 
                 Case 4, 5
@@ -243,7 +243,7 @@ Partial Public Class Standard_Runtime
                     End Try
 
                 Case 3
-                    Job_External_Abort_Timer.Enabled = False
+                    Job_Abort_Scan.Enabled = False
 
                 Case 4, 5
                     Delay_Abort_Timer.Enabled = False
@@ -254,7 +254,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Job_Extra_Abort_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Job_Extra_Abort_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Job_Extra_Abort_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 End Class

@@ -9,7 +9,7 @@ Partial Public Class Standard_Runtime
     ''' SerialPort raises DataReceived on a secondary thread, so form controls must not be touched
     ''' directly from here.
     ''' </summary>
-    Private Sub Job_Abort_SerialPort_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs)
+    Private Sub Job_Abort_SerialPort_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles Job_Abort_SerialPort.DataReceived
 
         Dim dataExists As Boolean
         Dim iLen As Integer
@@ -56,7 +56,7 @@ Partial Public Class Standard_Runtime
                     Try
 
                         ' This only attaches the handler; it does not raise Job_External_Abort.
-                        AddHandler Me.Job_External_Abort, AddressOf Job_External_Abort_Done
+                        RaiseEvent Job_External_Abort(Me, EventArgs.Empty)
 
                     Catch ex As Exception
                     End Try

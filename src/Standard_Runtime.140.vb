@@ -8,7 +8,7 @@ Partial Public Class Standard_Runtime
     ''' the last, stores a result record for the active Pset type and moves the job to its last
     ''' step. Pset types other than 0 to 6 skip the record and keep the step number.
     ''' </summary>
-    Private Sub Job_External_Abort_Done(sender As Object, e As System.EventArgs)
+    Private Sub Job_External_Abort_Done(sender As Object, e As System.EventArgs) Handles Me.Job_External_Abort
         Dim Step_ID As Integer
         Dim Tool_Array_Index As Integer, Tool_Name_Index As Integer
         Dim Tool_Index As Integer
@@ -123,8 +123,8 @@ Partial Public Class Standard_Runtime
                 End Select
 
                 ' The worker is started only when idle. If it is busy, no new run is queued here.
-                If Current_Step_BackgroundWorker.IsBusy = False Then
-                    Current_Step_BackgroundWorker.RunWorkerAsync("")
+                If Pset_Finish_BackgroundWorker.IsBusy = False Then
+                    Pset_Finish_BackgroundWorker.RunWorkerAsync("")
                 End If
 
             Case 2
@@ -152,7 +152,7 @@ Partial Public Class Standard_Runtime
                 ' The step text comes from whatever is in the data-entry box at abort time.
                 Current_Step_Data = Data_In_TextEdit.Text
 
-                If Current_Step_BackgroundWorker.IsBusy = False Then
+                If Pset_Finish_BackgroundWorker.IsBusy = False Then
                     Pset_Finish_BackgroundWorker.RunWorkerAsync("")
                 End If
 
@@ -191,8 +191,8 @@ Partial Public Class Standard_Runtime
                         Current_Step_Data = ""
                 End Select
 
-                If Current_Step_BackgroundWorker.IsBusy = False Then
-                    Current_Step_BackgroundWorker.RunWorkerAsync("")
+                If Pset_Finish_BackgroundWorker.IsBusy = False Then
+                    Pset_Finish_BackgroundWorker.RunWorkerAsync("")
                 End If
 
             Case 4
@@ -222,8 +222,8 @@ Partial Public Class Standard_Runtime
                         Current_Step_Data = ""
                 End Select
 
-                If Current_Step_BackgroundWorker.IsBusy = False Then
-                    Current_Step_BackgroundWorker.RunWorkerAsync("")
+                If Pset_Finish_BackgroundWorker.IsBusy = False Then
+                    Pset_Finish_BackgroundWorker.RunWorkerAsync("")
                 End If
 
             Case 5
@@ -252,7 +252,7 @@ Partial Public Class Standard_Runtime
                 End If
 
                 If Pset_Finish_BackgroundWorker.IsBusy = False Then
-                    Current_Step_BackgroundWorker.RunWorkerAsync("")
+                    Pset_Finish_BackgroundWorker.RunWorkerAsync("")
                 End If
 
             Case 6
@@ -284,8 +284,8 @@ Partial Public Class Standard_Runtime
                     Current_Step_Data = ""
                 End If
 
-                If Current_Step_BackgroundWorker.IsBusy = False Then
-                    Current_Step_BackgroundWorker.RunWorkerAsync("")
+                If Pset_Finish_BackgroundWorker.IsBusy = False Then
+                    Pset_Finish_BackgroundWorker.RunWorkerAsync("")
                 End If
 
         End Select

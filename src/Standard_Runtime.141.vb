@@ -21,7 +21,7 @@ Partial Public Class Standard_Runtime
 
 
 #Region "Job Abort Scan"
-    Private Sub Job_Abort_Scan_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Job_Abort_Scan_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Job_Abort_Scan.Elapsed
 
         ' Includes subfolders; the .done match ignores letter case.
         Dim Done As Boolean = (From filename In Directory.GetFiles(Job_External_Path, "*.*", SearchOption.AllDirectories).Where(Function(file) file.ToLower().EndsWith(".done")) Select Text = filename).Any
@@ -29,7 +29,7 @@ Partial Public Class Standard_Runtime
         If Done Then
 
             ' Invoke waits for the UI thread, so the clock stops before any file is reported.
-            Me.Invoke(New MethodInvoker(Sub() Stop_Clock(Job_Timer, False)))
+            Me.Invoke(New MethodInvoker(Sub() Stop_Clock(Work_Time_Display_Timer, False)))
 
             Dim Dirs As String = Job_External_Path
             ' Top folder only, and every file there is reported, whatever its extension.

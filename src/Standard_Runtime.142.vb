@@ -20,7 +20,7 @@ Imports DevExpress.XtraGrid
 Partial Public Class Standard_Runtime
     Inherits XtraForm
 
-    Private Sub Delay_Abort_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Delay_Abort_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Delay_Abort_Timer.Elapsed
         ' The timer is stopped first so it does not raise this event again while the handler runs
         ' or waits on the login dialog.
         Delay_Abort_Timer.Enabled = False

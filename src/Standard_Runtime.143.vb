@@ -17,7 +17,7 @@ Partial Public Class Standard_Runtime
     ''' completed handler then uses on the UI thread. An argument of 1 counts a redo, 0 only
     ''' rereads, and any other value leaves the redo count as it was.
     ''' </summary>
-    Private Sub Action_Confirm_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Action_Confirm_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Action_Confirm_BackgroundWorker.DoWork
         Dim Comport_Status As Integer = e.Argument.ToString
         If Comport_Status = 1 Then
             ' Read, add one, then write back, so the stored count and the field match. For
@@ -36,7 +36,7 @@ Partial Public Class Standard_Runtime
     ''' Loads the next step's screen and picture once the confirm worker has refreshed the redo
     ''' count and result ID.
     ''' </summary>
-    Private Sub Action_Confirm_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Action_Confirm_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Action_Confirm_BackgroundWorker.RunWorkerCompleted
         Reset(1)
         Dim pset_type As Integer = Current_Pset_Type
         Select Case pset_type
@@ -79,7 +79,7 @@ Partial Public Class Standard_Runtime
     ''' Completes a timed step only for confirm types 1 and 2, once Work_Time_Real reaches the delay
     ''' time. Types 0 and 3 wait for the confirm tile.
     ''' </summary>
-    Private Sub Pset_Type02_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Pset_Type02_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Pset_Type02_Timer.Elapsed
         Dim Pset_Type As Integer = Current_Pset_Type
         If Pset_Type = 1 Then
             Dim Confirm_Type As Integer = Current_Pset_Confirm_Type
@@ -138,7 +138,7 @@ Partial Public Class Standard_Runtime
     ''' Manual confirm. Does nothing while the confirm worker is still busy, so a step is stored at
     ''' most once per run.
     ''' </summary>
-    Private Sub Pset_Type02_Confirm_TileItem_ItemClick(sender As Object, e As TileItemEventArgs)
+    Private Sub Pset_Type02_Confirm_TileItem_ItemClick(sender As Object, e As TileItemEventArgs) Handles Pset_Type02_Confirm_TileItem.ItemClick
         Dim Comport_Is_Open As Boolean = Not Action_Confirm_BackgroundWorker.IsBusy
         If Comport_Is_Open = True Then
             Pset_Type02_Timer.Enabled = False
@@ -184,7 +184,7 @@ Partial Public Class Standard_Runtime
     ''' <summary>
     ''' Same redo and result ID refresh as the confirm worker, but for data input steps.
     ''' </summary>
-    Private Sub Data_Input_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Data_Input_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Data_Input_BackgroundWorker.DoWork
         Dim Comport_Status As Integer = e.Argument.ToString
         If Comport_Status = 1 Then
             Current_Pset_Redo_Count = Read_Redo_Count_From_Database(Current_Job_ID, Current_Step_ID) + 1
@@ -195,7 +195,7 @@ Partial Public Class Standard_Runtime
         Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
     End Sub
 
-    Private Sub Data_Input_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Data_Input_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Data_Input_BackgroundWorker.RunWorkerCompleted
         Reset(2)
         ' The device status is changed only when Remote_DatabaseType is 0.
         If Remote_DatabaseType = 0 Then

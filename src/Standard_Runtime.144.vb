@@ -27,7 +27,7 @@ Partial Public Class Standard_Runtime
     ''' Handles the operator's confirm on a type-03 step. What is read depends on
     ''' Current_Pset_Data_In_Type: the job code, the step code, the material list, or nothing.
     ''' </summary>
-    Private Sub Pset_Type03_Confirm_Enter_TileItem_ItemClick(sender As Object, e As TileItemEventArgs)
+    Private Sub Pset_Type03_Confirm_Enter_TileItem_ItemClick(sender As Object, e As TileItemEventArgs) Handles Pset_Type03_Confirm_Enter_TileItem.ItemClick
 
         Dim Parameters As String()
 
@@ -167,7 +167,7 @@ Partial Public Class Standard_Runtime
                 ' RunWorkerAsync throws if the worker is still busy. The exception is caught, so a
                 ' confirm made during a running check starts no second check.
                 Try
-                    Me.BackgroundWorker1.RunWorkerAsync("Check_Step_Job_Data")
+                    Me.Pset_Finish_BackgroundWorker.RunWorkerAsync("Check_Step_Job_Data")
                 Catch ex As Exception
                 End Try
 

@@ -17,7 +17,7 @@ Partial Public Class Standard_Runtime
     ''' <summary>
     ''' Only input types 3 and 4 act here. Any other type makes this click do nothing.
     ''' </summary>
-    Private Sub Pset_Type03_Data_Enter_SimpleButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Pset_Type03_Data_Enter_SimpleButton_Click(sender As System.Object, e As System.EventArgs) Handles Pset_Type03_Data_Enter_SimpleButton.Click
         Dim Data_input_type As Integer = Current_Pset_Data_In_Type
         Dim Data_To_Database As String
         Select Case Data_input_type
@@ -171,7 +171,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Data_Output_BackgroundWorker_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Data_Output_BackgroundWorker_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Data_Output_BackgroundWorker.RunWorkerCompleted
         Reset(3)
 
         ' The device status is changed only when Remote_DatabaseType is 0.
@@ -231,7 +231,7 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
 
-    Private Sub Pset_Type04_Show_Export_TileItem_ItemClick(sender As System.Object, e As DevExpress.XtraEditors.TileItemEventArgs)
+    Private Sub Pset_Type04_Show_Export_TileItem_ItemClick(sender As System.Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles Pset_Type04_Show_Export_TileItem.ItemClick
         Dim Current_Pset_Data_Name_Array() As String
         Current_Pset_Data_Name_Array = Read_Export_Signal_Data_From_Database()
 

@@ -8,7 +8,7 @@ Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
 
-    Private Sub Pset_Type04_Confirm_Export_TileItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.TileItemEventArgs)
+    Private Sub Pset_Type04_Confirm_Export_TileItem_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.TileItemEventArgs) Handles Pset_Type04_Confirm_Export_TileItem.ItemClick
         Dim Result_Array As String()
         Result_Array = Read_Export_Signal_Data_From_Database()
 
@@ -144,7 +144,7 @@ Partial Public Class Standard_Runtime
         End Try
         Return Result_Array
     End Function
-    Private Sub IO_Work_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub IO_Work_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles IO_Work_BackgroundWorker.DoWork
 
         ' The argument must be a numeric string, or CInt throws on the worker thread.
         Select Case CInt(e.Argument.ToString)
@@ -165,7 +165,7 @@ Partial Public Class Standard_Runtime
     ''' The worker was started from the form, so this handler runs on the UI thread and may
     ''' touch controls.
     ''' </summary>
-    Private Sub IO_Work_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub IO_Work_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles IO_Work_BackgroundWorker.RunWorkerCompleted
         Reset(4)
         If Current_Pset_Type = 4 Then
             Select_Pset_Type05(Current_Step_Properties, Current_Barcode, Current_Step_Screen_Message)
@@ -205,7 +205,7 @@ Partial Public Class Standard_Runtime
         End If
 
     End Sub
-    Private Sub Pick_Light_Work_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Pick_Light_Work_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Pick_Light_Work_BackgroundWorker.DoWork
         Dim Return_Value As Integer
         ' Values other than 0 and 1 skip the redo count and only refresh the result ID below.
         Return_Value = CInt(e.Argument.ToString)

@@ -326,7 +326,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Pset_Type07_Start_Act_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs)
+    Private Sub Pset_Type07_Start_Act_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles Pset_Type07_Start_Act_TileItem.ItemClick
 
         ' The click does nothing while the camera is disconnected. Disabling the tile stops a
         ' second click from starting it again.
@@ -346,7 +346,7 @@ Partial Public Class Standard_Runtime
 
 #Region "02. Pset Type 07 Play Finish"
 
-    Private Sub Pset_Type07_Finish_TileItem_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.TileItemEventArgs)
+    Private Sub Pset_Type07_Finish_TileItem_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.TileItemEventArgs) Handles Pset_Type07_Finish_TileItem.ItemClick
 
         Pset_Type07_VisionControl.Visible = False
 

@@ -5,7 +5,7 @@ Partial Public Class Standard_Runtime
 
     'Timer起始狀態
 
-    Private Sub Pset_Type07_Force_Finish_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs)
+    Private Sub Pset_Type07_Force_Finish_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles Pset_Type07_Force_Finish_TileItem.ItemClick
         Dim Login_Form As Permission
         Dim LoginSignal As Boolean
 
@@ -114,7 +114,7 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
 
-    Private Sub Vision_Act_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Vision_Act_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Vision_Act_Delay_Timer.Elapsed
 
         ' Each tick counts down by one and stops at 0. For example, a start value of 3 shows
         ' 2, 1, 0, and the image is saved on the third tick.
@@ -161,7 +161,7 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
 
-    Private Sub Vision_Finish_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Vision_Finish_Delay_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Vision_Finish_Delay_Timer.Elapsed
         Dim Stop_Timer_Flag As Boolean
         ' This uses the same clamp as the start countdown. The step finishes on the tick that
         ' reaches 0.

@@ -5,7 +5,7 @@ Imports FluentFTP
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub After_Vision_Camera_Work_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub After_Vision_Camera_Work_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles After_Vision_Camera_Work_BackgroundWorker.DoWork
         Dim _Use_FTP As Boolean
         Dim User_Name As String
         Dim Password As String
@@ -137,7 +137,7 @@ step3:
 step_out:
         Exit Sub
     End Sub
-    Private Sub User_Name_LabelControl_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub User_Name_LabelControl_DoubleClick(sender As Object, e As EventArgs) Handles User_Name_LabelControl.DoubleClick
 
         Select Case Remote_DatabaseType
             Case 0
@@ -148,7 +148,7 @@ step_out:
 
     End Sub
 
-    Private Sub Logo_PictureEdit_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Logo_PictureEdit_DoubleClick(sender As Object, e As EventArgs) Handles Logo_PictureEdit.DoubleClick
 step1:
         Runtime_Panel.BringToFront()
 
@@ -156,7 +156,7 @@ step2:
         Change_Screen()
         Exit Sub
     End Sub
-    Private Sub Runtime_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Runtime_SimpleButton_Click(sender As Object, e As EventArgs) Handles Runtime_SimpleButton.Click
         Dim signal As Boolean
 step1:
         ' Parsed as signal = (Enter_Signal = False), so the panel comes forward only while

@@ -130,7 +130,7 @@ Partial Public Class Standard_Runtime
                 End If
         End Select
     End Sub
-    Private Sub Position_Module_Work_Mode_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Position_Module_Work_Mode_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Position_Work_Mode_ComboBoxEdit.SelectedIndexChanged
         Dim Position_Module_Work_Mode_ComboBoxEdit_Selected_Index As ComboBoxEdit = CType(sender, ComboBoxEdit)
         Dim Registery_Exists As Boolean
         Dim Registry As RegistryKey

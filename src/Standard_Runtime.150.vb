@@ -16,7 +16,7 @@ Partial Public Class Standard_Runtime
     ''' depending on User_Module_Enable_Array(6). The three entry branches repeat the same sequence,
     ''' so a change to one needs the same change in the other two.
     ''' </summary>
-    Private Sub System_Settings_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub System_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles System_Settings_SimpleButton.Click
         Dim Confirm_Args As New XtraMessageBoxArgs()
         Confirm_Args.Caption = rm.GetString("Message_Caption", CultureInfo)
         Confirm_Args.Text = rm.GetString("System_Settings_Confirm", CultureInfo)
@@ -84,7 +84,7 @@ Partial Public Class Standard_Runtime
                                             ' The timer is switched off before Stop_Work, so it
                                             ' stays off even if Stop_Work throws. The two login
                                             ' branches call Stop_Work without touching Work_Timer.
-                                            Position_Module(i).Work_Timer.Enabled = False
+                                            Position_Module(i).Cycle_Read.Enabled = False
                                             Position_Module(i).Stop_Work()
                                         Catch ex As Exception
                                         End Try

@@ -46,20 +46,20 @@ Partial Public Class Standard_Runtime
             Module_Form_Exist.WindowState = FormWindowState.Normal
         End If
     End Sub
-    Private Sub Statistics_Delay_Display_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Statistics_Delay_Display_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Statistics_Delay_Display.Elapsed
         ' Disabling first makes the timer fire once instead of opening a window every 300 ms.
         Statistics_Delay_Display.Enabled = False
         Dim NewStatistics As New Statistics
         NewStatistics.Show()
         NewStatistics.Activate()
     End Sub
-    Private Sub About_SimpleButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub About_SimpleButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles About_SimpleButton.Click
         Dim AboutBox As New AboutBox
         AboutBox.ShowDialog()
         AboutBox.Dispose()
         Manual_FlyoutPanel.HidePopup()
     End Sub
-    Private Sub Show_Desktop_SimpleButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Show_Desktop_SimpleButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Show_Desktop_SimpleButton.Click
         ' The window minimizes only while Enter_Signal is False.
         Dim Minimized As Boolean = Not Enter_Signal
         If Minimized = True Then

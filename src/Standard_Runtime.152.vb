@@ -17,7 +17,7 @@ Partial Public Class Standard_Runtime
     ''' entry 8 of User_Module_Enable_Array chooses between the permission dialog (0) and an exit
     ''' without a dialog (1). Any other value makes the click do nothing.
     ''' </summary>
-    Private Sub Exit_System_SimpleButton_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Exit_System_SimpleButton_Click(sender As System.Object, e As System.EventArgs) Handles Exit_System_SimpleButton.Click
         Select Case User_Role
             Case "User_Role_Value"
                 ' The session user is copied into the Current_User_* fields before logging, so

@@ -16,7 +16,7 @@ Partial Public Class Standard_Runtime
     'Khai báo các thiết bị truyền thông:
 
     'Khai báo enter tín hiệu từ người dùng:
-    Private Sub Exit_Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub Exit_Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Exit_Timer.Elapsed
         ' Stop the timer first so it cannot fire again while the devices are being released and
         ' the screen closes.
         sender.Enabled = False
@@ -73,7 +73,7 @@ Partial Public Class Standard_Runtime
     ''' The panel is hidden only while its popup is open and the screen is not waiting for the
     ''' operator's enter signal.
     ''' </summary>
-    Private Sub Manual_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Manual_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Manual_Cancel_SimpleButton.Click
         'Kiểm tra trạng thái:
         If TypeOf Flyout_Panel.Parent Is FlyoutPanel AndAlso CType(Flyout_Panel.Parent, FlyoutPanel).IsPopupOpen AndAlso Not Enter_Signal Then
             CType(Flyout_Panel.Parent, FlyoutPanel).HidePopup()

@@ -7,7 +7,7 @@ Partial Public Class Standard_Runtime
     ''' Starts a job. Operators go straight to barcode entry. Other users need module 0 enabled, or
     ''' else a successful login first.
     ''' </summary>
-    Private Sub Select_Job_Button_TileItem_ItemClick(sender As Object, e As TileItemEventArgs)
+    Private Sub Select_Job_Button_TileItem_ItemClick(sender As Object, e As TileItemEventArgs) Handles Select_Job_Button_TileItem.ItemClick
         Dim Parent_User_Role As String
         Parent_User_Role = User_Role
         ' The role match is exact and case-sensitive. Any role other than "Operator" goes through
@@ -62,7 +62,7 @@ Partial Public Class Standard_Runtime
                     ' Mode 0, mode 2 and any other value start the auto-start timer instead of
                     ' asking for a barcode.
                     Case Else
-                        Auto_Start_Timer.Start()
+                        Cycle_Start_Timer.Start()
                 End Select
 
             Case Else
@@ -122,7 +122,7 @@ Partial Public Class Standard_Runtime
                                     Barcode_Receive_Status = Last_Barcode_Receive_Status
                                     Manual_Barcode.Dispose()
                                 Case Else
-                                    Auto_Start_Timer.Start()
+                                    Cycle_Start_Timer.Start()
                             End Select
                         End If
                         ' The permission dialog is disposed whether or not the login succeeded.
@@ -165,7 +165,7 @@ Partial Public Class Standard_Runtime
                                 Barcode_Receive_Status = Last_Barcode_Receive_Status
                                 Manual_Barcode.Dispose()
                             Case Else
-                                Auto_Start_Timer.Start()
+                                Cycle_Start_Timer.Start()
                         End Select
                 End Select
         End Select

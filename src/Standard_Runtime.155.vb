@@ -12,7 +12,7 @@ Imports System.Drawing.Printing
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Next_Step_Button_TileItem_ItemClick(sender As Object, e As TileItemEventArgs)
+    Private Sub Next_Step_Button_TileItem_ItemClick(sender As Object, e As TileItemEventArgs) Handles Next_Step_Button_TileItem.ItemClick
         Dim User_Role_Array As String = User_Role
         If User_Role_Array = "System Admin" Then
             Current_User_Name = User_Name

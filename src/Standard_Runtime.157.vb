@@ -33,7 +33,7 @@ Partial Public Class Standard_Runtime
     ''' role case runs the steps at once. Every other role first reads module setting 10, then asks
     ''' for a login (0), goes straight on (1), or does nothing (any other value).
     ''' </summary>
-    Private Sub View_Last_Bolt_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub View_Last_Bolt_SimpleButton_Click(sender As Object, e As EventArgs) Handles Last_Bolt_SimpleButton.Click
 
         'Show record of last bolt 
         'Bolt 1 OK vs Ng , torque & angle value 

@@ -7,7 +7,7 @@ Partial Public Class Standard_Runtime
     ''' Only the highlighted tool changes; no step state is touched. Operators skip the permission
     ''' check, others go by module flag 10.
     ''' </summary>
-    Private Sub View_Next_Bolt_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub View_Next_Bolt_SimpleButton_Click(sender As Object, e As EventArgs) Handles Next_Bolt_SimpleButton.Click
         ' This local hides the field of the same name, so the field keeps its value.
         Dim Current_User_Role As String
         Dim Module_Enable As Integer
@@ -93,7 +93,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub View_Help_Button_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs)
+    Private Sub View_Help_Button_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles Help_Button_TileItem.ItemClick
         ' The help choice opens only while the Enter_Signal field is False.
         If Not Enter_Signal Then
             Help_Type_Select_FlyoutPanel.ShowPopup()
@@ -101,7 +101,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Help_Type_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Help_Type_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Help_Type_Confirm_SimpleButton.Click
         Dim Current_help_picture As Boolean
         Dim Current_help_video As Boolean
         Dim Help_type As Integer
@@ -153,11 +153,11 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Help_Type_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Help_Type_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Help_Type_Cancel_SimpleButton.Click
         Help_Type_Select_FlyoutPanel.HidePopup()
     End Sub
 
-    Private Sub Redo_Step_Button_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs)
+    Private Sub Redo_Step_Button_TileItem_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles Redo_Step_Button_TileItem.ItemClick
         ' This local hides the field, so the field that gates the help flyout is not changed here.
         Dim Enter_Signal As Boolean
         ' A step status of 0 means there is nothing to redo, so the click is ignored without a

@@ -11,7 +11,7 @@ Partial Public Class Standard_Runtime
     ''' Handles a double-click on a step row. Depending on role and module setting, it may require a
     ''' login, then asks for confirmation before jumping to the clicked step.
     ''' </summary>
-    Private Sub Job_Display_GridView_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Job_Display_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Job_Display_GridView.DoubleClick
 
         ' Step jumping by double-click applies only when the job type is 1 and the step start type
         ' is 0. In every other mode the handler does nothing.

@@ -15,7 +15,7 @@ Imports TELVIRIX.MyEnum
 
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
-    Private Sub Abort_Job_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Abort_Job_SimpleButton_Click(sender As Object, e As EventArgs) Handles Abort_Job_Button_TileItem.ItemClick
 
     Dim Assembly_Index As Integer
     ' This flag is raised before any step status changes.
@@ -123,8 +123,8 @@ Partial Public Class Standard_Runtime
             End Select
             ' RunWorkerAsync throws while the worker is still running. When it is busy, the
             ' follow-up work for this abort is skipped.
-            If Not BackgroundWorker1.IsBusy Then
-                BackgroundWorker1.RunWorkerAsync("String_13632")
+            If Not Pset_Finish_BackgroundWorker.IsBusy Then
+                Pset_Finish_BackgroundWorker.RunWorkerAsync("String_13632")
             End If
 
         Case 2
@@ -148,7 +148,7 @@ Partial Public Class Standard_Runtime
             ' The operator's memo text becomes the step data.
             Current_Step_Data = Pset_Type03_Data_MemoEdit.Text
             If Not Pset_Finish_BackgroundWorker.IsBusy Then
-                BackgroundWorker1.RunWorkerAsync("String_13632")
+                Pset_Finish_BackgroundWorker.RunWorkerAsync("String_13632")
             End If
 
         Case 3
@@ -179,8 +179,8 @@ Partial Public Class Standard_Runtime
                 Case 4
                     Current_Step_Data = "String_337502"
             End Select
-            If Not BackgroundWorker1.IsBusy Then
-                BackgroundWorker1.RunWorkerAsync("String_13632")
+            If Not Pset_Finish_BackgroundWorker.IsBusy Then
+                Pset_Finish_BackgroundWorker.RunWorkerAsync("String_13632")
             End If
 
         Case 4
@@ -205,8 +205,8 @@ Partial Public Class Standard_Runtime
                 Case 1
                     Current_Step_Data = "String_893760"
             End Select
-            If Not BackgroundWorker1.IsBusy Then
-                BackgroundWorker1.RunWorkerAsync("String_13632")
+            If Not Pset_Finish_BackgroundWorker.IsBusy Then
+                Pset_Finish_BackgroundWorker.RunWorkerAsync("String_13632")
             End If
 
         Case 5
@@ -229,8 +229,8 @@ Partial Public Class Standard_Runtime
                 Case 0
                     Current_Step_Data = "String_893786" & Current_Pset_Pick_Light_Bit_Select.ToString() & "String_11328" & Current_Pset_Pick_Light_Count.ToString() & "String_893814"
             End Select
-            If Not BackgroundWorker1.IsBusy Then
-                BackgroundWorker1.RunWorkerAsync("String_13632")
+            If Not Pset_Finish_BackgroundWorker.IsBusy Then
+                Pset_Finish_BackgroundWorker.RunWorkerAsync("String_13632")
             End If
 
         Case 6
@@ -258,7 +258,7 @@ Partial Public Class Standard_Runtime
                 Case 0
                     Current_Step_Data = "String_893702"
             End Select
-            If Not BackgroundWorker1.IsBusy Then
+            If Not Pset_Finish_BackgroundWorker.IsBusy Then
                 Pset_Finish_BackgroundWorker.RunWorkerAsync("String_13632")
             End If
     End Select

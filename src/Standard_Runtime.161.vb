@@ -3,7 +3,7 @@ Imports System.Management
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Next_Bolt_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Next_Bolt_SimpleButton_Click(sender As Object, e As EventArgs) Handles Next_Bolt_SimpleButton.Click
 
     End Sub
 
@@ -12,7 +12,7 @@ Partial Public Class Standard_Runtime
     ''' Reuses the open form when the lookup finds one; otherwise creates and shows a new search
     ''' window.
     ''' </summary>
-    Private Sub Show_Tightening_Data_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Show_Tightening_Data_SimpleButton_Click(sender As Object, e As EventArgs) Handles Show_Tightening_Data_SimpleButton.Click
         Dim MainFormStandard_form As Form = Application.OpenForms("")
         Dim Is_Nothing As Boolean = MainFormStandard_form Is Nothing
         Dim form As Tightening_Data_Search

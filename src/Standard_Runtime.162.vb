@@ -9,11 +9,11 @@ Partial Public Class Standard_Runtime
     ''' result images. For job types 0, 2 and 3 it also starts step 1. For job type 1 it waits
     ''' according to the step start type.
     ''' </summary>
-    Private Sub Select_List_GridView_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Select_List_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Job_List_GridView.DoubleClick
         ' Double-clicks are ignored while Enter_Signal is set.
         If Not Enter_Signal Then
             ' The focused row's cell must hold an integer job number, or CInt throws.
-            Current_Select_Assembly_Temp = CInt(Select_List_GridView.GetFocusedRowCellValue(Decode_Text(160202)).ToString())
+            Current_Select_Assembly_Temp = CInt(Job_List_GridView.GetFocusedRowCellValue(Decode_Text(160202)).ToString())
             Dim Job_Data As String() = Read_Job_Data_From_DT(Job_DataTable, Current_Select_Assembly_Temp)
             ' Decode_Text(18974) serves as the "none" value throughout this method. Device
             ' fields are set to it when nothing is configured, and reads are compared against
@@ -588,9 +588,9 @@ Partial Public Class Standard_Runtime
                             ' Windows Forms timer rejects an interval below 1.
                             Dim Finish_Delay_Time As TimeSpan = TimeSpan.Parse(Current_Step_Finish_Delay)
                             If Finish_Delay_Time.TotalMilliseconds > 0 Then
-                                Step_Finish_Delay_Timer.Interval = Finish_Delay_Time.TotalMilliseconds
+                                Step_Delay_Timer.Interval = Finish_Delay_Time.TotalMilliseconds
                             Else
-                                Step_Finish_Delay_Timer.Interval = 1000
+                                Step_Delay_Timer.Interval = 1000
                             End If
 
                             Dim Audio_Array As String() = Step_Data(10).Split(","c)
@@ -682,7 +682,7 @@ Partial Public Class Standard_Runtime
                                                     ' RunWorkerAsync throws if the worker is already
                                                     ' busy. The exception is swallowed, so a running
                                                     ' worker keeps running and no second run starts.
-                                                    Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                    Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                         End Select
@@ -766,7 +766,7 @@ Partial Public Class Standard_Runtime
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Barcode_Scan_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                    Data_Output_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 4
@@ -848,7 +848,7 @@ Partial Public Class Standard_Runtime
                                                     Barcode_Receive_Status = 888
                                                 Case 2, 3, 4, 5
                                                     Try
-                                                        Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                        Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                             End Select
@@ -915,7 +915,7 @@ Partial Public Class Standard_Runtime
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Barcode_Scan_Work_BackgroundWorker.RunWorkerAsync(0)
+                                                        Data_Output_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 4
@@ -957,7 +957,7 @@ Partial Public Class Standard_Runtime
 
                                 ' The flyout is hidden after either order-mode path, including
                                 ' the temp-file message path.
-                                Select_List_FlyoutPanel.HidePopup()
+                                Job_List_FlyoutPanel.HidePopup()
                             End If
                         End If
 
@@ -992,7 +992,7 @@ Partial Public Class Standard_Runtime
 
                         ' In this branch the flyout closes before the manual barcode dialog
                         ' opens.
-                        Select_List_FlyoutPanel.HidePopup()
+                        Job_List_FlyoutPanel.HidePopup()
                         Current_Barcode = ""
                         Current_Store_Barcode = ""
                         ' Same manual barcode handling as above: the status is held at 103

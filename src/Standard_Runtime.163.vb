@@ -30,7 +30,7 @@ Partial Public Class Standard_Runtime
     ''' Handles the flyout panel buttons. The select tag loads the focused job and starts it, the
     ''' close tag hides the panel, and the order tag imports an order file into the temp order data.
     ''' </summary>
-    Private Sub Select_List_FlyoutPanel_ButtonClick(sender As Object, e As FlyoutPanelButtonClickEventArgs)
+    Private Sub Select_List_FlyoutPanel_ButtonClick(sender As Object, e As FlyoutPanelButtonClickEventArgs) Handles Job_List_FlyoutPanel.ButtonClick
         Select Case e.Button.Tag
             Case "<select_tag>"
                 ' While Enter_Signal is set, both selecting and closing are ignored. The order
@@ -38,7 +38,7 @@ Partial Public Class Standard_Runtime
                 If Not Enter_Signal Then
                     ' A focused row is needed here, because its id cell value is converted
                     ' straight to an Integer.
-                    Current_Select_Assembly_Temp = CInt(Select_List_GridView.GetFocusedRowCellValue("<id_column>").ToString())
+                    Current_Select_Assembly_Temp = CInt(Job_List_GridView.GetFocusedRowCellValue("<id_column>").ToString())
                     Dim Job_Data As String() = Read_Job_Data_From_DT(Job_DataTable, Current_Select_Assembly_Temp)
                     If Job_Data(0) <> "<none>" Then
                         Current_Job_ID = CInt(Job_Data(0))
@@ -270,11 +270,11 @@ Partial Public Class Standard_Runtime
                         If Not Job_In_Position Then
                             If Current_Job_Signal_Device <> "<none>" Then
                                 If Current_Job_Inpos_Lose_Action > 0 Then
-                                    ' Job_Inpos_Timer is only enabled after a successful
+                                    ' Job_Cycle_Scanner is only enabled after a successful
                                     ' detection.
                                     If Job_Inpos_Detect(Current_Job_Signal_Device, Current_Job_Inpos_Selection_In_Used, Current_Job_Inpos_Selection_Value) Then
                                         Job_In_Position = True
-                                        Job_Inpos_Timer.Enabled = True
+                                        Job_Cycle_Scanner.Enabled = True
                                     Else
                                         Job_In_Position = False
                                         Job_Status_LabelControl.Text = rm.GetString("<inpos_lost_key>", CultureInfo)
@@ -587,11 +587,11 @@ Partial Public Class Standard_Runtime
                                         Case 1
                                             Current_Step_Work_Time = Work_Time_Data(0)
                                             Current_Step_Over_Time_Action = 0
-                                            Work_Time_Target = TimeSpan.Parse(Current_Step_Work_Time)
+                                            Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
                                         Case 2
                                             Current_Step_Work_Time = Work_Time_Data(0)
                                             Current_Step_Over_Time_Action = CInt(Work_Time_Data(1))
-                                            Work_Time_Target = TimeSpan.Parse(Current_Step_Work_Time)
+                                            Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
                                     End Select
 
                                     Current_Step_Finish_Delay = Step_Data(7)
@@ -601,9 +601,9 @@ Partial Public Class Standard_Runtime
                                     ' timer interval must be positive. For example, "00:00:01.5"
                                     ' gives 1500 ms.
                                     If Finish_Delay.TotalMilliseconds > 0 Then
-                                        Step_Finish_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
+                                        Step_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
                                     Else
-                                        Step_Finish_Delay_Timer.Interval = 1000
+                                        Step_Delay_Timer.Interval = 1000
                                     End If
 
                                     ' The audio setting needs exactly 3 parts,
@@ -702,7 +702,7 @@ Partial Public Class Standard_Runtime
                                                         Barcode_Receive_Status = 888
                                                     Case 2, 3, 4, 5
                                                         Try
-                                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                 End Select
@@ -752,7 +752,7 @@ Partial Public Class Standard_Runtime
                                                             ' lets a worker that is already running keep going
                                                             ' while the job start still completes. The same
                                                             ' holds for every worker start in this handler.
-                                                            Pset_Tool_BackgroundWorker.RunWorkerAsync(0)
+                                                            Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                     Case 1
@@ -763,7 +763,7 @@ Partial Public Class Standard_Runtime
                                                         Job_Detail_XtraTabPage.PageVisible = False
                                                         Clear_Device_Status()
                                                         Try
-                                                            Pset_Confirm_BackgroundWorker.RunWorkerAsync(0)
+                                                            Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                     Case 2
@@ -779,7 +779,7 @@ Partial Public Class Standard_Runtime
                                                             Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("<device_status_key_1>", CultureInfo), Device_Status_NG_Byte)
                                                         End If
                                                         Try
-                                                            Pset_Device_BackgroundWorker.RunWorkerAsync(0)
+                                                            Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                     Case 3
@@ -790,7 +790,7 @@ Partial Public Class Standard_Runtime
                                                         Job_Detail_XtraTabPage.PageVisible = False
                                                         Clear_Device_Status()
                                                         Try
-                                                            Pset_Measure_BackgroundWorker.RunWorkerAsync(0)
+                                                            Data_Output_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                     Case 4
@@ -801,7 +801,7 @@ Partial Public Class Standard_Runtime
                                                         Job_Detail_XtraTabPage.PageVisible = False
                                                         Clear_Device_Status()
                                                         Try
-                                                            Pset_Signal_BackgroundWorker.RunWorkerAsync(0)
+                                                            IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                     Case 5
@@ -812,7 +812,7 @@ Partial Public Class Standard_Runtime
                                                         IO_Status_XtraTabPage.PageVisible = False
                                                         Clear_Device_Status()
                                                         Try
-                                                            Pset_Input_BackgroundWorker.RunWorkerAsync(0)
+                                                            Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                     Case 6
@@ -823,7 +823,7 @@ Partial Public Class Standard_Runtime
                                                         Job_Detail_XtraTabPage.PageVisible = False
                                                         Clear_Device_Status()
                                                         Try
-                                                            Pset_Output_BackgroundWorker.RunWorkerAsync(0)
+                                                            Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                                                         Catch ex As Exception
                                                         End Try
                                                 End Select
@@ -870,7 +870,7 @@ Partial Public Class Standard_Runtime
                                                             Barcode_Receive_Status = 888
                                                         Case 2, 3, 4, 5
                                                             Try
-                                                                Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                                Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                     End Select
@@ -902,7 +902,7 @@ Partial Public Class Standard_Runtime
                                                                 Next
                                                             End If
                                                             Try
-                                                                Pset_Tool_BackgroundWorker.RunWorkerAsync(0)
+                                                                Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                         Case 1
@@ -929,7 +929,7 @@ Partial Public Class Standard_Runtime
                                                                 Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("<device_status_key_1>", CultureInfo), Device_Status_NG_Byte)
                                                             End If
                                                             Try
-                                                                Pset_Device_BackgroundWorker.RunWorkerAsync(0)
+                                                                Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                         Case 3
@@ -940,7 +940,7 @@ Partial Public Class Standard_Runtime
                                                             Job_Detail_XtraTabPage.PageVisible = False
                                                             Clear_Device_Status()
                                                             Try
-                                                                Pset_Measure_BackgroundWorker.RunWorkerAsync(0)
+                                                                Data_Output_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                         Case 4
@@ -951,7 +951,7 @@ Partial Public Class Standard_Runtime
                                                             Job_Detail_XtraTabPage.PageVisible = False
                                                             Clear_Device_Status()
                                                             Try
-                                                                Pset_Signal_BackgroundWorker.RunWorkerAsync(0)
+                                                                IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                         Case 5
@@ -962,7 +962,7 @@ Partial Public Class Standard_Runtime
                                                             Job_Detail_XtraTabPage.PageVisible = False
                                                             Clear_Device_Status()
                                                             Try
-                                                                Pset_Input_BackgroundWorker.RunWorkerAsync(0)
+                                                                Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                         Case 6
@@ -973,7 +973,7 @@ Partial Public Class Standard_Runtime
                                                             IO_Status_XtraTabPage.PageVisible = False
                                                             Clear_Device_Status()
                                                             Try
-                                                                Pset_Output_BackgroundWorker.RunWorkerAsync(0)
+                                                                Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                                                             Catch ex As Exception
                                                             End Try
                                                     End Select
@@ -982,7 +982,7 @@ Partial Public Class Standard_Runtime
 
                                         ' The panel is hidden on every path through the order mode
                                         ' branch, including the finished-order message.
-                                        Select_List_FlyoutPanel.HidePopup()
+                                        Job_List_FlyoutPanel.HidePopup()
                                     End If
                                 End If
                             ' The caption shows step 0, because this type does not load a step
@@ -1016,7 +1016,7 @@ Partial Public Class Standard_Runtime
 
                                 ' This type hides the panel before the barcode dialog, whereas
                                 ' types 0, 2 and 3 hide it only after the job has started.
-                                Select_List_FlyoutPanel.HidePopup()
+                                Job_List_FlyoutPanel.HidePopup()
                                 Current_Barcode = ""
                                 Current_Store_Barcode = ""
 
@@ -1045,12 +1045,12 @@ Partial Public Class Standard_Runtime
                                 Current_Step_Code = Current_Job_Code
 
                                 ' Start type 0 marks the job as selected at once, type 1 hands
-                                ' over to Step_Start_Timer, and type 2 does neither.
+                                ' over to Job_Step_Select_Timer, and type 2 does neither.
                                 Select Case Current_Job_Step_Start_Type
                                     Case 0
                                         Current_Job_Selected = True
                                     Case 1
-                                        Step_Start_Timer.Enabled = True
+                                        Job_Step_Select_Timer.Enabled = True
                                     Case 2
                                 End Select
                         End Select
@@ -1058,7 +1058,7 @@ Partial Public Class Standard_Runtime
                 End If
             Case "<close_tag>"
                 If Not Enter_Signal Then
-                    Select_List_FlyoutPanel.HidePopup()
+                    Job_List_FlyoutPanel.HidePopup()
                 End If
             Case "<order_tag>"
                 Dim Order_List_Form As New Order_List()

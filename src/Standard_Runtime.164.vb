@@ -11,7 +11,7 @@ Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
     '===============================================================================================================================
-    Private Sub Status_LabelControl_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Status_LabelControl_DoubleClick(sender As Object, e As EventArgs) Handles Status_LabelControl.DoubleClick
 
         ' Double-clicking the status label reruns the full application load.
         Application_Load()

@@ -12,7 +12,7 @@ Partial Public Class Standard_Runtime
     ''' Current_Job_Inpos_Lose_Action is above zero. When the in-position check fails, action 1
     ''' aborts the job and action 2 shows the banner and then aborts.
     ''' </summary>
-    Private Sub Job_Cycle_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Job_Cycle_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Job_Cycle_Scanner.Elapsed
 
         If Current_Job_Status = True Then
 

@@ -50,7 +50,7 @@ Partial Public Class Standard_Runtime
         Return (Match)
     End Function
 
-    Private Sub Job_Finish_IO_Detect_Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub Job_Finish_IO_Detect_Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Job_Finish_IO_Detect_Timer.Elapsed
         Dim Device_Used As Boolean
         Dim Inpos_Lose_Action As Boolean
         Dim Detect_Fail As Boolean

@@ -154,7 +154,7 @@ Partial Public Class Standard_Runtime
         End If
         Return Return_Data
     End Function
-    Private Sub Hide_Pset01_Disable_Reason_Timer_Elapsed(sender As Object, e As EventArgs)
+    Private Sub Hide_Pset01_Disable_Reason_Timer_Elapsed(sender As Object, e As EventArgs) Handles Hide_Pset01_Disable_Reason_Timer.Elapsed
 
         Try
             AddLog(1, 0, "[Timer] Analysis Exe / Interval : " + Hide_Pset01_Disable_Reason_Timer.Interval.ToString)

@@ -92,11 +92,11 @@ Partial Public Class Standard_Runtime
                         Case 1
                             Me.Pset_Type02_Confirm_TileItem.Visible = False
                             Me.Export_Result_XtraTabPage.PageVisible = False
-                            Me.Pset_Delay_Timer.Enabled = True
+                            Me.Pset_Type02_Timer.Enabled = True
                         Case 2
                             Me.Pset_Type02_Confirm_TileItem.Visible = True
                             Me.Export_Result_XtraTabPage.PageVisible = False
-                            Me.Pset_Delay_Timer.Enabled = True
+                            Me.Pset_Type02_Timer.Enabled = True
                         Case 3
                             Me.Pset_Type02_Confirm_TileItem.Enabled = True
                             Me.Export_Result_XtraTabPage.PageVisible = True
@@ -105,13 +105,13 @@ Partial Public Class Standard_Runtime
                     Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 4)
                 Case 1
                     Me.Pset_Type02_Confirm_TileItem.Enabled = False
-                    Me.Pset_Delay_Timer.Enabled = False
+                    Me.Pset_Type02_Timer.Enabled = False
                     Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 5)
                 ' For statuses 1 and 2 the timer is stopped, so a delay started by an earlier step
                 ' can't fire on this one.
                 Case 2
                     Me.Pset_Type02_Confirm_TileItem.Enabled = False
-                    Me.Pset_Delay_Timer.Enabled = False
+                    Me.Pset_Type02_Timer.Enabled = False
                     Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 6)
             End Select
 

@@ -192,7 +192,7 @@ Partial Public Class Standard_Runtime
 
                     ' RunWorkerAsync cannot start while the worker is busy, so a start signal seen
                     ' during that time is skipped rather than queued.
-                    If Not Pset_Type05_BackgroundWorker.IsBusy Then
+                    If Not Pset_Finish_BackgroundWorker.IsBusy Then
                         Dim PSet_Data(7) As String
 
                         ' The result ID is read from the database only when blank, then reused by
@@ -239,7 +239,7 @@ Partial Public Class Standard_Runtime
                         Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 1)
 
                         Try
-                            Pset_Type05_BackgroundWorker.RunWorkerAsync("Pset_Type05")
+                            Pset_Finish_BackgroundWorker.RunWorkerAsync("Pset_Type05")
                         Catch ex As Exception
                         End Try
 

@@ -6,7 +6,7 @@ Partial Public Class Standard_Runtime
 
 
 
-    Private Sub IO_Work_Out_Work_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub IO_Work_Out_Work_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles IO_Work_Out_Work_BackgroundWorker.DoWork
 
         Dim IO_Box_Output_Data_String As String
         Dim Input_Data_Array() As String
@@ -47,7 +47,7 @@ Partial Public Class Standard_Runtime
 
 
 
-    Private Sub IO_Work_Out_Work_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub IO_Work_Out_Work_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles IO_Work_Out_Work_BackgroundWorker.RunWorkerCompleted
         Dim Input_Data_Array() As String
         Dim Updated_Step_Data As String
         Dim Output_State_Text As String

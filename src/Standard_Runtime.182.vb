@@ -111,7 +111,7 @@ Partial Public Class Standard_Runtime
                         Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 5)
                     Case 2
                         IO_Stop_Work_Signal = True
-                        Pset_Type06_Cycle_Timer.Enabled = False
+                        Pset_Type06_Cycle_Scanner.Enabled = False
                         Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 6)
                 End Select
             End If
@@ -148,16 +148,16 @@ Partial Public Class Standard_Runtime
                             ' enabled.
                             Case 0, 10 '"IO_Box"
                                 Dim IO_Box_Control = CType(Me.IO_Box(IO_Box_Index), IO_Box)
-                                IO_Box_Control.Output(Output_Select, 1)
+                                IO_Box_Control.IO_Box_Set_Single_Output(Output_Select, 1)
                             Case 1 '"IO_Box_8"
                                 Dim IO_Box_8_Control = CType(Me.IO_Box(IO_Box_Index), IO_Box_8)
-                                IO_Box_8_Control.Output(Output_Select, 1)
+                                IO_Box_8_Control.IO_Box_Set_Single_Output(Output_Select, 1)
                             Case 2 '"IO_Box_16"
                                 Dim IO_Box_16_Control = CType(Me.IO_Box(IO_Box_Index), IO_Box_16)
-                                IO_Box_16_Control.Output(Output_Select, 1)
+                                IO_Box_16_Control.IO_Box_Set_Single_Output(Output_Select, 1)
                             Case 3 '"IO_Box_COM"
                                 Dim IO_Box_COM_Control = CType(Me.IO_Box(IO_Box_Index), IO_Box_Com)
-                                IO_Box_COM_Control.Output(CShort(Output_Select), 1)
+                                IO_Box_COM_Control.IO_Box_Set_Single_Output(CShort(Output_Select), 1)
                         End Select
                         IO_Stop_Work_Signal = False
                         Pset_Type06_Cycle_Scanner.Enabled = True

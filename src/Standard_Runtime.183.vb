@@ -17,7 +17,7 @@ Partial Public Class Standard_Runtime
     ''' Polls the pick-light input on each tick. A press turns the light off once, and the release
     ''' counts one pick, so one press gives one count however many ticks it spans.
     ''' </summary>
-    Private Sub Pset_Type06_Cycle_Scanner_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Pset_Type06_Cycle_Scanner_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Pset_Type06_Cycle_Scanner.Elapsed
         If IO_Stop_Work_Signal = False Then
             If Current_Pset_Device_Name <> "None" Then
                 ' Stays 0 when no name matches, so the first box is used.

@@ -7,7 +7,7 @@ Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "CPK"
-    Private Sub Calc_CPK_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Calc_CPK_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Calc_CPK_BackgroundWorker.DoWork
         Dim Power_String As String
         Dim Query_String As String
         Dim Result_DT As DataTable
@@ -79,7 +79,7 @@ Partial Public Class Standard_Runtime
         Me.Invoke(New EventHandler(AddressOf CPK_Display), New Object() {CPK_DT})
     End Sub
 
-    Private Sub Calc_CPK_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Calc_CPK_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Calc_CPK_BackgroundWorker.RunWorkerCompleted
 
     End Sub
 
@@ -153,7 +153,7 @@ Partial Public Class Standard_Runtime
 
 #End Region
 
-    Private Sub Open_Additional_App_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Open_Additional_App_SimpleButton_Click(sender As Object, e As EventArgs) Handles Open_Additional_App_SimpleButton.Click
         Dim My_Website As Website
         My_Website = New Website(Remote_WebAddress)
         ' ShowDialog blocks until the web window closes. A form shown modally is not disposed on
@@ -162,7 +162,7 @@ Partial Public Class Standard_Runtime
         My_Website.Dispose()
     End Sub
 
-    Private Sub Standard_Runtime_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub Standard_Runtime_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         Dim Process_Array() As Process
         Dim I As Integer
         Dim Flag As Boolean
@@ -178,9 +178,10 @@ Partial Public Class Standard_Runtime
             Next
         End If
         Process_Array = Nothing
+        If Remote_Op_Server IsNot Nothing Then Remote_Op_Server.StopServer()
     End Sub
 
-    Private Sub Bottom_XtraTabControl_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs)
+    Private Sub Bottom_XtraTabControl_SelectedPageChanged(sender As Object, e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles Bottom_XtraTabControl.SelectedPageChanged
         Dim Actived_Page_Index As Integer
         Dim My_Registry As Microsoft.Win32.RegistryKey
         Dim My_Registry_Flag As Boolean

@@ -55,7 +55,7 @@ Partial Class Standard_Runtime
 
     Dim Tool_Name() As String
 
-    Private Sub Flash_Timer_4_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs)   '声明Flash_Timer_4_Elapsed函数，e参数表示事件的数据
+    Private Sub Flash_Timer_4_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Flash_Timer_4.Elapsed '声明Flash_Timer_4_Elapsed函数，e参数表示事件的数据
 
         Dim i As Integer  'i表示第几个Tool，对应Tool_Name中的位置
 

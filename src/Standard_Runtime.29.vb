@@ -65,7 +65,7 @@ Partial Public Class Standard_Runtime
                 Temp_Shape.Size = New System.Drawing.Size(Temp_Width, Temp_Height)
                 Temp_Shape.Location = New System.Drawing.Point(Temp_Left, Temp_Top)
                 Temp_Shape.BorderColor = System.Drawing.Color.LimeGreen
-                Temp_Shape.SelectionColor = Common.HOTSPOT_LINE_SELCTION_COLOR
+                Temp_Shape.SelectionColor = Hotspot_Colors.HOTSPOT_LINE_SELCTION_COLOR
                 Temp_Shape.BorderWidth = 8
                 Temp_Shape.FillStyle = Microsoft.VisualBasic.PowerPacks.FillStyle.Solid
                 Temp_Shape.FillGradientStyle = Microsoft.VisualBasic.PowerPacks.FillGradientStyle.None
@@ -83,10 +83,10 @@ Partial Public Class Standard_Runtime
                 Dim Temp_Oval_Text As Label
                 Temp_Oval_Text = New System.Windows.Forms.Label
                 Temp_Oval_Text.AutoSize = False
-                Temp_Oval_Text.ForeColor = Common.HOTSPOT_BORDER_COLOR
+                Temp_Oval_Text.ForeColor = Hotspot_Colors.HOTSPOT_BORDER_COLOR
                 Temp_Oval_Text.FlatStyle = System.Windows.Forms.FlatStyle.Flat
                 Temp_Oval_Text.Font = New System.Drawing.Font("Microsoft Sans Serif", 18 * Temp_Hotspot_Zoom_Rate, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-                Temp_Oval_Text.BackColor = Common.HOTSPOT_TEXT_BACK_COLOR
+                Temp_Oval_Text.BackColor = Hotspot_Colors.HOTSPOT_TEXT_BACK_COLOR
                 Temp_Oval_Text.Name = "Oval_Text" + (Hotspot_ID + 1).ToString("0")
                 Temp_Oval_Text.TabIndex = Hotspot_ID + 1
                 ' The marker number starts at 1 to match the 1-based Hotspot_ID used by the
@@ -125,12 +125,12 @@ Partial Public Class Standard_Runtime
                 Temp_Shape.Name = "Oval" + (Hotspot_ID + 1).ToString("0")
                 Temp_Shape.Size = New System.Drawing.Size(Temp_Width, Temp_Height)
                 Temp_Shape.Location = New System.Drawing.Point(Temp_Left, Temp_Top)
-                Temp_Shape.BorderColor = Common.HOTSPOT_BORDER_COLOR
-                Temp_Shape.SelectionColor = Common.HOTSPOT_LINE_SELCTION_COLOR
+                Temp_Shape.BorderColor = Hotspot_Colors.HOTSPOT_BORDER_COLOR
+                Temp_Shape.SelectionColor = Hotspot_Colors.HOTSPOT_LINE_SELCTION_COLOR
                 Temp_Shape.BorderWidth = 8
                 Temp_Shape.FillStyle = Microsoft.VisualBasic.PowerPacks.FillStyle.Solid
                 Temp_Shape.FillGradientStyle = Microsoft.VisualBasic.PowerPacks.FillGradientStyle.None
-                Temp_Shape.FillColor = Common.HOTSPOT_FILL_COLOR
+                Temp_Shape.FillColor = Hotspot_Colors.HOTSPOT_FILL_COLOR
                 Temp_Shape.Visible = False
                 Me.Hotspot_OvalShape(Hotspot_ID) = Temp_Shape
 
@@ -141,7 +141,7 @@ Partial Public Class Standard_Runtime
                 Dim Temp_Oval_Text As Label
                 Temp_Oval_Text = New System.Windows.Forms.Label
                 Temp_Oval_Text.AutoSize = False
-                Temp_Oval_Text.ForeColor = Common.HOTSPOT_BORDER_COLOR
+                Temp_Oval_Text.ForeColor = Hotspot_Colors.HOTSPOT_BORDER_COLOR
                 Temp_Oval_Text.FlatStyle = System.Windows.Forms.FlatStyle.Flat
                 Temp_Oval_Text.Font = New System.Drawing.Font("Microsoft Sans Serif", 18 * Temp_Hotspot_Zoom_Rate, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
                 Temp_Oval_Text.BackColor = System.Drawing.Color.White

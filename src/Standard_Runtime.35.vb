@@ -9,7 +9,7 @@ Partial Public Class Standard_Runtime
 
 
 
-    Private Sub Flash_Timer_2_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Flash_Timer_2_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Flash_Timer_2.Elapsed
 
         Dim Height_Check As Boolean
         Dim no As Integer = 1

@@ -185,12 +185,12 @@ Partial Public Class Standard_Runtime
             ' The outline type ticks every 50 ms and the filled type every 500 ms. Any other
             ' type keeps the previous interval.
             If Current_Hotspot_Type = 0 Then
-                Hotspot_Flash_Timer_3.Interval = 50
+                Flash_Timer_3.Interval = 50
             ElseIf Current_Hotspot_Type = 1 Then
-                Hotspot_Flash_Timer_3.Interval = 500
+                Flash_Timer_3.Interval = 500
             End If
 
-            Hotspot_Flash_Timer_3.Enabled = True
+            Flash_Timer_3.Enabled = True
         End If
 
         ' Start_To_Process_Hotspot is never set to True here, so this always returns False.

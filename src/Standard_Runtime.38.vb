@@ -13,7 +13,7 @@ Partial Public Class Standard_Runtime
     ''' Runs on a System.Timers thread, so shape changes are only computed here and applied on the
     ''' UI thread through BeginInvoke.
     ''' </summary>
-    Private Sub Flash_Timer_3_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Flash_Timer_3_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Flash_Timer_3.Elapsed
         Dim Current_Hotspot_Index As Integer = 0
         Try
             ' The last entry matching Tool_Name(2) wins. With no match, or if the arrays are not

@@ -43,6 +43,8 @@ Partial Public Class Standard_Runtime
 
         ' This call is required by the designer.
         InitializeComponent()
+        ' The runtime texts come from the form's own resources (Standard_Runtime.resx).
+        rm = New System.Resources.ResourceManager(Me.GetType().FullName, System.Reflection.Assembly.GetExecutingAssembly())
 
         ' Add any initialization after the InitializeComponent() call.
         Me.MES_Station_Name = MES_Station_Name

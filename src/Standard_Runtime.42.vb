@@ -200,11 +200,11 @@ Partial Public Class Standard_Runtime
             If aintHotspot_Oval_Type = 0 Then
                 ' Type 0 blinks every 50 ms and type 1 every 500 ms. Any other type keeps the
                 ' previous interval but still enables the timer.
-                Tmr_Flash_Hotspot_5.Interval = 50
+                Flash_Timer_5.Interval = 50
             ElseIf aintHotspot_Oval_Type = 1 Then
-                Tmr_Flash_Hotspot_5.Interval = 500
+                Flash_Timer_5.Interval = 500
             End If
-            Tmr_Flash_Hotspot_5.Enabled = True
+            Flash_Timer_5.Enabled = True
         End If
         Return statusFlag
     End Function

@@ -17,7 +17,7 @@ Partial Public Class Standard_Runtime
     'Oval start information 
 
 
-    Private Sub Flash_Timer_6_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Flash_Timer_6_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Flash_Timer_6.Elapsed
 
         Dim Tool_Name_Count As Integer = 5
         Dim Hotspot_ID_Count As Integer
@@ -146,7 +146,7 @@ Partial Public Class Standard_Runtime
                     Current_Hotspot_Color_6 = Color.Transparent
                 End If
 
-                Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
+                Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
                 Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).BorderColor = Current_Hotspot_Color_6
                 Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).FillStyle = Microsoft.VisualBasic.PowerPacks.FillStyle.Solid
                 Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).FillColor = Current_Hotspot_Color_6

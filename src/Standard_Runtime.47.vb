@@ -221,12 +221,12 @@ Partial Public Class Standard_Runtime
             ' Type 0 flashes every 50 ms and type 1 every 500 ms. Any other type keeps the
             ' previous interval.
             If Hotspot_Oval_Type_Temp = 0 Then
-                Timer7.Interval = 50
+                Flash_Timer_7.Interval = 50
             ElseIf Hotspot_Oval_Type_Temp = 1 Then
-                Timer7.Interval = 500
+                Flash_Timer_7.Interval = 500
             End If
 
-            Timer7.Enabled = True
+            Flash_Timer_7.Enabled = True
         End If
 
         Return R

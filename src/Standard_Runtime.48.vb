@@ -20,7 +20,7 @@ Partial Public Class Standard_Runtime
     ''' Runs on each tick of Flash_Timer_7. Type 0 steps the marker size here. Type 1 only posts the
     ''' call, and the colour toggle happens in Deal_Delegate_7.
     ''' </summary>
-    Private Sub Flash_Timer_7_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Flash_Timer_7_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Flash_Timer_7.Elapsed
         Dim Hotspot_Index As Integer
         Dim ID_Index As Integer
         Dim Name_Index As Integer

@@ -168,6 +168,7 @@ Partial Public Class Standard_Runtime
                 LabelControl8.Text = Station_Name
             Case 1
                 Remote_Op_Server = New OpenProtocolVirtualController(4545)
+                Remote_Op_Server.Start()
         End Select
 
         ' Set once here so the label shows the time before the timer's first tick.

@@ -130,11 +130,11 @@ Partial Public Class Standard_Runtime
             ' Type 0 ticks every 50 ms and type 1 every 500 ms. Any other type keeps the previous
             ' interval, and the timer is still enabled.
             If Current_Hotspot_Oval_Type(Hotspot_Tool_Name_Count) = 0 Then
-                Timer_Runtime_Runmode.Interval = 50
+                Flash_Timer_8.Interval = 50
             ElseIf Current_Hotspot_Oval_Type(Hotspot_Tool_Name_Count) = 1 Then
-                Timer_Runtime_Runmode.Interval = 500
+                Flash_Timer_8.Interval = 500
             End If
-            Timer_Runtime_Runmode.Enabled = True
+            Flash_Timer_8.Enabled = True
             Succeed = True
         End If
         Return Succeed

@@ -13,7 +13,7 @@ Partial Public Class Standard_Runtime
     ''' <summary>
     ''' One tick of the eighth device's flash: oval type 1 blinks colour, type 0 pulses size.
     ''' </summary>
-    Private Sub Flash_Timer_8_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Flash_Timer_8_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Flash_Timer_8.Elapsed
 
         Dim Position As Integer
         Dim Index As Integer

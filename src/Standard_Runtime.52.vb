@@ -10,7 +10,7 @@ Partial Public Class Standard_Runtime
     ''' started from the form it runs on the UI thread and can show modal dialogs. Whichever
     ''' branch is taken, both pset status flags are cleared at the end.
     ''' </summary>
-    Private Sub Pset_Finish_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Pset_Finish_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Pset_Finish_BackgroundWorker.RunWorkerCompleted
         Dim i, j As Integer
         Dim flag As Boolean
         Dim scan_coupon_id As Integer
@@ -90,7 +90,7 @@ Partial Public Class Standard_Runtime
                             ' finishing.
                             If flag Then
 
-                                Job_Cycle_Timer.Enabled = False
+                                Job_Cycle_Scanner.Enabled = False
 
                                 If Not Job_Finish_BackgroundWorker.IsBusy Then
                                     Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -106,7 +106,7 @@ Partial Public Class Standard_Runtime
 
                                 If finished_Count >= Current_Job_Step_Count Then
 
-                                    Job_Cycle_Timer.Enabled = False
+                                    Job_Cycle_Scanner.Enabled = False
 
                                     If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
                                         Job_Step_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -122,7 +122,7 @@ Partial Public Class Standard_Runtime
                             ' instead of the step delay timer.
                             If Current_Step_ID < Current_Job_Step_Count Then
 
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 
@@ -455,7 +455,7 @@ Partial Public Class Standard_Runtime
                                         ' timer from being armed below.
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -467,7 +467,7 @@ Partial Public Class Standard_Runtime
 
                                 ' The timer is armed for every abort type, so the job keeps
                                 ' advancing even after an abort worker has been started.
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 
@@ -481,7 +481,7 @@ Partial Public Class Standard_Runtime
 
                             If flag Then
 
-                                Job_Cycle_Timer.Enabled = False
+                                Job_Cycle_Scanner.Enabled = False
 
                                 If Not Job_Finish_BackgroundWorker.IsBusy Then
                                     Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -493,7 +493,7 @@ Partial Public Class Standard_Runtime
 
                                 If finished_Count >= Current_Job_Step_Count Then
 
-                                    Job_Cycle_Timer.Enabled = False
+                                    Job_Cycle_Scanner.Enabled = False
 
                                     If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
                                         Job_Step_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -523,7 +523,7 @@ Partial Public Class Standard_Runtime
 
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -605,7 +605,7 @@ Partial Public Class Standard_Runtime
 
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -627,7 +627,7 @@ Partial Public Class Standard_Runtime
 
                             If flag Then
 
-                                Job_Cycle_Timer.Enabled = False
+                                Job_Cycle_Scanner.Enabled = False
 
                                 If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
                                     Job_Step_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -677,7 +677,7 @@ Partial Public Class Standard_Runtime
 
                                 End Select
 
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 
@@ -783,7 +783,7 @@ Partial Public Class Standard_Runtime
 
                                 If finished_Count >= Current_Job_Step_Count Then
 
-                                    Job_Cycle_Timer.Enabled = False
+                                    Job_Cycle_Scanner.Enabled = False
 
                                     If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
                                         Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -811,7 +811,7 @@ Partial Public Class Standard_Runtime
 
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -819,7 +819,7 @@ Partial Public Class Standard_Runtime
 
                                 End Select
 
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 
@@ -889,7 +889,7 @@ Partial Public Class Standard_Runtime
 
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -897,7 +897,7 @@ Partial Public Class Standard_Runtime
 
                                 End Select
 
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 
@@ -911,7 +911,7 @@ Partial Public Class Standard_Runtime
 
                             If flag Then
 
-                                Job_Cycle_Timer.Enabled = False
+                                Job_Cycle_Scanner.Enabled = False
 
                                 If Not Job_Finish_BackgroundWorker.IsBusy Then
                                     Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -923,7 +923,7 @@ Partial Public Class Standard_Runtime
 
                                 If finished_Count >= Current_Job_Step_Count Then
 
-                                    Job_Cycle_Timer.Enabled = False
+                                    Job_Cycle_Scanner.Enabled = False
 
                                     If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
                                         Job_Step_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -951,7 +951,7 @@ Partial Public Class Standard_Runtime
 
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -959,7 +959,7 @@ Partial Public Class Standard_Runtime
 
                                 End Select
 
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 
@@ -1047,7 +1047,7 @@ Partial Public Class Standard_Runtime
 
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -1055,7 +1055,7 @@ Partial Public Class Standard_Runtime
 
                                 End Select
 
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 
@@ -1081,7 +1081,7 @@ Partial Public Class Standard_Runtime
 
                                 If finished_Count >= Current_Job_Step_Count Then
 
-                                    Job_Cycle_Timer.Enabled = False
+                                    Job_Cycle_Scanner.Enabled = False
 
                                     If Not Job_Finish_BackgroundWorker.IsBusy Then
                                         Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
@@ -1109,7 +1109,7 @@ Partial Public Class Standard_Runtime
 
                                         Try
 
-                                            Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                            Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
 
                                         Catch ex As Exception
 
@@ -1117,7 +1117,7 @@ Partial Public Class Standard_Runtime
 
                                 End Select
 
-                                Pset_Select_Timer.Enabled = True
+                                Step_Delay_Timer.Enabled = True
 
                             Else
 

@@ -14,7 +14,7 @@ Partial Class Standard_Runtime
     '
     '
     '
-    Private Sub Socket_Reminder_FlyoutPanel_ButtonClick(sender As Object, e As DevExpress.Utils.FlyoutPanelButtonClickEventArgs)
+    Private Sub Socket_Reminder_FlyoutPanel_ButtonClick(sender As Object, e As DevExpress.Utils.FlyoutPanelButtonClickEventArgs) Handles Socket_Reminder_FlyoutPanel.ButtonClick
         '
         Dim BTN_Index As Object = e.Button.Tag
         '

@@ -10,7 +10,7 @@ Partial Public Class Standard_Runtime
     ''' Runs each time the step delay timer fires. It loads the row for the step after
     ''' Current_Step_ID and sets up that step. When field 0 of the row is "==", nothing changes.
     ''' </summary>
-    Private Sub Step_Delay_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Step_Delay_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Step_Delay_Timer.Elapsed
         Dim Step_Data() As String
         Step_Data = Read_Step_Data_From_DT(Step_DataTable, Current_Job_ID, Current_Step_ID + 1)
         Dim Step_Data_Signal As Boolean = Step_Data(0) <> "=="
@@ -32,11 +32,11 @@ Partial Public Class Standard_Runtime
                 Case 1
                     Current_Step_Work_Time = Step_Properties(0)
                     Current_Step_Over_Time_Action = 0
-                    Work_Time_Target = CDec(Current_Step_Work_Time)
+                    Work_Time_Target = Date.MinValue.AddSeconds(CDec(Current_Step_Work_Time))
                 Case 2
                     Current_Step_Work_Time = Step_Properties(0)
                     Current_Step_Over_Time_Action = CInt(Step_Properties(1))
-                    Work_Time_Target = CDec(Current_Step_Work_Time)
+                    Work_Time_Target = Date.MinValue.AddSeconds(CDec(Current_Step_Work_Time))
             End Select
             Current_Step_Finish_Delay = Step_Data(7)
             Current_Step_Data_Export_Signal = CInt(Step_Data(8))

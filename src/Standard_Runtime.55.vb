@@ -19,7 +19,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
     ''' OK, NG and Run outputs, loads the finish pictures, and then starts or resumes the job record
     ''' for the first step.
     ''' </summary>
-    Private Sub Cycle_Start_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Cycle_Start_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Cycle_Start_Timer.Elapsed
         Dim Job_Data() As String
         Dim Barcode_Select_Array() As String
         Dim Barcode_Header As String
@@ -619,11 +619,11 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                 Case 1
                                     Current_Step_Work_Time = Work_Time_Data(0)
                                     Current_Step_Over_Time_Action = 0
-                                    Work_Time_Target = TimeSpan.Parse(Current_Step_Work_Time)
+                                    Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
                                 Case 2
                                     Current_Step_Work_Time = Work_Time_Data(0)
                                     Current_Step_Over_Time_Action = CInt(Work_Time_Data(1))
-                                    Work_Time_Target = TimeSpan.Parse(Current_Step_Work_Time)
+                                    Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
                             End Select
                             Current_Step_Finish_Delay = Step_Data(7)
                             Current_Step_Data_Export_Signal = CInt(Step_Data(8))
@@ -632,9 +632,9 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                             ' replaced by 1000 ms.
                             Finish_Delay = TimeSpan.Parse(Current_Step_Finish_Delay)
                             If Finish_Delay.TotalMilliseconds > 0 Then
-                                Step_Finish_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
+                                Step_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
                             Else
-                                Step_Finish_Delay_Timer.Interval = 1000
+                                Step_Delay_Timer.Interval = 1000
                             End If
 
                             ' Audio is set only from exactly three parts, "device,mode,volume".
@@ -734,7 +734,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     ' RunWorkerAsync throws when the worker is already
                                                     ' busy. The empty catch keeps the running worker
                                                     ' going and lets the job start continue.
-                                                    Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                    Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                         End Select
@@ -782,7 +782,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     Next
                                                 End If
                                                 Try
-                                                    Pset_Type0_BackgroundWorker.RunWorkerAsync(0)
+                                                    Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 1
@@ -793,7 +793,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Pset_Type1_BackgroundWorker.RunWorkerAsync(0)
+                                                    Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 2
@@ -809,7 +809,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                                                 End If
                                                 Try
-                                                    Pset_Type2_BackgroundWorker.RunWorkerAsync(0)
+                                                    Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 3
@@ -833,7 +833,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Pset_Type4_BackgroundWorker.RunWorkerAsync(0)
+                                                    IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 5
@@ -844,7 +844,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Pset_Type5_BackgroundWorker.RunWorkerAsync(0)
+                                                    Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 6
@@ -855,7 +855,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Pset_Type6_BackgroundWorker.RunWorkerAsync(0)
+                                                    Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                         End Select
@@ -902,7 +902,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     Barcode_Receive_Status = 888
                                                 Case 2, 3, 4, 5
                                                     Try
-                                                        Job_Abort_BackgroundWorker.RunWorkerAsync(0)
+                                                        Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                             End Select
@@ -933,7 +933,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                         Next
                                                     End If
                                                     Try
-                                                        Pset_Type0_BackgroundWorker.RunWorkerAsync(0)
+                                                        Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 1
@@ -944,7 +944,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Pset_Type1_BackgroundWorker.RunWorkerAsync(0)
+                                                        Action_Confirm_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 2
@@ -958,7 +958,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                         Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                                                     End If
                                                     Try
-                                                        Pset_Type2_BackgroundWorker.RunWorkerAsync(0)
+                                                        Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 3
@@ -980,7 +980,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Pset_Type4_BackgroundWorker.RunWorkerAsync(0)
+                                                        IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 5
@@ -991,7 +991,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Pset_Type5_BackgroundWorker.RunWorkerAsync(0)
+                                                        Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 6
@@ -1002,7 +1002,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Pset_Type6_BackgroundWorker.RunWorkerAsync(0)
+                                                        Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                             End Select

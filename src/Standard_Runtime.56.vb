@@ -8,13 +8,13 @@ Partial Public Class Standard_Runtime
     ''' Abort_Signal is set, partial data is saved and state is reset. Otherwise the job is closed
     ''' only when no rows are left unfinished.
     ''' </summary>
-    Private Sub Job_Finish_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Job_Finish_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Job_Finish_BackgroundWorker.DoWork
 
         Dim Temp_DataTable As DataTable
 
-        ' Job_Timer is stopped before any state changes, and nothing in this method turns it back
+        ' Work_Time_Display_Timer is stopped before any state changes, and nothing in this method turns it back
         ' on.
-        Job_Timer.Enabled = False
+        Work_Time_Display_Timer.Enabled = False
 
         'Do the synchronization in background process
         Temp_DataTable = Read_All_Temp_Job_Process_Data_Finish()
@@ -399,9 +399,9 @@ Partial Public Class Standard_Runtime
                         ' The confirmed count lives in the INI file, so it survives a restart: a
                         ' stored 41 becomes 42. A value that is not numeric makes CInt throw, and
                         ' the outputs and abort start below are then skipped.
-                        Confirmed_Count = CInt(Read_INI("", "", "", Application.StartupPath & ""))
+                        Confirmed_Count = CInt(INI.GetStrFromINI("", "", "", Application.StartupPath & ""))
                         Confirmed_Count += 1
-                        Write_INI("", "", Confirmed_Count.ToString, Application.StartupPath & "")
+                        INI.WriteStrINI("", "", Confirmed_Count.ToString, Application.StartupPath & "")
                 End Select
 
                 If Current_Job_Signal_Device <> "" Then
@@ -571,7 +571,7 @@ Partial Public Class Standard_Runtime
         Select Case Current_Job_Abort_Type
             Case 2 To 5
                 Try
-                    Abort_BackgroundWorker.RunWorkerAsync(1)
+                    Job_Extra_Abort_BackgroundWorker.RunWorkerAsync(1)
                 Catch ex As Exception
                 End Try
         End Select

@@ -7,7 +7,7 @@ Partial Public Class Standard_Runtime
     ''' Runs when the job finish worker completes. The abort and normal paths leave the same buttons
     ''' enabled, and the shared steps below reset tools, timers, history and the scanner.
     ''' </summary>
-    Private Sub Job_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Job_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Job_Finish_BackgroundWorker.RunWorkerCompleted
         Dim i As Integer
         Dim ii As Integer
         Dim n As Integer
@@ -89,7 +89,7 @@ Partial Public Class Standard_Runtime
                             Tower_Light_Parameter(3) = Tower_Light_Buzzer_Status
                             Call Tower_Light_Status_Set(Tower_Light, Tower_Light_Parameter)
 
-                            Tower_Light_Buzzer_Timer.Enabled = True
+                            Buzzer_Timer.Enabled = True
                         Catch ex As Exception
                         End Try
                 End Select
@@ -239,7 +239,7 @@ Partial Public Class Standard_Runtime
         If Settings_Display_Signal Then
             Job_Finish_IO_Detect_Timer.Enabled = False
         Else
-            Station_IO_Detect_Timer.Enabled = True
+            Job_Finish_IO_Detect_Timer.Enabled = True
         End If
 
         'Job History

@@ -13,7 +13,7 @@ Partial Public Class Standard_Runtime
         Save_Excel = False
         ' This call sits outside the Try, so if it throws, the exception reaches the caller
         ' instead of the function returning False.
-        ExcelPackage.License.SetNonCommercialPersonal("Example User")
+        ' EPPlus 4.5 (the version used here) needs no licence context; the EPPlus 8 licence call is left out.
         Try
             Dim ExcelFile_Exit As Boolean = System.IO.File.Exists(Current_Job_Excel_Output_Path & "\" & Current_Job_Excel_FileName & ".xlsx")
             If Not ExcelFile_Exit Then
@@ -21,7 +21,7 @@ Partial Public Class Standard_Runtime
                 ' The template is chosen by model number, for example Model 3 opens
                 ' Package\3.xlsx. SaveAs below writes to the job path, so the template itself is
                 ' left unchanged.
-                pack = New ExcelPackage(Application.StartupPath & "\Package\" & Model.ToString & ".xlsx")
+                pack = New ExcelPackage(New IO.FileInfo(Application.StartupPath & "\Package\" & Model.ToString & ".xlsx"))
                 Using pack
                     Dim ws = pack.Workbook.Worksheets.Item(0)
                     ' Appends below the used range of the first sheet, assuming that range starts
@@ -69,7 +69,7 @@ Partial Public Class Standard_Runtime
                         ws.Cells(endrow + j, 17).Value = table.Rows(j)(16)
                     Next
 
-                    pack.SaveAs(Current_Job_Excel_Output_Path & "\" & Current_Job_Excel_FileName & ".xlsx")
+                    pack.SaveAs(New IO.FileInfo(Current_Job_Excel_Output_Path & "\" & Current_Job_Excel_FileName & ".xlsx"))
                 End Using
                 Save_Excel = True
 
@@ -77,7 +77,7 @@ Partial Public Class Standard_Runtime
 
                 Dim pack_Output As ExcelPackage
                 ' An existing report is opened and extended in place, then written back with Save.
-                pack_Output = New ExcelPackage(Current_Job_Excel_Output_Path & "\" & Current_Job_Excel_FileName & ".xlsx")
+                pack_Output = New ExcelPackage(New IO.FileInfo(Current_Job_Excel_Output_Path & "\" & Current_Job_Excel_FileName & ".xlsx"))
                 Using pack_Output
                     Dim ws_Output = pack_Output.Workbook.Worksheets.Item(0)
                     Dim endrow As Integer = ws_Output.Dimension.Rows + 1

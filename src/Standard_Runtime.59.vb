@@ -46,11 +46,11 @@ Partial Public Class Standard_Runtime
                 Case 1
                     Current_Step_Work_Time = Work_Time_Settings(0)
                     Current_Step_Over_Time_Action = 0
-                    Work_Time_Target = CSng(Current_Step_Work_Time)
+                    Work_Time_Target = Date.MinValue.AddSeconds(CSng(Current_Step_Work_Time))
                 Case 2
                     Current_Step_Work_Time = Work_Time_Settings(0)
                     Current_Step_Over_Time_Action = CInt(Work_Time_Settings(1))
-                    Work_Time_Target = CSng(Current_Step_Work_Time)
+                    Work_Time_Target = Date.MinValue.AddSeconds(CSng(Current_Step_Work_Time))
             End Select
 
             Current_Step_Finish_Delay = Step_Info_Strs(7)
@@ -61,9 +61,9 @@ Partial Public Class Standard_Runtime
             ' positive.
             Delay_Time = TimeSpan.Parse(Current_Step_Finish_Delay)
             If Delay_Time.TotalMilliseconds > 0 Then
-                ASD_Step_Redo_Check_Timer.Interval = Delay_Time.TotalMilliseconds
+                Step_Delay_Timer.Interval = Delay_Time.TotalMilliseconds
             Else
-                ASD_Step_Redo_Check_Timer.Interval = 1000
+                Step_Delay_Timer.Interval = 1000
             End If
 
             ' Expected format is "device,mode,volume". Any other field count resets to device
@@ -162,7 +162,7 @@ Partial Public Class Standard_Runtime
                         End If
 
                         Try
-                            Pset_Type2_BackgroundWorker.RunWorkerAsync(1)
+                            Data_Input_BackgroundWorker.RunWorkerAsync(1)
                         Catch ex As Exception
                         End Try
 
@@ -175,7 +175,7 @@ Partial Public Class Standard_Runtime
                         Clear_Device_Status()
 
                         Try
-                            Pset_Type3_BackgroundWorker.RunWorkerAsync(1)
+                            Data_Output_BackgroundWorker.RunWorkerAsync(1)
                         Catch ex As Exception
                         End Try
 
@@ -188,7 +188,7 @@ Partial Public Class Standard_Runtime
                         Clear_Device_Status()
 
                         Try
-                            Pset_Type4_BackgroundWorker.RunWorkerAsync(1)
+                            IO_Work_BackgroundWorker.RunWorkerAsync(1)
                         Catch ex As Exception
                         End Try
 
@@ -201,7 +201,7 @@ Partial Public Class Standard_Runtime
                         Clear_Device_Status()
 
                         Try
-                            Pset_Type5_BackgroundWorker.RunWorkerAsync(1)
+                            Pick_Light_Work_BackgroundWorker.RunWorkerAsync(1)
                         Catch ex As Exception
                         End Try
 
@@ -214,7 +214,7 @@ Partial Public Class Standard_Runtime
                         Clear_Device_Status()
 
                         Try
-                            Pset_Type6_BackgroundWorker.RunWorkerAsync(1)
+                            Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(1)
                         Catch ex As Exception
                         End Try
                 End Select

@@ -29,6 +29,9 @@ Partial Public Class Standard_Runtime
 
         Dim Station_Data = Read_Station_Data_From_DT(Station_DataTable)
 
+        ' The screen saver time is kept where the station settings screen writes it.
+        Station_Screen_Protect_Time = INI.GetStrFromINI("Setting", "Screen_Protect_Time", "0:01:00", Application.StartupPath & "\Parameters.ini")
+
         ' An empty first field means no station row was found. In that case the whole station
         ' block is skipped, including scanner, card reader, tower light and language setup, and
         ' those fields keep their prior values.
@@ -209,7 +212,7 @@ Partial Public Class Standard_Runtime
                                 Tower_Light_Buzzer_Used = 0
                             End Try
                             Try
-                                Tower_Light_BackgroundWorker.RunWorkerAsync()
+                                Tower_Light_Start_BackgroundWorker.RunWorkerAsync()
                             Catch ex As Exception
                             End Try
                     End Select
@@ -697,7 +700,7 @@ Partial Public Class Standard_Runtime
                 Dim Job_Text As String = Job_DataTable.Rows(r)("").ToString()
                 Select_List_DataTable.Rows.Add(New Object() {Job_No, Job_Text})
             Next
-            Select_List_GridControl.DataSource = Select_List_DataTable
+            Job_List_GridControl.DataSource = Select_List_DataTable
         End If
 
         Job_Barcode_Select_Array = Read_Job_Barcode_Select_From_DT(Job_DataTable)

@@ -25,7 +25,7 @@ Partial Public Class Standard_Runtime
         ' then fails.
         Select Case Current_Job_Abort_Type
             Case 4, 5
-                Job_Timer.Enabled = False
+                Work_Time_Display_Timer.Enabled = False
         End Select
 
         Try
@@ -148,7 +148,7 @@ Partial Public Class Standard_Runtime
     End Sub
 
 
-    Private Sub Production_Data_DataGridView_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs)
+    Private Sub Production_Data_DataGridView_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles Production_Data_DataGridView.CellPainting
         Dim Flag_OK, Flag_NOK As Boolean
 
         Flag_OK = e.Value.ToString = ""

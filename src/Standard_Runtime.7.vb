@@ -11,7 +11,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Standard_Runtime_Load(sender As Object, e As EventArgs)
+    Private Sub Standard_Runtime_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The layout is designed for 800x600, so a 1600x900 screen gives scale factors 2.0 and
         ' 1.5.

@@ -83,7 +83,7 @@ Partial Public Class Standard_Runtime
 #End Region
 #Region "Job_Step_Select_Timer"
 
-    Private Sub Job_Step_Select_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Job_Step_Select_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Job_Step_Select_Timer.Elapsed
         If Current_Job_Type = 1 And Current_Job_Step_Start_Type = 1 Then
             Dim i As Integer
 

@@ -14,7 +14,7 @@ Partial Public Class Standard_Runtime
 
 #Region "Tower Light Check Loop for Buzzer"
 
-    Private Sub Buzzer_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Buzzer_Timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Buzzer_Timer.Elapsed
 
         ' Disabling first makes each arming fire once; whatever starts the buzzer must re-enable
         ' the timer.

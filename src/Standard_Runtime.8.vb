@@ -6,7 +6,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub First_Start_Job_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub First_Start_Job_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles First_Start_Job_Timer.Elapsed
         ' The timer is turned off first so that another interval cannot re-enter this handler
         ' while the job loads. Nothing in this method turns it back on, so every early exit leaves
         ' the job unstarted.
@@ -251,7 +251,7 @@ Partial Public Class Standard_Runtime
                         If Current_Job_Inpos_Lose_Action > 0 Then
                             If Job_Inpos_Detect(Current_Job_Signal_Device, Current_Job_Inpos_Selection_In_Used, Current_Job_Inpos_Selection_Value) Then
                                 Job_In_Position = True
-                                Job_Inpos_Timer.Enabled = True
+                                Job_Cycle_Scanner.Enabled = True
                             Else
                                 Job_In_Position = False
                                 Job_Status_LabelControl.Text = rm.GetString("", CultureInfo)
@@ -577,9 +577,9 @@ Partial Public Class Standard_Runtime
                             ' back to 1000 ms. Text that is not a valid TimeSpan throws here.
                             Dim Finish_Delay As TimeSpan = TimeSpan.Parse(Current_Step_Finish_Delay)
                             If Finish_Delay.TotalMilliseconds > 0 Then
-                                Step_Finish_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
+                                Step_Delay_Timer.Interval = Finish_Delay.TotalMilliseconds
                             Else
-                                Step_Finish_Delay_Timer.Interval = 1000
+                                Step_Delay_Timer.Interval = 1000
                             End If
 
                             'Audio
@@ -728,7 +728,7 @@ Partial Public Class Standard_Runtime
                                                     Next
                                                 End If
                                                 Try
-                                                    Pset00_BackgroundWorker.RunWorkerAsync(0)
+                                                    Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 1
@@ -753,7 +753,7 @@ Partial Public Class Standard_Runtime
                                                     Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                                                 End If
                                                 Try
-                                                    Pset02_BackgroundWorker.RunWorkerAsync(0)
+                                                    Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 3
@@ -775,7 +775,7 @@ Partial Public Class Standard_Runtime
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Pset04_BackgroundWorker.RunWorkerAsync(0)
+                                                    IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 5
@@ -786,7 +786,7 @@ Partial Public Class Standard_Runtime
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Pset05_BackgroundWorker.RunWorkerAsync(0)
+                                                    Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                             Case 6
@@ -797,7 +797,7 @@ Partial Public Class Standard_Runtime
                                                 IO_Status_XtraTabPage.PageVisible = False
                                                 Clear_Device_Status()
                                                 Try
-                                                    Pset06_BackgroundWorker.RunWorkerAsync(0)
+                                                    Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                                                 Catch ex As Exception
                                                 End Try
                                         End Select
@@ -876,7 +876,7 @@ Partial Public Class Standard_Runtime
                                                         Next
                                                     End If
                                                     Try
-                                                        Pset00_BackgroundWorker.RunWorkerAsync(0)
+                                                        Tool_Connect_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 1
@@ -901,7 +901,7 @@ Partial Public Class Standard_Runtime
                                                         Add_Device_Status_Transfer(Step_Device_Name(Current_Step_ID - 1) & rm.GetString("", CultureInfo), Device_Status_NG_Byte)
                                                     End If
                                                     Try
-                                                        Pset02_BackgroundWorker.RunWorkerAsync(0)
+                                                        Data_Input_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 3
@@ -923,7 +923,7 @@ Partial Public Class Standard_Runtime
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Pset04_BackgroundWorker.RunWorkerAsync(0)
+                                                        IO_Work_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 5
@@ -934,7 +934,7 @@ Partial Public Class Standard_Runtime
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Pset05_BackgroundWorker.RunWorkerAsync(0)
+                                                        Pick_Light_Work_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                                 Case 6
@@ -945,7 +945,7 @@ Partial Public Class Standard_Runtime
                                                     IO_Status_XtraTabPage.PageVisible = False
                                                     Clear_Device_Status()
                                                     Try
-                                                        Pset06_BackgroundWorker.RunWorkerAsync(0)
+                                                        Vision_Camera_Work_BackgroundWorker.RunWorkerAsync(0)
                                                     Catch ex As Exception
                                                     End Try
                                             End Select
@@ -1020,13 +1020,13 @@ Partial Public Class Standard_Runtime
                         Current_Step_Code = Current_Job_Code
 
                         ' Start type 0 marks the job selected immediately, type 1 hands the start
-                        ' to Step_Start_Timer, and type 2 leaves the start to something outside
+                        ' to Job_Step_Select_Timer, and type 2 leaves the start to something outside
                         ' this method.
                         Select Case Current_Job_Step_Start_Type
                             Case 0
                                 Current_Job_Selected = True
                             Case 1
-                                Step_Start_Timer.Enabled = True
+                                Job_Step_Select_Timer.Enabled = True
                             Case 2
                         End Select
                 End Select

@@ -66,7 +66,7 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
 
-    Private Sub Redisplay_Oval_Timer_1_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs)
+    Private Sub Redisplay_Oval_Timer_1_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Redisplay_Oval_Timer_1.Elapsed
         Dim Tool As Integer
         Dim Hotspot_Index As Integer
         Dim Hotspot_Index_Of_Interest As Integer

@@ -78,7 +78,7 @@ Partial Public Class Standard_Runtime
 
     End Sub
 
-    Private Sub Redisplay_Oval_Timer_2_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Redisplay_Oval_Timer_2_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Redisplay_Oval_Timer_2.Elapsed
         Dim Tool_Index As Integer
         Dim i As Integer
         Dim j As Integer

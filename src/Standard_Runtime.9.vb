@@ -15,7 +15,7 @@ Partial Public Class Standard_Runtime
 #End Region
 
 #Region "Screen Protect Function"
-    Private Sub Screen_Protect_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Screen_Protect_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Screen_Protect_Timer.Elapsed
         Screen_Protect_Timer.Enabled = False
 
         Dim User_Login_Form As New Permission(Station_Login_Device, 1000, "", Remote_DatabaseType, True, Station_Language_Type)

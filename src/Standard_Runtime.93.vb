@@ -143,7 +143,7 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
 
-    Private Sub Redisplay_Oval_Timer_3_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Redisplay_Oval_Timer_3_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Redisplay_Oval_Timer_3.Elapsed
         Dim Hotspot_Index As Integer
         Dim Retry As Boolean
         ' Disabled first so the timer cannot fire again while this draw attempt is still running.

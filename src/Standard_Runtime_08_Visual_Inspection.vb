@@ -16,7 +16,7 @@ Partial Public Class Standard_Runtime
     'Pick Light Work Start
     '--------------------------------------------------------------------------------------------------------------------------------------------------------------------- -
     '------------------------------------------------------ Pick Light Work Trigger ---------------------------------------------------------
-    Private Sub Pick_Light_Work_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Pick_Light_Work_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Pick_Light_Work_BackgroundWorker.RunWorkerCompleted
 reset_process:
 
         If True Then
@@ -112,7 +112,7 @@ Check_Pset_Status_Label:
         End If
     End Sub
 
-    Private Sub Vision_Camera_Work_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Vision_Camera_Work_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Vision_Camera_Work_BackgroundWorker.RunWorkerCompleted
 DisplayImage:
         If True Then
             Call Reset(6)

@@ -159,7 +159,7 @@ Partial Public Class Standard_Runtime
     ''' Disabling the timer first stops it firing again while a draw is in progress. It is re-armed
     ''' only when the draw fails, so it keeps retrying until the marker is drawn.
     ''' </summary>
-    Private Sub Redisplay_Oval_Timer_8_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Redisplay_Oval_Timer_8_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Redisplay_Oval_Timer_8.Elapsed
 
         Redisplay_Oval_Timer_8.Enabled = False
         logger.Info("Redisplay oval timer 8 elapsed")

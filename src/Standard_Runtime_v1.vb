@@ -1,3 +1,4 @@
+Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.ButtonPanel
 
 Partial Public Class Standard_Runtime

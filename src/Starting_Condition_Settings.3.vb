@@ -83,7 +83,7 @@ Partial Public Class Starting_Condition_Settings
 #End Region
 
 #Region "Form"
-    Private Sub Starting_Condition_Settings_Load(sender As Object, e As EventArgs)
+    Private Sub Starting_Condition_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MinimumSize = New Drawing.Size(618, 500)
 
         Display_Starting_Condition_Settings_Data()

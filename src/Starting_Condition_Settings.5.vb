@@ -5,7 +5,7 @@ Partial Public Class Starting_Condition_Settings
 #End Region
 
 #Region "Form Controllers"
-    Private Sub Starting_Condition_Settings_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Starting_Condition_Settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Builds three "_2"-delimited strings from the current inputs, then asks the operator to
         ' confirm closing. The strings are written before the prompt, so they hold the current
         ' inputs even when Cancel keeps the dialog open.

@@ -7,7 +7,7 @@ Partial Public Class Starting_Condition_Settings
     ''' picked I/O box's type, or disables them all when no box is picked. The sender is assigned to
     ''' a ComboBoxEdit without a check, so this handler only fits ComboBoxEdit controls.
     ''' </summary>
-    Private Sub Starting_Condition_Settings_Device_Name_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Starting_Condition_Settings_Device_Name_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles IO_Device_Name_ComboBoxEdit.TextChanged
         Dim Selected_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         ' The default combo text means no I/O box is picked. Any other text is treated as a device
         ' name.

@@ -14,7 +14,7 @@ Partial Public Class Starting_Condition_Settings
     ''' Returns to the main page, index 0 of NavigationFrame; the page that maps inputs to outputs
     ''' is index 1.
     ''' </summary>
-    Private Sub Input_Output_OK_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Input_Output_OK_SimpleButton_Click(sender As Object, e As EventArgs) Handles Input_Output_OK_SimpleButton.Click
 
         NavigationFrame.SelectedPageIndex = 0
 
@@ -24,7 +24,7 @@ Partial Public Class Starting_Condition_Settings
     ''' Branches on the button's caption text, so a caption renamed in the designer no longer
     ''' reaches its branch.
     ''' </summary>
-    Private Sub Output_Value_CheckedComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Output_Value_CheckedComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Output_Value_CheckedComboBoxEdit.ButtonClick
         Select Case e.Button.Caption.ToString
             Case "OK"
 
@@ -62,7 +62,7 @@ Partial Public Class Starting_Condition_Settings
     ''' <summary>
     ''' Same rule as tray 01, with tray 02 left as the control sets it.
     ''' </summary>
-    Private Sub Socket_Tray_02_CheckEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_02_CheckEdit_Click(sender As Object, e As EventArgs) Handles Socket_Tray_02_CheckEdit.Click
 
         Socket_Tray_01_CheckEdit.Checked = False
 
@@ -78,7 +78,7 @@ Partial Public Class Starting_Condition_Settings
 
     End Sub
 
-    Private Sub Socket_Tray_03_CheckEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_03_CheckEdit_Click(sender As Object, e As EventArgs) Handles Socket_Tray_03_CheckEdit.Click
 
         Socket_Tray_01_CheckEdit.Checked = False
 
@@ -95,7 +95,7 @@ Partial Public Class Starting_Condition_Settings
 
     End Sub
 
-    Private Sub Socket_Tray_04_CheckEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_04_CheckEdit_Click(sender As Object, e As EventArgs) Handles Socket_Tray_04_CheckEdit.Click
 
         Socket_Tray_01_CheckEdit.Checked = False
 
@@ -112,7 +112,7 @@ Partial Public Class Starting_Condition_Settings
 
     End Sub
 
-    Private Sub Socket_Tray_05_CheckEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_05_CheckEdit_Click(sender As Object, e As EventArgs) Handles Socket_Tray_05_CheckEdit.Click
 
         Socket_Tray_01_CheckEdit.Checked = False
 
@@ -129,7 +129,7 @@ Partial Public Class Starting_Condition_Settings
 
     End Sub
 
-    Private Sub Socket_Tray_06_CheckEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_06_CheckEdit_Click(sender As Object, e As EventArgs) Handles Socket_Tray_06_CheckEdit.Click
 
         Socket_Tray_01_CheckEdit.Checked = False
 
@@ -146,7 +146,7 @@ Partial Public Class Starting_Condition_Settings
 
     End Sub
 
-    Private Sub Socket_Tray_07_CheckEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_07_CheckEdit_Click(sender As Object, e As EventArgs) Handles Socket_Tray_07_CheckEdit.Click
 
         Socket_Tray_01_CheckEdit.Checked = False
 
@@ -162,7 +162,7 @@ Partial Public Class Starting_Condition_Settings
 
     End Sub
 
-    Private Sub Socket_Tray_08_CheckEdit_Click(sender As Object, e As EventArgs)
+    Private Sub Socket_Tray_08_CheckEdit_Click(sender As Object, e As EventArgs) Handles Socket_Tray_08_CheckEdit.Click
 
         Socket_Tray_01_CheckEdit.Checked = False
 

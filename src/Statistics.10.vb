@@ -18,11 +18,11 @@ Partial Public Class Statistics
 
 #Region "Export_Data"
 
-    Private Sub Export_Data_Format_Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Export_Data_Format_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Export_Data_Format_Cancel_SimpleButton.Click
         Me.Export_Data_Dockable_Form.Close()
     End Sub
 
-    Private Sub Print_Data_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Print_Data_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Print_Data_BarButtonItem.ItemClick
 
         ' Tab 0 is the data table, 1 the trend and 2 the signals. Any other index prints nothing.
         Dim index As Integer = Me.Statistics_View_XtraTabControl.SelectedTabPageIndex
@@ -136,7 +136,7 @@ Partial Public Class Statistics
 
 #Region "Show keyboard"
 
-    Private Sub Show_Keyboard_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub Show_Keyboard_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles Show_Keyboard_BarButtonItem.ItemClick
 
         Dim PreviousStateValue As Long
 

@@ -282,6 +282,7 @@ Partial Public Class Statistics
                 ' The layout control is the page's only child. The charts and labels are its
                 ' children and are placed by the layout items, not by their own Location.
                 torquePage.Controls.Add(torqueLayoutControl)
+                Add_Torque_Capability_Panel(torquePage)
                 torquePage.Size = New Size(XtraTabControl6.Width, XtraTabControl6.Height)
 
                 'Write Torque Analysis XtraTab Page Name Index

@@ -25,7 +25,7 @@ Imports Sygole.HFReader.WF9802
 Partial Public Class Statistics
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Search_DataTable_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Search_DataTable_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Search_DataTable_BackgroundWorker.DoWork
         Dim Search_Unit_ID As String = e.Argument.ToString
 
         Dim All_Tables As System.Data.DataTable()
@@ -107,7 +107,7 @@ Partial Public Class Statistics
 
     End Sub
 
-    Private Sub Search_DataTable_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Search_DataTable_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Search_DataTable_BackgroundWorker.RunWorkerCompleted
         LoadingPanel.Visible = True
 
     End Sub

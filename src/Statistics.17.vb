@@ -21,7 +21,7 @@ Partial Public Class Statistics
         Dim frm As XtraTabPage = Me.XtraTabControl1.SelectedTabPage
         ' The True argument searches nested containers too, so the grid can sit inside panels on
         ' the tab page.
-        Dim tmpControl() As Control = frm.Controls.Find("GridControl1", True)
+        Dim tmpControl() As Control = frm.Controls.Find("Statistics_View_DataTable_GridControl", True)
         Dim GridControl1 As GridControl
         If tmpControl(0) Is Nothing Then
             Exit Sub

@@ -53,7 +53,7 @@ Partial Public Class Statistics
         frm.Dispose()
     End Sub
 
-    Private Sub Search_Yield_Analysis_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Search_Yield_Analysis_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Search_Yield_Analysis_BackgroundWorker.DoWork
         Dim ID As String = e.Argument.ToString()
         Dim totalData As DataTable = Read_Job_Result_Data_From_DB(ID)
         totalData.TableName = "Job_Result"
@@ -97,7 +97,7 @@ Partial Public Class Statistics
         Me.BeginInvoke(New EventHandler(AddressOf Me.Yield_Analysis_Display), New Object() {tolPage})
     End Sub
 
-    Private Sub Search_Yield_Analysis_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Search_Yield_Analysis_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Search_Yield_Analysis_BackgroundWorker.RunWorkerCompleted
         Me.Loading_Panel.Visible = True
     End Sub
 

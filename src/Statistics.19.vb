@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Partial Public Class Statistics
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Search_Torque_Analysis_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Search_Torque_Analysis_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Search_Torque_Analysis_BackgroundWorker.DoWork
         Dim Cmd As String
         Dim Data_Table As DataTable
         Dim Need_Read_DB As Boolean
@@ -64,7 +64,7 @@ Partial Public Class Statistics
     ''' This runs after every search, including an early exit or an error, so the ribbon is always
     ''' enabled again.
     ''' </summary>
-    Private Sub Search_Torque_Analysis_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Search_Torque_Analysis_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Search_Torque_Analysis_BackgroundWorker.RunWorkerCompleted
         Me.RibbonControl.Enabled = True
     End Sub
 End Class

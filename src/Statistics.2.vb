@@ -111,11 +111,11 @@ Partial Public Class Statistics
         ' its handlers can touch controls directly.
         Me.New_Page_Timer.SynchronizingObject = Me
         Me.New_Page_Timer1.SynchronizingObject = Me
-        Me.New_Page_Timer3.SynchronizingObject = Me
+        Me.New_Page_Timer2.SynchronizingObject = Me
 
         Me.New_Page_Timer.Enabled = False
         Me.New_Page_Timer1.Enabled = False
-        Me.New_Page_Timer3.Enabled = False
+        Me.New_Page_Timer2.Enabled = False
 
     End Sub
 End Class

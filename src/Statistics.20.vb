@@ -11,7 +11,7 @@ Imports OfficeOpenXml
 Partial Public Class Statistics
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub RepositoryItemButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub RepositoryItemButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RepositoryItemButtonEdit1.ButtonClick
         Dim clickedEdit As ButtonEdit = sender
         Dim file As String = clickedEdit.EditValue.ToString
         Dim filepath(0) As String
@@ -23,7 +23,7 @@ Partial Public Class Statistics
         ' ShowDialog does not dispose the form on close, so it is released here.
         myTorque_Curve_Display.Dispose()
     End Sub
-    Private Sub Stage_RepositoryItemButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Stage_RepositoryItemButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Stage_RepositoryItemButtonEdit.ButtonClick
 
         Dim clickedEdit As ButtonEdit = sender
         Dim file As String = clickedEdit.EditValue.ToString
@@ -136,7 +136,7 @@ Partial Public Class Statistics
         End If
 
     End Sub
-    Private Sub Stage_Result_FlyoutPanel_Hidden(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs)
+    Private Sub Stage_Result_FlyoutPanel_Hidden(sender As Object, e As DevExpress.Utils.FlyoutPanelEventArgs) Handles Stage_Result_FlyoutPanel.Hidden
         Dim Count As Integer
 
         Count = 0

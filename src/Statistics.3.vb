@@ -110,7 +110,7 @@ Partial Public Class Statistics
                 For Tool_Serial_Item_Index = 0 To Tool_Serial_DataTable.Rows.Count - 1
                     ' Each entry is the text of the first and second columns joined, added already
                     ' checked by the True argument.
-                    Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit.Properties.Items.Add(Tool_Serial_DataTable.Rows(Tool_Serial_Item_Index).ItemArray(0).ToString() & "" & Tool_Serial_DataTable.Rows(Tool_Serial_Item_Index).ItemArray(1).ToString(), True)
+                    Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit.Properties.Items.Add(Tool_Serial_DataTable.Rows(Tool_Serial_Item_Index).ItemArray(0).ToString() & "" & If(Tool_Serial_DataTable.Columns.Count > 1, Tool_Serial_DataTable.Rows(Tool_Serial_Item_Index).ItemArray(1).ToString(), ""), True)
                 Next
             End If
 

@@ -160,7 +160,7 @@ Partial Public Class Statistics
 
 #Region "New Page Timer"
     'New page timer
-    Private Sub New_Page_Timer_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub New_Page_Timer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles New_Page_Timer.Elapsed
 
         ' Disable the timer so it doesn't fire again during processing
 
@@ -180,7 +180,7 @@ Partial Public Class Statistics
 
 #Region "New Page Timer1"
     'New page timer
-    Private Sub New_Page_Timer1_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub New_Page_Timer1_Elapsed(sender As Object, e As ElapsedEventArgs) Handles New_Page_Timer1.Elapsed
 
         ' Disable the timer so it doesn't fire again during processing
         New_Page_Timer1.Enabled = False
@@ -193,7 +193,7 @@ Partial Public Class Statistics
     End Sub
 
     'New page timer
-    Private Sub New_Page_Timer2_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub New_Page_Timer2_Elapsed(sender As Object, e As ElapsedEventArgs) Handles New_Page_Timer2.Elapsed
 
         ' Disable the timer so it doesn't fire again during processing
         New_Page_Timer.Enabled = False
@@ -212,7 +212,7 @@ Partial Public Class Statistics
 
 #Region "Control changed event"
 
-    Private Sub Statistics_View_DataTable_AccordionControl_ContextButtonClick(ByVal sender As Object, ByVal e As DevExpress.Utils.ContextItemClickEventArgs)
+    Private Sub Statistics_View_DataTable_AccordionControl_ContextButtonClick(ByVal sender As Object, ByVal e As DevExpress.Utils.ContextItemClickEventArgs) Handles Statistics_View_DataTable_AccordionControl.ContextButtonClick
 
         ' Tag must hold a value CInt can convert, or the cast throws before the Select is reached.
         Dim index As Integer = CInt(CType(e.Item, DevExpress.Utils.ContextItem).Tag)
@@ -230,11 +230,11 @@ Partial Public Class Statistics
 
     End Sub
 
-    Private Sub Statistics_View_DataTable_GridView_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Statistics_View_DataTable_GridView_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Statistics_View_DataTable_GridView_ComboBoxEdit.SelectedIndexChanged
 
     End Sub
 
-    Private Sub Statistics_View_DataTable_Date_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Statistics_View_DataTable_Date_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Statistics_View_DataTable_Date_Type_ComboBoxEdit.TextChanged
         Dim Row_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
 
         ' Indexes 0 to 7 are preset ranges and lock the date fields. Only 8 unlocks them for a
@@ -258,7 +258,7 @@ Partial Public Class Statistics
 
 #Region "CustomDisplayText"
 
-    Private Sub Statistics_View_DataTable_User_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_DataTable_User_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_DataTable_User_CheckedComboBoxEdit.CustomDisplayText
         Dim Check_All As Boolean
         Dim checkedValues As List(Of Object)
 
@@ -279,7 +279,7 @@ Partial Public Class Statistics
         End If
     End Sub
 
-    Private Sub Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.CustomDisplayText
         Dim Check_All As Boolean
         Dim checkedValues As List(Of Object)
 

@@ -19,7 +19,7 @@ Partial Public Class Statistics
 #Region "statistics_search_button"
 
 
-    Private Sub Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit.ButtonClick
         ' Tag 1 adds a search row and tag 2 deletes the focused one. A tag that does not convert
         ' to an integer throws here.
         Select Case CInt(e.Button.Tag)
@@ -76,7 +76,7 @@ Partial Public Class Statistics
 
 #Region "Checkedcombobox"
 
-    Private Sub Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_CustomDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_CustomDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.CustomDisplayTextEventArgs) Handles Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit.CustomDisplayText
         Dim myList As List(Of Object) = Me.Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
 
         ' "ALL" depends only on counts. A list with no items gives 0 = 0, so an empty list also
@@ -98,7 +98,7 @@ Partial Public Class Statistics
         e.DisplayText = rm.GetString("ALL")
     End Sub
 
-    Private Sub Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit_CustomDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit_CustomDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.CustomDisplayTextEventArgs) Handles Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit.CustomDisplayText
         Dim myList As List(Of Object) = Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
 
         Dim Selected_All As Boolean = (myList.Count = Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit.Properties.Items.Count)
@@ -111,7 +111,7 @@ Partial Public Class Statistics
 
 #Region "Data Analysis"
 
-    Private Sub Statistics_View_DataTable_XtraTabControl_CloseButtonClick(sender As Object, e As EventArgs)
+    Private Sub Statistics_View_DataTable_XtraTabControl_CloseButtonClick(sender As Object, e As EventArgs) Handles Statistics_View_DataTable_XtraTabControl.CloseButtonClick
         Dim P As DevExpress.XtraTab.ViewInfo.ClosePageButtonEventArgs = CType(e, DevExpress.XtraTab.ViewInfo.ClosePageButtonEventArgs)
         Dim xt As DevExpress.XtraTab.XtraTabPage = CType(P.Page, DevExpress.XtraTab.XtraTabPage)
         ' Searches nested controls too. Each closable page must hold a grid with this name, or
@@ -133,7 +133,7 @@ Partial Public Class Statistics
     End Sub
 
 #Region "Yield Analysis"
-    Private Sub Statistics_View_Yield_Analysis_AccordionControl_ContextButtonClick(sender As Object, e As DevExpress.Utils.ContextItemClickEventArgs)
+    Private Sub Statistics_View_Yield_Analysis_AccordionControl_ContextButtonClick(sender As Object, e As DevExpress.Utils.ContextItemClickEventArgs) Handles Statistics_View_Yield_Analysis_AccordionControl.ContextButtonClick
         ' Tags 1 to 7 are matched but do nothing, and other tags are ignored.
         Select Case CInt(e.Item.Tag)
             Case 1
@@ -147,7 +147,7 @@ Partial Public Class Statistics
 
     End Sub
 
-    Private Sub Statistics_View_Yield_Analysis_GridView_ComboBoxEdit_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Statistics_View_Yield_Analysis_GridView_ComboBoxEdit_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Statistics_View_Yield_Analysis_GridView_ComboBoxEdit.TextChanged
 
         Dim ComboBox As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         ' SelectedIndex is -1 when the text matches no item. No case handles -1, so both lists are

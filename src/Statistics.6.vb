@@ -10,7 +10,7 @@ Partial Public Class Statistics
     ''' Index 8 opens the custom range and enables both date fields. Indexes 0 to 7 disable both
     ''' fields. Any other index, such as -1 with nothing selected, leaves them as they are.
     ''' </summary>
-    Private Sub Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit.TextChanged
         Dim comboBox As ComboBoxEdit = sender
         Dim Date_Type_Index As Integer = comboBox.SelectedIndex
         If Date_Type_Index = 8 Then
@@ -30,7 +30,7 @@ Partial Public Class Statistics
     ''' no items also matches, since zero checked equals zero items. The same rule applies to each
     ''' checked filter below.
     ''' </summary>
-    Private Sub Statistics_View_Yield_Analysis_Date_Extra_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_Yield_Analysis_Date_Extra_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_Yield_Analysis_Date_Extra_CheckedComboBoxEdit.CustomDisplayText
         Dim Date_Select_List As List(Of Object) = Statistics_View_Yield_Analysis_Date_Extra_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
         Dim conditionMet As Boolean = Date_Select_List.Count = Statistics_View_Yield_Analysis_Date_Extra_CheckedComboBoxEdit.Properties.Items.Count
         If conditionMet Then
@@ -38,21 +38,21 @@ Partial Public Class Statistics
         End If
     End Sub
 
-    Private Sub Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.CustomDisplayText
         Dim User_Select_List As List(Of Object) = Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
         If User_Select_List.Count = Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.Items.Count Then
             e.DisplayText = rm.GetString(7189)
         End If
     End Sub
 
-    Private Sub Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.CustomDisplayText
         Dim Device_Job_Name_Select_List As List(Of Object) = Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
         If Device_Job_Name_Select_List.Count = Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.Items.Count Then
             e.DisplayText = rm.GetString(7189)
         End If
     End Sub
 
-    Private Sub Statistics_View_Yield_Analysis_Pset_Type_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_Yield_Analysis_Pset_Type_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_Yield_Analysis_Pset_Type_CheckedComboBoxEdit.CustomDisplayText
         Dim Pset_Type_Select_List As List(Of Object) = Statistics_View_Yield_Analysis_Pset_Type_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
         Dim conditionMet As Boolean = Pset_Type_Select_List.Count = Statistics_View_Yield_Analysis_Pset_Type_CheckedComboBoxEdit.Properties.Items.Count
         If conditionMet Then
@@ -60,7 +60,7 @@ Partial Public Class Statistics
         End If
     End Sub
 
-    Private Sub Statistics_View_Yield_Analysis_XtraTabControl_CloseButtonClick(sender As Object, e As EventArgs)
+    Private Sub Statistics_View_Yield_Analysis_XtraTabControl_CloseButtonClick(sender As Object, e As EventArgs) Handles Statistics_View_Yield_Analysis_XtraTabControl.CloseButtonClick
         Dim ev As ClosePageButtonEventArgs = CType(e, ClosePageButtonEventArgs)
         Dim Page As XtraTabPage = CType(ev.Page, XtraTabPage)
 
@@ -88,7 +88,7 @@ Partial Public Class Statistics
         End If
     End Sub
 
-    Private Sub Statistics_View_Torque_Analysis_AccordionControl_ContextButtonClick(sender As Object, e As DevExpress.Utils.ContextItemClickEventArgs)
+    Private Sub Statistics_View_Torque_Analysis_AccordionControl_ContextButtonClick(sender As Object, e As DevExpress.Utils.ContextItemClickEventArgs) Handles Statistics_View_Torque_Analysis_AccordionControl.ContextButtonClick
         ' The item's Tag must convert to an Integer, or CInt throws before any case is reached.
         Dim index As Integer = CInt(e.Item.Tag)
         Select Case index
@@ -102,7 +102,7 @@ Partial Public Class Statistics
         End Select
     End Sub
 
-    Private Sub Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit.CustomDisplayText
         Dim Tool_Select_List As List(Of Object) = Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
         Dim conditionMet As Boolean = Tool_Select_List.Count = Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit.Properties.Items.Count
         If conditionMet Then
@@ -110,7 +110,7 @@ Partial Public Class Statistics
         End If
     End Sub
 
-    Private Sub Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit_EditValueChanged(sender As Object, e As EventArgs) Handles Statistics_View_Torque_Analysis_Tool_Select_CheckedComboBoxEdit.EditValueChanged
         ' Tool changes reload App IDs only while Data_Display_Signal is True; otherwise the App ID
         ' list stays as it is.
         If Data_Display_Signal Then
@@ -153,7 +153,7 @@ Partial Public Class Statistics
     ''' This follows the same index rule as the yield date type: 8 enables both fields, 0 to 7
     ''' disable both, and other values change nothing.
     ''' </summary>
-    Private Sub Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit.TextChanged
         Dim comboBox As ComboBoxEdit = sender
         Dim Date_Type_Index As Integer = comboBox.SelectedIndex
         If Date_Type_Index = 8 Then
@@ -174,14 +174,14 @@ Partial Public Class Statistics
         End If
     End Sub
 
-    Private Sub Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.CustomDisplayText
         Dim Device_Select_List As List(Of Object) = Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
         If Device_Select_List.Count = Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.Items.Count Then
             e.DisplayText = rm.GetString(7189)
         End If
     End Sub
 
-    Private Sub Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs)
+    Private Sub Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit_CustomDisplayText(sender As Object, e As CustomDisplayTextEventArgs) Handles Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.CustomDisplayText
         Dim Job_Result_Select_List As List(Of Object) = Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.Properties.Items.GetCheckedValues()
         Dim conditionMet As Boolean = Job_Result_Select_List.Count = Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.Properties.Items.Count
         If conditionMet Then

@@ -77,7 +77,7 @@ Partial Public Class Statistics
         End If
     End Sub
 
-    Private Sub Statistics_View_NavBarControl_GroupExpanded(sender As Object, e As NavBarGroupEventArgs)
+    Private Sub Statistics_View_NavBarControl_GroupExpanded(sender As Object, e As NavBarGroupEventArgs) Handles Statistics_View_NavBarControl.GroupExpanded
         ' The group Tag is both the tab index to select and the key for the export list. CInt of
         ' an empty Tag gives 0, so an untagged group acts like group 0.
         Statistics_View_XtraTabControl.SelectedTabPageIndex = CInt(e.Group.Tag)
@@ -117,7 +117,7 @@ Partial Public Class Statistics
         End Select
     End Sub
 
-    Private Sub New_Page_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs)
+    Private Sub New_Page_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles New_Page_BarButtonItem.ItemClick
         ' This needs a selected page whose Tag converts to an integer. With no page selected,
         ' SelectedTabPage is Nothing and this line throws.
         New_Page(CInt(Statistics_View_Torque_Analysis_XtraTabControl.SelectedTabPage.Tag))

@@ -12,7 +12,7 @@ Imports System.Resources.ResourceManager
 Partial Public Class Statistics
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Start_Search_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Start_Search_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Start_Search_BarButtonItem.ItemClick
         ' Each navigation group index selects its own query builder, result tab control and
         ' worker.
         Select Case NavBarControl_Selected_GroupIndex(Statistics_View_NavBarControl)
@@ -87,7 +87,7 @@ Partial Public Class Statistics
                 Dim Yield_Analysis_Key = Yield_Analysis_Search_String(Statistics_View_ComboBoxEdit.SelectedIndex, Statistics_View_CheckEdit.CheckState).TrimEnd
                 If Statistics_View_Yield_Analysis_XtraTabControl.TabPages.Count > 0 Then
                     Start_Search_BarButtonItem.Enabled = False
-                    Yield_Analysis_BackgroundWorker.RunWorkerAsync(Yield_Analysis_Key)
+                    Search_Yield_Analysis_BackgroundWorker.RunWorkerAsync(Yield_Analysis_Key)
                 Else
                     Dim message_args As New XtraMessageBoxArgs(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, DevExpress.Utils.DefaultBoolean.Default, MessageBeepSound.None)
                     message_args.Caption = rm.GetString("")
@@ -110,7 +110,7 @@ Partial Public Class Statistics
 
                 If Statistics_View_Torque_Analysis_XtraTabControl.TabPages.Count > 0 Then
                     Start_Search_BarButtonItem.Enabled = False
-                    Torque_Analysis_BackgroundWorker.RunWorkerAsync(torque_sql)
+                    Search_Torque_Analysis_BackgroundWorker.RunWorkerAsync(torque_sql)
                 Else
                     Dim message_args As New XtraMessageBoxArgs(Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0, DevExpress.Utils.DefaultBoolean.Default, MessageBeepSound.None)
                     message_args.Caption = rm.GetString("")
@@ -126,7 +126,7 @@ Partial Public Class Statistics
         End Select
     End Sub
 
-    Private Sub Export_Data_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub Export_Data_BarButtonItem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles Export_Data_BarButtonItem.ItemClick
         Off_Line_Data_SaveFileDialog.ShowDialog()
     End Sub
 End Class

@@ -11,7 +11,7 @@ Partial Public Class Statistics
     ''' Exports the view picked in the navigation bar to a file of the chosen format. Group tag 0 is
     ''' the data table, 1 the chart and 2 the radar map. A tag outside 0 to 2 does nothing.
     ''' </summary>
-    Private Sub Export_Data_Format_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Export_Data_Format_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Export_Data_Format_Confirm_SimpleButton.Click
         ' The active group's Tag must convert to an integer, or CInt throws before any branch
         ' runs.
         Select Case CInt(Statistics_View_NavBarControl.ActiveGroup.Tag)
@@ -23,7 +23,7 @@ Partial Public Class Statistics
                     ' The True argument searches nested child controls, so the grid may sit inside
                     ' containers on the page. The page must hold a control with exactly this name.
                     ' An empty result makes the index on the next line throw.
-                    Dim tryControl() As Control = Statistics_View_DataTable_XtraTabPage.Controls.Find("_DataTable_GridControl", True)
+                    Dim tryControl() As Control = Statistics_View_DataTable_XtraTabPage.Controls.Find("Statistics_View_DataTable_GridControl", True)
                     ' CType throws InvalidCastException if the control found under this name is
                     ' not a GridControl.
                     Dim Statistics_View_DataTable_XtraTabPage_Control As DevExpress.XtraGrid.GridControl = CType(tryControl(0), DevExpress.XtraGrid.GridControl)

@@ -24,22 +24,6 @@ Partial Public Class Statistics
     ''' </summary>
     Private Search_Condition_Job_Barcode_DataTable As System.Data.DataTable
 
-    ''' <summary>
-    ''' There is one page index per view, so paging through one view leaves the other views'
-    ''' positions alone. All three start at 0, the Integer default.
-    ''' </summary>
-    Private DataTable_Search_Page_Index As Integer
-    Private Yield_Analysis_Search_Page_Index As Integer
-    Private Torque_Analysis_Search_Page_Index As Integer
-
-    ''' <summary>
-    ''' There is one display flag per view, and all three start False.
-    ''' </summary>
-    Private Data_Display_Signal As Boolean
-    Private Yield_Display_Signal As Boolean
-    Private Torque_Display_Signal As Boolean
-
-    Private Temp_InitialDirectory As String
 
     ''' <summary>
     ''' Dim at class level makes this Private. A Process object keeps its OS handle until it is

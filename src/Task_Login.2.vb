@@ -29,7 +29,7 @@ Partial Public Class Task_Login
         End If
     End Function
 
-    Private Sub Change_Login_Load(sender As Object, e As EventArgs)
+    Private Sub Change_Login_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Card_Reader_Used Then
             Try
                 ' At least 11 values are needed, and value 9 must parse as an integer. A short or
@@ -50,7 +50,8 @@ Partial Public Class Task_Login
             Case 10
                 ' BeginInvoke runs the handler on the form's thread and returns without waiting
                 ' for it.
-                BeginInvoke(New EventHandler(AddressOf Card_Reader_Done), card_no)
+                ' Sender and EventArgs both given: Mono's Invoke passes the arguments as they are.
+                BeginInvoke(New EventHandler(AddressOf Card_Reader_Done), card_no, EventArgs.Empty)
         End Select
     End Sub
 

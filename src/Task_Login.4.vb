@@ -1,7 +1,7 @@
 Partial Public Class Task_Login
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub OK_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub OK_SimpleButton_Click(sender As Object, e As EventArgs) Handles OK_SimpleButton.Click
         OK_SimpleButton.Enabled = False
         Dim Login_Permission As Boolean = User_ID_TextEdit.Text.Trim = "admin" And User_Pwd_TextEdit.Text = "admin"
         If Login_Permission Then
@@ -37,7 +37,7 @@ Partial Public Class Task_Login
             Catch ex As Exception
 
             End Try
-            Login_Timer.Enabled = True
+            Close_Timer.Enabled = True
         Else
             Dim User_Condition = User_DataTable.Select("User_ID = '" & User_ID_TextEdit.Text.Trim.Replace("'", "''") & "'")
             Dim User_Check_Result As Boolean = User_Condition.Length = 1
@@ -80,7 +80,7 @@ Partial Public Class Task_Login
                             Catch ex As Exception
 
                             End Try
-                            Login_Timer.Enabled = True
+                            Close_Timer.Enabled = True
                         Else
                             Login_Signal = False
                             Bottom_EmptySpaceItem.Text = rm.GetString("")
@@ -108,7 +108,7 @@ Partial Public Class Task_Login
                             Catch ex As Exception
 
                             End Try
-                            Login_Timer.Enabled = True
+                            Close_Timer.Enabled = True
                         Else
                             Dim Online_Condition = User_List.Select("User_ID = '" & User_Name.Replace("'", "''") & "'")
                             If Online_Condition.Length = 0 Then
@@ -132,7 +132,7 @@ Partial Public Class Task_Login
                                 Catch ex As Exception
 
                                 End Try
-                                Login_Timer.Enabled = True
+                                Close_Timer.Enabled = True
                             Else
                                 Login_Signal = False
                                 Bottom_EmptySpaceItem.Text = rm.GetString("")

@@ -15,8 +15,8 @@ Partial Public Class Task_Login
 
     Private Sub User_ID_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles User_ID_TextEdit.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
-            Login_LayoutControl.Enabled = False
-            If UCase(User_ID_TextEdit.Text) = "MASTER_USER_PLACEHOLDER" And User_Password_TextEdit.Text = User_IniPassword Then
+            Change_Login_LayoutControl.Enabled = False
+            If UCase(User_ID_TextEdit.Text) = "MASTER_USER_PLACEHOLDER" And User_Pwd_TextEdit.Text = User_IniPassword Then
                 User_Name = ""
                 User_Password = User_IniPassword
                 User_Role = ""
@@ -52,7 +52,7 @@ Partial Public Class Task_Login
                 Dim User_Datarows() As DataRow
                 User_Datarows = User_DataTable.Select("User_Name = '" & UCase(Trim(User_ID_TextEdit.Text)).Replace("'", "''") & "'")
                 If User_Datarows.Length = 1 Then
-                    If Trim(User_Password_TextEdit.Text) = User_Datarows(0)(User_Password_DisplayName).ToString() Then
+                    If Trim(User_Pwd_TextEdit.Text) = User_Datarows(0)(User_Password_DisplayName).ToString() Then
                         User_Name = CStr(User_Datarows(0)(User_Name_DisplayName))
                         User_Password = CStr(User_Datarows(0)(User_Password_DisplayName))
                         User_Role = CStr(User_Datarows(0)(User_Role_DisplayName))
@@ -87,7 +87,7 @@ Partial Public Class Task_Login
                                     End If
                                 Catch ex As Exception
                                 End Try
-                                Login_Timer.Enabled = True
+                                Close_Timer.Enabled = True
                             Else
                                 Login_Signal = False
                                 Bottom_EmptySpaceItem.Text = Rm.GetString("Error025")
@@ -138,7 +138,7 @@ Partial Public Class Task_Login
                                         End If
                                     Catch ex As Exception
                                     End Try
-                                    Login_Timer.Enabled = True
+                                    Close_Timer.Enabled = True
                                 Else
                                     Login_Signal = False
                                     Bottom_EmptySpaceItem.Text = Rm.GetString("Error026")
@@ -157,7 +157,7 @@ Partial Public Class Task_Login
                     Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = ErroStringColor()
                 End If
             End If
-            Login_LayoutControl.Enabled = True
+            Change_Login_LayoutControl.Enabled = True
         End If
     End Sub
 

@@ -8,14 +8,14 @@ Imports System.Resources
 Partial Public Class Task_Login
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub User_Pwd_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub User_Pwd_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles User_Pwd_TextEdit.KeyPress
         If e.KeyChar <> ChrW(Keys.Return) Then Return
         Dim rows() As DataRow
         Dim list_rows() As DataRow
         Dim split_data() As String
         Dim module_value As Integer
-        Login_LayoutControl.Enabled = False
-        If User_Name_TextEdit.Text = "SUPER_USER_NAME" And User_Pwd_TextEdit.Text = "SUPER_USER_PASSWORD" Then
+        Change_Login_LayoutControl.Enabled = False
+        If User_ID_TextEdit.Text = "SUPER_USER_NAME" And User_Pwd_TextEdit.Text = "SUPER_USER_PASSWORD" Then
             User_Name = "SUPER_USER_DISPLAY_NAME"
             User_Password = "SUPER_USER_PASSWORD"
             User_Role = "SUPER_USER_ROLE"
@@ -48,7 +48,7 @@ Partial Public Class Task_Login
             End Try
             Close_Timer.Enabled = True
         Else
-            rows = User_DataTable.Select("User_Name=" & Chr(39) & User_Name_TextEdit.Text.Trim.Replace("'", "''") & Chr(39))
+            rows = User_DataTable.Select("User_Name=" & Chr(39) & User_ID_TextEdit.Text.Trim.Replace("'", "''") & Chr(39))
             If rows.Length = 1 Then
                 If User_Pwd_TextEdit.Text.Trim = rows(0)("User_Password").ToString Then
                     User_Name = CStr(rows(0)("User_Name"))
@@ -152,6 +152,6 @@ Partial Public Class Task_Login
                 Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = Color.Red
             End If
         End If
-        Login_LayoutControl.Enabled = True
+        Change_Login_LayoutControl.Enabled = True
     End Sub
 End Class

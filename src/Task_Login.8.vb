@@ -29,7 +29,7 @@ Partial Public Class Task_Login
         End If
     End Sub
 
-    Private Sub User_Pwd_TextEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub User_Pwd_TextEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles User_Pwd_TextEdit.ButtonClick
         Dim Wow64Value As Long 'long类型的变量，必须声明
         Dim Is64Bit As Boolean
         Dim IsInstalled As Boolean
@@ -48,14 +48,16 @@ Partial Public Class Task_Login
         End If
     End Sub
 
-    Private Sub Close_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Close_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Close_Timer.Elapsed
         ' Stopped first so the timer does not fire again while closing.
         Close_Timer.Enabled = False
+        ' A granted login disables the window; Mono ignores Close on a disabled window.
+        Me.Enabled = True
         Me.Close()
         Exit Sub
     End Sub
 
-    Private Sub Task_Login_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Task_Login_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' Reader errors are swallowed so the window still closes; clearing the field keeps a
             ' second close from stopping it again.

@@ -9,13 +9,13 @@ Imports DevExpress.XtraPrinting.Export.Pdf
 Partial Public Class Tightening_Data_Search
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Tightening_Data_Search_Load(sender As Object, e As EventArgs)
+    Private Sub Tightening_Data_Search_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The default range runs from today to tomorrow.
         Me.DateEdit1.EditValue = Format(Now, "yyyy-MM-dd")
         Me.DateEdit2.EditValue = Format(Now.AddDays(1), "yyyy-MM-dd")
     End Sub
 
-    Private Sub Search_Button_Click(sender As Object, e As EventArgs)
+    Private Sub Search_Button_Click(sender As Object, e As EventArgs) Handles Search_Button.Click
 
         Dim Search_Command As String
         Dim Flag_Text_Filter As Boolean
@@ -25,14 +25,14 @@ Partial Public Class Tightening_Data_Search
         ' Dates go in as yyyyMMdd: the dashes from the yyyy-MM-dd editor text are stripped.
         Search_Command = "CALL TELVIRIX.SP_TIGHTENING_DATA('" & Replace(Me.DateEdit1.Text, "-", "") & "','" & Replace(Me.DateEdit2.Text, "-", "") & "'"
 
-        Flag_Text_Filter = Me.CheckEdit1.CheckState = CheckState.Checked
+        Flag_Text_Filter = Me.VIN_CheckEdit.CheckState = CheckState.Checked
 
         ' Arguments are positional, so the text filter must always be appended before the worker
         ' filter.
         If Flag_Text_Filter = True Then
             ' Single quotes are doubled so the value stays inside its SQL literal, e.g. ab'c
             ' becomes ab''c.
-            Search_Command = Search_Command & ",'" & Replace(Me.TextEdit1.Text, "'", "''") & "'"
+            Search_Command = Search_Command & ",'" & Replace(Me.VIN_TextEdit.Text, "'", "''") & "'"
         End If
 
         Flag_Worker_Filter = Me.CheckEdit2.CheckState = CheckState.Checked
@@ -52,13 +52,13 @@ Partial Public Class Tightening_Data_Search
 
     End Sub
 
-    Private Sub Clear_Button_Click(sender As Object, e As EventArgs)
+    Private Sub Clear_Button_Click(sender As Object, e As EventArgs) Handles Clear_Button.Click
         ' Unbinding leaves the grid empty until the next search.
         Me.GridControl.DataSource = Nothing
     End Sub
 
 
-    Private Sub Export_Button_Click(sender As Object, e As EventArgs)
+    Private Sub Export_Button_Click(sender As Object, e As EventArgs) Handles Export_Button.Click
 
         Dim save As SaveFileDialog
         Dim xlsxExportOptions As XlsxExportOptionsEx
@@ -106,7 +106,13 @@ Partial Public Class Tightening_Data_Search
         dt_a = New DataTable
 
         ' This runs on the worker thread, so the grid is not touched here.
-        dt_a = Read_Slave_Result_Data_From_DB(Execute_command).Copy
+        ' SQLite has no stored procedures: a CALL search reads the results table by the date
+        ' range and filters its rows by the text and worker given.
+        If Execute_command.StartsWith("CALL ", StringComparison.OrdinalIgnoreCase) Then
+            dt_a = Filter_Result_Rows(Read_Master_Result_Data_From_DB(), Execute_command)
+        Else
+            dt_a = Read_Slave_Result_Data_From_DB(Execute_command).Copy
+        End If
 
         Try
             ' Invoke moves the grid update onto the UI thread. With an EventHandler and one

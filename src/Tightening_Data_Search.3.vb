@@ -111,7 +111,7 @@ Partial Public Class Tightening_Data_Search
     ''' Shows torque curves for the first ten selected rows, or for the focused row alone when
     ''' nothing is selected.
     ''' </summary>
-    Private Sub Detail_GridView_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub Detail_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Detail_GridView.DoubleClick
         Dim Gridview_Temp As GridView = CType(sender, GridView)
 
         Dim row_handles() As Integer = Gridview_Temp.GetSelectedRows()

@@ -44,7 +44,7 @@ Public Class Tool_Calibration
 
         ' A blank setting is replaced by the literal text Log4net_Path, which is then used as the
         ' log path.
-        Log_Path = INI.GetStrFromINI(".\設置\設置.ini", "Path", "Log4net_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"))
+        Log_Path = INI.GetStrFromINI("Path", "Log4net_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"), ".\設置\設置.ini")
 
         If Log_Path.Trim = "" Then
             Log_Path = "Log4net_Path"
@@ -54,8 +54,8 @@ Public Class Tool_Calibration
 
         logger = EasyLoggerManager.GetLogger("Tool_Calibration", Date_String, Log_Path)
 
-        Data_Path = INI.GetStrFromINI(".\設置\設置.ini", "Path", "Calibration_Data_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"))
-        Settings_Path = INI.GetStrFromINI(".\設置\設置.ini", "Path", "Calibration_Settings_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"))
+        Data_Path = INI.GetStrFromINI("Path", "Calibration_Data_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"), ".\設置\設置.ini")
+        Settings_Path = INI.GetStrFromINI("Path", "Calibration_Settings_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"), ".\設置\設置.ini")
 
         Dim strArray() As String = Read_Calibration_Settings_From_DB()
 
@@ -126,13 +126,13 @@ Public Class Tool_Calibration
         Select Case e.Result
             Case 0
                 Try
-                    Me.BeginInvoke(New EventHandler(AddressOf Connect_NG))
+                    Me.BeginInvoke(New EventHandler(AddressOf Connect_NG), Me, EventArgs.Empty)
                 Catch ex As Exception
                     logger.Error(ex.ToString)
                 End Try
             Case 1
                 Try
-                    Me.BeginInvoke(New EventHandler(AddressOf Connect_OK))
+                    Me.BeginInvoke(New EventHandler(AddressOf Connect_OK), Me, EventArgs.Empty)
                 Catch ex As Exception
                     logger.Error(ex.ToString)
                 End Try
@@ -211,7 +211,7 @@ Public Class Tool_Calibration
                     ' receiveEnd runs on a socket I/O thread, so the label and the grid-bound
                     ' table are updated on the UI thread. The database insert stays on this
                     ' thread.
-                    Me.BeginInvoke(New EventHandler(AddressOf Torque_Display), New Object() {sum})
+                    Me.BeginInvoke(New EventHandler(AddressOf Torque_Display), sum, EventArgs.Empty)
                     ' Timestamps carry milliseconds, as in "yyyy-MM-dd HH:mm:ss fff", so readings
                     ' within the same second stay distinct and sort correctly as text.
                     Insert_Calibration_Data_To_Database(Format(DateTime.Now, "yyyy-MM-dd HH:mm:ss fff"), sum)

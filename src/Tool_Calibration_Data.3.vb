@@ -67,7 +67,7 @@ Partial Public Class Tool_Calibration_Data
     End Function
 
 
-    Private Sub Search_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Search_SimpleButton_Click(sender As Object, e As EventArgs) Handles Search_SimpleButton.Click
 
         Try
 
@@ -82,7 +82,7 @@ Partial Public Class Tool_Calibration_Data
 
     End Sub
 
-    Private Sub Export_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Export_SimpleButton_Click(sender As Object, e As EventArgs) Handles Export_SimpleButton.Click
 
         Export_Data_Format_FlyoutPanel.ShowPopup()
 
@@ -108,7 +108,7 @@ Partial Public Class Tool_Calibration_Data
 
     End Sub
 
-    Private Sub Search_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Search_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Search_BackgroundWorker.RunWorkerCompleted
         Me.Enabled = True
     End Sub
 
@@ -119,7 +119,7 @@ Partial Public Class Tool_Calibration_Data
     End Sub
 
 
-    Private Sub Export_Data_Format_Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Export_Data_Format_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Export_Data_Format_Confirm_SimpleButton.Click
 
         Dim Gc As GridControl = Me.GridControl
 

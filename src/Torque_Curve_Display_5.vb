@@ -6,7 +6,7 @@ Partial Public Class Torque_Curve_Display
 
 #Region "Chart_Display_BackgroundWorker"
 
-    Private Sub Chart_Display_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Chart_Display_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Chart_Display_BackgroundWorker.RunWorkerCompleted
 
         Dim i As Integer
         Dim Any_Data As Boolean

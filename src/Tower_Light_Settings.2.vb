@@ -2,7 +2,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Tower_Light_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Dim Tower_Light_Properties As String = ""
+    Friend Tower_Light_Properties As String = ""
     Dim rm As System.Resources.ResourceManager = New System.Resources.ResourceManager(System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "", System.Reflection.Assembly.GetExecutingAssembly())
 
     Public Sub New(ByVal Tower_Light_Properties As String, ByVal IO_Box_DataTable As DataTable)

@@ -6,7 +6,7 @@ Partial Public Class Tower_Light_Test
     ''' 1 or 2), while 1 to 3 builds a Tower_Light from the stored properties. Any other value, or a
     ''' Module_Type outside 0 to 2, creates neither.
     ''' </summary>
-    Private Sub Tower_Light_Test_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Tower_Light_Test_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Select Case Tower_Light_Type
             Case 0
                 Select Case Module_Type

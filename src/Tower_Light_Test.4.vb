@@ -16,7 +16,7 @@ Partial Public Class Tower_Light_Test
 #End Region
 
 #Region "BUTTON"
-    Private Sub Tower_Light_Test_All_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Test_All_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tower_Light_Test_All_SimpleButton.Click
         Try
             Reset_Logger_Timeout(Me)
 
@@ -119,7 +119,7 @@ Partial Public Class Tower_Light_Test
         End Try
     End Sub
 
-    Private Sub Tower_Light_Test_Red_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Test_Red_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tower_Light_Test_Red_SimpleButton.Click
         Try
             Reset_Logger_Timeout(Me)
 

@@ -6,7 +6,7 @@ Partial Public Class Tower_Light_Test
     ''' switching it on, the caption reads "Set". A caption matching neither text makes the click do
     ''' nothing.
     ''' </summary>
-    Private Sub Tower_Light_Test_Yellow_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Test_Yellow_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tower_Light_Test_Yellow_SimpleButton.Click
         Dim Simple_Button As DevExpress.XtraEditors.SimpleButton = CType(sender, DevExpress.XtraEditors.SimpleButton)
 
         If Simple_Button.Text = rm.GetString("On") Then
@@ -75,7 +75,7 @@ Partial Public Class Tower_Light_Test
 
     End Sub
 
-    Private Sub Tower_Light_Test_Blue_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Test_Blue_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tower_Light_Test_Blue_SimpleButton.Click
         Dim Simple_Button As DevExpress.XtraEditors.SimpleButton = CType(sender, DevExpress.XtraEditors.SimpleButton)
 
         If Simple_Button.Text = rm.GetString("On") Then
@@ -102,7 +102,7 @@ Partial Public Class Tower_Light_Test
 
     End Sub
 
-    Private Sub Tower_Light_Test_Green_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Tower_Light_Test_Green_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tower_Light_Test_Green_SimpleButton.Click
         Dim Simple_Button As DevExpress.XtraEditors.SimpleButton = CType(sender, DevExpress.XtraEditors.SimpleButton)
 
         If Simple_Button.Text = rm.GetString("On") Then

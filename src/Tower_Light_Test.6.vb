@@ -142,7 +142,7 @@ Partial Public Class Tower_Light_Test
         End If
     End Sub
 
-    Private Sub Exit_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs)
+    Private Sub Exit_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Exit_Timer.Elapsed
         ' The timer is disabled first so it cannot fire again on a disposed form.
         Exit_Timer.Enabled = False
         Me.Dispose()

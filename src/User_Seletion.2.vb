@@ -25,7 +25,7 @@ Partial Public Class User_Seletion
         ' This call is required by the designer.
         InitializeComponent()
 
-        Me.PictureBox1.Image = Logo_Image
+        Me.Logo_PictureBox.Image = Logo_Image
         Me.User_DataTable = User_DataTable
         Me.Card_Reader_DataTable = Card_Reader_DataTable
         Me.User_List = User_List
@@ -131,10 +131,11 @@ Partial Public Class User_Seletion
         Ascii_Value = c
         Select Case Ascii_Value
             Case 1 To 3
-            Case 61
+            Case 10
                 ' Invoke runs Card_Reader_Done on the form's thread and blocks until it finishes.
                 ' Codes 1 to 3 are recognised and ignored.
-                Me.Invoke(New EventHandler(AddressOf Card_Reader_Done), card_no)
+                ' Sender and EventArgs both given: Mono's Invoke passes the arguments as they are.
+                Me.Invoke(New EventHandler(AddressOf Card_Reader_Done), card_no, EventArgs.Empty)
         End Select
 
     End Sub

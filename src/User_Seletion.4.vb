@@ -100,7 +100,7 @@ Partial Public Class User_Seletion
         OK_SimpleButton.Enabled = True
     End Sub
 
-    Private Sub User_Pwd_TextEdit_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub User_Pwd_TextEdit_DoubleClick(sender As Object, e As EventArgs) Handles User_Pwd_TextEdit.DoubleClick
         If CStr(User_Pwd_TextEdit.Properties.PasswordChar) = vbNullChar Then
             User_Pwd_TextEdit.Properties.PasswordChar = "*"c
         Else

@@ -6,10 +6,8 @@ Imports DevExpress.XtraEditors.Controls
 Partial Public Class User_Seletion
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Public Declare Function Wow64DisableWow64FsRedirection Lib "kernel32" (ByRef oldvalue As Long) As Boolean
-    Public Declare Function Wow64EnableWow64FsRedirection Lib "kernel32" (ByRef oldvalue As Long) As Boolean
 
-    Private Sub User_Pwd_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub User_Pwd_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles User_Pwd_TextEdit.KeyPress
         Dim Enter_Pressed As Boolean = e.KeyChar = Chr(13)
 
         If Enter_Pressed Then
@@ -131,18 +129,18 @@ Partial Public Class User_Seletion
             Pr = Process.Start(osk)
         End If
     End Sub
-    Private Sub Close_Timer_Elapsed(sender As Object, e As ElapsedEventArgs)
+    Private Sub Close_Timer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Close_Timer.Elapsed
         Close_Timer.Enabled = False
         Me.Dispose()
     End Sub
 
     Private Sub User_List_SimpleButton_Click(sender As Object, e As EventArgs) Handles User_List_SimpleButton.Click
 
-        NavigationFrame.SelectedPage = User_List_Page
+        NavigationFrame.SelectedPage = Exist_Login_NavigationPage
 
     End Sub
 
     Private Sub New_Login_SimpleButton_Click(sender As Object, e As EventArgs) Handles New_Login_SimpleButton.Click
-        NavigationFrame.SelectedPage = User_Login_Page
+        NavigationFrame.SelectedPage = New_Login_NavigationPage
     End Sub
 End Class

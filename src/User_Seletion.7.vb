@@ -7,7 +7,7 @@ Partial Public Class User_Seletion
 
 #Region "Private_Declaration"
 
-    Private Sub User_List_OK_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub User_List_OK_SimpleButton_Click(sender As Object, e As EventArgs) Handles User_List_OK_SimpleButton.Click
 
         User_Name = User_List_GridView.GetFocusedRowCellValue("User_Name")
         User_CN_Name = User_List_GridView.GetFocusedRowCellValue("User_CN_Name")
@@ -49,7 +49,7 @@ Partial Public Class User_Seletion
     ''' <summary>
     ''' Repeats the OK button steps; keep both handlers in step.
     ''' </summary>
-    Private Sub User_List_GridView_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub User_List_GridView_DoubleClick(sender As Object, e As EventArgs) Handles User_List_GridView.DoubleClick
 
         User_Name = User_List_GridView.GetFocusedRowCellValue("User_Name")
         User_CN_Name = User_List_GridView.GetFocusedRowCellValue("User_CN_Name")
@@ -81,7 +81,7 @@ Partial Public Class User_Seletion
 
     End Sub
 
-    Private Sub User_Seletion_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub User_Seletion_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' Also covers closes that do not go through a user selection.
         Try

@@ -74,10 +74,10 @@ Partial Public Class Wizard
     End Sub
 
     Private Sub PictureEdit_Transfer()
-        PictureEdit_Overview(0) = PictureEdit_Iteris
+        PictureEdit_Overview(0) = Welcome_PictureEdit
         PictureEdit_Overview(1) = Administrator_Data_PictureEdit
-        PictureEdit_Overview(2) = PictureEdit_ComputerControl
-        PictureEdit_Overview(3) = PictureEdit_SolutionProvider
+        PictureEdit_Overview(2) = Operator_Data_PictureEdit
+        PictureEdit_Overview(3) = Completion_PictureEdit
     End Sub
 
     Private Sub Display_Page_Picture(ByVal Direction As Integer, ByVal Page_Index As Integer)
@@ -97,6 +97,8 @@ Partial Public Class Wizard
                     ' cleared.
                     Case 0 To 3
                         ' The file number is one above the index, so index 0 loads "1.png".
+                        ' A page without its picture file keeps an empty picture.
+                        If Not IO.File.Exists(Application.StartupPath & "" & (Page_Index + 1).ToString("") & ".png") Then Exit Select
                         Dim Page_Image As Image = Image.FromFile(Application.StartupPath & "" & (Page_Index + 1).ToString("") & ".png")
                         ' The preview is a quarter of the source size, so 1920 x 1080 becomes 480
                         ' x 270. CInt rounds 250.25 down to 250.
@@ -120,6 +122,7 @@ Partial Public Class Wizard
                     Case 0 To 3
                         ' The file number equals the index here, so index 2 loads "2.png" into
                         ' slot 1.
+                        If Not IO.File.Exists(Application.StartupPath & "" & Page_Index.ToString("") & ".png") Then Exit Select
                         Dim Page_Image As Image = Image.FromFile(Application.StartupPath & "" & Page_Index.ToString("") & ".png")
                         Dim screenWidth As Integer = CInt(Page_Image.Width / 4)
                         Dim screenHeight As Integer = CInt(Page_Image.Height / 4)

@@ -165,6 +165,8 @@ Partial Public Class Wizard
     ''' <param name="Variable_Value">Valor buscado</param>
     Private Function Data_Exist(table As DataTable, Variable_Name As String, Variable_Value As String) As Boolean
         Dim Exist As Boolean = False
+        ' A table without that column holds no such row.
+        If Not table.Columns.Contains(Variable_Name) Then Return False
         ' Variable_Name is used as the column name and the value is compared as a quoted string,
         ' e.g. ("Name", "A1") builds "Name = 'A1'". DataTable comparisons ignore case unless
         ' CaseSensitive is set, so "a1" also matches. An unknown column name makes Select throw

@@ -4,7 +4,7 @@ Imports DevExpress.XtraEditors
 Partial Public Class Wizard
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub WizardControl_NextClick(sender As Object, e As DevExpress.XtraWizard.WizardCommandButtonClickEventArgs)
+    Private Sub WizardControl_NextClick(sender As Object, e As DevExpress.XtraWizard.WizardCommandButtonClickEventArgs) Handles WizardControl.NextClick
         Dim Current_WizardControl As DevExpress.XtraWizard.WizardControl
 
         Current_WizardControl = sender
@@ -19,9 +19,9 @@ Partial Public Class Wizard
             Case 1
                 Dim Data_Exist_Result As Boolean = Data_Exist(User_DataTable, "User_Name", "Operator")
                 If Data_Exist_Result = True Then
-                    User_Data_Transfer(1, Login_Name_TextEdit.Text, Login_Password_TextEdit.Text, "Administrator", "Operator_Group", 9, "Administrator", "Group_Production_Setting", "Null")
+                    User_Data_Transfer(1, Administrator_Name_TextEdit.Text, Administrator_Password_TextEdit.Text, "Administrator", "Operator_Group", 9, "Administrator", "Group_Production_Setting", "Null")
                 Else
-                    Add_User_Data_Transfer(1, Login_Name_TextEdit.Text, Login_Password_TextEdit.Text, "Administrator", "Operator_Group", 9, "Administrator", "Group_Production_Setting", "Null")
+                    Add_User_Data_Transfer(1, Administrator_Name_TextEdit.Text, Administrator_Password_TextEdit.Text, "Administrator", "Operator_Group", 9, "Administrator", "Group_Production_Setting", "Null")
                 End If
 
             ' Page 2 stores its account into the "ADM" row, with level 1 and Group_Setting. A
@@ -29,7 +29,7 @@ Partial Public Class Wizard
             Case 2
                 Dim Data_Exist_Result_2 As Boolean = Data_Exist(User_DataTable, "User_Name", "ADM")
                 If Data_Exist_Result_2 = True Then
-                    User_Data_Transfer(2, Operator_Name_TextEdit.Text, Operator_Confirm_Password_TextEdit.Text, "Administrator", "Operator_Group", 1, "Administrator", "Group_Setting", "Null")
+                    User_Data_Transfer(2, Operator_Name_TextEdit.Text, Operator_Password_TextEdit.Text, "Administrator", "Operator_Group", 1, "Administrator", "Group_Setting", "Null")
                 Else
                     Add_User_Data_Transfer(2, Operator_Name_TextEdit.Text, Operator_Password_TextEdit.Text, "Administrator", "Operator_Group", 1, "Administrator", "Group_Setting", "Null")
                 End If
@@ -37,13 +37,13 @@ Partial Public Class Wizard
 
     End Sub
 
-    Private Sub WizardControl_PrevClick(sender As Object, e As DevExpress.XtraWizard.WizardCommandButtonClickEventArgs)
+    Private Sub WizardControl_PrevClick(sender As Object, e As DevExpress.XtraWizard.WizardCommandButtonClickEventArgs) Handles WizardControl.PrevClick
         Dim Current_WizardControl As DevExpress.XtraWizard.WizardControl
         Current_WizardControl = sender
         Display_Page_Picture(1, Current_WizardControl.SelectedPageIndex)
     End Sub
 
-    Private Sub WizardControl_FinishClick(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub WizardControl_FinishClick(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles WizardControl.FinishClick
         Dim Data_Exist_Result As Boolean
         Dim Data_Exist_Result_Local As Boolean
         Dim Data_Exist_Result_Remote As Boolean
@@ -103,7 +103,7 @@ Partial Public Class Wizard
 
         ' Disables Finish while the worker runs. RunWorkerAsync throws if the worker is still
         ' busy, and that exception would be swallowed below.
-        CompletionWizardPage1.AllowFinish = False
+        CompletionWizardPage.AllowFinish = False
 
         Try
             Store_Database_BackgroundWorker.RunWorkerAsync()
@@ -116,7 +116,7 @@ Partial Public Class Wizard
     ''' Runs on the worker thread. It indexes Store_Signal from 0 to 17, so the array must hold at
     ''' least 18 entries before the worker starts.
     ''' </summary>
-    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Store_Database_BackgroundWorker.DoWork
         Dim Loop_N As Integer
         Dim Store_User_Data_Result, Store_Station_Data_Result, Store_Remote_DataBase_Data_Result, Store_Local_DataBase_Data_Result As Boolean
 
@@ -187,7 +187,7 @@ Partial Public Class Wizard
     ''' Runs on the UI thread after DoWork ends. e.Error is not checked, so the outcome comes only
     ''' from the flags that DoWork managed to set.
     ''' </summary>
-    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Store_Database_BackgroundWorker.RunWorkerCompleted
         Dim All_Result, Plant_Setting_Result, Retry_Result As Boolean
         '------------------- check all result -------------------
         All_Result = Store_Signal(0) And Store_Signal(1) And Store_Signal(2) And Store_Signal(3) And Store_Signal(4) And Store_Signal(5) And Store_Signal(6) And Store_Signal(7) And _
@@ -211,7 +211,7 @@ Partial Public Class Wizard
             If Retry_Result = True Then
                 ' Finish is enabled again only on failure, so the user can retry the store from
                 ' the completion page.
-                CompletionWizardPage1.AllowFinish = True
+                CompletionWizardPage.AllowFinish = True
             End If
         End If
     End Sub
@@ -219,11 +219,11 @@ Partial Public Class Wizard
     ''' <summary>
     ''' Close raises FormClosing, so cancelling the wizard still goes through the exit confirmation.
     ''' </summary>
-    Private Sub WizardControl_CancelClick(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub WizardControl_CancelClick(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles WizardControl.CancelClick
         Me.Close()
     End Sub
 
-    Private Sub Wizard_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Wizard_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim Exit_Plant_Result As Boolean
         Exit_Plant_Result = (XtraMessageBox.Show(rm.GetString("Exit_Plant_Display"), rm.GetString("ENG_Inform"), MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.OK)
 

@@ -28,23 +28,23 @@ Imports HslCommunication
 Partial Public Class Wizard
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Administrator_Name_TextEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Administrator_Name_TextEdit_TextChanged(sender As Object, e As EventArgs) Handles Administrator_Name_TextEdit.TextChanged
 
         Administrator_Data_WizardPage.AllowNext = If((RTrim(Administrator_Name_TextEdit.Text) <> "") And (Administrator_Password_TextEdit.Text <> ""), True, False)
 
     End Sub
 
-    Private Sub Administrator_Password_TextEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Administrator_Password_TextEdit_TextChanged(sender As Object, e As EventArgs) Handles Administrator_Password_TextEdit.TextChanged
 
         Administrator_Data_WizardPage.AllowNext = If((RTrim(Administrator_Name_TextEdit.Text) <> "") And (Administrator_Password_TextEdit.Text <> ""), True, False)
 
     End Sub
 
-    Private Sub Operator_Name_TextEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Operator_Name_TextEdit_TextChanged(sender As Object, e As EventArgs) Handles Operator_Name_TextEdit.TextChanged
         Operator_Data_WizardPage.AllowNext = If((Operator_Name_TextEdit.Text <> "") And (RTrim(Operator_Password_TextEdit.Text) <> ""), True, False)
     End Sub
 
-    Private Sub Operator_Password_TextEdit_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Operator_Password_TextEdit_TextChanged(sender As Object, e As EventArgs) Handles Operator_Password_TextEdit.TextChanged
         If (RTrim(Operator_Name_TextEdit.Text) <> "") And (RTrim(Operator_Password_TextEdit.Text) <> "") Then
 
             Operator_Data_WizardPage.AllowNext = True
@@ -56,7 +56,7 @@ Partial Public Class Wizard
 
     End Sub
 
-    Private Sub Administrator_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Administrator_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Administrator_Name_TextEdit.Leave
         Dim Text_Edit As TextEdit
         Dim Result As Boolean
         Text_Edit = sender
@@ -69,13 +69,13 @@ Partial Public Class Wizard
         End If
     End Sub
 
-    Private Sub Administrator_Password_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Administrator_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Administrator_Password_TextEdit.Leave
         Dim Text_Edit As TextEdit
         Text_Edit = sender
         Admin_Password = Text_Edit.Text
     End Sub
 
-    Private Sub Operator_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub Operator_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Operator_Name_TextEdit.Leave
         Dim Text_Edit As TextEdit
         Dim Result As Boolean
         Text_Edit = sender

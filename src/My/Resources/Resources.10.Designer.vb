@@ -5,9 +5,8 @@ Imports System
 
 Namespace My.Resources
 
-    Public Module Resources
+    Partial Public Module Resources
 
-        Private resourceCulture As Global.System.Globalization.CultureInfo
 
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.

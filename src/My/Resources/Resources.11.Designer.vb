@@ -6,9 +6,8 @@ Namespace My.Resources
     '''<summary>
     '''  Lớp resource có kiểu mạnh, dùng để tra cứu chuỗi đã bản địa hóa, v.v...
     '''</summary>
-    Public Module Resources
+    Partial Public Module Resources
         
-        Private resourceCulture As Global.System.Globalization.CultureInfo
         
         Public ReadOnly Property saveall1() As DevExpress.Utils.Svg.SvgImage
             Get

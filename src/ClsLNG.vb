@@ -1,0 +1,14 @@
+''' <summary>
+''' The string table as the device settings screen calls it (ClsLNG.L3hoFlcqP6(n)). Hidden
+''' strings stay hidden: it decodes nothing and returns "".
+''' </summary>
+Public NotInheritable Class ClsLNG
+
+    Private Sub New()
+    End Sub
+
+    Public Shared Function L3hoFlcqP6(Id As Integer) As String
+        Return dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(Id)
+    End Function
+
+End Class

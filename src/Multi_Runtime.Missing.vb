@@ -1,0 +1,800 @@
+' Members Multi_Runtime calls that were written nowhere: user and table start-up, helpers, the names its device code compares with, and the seven task handlers AddDocuments joins.
+Imports System.IO
+Imports System.Data.SQLite
+Imports DevExpress.XtraBars.Docking2010.Views
+
+Partial Public Class Multi_Runtime
+    Inherits DevExpress.XtraEditors.XtraForm
+
+#Region "Missing Names"
+    ' The "no row" answer of every Read_*_From_DT of this form ("EMPTY", as Read_Job_Data_From_DT returns).
+    Private Const NumberDisplayName As String = "EMPTY"
+    Private Const empty As String = NumberDisplayName
+    ' Local database kinds by stored number: 1 is SQL Server, 2 SQLite.
+    Private ReadOnly DatabaseType() As String = {"None", "SQL Server", "SQLite"}
+    ' Names the code hides (connection string pieces, SQL, file and column names): declared, not decoded.
+    Private Const AGStr As String = "" : Private Const AGStr2 As String = "" : Private Const AGStr3 As String = ""
+    Private Const AGStr4 As String = "" : Private Const AGStr5 As String = "" : Private Const AGStr6 As String = ""
+    Private Const AGStr7 As String = "" : Private Const AGStr8 As String = "" : Private Const AGStr9 As String = ""
+    Private Const AGStr10 As String = "" : Private Const AGStr11 As String = "" : Private Const AGStr12 As String = ""
+    Private Const AGStr13 As String = "" : Private Const AGStr14 As String = "" : Private Const AGStr15 As String = ""
+    Private Const AGStr16 As String = "" : Private Const AGStr17 As String = "" : Private Const AGStr18 As String = ""
+    Private Const AGStr19 As String = "" : Private Const AGStr20 As String = "" : Private Const AGStr21 As String = ""
+    Private Const AGStr22 As String = ""
+    Private Const CONFIG_DB_NAME As String = ""
+    Private Const DATA_DB_NAME As String = ""
+    Private Const DB_TEMPLATES As String = ""
+    Private Const DB_Name As String = ""
+    Private Const Main_Barcode As String = ""
+    Private Const My_File_Name As String = "\Device_Runtime.db"
+    Private Const Event_Log_Path As String = "Event_Log"
+    Private ReadOnly Template_CNC_Path As String = System.Windows.Forms.Application.StartupPath & "\Template\"
+    Private Const FM_Proximity_String As String = "FM_Proximity"
+    Private Const Tower_Light_Red As Integer = 0
+    Private Const Tower_Light_Yellow As Integer = 1
+    Private Const Tower_Light_Green As Integer = 2
+    Private Const Tower_Light_Buzzer As Integer = 3
+    Private Current_Select_Node As Object
+    ' The stand-in document has no ToolTipTitle; task 4's tooltip text is kept here.
+    Private Task_4_ToolTip_Title As String
+
+    Private Delegate Sub MyDelegate_Multi_Machine(ByVal Text As String)
+
+    Private Enum Connect_Status
+        Disconnected = 0
+        Connected = 1
+        Offline = 2
+    End Enum
+
+    Private Enum Enable_Status
+        Disable = 0
+        Enable = 1
+    End Enum
+
+    Private NotInheritable Class SPC_Item
+        Public Enum Connect_Status
+            Offline = 0
+            Online = 1
+        End Enum
+        Public Enum Tool_Status
+            Disable = 0
+            Enable = 1
+        End Enum
+    End Class
+
+    Private Enum Tower_Light_Type_Index
+        USB = 0
+        IO_Box = 1
+        RS232 = 2
+        Moxa_Modbus = 3
+        SKP_Light = 4
+        JEMA_TwoControl = 5
+    End Enum
+
+    Private Enum Tower_Light_Code_Index
+        Open = 0
+        Fail_to_connection = 1
+        Command_Complete = 2
+        Time_Out = 3
+    End Enum
+
+    Private Enum Tower_Light_Connect_Status_Index
+        Disconnected = 0
+        Connected = 1
+    End Enum
+
+    Private Enum Tower_Light_Enable_Status_Index
+        Disabled = 0
+        Enabled = 1
+    End Enum
+
+    Private Enum Position_Module_Run_Mode
+        _Off = 0
+        _On = 1
+    End Enum
+
+    Private Enum TaskName
+        Socket_Vision_Layer = 1
+        Auto_Layer = 2
+    End Enum
+
+    Private NotInheritable Class Tool_Get_Info_Param_Name
+        Public Const Torque_Meter_RS232 As String = "Torque_Meter_RS232"
+    End Class
+
+    Private NotInheritable Class GCS
+        Public Const DefaultString As String = NumberDisplayName
+    End Class
+
+    ' Language lookups by number: the texts are hidden, so they answer nothing.
+    Private NotInheritable Class LanguageSupport
+        Public Shared ReadOnly Instance As New LanguageSupport()
+        Public Function GetString(ByVal Id As Integer) As String
+            Return ""
+        End Function
+    End Class
+
+    Private NotInheritable Class LanguageChange
+        Public Shared Function Text(ByVal Id As Integer) As String
+            Return ""
+        End Function
+    End Class
+
+    Private NotInheritable Class LangPack
+        Public Shared ReadOnly Array19() As String = {"", ""}
+    End Class
+
+    ' Resource texts and SQL the code reads as Resources.X; absent resources answer Nothing.
+    Private NotInheritable Class Resources
+        Public Shared ReadOnly Property Names As String
+            Get
+                Return My.Resources.ResourceManager.GetString("Names")
+            End Get
+        End Property
+        Public Shared ReadOnly Property Values As String
+            Get
+                Return My.Resources.ResourceManager.GetString("Values")
+            End Get
+        End Property
+        Public Shared ReadOnly Property Card_Reader_Data As String
+            Get
+                Return My.Resources.ResourceManager.GetString("Card_Reader_Data")
+            End Get
+        End Property
+        Public Shared ReadOnly Property IO_Box_Data As String
+            Get
+                Return My.Resources.ResourceManager.GetString("IO_Box_Data")
+            End Get
+        End Property
+    End Class
+
+    Private NotInheritable Class Image_Library
+        Public Shared Function Get_Message_Image_01() As Image
+            Return SystemIcons.Information.ToBitmap()
+        End Function
+        Public Shared Function Get_Message_Image_02() As Image
+            Return SystemIcons.Warning.ToBitmap()
+        End Function
+    End Class
+
+    ' Writes the form's exceptions and events to its logger.
+    Private NotInheritable Class Exception_Log
+        Private ReadOnly Owner As Multi_Runtime
+        Public Sub New(ByVal Owner As Multi_Runtime)
+            Me.Owner = Owner
+        End Sub
+        Public Sub add_log(ByVal ex As Exception)
+            If Owner.logger IsNot Nothing Then Owner.logger.Info(ex.ToString)
+        End Sub
+        Public Sub Log(ByVal Message As String)
+            If Owner.logger IsNot Nothing Then Owner.logger.Info(Message)
+        End Sub
+    End Class
+
+    Private _log As Exception_Log
+
+    Private ReadOnly Property log As Exception_Log
+        Get
+            If _log Is Nothing Then _log = New Exception_Log(Me)
+            Return _log
+        End Get
+    End Property
+
+    Private ReadOnly Property MyLogger As Exception_Log
+        Get
+            Return log
+        End Get
+    End Property
+
+    ' The user-change record: one line per change in Log_Path\<file>.
+    Private NotInheritable Class Log_DataBase_Data
+        Public Sub Log_Trace(ByVal Owner As Form, ByVal Active_Form As Form, ByVal Title As String, ByVal Message As String, ByVal File_Name As String)
+            Try
+                Dim Folder As String = System.Windows.Forms.Application.StartupPath & "\Data_History"
+                Directory.CreateDirectory(Folder)
+                File.AppendAllText(Path.Combine(Folder, File_Name & ".log"), Format(Now, "yyyy-MM-dd HH:mm:ss") & vbTab & Title & vbTab & Message & vbCrLf)
+            Catch ex As Exception
+            End Try
+        End Sub
+    End Class
+
+    Private Function RuntimeEnvironment() As String
+        Return System.Windows.Forms.Application.StartupPath & "\"
+    End Function
+#End Region
+
+#Region "Initial"
+    ''' <summary>
+    ''' Takes the signed-in user. The constructor's argument order is used: name, role, card number,
+    ''' level, password, Chinese name, enabled modules, displayed modules, refresh signal.
+    ''' </summary>
+    Private Sub Initial_User(ByVal User_Name As String, ByVal User_Role As String, ByVal User_Card_No As String, ByVal User_Level As String, ByVal User_Password As String, ByVal User_CN_Name As String, ByVal User_Module_Enable As String, ByVal User_Module_Display As String, ByVal Refresh_Signal As Boolean)
+        ' The texts are read from the resources (hidden ones answer Nothing).
+        If rm Is Nothing Then rm = My.Resources.ResourceManager
+        Me.User_Name = User_Name
+        Me.User_Role = User_Role
+        Me.User_Card_No = User_Card_No
+        Me.User_Level = User_Level
+        Me.User_Password = User_Password
+        Me.User_CN_Name = User_CN_Name
+        Me.User_Module_Enable = If(User_Module_Enable, "")
+        Me.User_Module_Display = If(User_Module_Display, "")
+        Me.User_Module_Enable_Array = Me.User_Module_Enable.Split(","c)
+        Me.User_Module_Display_Array = Me.User_Module_Display.Split(","c)
+        Current_User_Name = User_Name
+        Current_User_Role = User_Role
+        Current_User_Level = User_Level
+        If User_LabelControl IsNot Nothing Then User_LabelControl.Text = If(String.IsNullOrEmpty(User_CN_Name), User_Name, User_CN_Name)
+        If Refresh_Signal AndAlso User_List_DataTable IsNot Nothing Then
+            User_List_DataTable.Rows.Add(True, User_Name, User_CN_Name, User_Role, User_Card_No)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads every settings table into memory, in the order the start-up code uses them.
+    ''' </summary>
+    Private Sub Initial_Read_DataTable(ByVal Refresh_Signal As Boolean)
+        Dim Readers As Action() = {
+            AddressOf Create_Station_DataTable, AddressOf Create_Device_DataTable, AddressOf Create_Tool_DataTable, AddressOf Create_ASD_DataTable,
+            AddressOf Create_Barcode_Scanner_DataTable, AddressOf Create_Card_Reader_DataTable, AddressOf Create_IO_Box_DataTable,
+            AddressOf Create_Protocol_Module_DataTable, AddressOf Create_Position_Module_DataTable, AddressOf Create_Tower_Light_DataTable,
+            AddressOf Create_Measure_Module_DataTable, AddressOf Create_Socket_Tray_DataTable, AddressOf Create_Audio_DataTable,
+            AddressOf Create_Pset_DataTable, AddressOf Create_Hotspot_DataTable, AddressOf Create_Job_DataTable, AddressOf Create_Step_DataTable,
+            AddressOf Create_Barcode_Rule_DataTable, AddressOf Create_User_DataTable, AddressOf Create_Local_Database_DataTable,
+            AddressOf Create_Barcode_Main_Display_DataTable, AddressOf Create_Multi_Barcode_DataTable}
+        For Each Reader As Action In Readers
+            Try
+                Reader()
+            Catch ex As Exception
+                log.add_log(ex)
+            End Try
+        Next
+        If Remote_DataBase_DataTable Is Nothing Then Remote_DataBase_DataTable = New DataTable()
+        ' Four dashboard slots, all free (0) until AddDocuments claims them.
+        If Windows_Task_ID Is Nothing Then Windows_Task_ID = New Integer(3) {}
+    End Sub
+
+    Private Sub Font_Change()
+        Dim Scale As Single = Math.Max(0.6F, Math.Min(2.0F, CSng(Me.Width) / 1280.0F))
+        Station_Name_LabelControl.Font = New Font(Station_Name_LabelControl.Font.FontFamily, 16.0F * Scale, FontStyle.Bold)
+        Datetime_LabelControl.Font = New Font(Datetime_LabelControl.Font.FontFamily, 10.0F * Scale)
+        User_LabelControl.Font = New Font(User_LabelControl.Font.FontFamily, 10.0F * Scale)
+    End Sub
+
+    Private Function Read_Remote_Database_Data_From_DT(ByVal table As DataTable) As String()
+        Dim rows() As DataRow = If(table Is Nothing, New DataRow() {}, table.Select())
+        If rows.Length <> 1 Then Return New String() {NumberDisplayName}
+        Return rows(0).ItemArray.Select(Function(v) v.ToString).ToArray()
+    End Function
+#End Region
+
+#Region "Helpers"
+    Private Sub Erase_Memory(ByVal Data As IDisposable)
+        If Data IsNot Nothing Then Data.Dispose()
+    End Sub
+
+    Private Sub CloseDataTable(ByVal Table As DataTable)
+        If Table IsNot Nothing Then
+            Table.Clear()
+            Table.Dispose()
+        End If
+    End Sub
+
+    Private Sub OpenConnection(ByVal Connection As Data.Common.DbConnection)
+        If Connection IsNot Nothing AndAlso Connection.State <> ConnectionState.Open Then Connection.Open()
+    End Sub
+
+    Private Sub CloseConnection(ByVal Connection As Data.Common.DbConnection)
+        If Connection IsNot Nothing AndAlso Connection.State <> ConnectionState.Closed Then Connection.Close()
+    End Sub
+
+    ''' <summary>The settings database beside the settings file, as an SQLite connection string.</summary>
+    Private Function GET_Data_Base_Path(ByVal Settings_File As String) As String
+        Dim Folder As String = Path.GetDirectoryName(Path.GetFullPath(If(Settings_File, "")))
+        Return "Data Source=" & Path.Combine(Folder, "Setting_TELVIRIX.db")
+    End Function
+
+    Private Function ConvertToInteger(ByVal Value As Object) As Integer
+        Dim Result As Integer
+        If Value Is Nothing OrElse Not Integer.TryParse(Value.ToString.Trim, Result) Then Return 0
+        Return Result
+    End Function
+
+    Private Function CheckDBNull(ByVal Value As Object) As Object
+        If Value Is Nothing OrElse IsDBNull(Value) Then Return ""
+        Return Value
+    End Function
+
+    Private Sub Copy_File(ByVal Source As String, ByVal Target As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(Target)))
+        File.Copy(Source, Target, True)
+    End Sub
+
+    Private Sub CopyArraylist(ByVal Target As ArrayList, ByVal Source As Object())
+        If Source Is Nothing Then Return
+        Target.AddRange(Source)
+    End Sub
+
+    Private Function LNG(ByVal Section As String, ByVal Key As String) As String
+        If rm Is Nothing Then Return ""
+        Return If(rm.GetString(Key), "")
+    End Function
+
+    Private Sub Trace_Message(ByVal Message As String)
+        log.Log(Message)
+    End Sub
+
+    Private Sub GUI_Exception(ByVal ex As Exception)
+        log.add_log(ex)
+    End Sub
+
+    Private Sub Application_Error_Handler(ByVal Source As String, ByVal Message As String)
+        log.Log(Source & " " & Message)
+    End Sub
+
+    Private Sub HideWindowEx(ByVal Popup As DevExpress.XtraBars.PopupControlContainer)
+        Popup.HidePopup()
+    End Sub
+
+    Private Sub PopupListBoxControl_Initiation(ByVal List As DevExpress.XtraEditors.ListBoxControl, ByVal Table As DataTable)
+        List.DataSource = Table
+        If Table IsNot Nothing AndAlso Table.Columns.Contains("User_Name") Then List.DisplayMember = "User_Name"
+    End Sub
+
+    ''' <summary>Stores a scanned or entered barcode record in Data_Path\order_data.db (table order_data).</summary>
+    Private Function Store_Barcode_Data_To_Database(ByVal Barcode_Data() As String, ByVal Order_Mode As Integer) As Boolean
+        Try
+            Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Data_Path, "order_data.db"))
+                Connection.Open()
+                Using Command As SQLiteCommand = Connection.CreateCommand()
+                    Command.CommandText = "CREATE TABLE IF NOT EXISTS order_data (fid TEXT, fnr TEXT, gtin TEXT, yearweek TEXT)"
+                    Command.ExecuteNonQuery()
+                    Command.CommandText = "INSERT INTO order_data (fid, fnr) VALUES (@fid, @fnr)"
+                    Command.Parameters.AddWithValue("@fid", If(Barcode_Data.Length > 0, Barcode_Data(0), ""))
+                    Command.Parameters.AddWithValue("@fnr", If(Barcode_Data.Length > 1, Barcode_Data(1), ""))
+                    Command.ExecuteNonQuery()
+                End Using
+            End Using
+            Return True
+        Catch ex As Exception
+            log.add_log(ex)
+            Return False
+        End Try
+    End Function
+
+    Private Sub Remove_CNC_Program_ToolStripMenuItem_Click(ByVal Node As Object, ByVal Index As Integer)
+        If Index < 0 OrElse Index >= WidgetView.Documents.Count Then Return
+        BtnDisposeDocumentGroup(WidgetView.Documents(Index))
+        Widget_Documents_Refresh()
+    End Sub
+#End Region
+
+#Region "Task Panels"
+    ''' <summary>The task number a panel's caption starts with ("2-Caption" gives 2).</summary>
+    Private Function SQL_search_Wip_fit_this_Document(ByVal Caption As String) As Integer
+        Dim Task_ID As Integer
+        Integer.TryParse(Caption.Split("-"c)(0), Task_ID)
+        Return Task_ID
+    End Function
+
+    Private Sub Display_Order_Overview(ByVal Order As Order_Overview, ByVal Display_Signal As Boolean, ByVal Lines() As String, ByVal Title As String)
+        If Order IsNot Nothing Then Order.Display_News(Display_Signal, Lines, Title)
+    End Sub
+
+    Private Sub Sub_UpDate_Overview_Form(ByVal Order As Order_Overview, ByVal Refresh_Signal As Boolean, ByVal Data() As String, ByVal Tool_Names As Object)
+        If Order IsNot Nothing Then Order.Order_Refresh(Refresh_Signal, Data)
+    End Sub
+
+    Private Sub Show_Tool_Inpos_Message(ByVal Order As Order_Overview, ByVal Message As String, ByVal Display_Signal As Boolean)
+        If Order IsNot Nothing Then Order.Tool_Inpos_Message_Import(Message, Display_Signal)
+    End Sub
+
+    ''' <summary>Removes a task panel; its slot in Windows_Task_ID is freed by Widget_Documents_Refresh.</summary>
+    Private Sub BtnDisposeDocumentGroup(ByVal Document As BaseDocument)
+        If Document IsNot Nothing Then Document.Dispose()
+    End Sub
+
+    ''' <summary>Marks as taken only the slots whose task panel is still on the dashboard.</summary>
+    Private Sub Widget_Documents_Refresh()
+        For Slot As Integer = 0 To Windows_Task_ID.Length - 1
+            Dim Task_ID As Integer = Windows_Task_ID(Slot)
+            If Task_ID <> 0 AndAlso Not WidgetView.Documents.Any(Function(d) d.Tag IsNot Nothing AndAlso CInt(d.Tag) = Task_ID) Then Windows_Task_ID(Slot) = 0
+        Next
+    End Sub
+
+    ''' <summary>Sends the IO box outputs of every box again (after IO_Box_Output_Value changed).</summary>
+    Private Sub Runtime_Refresh(ByVal Owner As Multi_Runtime, ByVal Output_Signal As Boolean)
+        If IO_Box Is Nothing Then Return
+        For Index As Integer = 0 To IO_Box.Length - 1
+            If IO_Box(Index) IsNot Nothing Then Set_IO_Box_Output(Index)
+        Next
+    End Sub
+
+    ''' <summary>Sets one output of one box and sends that box's outputs.</summary>
+    Private Sub IO_Box_Output_Send(ByVal Output_Value(,) As Integer, ByVal Box_Index As Integer, ByVal Output_Index As Integer, ByVal Value As Integer)
+        Output_Value(Box_Index, Output_Index) = Value
+        Set_IO_Box_Output(Box_Index)
+    End Sub
+
+    ''' <summary>Raises the trigger output (1-based) and drops the reset output of one box, then sends them.</summary>
+    Private Sub IO_Box_Output(ByVal Output_Value(,) As Integer, ByVal Box_Index As Integer, ByVal Trigger As Integer, ByVal Reset As Integer)
+        If Trigger > 0 Then Output_Value(Box_Index, Trigger - 1) = 1
+        If Reset > 0 Then Output_Value(Box_Index, Reset - 1) = 0
+        Set_IO_Box_Output(Box_Index)
+    End Sub
+
+    Private Sub Task_1_Tool_Enable_Send_Event(sender As Object, e As EventArgs)
+        Dim Rs As Integer() = CType(sender, Integer())
+        Dim Tool_Index As Integer
+        Dim Enable As Integer
+        Dim Is_Condition_True As Boolean
+        Dim Tool_Index_Valid As Boolean
+        Dim Condition_In_Used As Boolean
+        Is_Condition_True = Rs IsNot Nothing And Rs.Length > 0
+        If Is_Condition_True Then
+            Tool_Index = Rs(1)
+            ' A negative tool index means no tool is addressed, and the command is dropped.
+            Tool_Index_Valid = Tool_Index > -1
+            If Tool_Index_Valid Then
+                ' Tools whose in-use flag is zero or below ignore commands.
+                Condition_In_Used = Tool_In_Used(Tool_Index) > 0
+                If Condition_In_Used Then
+                    Enable = Rs(2)
+                    ' Only 0 (disable) and 1 (enable) act; any other value is ignored.
+                    If Enable = 0 Then
+                        Try
+                            ' Tool_Object is typed Object, so the method is resolved at run time.
+                            ' A tool without the method throws, and the empty Catch discards it,
+                            ' as with any other failure in the call.
+                            Dim objReturned As Object = Tool_Object(Tool_Index)
+                            objReturned.Disable_Tool(Tool_ID(Tool_Index), Tool_Index)
+                        Catch ex As Exception
+                        End Try
+                    ElseIf Enable = 1 Then
+                        Try
+                            Dim objReturned As Object = Tool_Object(Tool_Index)
+                            objReturned.Enable_Tool(Tool_ID(Tool_Index), Tool_Index)
+                        Catch ex As Exception
+                        End Try
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub Task_2_Tool_Enable_Send_Event(sender As Object, e As EventArgs)
+        Dim Rs As Integer() = CType(sender, Integer())
+        Dim Tool_Index As Integer
+        Dim Enable As Integer
+        Dim Is_Condition_True As Boolean
+        Dim Tool_Index_Valid As Boolean
+        Dim Condition_In_Used As Boolean
+        Is_Condition_True = Rs IsNot Nothing And Rs.Length > 0
+        If Is_Condition_True Then
+            Tool_Index = Rs(1)
+            ' A negative tool index means no tool is addressed, and the command is dropped.
+            Tool_Index_Valid = Tool_Index > -1
+            If Tool_Index_Valid Then
+                ' Tools whose in-use flag is zero or below ignore commands.
+                Condition_In_Used = Tool_In_Used(Tool_Index) > 0
+                If Condition_In_Used Then
+                    Enable = Rs(2)
+                    ' Only 0 (disable) and 1 (enable) act; any other value is ignored.
+                    If Enable = 0 Then
+                        Try
+                            ' Tool_Object is typed Object, so the method is resolved at run time.
+                            ' A tool without the method throws, and the empty Catch discards it,
+                            ' as with any other failure in the call.
+                            Dim objReturned As Object = Tool_Object(Tool_Index)
+                            objReturned.Disable_Tool(Tool_ID(Tool_Index), Tool_Index)
+                        Catch ex As Exception
+                        End Try
+                    ElseIf Enable = 1 Then
+                        Try
+                            Dim objReturned As Object = Tool_Object(Tool_Index)
+                            objReturned.Enable_Tool(Tool_ID(Tool_Index), Tool_Index)
+                        Catch ex As Exception
+                        End Try
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub Task_2_Tool_Flash_Send_Event(sender As Object, e As EventArgs)
+        Dim Rs As Integer() = CType(sender, Integer())
+        Dim Tool_Index As Integer
+        Dim Condition_Is_True As Boolean
+        Dim Condition_In_Used As Boolean
+        Dim Tool_State As Integer
+        Condition_Is_True = Rs IsNot Nothing And Rs.Length > 0
+        If Condition_Is_True Then
+            Tool_Index = Rs(1)
+            If Tool_Index > -1 Then
+                Condition_In_Used = Tool_In_Used(Tool_Index) > 0
+            Else
+                Exit Sub
+            End If
+        Else
+            Exit Sub
+        End If
+        If Condition_In_Used Then
+            Tool_State = Rs(2)
+        Else
+            Exit Sub
+        End If
+        ' States 0 and 1 both call Flashing; other values do nothing.
+        Select Case Tool_State
+            Case 0
+                Try
+                    Dim objReturned As Object = Tool_Object(Tool_Index)
+                    objReturned.Flashing(Tool_ID(Tool_Index), Tool_Index)
+                Catch ex As Exception
+                End Try
+            Case 1
+                Try
+                    Dim objReturned As Object = Tool_Object(Tool_Index)
+                    objReturned.Flashing(Tool_ID(Tool_Index), Tool_Index)
+                Catch ex As Exception
+                End Try
+        End Select
+    End Sub
+
+    Private Sub Task_3_Tool_Flash_Send_Event(sender As Object, e As EventArgs)
+        Dim Rs As Integer() = CType(sender, Integer())
+        Dim Tool_Index As Integer
+        Dim Condition_Is_True As Boolean
+        Dim Condition_In_Used As Boolean
+        Dim Tool_State As Integer
+        Condition_Is_True = Rs IsNot Nothing And Rs.Length > 0
+        If Condition_Is_True Then
+            Tool_Index = Rs(1)
+            If Tool_Index > -1 Then
+                Condition_In_Used = Tool_In_Used(Tool_Index) > 0
+            Else
+                Exit Sub
+            End If
+        Else
+            Exit Sub
+        End If
+        If Condition_In_Used Then
+            Tool_State = Rs(2)
+        Else
+            Exit Sub
+        End If
+        ' States 0 and 1 both call Flashing; other values do nothing.
+        Select Case Tool_State
+            Case 0
+                Try
+                    Dim objReturned As Object = Tool_Object(Tool_Index)
+                    objReturned.Flashing(Tool_ID(Tool_Index), Tool_Index)
+                Catch ex As Exception
+                End Try
+            Case 1
+                Try
+                    Dim objReturned As Object = Tool_Object(Tool_Index)
+                    objReturned.Flashing(Tool_ID(Tool_Index), Tool_Index)
+                Catch ex As Exception
+                End Try
+        End Select
+    End Sub
+
+    Private Sub Task_1_Tool_Parameter_Transfer_Event(sender As Object, e As EventArgs)
+        Dim c() As Object
+        Dim case_check As Boolean
+        Dim i As Integer
+        Dim index_valid As Boolean
+        Dim tool_in As Boolean
+        Dim parameters() As Object
+        Dim param_0 As String
+        Dim param_1 As Integer
+        Dim param_2 As Integer
+        Dim param_3 As String
+        Dim param_4 As String
+        Dim param_5 As String
+        Dim param_6 As String
+        Dim param_7 As String
+        Dim param_8 As String
+        Dim param_9 As String
+        Dim param_10 As Integer
+        Dim param_11 As Integer
+        Dim param_12 As String
+        Dim param_13 As Integer
+        Dim param_14 As Boolean
+        Dim param_15 As Integer
+        Dim param_16 As String
+
+        ' The sender carries the payload. Element 1 is the tool slot index and element 2 is an
+        ' Object array of 17 step parameters, indexes 0 to 16.
+        c = CType(sender, Object())
+        case_check = c IsNot Nothing And c.Length > 0
+
+        If case_check Then
+            i = CInt(c(1))
+            index_valid = i > -1
+
+            If index_valid Then
+                ' A slot whose Tool_In_Used is zero or less has no active tool, so the command is
+                ' dropped without notice.
+                tool_in = Tool_In_Used(i) > 0
+
+                If tool_in Then
+                    parameters = CType(c(2), Object())
+                    ' CInt and CBool throw if an entry cannot be converted, and nothing here
+                    ' catches it, so the exception reaches whoever raised the event.
+                    param_0 = parameters(0).ToString()
+                    param_1 = CInt(parameters(1))
+                    param_2 = CInt(parameters(2))
+                    param_3 = parameters(3).ToString()
+                    param_4 = parameters(4).ToString()
+                    param_5 = parameters(5).ToString()
+                    param_6 = parameters(6).ToString()
+                    param_7 = parameters(7).ToString()
+                    param_8 = parameters(8).ToString()
+                    param_9 = parameters(9).ToString()
+                    param_10 = CInt(parameters(10))
+                    param_11 = CInt(parameters(11))
+                    param_12 = parameters(12).ToString()
+                    param_13 = CInt(parameters(13))
+                    param_14 = CBool(parameters(14))
+                    param_15 = CInt(parameters(15))
+                    param_16 = parameters(16).ToString()
+
+                    ' Arguments follow Transfer_Parameter's order, not the array's: index 16 goes
+                    ' before 13, 14 and 15, and the slot index i comes last. The call is
+                    ' late-bound on Object, so a mismatch only fails at run time.
+                    Tool_Object(i).Transfer_Parameter(param_0, param_1, param_2, param_3, param_4, param_5, param_6, param_7, param_8, param_9, param_10, param_11, param_12, param_16, param_13, param_14, param_15, i)
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub Task_3_Tool_Parameter_Transfer_Event(sender As Object, e As EventArgs)
+        Dim c() As Object
+        Dim case_check As Boolean
+        Dim i As Integer
+        Dim index_valid As Boolean
+        Dim tool_in As Boolean
+        Dim parameters() As Object
+        Dim param_0 As String
+        Dim param_1 As Integer
+        Dim param_2 As Integer
+        Dim param_3 As String
+        Dim param_4 As String
+        Dim param_5 As String
+        Dim param_6 As String
+        Dim param_7 As String
+        Dim param_8 As String
+        Dim param_9 As String
+        Dim param_10 As Integer
+        Dim param_11 As Integer
+        Dim param_12 As String
+        Dim param_13 As Integer
+        Dim param_14 As Boolean
+        Dim param_15 As Integer
+        Dim param_16 As String
+
+        ' The sender carries the payload. Element 1 is the tool slot index and element 2 is an
+        ' Object array of 17 step parameters, indexes 0 to 16.
+        c = CType(sender, Object())
+        case_check = c IsNot Nothing And c.Length > 0
+
+        If case_check Then
+            i = CInt(c(1))
+            index_valid = i > -1
+
+            If index_valid Then
+                ' A slot whose Tool_In_Used is zero or less has no active tool, so the command is
+                ' dropped without notice.
+                tool_in = Tool_In_Used(i) > 0
+
+                If tool_in Then
+                    parameters = CType(c(2), Object())
+                    ' CInt and CBool throw if an entry cannot be converted, and nothing here
+                    ' catches it, so the exception reaches whoever raised the event.
+                    param_0 = parameters(0).ToString()
+                    param_1 = CInt(parameters(1))
+                    param_2 = CInt(parameters(2))
+                    param_3 = parameters(3).ToString()
+                    param_4 = parameters(4).ToString()
+                    param_5 = parameters(5).ToString()
+                    param_6 = parameters(6).ToString()
+                    param_7 = parameters(7).ToString()
+                    param_8 = parameters(8).ToString()
+                    param_9 = parameters(9).ToString()
+                    param_10 = CInt(parameters(10))
+                    param_11 = CInt(parameters(11))
+                    param_12 = parameters(12).ToString()
+                    param_13 = CInt(parameters(13))
+                    param_14 = CBool(parameters(14))
+                    param_15 = CInt(parameters(15))
+                    param_16 = parameters(16).ToString()
+
+                    ' Arguments follow Transfer_Parameter's order, not the array's: index 16 goes
+                    ' before 13, 14 and 15, and the slot index i comes last. The call is
+                    ' late-bound on Object, so a mismatch only fails at run time.
+                    Tool_Object(i).Transfer_Parameter(param_0, param_1, param_2, param_3, param_4, param_5, param_6, param_7, param_8, param_9, param_10, param_11, param_12, param_16, param_13, param_14, param_15, i)
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub Task_4_Tool_Parameter_Transfer_Event(sender As Object, e As EventArgs)
+        Dim c() As Object
+        Dim case_check As Boolean
+        Dim i As Integer
+        Dim index_valid As Boolean
+        Dim tool_in As Boolean
+        Dim parameters() As Object
+        Dim param_0 As String
+        Dim param_1 As Integer
+        Dim param_2 As Integer
+        Dim param_3 As String
+        Dim param_4 As String
+        Dim param_5 As String
+        Dim param_6 As String
+        Dim param_7 As String
+        Dim param_8 As String
+        Dim param_9 As String
+        Dim param_10 As Integer
+        Dim param_11 As Integer
+        Dim param_12 As String
+        Dim param_13 As Integer
+        Dim param_14 As Boolean
+        Dim param_15 As Integer
+        Dim param_16 As String
+
+        ' The sender carries the payload. Element 1 is the tool slot index and element 2 is an
+        ' Object array of 17 step parameters, indexes 0 to 16.
+        c = CType(sender, Object())
+        case_check = c IsNot Nothing And c.Length > 0
+
+        If case_check Then
+            i = CInt(c(1))
+            index_valid = i > -1
+
+            If index_valid Then
+                ' A slot whose Tool_In_Used is zero or less has no active tool, so the command is
+                ' dropped without notice.
+                tool_in = Tool_In_Used(i) > 0
+
+                If tool_in Then
+                    parameters = CType(c(2), Object())
+                    ' CInt and CBool throw if an entry cannot be converted, and nothing here
+                    ' catches it, so the exception reaches whoever raised the event.
+                    param_0 = parameters(0).ToString()
+                    param_1 = CInt(parameters(1))
+                    param_2 = CInt(parameters(2))
+                    param_3 = parameters(3).ToString()
+                    param_4 = parameters(4).ToString()
+                    param_5 = parameters(5).ToString()
+                    param_6 = parameters(6).ToString()
+                    param_7 = parameters(7).ToString()
+                    param_8 = parameters(8).ToString()
+                    param_9 = parameters(9).ToString()
+                    param_10 = CInt(parameters(10))
+                    param_11 = CInt(parameters(11))
+                    param_12 = parameters(12).ToString()
+                    param_13 = CInt(parameters(13))
+                    param_14 = CBool(parameters(14))
+                    param_15 = CInt(parameters(15))
+                    param_16 = parameters(16).ToString()
+
+                    ' Arguments follow Transfer_Parameter's order, not the array's: index 16 goes
+                    ' before 13, 14 and 15, and the slot index i comes last. The call is
+                    ' late-bound on Object, so a mismatch only fails at run time.
+                    Tool_Object(i).Transfer_Parameter(param_0, param_1, param_2, param_3, param_4, param_5, param_6, param_7, param_8, param_9, param_10, param_11, param_12, param_16, param_13, param_14, param_15, i)
+                End If
+            End If
+        End If
+    End Sub
+#End Region
+
+End Class
+
+Namespace Global.TELVIRIX
+    ' Tool type names the multi runtime compares Tool_Type with.
+    Public NotInheritable Class TOOL_TYPE
+        Public Const Screw_Driver_1_To_Many As String = "Screw_Driver_1_To_Many"
+    End Class
+End Namespace

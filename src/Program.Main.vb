@@ -1,0 +1,61 @@
+Imports System.IO
+
+Partial Public Module Program
+
+#Region "Start"
+
+    ''' <summary>
+    ''' The start: one instance only, the paths, the station row, the splash and the loading bar while the
+    ''' three structure checks run, then the login window.
+    ''' </summary>
+    <STAThread>
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        Application.SetCompatibleTextRenderingDefault(False)
+
+        If PrevInstance() = True Then
+            Exit Sub
+        End If
+
+        Read_Path_Settings()
+
+        Dim Station_Data() As String = Read_Station_Data_From_DB()
+
+        Dim Splash As New SplashScreen
+        Splash.Show()
+        Dim Loading_Form As New Core.Loading
+        Loading_Form.Show()
+        Application.DoEvents()
+
+        Check_Result_Database_Structure_BackgroundWorker.RunWorkerAsync()
+        Check_Temp_Result_Database_Structure_BackgroundWorker.RunWorkerAsync()
+        Check_Settings_Database_Structure_BackgroundWorker.RunWorkerAsync()
+        While Check_Result_Database_Structure_BackgroundWorker.IsBusy Or Check_Temp_Result_Database_Structure_BackgroundWorker.IsBusy Or Check_Settings_Database_Structure_BackgroundWorker.IsBusy
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+
+        Loading_Form.Close()
+        Loading_Form.Dispose()
+        Splash.Close()
+        Splash.Dispose()
+
+        Dim Login_Form As New Login("", Login_Information_Reserve)
+        Login_Form.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the four folders from StartupPath\Data.ini [Path], with the defaults the runtime
+    ''' screens use.
+    ''' </summary>
+    Private Sub Read_Path_Settings()
+        Dim Path_Ini As String = Application.StartupPath & "\Data.ini"
+        Settings_Path = INI.GetStrFromINI("Path", "Settings", Application.StartupPath & "\Data_Files\Settings", Path_Ini)
+        Data_Path = INI.GetStrFromINI("Path", "Data", Application.StartupPath & "\Data_Files", Path_Ini)
+        Pic_Path = INI.GetStrFromINI("Path", "PIC", Application.StartupPath & "\Data_Files\Pic", Path_Ini)
+        Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Path_Ini)
+    End Sub
+
+#End Region
+
+End Module

@@ -1,0 +1,42 @@
+' The constructor of Tool_Calibration_Settings (only the default one existed, so its folders, rm and
+' stored values were never set): written from its caller (Main_Device_Settings.6.vb, no arguments)
+' and from the reader and Load beside it.
+Partial Public Class Tool_Calibration_Settings
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    ''' <summary>
+    ''' Reads the calibration folders from the [Path] section of the calibration settings file (the
+    ''' one Tool_Calibration reads) and the stored reminder (signal, time, module address, next time)
+    ''' from the settings database, which Load then shows.
+    ''' </summary>
+    Public Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        rm = New System.Resources.ResourceManager(Me.GetType().FullName, Me.GetType().Assembly)
+
+        ' The code appends file names straight to these folders, so they end with a separator.
+        Settings_Path = INI.GetStrFromINI("Path", "Calibration_Settings_Path", Application.StartupPath, ".\設置\設置.ini")
+        Data_Path = INI.GetStrFromINI("Path", "Calibration_Data_Path", Application.StartupPath, ".\設置\設置.ini")
+        If Not Settings_Path.EndsWith("\") Then Settings_Path &= "\"
+        If Not Data_Path.EndsWith("\") Then Data_Path &= "\"
+
+        Dim Stored As String() = {""}
+        Try
+            Stored = Read_Calibration_Settings_From_DB()
+        Catch ex As Exception
+            ' No settings database and no default copy: the editors keep their first values.
+        End Try
+
+        ' Columns in the order Save_Calibration_Settings writes them: signal, time, address, next time.
+        If Stored.Length >= 3 Then
+            Calibration_Remind_Signal = CInt(Val(Stored(0)))
+            Calibration_Remind_Time = CInt(Val(Stored(1)))
+            Calibration_Module_Address = Stored(2)
+            If Stored.Length >= 4 Then Calibration_Next_Time = Stored(3)
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,27 @@
+''' <summary>
+''' Start_Harness FORM[,FORM...]: runs TELVIRIX's Program.Main, writes "shown NAME" for each form the
+''' first time it is open, and closes each open form whose class is named in the argument.
+''' </summary>
+Module Start_Harness
+
+    <STAThread>
+    Sub Main(Args() As String)
+        Dim Close_Forms() As String = If(Args.Length > 0, Args(0).Split(","c), New String() {})
+        Dim Shown_Forms As New List(Of String)
+        Dim Watch_Timer As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler Watch_Timer.Tick,
+            Sub()
+                For Each Open_Form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                    Dim Name As String = Open_Form.GetType.Name
+                    If Not Shown_Forms.Contains(Name) Then
+                        Shown_Forms.Add(Name)
+                        Console.WriteLine("shown " & Name)
+                    End If
+                    If Close_Forms.Contains(Name) AndAlso Open_Form.Visible Then Open_Form.Close()
+                Next
+            End Sub
+        TELVIRIX.Program.Main()
+        Console.WriteLine("ended")
+    End Sub
+
+End Module
