@@ -203,7 +203,8 @@ Public Class CurveDataSynchronizer
     Private Function ConvertToIntOrNull(row As DataRow, colName As String) As Object
         Dim val As Object = Nothing
 
-        If row.IsNull(colName) Then
+        ' ErrorId is not among the columns read from SQLite: a column the row lacks is sent as NULL.
+        If Not row.Table.Columns.Contains(colName) OrElse row.IsNull(colName) Then
             val = DBNull.Value
         Else
             Dim rawValue As Object = row(colName)

@@ -21,7 +21,7 @@ Public Class IO_Box_16
     Private Shared IO_Box_sendDone As New ManualResetEvent(False)
     Private Shared IO_Box_receiveDone As New ManualResetEvent(False)
     Dim IO_Box_Int As Integer
-    Friend WithEvents IO_Box_Connect_BackgroundWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents IO_Box_Connect_BackgroundWorker As Device_BackgroundWorker
     Friend WithEvents IO_Box_Stop_Connect_BackgroundWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents IO_Box_Result_Receive_BackgroundWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents IO_Box_Read_Data_BackgroundWorker As System.ComponentModel.BackgroundWorker
@@ -100,7 +100,7 @@ Public Class IO_Box_16
     Public Sub New(ByVal Input_Delay As String, ByVal Reversal As Integer)
         ' One-time object initialization
         IO_Box_Int = 0
-        IO_Box_Connect_BackgroundWorker = New BackgroundWorker
+        IO_Box_Connect_BackgroundWorker = New Device_BackgroundWorker
         IO_Box_Stop_Connect_BackgroundWorker = New BackgroundWorker
         IO_Box_Result_Receive_BackgroundWorker = New BackgroundWorker
         IO_Box_Read_Data_BackgroundWorker = New BackgroundWorker

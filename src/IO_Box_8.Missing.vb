@@ -15,7 +15,7 @@ Partial Public Class IO_Box_8
 #Region "建構"
     Public Sub New(ByVal Input_Delay As String, ByVal Reversal As Integer)
         IO_Box_Int = 0
-        IO_Box_Connect_BackgroundWorker = New BackgroundWorker
+        IO_Box_Connect_BackgroundWorker = New Device_BackgroundWorker
         IO_Box_Stop_Connect_BackgroundWorker = New BackgroundWorker
         IO_Box_Result_Receive_BackgroundWorker = New BackgroundWorker
         IO_Box_Read_Data_BackgroundWorker = New BackgroundWorker

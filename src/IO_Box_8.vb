@@ -22,7 +22,7 @@ Public Class IO_Box_8
     Private Shared IO_Box_receiveDone As New ManualResetEvent(False)
     Private IO_Box_Int As Integer
 
-    Friend WithEvents IO_Box_Connect_BackgroundWorker As BackgroundWorker 'IO_Box Connect
+    Friend WithEvents IO_Box_Connect_BackgroundWorker As Device_BackgroundWorker 'IO_Box Connect
     Friend WithEvents IO_Box_Stop_Connect_BackgroundWorker As BackgroundWorker
     Friend WithEvents IO_Box_Result_Receive_BackgroundWorker As BackgroundWorker
     Friend WithEvents IO_Box_Read_Data_BackgroundWorker As BackgroundWorker

@@ -61,7 +61,7 @@ Partial Public Class Main_Settings
         ' 1 + 1 - 1 gives column 1 and 4 + 1 - 1 gives column 4. On the line below, 26 + 1 - 1
         ' gives column 26. The table must have at least 27 columns, or Columns throws.
         Dim Check_String As Boolean = Settings_Job_DataTable.Columns(4 + 1 - 1).DataType = GetType(String)
-        Dim Check_Boolean As Boolean = Settings_Job_DataTable.Columns(26 + 1 - 1).DataType = GetType(String)
+        Dim Check_Boolean As Boolean = Settings_Job_DataTable.Columns.Count <= 26 OrElse Settings_Job_DataTable.Columns(26 + 1 - 1).DataType = GetType(String)
         ' All three columns must already be String for the table to be left alone. If any one of
         ' them is not, all three are retyped, which does nothing harmful to a column that is
         ' already String.
@@ -72,7 +72,7 @@ Partial Public Class Main_Settings
             Settings_Job_New_DataTable = Settings_Job_DataTable.Clone
             Settings_Job_New_DataTable.Columns(1 + 1 - 1).DataType = GetType(String)
             Settings_Job_New_DataTable.Columns(4 + 1 - 1).DataType = GetType(String)
-            Settings_Job_New_DataTable.Columns(26 + 1 - 1).DataType = GetType(String)
+            If Settings_Job_New_DataTable.Columns.Count > 26 Then Settings_Job_New_DataTable.Columns(26 + 1 - 1).DataType = GetType(String)
             For Each Settings_Job_DataRow As DataRow In Settings_Job_DataTable.Rows
                 Dim Settings_Job_New_DataRow As DataRow
                 Settings_Job_New_DataRow = Settings_Job_New_DataTable.NewRow

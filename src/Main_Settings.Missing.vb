@@ -43,7 +43,12 @@ Partial Public Class Main_Settings
         Log_Path = Folder_Of(INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Path_Ini))
 
         Initial_DataTable()
-        Read_Tool_Driver_From_DB()
+        ' The tool driver list (StartupPath\Settings.db); without that table the list is empty.
+        Try
+            Tool_Driver_Name = Read_Tool_Driver_From_DB()
+        Catch ex As Exception
+            Tool_Driver_Name = New String() {}
+        End Try
         Initial_Timer()
         Initial_Display()
     End Sub

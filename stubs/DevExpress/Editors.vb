@@ -139,6 +139,20 @@ Namespace DevExpress.XtraEditors
 
 #Region "Forms"
     ''' <summary>A skinned form: a plain Form keeping the skin settings.</summary>
+    Friend Module Invoke_Shim
+        ''' <summary>The call that a .NET Control.Invoke makes of the delegate with these arguments.</summary>
+        Friend Function Event_Handler_Call(Owner As Control, method As [Delegate], args() As Object) As [Delegate]
+            Dim Handler As EventHandler = TryCast(method, EventHandler)
+            If Handler Is Nothing Then
+                If args Is Nothing OrElse args.Length = 0 Then Return method
+                Return New MethodInvoker(Sub() method.DynamicInvoke(args))
+            End If
+            Dim Sender As Object = If(args IsNot Nothing AndAlso args.Length > 0, args(0), Owner)
+            Dim E As EventArgs = If(args IsNot Nothing AndAlso args.Length > 1, TryCast(args(1), EventArgs), EventArgs.Empty)
+            Return New MethodInvoker(Sub() Handler(Sender, If(E, EventArgs.Empty)))
+        End Function
+    End Module
+
     Public Class XtraForm
         Inherits Form
 
@@ -146,6 +160,18 @@ Namespace DevExpress.XtraEditors
             AddHandler IconOptions.Changed, AddressOf Icon_Options_Changed
             AddHandler Appearance.Changed, AddressOf Appearance_Changed
         End Sub
+
+        ''' <summary>
+        ''' Invoke and BeginInvoke hand an EventHandler its sender and EventArgs as .NET does (the first
+        ''' argument, else the control, and EventArgs.Empty); Mono's own versions throw for it.
+        ''' </summary>
+        Public Shadows Function Invoke(method As [Delegate], ParamArray args() As Object) As Object
+            Return MyBase.Invoke(Event_Handler_Call(Me, method, args))
+        End Function
+
+        Public Shadows Function BeginInvoke(method As [Delegate], ParamArray args() As Object) As IAsyncResult
+            Return MyBase.BeginInvoke(Event_Handler_Call(Me, method, args))
+        End Function
 
         Public ReadOnly Property IconOptions As New FormIconOptions
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
@@ -168,6 +194,18 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             AddHandler Appearance.Changed, AddressOf Appearance_Changed
         End Sub
+
+        ''' <summary>
+        ''' Invoke and BeginInvoke hand an EventHandler its sender and EventArgs as .NET does (the first
+        ''' argument, else the control, and EventArgs.Empty); Mono's own versions throw for it.
+        ''' </summary>
+        Public Shadows Function Invoke(method As [Delegate], ParamArray args() As Object) As Object
+            Return MyBase.Invoke(Event_Handler_Call(Me, method, args))
+        End Function
+
+        Public Shadows Function BeginInvoke(method As [Delegate], ParamArray args() As Object) As IAsyncResult
+            Return MyBase.BeginInvoke(Event_Handler_Call(Me, method, args))
+        End Function
 
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject
