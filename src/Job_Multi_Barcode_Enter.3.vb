@@ -214,7 +214,7 @@ Partial Public Class Job_Multi_Barcode_Enter
         Me.Close()
     End Sub
 
-    Private Sub TELVIRIX_Multi_Barcode_Enter_Load(sender As Object, e As EventArgs)
+    Private Sub TELVIRIX_Multi_Barcode_Enter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Focus starts on the first box so scanning can begin at once.
         Temp_Edit(0).Focus()
     End Sub

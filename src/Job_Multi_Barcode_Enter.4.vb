@@ -10,7 +10,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class Job_Multi_Barcode_Enter
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub Barcode_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Barcode_TextEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Barcode_1_TextEdit.KeyPress, Barcode_2_TextEdit.KeyPress, Barcode_3_TextEdit.KeyPress, Barcode_4_TextEdit.KeyPress, Barcode_5_TextEdit.KeyPress, Barcode_6_TextEdit.KeyPress, Barcode_7_TextEdit.KeyPress, Barcode_8_TextEdit.KeyPress, Barcode_9_TextEdit.KeyPress, Barcode_10_TextEdit.KeyPress
         Dim T As TextEdit = sender
         Dim I As Int16
         Dim Enter_Mode As Boolean
@@ -57,7 +57,7 @@ Partial Public Class Job_Multi_Barcode_Enter
             End If
         End If
     End Sub
-    Private Sub Barcode_TextEdit_Enter(sender As Object, e As EventArgs) Handles Barcode_2_TextEdit.Enter, Barcode_5_TextEdit.Enter, Barcode_7_TextEdit.Enter, Barcode_8_TextEdit.Enter
+    Private Sub Barcode_TextEdit_Enter(sender As Object, e As EventArgs) Handles Barcode_1_TextEdit.Enter, Barcode_2_TextEdit.Enter, Barcode_3_TextEdit.Enter, Barcode_4_TextEdit.Enter, Barcode_5_TextEdit.Enter, Barcode_6_TextEdit.Enter, Barcode_7_TextEdit.Enter, Barcode_8_TextEdit.Enter, Barcode_9_TextEdit.Enter, Barcode_10_TextEdit.Enter
         Dim T As TextEdit = sender
         ' Tag must hold this field's index as a number.
         Current_Enter_Index = CShort(T.Tag)

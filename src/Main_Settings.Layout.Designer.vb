@@ -744,302 +744,302 @@ Partial Class Main_Settings
         Me.Factory_Name_TextEdit_LayoutControlItem.Control = Me.Factory_Name_TextEdit
         Me.Factory_Name_TextEdit_LayoutControlItem.Name = "Factory_Name_TextEdit_LayoutControlItem"
         Me.Factory_Name_TextEdit_LayoutControlItem.Text = "Factory Name"
-        Me.Factory_Name_TextEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Factory_Name_TextEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Factory_Name_TextEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 0)
-        Me.Factory_Name_TextEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Factory_Name_TextEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Factory_Name_TextEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Plant_Name_TextEdit)
         Me.Plant_Name_TextEdit_LayoutControlItem.Control = Me.Plant_Name_TextEdit
         Me.Plant_Name_TextEdit_LayoutControlItem.Name = "Plant_Name_TextEdit_LayoutControlItem"
         Me.Plant_Name_TextEdit_LayoutControlItem.Text = "Plant Name"
-        Me.Plant_Name_TextEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Plant_Name_TextEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 0)
-        Me.Plant_Name_TextEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Plant_Name_TextEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Plant_Name_TextEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 0)
+        Me.Plant_Name_TextEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Plant_Name_TextEdit_LayoutControlItem)
         Dim Item_1 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Name_ButtonEdit)
         Item_1.Control = Me.Station_Name_ButtonEdit
         Item_1.Name = "Item_1"
         Item_1.Text = "Station Name"
-        Item_1.TextSize = New System.Drawing.Size(170, 20)
+        Item_1.TextSize = New System.Drawing.Size(150, 20)
         Item_1.Location = New System.Drawing.Point(0, 30)
-        Item_1.Size = New System.Drawing.Size(430, 30)
+        Item_1.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_1)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Barcode_Check_Mode_ComboBoxEdit)
         Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Barcode_Check_Mode_ComboBoxEdit
         Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.Name = "Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem"
         Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.Text = "Station Barcode Check Mode"
-        Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 30)
-        Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 30)
+        Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Barcode_Check_Mode_ComboBoxEdit_LayoutControlItem)
         Dim Item_2 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Barcode_Device_ComboBoxEdit)
         Item_2.Control = Me.Station_Barcode_Device_ComboBoxEdit
         Item_2.Name = "Item_2"
         Item_2.Text = "Station Barcode Device"
-        Item_2.TextSize = New System.Drawing.Size(170, 20)
+        Item_2.TextSize = New System.Drawing.Size(150, 20)
         Item_2.Location = New System.Drawing.Point(0, 60)
-        Item_2.Size = New System.Drawing.Size(430, 30)
+        Item_2.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_2)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Default_Job_ComboBoxEdit)
         Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Default_Job_ComboBoxEdit
         Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.Name = "Station_Default_Job_ComboBoxEdit_LayoutControlItem"
         Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.Text = "Station Default Job"
-        Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 60)
-        Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 60)
+        Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Default_Job_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Job_Information_ComboBoxEdit)
         Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Job_Information_ComboBoxEdit
         Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.Name = "Station_Job_Information_ComboBoxEdit_LayoutControlItem"
         Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.Text = "Station Job Information"
-        Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 90)
-        Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Job_Information_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Language_ComboBoxEdit)
         Me.Station_Language_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Language_ComboBoxEdit
         Me.Station_Language_ComboBoxEdit_LayoutControlItem.Name = "Station_Language_ComboBoxEdit_LayoutControlItem"
         Me.Station_Language_ComboBoxEdit_LayoutControlItem.Text = "Station Language"
-        Me.Station_Language_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Language_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 90)
-        Me.Station_Language_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Language_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Language_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 90)
+        Me.Station_Language_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Language_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Login_Device_ComboBoxEdit)
         Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Login_Device_ComboBoxEdit
         Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.Name = "Station_Login_Device_ComboBoxEdit_LayoutControlItem"
         Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.Text = "Station Login Device"
-        Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 120)
-        Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Login_Device_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Login_Information_ComboBoxEdit)
         Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Login_Information_ComboBoxEdit
         Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.Name = "Station_Login_Information_ComboBoxEdit_LayoutControlItem"
         Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.Text = "Station Login Information"
-        Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 120)
-        Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 120)
+        Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Login_Information_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Login_Mode_ComboBoxEdit)
         Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Login_Mode_ComboBoxEdit
         Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.Name = "Station_Login_Mode_ComboBoxEdit_LayoutControlItem"
         Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.Text = "Station Login Mode"
-        Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 150)
-        Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Login_Mode_ComboBoxEdit_LayoutControlItem)
         Dim Item_3 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Logo_Mode_ComboBoxEdit)
         Item_3.Control = Me.Station_Logo_Mode_ComboBoxEdit
         Item_3.Name = "Item_3"
         Item_3.Text = "Station Logo Mode"
-        Item_3.TextSize = New System.Drawing.Size(170, 20)
-        Item_3.Location = New System.Drawing.Point(430, 150)
-        Item_3.Size = New System.Drawing.Size(430, 30)
+        Item_3.TextSize = New System.Drawing.Size(150, 20)
+        Item_3.Location = New System.Drawing.Point(390, 150)
+        Item_3.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_3)
         Dim Item_4 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Logout_Mode_ComboBoxEdit)
         Item_4.Control = Me.Station_Logout_Mode_ComboBoxEdit
         Item_4.Name = "Item_4"
         Item_4.Text = "Station Logout Mode"
-        Item_4.TextSize = New System.Drawing.Size(170, 20)
+        Item_4.TextSize = New System.Drawing.Size(150, 20)
         Item_4.Location = New System.Drawing.Point(0, 180)
-        Item_4.Size = New System.Drawing.Size(430, 30)
+        Item_4.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_4)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Main_View_ComboBoxEdit)
         Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Main_View_ComboBoxEdit
         Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.Name = "Station_Main_View_ComboBoxEdit_LayoutControlItem"
         Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.Text = "Station Main View"
-        Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 180)
-        Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 180)
+        Me.Station_Main_View_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Main_View_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Multi_User_ComboBoxEdit)
         Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Multi_User_ComboBoxEdit
         Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.Name = "Station_Multi_User_ComboBoxEdit_LayoutControlItem"
         Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.Text = "Station Multi User"
-        Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 210)
-        Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Multi_User_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Order_Mode_ComboBoxEdit)
         Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Order_Mode_ComboBoxEdit
         Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.Name = "Station_Order_Mode_ComboBoxEdit_LayoutControlItem"
         Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.Text = "Station Order Mode"
-        Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 210)
-        Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 210)
+        Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Order_Mode_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Screen_Protect_TimeSpanEdit)
         Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.Control = Me.Station_Screen_Protect_TimeSpanEdit
         Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.Name = "Station_Screen_Protect_TimeSpanEdit_LayoutControlItem"
         Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.Text = "Station Screen Protect"
-        Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 240)
-        Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Screen_Protect_TimeSpanEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Shift_ComboBoxEdit)
         Me.Station_Shift_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Shift_ComboBoxEdit
         Me.Station_Shift_ComboBoxEdit_LayoutControlItem.Name = "Station_Shift_ComboBoxEdit_LayoutControlItem"
         Me.Station_Shift_ComboBoxEdit_LayoutControlItem.Text = "Station Shift"
-        Me.Station_Shift_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Shift_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 240)
-        Me.Station_Shift_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Shift_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Shift_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 240)
+        Me.Station_Shift_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Shift_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Start_Select_Device_ComboBoxEdit)
         Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Start_Select_Device_ComboBoxEdit
         Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.Name = "Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem"
         Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.Text = "Station Start Select Device"
-        Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 270)
-        Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Start_Select_Device_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Start_Select_Mode_ComboBoxEdit)
         Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Start_Select_Mode_ComboBoxEdit
         Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.Name = "Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem"
         Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.Text = "Station Start Select Mode"
-        Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 270)
-        Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 270)
+        Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Start_Select_Mode_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Startup_ComboBoxEdit)
         Me.Station_Startup_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Startup_ComboBoxEdit
         Me.Station_Startup_ComboBoxEdit_LayoutControlItem.Name = "Station_Startup_ComboBoxEdit_LayoutControlItem"
         Me.Station_Startup_ComboBoxEdit_LayoutControlItem.Text = "Station Startup"
-        Me.Station_Startup_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Startup_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Startup_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 300)
-        Me.Station_Startup_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Startup_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Startup_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Tower_Light_Device_ComboBoxEdit)
         Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.Control = Me.Station_Tower_Light_Device_ComboBoxEdit
         Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.Name = "Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem"
         Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.Text = "Station Tower Light Device"
-        Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 300)
-        Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 300)
+        Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Tower_Light_Device_ComboBoxEdit_LayoutControlItem)
         Dim Item_5 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Tower_Light_Mode_ComboBoxEdit)
         Item_5.Control = Me.Station_Tower_Light_Mode_ComboBoxEdit
         Item_5.Name = "Item_5"
         Item_5.Text = "Station Tower Light Mode"
-        Item_5.TextSize = New System.Drawing.Size(170, 20)
+        Item_5.TextSize = New System.Drawing.Size(150, 20)
         Item_5.Location = New System.Drawing.Point(0, 330)
-        Item_5.Size = New System.Drawing.Size(430, 30)
+        Item_5.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_5)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_TroubleShooting_Mode_ComboBoxEdit)
         Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.Control = Me.Station_TroubleShooting_Mode_ComboBoxEdit
         Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.Name = "Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem"
         Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.Text = "Station TroubleShooting Mode"
-        Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 330)
-        Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 330)
+        Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_TroubleShooting_Mode_ComboBoxEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Settings_Path_ButtonEdit)
         Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.Control = Me.Station_Settings_Path_ButtonEdit
         Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.Name = "Station_Settings_Path_ButtonEdit_LayoutControlItem"
         Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.Text = "Station Settings Path"
-        Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 360)
-        Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Settings_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Settings_Path_ButtonEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Data_Path_ButtonEdit)
         Me.Station_Data_Path_ButtonEdit_LayoutControlItem.Control = Me.Station_Data_Path_ButtonEdit
         Me.Station_Data_Path_ButtonEdit_LayoutControlItem.Name = "Station_Data_Path_ButtonEdit_LayoutControlItem"
         Me.Station_Data_Path_ButtonEdit_LayoutControlItem.Text = "Station Data Path"
-        Me.Station_Data_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Data_Path_ButtonEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 360)
-        Me.Station_Data_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Data_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Data_Path_ButtonEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 360)
+        Me.Station_Data_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Data_Path_ButtonEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Pic_Path_ButtonEdit)
         Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.Control = Me.Station_Pic_Path_ButtonEdit
         Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.Name = "Station_Pic_Path_ButtonEdit_LayoutControlItem"
         Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.Text = "Station Pic Path"
-        Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
+        Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
         Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 390)
-        Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Pic_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Pic_Path_ButtonEdit_LayoutControlItem)
         Me.Station_Data_LayoutControl.Controls.Add(Me.Station_Log_Path_ButtonEdit)
         Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Control = Me.Station_Log_Path_ButtonEdit
         Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Name = "Station_Log_Path_ButtonEdit_LayoutControlItem"
         Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Text = "Station Log Path"
-        Me.Station_Log_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(170, 20)
-        Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Location = New System.Drawing.Point(430, 390)
-        Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(430, 30)
+        Me.Station_Log_Path_ButtonEdit_LayoutControlItem.TextSize = New System.Drawing.Size(150, 20)
+        Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 390)
+        Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Log_Path_ButtonEdit_LayoutControlItem)
         Dim Item_6 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Assign_Barcode_ComboBoxEdit)
         Item_6.Control = Me.Assign_Barcode_ComboBoxEdit
         Item_6.Name = "Item_6"
         Item_6.Text = "Assign Barcode"
-        Item_6.TextSize = New System.Drawing.Size(170, 20)
+        Item_6.TextSize = New System.Drawing.Size(150, 20)
         Item_6.Location = New System.Drawing.Point(0, 420)
-        Item_6.Size = New System.Drawing.Size(430, 30)
+        Item_6.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_6)
         Dim Item_7 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Barcode_Scanner_ComboBoxEdit)
         Item_7.Control = Me.Barcode_Scanner_ComboBoxEdit
         Item_7.Name = "Item_7"
         Item_7.Text = "Barcode Scanner"
-        Item_7.TextSize = New System.Drawing.Size(170, 20)
-        Item_7.Location = New System.Drawing.Point(430, 420)
-        Item_7.Size = New System.Drawing.Size(430, 30)
+        Item_7.TextSize = New System.Drawing.Size(150, 20)
+        Item_7.Location = New System.Drawing.Point(390, 420)
+        Item_7.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_7)
         Dim Item_8 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Card_Reader_ComboBoxEdit)
         Item_8.Control = Me.Card_Reader_ComboBoxEdit
         Item_8.Name = "Item_8"
         Item_8.Text = "Card Reader"
-        Item_8.TextSize = New System.Drawing.Size(170, 20)
+        Item_8.TextSize = New System.Drawing.Size(150, 20)
         Item_8.Location = New System.Drawing.Point(0, 450)
-        Item_8.Size = New System.Drawing.Size(430, 30)
+        Item_8.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_8)
         Dim Item_9 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.IO_Box_ComboBoxEdit)
         Item_9.Control = Me.IO_Box_ComboBoxEdit
         Item_9.Name = "Item_9"
         Item_9.Text = "IO Box"
-        Item_9.TextSize = New System.Drawing.Size(170, 20)
-        Item_9.Location = New System.Drawing.Point(430, 450)
-        Item_9.Size = New System.Drawing.Size(430, 30)
+        Item_9.TextSize = New System.Drawing.Size(150, 20)
+        Item_9.Location = New System.Drawing.Point(390, 450)
+        Item_9.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_9)
         Dim Item_10 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Tower_Light_ComboBoxEdit)
         Item_10.Control = Me.Tower_Light_ComboBoxEdit
         Item_10.Name = "Item_10"
         Item_10.Text = "Tower Light"
-        Item_10.TextSize = New System.Drawing.Size(170, 20)
+        Item_10.TextSize = New System.Drawing.Size(150, 20)
         Item_10.Location = New System.Drawing.Point(0, 480)
-        Item_10.Size = New System.Drawing.Size(430, 30)
+        Item_10.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_10)
         Dim Item_11 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Card_Reader_Select_ComboBoxEdit)
         Item_11.Control = Me.Card_Reader_Select_ComboBoxEdit
         Item_11.Name = "Item_11"
         Item_11.Text = "Card Reader Select"
-        Item_11.TextSize = New System.Drawing.Size(170, 20)
-        Item_11.Location = New System.Drawing.Point(430, 480)
-        Item_11.Size = New System.Drawing.Size(430, 30)
+        Item_11.TextSize = New System.Drawing.Size(150, 20)
+        Item_11.Location = New System.Drawing.Point(390, 480)
+        Item_11.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_11)
         Dim Item_12 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.IO_Box_Read_SerialPort_ComboBoxEdit)
         Item_12.Control = Me.IO_Box_Read_SerialPort_ComboBoxEdit
         Item_12.Name = "Item_12"
         Item_12.Text = "IO Box Read SerialPort"
-        Item_12.TextSize = New System.Drawing.Size(170, 20)
+        Item_12.TextSize = New System.Drawing.Size(150, 20)
         Item_12.Location = New System.Drawing.Point(0, 510)
-        Item_12.Size = New System.Drawing.Size(430, 30)
+        Item_12.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_12)
         Dim Item_13 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Tower_Light_Select_ComboBoxEdit)
         Item_13.Control = Me.Tower_Light_Select_ComboBoxEdit
         Item_13.Name = "Item_13"
         Item_13.Text = "Tower Light Select"
-        Item_13.TextSize = New System.Drawing.Size(170, 20)
-        Item_13.Location = New System.Drawing.Point(430, 510)
-        Item_13.Size = New System.Drawing.Size(430, 30)
+        Item_13.TextSize = New System.Drawing.Size(150, 20)
+        Item_13.Location = New System.Drawing.Point(390, 510)
+        Item_13.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Item_13)
         Me.Hardware_Settings_GroupControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Hardware_Settings_GroupControl.Name = "Hardware_Settings_GroupControl"
@@ -1259,6 +1259,7 @@ Partial Class Main_Settings
         Me.Job_Detail_Data_LayoutControl.Controls.Add(Me.Job_Barcode_Settings_SimpleButton)
         Me.Job_Barcode_Settings_SimpleButton_LayoutControlItem.Control = Me.Job_Barcode_Settings_SimpleButton
         Me.Job_Barcode_Settings_SimpleButton_LayoutControlItem.Name = "Job_Barcode_Settings_SimpleButton_LayoutControlItem"
+        Me.Job_Barcode_Settings_SimpleButton.Text = "Job Barcode Settings"
         Me.Job_Barcode_Settings_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Job_Barcode_Settings_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Job_Barcode_Settings_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 330)
@@ -1267,6 +1268,7 @@ Partial Class Main_Settings
         Me.Job_Detail_Data_LayoutControl.Controls.Add(Me.Job_Barcode_Select_DropDownButton)
         Me.Job_Barcode_Select_DropDownButton_LayoutControlItem.Control = Me.Job_Barcode_Select_DropDownButton
         Me.Job_Barcode_Select_DropDownButton_LayoutControlItem.Name = "Job_Barcode_Select_DropDownButton_LayoutControlItem"
+        Me.Job_Barcode_Select_DropDownButton.Text = "Job Barcode Select"
         Me.Job_Barcode_Select_DropDownButton_LayoutControlItem.TextVisible = False
         Me.Job_Barcode_Select_DropDownButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Job_Barcode_Select_DropDownButton_LayoutControlItem.Location = New System.Drawing.Point(0, 360)
@@ -1275,6 +1277,7 @@ Partial Class Main_Settings
         Me.Job_Detail_Data_LayoutControl.Controls.Add(Me.Job_Picture_Settings_SimpleButton)
         Me.Job_Picture_Settings_SimpleButton_LayoutControlItem.Control = Me.Job_Picture_Settings_SimpleButton
         Me.Job_Picture_Settings_SimpleButton_LayoutControlItem.Name = "Job_Picture_Settings_SimpleButton_LayoutControlItem"
+        Me.Job_Picture_Settings_SimpleButton.Text = "Job Picture Settings"
         Me.Job_Picture_Settings_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Job_Picture_Settings_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Job_Picture_Settings_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 390)
@@ -1428,6 +1431,7 @@ Partial Class Main_Settings
         Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Start_Signal_DropDownButton)
         Me.Step_Start_Signal_DropDownButton_LayoutControlItem.Control = Me.Step_Start_Signal_DropDownButton
         Me.Step_Start_Signal_DropDownButton_LayoutControlItem.Name = "Step_Start_Signal_DropDownButton_LayoutControlItem"
+        Me.Step_Start_Signal_DropDownButton.Text = "Step Start Signal"
         Me.Step_Start_Signal_DropDownButton_LayoutControlItem.TextVisible = False
         Me.Step_Start_Signal_DropDownButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Step_Start_Signal_DropDownButton_LayoutControlItem.Location = New System.Drawing.Point(0, 450)
@@ -1436,6 +1440,7 @@ Partial Class Main_Settings
         Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Audio_Act_DropDownButton)
         Me.Step_Audio_Act_DropDownButton_LayoutControlItem.Control = Me.Step_Audio_Act_DropDownButton
         Me.Step_Audio_Act_DropDownButton_LayoutControlItem.Name = "Step_Audio_Act_DropDownButton_LayoutControlItem"
+        Me.Step_Audio_Act_DropDownButton.Text = "Step Audio Act"
         Me.Step_Audio_Act_DropDownButton_LayoutControlItem.TextVisible = False
         Me.Step_Audio_Act_DropDownButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Step_Audio_Act_DropDownButton_LayoutControlItem.Location = New System.Drawing.Point(0, 480)
@@ -1676,6 +1681,7 @@ Partial Class Main_Settings
         Me.Add_Hardware_LayoutControl.Controls.Add(Me.Add_Hardware_Confirm_SimpleButton)
         Me.Add_Hardware_Confirm_SimpleButton_LayoutControlItem.Control = Me.Add_Hardware_Confirm_SimpleButton
         Me.Add_Hardware_Confirm_SimpleButton_LayoutControlItem.Name = "Add_Hardware_Confirm_SimpleButton_LayoutControlItem"
+        Me.Add_Hardware_Confirm_SimpleButton.Text = "Confirm"
         Me.Add_Hardware_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_Hardware_Confirm_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_Hardware_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 68)
@@ -1684,6 +1690,7 @@ Partial Class Main_Settings
         Me.Add_Hardware_LayoutControl.Controls.Add(Me.Add_Hardware_Cancel_SimpleButton)
         Me.Add_Hardware_Cancel_SimpleButton_LayoutControlItem.Control = Me.Add_Hardware_Cancel_SimpleButton
         Me.Add_Hardware_Cancel_SimpleButton_LayoutControlItem.Name = "Add_Hardware_Cancel_SimpleButton_LayoutControlItem"
+        Me.Add_Hardware_Cancel_SimpleButton.Text = "Cancel"
         Me.Add_Hardware_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_Hardware_Cancel_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_Hardware_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 102)
@@ -1727,6 +1734,7 @@ Partial Class Main_Settings
         Me.Add_Pset_LayoutControl.Controls.Add(Me.Add_Pset_Confirm_SimpleButton)
         Me.Add_Pset_Confirm_SimpleButton_LayoutControlItem.Control = Me.Add_Pset_Confirm_SimpleButton
         Me.Add_Pset_Confirm_SimpleButton_LayoutControlItem.Name = "Add_Pset_Confirm_SimpleButton_LayoutControlItem"
+        Me.Add_Pset_Confirm_SimpleButton.Text = "Confirm"
         Me.Add_Pset_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_Pset_Confirm_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_Pset_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 102)
@@ -1735,6 +1743,7 @@ Partial Class Main_Settings
         Me.Add_Pset_LayoutControl.Controls.Add(Me.Add_Pset_Cancel_SimpleButton)
         Me.Add_Pset_Cancel_SimpleButton_LayoutControlItem.Control = Me.Add_Pset_Cancel_SimpleButton
         Me.Add_Pset_Cancel_SimpleButton_LayoutControlItem.Name = "Add_Pset_Cancel_SimpleButton_LayoutControlItem"
+        Me.Add_Pset_Cancel_SimpleButton.Text = "Cancel"
         Me.Add_Pset_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_Pset_Cancel_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_Pset_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 136)
@@ -1779,6 +1788,7 @@ Partial Class Main_Settings
         Me.Add_User_FlyoutPanel_LayoutControl.Controls.Add(Me.Add_User_FlyoutPanel_Confirm_SimpleButton)
         Me.Add_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.Control = Me.Add_User_FlyoutPanel_Confirm_SimpleButton
         Me.Add_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.Name = "Add_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem"
+        Me.Add_User_FlyoutPanel_Confirm_SimpleButton.Text = "Confirm"
         Me.Add_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 102)
@@ -1787,6 +1797,7 @@ Partial Class Main_Settings
         Me.Add_User_FlyoutPanel_LayoutControl.Controls.Add(Me.Add_User_FlyoutPanel_Cancel_SimpleButton)
         Me.Add_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.Control = Me.Add_User_FlyoutPanel_Cancel_SimpleButton
         Me.Add_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.Name = "Add_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem"
+        Me.Add_User_FlyoutPanel_Cancel_SimpleButton.Text = "Cancel"
         Me.Add_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 136)
@@ -1806,6 +1817,7 @@ Partial Class Main_Settings
         Me.Delete_User_FlyoutPanel_LayoutControl.Controls.Add(Me.Delete_User_FlyoutPanel_Confirm_SimpleButton)
         Me.Delete_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.Control = Me.Delete_User_FlyoutPanel_Confirm_SimpleButton
         Me.Delete_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.Name = "Delete_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem"
+        Me.Delete_User_FlyoutPanel_Confirm_SimpleButton.Text = "Confirm"
         Me.Delete_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Delete_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Delete_User_FlyoutPanel_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 0)
@@ -1814,6 +1826,7 @@ Partial Class Main_Settings
         Me.Delete_User_FlyoutPanel_LayoutControl.Controls.Add(Me.Delete_User_FlyoutPanel_Cancel_SimpleButton)
         Me.Delete_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.Control = Me.Delete_User_FlyoutPanel_Cancel_SimpleButton
         Me.Delete_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.Name = "Delete_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem"
+        Me.Delete_User_FlyoutPanel_Cancel_SimpleButton.Text = "Cancel"
         Me.Delete_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Delete_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Delete_User_FlyoutPanel_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 34)
@@ -1849,6 +1862,7 @@ Partial Class Main_Settings
         Me.Add_Job_LayoutControl.Controls.Add(Me.Add_Job_Confirm_SimpleButton)
         Me.Add_Job_Confirm_SimpleButton_LayoutControlItem.Control = Me.Add_Job_Confirm_SimpleButton
         Me.Add_Job_Confirm_SimpleButton_LayoutControlItem.Name = "Add_Job_Confirm_SimpleButton_LayoutControlItem"
+        Me.Add_Job_Confirm_SimpleButton.Text = "Confirm"
         Me.Add_Job_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_Job_Confirm_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_Job_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 68)
@@ -1857,6 +1871,7 @@ Partial Class Main_Settings
         Me.Add_Job_LayoutControl.Controls.Add(Me.Add_Job_Cancel_SimpleButton)
         Me.Add_Job_Cancel_SimpleButton_LayoutControlItem.Control = Me.Add_Job_Cancel_SimpleButton
         Me.Add_Job_Cancel_SimpleButton_LayoutControlItem.Name = "Add_Job_Cancel_SimpleButton_LayoutControlItem"
+        Me.Add_Job_Cancel_SimpleButton.Text = "Cancel"
         Me.Add_Job_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Add_Job_Cancel_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Add_Job_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 102)
@@ -1892,6 +1907,7 @@ Partial Class Main_Settings
         Me.Copy_Pset_LayoutControl.Controls.Add(Me.Copy_Pset_Confirm_SimpleButton)
         Me.Copy_Pset_Confirm_SimpleButton_LayoutControlItem.Control = Me.Copy_Pset_Confirm_SimpleButton
         Me.Copy_Pset_Confirm_SimpleButton_LayoutControlItem.Name = "Copy_Pset_Confirm_SimpleButton_LayoutControlItem"
+        Me.Copy_Pset_Confirm_SimpleButton.Text = "Confirm"
         Me.Copy_Pset_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Copy_Pset_Confirm_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Copy_Pset_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 68)
@@ -1900,6 +1916,7 @@ Partial Class Main_Settings
         Me.Copy_Pset_LayoutControl.Controls.Add(Me.Copy_Pset_Cancel_SimpleButton)
         Me.Copy_Pset_Cancel_SimpleButton_LayoutControlItem.Control = Me.Copy_Pset_Cancel_SimpleButton
         Me.Copy_Pset_Cancel_SimpleButton_LayoutControlItem.Name = "Copy_Pset_Cancel_SimpleButton_LayoutControlItem"
+        Me.Copy_Pset_Cancel_SimpleButton.Text = "Cancel"
         Me.Copy_Pset_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Copy_Pset_Cancel_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Copy_Pset_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 102)
@@ -1935,6 +1952,7 @@ Partial Class Main_Settings
         Me.Copy_Job_LayoutControl.Controls.Add(Me.Copy_Job_Confirm_SimpleButton)
         Me.Copy_Job_Confirm_SimpleButton_LayoutControlItem.Control = Me.Copy_Job_Confirm_SimpleButton
         Me.Copy_Job_Confirm_SimpleButton_LayoutControlItem.Name = "Copy_Job_Confirm_SimpleButton_LayoutControlItem"
+        Me.Copy_Job_Confirm_SimpleButton.Text = "Confirm"
         Me.Copy_Job_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Copy_Job_Confirm_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Copy_Job_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 68)
@@ -1943,6 +1961,7 @@ Partial Class Main_Settings
         Me.Copy_Job_LayoutControl.Controls.Add(Me.Copy_Job_Cancel_SimpleButton)
         Me.Copy_Job_Cancel_SimpleButton_LayoutControlItem.Control = Me.Copy_Job_Cancel_SimpleButton
         Me.Copy_Job_Cancel_SimpleButton_LayoutControlItem.Name = "Copy_Job_Cancel_SimpleButton_LayoutControlItem"
+        Me.Copy_Job_Cancel_SimpleButton.Text = "Cancel"
         Me.Copy_Job_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Copy_Job_Cancel_SimpleButton_LayoutControlItem.TextSize = New System.Drawing.Size(130, 20)
         Me.Copy_Job_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 102)
@@ -2299,8 +2318,7 @@ Partial Class Main_Settings
         Me.Local_Database_Connect_Test_BackgroundWorker.WorkerReportsProgress = True
         Me.Read_TableName_BackgroundWorker.WorkerReportsProgress = True
         'Main_Settings
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1014, 760)
         Me.Controls.Add(Me.NavigationFrame)
         Me.Controls.Add(Me.Settings_AccordionControl)

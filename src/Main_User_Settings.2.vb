@@ -107,7 +107,9 @@ Partial Public Class Main_User_Settings
                 Card_Reader_No = card_no
 
                 'เหตุการณ์ที่เกิดขึ้น หลังจากอ่านบัตรเสร็จแล้ว
-                AddHandler CodeChangedHandled, AddressOf Card_Reader_Done
+                ' The reader raises CodeChanged on its own thread; Card_Reader_Done is handed to
+                ' the form's thread, as the other card reader screens do.
+                Me.BeginInvoke(New EventHandler(AddressOf Card_Reader_Done))
 
         End Select
 
@@ -116,10 +118,10 @@ Partial Public Class Main_User_Settings
     Private Sub Card_Reader_Done(sender As Object, e As EventArgs)
 
         'ในกรณีที่ช่องรหัสบัตรเปิดใช้งานอยู่
-        If User_Card_No_TextEdit.Enabled Then
+        If Card_No_TextEdit.Enabled Then
 
             'ใส่บัตรลงในช่อง Text Box รหัสบัตร
-            User_Card_No_TextEdit.Text = Card_Reader_No
+            Card_No_TextEdit.Text = Card_Reader_No
             User_Card_No = Card_Reader_No
 
         End If
@@ -282,12 +284,12 @@ Partial Public Class Main_User_Settings
 
             End Select
 
-            User_Name_TextEdit.Text = User_Name
+            Login_Name_TextEdit.Text = User_Name
             Login_Password_TextEdit.Text = User_Password
             Login_Password_Again_TextEdit.Text = User_Password_Again
-            User_Card_No_TextEdit.Text = User_Card_No
-            User_Type_SearchLookUpEdit.Text = User_Type
-            User_CN_Name_TextEdit.Text = User_CN_Name
+            Card_No_TextEdit.Text = User_Card_No
+            User_Type_ComboBoxEdit.Text = User_Type
+            CN_Name_TextEdit.Text = User_CN_Name
 
         Else 'DataTable ไม่มีข้อมูล ให้แสดงค่าตั้งต้น
 

@@ -9,7 +9,7 @@ Imports HslCommunication
 Partial Public Class Main_User_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub User_Settings_Login_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub User_Settings_Login_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Login_Name_TextEdit.Leave
         Dim TextEdit As TextEdit = sender
         Dim xtramassagebox As New XtraMessageBoxArgs
         ' An unchanged name skips the lookup, so the account's own name is never reported as a
@@ -17,7 +17,7 @@ Partial Public Class Main_User_Settings
         If TextEdit.Text = User_Name Then Exit Sub
         ' The flag is True when the lookup finds no such name, so True means the typed name is
         ' free and is accepted.
-        Dim TextEdit_Text_Exist As Boolean = Read_User_Name_Exist(DataTable1:=User_DataTable, Check_User_Name:=TextEdit.Text) = False
+        Dim TextEdit_Text_Exist As Boolean = Read_User_Name_Exist(User_DataTable, UID, TextEdit.Text) = False
         If TextEdit_Text_Exist = True Then
             User_Name = TextEdit.Text
         Else
@@ -34,16 +34,16 @@ Partial Public Class Main_User_Settings
         End If
     End Sub
 
-    Private Sub User_Settings_Login_Password_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub User_Settings_Login_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Login_Password_TextEdit.Leave
         Dim ButtonEdit As ButtonEdit = sender
         User_Password = ButtonEdit.Text()
     End Sub
-    Private Sub User_Settings_Login_Password_Again_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub User_Settings_Login_Password_Again_TextEdit_Leave(sender As Object, e As EventArgs) Handles Login_Password_Again_TextEdit.Leave
         Dim ButtonEdit As ButtonEdit = sender
         User_Password_Again = ButtonEdit.Text()
     End Sub
 
-    Private Sub User_Settings_Login_Password_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub User_Settings_Login_Password_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Login_Password_TextEdit.ButtonClick
         Dim ButtonEdit As ButtonEdit = sender
         Dim showing As Boolean = ButtonEdit.Properties.PasswordChar = "*" 'Pointing to the shaded eye map, this value is true
         If showing = True Then
@@ -56,7 +56,7 @@ Partial Public Class Main_User_Settings
         End If
     End Sub
 
-    Private Sub User_Settings_Login_Password_Again_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs)
+    Private Sub User_Settings_Login_Password_Again_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Login_Password_Again_TextEdit.ButtonClick
         Dim ButtonEdit As ButtonEdit = sender
         Dim showing As Boolean = ButtonEdit.Properties.PasswordChar = "*" 'Pointing to the shaded eye map, this value is true
         If showing = True Then
@@ -67,17 +67,17 @@ Partial Public Class Main_User_Settings
             ButtonEdit.Properties.PasswordChar = "*"
         End If
     End Sub
-    Private Sub User_Settings_Card_No_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub User_Settings_Card_No_TextEdit_Leave(sender As Object, e As EventArgs) Handles Card_No_TextEdit.Leave
         Dim TextEdit As TextEdit = sender
         User_Card_No = TextEdit.Text()
     End Sub
 
-    Private Sub User_Settings_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub User_Settings_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles User_Type_ComboBoxEdit.Leave
         Dim ComboBoxEdit As ComboBoxEdit = sender
         User_Type = ComboBoxEdit.Text
     End Sub
 
-    Private Sub User_Settings_CN_Name_TextEdit_Leave(sender As Object, e As EventArgs)
+    Private Sub User_Settings_CN_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles CN_Name_TextEdit.Leave
         Dim TextEdit As TextEdit = sender
         User_CN_Name = TextEdit.Text
     End Sub
@@ -89,7 +89,7 @@ Partial Public Class Main_User_Settings
         Me.User_Module_Enable = User_Module_Enable_Form.button_state
     End Sub
 
-    Private Sub User_Settings_Module_Display_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub User_Settings_Module_Display_SimpleButton_Click(sender As Object, e As EventArgs) Handles Module_Display_SimpleButton.Click
         Dim User_Module_Display_Form As New User_Module_Display(Me.User_Module_Display)
         User_Module_Display_Form.ShowDialog()
         Me.User_Module_Display = User_Module_Display_Form.button_state
@@ -113,7 +113,7 @@ Partial Public Class Main_User_Settings
             User_List_Infom_DataRow(0).Item(8) = User_Module_Display
         End If
     End Sub
-    Private Sub Confirm_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Confirm_SimpleButton.Click
         ' True when the name is not blank, despite the variable name; a blank name stops the save.
         Dim User_Name_Empty = User_Name.Trim <> ""
 
@@ -156,21 +156,21 @@ Partial Public Class Main_User_Settings
             XtraMessageBox.Show(rm.GetString("The_account_is_empty"), rm.GetString("Warn"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub
-    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs)
+    Private Sub Store_Database_BackgroundWorker_DoWork(sender As Object, e As DoWorkEventArgs) Handles Store_Database_BackgroundWorker.DoWork
         ' Saves the values last captured by the Leave handlers, not the current control text.
         User_Data_Transfer(User_DataTable, UID, User_Name, User_Password, User_Card_No, User_Type, User_Level, User_CN_Name, Me.User_Module_Enable, Me.User_Module_Display)
     End Sub
 
-    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Store_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Store_Database_BackgroundWorker.RunWorkerCompleted
         ' Set before Close so FormClosing sees a finished save and skips the exit prompt.
         User_Result = 1
         Me.Close()
     End Sub
-    Private Sub Cancel_SimpleButton_Click(sender As Object, e As EventArgs)
+    Private Sub Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Cancel_SimpleButton.Click
         Me.Close()
     End Sub
 
-    Private Sub User_Settings_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub User_Settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Any close that is not a finished save asks for confirmation first.
         Dim Cancel = User_Result <> 1
 
@@ -191,6 +191,8 @@ Partial Public Class Main_User_Settings
 
         Else
             Try
+                ' The reader's Dispose releases nothing, so the port is closed first.
+                Me.Card_Reader.Stop_Work()
                 Me.Card_Reader.Dispose()
             Catch ex_1 As Exception
             End Try

@@ -724,8 +724,7 @@ Partial Class Multi_Runtime
         '
         'Multi_Runtime
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1280, 800)
         Me.Controls.Add(Me.Runtime_NavigationFrame)
         Me.Controls.Add(Me.Barcode_Main_Display_GroupControl)

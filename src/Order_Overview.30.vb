@@ -170,12 +170,12 @@ Partial Public Class Order_Overview
                             '將資料寫入excel middle
                             For Temp_Row_Offset As Integer = 0 To Pset_Type_01_Row_Number
                                 '取Pset的Inspection的value
-                                Dim Temp_Inspection As String = Pset_Type01_All_DataTable.AsEnumerable().ElementAtOrDefault(Temp_Row_Offset)("Result_ID").ToString.Replace("ID", "")
+                                Dim Temp_Inspection As String = Pset_Type01_All_DataTable.Rows.Cast(Of DataRow)().ElementAtOrDefault(Temp_Row_Offset)("Result_ID").ToString.Replace("ID", "")
                                 ' Replace strips every "ID" in Result_ID, not only a leading one.
                                 ' Likewise "Model_Type:" is removed wherever it appears in Model.
-                                Dim Temp_Group As String = Pset_Type01_All_DataTable.AsEnumerable().ElementAtOrDefault(Temp_Row_Offset)("Group").ToString
-                                Dim Temp_Model As String = Pset_Type01_All_DataTable.AsEnumerable().ElementAtOrDefault(Temp_Row_Offset)("Model").ToString.Replace("Model_Type:", "")
-                                Dim Temp_Serial As String = Pset_Type01_All_DataTable.AsEnumerable().ElementAtOrDefault(Temp_Row_Offset)("Serial_No").ToString
+                                Dim Temp_Group As String = Pset_Type01_All_DataTable.Rows.Cast(Of DataRow)().ElementAtOrDefault(Temp_Row_Offset)("Group").ToString
+                                Dim Temp_Model As String = Pset_Type01_All_DataTable.Rows.Cast(Of DataRow)().ElementAtOrDefault(Temp_Row_Offset)("Model").ToString.Replace("Model_Type:", "")
+                                Dim Temp_Serial As String = Pset_Type01_All_DataTable.Rows.Cast(Of DataRow)().ElementAtOrDefault(Temp_Row_Offset)("Serial_No").ToString
 
                                 '比對項目
                                 worksheet.Cells("A" & (5 + Temp_Row_Offset).ToString).Value = Temp_Inspection

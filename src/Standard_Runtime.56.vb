@@ -8,7 +8,7 @@ Partial Public Class Standard_Runtime
     ''' Abort_Signal is set, partial data is saved and state is reset. Otherwise the job is closed
     ''' only when no rows are left unfinished.
     ''' </summary>
-    Private Sub Job_Finish_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Job_Finish_BackgroundWorker.DoWork
+    Private Sub Job_Finish_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Job_Finish_BackgroundWorker.DoWork, Job_Step_Finish_BackgroundWorker.DoWork
 
         Dim Temp_DataTable As DataTable
 

@@ -7,7 +7,7 @@ Partial Public Class Standard_Runtime
     ''' Runs when the job finish worker completes. The abort and normal paths leave the same buttons
     ''' enabled, and the shared steps below reset tools, timers, history and the scanner.
     ''' </summary>
-    Private Sub Job_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Job_Finish_BackgroundWorker.RunWorkerCompleted
+    Private Sub Job_Finish_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Job_Finish_BackgroundWorker.RunWorkerCompleted, Job_Step_Finish_BackgroundWorker.RunWorkerCompleted
         Dim i As Integer
         Dim ii As Integer
         Dim n As Integer

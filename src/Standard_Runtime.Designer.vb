@@ -1273,6 +1273,12 @@ Partial Class Standard_Runtime
         Me.About_SimpleButton.Width = 90
         Me.Exit_System_SimpleButton.Dock = System.Windows.Forms.DockStyle.Right
         Me.Exit_System_SimpleButton.Width = 90
+        Me.Runtime_SimpleButton.Text = "Runtime"
+        Me.System_Settings_SimpleButton.Text = "Settings"
+        Me.Data_Analysis_SimpleButton.Text = "Statistics"
+        Me.Show_Desktop_SimpleButton.Text = "Desktop"
+        Me.About_SimpleButton.Text = "About"
+        Me.Exit_System_SimpleButton.Text = "Exit"
         Me.User_Name_SidePanel.Controls.Add(Me.Station_Title_LabelControl)
         Me.User_Name_SidePanel.Controls.Add(Me.Logo_PictureEdit)
         Me.User_Name_SidePanel.Controls.Add(Me.User_Name_LabelControl)
@@ -1306,6 +1312,12 @@ Partial Class Standard_Runtime
         Me.Bottom_Button_TileControl.Height = 120
         Me.Bottom_Button_TileControl.ItemSize = 96
         Me.Bottom_Button_TileControl.Groups.Add(Me.Bottom_Button_TileGroup)
+        Me.Select_Job_Button_TileItem.Text = "Select job"
+        Me.Last_Step_Button_TileItem.Text = "Last step"
+        Me.Next_Step_Button_TileItem.Text = "Next step"
+        Me.Abort_Job_Button_TileItem.Text = "Abort job"
+        Me.Help_Button_TileItem.Text = "Help"
+        Me.Redo_Step_Button_TileItem.Text = "Redo step"
         Me.Bottom_Button_TileGroup.Items.Add(Me.Select_Job_Button_TileItem)
         Me.Bottom_Button_TileGroup.Items.Add(Me.Last_Step_Button_TileItem)
         Me.Bottom_Button_TileGroup.Items.Add(Me.Next_Step_Button_TileItem)
@@ -1333,6 +1345,12 @@ Partial Class Standard_Runtime
         '
         Me.XtraTabControl1.Dock = System.Windows.Forms.DockStyle.Right
         Me.XtraTabControl1.Width = 520
+        Me.XtraTabPage1.Text = "Steps"
+        Me.Screen_Message_XtraTabPage.Text = "Message"
+        Me.IO_Status_XtraTabPage.Text = "IO"
+        Me.Production_Data_XtraTabPage.Text = "Data"
+        Me.History_Barcode_XtraTabPage.Text = "History"
+        Me.Log_XtraTabPage.Text = "Log"
         Me.XtraTabControl1.TabPages.Add(Me.XtraTabPage1)
         Me.XtraTabControl1.TabPages.Add(Me.Screen_Message_XtraTabPage)
         Me.XtraTabControl1.TabPages.Add(Me.IO_Status_XtraTabPage)
@@ -1390,6 +1408,14 @@ Partial Class Standard_Runtime
         '
         Me.Bottom_XtraTabControl.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Bottom_XtraTabControl.Height = 200
+        Me.XtraTabPage2.Text = "Result"
+        Me.Application_ID_XtraTabPage.Text = "Application"
+        Me.CPK_XtraTabPage.Text = "CPK"
+        Me.Bolt_Operation_XtraTabPage.Text = "Bolts"
+        Me.ASD_ControlPanel_XtraTabPage.Text = "Feeder"
+        Me.Position_ControlPanel_XtraTabPage.Text = "Position"
+        Me.Export_Result_XtraTabPage.Text = "Export"
+        Me.Additional_App_XtraTabPage.Text = "Apps"
         Me.Bottom_XtraTabControl.TabPages.Add(Me.XtraTabPage2)
         Me.Bottom_XtraTabControl.TabPages.Add(Me.Application_ID_XtraTabPage)
         Me.Bottom_XtraTabControl.TabPages.Add(Me.CPK_XtraTabPage)

@@ -2,7 +2,9 @@ Imports DevExpress.XtraEditors
 
 Public Class User_Module_Display
     Public am As String = "0,0,0,0,0,0,0"
-    Private rm As Resources.ResourceManager = New Resources.ResourceManager((System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".Resources"), System.Reflection.Assembly.GetExecutingAssembly)
+    ' The form's own table, as User_Module_Enable reads: in the program's Resources table "save"
+    ' and "information" are images, which GetString refuses.
+    Private rm As Resources.ResourceManager = New Resources.ResourceManager((System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".User_Module_Display"), System.Reflection.Assembly.GetExecutingAssembly)
 
     Public Sub New(ByVal User_Module_Display As String)
 
@@ -38,7 +40,11 @@ Public Class User_Module_Display
             ' Each field is read as a CheckState number, so "0" is unchecked, "1" checked and "2"
             ' indeterminate. Fields map to items by position, and there should be no more than
             ' seven.
-            User_Module_Display_CheckedListBoxControl.Items(i).CheckState = CType(str_array(i), CheckState)
+            ' Login's default "1,1,...", sixteen fields, fills the seven items and stops there; a
+            ' field that is not a number leaves its item as the designer set it.
+            If i < User_Module_Display_CheckedListBoxControl.Items.Count AndAlso IsNumeric(str_array(i)) Then
+                User_Module_Display_CheckedListBoxControl.Items(i).CheckState = CType(str_array(i), CheckState)
+            End If
 
             i = i + 1
         End While

@@ -47,7 +47,11 @@ Public Class User_Module_Enable
         ' Field i sets item i, so au needs at most sixteen fields, each an integer CheckState
         ' value; items past the last field keep their designer state.
         For i As Integer = 0 To Parameter_Amount
-            User_Module_Enable_CheckedListBoxControl.Items(i).CheckState = CType(OEE_Parameter(i), CheckState)
+            ' A stored value that is no list of numbers (a new user's "manager" or "user") or a field
+            ' past the sixteenth leaves the item as the designer set it.
+            If i < User_Module_Enable_CheckedListBoxControl.Items.Count AndAlso IsNumeric(OEE_Parameter(i)) Then
+                User_Module_Enable_CheckedListBoxControl.Items(i).CheckState = CType(OEE_Parameter(i), CheckState)
+            End If
         Next
     End Sub
 

@@ -144,6 +144,7 @@ Namespace DevExpress.XtraBars.Navigation
     Public Class AccordionElementImageOptions
         Public Property Image As Image
         Public Property SvgImage As DevExpress.Utils.Svg.SvgImage
+        Public Property SvgImageSize As Size
     End Class
 
     Public Class AccordionOptionsMinimizing
