@@ -93,6 +93,26 @@ Partial Public Class Main_Device_Settings
             End If
         End If
 
+        ' A scanner's stored values, for the same reason (Display_Barcode_Scanner_Data loads none
+        ' for type 0): Name, Type, Port, BaudRate, Parity, DataBits, StopBits, NewLine,
+        ' Ethernet_IP, Ethernet_Port, Properties.
+        If Type = 1 AndAlso Device_DataTable IsNot Nothing Then
+            Dim Scanner_Row As String() = Read_Device_Data_From_DT(Device_DataTable, Name)
+            If Scanner_Row.Length >= 11 Then
+                Barcode_Scanner_PortName = Scanner_Row(2)
+                Barcode_Scanner_BaudRate = Scanner_Row(3)
+                Barcode_Scanner_Parity = Scanner_Row(4)
+                Barcode_Scanner_DataBits = Scanner_Row(5)
+                Barcode_Scanner_StopBits = Scanner_Row(6)
+                Barcode_Scanner_IP = Scanner_Row(8)
+                Barcode_Scanner_Port = Scanner_Row(9)
+                Dim Read_Line As String() = Scanner_Row(7).Split(New String() {Configuration_Seperate_String}, StringSplitOptions.None)
+                If Read_Line.Length = 2 Then Serial_Input_Temp = Read_Line
+                Dim Read_Window As String() = Scanner_Row(10).Split(New String() {Configuration_Seperate_String}, StringSplitOptions.None)
+                If Read_Window.Length = 2 Then Barcode_Scanner_Properties_Array = Read_Window
+            End If
+        End If
+
         Tool_Type_ComboBoxEdit.Properties.Items.Clear()
         For Each Driver As String In Me.Tool_Driver_Name
             Tool_Type_ComboBoxEdit.Properties.Items.Add(Driver)

@@ -6,7 +6,7 @@ Partial Public Module Program
 
     ''' <summary>
     ''' The start: one instance only, the paths, the station row, the splash and the loading bar while the
-    ''' three structure checks run, then the login window.
+    ''' three structure checks run, then the login window and the runtime screen the station names.
     ''' </summary>
     <STAThread>
     Public Sub Main()
@@ -42,6 +42,21 @@ Partial Public Module Program
 
         Dim Login_Form As New Login("", Login_Information_Reserve)
         Login_Form.ShowDialog()
+        If Login_Form.Login_Signal = False Then
+            Exit Sub
+        End If
+
+        ' The station's main view setting (field 13 of the station row, 工站主界面) picks the runtime
+        ' screen: 1 the multi runtime, anything else the standard runtime.
+        Dim Station_Main_View As Integer = 0
+        If Station_Data.Length > 13 Then
+            Integer.TryParse(Station_Data(13), Station_Main_View)
+        End If
+        If Station_Main_View = 1 Then
+            Application.Run(New Multi_Runtime(Login_Form.User_Name, Login_Form.User_Role, Login_Form.User_Card_No, Login_Form.User_Leavel, Login_Form.User_Password, Login_Form.User_CN_Name, Login_Form.User_Module_Enable, Login_Form.User_Module_Display))
+        Else
+            Application.Run(New Standard_Runtime(Login_Form.User_Name, Login_Form.User_Role, Login_Form.User_Card_No, Login_Form.User_Leavel, Login_Form.User_Password, Login_Form.User_CN_Name, Login_Form.User_Module_Enable, Login_Form.User_Module_Display, Login_Form.MES_Station_Name))
+        End If
     End Sub
 
     ''' <summary>
