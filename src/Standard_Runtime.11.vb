@@ -137,8 +137,13 @@ Partial Public Class Standard_Runtime
                 Template_Data_Mode = Datas.Tables(0).Rows(0).Item(2) 'Get Job Mode
                 Template_ID = Datas.Tables(0).Rows(0).Item(5)
                 Temp_Finish_Table = Read_Temp_Job_Process_Data_Finish()
-                ' CStr throws if either column holds a database null.
-                Not_Finish_Job_Work(CStr(Template_Data_Mode), CStr(Template_ID))
+                ' The operator confirms the resume (Continue_Work); only a confirmed job resumes.
+                Continue_Work = New Continue_Work(Datas.Tables(0))
+                Continue_Work.ShowDialog()
+                If Continue_Work.Result = 1 Then
+                    ' CStr throws if either column holds a database null.
+                    Not_Finish_Job_Work(CStr(Template_Data_Mode), CStr(Template_ID))
+                End If
             End If
 
             Data_Adapter.SelectCommand.Dispose()
