@@ -1,0 +1,369 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' The device jobs (J1 barcode over TCP, J5 UDP IO box, J6 TCP IO box, J15 position module over
+''' TCP), each through the device class the test screens and runtimes create, talking to its peer
+''' (Device_Peers.exe, started here on a free port of 127.0.0.1), and the link error a device that
+''' is absent gives. One class, so the device tests run one after another.
+''' </summary>
+Public Class Devices_Tests
+
+#Region "Peers, ports and codes"
+    ''' <summary>A device peer running in its own mono process; Dispose ends it.</summary>
+    Private NotInheritable Class Peer
+        Implements IDisposable
+
+        Private ReadOnly Runner As Process
+        Private ReadOnly Lines As New List(Of String)
+
+        Public Sub New(ByVal Mode As String, ByVal Port As Integer, Optional ByVal Count As Integer = 0)
+            Dim Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device_Peers.exe")
+            Dim Arguments As String = """" & Exe & """ " & Mode & " " & Port & If(Count > 0, " " & Count, "")
+            Dim Info As New ProcessStartInfo("mono", Arguments) With {
+                .UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
+            Runner = Process.Start(Info)
+            AddHandler Runner.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add(e.Data) : End SyncLock
+            AddHandler Runner.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add("stderr " & e.Data) : End SyncLock
+            Runner.BeginOutputReadLine()
+            Runner.BeginErrorReadLine()
+        End Sub
+
+        ''' <summary>What the peer printed (the frames it saw and sent), for failure messages.</summary>
+        Public Overrides Function ToString() As String
+            SyncLock Lines
+                Return "peer: " & String.Join(" | ", Lines)
+            End SyncLock
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Try
+                If Not Runner.HasExited Then Runner.Kill()
+                Runner.WaitForExit(3000)
+            Catch ex As Exception
+            End Try
+            Runner.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>The codes a device raised, each with a copy of the values it passed along.</summary>
+    Private NotInheritable Class Code_Log
+        Private ReadOnly Items As New List(Of KeyValuePair(Of Integer, Integer()))
+
+        Public Sub Add(ByVal Code As Integer, ByVal Values As IEnumerable(Of Integer))
+            Dim Copy As Integer() = If(Values Is Nothing, New Integer() {}, Values.ToArray())
+            SyncLock Items
+                Items.Add(New KeyValuePair(Of Integer, Integer())(Code, Copy))
+            End SyncLock
+        End Sub
+
+        ''' <summary>Waits (polling) until a code with values that Match accepts has been raised.</summary>
+        Public Function Wait_For(ByVal Match As Func(Of Integer, Integer(), Boolean), ByVal Timeout_ms As Integer) As Boolean
+            Dim Watch As Stopwatch = Stopwatch.StartNew()
+            Do
+                SyncLock Items
+                    If Items.Any(Function(Item) Match(Item.Key, Item.Value)) Then Return True
+                End SyncLock
+                If Watch.ElapsedMilliseconds > Timeout_ms Then Return False
+                Thread.Sleep(20)
+            Loop
+        End Function
+
+        Public Function Codes() As List(Of Integer)
+            SyncLock Items
+                Return Items.Select(Function(Item) Item.Key).ToList()
+            End SyncLock
+        End Function
+
+        Public Overrides Function ToString() As String
+            SyncLock Items
+                Return "codes: " & String.Join("; ", Items.Select(Function(Item) Item.Key & " [" & String.Join(",", Item.Value) & "]"))
+            End SyncLock
+        End Function
+    End Class
+
+    Private Shared Function Free_Tcp_Port() As Integer
+        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
+        Listener.Stop()
+        Return Port
+    End Function
+
+    Private Shared Function Free_Udp_Port() As Integer
+        Using Probe As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+            Return CType(Probe.Client.LocalEndPoint, IPEndPoint).Port
+        End Using
+    End Function
+
+    ''' <summary>Waits until the peer accepts TCP connections on Port.</summary>
+    Private Shared Sub Wait_Tcp_Ready(ByVal Port As Integer, ByVal Box_Peer As Peer)
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Do
+            Try
+                Using Probe As New TcpClient()
+                    Probe.Connect(IPAddress.Loopback, Port)
+                    Return
+                End Using
+            Catch ex As SocketException
+            End Try
+            If Watch.ElapsedMilliseconds > 8000 Then Assert.Fail("the peer did not listen on " & Port & ": " & Box_Peer.ToString())
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    ''' <summary>Waits until the UDP IO box peer answers a read request (DUMP) on Port.</summary>
+    Private Shared Sub Wait_Udp_Ready(ByVal Port As Integer, ByVal Box_Peer As Peer)
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Using Probe As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
+            Probe.Client.ReceiveTimeout = 200
+            Dim Request As Byte() = Text.Encoding.ASCII.GetBytes("DUMP")
+            Do
+                Try
+                    Probe.Send(Request, Request.Length, New IPEndPoint(IPAddress.Loopback, Port))
+                    Dim Remote As New IPEndPoint(IPAddress.Any, 0)
+                    If Probe.Receive(Remote).Length > 0 Then Return
+                Catch ex As SocketException
+                End Try
+                If Watch.ElapsedMilliseconds > 8000 Then Assert.Fail("the peer did not answer on " & Port & ": " & Box_Peer.ToString())
+                Thread.Sleep(100)
+            Loop
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs a test body without xunit's synchronization context, so the device classes'
+    ''' BackgroundWorker completions run on the thread pool (as they would on a free UI thread)
+    ''' instead of waiting for a busy xunit worker.
+    ''' </summary>
+    Private Shared Sub Without_Sync_Context(ByVal Body As Action)
+        Dim Saved As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(Nothing)
+        Try
+            Body()
+        Finally
+            SynchronizationContext.SetSynchronizationContext(Saved)
+        End Try
+    End Sub
+#End Region
+
+#Region "J5 IO_Box (UDP)"
+    ''' <summary>
+    ''' J5: the box's read answer gives the outputs and inputs (code 62); "setr" sets all outputs
+    ''' and the test screen's single toggle (L2) sets one, and the next keep-alive read shows both.
+    ''' </summary>
+    <Fact>
+    Public Sub IO_Box_Udp_Sets_Outputs_And_Reads_Them_Back()
+        Without_Sync_Context(
+            Sub()
+                Dim Port As Integer = Free_Udp_Port()
+                Using Box_Peer As New Peer("iobox", Port)
+                    Wait_Udp_Ready(Port, Box_Peer)
+                    Dim Log As New Code_Log
+                    Dim Box As New IO_Box("100", 0)
+                    AddHandler Box.CodeChanged, Sub(c, Inputs, Outputs, Id) Log.Add(c, Outputs.Take(8).Concat(Inputs.Take(8)))
+                    Try
+                        Box.Start_Work("127.0.0.1", Port, 1)
+                        ' First answer: all outputs off, exactly one of the 8 inputs on.
+                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).Sum() = 0 AndAlso v.Skip(8).Sum() = 1, 3000),
+                                    "no status from the box: " & Log.ToString() & " " & Box_Peer.ToString())
+
+                        Box.IO_Box_Set_Output(New Byte() {1, 0, 0, 0, 0, 0, 0, 1})
+                        Thread.Sleep(200)
+                        Box.Set_IO_Box_Output(2, 1)
+
+                        Dim Expected As Integer() = {1, 1, 0, 0, 0, 0, 0, 1}
+                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).SequenceEqual(Expected), 6000),
+                                    "outputs not read back as 1,1,0,0,0,0,0,1: " & Log.ToString() & " " & Box_Peer.ToString())
+                    Finally
+                        Box.Stop_Work()
+                        Thread.Sleep(300)
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+#End Region
+
+#Region "J6 IO_Box_8 (TCP)"
+    ''' <summary>
+    ''' J6: connected (2); a single output sent as a W frame (others 2 = unchanged) comes back in
+    ''' the T frame (62); the inputs of the A frame are reported after Input_Delay (61).
+    ''' </summary>
+    <Fact>
+    Public Sub IO_Box_8_Tcp_Sets_An_Output_And_Reports_Inputs()
+        Without_Sync_Context(
+            Sub()
+                Dim Port As Integer = Free_Tcp_Port()
+                Using Box_Peer As New Peer("iobox8", Port)
+                    Wait_Tcp_Ready(Port, Box_Peer)
+                    Dim Log As New Code_Log
+                    Dim Box As New IO_Box_8("100", 0)
+                    AddHandler Box.CodeChanged, Sub(c, Inputs, Outputs, Id) Log.Add(c, Outputs.Take(8).Concat(Inputs.Take(8)))
+                    Try
+                        Box.Start_Work("127.0.0.1", Port, 1)
+                        Assert.True(Log.Wait_For(Function(c, v) c = 2, 3000), "not connected: " & Log.ToString() & " " & Box_Peer.ToString())
+                        Assert.True(Log.Wait_For(Function(c, v) c = 61 AndAlso v.Skip(8).Sum() = 1, 3000),
+                                    "inputs not reported: " & Log.ToString() & " " & Box_Peer.ToString())
+
+                        Box.IO_Box_Set_Single_Output(3, 1)
+
+                        Dim Expected As Integer() = {0, 0, 1, 0, 0, 0, 0, 0}
+                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).SequenceEqual(Expected), 3000),
+                                    "output 3 not read back: " & Log.ToString() & " " & Box_Peer.ToString())
+                    Finally
+                        Box.Stop_Work()
+                        Thread.Sleep(300)
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+#End Region
+
+#Region "J1 Barcode_Scanner (TCP client)"
+    ''' <summary>
+    ''' J1, type 4: connected (1), the 'T' trigger brings the scanner's reply, reported as code 10
+    ''' with the code text (CR/LF removed) and written to the device's log.
+    ''' </summary>
+    <Fact>
+    Public Sub Barcode_Scanner_Tcp_Gets_A_Code_From_The_Scanner()
+        Without_Sync_Context(
+            Sub()
+                Dim Folder As String = Path.Combine(Path.GetTempPath(), "telvirix-barcode-" & Guid.NewGuid().ToString("N"))
+                Dim Port As Integer = Free_Tcp_Port()
+                Try
+                    Using Scanner_Peer As New Peer("barcode-tcp", Port)
+                        Wait_Tcp_Ready(Port, Scanner_Peer)
+                        Dim Codes As New List(Of String)
+                        Dim Log As New Code_Log
+                        Dim Scanner As New Barcode_Scanner("Scanner", 4, "", 9600, "0", "8", "1", "0", "127.0.0.1", Port, "", True)
+                        ' The log folder comes from Config.ini beside the program; point it at the
+                        ' test's folder as that setting would.
+                        GetType(Barcode_Scanner).GetField("Log_Path", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Scanner, Folder)
+                        Scanner.Change_Logger_Name()
+                        AddHandler Scanner.CodeChanged, Sub(c, Name, Data)
+                                                            Log.Add(c, Nothing)
+                                                            If c = 10 Then SyncLock Codes : Codes.Add(Text.Encoding.UTF8.GetString(Data)) : End SyncLock
+                                                        End Sub
+                        Try
+                            Scanner.Start_Work()
+                            Assert.True(Log.Wait_For(Function(c, v) c = 10, 5000), "no code read: " & Log.ToString() & " " & Scanner_Peer.ToString())
+                            Assert.Equal(1, Log.Codes().First())
+                            SyncLock Codes
+                                Assert.Equal("CODE0001", Codes(0))
+                            End SyncLock
+                        Finally
+                            Scanner.Stop_Work()
+                            Thread.Sleep(300)
+                        End Try
+                        Dim Logged As String = String.Join("", Directory.GetFiles(Folder, "*.log").Select(Function(f) File.ReadAllText(f)))
+                        Assert.Contains("CODE0001", Logged)
+                    End Using
+                Finally
+                    If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+                End Try
+            End Sub)
+    End Sub
+#End Region
+
+#Region "J15 Position_Module (TCP)"
+    ''' <summary>
+    ''' J15, type 1, Run_Mode 0: one socket per sensor at base port + i; each frame of sensor 1
+    ''' (AB CD 00 hi lo 00 FF) gives code 61 with the readings less the zero data.
+    ''' </summary>
+    <Fact>
+    Public Sub Position_Module_Tcp_Reads_The_Sensors_Less_The_Zero_Data()
+        Without_Sync_Context(
+            Sub()
+                Dim Port As Integer = Free_Tcp_Port()
+                Using Sensor_Peer As New Peer("position", Port, 2)
+                    Wait_Tcp_Ready(Port, Sensor_Peer)
+                    Wait_Tcp_Ready(Port + 1, Sensor_Peer)
+                    Dim Log As New Code_Log
+                    Dim Module_ As New Position_Module(1, "127.0.0.1," & Port, 2, 0, 0, "900,1900,0,0")
+                    Module_.Zero_Mode = 1
+                    AddHandler Module_.CodeChanged, Sub(c, Values, Index) Log.Add(c, Values)
+                    Try
+                        Module_.Start_Work()
+                        Assert.True(Log.Wait_For(Function(c, v) c = 2, 3000), "not connected: " & Log.ToString() & " " & Sensor_Peer.ToString())
+                        ' The peer's sensor i reads 1000*(i+1) + 0..99, so less the zero data both
+                        ' readings are 100..199; sensor 2 is read once its first frame arrived.
+                        Assert.True(Log.Wait_For(Function(c, v) c = 61 AndAlso v(0) >= 100 AndAlso v(0) <= 199 AndAlso v(1) >= 100 AndAlso v(1) <= 199, 3000),
+                                    "no readings: " & Log.ToString() & " " & Sensor_Peer.ToString())
+                    Finally
+                        Module_.Stop_Work()
+                        Close_Position_Sockets(Module_)
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Stop_Work of the TCP link leaves the sensor sockets open (reported); closed here so their
+    ''' receive loops end with the test.
+    ''' </summary>
+    Private Shared Sub Close_Position_Sockets(ByVal Module_ As Position_Module)
+        Dim Sockets As Socket() = CType(GetType(Position_Module).GetField("Position_Module_Sensor_Socket", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Module_), Socket())
+        For Each Sensor_Socket As Socket In Sockets
+            Try
+                If Sensor_Socket IsNot Nothing Then Sensor_Socket.Close()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+#End Region
+
+#Region "Absent device"
+    ''' <summary>
+    ''' Nothing listens on the port: each TCP device reports its own link error code (IO_Box_8 1,
+    ''' Barcode_Scanner 2, Position_Module 1) and never its connected code.
+    ''' </summary>
+    <Theory>
+    <InlineData("IO_Box_8", 1, 2)>
+    <InlineData("Barcode_Scanner", 2, 1)>
+    <InlineData("Position_Module", 1, 2)>
+    Public Sub Absent_Device_Reports_Its_Link_Error(ByVal Device As String, ByVal Error_Code As Integer, ByVal Connected_Code As Integer)
+        Without_Sync_Context(
+            Sub()
+                Dim Port As Integer = Free_Tcp_Port()
+                Dim Log As New Code_Log
+                Dim Stop_Device As Action = Nothing
+                Select Case Device
+                    Case "IO_Box_8"
+                        Dim Box As New IO_Box_8("100", 0)
+                        AddHandler Box.CodeChanged, Sub(c, Inputs, Outputs, Id) Log.Add(c, Nothing)
+                        Box.Start_Work("127.0.0.1", Port, 1)
+                        Stop_Device = AddressOf Box.Stop_Work
+                    Case "Barcode_Scanner"
+                        Dim Folder As String = Path.Combine(Path.GetTempPath(), "telvirix-absent-" & Guid.NewGuid().ToString("N"))
+                        Dim Scanner As New Barcode_Scanner("Absent", 4, "", 9600, "0", "8", "1", "0", "127.0.0.1", Port, "", True)
+                        GetType(Barcode_Scanner).GetField("Log_Path", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Scanner, Folder)
+                        Scanner.Change_Logger_Name()
+                        AddHandler Scanner.CodeChanged, Sub(c, Name, Data) Log.Add(c, Nothing)
+                        Scanner.Start_Work()
+                        Stop_Device = Sub()
+                                          Scanner.Stop_Work()
+                                          Thread.Sleep(300)
+                                          If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+                                      End Sub
+                    Case "Position_Module"
+                        Dim Module_ As New Position_Module(1, "127.0.0.1," & Port, 1, 0, 0, "")
+                        AddHandler Module_.CodeChanged, Sub(c, Values, Index) Log.Add(c, Nothing)
+                        Module_.Start_Work()
+                        Stop_Device = Sub()
+                                          Module_.Stop_Work()
+                                          Close_Position_Sockets(Module_)
+                                      End Sub
+                End Select
+                Try
+                    Assert.True(Log.Wait_For(Function(c, v) c = Error_Code, 3000), Device & " gave no code " & Error_Code & ": " & Log.ToString())
+                    Assert.DoesNotContain(Connected_Code, Log.Codes())
+                Finally
+                    Stop_Device()
+                End Try
+            End Sub)
+    End Sub
+#End Region
+
+End Class
