@@ -10,15 +10,16 @@ Partial Public Module Program
 #Region "Result databases"
     ''' <summary>
     ''' The structure of one table of Data_Path\Result\&lt;Result_DB_Name&gt;.db: one row per column
-    ''' (PRAGMA table_info; the column name is in "name"). A missing file or table gives an empty
+    ''' (PRAGMA table_info; the column name is in "name"). A missing file gets the plain reader's answer
+    ''' (the message and the end); a missing table gives an empty
     ''' table.
     ''' </summary>
     Private Function Get_Spesific_Result_Database_Structure(Result_DB_Name, Table_Name) As DataTable
         Dim Structure_Table As New DataTable
         Dim Result_DB_Path As String = Data_Path + "\Result\" + Result_DB_Name + ".db"
         If Not File.Exists(Result_DB_Path) Then
-            Log_All("Result database missing: " & Result_DB_Path)
-            Return Structure_Table
+            ' The plain reader gives the code's own answer to a missing result database.
+            Return Get_Result_Database_Structure(Result_DB_Name, Table_Name)
         End If
         Using Connection As New SQLiteConnection("Data Source=" + Result_DB_Path + ";Version=3;")
             Try

@@ -5,8 +5,8 @@
 Public Class Start_Tests
 
     ''' <summary>Runs the start, closing the named forms as they open; returns the harness's lines.</summary>
-    Public Shared Function Run_Start(Close_Forms As String) As List(Of String)
-        Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
+    Public Shared Function Run_Start(Close_Forms As String, Optional Folder As String = Nothing) As List(Of String)
+        If Folder Is Nothing Then Folder = AppDomain.CurrentDomain.BaseDirectory
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Start_Harness.exe") & """ " & Close_Forms) With {
             .WorkingDirectory = Folder, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Info.EnvironmentVariables("MONO_IOMAP") = "all"

@@ -196,6 +196,51 @@ Partial Friend Class HardwareLicenseProvider
             Return False
         End Try
     End Function
+    ''' <summary>
+    ''' Grants a licence only when the licence data this provider holds still passes ValidateLicense
+    ''' against CurrentLicense. Otherwise it refuses as LicenseProvider's contract says: Nothing, or a
+    ''' LicenseException when allowExceptions is True. With no licence present (and with the
+    ''' refusing licensing stand-in) the check always fails.
+    ''' </summary>
+    Public Overrides Function GetLicense(ByVal context As LicenseContext, ByVal type As Type, ByVal instance As Object, ByVal allowExceptions As Boolean) As License
+        Dim Granted As Boolean = False
+        Dim Template As LicenseTools.LicenseFile = TryCast(CurrentLicense, LicenseTools.LicenseFile)
+        Dim Data As Byte() = TryCast(_licenseData, Byte())
+        If Template IsNot Nothing AndAlso Data IsNot Nothing Then
+            Granted = ValidateLicense(Template, Data)
+        End If
+        If Granted = True Then
+            Return New HardwareLicense(LicenseTools.ToHexString(DirectCast(DirectCast(ActiveLicense, LicenseTools.LicenseFile).KeyHolder, LicenseTools.LicenseKey).GetBytes()))
+        End If
+        '' Refused
+        If allowExceptions = True Then
+            Throw New LicenseException(type, instance)
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The licence GetLicense grants; its key is the hex of the accepted licence key.
+    ''' </summary>
+    Private NotInheritable Class HardwareLicense
+        Inherits License
+
+        Private ReadOnly _key As String
+
+        Friend Sub New(ByVal Key As String)
+            _key = Key
+        End Sub
+
+        Public Overrides ReadOnly Property LicenseKey As String
+            Get
+                Return _key
+            End Get
+        End Property
+
+        Public Overrides Sub Dispose()
+        End Sub
+    End Class
+
 #Region "Declare"
     ''' <summary>
     ''' These fields are Shared, so each validation overwrites the values from the last one for

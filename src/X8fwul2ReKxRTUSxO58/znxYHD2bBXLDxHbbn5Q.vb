@@ -423,6 +423,58 @@ Friend Partial Class znxYHD2bBXLDxHbbn5Q
         End If
     End Function
 
+
+    ''' <summary>
+    ''' Grants a licence only when CheckLicenseFile accepts a licence file, for a new developer key,
+    ''' in the folder of the licensed type's assembly. Otherwise it refuses as LicenseProvider's
+    ''' contract says: Nothing, or a LicenseException when allowExceptions is True. With no licence
+    ''' file present (and with the refusing licensing stand-in) the check always fails.
+    ''' </summary>
+    Public Overrides Function GetLicense(ByVal context As LicenseContext, ByVal type As Type, ByVal instance As Object, ByVal allowExceptions As Boolean) As License
+        Dim Granted As Boolean = False
+        Try
+            If type IsNot Nothing Then
+                Dim Folder As String = IO.Path.GetDirectoryName(type.Assembly.Location)
+                Using c As New DevKeyV2
+                    Granted = CheckLicenseFile(c, Folder)
+                End Using
+            End If
+        Catch
+            ' A folder that can't be read is a refusal.
+            Granted = False
+        End Try
+        If Granted = True Then
+            Return New BackupLicense(BitConverter.ToString(DirectCast(HmxWTmAYKB, DevKeyV2).devId.GetHash()).Replace("-", ""))
+        End If
+        'Refused
+        If allowExceptions = True Then
+            Throw New LicenseException(type, instance)
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The licence GetLicense grants; its key is the hex of the accepted device hash.
+    ''' </summary>
+    Private NotInheritable Class BackupLicense
+        Inherits License
+
+        Private ReadOnly _key As String
+
+        Friend Sub New(ByVal Key As String)
+            _key = Key
+        End Sub
+
+        Public Overrides ReadOnly Property LicenseKey As String
+            Get
+                Return _key
+            End Get
+        End Property
+
+        Public Overrides Sub Dispose()
+        End Sub
+    End Class
+
 #End Region
 End Class
 End Namespace

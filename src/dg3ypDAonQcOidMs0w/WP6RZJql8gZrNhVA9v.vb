@@ -12,6 +12,24 @@ Namespace dg3ypDAonQcOidMs0w
             Return ""
         End Function
 
+        ''' <summary>
+        ''' A proxy of this class that the licence classes (src/gMbYNY2pRyDvXmgBs26) call with bytes
+        ''' and whose result they index as a hash of at least 16 bytes. Which routine it stands for
+        ''' is not in the repository, so it computes nothing and returns no bytes.
+        ''' </summary>
+        Public Shared Function XEDoeIU7mj(Data As Byte()) As Byte()
+            Return New Byte() {}
+        End Function
+
+        ''' <summary>
+        ''' A proxy of this class that the licence classes (src/gMbYNY2pRyDvXmgBs26) call for the
+        ''' symmetric algorithm they encrypt and decrypt with. Which algorithm is not in the
+        ''' repository, so it creates none and returns Nothing.
+        ''' </summary>
+        Public Shared Function PEXoCqmS4w() As Security.Cryptography.SymmetricAlgorithm
+            Return Nothing
+        End Function
+
     End Class
 
 End Namespace

@@ -173,6 +173,38 @@ Namespace DevExpress.XtraEditors
             Return MyBase.BeginInvoke(Event_Handler_Call(Me, method, args))
         End Function
 
+        ''' <summary>
+        ''' A form that disposes itself inside its own ShowDialog is hidden and disposed once the dialog
+        ''' returns, as .NET allows; Mono's ShowDialog throws ObjectDisposedException for it.
+        ''' </summary>
+        Private Dispose_After_Dialog As Boolean
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso Modal AndAlso Not IsDisposed Then
+                Dispose_After_Dialog = True
+                If Visible Then Hide()
+                Return
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+        Public Shadows Function ShowDialog() As DialogResult
+            Return Show_Dialog_Then_Dispose(Nothing)
+        End Function
+
+        Public Shadows Function ShowDialog(owner As IWin32Window) As DialogResult
+            Return Show_Dialog_Then_Dispose(owner)
+        End Function
+
+        Private Function Show_Dialog_Then_Dispose(owner As IWin32Window) As DialogResult
+            Dim Result As DialogResult = If(owner Is Nothing, MyBase.ShowDialog(), MyBase.ShowDialog(owner))
+            If Dispose_After_Dialog Then
+                Dispose_After_Dialog = False
+                MyBase.Dispose(True)
+            End If
+            Return Result
+        End Function
+
         Public ReadOnly Property IconOptions As New FormIconOptions
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject

@@ -179,11 +179,8 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>Opening the list is pressing the combo button: ButtonPressed and ButtonClick come first.</summary>
         Protected Overrides Sub OnDropDown(e As EventArgs)
-            Dim button = If(_Properties.Buttons.Count > 0, _Properties.Buttons(0), New EditorButton(ButtonPredefines.Combo))
-            Dim args As New ButtonPressedEventArgs(button)
-            RaiseEvent ButtonPressed(Me, args)
-            RaiseEvent ButtonClick(Me, args)
-            _Properties.RaiseButtonClick(Me, button)
+            Dim button = If(Drop_Button(), New EditorButton(ButtonPredefines.Combo))
+            Raise_Button(button)
             Dim query As New CancelEventArgs()
             RaiseEvent QueryPopUp(Me, query)
             If query.Cancel OrElse _Properties.ReadOnly OrElse Not _Properties.RaiseQueryPopUp(Me) Then
@@ -234,7 +231,161 @@ Namespace DevExpress.XtraEditors
             _Properties.Appearance.ApplyTo(Me)
             Sorted = _Properties.Sorted
             MaxDropDownItems = Math.Max(1, Math.Min(100, _Properties.DropDownRows))
+            Build_Buttons()
         End Sub
+
+#Region "Editor buttons"
+        Private ReadOnly _Button_Controls As New List(Of Button)
+
+        ''' <summary>The button that opens the list: the first Combo (or DropDown, Down) button, else the first button.</summary>
+        Private Function Drop_Button() As EditorButton
+            For Each eb In _Properties.Buttons
+                If eb.Kind = ButtonPredefines.Combo OrElse eb.Kind = ButtonPredefines.DropDown OrElse eb.Kind = ButtonPredefines.Down Then Return eb
+            Next
+            Return _Properties.Buttons.FirstOrDefault()
+        End Function
+
+        ''' <summary>Raises ButtonPressed and ButtonClick for one button, then the settings' ButtonClick.</summary>
+        Private Sub Raise_Button(button As EditorButton)
+            Dim args As New ButtonPressedEventArgs(button)
+            RaiseEvent ButtonPressed(Me, args)
+            RaiseEvent ButtonClick(Me, args)
+            _Properties.RaiseButtonClick(Me, button)
+        End Sub
+
+        ''' <summary>Presses a button by code, as a click on it does (the list button opens the list).</summary>
+        Public Sub PerformClick(button As EditorButton)
+            If button Is Nothing Then Return
+            If button Is Drop_Button() Then
+                DroppedDown = True
+            Else
+                Raise_Button(button)
+            End If
+        End Sub
+
+        ''' <summary>Makes one small button per visible editor button other than the list button. They sit over the
+        ''' combo, left of its arrow, as controls of the combo's parent (as ButtonEdit places its buttons).</summary>
+        Private Sub Build_Buttons()
+            Remove_Buttons()
+            Dim drop = Drop_Button()
+            For Each eb In _Properties.Buttons
+                If eb Is drop OrElse Not eb.Visible Then Continue For
+                Dim editor_Button = eb
+                Dim b As New Button With {.Text = Button_Glyph(eb), .Width = If(eb.Width > 0, eb.Width, 22), .TabStop = False, .Cursor = Cursors.Default,
+                                          .FlatStyle = FlatStyle.Flat, .Tag = eb, .Padding = Padding.Empty, .Margin = Padding.Empty}
+                If eb.ImageOptions.Image IsNot Nothing Then
+                    b.Image = eb.ImageOptions.Image
+                    b.Text = ""
+                End If
+                AddHandler b.Click, Sub(s, a)
+                                        If Enabled AndAlso Not _Properties.ReadOnly Then Raise_Button(editor_Button)
+                                    End Sub
+                _Button_Controls.Add(b)
+            Next
+            Place_Buttons()
+        End Sub
+
+        Private Sub Remove_Buttons()
+            For Each b In _Button_Controls
+                If b.Parent IsNot Nothing Then b.Parent.Controls.Remove(b)
+                b.Dispose()
+            Next
+            _Button_Controls.Clear()
+        End Sub
+
+        Private Shared Function Button_Glyph(eb As EditorButton) As String
+            If Not String.IsNullOrEmpty(eb.Caption) Then Return eb.Caption
+            Select Case eb.Kind
+                Case ButtonPredefines.Close, ButtonPredefines.Delete, ButtonPredefines.Clear : Return "×"
+                Case ButtonPredefines.Plus : Return "+"
+                Case ButtonPredefines.Minus : Return "-"
+                Case ButtonPredefines.OK : Return "✓"
+                Case ButtonPredefines.Search : Return "?"
+                Case ButtonPredefines.Up : Return "▲"
+                Case ButtonPredefines.Left : Return "<"
+                Case ButtonPredefines.Right : Return ">"
+                Case ButtonPredefines.Glyph : Return If(eb.ImageOptions.Image IsNot Nothing, "", "•")
+                Case Else : Return "…"
+            End Select
+        End Function
+
+        ''' <summary>True where the parent arranges its controls itself (flow or table); there the buttons are not shown and a double click presses the first of them.</summary>
+        Private ReadOnly Property Parent_Arranges As Boolean
+            Get
+                Return TypeOf Parent Is FlowLayoutPanel OrElse TypeOf Parent Is TableLayoutPanel
+            End Get
+        End Property
+
+        Private Sub Place_Buttons()
+            If _Button_Controls Is Nothing OrElse _Button_Controls.Count = 0 Then Return
+            Dim host = Parent
+            Dim right_X = Right - SystemInformation.VerticalScrollBarWidth - 2 - _Button_Controls.Where(Function(x) Not DirectCast(x.Tag, EditorButton).IsLeft).Sum(Function(x) x.Width)
+            Dim left_X = Left
+            For Each b In _Button_Controls
+                Dim eb = DirectCast(b.Tag, EditorButton)
+                If host Is Nothing OrElse Parent_Arranges Then
+                    If b.Parent IsNot Nothing Then b.Parent.Controls.Remove(b)
+                    Continue For
+                End If
+                If b.Parent IsNot host Then
+                    If b.Parent IsNot Nothing Then b.Parent.Controls.Remove(b)
+                    host.Controls.Add(b)
+                End If
+                b.Height = Math.Max(8, Height - 2)
+                Dim font_Size = CSng(Math.Max(5.0, Math.Min(Font.Size, (b.Height - 8) * 0.6)))
+                If b.Font.Size <> font_Size Then b.Font = New Font(Font.FontFamily, font_Size)
+                If eb.IsLeft Then
+                    b.Location = New Point(left_X + 1, Top + 1)
+                    left_X += b.Width
+                Else
+                    b.Location = New Point(right_X, Top + 1)
+                    right_X += b.Width
+                End If
+                b.Visible = _Own_Visible
+                b.Enabled = Enabled AndAlso eb.Enabled AndAlso Not _Properties.ReadOnly
+                b.BringToFront()
+            Next
+        End Sub
+
+        ''' <summary>The combo's own Visible setting (its buttons follow it; the parent hides both).</summary>
+        Private _Own_Visible As Boolean = True
+
+        Protected Overrides Sub SetVisibleCore(value As Boolean)
+            _Own_Visible = value
+            MyBase.SetVisibleCore(value)
+            Place_Buttons()
+        End Sub
+
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            Place_Buttons()
+        End Sub
+
+        Protected Overrides Sub OnLocationChanged(e As EventArgs)
+            MyBase.OnLocationChanged(e)
+            Place_Buttons()
+        End Sub
+
+        Protected Overrides Sub OnSizeChanged(e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            Place_Buttons()
+        End Sub
+
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            MyBase.OnEnabledChanged(e)
+            Place_Buttons()
+        End Sub
+
+        Protected Overrides Sub OnDoubleClick(e As EventArgs)
+            MyBase.OnDoubleClick(e)
+            If Parent_Arranges AndAlso Enabled AndAlso _Button_Controls.Count > 0 Then Raise_Button(DirectCast(_Button_Controls(0).Tag, EditorButton))
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso _Button_Controls IsNot Nothing Then Remove_Buttons()
+            MyBase.Dispose(disposing)
+        End Sub
+#End Region
 
         Public Shadows Property [ReadOnly] As Boolean
             Get

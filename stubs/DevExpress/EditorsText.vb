@@ -65,6 +65,33 @@ Namespace DevExpress.XtraEditors
 
         Public Property OldEditValue As Object
 
+        Private _Layout_Area As Rectangle
+
+        ''' <summary>The area a layout item gives this editor (empty outside a layout). A one-line box keeps its font height
+        ''' on this runtime and sits centred in it; the layout paints the rest in the box's colour.</summary>
+        Friend Property Layout_Area As Rectangle
+            Get
+                Return _Layout_Area
+            End Get
+            Set(value As Rectangle)
+                If _Layout_Area = value Then Return
+                _Layout_Area = value
+                OnLayoutAreaChanged()
+            End Set
+        End Property
+
+        Protected Overridable Sub OnLayoutAreaChanged()
+        End Sub
+
+        ''' <summary>The editor's outer frame: the layout area when the box sits inside it, else the box.</summary>
+        Protected ReadOnly Property Frame_Bounds As Rectangle
+            Get
+                Dim own = Bounds
+                If _Layout_Area.Height > own.Height AndAlso _Layout_Area.Contains(own) Then Return _Layout_Area
+                Return own
+            End Get
+        End Property
+
         ''' <summary>Sets the value; when show_Text, the text box shows its display text.</summary>
         Protected Sub Set_Edit_Value(value As Object, show_Text As Boolean)
             If Object.Equals(value, _Edit_Value) AndAlso Not show_Text Then Return
@@ -270,7 +297,8 @@ Namespace DevExpress.XtraEditors
         Private Sub Place_Buttons()
             If _Button_Controls Is Nothing OrElse _Button_Controls.Count = 0 Then Return
             Dim host = Parent
-            Dim right_X = Right - _Button_Controls.Where(Function(x) Not DirectCast(x.Tag, EditorButton).IsLeft).Sum(Function(x) x.Width), left_X = Left
+            Dim frame = Frame_Bounds
+            Dim right_X = frame.Right - _Button_Controls.Where(Function(x) Not DirectCast(x.Tag, EditorButton).IsLeft).Sum(Function(x) x.Width), left_X = frame.Left
             For Each b In _Button_Controls
                 Dim eb = DirectCast(b.Tag, EditorButton)
                 If host Is Nothing OrElse Parent_Arranges Then
@@ -281,14 +309,14 @@ Namespace DevExpress.XtraEditors
                     If b.Parent IsNot Nothing Then b.Parent.Controls.Remove(b)
                     host.Controls.Add(b)
                 End If
-                b.Height = Math.Max(8, Height - 2)
+                b.Height = Math.Max(8, frame.Height - 2)
                 Dim font_Size = CSng(Math.Max(5.0, Math.Min(Font.Size, (b.Height - 8) * 0.6)))
                 If b.Font.Size <> font_Size Then b.Font = New Font(Font.FontFamily, font_Size)
                 If eb.IsLeft Then
-                    b.Location = New Point(left_X + 1, Top + 1)
+                    b.Location = New Point(left_X + 1, frame.Top + 1)
                     left_X += b.Width
                 Else
-                    b.Location = New Point(right_X - 1, Top + 1)
+                    b.Location = New Point(right_X - 1, frame.Top + 1)
                     right_X += b.Width
                 End If
                 b.Visible = _Own_Visible
@@ -299,6 +327,10 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
+            Place_Buttons()
+        End Sub
+
+        Protected Overrides Sub OnLayoutAreaChanged()
             Place_Buttons()
         End Sub
 

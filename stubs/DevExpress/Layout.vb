@@ -196,12 +196,25 @@ Namespace DevExpress.XtraLayout
             End Set
         End Property
 
+        ''' <summary>Setting it after the layout is built moves the elements of the same group that lay right of or below this one by the change, as a resize in the layout does.</summary>
         Public Property Size As Size
             Get
                 Return _Size
             End Get
             Set(value As Size)
+                Dim old = _Size
                 _Size = value
+                Dim o = Owner
+                If Parent IsNot Nothing AndAlso o IsNot Nothing AndAlso Not o.Is_Initializing AndAlso old.Width > 0 AndAlso old.Height > 0 Then
+                    Dim dx = value.Width - old.Width, dy = value.Height - old.Height
+                    For Each sibling In Parent.Items.ToList()
+                        If sibling Is Me Then Continue For
+                        Dim p = sibling.Location
+                        If dx <> 0 AndAlso p.X >= _Location.X + old.Width Then p.X += dx
+                        If dy <> 0 AndAlso p.Y >= _Location.Y + old.Height Then p.Y += dy
+                        If p <> sibling.Location Then sibling.Location = p
+                    Next
+                End If
                 Relayout_Owner()
             End Set
         End Property
@@ -548,6 +561,13 @@ Namespace DevExpress.XtraLayout
             _Init_Count += 1
         End Sub
 
+        ''' <summary>True between BeginInit/BeginUpdate and their ends.</summary>
+        Friend ReadOnly Property Is_Initializing As Boolean
+            Get
+                Return _Init_Count > 0
+            End Get
+        End Property
+
         Public Sub EndUpdate()
             _Init_Count = Math.Max(0, _Init_Count - 1)
             Layout_Items()
@@ -583,7 +603,15 @@ Namespace DevExpress.XtraLayout
                 Dim hosted = TryCast(item, LayoutControlItem)
                 If hosted Is Nothing OrElse hosted.Control Is Nothing OrElse item.Size.Width <= 0 OrElse item.Size.Height <= 0 Then Continue For
                 Dim r = Control_Area(hosted)
-                If r.Width > 0 AndAlso r.Height > 0 AndAlso hosted.Control.Parent Is Me Then hosted.Control.Bounds = r
+                If r.Width > 0 AndAlso r.Height > 0 AndAlso hosted.Control.Parent Is Me Then
+                    Dim c = hosted.Control
+                    c.Bounds = r
+                    ' A one-line text or combo box keeps its font height on this runtime: it sits centred in the item,
+                    ' and a text editor's background and buttons fill the rest of the item.
+                    If (TypeOf c Is TextBoxBase OrElse TypeOf c Is ComboBox) AndAlso c.Height < r.Height Then c.Top = r.Top + (r.Height - c.Height) \ 2
+                    Dim te = TryCast(c, DevExpress.XtraEditors.TextEdit)
+                    If te IsNot Nothing Then te.Layout_Area = r
+                End If
             Next
         End Sub
 
@@ -609,7 +637,7 @@ Namespace DevExpress.XtraLayout
         Private Function Control_Area(item As LayoutControlItem) As Rectangle
             Dim pad = Item_Padding(item)
             Dim r = item.Placed_Bounds
-            r = Rectangle.FromLTRB(r.Left + pad.Left, r.Top + pad.Top, r.Right - pad.Width, r.Bottom - pad.Height)
+            r = Rectangle.FromLTRB(r.Left + pad.Left, r.Top + pad.Top, r.Right - pad.Right, r.Bottom - pad.Bottom)
             Dim cs = Caption_Size(item)
             If cs.IsEmpty Then Return r
             Dim gap = item.TextToControlDistance
@@ -654,9 +682,15 @@ Namespace DevExpress.XtraLayout
                     End Using
                 ElseIf TypeOf item Is LayoutControlItem Then
                     Dim ci = DirectCast(item, LayoutControlItem)
+                    Dim te = TryCast(ci.Control, DevExpress.XtraEditors.TextEdit)
+                    If te IsNot Nothing AndAlso te.Visible AndAlso te.Parent Is Me AndAlso te.Layout_Area.Height > te.Height Then
+                        Using brush As New SolidBrush(te.BackColor)
+                            e.Graphics.FillRectangle(brush, te.Layout_Area)
+                        End Using
+                    End If
                     If Not ci.TextVisible OrElse ci.Text = "" Then Continue For
                     Dim pad = Item_Padding(ci)
-                    Dim area = Rectangle.FromLTRB(r.Left + pad.Left, r.Top + pad.Top, r.Right - pad.Width, r.Bottom - pad.Height)
+                    Dim area = Rectangle.FromLTRB(r.Left + pad.Left, r.Top + pad.Top, r.Right - pad.Right, r.Bottom - pad.Bottom)
                     Dim cs = Caption_Size(ci)
                     Dim text_Rect As Rectangle
                     Select Case ci.TextLocation
@@ -669,7 +703,7 @@ Namespace DevExpress.XtraLayout
                     TextRenderer.DrawText(e.Graphics, ci.Text, Caption_Font(ci), text_Rect, fore, Text_Flags(ci))
                 ElseIf item.TextVisible AndAlso item.Text <> "" Then
                     Dim pad = Item_Padding(item)
-                    Dim area = Rectangle.FromLTRB(r.Left + pad.Left, r.Top + pad.Top, r.Right - pad.Width, r.Bottom - pad.Height)
+                    Dim area = Rectangle.FromLTRB(r.Left + pad.Left, r.Top + pad.Top, r.Right - pad.Right, r.Bottom - pad.Bottom)
                     TextRenderer.DrawText(e.Graphics, item.Text, Caption_Font(item), area, fore, Text_Flags(item))
                 End If
             Next
@@ -697,6 +731,11 @@ Namespace DevExpress.XtraLayout
 
         Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
             MyBase.OnMouseClick(e)
+            If _Root IsNot Nothing Then
+                ' A click in a text editor's area around its box puts the caret in the box.
+                Dim te = _Root.All_Items().OfType(Of LayoutControlItem)().Select(Function(i) TryCast(i.Control, DevExpress.XtraEditors.TextEdit)).FirstOrDefault(Function(x) x IsNot Nothing AndAlso x.Visible AndAlso x.Enabled AndAlso x.Parent Is Me AndAlso x.Layout_Area.Contains(e.Location))
+                If te IsNot Nothing Then te.Focus()
+            End If
             Dim item = Item_At(e.Location)
             If item IsNot Nothing Then item.Raise_Click()
         End Sub

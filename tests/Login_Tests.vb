@@ -1,0 +1,164 @@
+Imports System.Data.SQLite
+Imports System.Reflection
+
+''' <summary>
+''' The login tests change the current folder (the login window reads its databases and writes its
+''' logs relative to it), so they run alone, after the parallel tests.
+''' </summary>
+<CollectionDefinition("Login", DisableParallelization:=True)>
+Public Class Login_Collection
+End Class
+
+''' <summary>
+''' J03: the login window as Program.Main opens it (Enter in the password box), the re-login dialog
+''' (Task_Login), the user switch by card (User_Seletion); J01: the start's own end when the result
+''' database is missing.
+''' </summary>
+<Collection("Login")>
+Public Class Login_Tests
+    Implements IDisposable
+
+    Private ReadOnly Old_Folder As String = Environment.CurrentDirectory
+    Private ReadOnly Work_Folder As String = Path.Combine(Path.GetTempPath(), "Login_Tests_" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(Work_Folder)
+        Environment.CurrentDirectory = Work_Folder
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = Old_Folder
+        ' SQLite names files with the code's backslashes as they are; rm takes such names as given.
+        Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
+            Remove.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>A control the designer declared (Friend WithEvents): the form's own instance.</summary>
+    Private Shared Function Control_Of(Form As Form, Name As String) As Control
+        Return CType(Form.GetType().GetProperty(Name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(Form), Control)
+    End Function
+
+    ''' <summary>Presses Enter in an editor: the control raises KeyPress to the handler the form joined.</summary>
+    Private Shared Sub Press_Enter(Editor As Control)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor, {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    ''' <summary>
+    ''' Creates the users database where the login window looks for it (its Settings_Path, as read from
+    ''' its INI file, followed by FIPDF\TELVIRIX_User.db) with one user row.
+    ''' </summary>
+    Private Shared Sub Create_Users_Database(Form As Login)
+        Dim Settings_Path As String = CStr(GetType(Login).GetField("Settings_Path", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form))
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_Path & "FIPDF\TELVIRIX_User.db;")
+            Connection.Open()
+            Using Command As New SQLiteCommand("CREATE TABLE IF NOT EXISTS User (ID INTEGER, Name TEXT, Password TEXT, Card_ID TEXT, Role TEXT, Level INTEGER, CN_Name TEXT, Module_Enable TEXT, Module_Display TEXT);" &
+                                               "INSERT INTO User VALUES (1, 'Operator_A', 'pw-A', 'C-77', 'Operator', 3, 'A CN', '1,0,1', '0,1,0')", Connection)
+                Command.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>Types a name and password into the login window and presses Enter in the password box.</summary>
+    Private Shared Sub Log_In(Form As Login, Name As String, Password As String)
+        Control_Of(Form, "Login_User_Name_ComboBoxEdit").Text = Name
+        Control_Of(Form, "Login_User_Password_TextEdit").Text = Password
+        Press_Enter(Control_Of(Form, "Login_User_Password_TextEdit"))
+    End Sub
+
+    <Fact>
+    Public Sub Login_Enter_Logs_In_A_User_Of_The_Users_Table()
+        Using Form As New Login("", 0)
+            Create_Users_Database(Form)
+            Log_In(Form, "Operator_A", "pw-A")
+
+            Assert.True(Form.Login_Signal)
+            Assert.Equal({"Operator_A", "pw-A", "Operator", "A CN", "C-77", "1,0,1", "0,1,0"},
+                         {Form.User_Name, Form.User_Password, Form.User_Role, Form.User_CN_Name, Form.User_Card_No, Form.User_Module_Enable, Form.User_Module_Display})
+            Assert.Equal(3, Form.User_Leavel)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("wrong")>
+    <InlineData("")>
+    Public Sub Login_Enter_Refuses_A_Wrong_Or_Empty_Password(Password As String)
+        Using Form As New Login("", 0)
+            Create_Users_Database(Form)
+            Log_In(Form, "Operator_A", Password)
+
+            Assert.False(Form.Login_Signal)
+            Assert.Equal("", Form.User_Name)
+            Assert.Equal(0, Form.User_Leavel)
+            Assert.Equal(Color.Red, CType(Control_Of(Form, "Login_User_Password_TextEdit"), DevExpress.XtraEditors.ButtonEdit).Properties.Appearance.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Login_Enter_Takes_The_Built_In_Administrator_Without_A_Users_Table()
+        Using Form As New Login("", 0)
+            Log_In(Form, "Administrator", "1234")
+
+            Assert.True(Form.Login_Signal)
+            Assert.Equal(9, Form.User_Leavel)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Task_Login_OK_Grants_The_Admin_Account()
+        Using Form As New Task_Login(Nothing, New DataTable, "", New DataTable, -1, Nothing)
+            Control_Of(Form, "User_ID_TextEdit").Text = "admin"
+            Control_Of(Form, "User_Pwd_TextEdit").Text = "admin"
+            ' The button's Click path (PerformClick needs a shown window).
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control_Of(Form, "OK_SimpleButton"), {EventArgs.Empty})
+
+            Assert.True(Form.Login_Signal)
+            Assert.Equal({"admin", "admin", "Module_Setup"}, {Form.User_Name, Form.User_Password, Form.User_Module_Enable})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub User_Seletion_Card_Code_10_Signs_In_The_Card_Owner()
+        Dim Users As New DataTable
+        For Each Column As String In {"User_Name", "User_Password", "User_Role", "User_Level", "User_CN_Name", "User_Module_Enable", "User_Module_Display", "User_Card_No"}
+            Users.Columns.Add(Column, GetType(String))
+        Next
+        Users.Rows.Add("Operator_B", "pw-B", "Operator", "2", "B CN", "1,1", "1,0", "C-88")
+        Dim Signed_In As New DataTable
+        Signed_In.Columns.Add("User_Name", GetType(String))
+
+        Using Form As New User_Seletion(Nothing, Users, "", New DataTable, Signed_In)
+            Dim Form_Handle As IntPtr = Form.Handle
+            ' The card reader's CodeChanged event, code 10 with the card number, as Change_Login_Load joins it.
+            GetType(User_Seletion).GetMethod("Card_Reader_CodeChangeCatched", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, {10, "C-88"})
+
+            Assert.Equal(1, Form.Login_Status)
+            Assert.Equal({"Operator_B", "2", "1,1"}, {Form.User_Name, Form.User_Level, Form.User_Module_Enable})
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The start from a copy of the program's folder without one of the result databases: the start's
+    ''' own message box, then the end, before the login window.
+    ''' </summary>
+    <Theory>
+    <InlineData("Temp_Result.db")>
+    <InlineData("Result.db")>
+    Public Sub Start_Ends_When_A_Result_Database_Is_Missing(Database_File As String)
+        Dim Output_Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
+        Dim Program_Folder As String = Path.Combine(Work_Folder, "program")
+        ' Files whose names hold a backslash are what earlier runs' SQLite opens left behind.
+        For Each Source As String In Directory.GetFiles(Output_Folder, "*", SearchOption.AllDirectories).Where(Function(Name) Not Name.Contains("\"c))
+            Dim Target As String = Program_Folder & Source.Substring(Output_Folder.Length)
+            Directory.CreateDirectory(Path.GetDirectoryName(Target))
+            File.Copy(Source, Target)
+        Next
+        File.Delete(Path.Combine(Program_Folder, "Data_Files", "Result", Database_File))
+
+        Dim Lines As List(Of String) = Start_Tests.Run_Start("MessageBoxForm", Program_Folder)
+        Assert.Contains("shown MessageBoxForm", Lines)
+        Assert.DoesNotContain("shown Login", Lines)
+        Assert.DoesNotContain("ended", Lines)
+    End Sub
+
+End Class
