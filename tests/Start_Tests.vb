@@ -13,12 +13,13 @@ Public Class Start_Tests
         Dim Lines As New List(Of String)
         Using Harness As Process = Process.Start(Info)
             AddHandler Harness.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add(e.Data) : End SyncLock
-            AddHandler Harness.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add("stderr " & e.Data) : End SyncLock
+            Dim Errors As New List(Of String)
+            AddHandler Harness.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Errors : Errors.Add(e.Data) : End SyncLock
             Harness.BeginOutputReadLine()
             Harness.BeginErrorReadLine()
             If Not Harness.WaitForExit(120000) Then
                 Harness.Kill()
-                Assert.Fail("the start did not end: " & String.Join(" | ", Lines))
+                Assert.Fail("the start did not end: " & String.Join(" | ", Lines.Concat(Errors)))
             End If
             Harness.WaitForExit()
         End Using
