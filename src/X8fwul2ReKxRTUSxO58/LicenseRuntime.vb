@@ -449,6 +449,20 @@ Namespace Global.X8fwul2ReKxRTUSxO58
             Return Nothing
         End Function
 
+        ''' <summary>
+        ''' This class holds wrappers and no licence check of its own; the licence state it forwards
+        ''' to (g1mHWaGekb5O0EH8cv.CXRckIiUHU550t8Fve) is not in the repository. So it grants no
+        ''' licence and refuses as LicenseProvider's contract says: Nothing, or a LicenseException
+        ''' when allowExceptions is True.
+        ''' </summary>
+        Public Overrides Function GetLicense(ByVal context As System.ComponentModel.LicenseContext, ByVal type As Type, ByVal instance As Object, ByVal allowExceptions As Boolean) As System.ComponentModel.License
+            'Refused
+            If allowExceptions = True Then
+                Throw New System.ComponentModel.LicenseException(type, instance)
+            End If
+            Return Nothing
+        End Function
+
         Partial Friend NotInheritable Class FastRandom
 
             ''' <summary>
