@@ -214,7 +214,7 @@ Partial Friend Class HardwareLicenseProvider
         End If
         '' Refused
         If allowExceptions = True Then
-            Throw New LicenseException(type, instance)
+            Throw New LicenseException(type, instance, "No licence can be granted.")
         End If
         Return Nothing
     End Function

@@ -458,7 +458,7 @@ Namespace Global.X8fwul2ReKxRTUSxO58
         Public Overrides Function GetLicense(ByVal context As System.ComponentModel.LicenseContext, ByVal type As Type, ByVal instance As Object, ByVal allowExceptions As Boolean) As System.ComponentModel.License
             'Refused
             If allowExceptions = True Then
-                Throw New System.ComponentModel.LicenseException(type, instance)
+                Throw New System.ComponentModel.LicenseException(type, instance, "No licence can be granted.")
             End If
             Return Nothing
         End Function

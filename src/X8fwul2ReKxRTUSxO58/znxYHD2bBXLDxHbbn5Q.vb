@@ -448,7 +448,7 @@ Friend Partial Class znxYHD2bBXLDxHbbn5Q
         End If
         'Refused
         If allowExceptions = True Then
-            Throw New LicenseException(type, instance)
+            Throw New LicenseException(type, instance, "No licence can be granted.")
         End If
         Return Nothing
     End Function

@@ -161,6 +161,21 @@ Namespace DevExpress.XtraEditors
             AddHandler Appearance.Changed, AddressOf Appearance_Changed
         End Sub
 
+        ''' <summary>A form opened maximized has the screen's size when its Load runs, as on .NET (a borderless one the whole
+        ''' screen); Mono gives it that size only once the window is mapped.</summary>
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            If WindowState = FormWindowState.Maximized Then
+                Dim screen_Now = Screen.FromControl(Me)
+                Dim area = If(FormBorderStyle = FormBorderStyle.None, screen_Now.Bounds, screen_Now.WorkingArea)
+                If Size <> area.Size Then
+                    WindowState = FormWindowState.Normal
+                    Bounds = area
+                    WindowState = FormWindowState.Maximized
+                End If
+            End If
+            MyBase.OnLoad(e)
+        End Sub
+
         ''' <summary>
         ''' Invoke and BeginInvoke hand an EventHandler its sender and EventArgs as .NET does (the first
         ''' argument, else the control, and EventArgs.Empty); Mono's own versions throw for it.

@@ -277,6 +277,11 @@ Namespace DevExpress.XtraEditors
                     b.Image = eb.ImageOptions.Image
                     b.Text = ""
                 End If
+                ' The caption is drawn here: this runtime leaves a short flat button's text out.
+                Dim glyph = b.Text
+                b.Text = ""
+                AddHandler b.Paint, Sub(s, a) TextRenderer.DrawText(a.Graphics, glyph, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText),
+                                                                    TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding Or TextFormatFlags.SingleLine)
                 AddHandler b.Click, Sub(s, a)
                                         If Enabled AndAlso Not _Properties.ReadOnly Then Raise_Button(editor_Button)
                                     End Sub
@@ -332,7 +337,7 @@ Namespace DevExpress.XtraEditors
                     host.Controls.Add(b)
                 End If
                 b.Height = Math.Max(8, Height - 2)
-                Dim font_Size = CSng(Math.Max(5.0, Math.Min(Font.Size, (b.Height - 8) * 0.6)))
+                Dim font_Size = CSng(Math.Max(6.0, Math.Min(Font.Size, b.Height * 0.45)))
                 If b.Font.Size <> font_Size Then b.Font = New Font(Font.FontFamily, font_Size)
                 If eb.IsLeft Then
                     b.Location = New Point(left_X + 1, Top + 1)

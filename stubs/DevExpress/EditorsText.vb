@@ -271,6 +271,11 @@ Namespace DevExpress.XtraEditors
                     b.Image = eb.ImageOptions.Image
                     b.Text = ""
                 End If
+                ' The caption is drawn here: this runtime leaves a short flat button's text out.
+                Dim glyph = b.Text
+                b.Text = ""
+                AddHandler b.Paint, Sub(s, a) TextRenderer.DrawText(a.Graphics, glyph, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText),
+                                                                    TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding Or TextFormatFlags.SingleLine)
                 AddHandler b.Click, Sub(s, a)
                                         If Enabled Then PerformClick(editor_Button)
                                     End Sub

@@ -205,7 +205,7 @@ Namespace DevExpress.XtraLayout
                 Dim old = _Size
                 _Size = value
                 Dim o = Owner
-                If Parent IsNot Nothing AndAlso o IsNot Nothing AndAlso Not o.Is_Initializing AndAlso old.Width > 0 AndAlso old.Height > 0 Then
+                If Parent IsNot Nothing AndAlso o IsNot Nothing AndAlso Not o.Is_Initializing AndAlso (old.Width > 0 OrElse old.Height > 0) Then
                     Dim dx = value.Width - old.Width, dy = value.Height - old.Height
                     For Each sibling In Parent.Items.ToList()
                         If sibling Is Me Then Continue For
@@ -214,6 +214,7 @@ Namespace DevExpress.XtraLayout
                         If dy <> 0 AndAlso p.Y >= _Location.Y + old.Height Then p.Y += dy
                         If p <> sibling.Location Then sibling.Location = p
                     Next
+                    o.Fit_To_Client(Me)
                 End If
                 Relayout_Owner()
             End Set
@@ -577,6 +578,49 @@ Namespace DevExpress.XtraLayout
             Layout_Items()
         End Sub
 
+        Private _Fitting As Boolean
+
+        ''' <summary>After code resized an item: while the items reach past the client area, the other empty space items
+        ''' shrink (largest first, not below their MinSize), as the layout keeps its root within the control.
+        ''' A cut that does not bring the items in is taken back.</summary>
+        Friend Sub Fit_To_Client(changed As BaseLayoutItem)
+            If _Fitting OrElse _Root Is Nothing OrElse ClientSize.Width <= 0 OrElse ClientSize.Height <= 0 Then Return
+            _Fitting = True
+            Try
+                For Each vertical In {True, False}
+                    Dim over = Overflow(vertical)
+                    If over <= 0 Then Continue For
+                    Dim spaces = _Root.All_Items().OfType(Of EmptySpaceItem)().Where(Function(i) i IsNot changed AndAlso i.Visible).
+                        OrderByDescending(Function(i) If(vertical, i.Height, i.Width)).ToList()
+                    For Each empty_Item In spaces
+                        Dim room = If(vertical, empty_Item.Height - Math.Max(1, empty_Item.MinSize.Height), empty_Item.Width - Math.Max(1, empty_Item.MinSize.Width))
+                        If room <= 0 Then Continue For
+                        Dim was = empty_Item.Size
+                        Dim cut = Math.Min(room, over)
+                        empty_Item.Size = If(vertical, New Size(was.Width, was.Height - cut), New Size(was.Width - cut, was.Height))
+                        Dim after = Overflow(vertical)
+                        If after >= over Then
+                            empty_Item.Size = was
+                        Else
+                            over = after
+                        End If
+                        If over <= 0 Then Exit For
+                    Next
+                Next
+            Finally
+                _Fitting = False
+            End Try
+        End Sub
+
+        ''' <summary>How far the placed items reach past the client area, down or right.</summary>
+        Private Function Overflow(vertical As Boolean) As Integer
+            Layout_Items()
+            Dim placed = _Root.All_Items().Where(Function(i) Not TypeOf i Is LayoutControlGroup AndAlso i.Visible).ToList()
+            If placed.Count = 0 Then Return 0
+            If vertical Then Return placed.Max(Function(i) i.Placed_Bounds.Bottom) - ClientSize.Height
+            Return placed.Max(Function(i) i.Placed_Bounds.Right) - ClientSize.Width
+        End Function
+
         ''' <summary>Places the hosted controls from the item tree.</summary>
         Public Sub Layout_Items()
             If _Init_Count > 0 OrElse _Root Is Nothing OrElse _Laying_Out Then Return
@@ -615,6 +659,7 @@ Namespace DevExpress.XtraLayout
             Next
         End Sub
 
+        ''' <summary>The item's four margins as Left, Top, Right and Bottom of a rectangle (not a place).</summary>
         Private Shared Function Item_Padding(item As BaseLayoutItem) As Rectangle
             Dim p = item.Padding
             If p.IsSet Then Return Rectangle.FromLTRB(p.Left, p.Top, p.Right, p.Bottom)
