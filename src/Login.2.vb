@@ -13,8 +13,8 @@ Partial Public Class Login
 
 	Private osk As String = "osk.exe"
 	Private Card_Reader_Used As Boolean = False
-	Private Settings_Path As String = "Setting\Settings.db"
-	Private Pic_Path As String = "Pic"
+	Private Settings_Path As String = "Data_Files\Settings"
+	Private Pic_Path As String = "Data_Files\Pic"
 	Private Login_Information_Reserve As Integer = 0
 	Private rm As Resources.ResourceManager = New Resources.ResourceManager(Me.GetType().FullName, Reflection.Assembly.GetExecutingAssembly())
 
@@ -25,23 +25,25 @@ Partial Public Class Login
 
 		' 在 InitializeComponent() 調用之後加入任何初始化設定。
 		Me.Login_Information_Reserve = Login_Information_Reserve
-		Settings_Path = INI.GetStrFromINI("Path", "Settings_Path", "Setting\Settings.db", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
-		Pic_Path = INI.GetStrFromINI("Path", "Pic_Path", "Pic", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
+		' The folders are the program's: StartupPath\Data.ini [Path], with the Program module's defaults
+		' (docs/DATA_LAYOUT.md 1.1).
+		Settings_Path = INI.GetStrFromINI("Path", "Settings", Application.StartupPath & "\Data_Files\Settings", Application.StartupPath & "\Data.ini")
+		Pic_Path = INI.GetStrFromINI("Path", "PIC", Application.StartupPath & "\Data_Files\Pic", Application.StartupPath & "\Data.ini")
 		' A blank or whitespace-only value in the ini file falls back to the default relative
 		' path.
 		Dim Settings_Path_Empty As Boolean = Trim(Settings_Path) = ""
 		If Settings_Path_Empty Then
-			Settings_Path = "Setting\Settings.db"
+			Settings_Path = Application.StartupPath & "\Data_Files\Settings"
 		End If
 		Dim Pic_Path_Empty As Boolean = Trim(Pic_Path) = ""
 		If Pic_Path_Empty Then
-			Pic_Path = "Pic"
+			Pic_Path = Application.StartupPath & "\Data_Files\Pic"
 		End If
 
-		Log_Path = INI.GetStrFromINI("Path", "Log_Path", "Log", Application.StartupPath & "\Setting\Scan_System_Settings.ini")
+		Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
 		Dim Log_Path_Empty As Boolean = Trim(Log_Path) = ""
 		If Log_Path_Empty Then
-			Log_Path = "Log"
+			Log_Path = Application.StartupPath & "\Data_History"
 		End If
 
 		Card_Reader_DataTable = Card_Reader_Data_From_DB()
@@ -103,32 +105,32 @@ Partial Public Class Login
 		User_DataTable = Read_User_Data_From_DB()
 		' Admin names go in first; the next two passes add rows again, so one name can appear up
 		' to three times.
-		' The user read selects only Name and Password, so each filter runs only when its
+		' The user read selects only User_Name and User_Password, so each filter runs only when its
 		' column is there.
-		Dim User_Data_Rows() As DataRow = If(User_DataTable.Columns.Contains("Level"), User_DataTable.Select("Level like '%admin%'"), New DataRow() {})
+		Dim User_Data_Rows() As DataRow = If(User_DataTable.Columns.Contains("User_Level"), User_DataTable.Select("User_Level like '%admin%'"), New DataRow() {})
 		Dim has_User_Data As Boolean = User_Data_Rows.Length > 0
 		If has_User_Data Then
 			Dim User_Data_Max_Index As Integer = User_Data_Rows.Length - 1
 			For User_Data_Index As Integer = 0 To User_Data_Max_Index
-				Login_User_Name_ComboBoxEdit.Properties.Items.Add(User_Data_Rows(User_Data_Index)("Name").ToString)
+				Login_User_Name_ComboBoxEdit.Properties.Items.Add(User_Data_Rows(User_Data_Index)("User_Name").ToString)
 			Next
 		End If
 		' The filter "True" matches every row.
-		Dim User_Name_Rows() As DataRow = If(User_DataTable.Columns.Contains("Name"), User_DataTable.Select("True"), New DataRow() {})
+		Dim User_Name_Rows() As DataRow = If(User_DataTable.Columns.Contains("User_Name"), User_DataTable.Select("True"), New DataRow() {})
 		Dim has_User_Name As Boolean = User_Name_Rows.Length > 0
 		If has_User_Name Then
 			Dim User_Name_Max_Index As Integer = User_Name_Rows.Length - 1
 			For User_Name_Index As Integer = 0 To User_Name_Max_Index
-				Login_User_Name_ComboBoxEdit.Properties.Items.Add(User_Name_Rows(User_Name_Index)("Name").ToString)
+				Login_User_Name_ComboBoxEdit.Properties.Items.Add(User_Name_Rows(User_Name_Index)("User_Name").ToString)
 			Next
 		End If
 		' Only NULL is excluded; an empty Card_ID string still counts as a card.
-		Dim User_Card_Data_Rows() As DataRow = If(User_DataTable.Columns.Contains("Card_ID"), User_DataTable.Select("Card_ID IS NOT NULL"), New DataRow() {})
+		Dim User_Card_Data_Rows() As DataRow = If(User_DataTable.Columns.Contains("User_Card_No"), User_DataTable.Select("User_Card_No IS NOT NULL"), New DataRow() {})
 		Dim Program_User_Card_Data_Used As Boolean = User_Card_Data_Rows.Length > 0
 		If Program_User_Card_Data_Used Then
 			Dim User_Card_Data_Max_Index As Integer = User_Card_Data_Rows.Length - 1
 			For User_Card_Data_Index As Integer = 0 To User_Card_Data_Max_Index
-				Login_User_Name_ComboBoxEdit.Properties.Items.Add(User_Card_Data_Rows(User_Card_Data_Index)("Name").ToString)
+				Login_User_Name_ComboBoxEdit.Properties.Items.Add(User_Card_Data_Rows(User_Card_Data_Index)("User_Name").ToString)
 			Next
 		End If
 	End Sub
@@ -151,7 +153,9 @@ Partial Public Class Login
 	Private Function Card_Reader_Data_From_DB() As DataTable
 		Dim Card_Reader_DT As DataTable
 		Card_Reader_DT = New DataTable
-		Dim User_Database_Connect_String As String = "Data Source=" & Me.Settings_Path & ";Version=3;"
+		' Settings_Path is the folder; the settings file is Settings.db in it. FailIfMissing: the login
+		' never makes an empty settings file (the start's checks copy it from the template).
+		Dim User_Database_Connect_String As String = "Data Source=" & Me.Settings_Path & "\Settings.db;Version=3;FailIfMissing=True;"
 		Dim User_Database_Connect As New SQLiteConnection(User_Database_Connect_String)
 		Try
 			User_Database_Connect.Open()

@@ -11,7 +11,7 @@ Partial Public Class Login
     Private Function Read_User_Data_From_DB() As DataTable
 
         Dim Type_DataTable As New DataTable
-        Dim FTPSourceString As String = "Data Source=" & Settings_Path & "FIPDF\TELVIRIX_User.db"
+        Dim FTPSourceString As String = "Data Source=" & Settings_Path & gblUSER_DB & ";FailIfMissing=True;"
         Dim User_DataSet As DataSet
         Dim User_Adapter As SQLiteDataAdapter
         Dim DBConn As SQLiteConnection
@@ -28,7 +28,7 @@ Partial Public Class Login
         If DBConn.State = ConnectionState.Open Then
 
             '使用者資料表
-            SQL = "select Name, Password from User"
+            SQL = "select User_Name, User_Password from Users"
             User_DataSet = New DataSet
             User_Adapter = New SQLiteDataAdapter
 

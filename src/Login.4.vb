@@ -13,7 +13,7 @@ Partial Public Class Login
 
     Private Function Card_Input_Login(User_Card_No As String) As Boolean
         Dim Ret As Boolean = False
-        Dim TELVIRIX_SqliteConnect As String = "Data Source=" & Settings_Path & gblUSER_DB & ";"
+        Dim TELVIRIX_SqliteConnect As String = "Data Source=" & Settings_Path & gblUSER_DB & ";FailIfMissing=True;"
         Dim cn As New SQLiteConnection(TELVIRIX_SqliteConnect)
         Try
             cn.Open()
@@ -83,7 +83,7 @@ Partial Public Class Login
 
     Private Function Manual_Input_Login(User_Name As String, User_Password As String) As Boolean
         Dim Ret As Boolean = False
-        Dim TELVIRIX_SqliteConnect As String = "Data Source=" & Settings_Path & gblUSER_DB & ";"
+        Dim TELVIRIX_SqliteConnect As String = "Data Source=" & Settings_Path & gblUSER_DB & ";FailIfMissing=True;"
         Dim cn As New SQLiteConnection(TELVIRIX_SqliteConnect)
         Try
             cn.Open()

@@ -11,7 +11,8 @@ Partial Public Module Program
         Dim ret() As String
 
         Dim DB_Path As String
-        If Not File.Exists(Settings_Path & "\Stations.s3db") Then
+        ' The station row lives in Settings_Path\Settings.db, table Station (docs/DATA_LAYOUT.md 2.2).
+        If Not File.Exists(Settings_Path & "\Settings.db") Then
 
             ' A missing file yields a one-element array holding "", never Nothing, so callers can
             ' always read ret(0).
@@ -21,7 +22,7 @@ Partial Public Module Program
             Return ret
         End If
 
-        DB_Path = "Data Source=" & Settings_Path & "\Stations.s3db"
+        DB_Path = "Data Source=" & Settings_Path & "\Settings.db"
 
         Dim SQLiteConn As SQLiteConnection
         Dim Connection_State As Boolean
@@ -45,7 +46,7 @@ Partial Public Module Program
 
         If Connection_State = True Then
 
-            SQLQuery = "SELECT * FROM Stations"
+            SQLQuery = "SELECT * FROM Station"
 
             ds = New DataSet
             da = New SQLiteDataAdapter

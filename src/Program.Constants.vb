@@ -14,19 +14,20 @@ Partial Public Module Program
     ''' <summary>
     ''' The shipped copy of the settings-backup database, below the start-up folder.
     ''' </summary>
-    Private Const Optical_Inspection_Main_Program_Setting_Backup As String = "\Template\Settings_Setting.db"
+    Private Const Optical_Inspection_Main_Program_Setting_Backup As String = "\Template\Settings.db"
 #End Region
 
 #Region "Settings databases (file names without .db)"
-    Private Const Database_DeviceNet As String = "DeviceNet"
-    Private Const Database_PLC As String = "PLC"
-    Private Const Database_Vision As String = "Vision"
-    Private Const Database_Auto As String = "Auto"
-    Private Const Database_General As String = "General"
-    Private Const Database_Role_Management As String = "Role_Management"
-    Private Const Database_Asd As String = "Asd"
-    Private Const Database_Ping_IP As String = "Ping_IP"
-    Private Const Database_Ping_But As String = "Ping_But"
+    ' Every settings kind lives in one file, Settings_Path\Settings.db (docs/DATA_LAYOUT.md section 2).
+    Private Const Database_DeviceNet As String = "Settings"
+    Private Const Database_PLC As String = "Settings"
+    Private Const Database_Vision As String = "Settings"
+    Private Const Database_Auto As String = "Settings"
+    Private Const Database_General As String = "Settings"
+    Private Const Database_Role_Management As String = "Settings"
+    Private Const Database_Asd As String = "Settings"
+    Private Const Database_Ping_IP As String = "Settings"
+    Private Const Database_Ping_But As String = "Settings"
 #End Region
 
 #Region "Settings tables"
@@ -34,7 +35,7 @@ Partial Public Module Program
     Private Const Database_Product As String = "Product"
     Private Const Database_Mitsubishi As String = "Mitsubishi"
     Private Const Database_Position As String = "Position_Module"
-    Private Const Database_IO_Module As String = "IO_Module"
+    Private Const Database_IO_Module As String = "IO_Box"
     Private Const Database_General_Output_Serial As String = "General_Output_Serial"
     Private Const Database_General_Input_Serial As String = "General_Input_Serial"
     ''' <summary>The table the multi runtime reads the protocol modules from ("SELECT Name FROM Protocol").</summary>
@@ -61,8 +62,8 @@ Partial Public Module Program
     Private Const Database_Tower_Light As String = "Tower_Light"
 
     ''' <summary>The database file of the backup settings (below Settings_Path) and its table.</summary>
-    Private Const Settings_Setting_Database_Name As String = "Settings_Setting.db"
-    Private Const Settings_Setting_Backup_Database_Table_Name As String = "Settings_Backup"
+    Private Const Settings_Setting_Database_Name As String = "Settings.db"
+    Private Const Settings_Setting_Backup_Database_Table_Name As String = "Backup_Settings"
     ''' <summary>The table of the multi-barcode rules.</summary>
     Private Const Multi_Barcode_Database_Name As String = "Multi_Barcode"
 
@@ -142,7 +143,7 @@ Partial Public Module Program
     Private Const Spray_Gun_Rework As String = "Spray_Gun_Rework"
 
     ''' <summary>Values go into the SQL text as given, so a text value carries its own quotes.</summary>
-    Private Const Result_Job_Process_Update_Column_Name As String = Barcode
+    Private Const Result_Job_Process_Update_Column_Name As String = "JOB_CODE"
     Private Const Result_Job_Process_Update_Column_Value As String = "''"
     Private Const Result_Pset_01_Update_Column_Name As String = Spray_Gun_Rework
     Private Const Result_Pset_01_Update_Column_Value As String = "'0'"

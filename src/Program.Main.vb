@@ -21,6 +21,13 @@ Partial Public Module Program
 
         Dim Station_Data() As String = Read_Station_Data_From_DB()
 
+        ' First run: no station row yet. The language and folder selection, then the setup wizard,
+        ' which stores the settings and starts the program again.
+        If Station_Data.Length = 1 AndAlso Station_Data(0) = "" Then
+            Run_Setup_Wizard()
+            Exit Sub
+        End If
+
         Dim Splash As New SplashScreen
         Splash.Show()
         Dim Loading_Form As New Core.Loading
@@ -69,6 +76,35 @@ Partial Public Module Program
         Data_Path = INI.GetStrFromINI("Path", "Data", Application.StartupPath & "\Data_Files", Path_Ini)
         Pic_Path = INI.GetStrFromINI("Path", "PIC", Application.StartupPath & "\Data_Files\Pic", Path_Ini)
         Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Path_Ini)
+    End Sub
+
+    ''' <summary>
+    ''' The first run: Wizard_Language_Selection shows the current folders and returns the chosen
+    ''' ones, which go to Data.ini [Path] so that the restart after the wizard finds them; then the
+    ''' wizard, which restarts the program when its store succeeds.
+    ''' </summary>
+    Private Sub Run_Setup_Wizard()
+        Dim Language_Form As New Wizard_Language_Selection
+        Language_Form.Settings_Path_ButtonEdit.Text = Settings_Path
+        Language_Form.Data_Path_ButtonEdit.Text = Data_Path
+        Language_Form.Pic_Path_ButtonEdit.Text = Pic_Path
+        Language_Form.ShowDialog()
+
+        If Language_Form.Settings_Path <> "" Then Settings_Path = Language_Form.Settings_Path
+        If Language_Form.Data_Path <> "" Then Data_Path = Language_Form.Data_Path
+        If Language_Form.Pic_Path <> "" Then Pic_Path = Language_Form.Pic_Path
+        If Language_Form.Language_Type >= 0 Then Language_Type = Language_Form.Language_Type
+
+        Dim Path_Ini As String = Application.StartupPath & "\Data.ini"
+        INI.WriteStrINI("Path", "Settings", Settings_Path, Path_Ini)
+        INI.WriteStrINI("Path", "Data", Data_Path, Path_Ini)
+        INI.WriteStrINI("Path", "PIC", Pic_Path, Path_Ini)
+        Directory.CreateDirectory(Settings_Path)
+        Directory.CreateDirectory(Data_Path)
+        Directory.CreateDirectory(Pic_Path)
+
+        Dim Wizard_Form As New Wizard(Settings_Path, Data_Path, Pic_Path, Language_Type)
+        Wizard_Form.ShowDialog()
     End Sub
 
 #End Region

@@ -120,6 +120,13 @@ Partial Public Class Wizard
         Dim Loop_N As Integer
         Dim Store_User_Data_Result, Store_Station_Data_Result, Store_Remote_DataBase_Data_Result, Store_Local_DataBase_Data_Result As Boolean
 
+        ' Settings.db comes from the template first, so the stores below open its tables rather than
+        ' an empty new file.
+        Try
+            Provide_Settings_Database()
+        Catch ex As Exception
+        End Try
+
         ' The result of Save_Plant_Data is not checked and does not affect any flag.
         Save_Plant_Data()
 

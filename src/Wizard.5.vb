@@ -150,61 +150,12 @@ Partial Public Class Wizard
 
     End Function
 
+    ''' <summary>
+    ''' Writes the users the wizard made into Settings_Path\Settings.db, table Users (docs/DATA_LAYOUT.md
+    ''' 2.3), the table the login reads; the wizard table's 9 columns are the decided ones in order.
+    ''' </summary>
     Private Function Store_User_Data_To_Database(table As DataTable) As Boolean
-
-        Dim Result As Boolean
-        Dim IsValid As Boolean
-        Dim userTableConnectionString As String
-        Dim userTable_Connection As SQLiteConnection
-        Dim cm As DbCommand
-        Dim row, column As Integer
-        Dim r As Integer
-        Dim paramGeneric As DbParameter
-
-        Result = False
-        IsValid = False
-
-        Do
-
-            userTableConnectionString = _apusAppDataPathFS & Settings_Path & _dataManDBName
-            userTable_Connection = New SQLiteConnection(userTableConnectionString)
-            Try
-                userTable_Connection.Open()
-            Catch ex As Exception
-                IsValid = False
-            End Try
-            cm = userTable_Connection.CreateCommand()
-            Dim transaction As SQLiteTransaction = userTable_Connection.BeginTransaction()
-            Try
-                cm.CommandText = "INSERT INTO User_Names (User_name,User_Type,Password,Login_Date,Creation_Date) VALUES (?,?,?,?,?)"
-
-                For column = 0 To 8
-                    paramGeneric = cm.CreateParameter()
-                    cm.Parameters.Add(paramGeneric)
-                Next
-
-                For r = 0 To table.Rows.Count - 1
-                    For column = 0 To 8
-                        cm.Parameters(column).Value = table.Rows(r)(column).ToString()
-                    Next
-
-                    cm.ExecuteNonQuery()
-
-                Next
-                transaction.Commit()
-                IsValid = True
-
-            Catch ex As Exception
-                TryRollBack(transaction)
-
-                IsValid = False
-            End Try
-            Exit Do
-        Loop
-
-        Result = IsValid
-
-        Return Result
+        Return Store_Settings_Table(table, "Users", {"User_ID", "User_Name", "User_Password", "User_Card_No", "User_Role", "User_Level", "User_CN_Name", "User_Module_Enable", "User_Module_Display"})
     End Function
 
 

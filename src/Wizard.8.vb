@@ -2,69 +2,11 @@ Partial Public Class Wizard
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Writes every row of the table into Stations.db in a single transaction and returns True only
-    ''' if all rows were inserted and committed.
+    ''' Writes the station row(s) into Settings_Path\Settings.db, table Station (docs/DATA_LAYOUT.md
+    ''' 2.2), in place of the rows there; the wizard table's 17 columns are the decided ones in order.
     ''' </summary>
     Private Function Store_Station_Data_To_Database(table As DataTable) As Boolean
-        Dim result As Boolean = False
-
-        ' Settings_Path is joined with a backslash, so it should not end with one.
-        Dim Sqlite_Connection_String As String = "Data Source=" & Settings_Path & "\Stations.db;"
-        Dim connection As New System.Data.SQLite.SQLiteConnection(Sqlite_Connection_String)
-        Dim command As Data.Common.DbCommand
-        Dim sqlite_transaction As SQLite.SQLiteTransaction
-        Dim rowCount As Integer
-        Dim i As Integer, k As Integer, j As Integer
-
-        'Open the connection to the database
-        Try
-            connection.Open()
-        Catch ex As Exception
-            ' If the file cannot be opened, no transaction is started and nothing is written.
-            result = False
-            Return result
-        End Try
-
-        'Command creation
-        command = connection.CreateCommand
-        sqlite_transaction = connection.BeginTransaction
-
-        'try to insert the data
-        Try
-            command.CommandText = "INSERT INTO Stations(Station_ID,Station_Label,Station_Parent_ID,Station_Level,Station_PSet_ID,Station_Production_Counter,Station_Last_Insert_ID,Vision_Task_1_Enable,Vision_Task_2_Enable,Vision_Task_3_Enable,Vision_Task_4_Enable,Vision_Task_5_Enable,Vision_Task_6_Enable,Vision_Task_7_Enable,Vision_Task_8_Enable,Vision_Task_9_Enable,Vision_Task_10_Enable,Vision_Task_11_Enable,Vision_Task_12_Enable,Vision_Task_13_Enable,Vision_Task_14_Enable,Vision_Task_15_Enable,Vision_Task_16_Enable,Vision_Task_17_Enable,Vision_Task_18_Enable,Vision_Task_19_Enable,Vision_Task_20_Enable) VALUES (@Station_ID,@Station_Label,@Station_Parent_ID,@Station_Level,@Station_PSet_ID,@Station_Production_Counter,@Station_Last_Insert_ID,@Vision_Task_1_Enable,@Vision_Task_2_Enable,@Vision_Task_3_Enable,@Vision_Task_4_Enable,@Vision_Task_5_Enable,@Vision_Task_6_Enable,@Vision_Task_7_Enable,@Vision_Task_8_Enable,@Vision_Task_9_Enable,@Vision_Task_10_Enable,@Vision_Task_11_Enable,@Vision_Task_12_Enable,@Vision_Task_13_Enable,@Vision_Task_14_Enable,@Vision_Task_15_Enable,@Vision_Task_16_Enable,@Vision_Task_17_Enable,@Vision_Task_18_Enable,@Vision_Task_19_Enable,@Vision_Task_20_Enable);"
-            Dim param As Data.Common.DbParameter
-
-            ' This creates 17 parameters without names. Parameter j always receives column j of
-            ' each row, so the DataTable's column order decides which value goes where.
-            For i = 0 To 16
-                param = command.CreateParameter
-                command.Parameters.Add(param)
-            Next
-
-            rowCount = table.Rows.Count
-            ' An empty table runs no inserts but still commits and returns True.
-            For k = 0 To rowCount - 1
-                For j = 0 To 16
-                    ' Each value is stored as text. A DBNull cell becomes an empty string rather
-                    ' than NULL. A table with fewer than 17 columns throws here, which rolls back
-                    ' the whole batch.
-                    command.Parameters(j).Value = table.Rows(k).ItemArray(j).ToString
-                Next
-                command.ExecuteNonQuery()
-            Next k
-            ' Rows are only made permanent here, after every insert has succeeded.
-            sqlite_transaction.Commit()
-            result = True
-
-        Catch ex As Exception
-            ' One failing row, for example a constraint violation, undoes the rows already
-            ' inserted in this call, so the file keeps its previous contents.
-            sqlite_transaction.Rollback()
-            result = False
-        End Try
-
-        Return result
-
+        Return Store_Settings_Table(table, "Station", {"ID", "Station_Name", "Station_Start_Select_Mode", "Station_Start_Select_Device", "Station_Login_Mode", "Station_Login_Device", "Station_Barcode_Check_Mode", "Station_Order_Mode", "Station_Language_Type", "Station_Tower_Light_Device", "Station_Troubleshooting_Mode", "Station_Logo", "Station_Login_Information_Reserve", "Station_Main_View", "Station_Job_Information_Reserve", "Station_Multi_User", "Default_Job"})
     End Function
 
     ''' <summary>

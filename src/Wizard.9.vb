@@ -120,99 +120,17 @@ Partial Public Class Wizard
 
     End Function
     ''' <summary>
-    ''' Writes connection records into the Connections table in Local.db.
+    ''' Writes the local database connection into Settings_Path\Settings.db, table Local_DataBase
+    ''' (docs/DATA_LAYOUT.md), in place of the row there.
     ''' </summary>
     Private Function Store_Local_DataBase_Data_To_Database(table As DataTable) As Boolean
-        Store_Local_DataBase_Data_To_Database = False
-        Dim databasePath As String = "Data Source=" & Settings_Path & "\Databases\Local\Local.db"
-        Dim objSQLiteConnection As SQLiteConnection
-        Dim objSQLiteCommand As Common.DbCommand
-        Dim objSQLiteTransaction As SQLiteTransaction
-        objSQLiteConnection = New SQLiteConnection(databasePath)
-        Try
-            objSQLiteConnection.Open()
-        Catch ex As Exception
-            Store_Local_DataBase_Data_To_Database = False
-            Err.Clear()
-        End Try
-        objSQLiteCommand = objSQLiteConnection.CreateCommand()
-        objSQLiteTransaction = objSQLiteConnection.BeginTransaction()
-        Try
-            objSQLiteCommand.CommandText = "INSERT INTO Connections(Client_Id,Username,server,port,password,Border,Name) VALUES(@Client_Id,@Username,@server,@port,@password,@Border,@Name);"
-            Dim Parameter As Common.DbParameter
-            Dim RowCount As Integer
-            Dim ColumnCount As Integer
-            ' 0 To 6 makes 7 parameters, matching the seven columns from Client_Id to Name.
-            ColumnCount = 6
-            For i = 0 To ColumnCount
-                Parameter = objSQLiteCommand.CreateParameter()
-                objSQLiteCommand.Parameters.Add(Parameter)
-            Next
-            ' Unlike the log methods, this holds the real row count, so the loop bound subtracts
-            ' one.
-            RowCount = table.Rows.Count
-            For i As Integer = 0 To RowCount - 1 Step 1
-                For j As Integer = 0 To ColumnCount Step 1
-                    objSQLiteCommand.Parameters(j).Value = table.Rows(i).ItemArray(j).ToString()
-                Next
-                objSQLiteCommand.ExecuteNonQuery()
-            Next
-            objSQLiteTransaction.Commit()
-            Store_Local_DataBase_Data_To_Database = True
-
-        Catch ex As Exception
-            Store_Local_DataBase_Data_To_Database = False
-            objSQLiteTransaction.Rollback()
-            Err.Clear()
-        End Try
-
-        Return Store_Local_DataBase_Data_To_Database
+        Return Store_Settings_Table(table, "Local_DataBase", {"UniqueIdentifier", "Type", "Location", "InitialCatalog", "UserID", "Password", "Table_Name"})
     End Function
     ''' <summary>
-    ''' Writes to the same Local.db Connections table as the local method.
+    ''' Writes the remote database connection into Settings_Path\Settings.db, table Remote_DataBase
+    ''' (docs/DATA_LAYOUT.md), in place of the row there (the settings window updates WHERE ID = 0).
     ''' </summary>
     Private Function Store_Remote_DataBase_Data_To_Database(table As DataTable) As Boolean
-        Store_Remote_DataBase_Data_To_Database = False
-        Dim databasePath As String = "Data Source=" & Settings_Path & "\Databases\Local\Local.db"
-        Dim objSQLiteConnection As SQLiteConnection
-        Dim objSQLiteCommand As Common.DbCommand
-        Dim objSQLiteTransaction As SQLiteTransaction
-
-        objSQLiteConnection = New SQLiteConnection(databasePath)
-        Try
-            objSQLiteConnection.Open()
-        Catch ex As Exception
-            Store_Remote_DataBase_Data_To_Database = False
-            Err.Clear()
-        End Try
-        objSQLiteCommand = objSQLiteConnection.CreateCommand()
-        objSQLiteTransaction = objSQLiteConnection.BeginTransaction()
-        Try
-            objSQLiteCommand.CommandText = "INSERT INTO Connections(Client_Id,Username,server,port,password,Border,Name) VALUES(@Client_Id,@Username,@server,@port,@password,@Border,@Name);"
-            Dim Parameter As Common.DbParameter
-            Dim ColumnCount As Integer
-            Dim RowCount As Integer
-            ColumnCount = 7
-            For i = 0 To ColumnCount
-                Parameter = objSQLiteCommand.CreateParameter()
-                objSQLiteCommand.Parameters.Add(Parameter)
-            Next
-            RowCount = table.Rows.Count
-            For RowIndex As Integer = 0 To RowCount - 1 Step 1
-                For ColumnIndex As Integer = 0 To ColumnCount Step 1
-                    objSQLiteCommand.Parameters(ColumnIndex).Value = table.Rows(RowIndex).ItemArray(ColumnIndex).ToString()
-                Next
-                objSQLiteCommand.ExecuteNonQuery()
-            Next
-            objSQLiteTransaction.Commit()
-            Store_Remote_DataBase_Data_To_Database = True
-
-        Catch ex As Exception
-            ' The rollback undoes every row this call inserted before the failure.
-            objSQLiteTransaction.Rollback()
-            Store_Remote_DataBase_Data_To_Database = False
-            Err.Clear()
-        End Try
-        Return Store_Remote_DataBase_Data_To_Database
+        Return Store_Settings_Table(table, "Remote_DataBase", {"ID", "Database_Type", "Data_Source", "Initial_Catalog", "User_ID", "Password", "Addition_Data", "Web_Address"})
     End Function
 End Class

@@ -45,15 +45,18 @@ Public Class Login_Tests
     End Sub
 
     ''' <summary>
-    ''' Creates the users database where the login window looks for it (its Settings_Path, as read from
-    ''' its INI file, followed by FIPDF\TELVIRIX_User.db) with one user row.
+    ''' Creates the users database as the login window reads it (Settings_Path\Settings.db, table Users,
+    ''' docs/DATA_LAYOUT.md 2.3) with one user row; the window's Settings_Path is pointed at a folder of
+    ''' this test, so the program's own folder stays as it is.
     ''' </summary>
-    Private Shared Sub Create_Users_Database(Form As Login)
-        Dim Settings_Path As String = CStr(GetType(Login).GetField("Settings_Path", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form))
-        Using Connection As New SQLiteConnection("Data Source=" & Settings_Path & "FIPDF\TELVIRIX_User.db;")
+    Private Sub Create_Users_Database(Form As Login)
+        Dim Settings_Path As String = Path.Combine(Work_Folder, "Settings")
+        Directory.CreateDirectory(Settings_Path)
+        GetType(Login).GetField("Settings_Path", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Form, Settings_Path)
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_Path & "\Settings.db;")
             Connection.Open()
-            Using Command As New SQLiteCommand("CREATE TABLE IF NOT EXISTS User (ID INTEGER, Name TEXT, Password TEXT, Card_ID TEXT, Role TEXT, Level INTEGER, CN_Name TEXT, Module_Enable TEXT, Module_Display TEXT);" &
-                                               "INSERT INTO User VALUES (1, 'Operator_A', 'pw-A', 'C-77', 'Operator', 3, 'A CN', '1,0,1', '0,1,0')", Connection)
+            Using Command As New SQLiteCommand("CREATE TABLE IF NOT EXISTS Users (User_ID INTEGER, User_Name TEXT, User_Password TEXT, User_Card_No TEXT, User_Role TEXT, User_Level INTEGER, User_CN_Name TEXT, User_Module_Enable TEXT, User_Module_Display TEXT);" &
+                                               "INSERT INTO Users VALUES (1, 'Operator_A', 'pw-A', 'C-77', 'Operator', 3, 'A CN', '1,0,1', '0,1,0')", Connection)
                 Command.ExecuteNonQuery()
             End Using
         End Using
@@ -145,14 +148,8 @@ Public Class Login_Tests
     <InlineData("Temp_Result.db")>
     <InlineData("Result.db")>
     Public Sub Start_Ends_When_A_Result_Database_Is_Missing(Database_File As String)
-        Dim Output_Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
         Dim Program_Folder As String = Path.Combine(Work_Folder, "program")
-        ' Files whose names hold a backslash are what earlier runs' SQLite opens left behind.
-        For Each Source As String In Directory.GetFiles(Output_Folder, "*", SearchOption.AllDirectories).Where(Function(Name) Not Name.Contains("\"c))
-            Dim Target As String = Program_Folder & Source.Substring(Output_Folder.Length)
-            Directory.CreateDirectory(Path.GetDirectoryName(Target))
-            File.Copy(Source, Target)
-        Next
+        Start_Tests.Copy_Program(Program_Folder, True)
         File.Delete(Path.Combine(Program_Folder, "Data_Files", "Result", Database_File))
 
         Dim Lines As List(Of String) = Start_Tests.Run_Start("MessageBoxForm", Program_Folder)

@@ -5,9 +5,8 @@
 Public Class Start_Tests
 
     ''' <summary>Runs the start, closing the named forms as they open; returns the harness's lines.</summary>
-    Public Shared Function Run_Start(Close_Forms As String, Optional Folder As String = Nothing) As List(Of String)
-        If Folder Is Nothing Then Folder = AppDomain.CurrentDomain.BaseDirectory
-        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Start_Harness.exe") & """ " & Close_Forms) With {
+    Public Shared Function Run_Start(Close_Forms As String, Folder As String, Optional Stop_Forms As String = "-") As List(Of String)
+        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Start_Harness.exe") & """ " & Close_Forms & " " & Stop_Forms) With {
             .WorkingDirectory = Folder, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim Lines As New List(Of String)
@@ -26,10 +25,46 @@ Public Class Start_Tests
         Return Lines
     End Function
 
+    ''' <summary>
+    ''' A copy of the program's folder in Folder; With_Station puts the station row in place
+    ''' (Settings.db from the template), so the start takes its usual way, not the first run's.
+    ''' </summary>
+    Public Shared Sub Copy_Program(Folder As String, With_Station As Boolean)
+        Dim Output_Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
+        ' Files whose names hold a backslash are what earlier runs' SQLite opens left behind.
+        For Each Source As String In Directory.GetFiles(Output_Folder, "*", SearchOption.AllDirectories).Where(Function(Name) Not Name.Contains("\"c))
+            Dim Target As String = Folder & Source.Substring(Output_Folder.Length)
+            Directory.CreateDirectory(Path.GetDirectoryName(Target))
+            File.Copy(Source, Target)
+        Next
+        If With_Station Then
+            Directory.CreateDirectory(Path.Combine(Folder, "Data_Files", "Settings"))
+            File.Copy(Path.Combine(Folder, "Template", "Settings.db"), Path.Combine(Folder, "Data_Files", "Settings", "Settings.db"), True)
+        End If
+    End Sub
+
+    Private Shared Function Run_In_Copy(With_Station As Boolean, Close_Forms As String, Optional Stop_Forms As String = "-") As List(Of String)
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "Start_Tests_" & Guid.NewGuid().ToString("N"))
+        Try
+            Copy_Program(Folder, With_Station)
+            Return Run_Start(Close_Forms, Folder, Stop_Forms)
+        Finally
+            Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Folder & """") With {.UseShellExecute = False})
+                Remove.WaitForExit()
+            End Using
+        End Try
+    End Function
+
     <Fact>
     Public Sub Start_Shows_The_Splash_Then_The_Login_Window()
-        Dim Lines As List(Of String) = Run_Start("Login")
+        Dim Lines As List(Of String) = Run_In_Copy(True, "Login")
         Assert.Equal({"shown SplashScreen", "shown Loading", "shown Login", "ended"}, Lines)
+    End Sub
+
+    <Fact>
+    Public Sub First_Run_Without_A_Station_Opens_The_Language_Selection()
+        Dim Lines As List(Of String) = Run_In_Copy(False, "-", "Wizard_Language_Selection")
+        Assert.Equal({"shown Wizard_Language_Selection"}, Lines)
     End Sub
 
 End Class
