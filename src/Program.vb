@@ -1,4 +1,4 @@
-Imports System.ComponentModel
+﻿Imports System.ComponentModel
 Imports System.Data.SQLite
 Imports System.Net.Sockets
 Imports DevExpress.Utils.Menu
@@ -12,13 +12,13 @@ Partial Public Module Program
     Public Station_Logo As String
 
     ''' <summary>
-    ''' These paths are Private, so only the Program module can read or set them, though that
-    ''' includes every partial file of it.
+    ''' The four folders read at the start from Data.ini [Path]; the runtime screens take them
+    ''' where their own folder settings are blank (docs/DATA_LAYOUT.md 1, 6).
     ''' </summary>
-    Private Settings_Path As String ' 設定檔路徑
-    Private Pic_Path As String 'Pic圖片路徑
-    Private Data_Path As String '資料路徑
-    Private Log_Path As String = "" '記錄檔儲存路徑
+    Friend Settings_Path As String ' 設定檔路徑
+    Friend Pic_Path As String 'Pic圖片路徑
+    Friend Data_Path As String '資料路徑
+    Friend Log_Path As String = "" '記錄檔儲存路徑
 
     '登入模式
     '0 : 無登入

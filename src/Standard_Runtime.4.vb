@@ -242,6 +242,12 @@ Partial Public Class Standard_Runtime
         If Log_Path.Trim() = "" Then
             Log_Path = ""
         End If
+        ' The INI above and its fallbacks are hidden (docs/DATA_LAYOUT.md 6): blank folders are the
+        ' ones the start read from Data.ini.
+        If Settings_Path = "" Then Settings_Path = Program.Settings_Path
+        If Data_Path = "" Then Data_Path = Program.Data_Path
+        If Pic_Path = "" Then Pic_Path = Program.Pic_Path
+        If Log_Path = "" Then Log_Path = Program.Log_Path
 
         Create_Device_Status()
         New_Start()
