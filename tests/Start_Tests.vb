@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' J01: the program's start, run as the exe runs it, in a process started from the test's output
 ''' folder (Start_Harness runs Program.Main there and reports the forms that open).
 ''' </summary>
@@ -65,6 +65,43 @@ Public Class Start_Tests
     Public Sub First_Run_Without_A_Station_Opens_The_Language_Selection()
         Dim Lines As List(Of String) = Run_In_Copy(False, "-", "Wizard_Language_Selection")
         Assert.Equal({"shown Wizard_Language_Selection"}, Lines)
+    End Sub
+
+    ''' <summary>
+    ''' J02: the setup wizard as the first run opens it: the two accounts of its pages, Finish's station
+    ''' row, and the store (its worker's DoWork, run here on the test's thread) into Settings_Path\Settings.db.
+    ''' </summary>
+    <Fact>
+    Public Sub Setup_Wizard_Stores_Its_Users_And_The_Station()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "Wizard_Tests_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        ' The wizard copies it from the exe's Template folder; the test host's start-up folder is another.
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Path.Combine(Folder, "Settings.db"))
+        Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using Form As New TELVIRIX.Wizard(Folder, Folder, Folder, 1)
+            Dim Call_Handler = Sub(Name As String, Args As Object()) GetType(TELVIRIX.Wizard).GetMethod(Name, Flags).Invoke(Form, Args)
+            Call_Handler("Wizard_Load", {Form, EventArgs.Empty})
+            Dim Item = Function(Name As String) GetType(TELVIRIX.Wizard).GetProperty(Name, Flags).GetValue(Form)
+            Item("Administrator_Name_TextEdit").Text = "boss" : Item("Administrator_Password_TextEdit").Text = "pw1"
+            Item("Operator_Name_TextEdit").Text = "op" : Item("Operator_Password_TextEdit").Text = "pw2"
+            For Page As Integer = 1 To 2
+                Item("WizardControl").SelectedPageIndex = Page
+                Call_Handler("WizardControl_NextClick", {Item("WizardControl"), Nothing})
+            Next
+            ' Without its worker, Finish's RunWorkerAsync fails inside the code's own Try; DoWork then runs here.
+            GetType(TELVIRIX.Wizard).GetProperty("Store_Database_BackgroundWorker", Flags).SetValue(Form, Nothing)
+            Call_Handler("WizardControl_FinishClick", {Item("WizardControl"), New ComponentModel.CancelEventArgs()})
+            Call_Handler("Store_Database_BackgroundWorker_DoWork", {Nothing, Nothing})
+        End Using
+        Using Connection As New Data.SQLite.SQLiteConnection("Data Source=" & Path.Combine(Folder, "Settings.db"))
+            Connection.Open()
+            Using Command As New Data.SQLite.SQLiteCommand("SELECT group_concat(User_Name || ':' || User_Password || ':' || User_Level) FROM Users", Connection)
+                Assert.Equal("boss:pw1:9,op:pw2:1", Command.ExecuteScalar())
+            End Using
+            Using Command As New Data.SQLite.SQLiteCommand("SELECT Station_Language_Type FROM Station", Connection)
+                Assert.Equal(1L, Command.ExecuteScalar())
+            End Using
+        End Using
     End Sub
 
 End Class
