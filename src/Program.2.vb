@@ -6,7 +6,7 @@ Partial Public Module Program
 
 #Region "Station Setup"
 
-    Private Function Read_Station_Data_From_DB() As String()
+    Friend Function Read_Station_Data_From_DB() As String()
 
         Dim ret() As String
 
@@ -97,7 +97,7 @@ Partial Public Module Program
         ' The result stays False unless the update below runs without an exception.
         Save_Calibration_Settings = False
 
-        DB_Path = "Data Source=" & Settings_Path & "\History.s3db"
+        DB_Path = "Data Source=" & Settings_Path & "\Settings.db"
 
         Sqlitecon = New SQLiteConnection(DB_Path)
         Try
@@ -112,9 +112,9 @@ Partial Public Module Program
 
         If Connection_State = True Then
 
-            ' No WHERE clause, so every row in Settings gets the new value. If the table is empty,
-            ' nothing changes and the function still returns True.
-            SQL_Query = "UPDATE Settings SET Next_Time = @Next_Time"
+            ' No WHERE clause, so every row gets the new value. If the table is empty, nothing changes
+            ' and the function still returns True.
+            SQL_Query = "UPDATE Calibration_Settings SET Next_Time = @Next_Time"
             SaveCommand = New SQLiteCommand(SQL_Query, Sqlitecon)
             ' A Nothing argument is stored as an empty string rather than NULL.
             SaveCommand.Parameters.AddWithValue("@Next_Time", If(CStr(Next_Time), ""))
@@ -144,13 +144,8 @@ Partial Public Module Program
         Dim ret() As String
 
         Dim DB_Path As String
-        ' Creates History.s3db by copying the template from the Database folder under the current
-        ' working directory. File.Copy throws if that template is missing.
-        If Not File.Exists(Settings_Path & "\History.s3db") Then
-            File.Copy(CurDir() & "\Database\History.s3db", Settings_Path & "\History.s3db")
-        End If
-
-        DB_Path = "Data Source=" & Settings_Path & "\History.s3db"
+        ' The reminder settings are a table of Settings.db (docs/DATA_LAYOUT.md 2.12).
+        DB_Path = "Data Source=" & Settings_Path & "\Settings.db"
 
         Dim Sqlitecon As SQLiteConnection
         Dim Connection_State As Boolean
@@ -169,7 +164,7 @@ Partial Public Module Program
 
         If Connection_State = True Then
 
-            SQL_Query = "SELECT * FROM Settings"
+            SQL_Query = "SELECT * FROM Calibration_Settings"
 
             ds = New DataSet
             SqliteDr = New SQLiteDataAdapter

@@ -47,6 +47,24 @@ Partial Public Module Program
         Splash.Close()
         Splash.Dispose()
 
+        ' The calibration reminder (Calibration_Settings: Remind_Signal, Remind_Time in days,
+        ' Module_Address, Next_Time): when it is on and due, the torque check runs before the login.
+        Dim Calibration_Data() As String = Read_Calibration_Settings_From_DB()
+        If Calibration_Data.Length >= 4 Then
+            Integer.TryParse(Calibration_Data(0), Calibration_Remind_Signal)
+            Integer.TryParse(Calibration_Data(1), Calibration_Remind_Time)
+            Calibration_Module_Address = Calibration_Data(2)
+            Calibration_Next_Time = Calibration_Data(3)
+            Dim Next_Time As Date
+            If Calibration_Remind_Signal = 1 AndAlso (Not Date.TryParse(Calibration_Next_Time, Next_Time) OrElse Next_Time <= Date.Now) Then
+                Dim Calibration_Form As New Tool_Calibration(Language_Type)
+                Calibration_Form.ShowDialog()
+                If Calibration_Form.Result = 1 Then
+                    Save_Calibration_Settings(Date.Now.AddDays(Calibration_Remind_Time).ToString("yyyy/MM/dd HH:mm:ss"))
+                End If
+            End If
+        End If
+
         Dim Login_Form As New Login("", Login_Information_Reserve)
         Login_Form.ShowDialog()
         If Login_Form.Login_Signal = False Then
