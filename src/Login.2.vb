@@ -166,7 +166,7 @@ Partial Public Class Login
 		Dim User_Database_Connect_Used As Boolean = User_Database_Connect.State = ConnectionState.Open
 		If User_Database_Connect_Used Then
 			Dim Card_Reader_Data_Sql As String
-			Card_Reader_Data_Sql = "SELECT * FROM Card_Reader_Data_Table"
+			Card_Reader_Data_Sql = "SELECT * FROM Card_Reader"
 			Dim Sqlite_Ds As DataSet = New DataSet
 			Dim Card_Reader_DA As SQLiteDataAdapter = New SQLiteDataAdapter()
 			Card_Reader_DA.SelectCommand = New SQLiteCommand(Card_Reader_Data_Sql, User_Database_Connect)
@@ -187,7 +187,7 @@ Partial Public Class Login
 
 	Private Function Read_Card_Reader_Data_From_DT(table As DataTable, Name As String) As String()
 		Dim SearchData() As DataRow
-		SearchData = table.Select("Card_Reader_Name='" & Name & "'")
+		SearchData = table.Select("Name='" & Name & "'")
 		' Zero matches and duplicate names are both treated as not found.
 		Dim SearchData_Row_Is_One As Boolean = SearchData.Length = 1
 		Dim Card_Reader_Data() As String

@@ -28,6 +28,13 @@ Partial Public Module Program
             Exit Sub
         End If
 
+        ' The station row (docs/DATA_LAYOUT.md 2.2): the login device, the language, the logo and
+        ' whether the login window keeps the last user.
+        Station_Login_Mode = CInt(Val(Station_Data(4)))
+        Language_Type = CInt(Val(Station_Data(8)))
+        Station_Logo = Station_Data(11)
+        Login_Information_Reserve = CInt(Val(Station_Data(12)))
+
         Dim Splash As New SplashScreen
         Splash.Show()
         Dim Loading_Form As New Core.Loading
@@ -65,7 +72,7 @@ Partial Public Module Program
             End If
         End If
 
-        Dim Login_Form As New Login("", Login_Information_Reserve)
+        Dim Login_Form As New Login(Station_Data(5), Login_Information_Reserve)
         Login_Form.ShowDialog()
         If Login_Form.Login_Signal = False Then
             Exit Sub
