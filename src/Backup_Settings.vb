@@ -21,9 +21,9 @@ Public Class Backup_Settings
         Backup_Name = Name
 
         ' Step 1 - Settings Path
-        Settings_Path = INI.GetStrFromINI("PATH", "Settings", "", Application.StartupPath & "\Configuration.ini")
+        Settings_Path = INI.GetStrFromINI("Path", "Settings", Application.StartupPath & "\Data_Files\Settings", Application.StartupPath & "\Data.ini").TrimEnd("\"c)
         ' A blank or whitespace-only entry becomes an empty string, so the database path becomes
-        ' "\Database.db".
+        ' "\Settings.db".
         IsEmpty = (Settings_Path.Trim() = "")
         If IsEmpty = True Then
             Settings_Path = ""
@@ -74,17 +74,10 @@ Public Class Backup_Settings
         Dim cnx_string As String
         Dim cnx_sqlite As System.Data.SQLite.SQLiteConnection
         Dim IsOpened As Boolean
-        Dim Result As Boolean
 
-        ' On first use the template database is copied in, so the backup_settings table exists.
-        ' Errors from the copy are not caught here.
-        Result = Not File.Exists(Settings_Path & "\Database.db")
-        If Result = True Then
-            FileCopy(Application.StartupPath & "\Template\Database.db", Settings_Path & "\Database.db")
-        End If
-
+        ' The Backup_Settings table of the settings database (docs/DATA_LAYOUT.md 2.12).
         ' Prepare db connection
-        cnx_string = "Data Source = " & Settings_Path & "\Database.db"
+        cnx_string = "Data Source = " & Settings_Path & "\Settings.db"
         cnx_sqlite = New System.Data.SQLite.SQLiteConnection(cnx_string)
 
         With cnx_sqlite
@@ -97,7 +90,7 @@ Public Class Backup_Settings
 
         IsOpened = (cnx_sqlite.State = ConnectionState.Open)
         If (IsOpened = True) Then
-            sql = "SELECT * FROM backup_settings WHERE Name = @Name"
+            sql = "SELECT * FROM Backup_Settings WHERE Name = @Name"
 
             ds = New DataSet
             sadpt = New System.Data.SQLite.SQLiteDataAdapter
@@ -142,7 +135,7 @@ Public Class Backup_Settings
         Results = False
 
         ' Prepare db connection
-        cnx_string = "Data Source = " & Settings_Path & "\Database.db"
+        cnx_string = "Data Source = " & Settings_Path & "\Settings.db"
         cnx_sqlite = New System.Data.SQLite.SQLiteConnection(cnx_string)
 
         With cnx_sqlite
@@ -156,7 +149,7 @@ Public Class Backup_Settings
         sql = ""
         IsOpened = (cnx_sqlite.State = ConnectionState.Open)
         If (IsOpened = True) Then
-            sql = "UPDATE backup_settings SET Recurrency_Interval = @Interval, Backup_Path = @Path WHERE Name = @Name"
+            sql = "UPDATE Backup_Settings SET Recurrency_Interval = @Interval, Backup_Path = @Path WHERE Name = @Name"
             cmd = New System.Data.SQLite.SQLiteCommand(sql, cnx_sqlite)
             ' The interval is stored as the text of the spin value.
             cmd.Parameters.AddWithValue("@Interval", Me.Backup_Interval_SpinEdit.Value.ToString)

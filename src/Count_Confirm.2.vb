@@ -32,15 +32,14 @@ Partial Public Class Count_Confirm
         Me.Permission_Type = Permission_Type
 
         '定義本地設定檔資料夾位置
-        Settings_Path = CurDir() & "\Settings\"
+        Settings_Path = Program.Settings_Path & "\"
 
         '先確認是否有設定保存Log的位置
         Log_Path = My.Settings.Log_Path
-        ' An empty setting falls back to a Log folder under the current working directory, which
-        ' is not necessarily the program folder.
+        ' An empty setting falls back to the start's log folder (Data.ini [Path] Log).
         If Log_Path = "" Then
 
-            Log_Path = CurDir() & "\Log\"
+            Log_Path = Program.Log_Path
 
         End If
 

@@ -9,7 +9,7 @@ Partial Public Class Count_Confirm
 
     Private Function Card_Reader_Data_From_DB() As DataTable
         Dim dt As New DataTable
-        Dim connection_string As String = "data source=" + Settings_Path + "Databases\Settings.s3db"
+        Dim connection_string As String = "data source=" + Settings_Path + "Settings.db"
         Dim connection As New SQLiteConnection(connection_string)
         Try
             connection.Open()
@@ -120,7 +120,7 @@ Partial Public Class Count_Confirm
             dt.Columns.Add("Name", GetType(String))
             dt.Columns.Add("Message", GetType(String))
             dt.Rows.Add(Format(Date.Now, "yyyy/MM/dd HH:mm:ss"), Me.User_Name, Me.Message_Display)
-            Store_Count_Confirmed_Data_To_Database(Application.StartupPath + "\Databases\Settings.s3db", dt)
+            Store_Count_Confirmed_Data_To_Database(Application_Path & Count_Confirm_DB_File_Path, dt)
 
             ' The form is only hidden here, and Close_Timer is enabled afterwards.
             Me.Hide()
@@ -130,7 +130,7 @@ Partial Public Class Count_Confirm
     Private Function Card_Input_Login(ByVal User_Card_No As String) As Integer 'Return Code 0-Card No. not found 2-Card No. found
         Dim result As Integer = 0
         '<1> 查詢帳密是否存在於資料庫
-        Dim connection_string As String = "data source=" + Settings_Path + "Databases\Settings.s3db"
+        Dim connection_string As String = "data source=" + Settings_Path + "Settings.db"
         Dim connection As New SQLiteConnection(connection_string)
         Try
             connection.Open()
@@ -139,7 +139,7 @@ Partial Public Class Count_Confirm
         Dim con_bool As Boolean = connection.State = ConnectionState.Open
         If con_bool = True Then
             ' The card number is bound as a parameter and never concatenated into the SQL text.
-            Dim query As String = "SELECT * FROM User_List WHERE Card_Id=@Card_Id"
+            Dim query As String = "SELECT * FROM Users WHERE User_Card_No=@Card_Id"
             Dim ds As New DataSet
             Dim dataAdapter As New SQLiteDataAdapter
             dataAdapter.SelectCommand = New SQLiteCommand(query, connection)
@@ -150,7 +150,7 @@ Partial Public Class Count_Confirm
             ' Only exactly one row counts as found, so a duplicated Card_Id is treated as unknown.
             Dim is_e As Boolean = find_r_c = 1
             If is_e = True Then
-                ' The name is read from the second column of User_List by position.
+                ' The name is read from the second column of Users (User_Name) by position.
                 Me.User_Name = ds.Tables(0).Rows(0).ItemArray(1).ToString
                 result = 2
                 logger.Info("User Account:" + Me.User_Name + vbTab + vbTab + "Card NO.:" + User_Card_No)

@@ -14,8 +14,8 @@ Partial Public Class Count_Confirm
     Private Function Manual_Input_Login(ByVal User_Name As String, ByVal User_Password As String) As Integer
         Manual_Input_Login = 0
         Dim strSql1, Db_Path As String
-        Db_Path = CStr(V("密码表库路径", Settings_Path))
-        Dim dbConnection As New SQLiteConnection(Db_Path)
+        Db_Path = CStr(V("密码表库路径", Settings_Path & "Settings.db"))
+        Dim dbConnection As New SQLiteConnection("Data Source=" & Db_Path)
         Try
             dbConnection.Open()
         Catch ex As Exception
@@ -23,7 +23,7 @@ Partial Public Class Count_Confirm
 
         Dim ar As Boolean = dbConnection.State = ConnectionState.Open
         If ar Then
-            strSql1 = "Select 用户名,密码,权限 FROM 密码表 where 用户名 = @User_Name and 密码 = @User_Password"
+            strSql1 = "Select User_Name, User_Password, User_Role FROM Users where User_Name = @User_Name and User_Password = @User_Password"
             Dim dataSet As New DataSet
             Dim dataAdapter As New SQLiteDataAdapter
             dataAdapter.SelectCommand = New SQLiteCommand(strSql1, dbConnection)
@@ -132,7 +132,7 @@ Partial Public Class Count_Confirm
                 End If
             Catch ex As Exception
             End Try
-            INI.WriteStrINI("计数确认", "确认状态", "1", My.Application.Info.DirectoryPath & "\Settings\Settings.ini")
+            INI.WriteStrINI("计数确认", "确认状态", "1", Settings_Path & "Settings.ini")
             Confirm_Count_Table = New DataTable
             Confirm_Count_Table.Columns.Add("申请日期", GetType(String))
             Confirm_Count_Table.Columns.Add("申请人", GetType(String))
@@ -160,7 +160,7 @@ Partial Public Class Count_Confirm
                     End If
                 Catch ex As Exception
                 End Try
-                INI.WriteStrINI("计数确认", "确认状态", "1", Application.StartupPath & "\Settings\Settings.ini")
+                INI.WriteStrINI("计数确认", "确认状态", "1", Settings_Path & "Settings.ini")
                 dt1 = New DataTable
                 dt1.Columns.Add("申请日期", GetType(String))
                 dt1.Columns.Add("申请人", GetType(String))

@@ -46,7 +46,7 @@ Partial Public Class Count_Confirm
                 ' The date is stored as day-first text, so 5 March 2024 becomes "05/03/2024";
                 ' string order is not date order.
                 dt.Rows.Add(New Object() {DateTime.Now.ToString("dd/MM/yyyy"), User_Name, Message_Display})
-                Store_Count_Confirmed_Data_To_Database(Application.StartupPath & "\TELVIRIX.sqlite", dt)
+                Store_Count_Confirmed_Data_To_Database(Application_Path & Count_Confirm_DB_File_Path, dt)
 
                 ' The form is closed first; the timer then deletes the card reader file and
                 ' disposes the form.
@@ -89,7 +89,7 @@ Partial Public Class Count_Confirm
                     dt2.Columns.Add("User_Name", GetType(String))
                     dt2.Columns.Add("Message", GetType(String))
                     dt2.Rows.Add(New Object() {Date.Now.ToString("dd/MM/yyyy"), User_Name, Message_Display})
-                    Store_Count_Confirmed_Data_To_Database(Application.StartupPath & "\TELVIRIX.sqlite", dt2)
+                    Store_Count_Confirmed_Data_To_Database(Application_Path & Count_Confirm_DB_File_Path, dt2)
 
                     Call Close_Window(Me)
                     Close_Timer.Enabled = True
@@ -160,6 +160,8 @@ Partial Public Class Count_Confirm
         Catch ex As Exception
             Result = False
         End Try
+        ' A file that can't be opened (its folder missing) stores nothing.
+        If Connection.State <> ConnectionState.Open Then Return False
 
         Cmd = Connection.CreateCommand()
         Transaction = Connection.BeginTransaction()

@@ -11,11 +11,19 @@ Public Class Enter_Data
     Dim Device_Properties As String
     Dim Mitutoyo As Devices.Mitutoyo_Suface_Profile
     Dim Current_Measure_Value As String
+    Dim Caller_Column_Names() As String
     Dim rm As System.Resources.ResourceManager = New System.Resources.ResourceManager(Me.GetType.FullName, System.Reflection.Assembly.GetExecutingAssembly())
     Public Sub New(ByVal Enter_Data_DataTable As DataTable, ByVal Device_Name As String, ByVal Device_DataTable As DataTable)
 
         InitializeComponent()
         Me.Enter_Data_DataTable = Enter_Data_DataTable.Copy
+        ' The caller's columns (Step, ID, X, Y, Z, Variable, Value, Qty: src/Standard_Runtime.179.vb)
+        ' are the grid's columns in order: number, name, upper and lower limit, value, unit, result,
+        ' formula. They take the grid's names here and get theirs back on closing.
+        Caller_Column_Names = Me.Enter_Data_DataTable.Columns.Cast(Of DataColumn).Select(Function(Column) Column.ColumnName).ToArray
+        For Index As Integer = 0 To Math.Min(Caller_Column_Names.Length, Enter_Data_GridView.Columns.Count) - 1
+            Me.Enter_Data_DataTable.Columns(Index).ColumnName = Enter_Data_GridView.Columns(Index).FieldName
+        Next
         Me.Enter_Data_GridControl.DataSource = Me.Enter_Data_DataTable
         Me.Device_DataTable = Device_DataTable.Copy
         Dim device_is_selected As Boolean = Device_Name <> "ID"
@@ -209,6 +217,10 @@ Public Class Enter_Data
             e.Cancel = True
             Exit Sub
         End If
+
+        For Index As Integer = 0 To Math.Min(Caller_Column_Names.Length, Enter_Data_DataTable.Columns.Count) - 1
+            Enter_Data_DataTable.Columns(Index).ColumnName = Caller_Column_Names(Index)
+        Next
 
         Select Case Me.Device_Type
             Case 1 'Mitutoyo

@@ -63,7 +63,7 @@ Public Class Job_End_Barcode_Enter
             Exit Sub
         End If
 
-        Dim Log_Path As String = INI.GetStrFromINI("Path", "LOGPath", "", Application.StartupPath & "\Setting.ini")
+        Dim Log_Path As String = Program.Log_Path
 
         Vision_Inspection = New Vision_Inspection.Vision_Inspection
 

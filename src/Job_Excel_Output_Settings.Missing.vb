@@ -3,7 +3,7 @@ Partial Public Class Job_Excel_Output_Settings
 
     ''' <summary>Opened with the job's Excel output folder; Job_Excel_Output_Path hands the chosen folder back.</summary>
     Public Sub New(ByVal Excel_Output_Path As String)
-        rm = New System.Resources.ResourceManager(System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
+        rm = New System.Resources.ResourceManager(GetType(Job_Excel_Output_Settings).Assembly.GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
 
         ' This call is required by the designer.
         InitializeComponent()

@@ -7,7 +7,7 @@ Partial Public Class Job_External_Abort_Settings
     ''' is shown. Job_Abort_Properties hands the edited properties back.
     ''' </summary>
     Public Sub New(ByVal Type As Integer, ByVal Properties As String)
-        rm = New System.Resources.ResourceManager(System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
+        rm = New System.Resources.ResourceManager(GetType(Job_External_Abort_Settings).Assembly.GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
 
         ' This call is required by the designer.
         InitializeComponent()

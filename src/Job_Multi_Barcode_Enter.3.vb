@@ -41,17 +41,21 @@ Partial Public Class Job_Multi_Barcode_Enter
         Return_Result_Array(0) = "0"
         Return_Result_Array(1) = ""
 
-        ' The index is compared as quoted text, so it has to match the column's stored form.
-        Result_Array = Barcode_DataTable.Select("Barcode_Index = '" & Barcode_Index.ToString & "'")
+        ' The index is compared as quoted text, so it has to match the column's stored form. The
+        ' rows are those of the Barcode_Rule table (docs/DATA_LAYOUT.md 2.8) that both runtimes
+        ' pass: Enabled turns the check on, Fixed_Text is the template, Type the rule (full, part,
+        ' split), Usage what is kept, Start_Index and Length the part, Character and End_Index the
+        ' split separator and field.
+        Result_Array = Barcode_DataTable.Select("ID = '" & Barcode_Index.ToString & "'")
         If Result_Array.Length > 0 Then
-            DB_Rule_Use = CInt(Result_Array(0)("Rule_Use").ToString)
-            DB_Query_Result = Result_Array(0)("Value").ToString
-            DB_Rule_Name = Result_Array(0)("Rule_Name").ToString
-            DB_Special_Byte = Result_Array(0)("Rule_Special_Byte").ToString
-            DB_Rule_Start = CInt(Result_Array(0)("Rule_Start").ToString)
-            DB_Rule_Length = CInt(Result_Array(0)("Rule_Length").ToString)
-            DB_Rule_Char = Result_Array(0)("Rule_Char").ToString
-            DB_Rule_Sort = CInt(Result_Array(0)("Rule_Sort").ToString)
+            DB_Rule_Use = CInt(Result_Array(0)("Enabled").ToString)
+            DB_Query_Result = Result_Array(0)("Fixed_Text").ToString
+            DB_Rule_Name = Result_Array(0)("Type").ToString
+            DB_Special_Byte = Result_Array(0)("Usage").ToString
+            DB_Rule_Start = CInt(Result_Array(0)("Start_Index").ToString)
+            DB_Rule_Length = CInt(Result_Array(0)("Length").ToString)
+            DB_Rule_Char = Result_Array(0)("Character").ToString
+            DB_Rule_Sort = CInt(Result_Array(0)("End_Index").ToString)
 
             ' Rule names are matched against resource strings, so the stored names must equal the
             ' resource values for the current culture.

@@ -8,7 +8,7 @@ Partial Public Class Job_Signal_Settings
     ''' output part. Job_Signal_Settings_Properties hands the edited string back.
     ''' </summary>
     Public Sub New(ByVal Properties As String)
-        rm = New System.Resources.ResourceManager(System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
+        rm = New System.Resources.ResourceManager(GetType(Job_Signal_Settings).Assembly.GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
 
         ' This call is required by the designer.
         InitializeComponent()

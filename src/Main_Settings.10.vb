@@ -30,9 +30,9 @@ Partial Public Class Main_Settings
         If Row_Count = True Then
             Name = Name.Replace(" - Sub Module : ", "")
         End If
-        ' Match on the whole Module value, and remove the row only when exactly one row matches.
+        ' Match on the whole Name value, and remove the row only when exactly one row matches.
         ' With no match, or with several, the table stays unchanged.
-        Protocol_Moudle_filtered_Row_Arr = table.Select("Module = '" & Name & "'")
+        Protocol_Moudle_filtered_Row_Arr = table.Select("Name = '" & Name & "'")
         LenRow = Protocol_Moudle_filtered_Row_Arr.Length = 1
         If LenRow = True Then
             table.Rows.Remove(Protocol_Moudle_filtered_Row_Arr(0))
@@ -77,8 +77,8 @@ Partial Public Class Main_Settings
             Old_Name = Old_Name.Replace(" - Sub Module : ", "")
         End If
         ' The % wildcards match any IO box text that holds the marker, then later the stripped old
-        ' name followed by " - ".
-        Protocol_Moudle_filtered_Row_Arr = Protocol_Moudle_Data_Table.Select("[IO box] LIKE '% - Sub Module : %" & Old_Name & " - %'")
+        ' name followed by " - ". The IO box text is column 4, the column written below.
+        Protocol_Moudle_filtered_Row_Arr = Protocol_Moudle_Data_Table.Select("[" & Protocol_Moudle_Data_Table.Columns(4).ColumnName & "] LIKE '% - Sub Module : %" & Old_Name & " - %'")
 
         Condition1 = Protocol_Moudle_filtered_Row_Arr.Length > 0
         If Condition1 = False Then
@@ -109,9 +109,9 @@ Partial Public Class Main_Settings
         If Condition_Value = True Then
             New_Name = New_Name.Replace(" - Sub Module : ", "")
         End If
-        ' This LIKE pattern has no wildcard, so it matches only an IO box value equal to the
-        ' stripped old name.
-        Protocol_Moudle_filtered_Row_Arr = Protocol_Moudle_Data_Table.Select("[IO box] LIKE '" & New_Name & "'")
+        ' This LIKE pattern has no wildcard, so it matches only an IO box value (column 10, the
+        ' column changed below) equal to the stripped old name.
+        Protocol_Moudle_filtered_Row_Arr = Protocol_Moudle_Data_Table.Select("[" & Protocol_Moudle_Data_Table.Columns(10).ColumnName & "] LIKE '" & New_Name & "'")
         Condition = Protocol_Moudle_filtered_Row_Arr.Length > 0
         If Condition = False Then
             Exit Sub
@@ -181,7 +181,8 @@ Partial Public Class Main_Settings
         Dim Max_Row_Index As Integer
         Dim New_Name As String
         Dim Protocol_Moudle_Data_Table As DataTable
-        Protocol_Moudle_Data_Table = Settings_Pset_DataTable
+        ' The jobs' IO box is their signal device (place 7 of the job record).
+        Protocol_Moudle_Data_Table = Settings_Job_DataTable
 
         New_Name = Old_Name
         Condition1 = New_Name.Contains(" - Sub Module : ")
@@ -191,7 +192,7 @@ Partial Public Class Main_Settings
 
         ' The * wildcards match an IO_Box value that holds the stripped old name followed by " - "
         ' anywhere in it.
-        Protocol_Moudle_filtered_Row_Arr = Protocol_Moudle_Data_Table.Select("IO_Box LIKE '*" & New_Name & " - *'")
+        Protocol_Moudle_filtered_Row_Arr = Protocol_Moudle_Data_Table.Select("Job_Signal_Device LIKE '*" & New_Name & " - *'")
 
         Condition2 = Protocol_Moudle_filtered_Row_Arr.Length > 0
         If Condition2 = False Then
@@ -199,8 +200,8 @@ Partial Public Class Main_Settings
         End If
         Max_Row_Index = Protocol_Moudle_filtered_Row_Arr.Length - 1
         For i = 0 To Max_Row_Index
-            ' Column 7 of each matched row gets Name as a whole value.
-            Protocol_Moudle_filtered_Row_Arr(i)(7) = Name
+            ' The signal device of each matched job gets Name as a whole value.
+            Protocol_Moudle_filtered_Row_Arr(i)("Job_Signal_Device") = Name
         Next
     End Sub
     ''' <summary>
@@ -283,7 +284,7 @@ Partial Public Class Main_Settings
         Dim Table As DataTable
 
         Data_Table = New DataTable
-        Connection_String = "Data Source=" & Settings_Path & "\Setting.db"
+        Connection_String = "Data Source=" & Settings_Path & "Settings.db"
         Connection = New SQLiteConnection(Connection_String)
         Try
             ' A failed open is swallowed. The state check below decides whether to query.
@@ -294,7 +295,7 @@ Partial Public Class Main_Settings
         Is_Connected = Connection.State = ConnectionState.Open
 
         If Is_Connected Then
-            SQL_command = "Select * from Protocol_Moudle_Data"
+            SQL_command = "SELECT * FROM Protocol"
 
             Dataset = New DataSet
             Data_Adapter = New SQLiteDataAdapter

@@ -242,7 +242,7 @@ Partial Public Class Main_Settings
 
         DT = New DataTable
 
-        sqlConnectionStringBuilder = "Data Source=" & Settings_Path & ";" & "Version=3;New=False;Compress=True"
+        sqlConnectionStringBuilder = "Data Source=" & Settings_Path & "Settings.db;" & "Version=3;New=False;Compress=True"
 
         conn = New SQLiteConnection(sqlConnectionStringBuilder)
 
@@ -256,7 +256,7 @@ Partial Public Class Main_Settings
         isOpen = conn.State = ConnectionState.Open
         If isOpen Then
 
-            SQL = "Select * FROM Settings_Protocol_Module"
+            SQL = "SELECT * FROM Position_Module"
 
             DataSet = New DataSet()
 

@@ -188,7 +188,7 @@ Partial Public Class Main_Settings
     Private Function Read_Tower_Light_Data_From_DB() As DataTable
 
         Dim Read_table As New DataTable
-        Dim connstring As String = "DataSource=" + Settings_Path + "\TELVIRIX_Settings_DB.db"
+        Dim connstring As String = "Data Source=" + Settings_Path + "Settings.db"
 
         Dim conn As New SQLiteConnection(connstring)
 
@@ -203,7 +203,7 @@ Partial Public Class Main_Settings
 
         If Find Then
             ' Order is bracketed because ORDER is an SQL keyword.
-            Dim Command_String As String = "Select * from Tower_Light_Data_Table  ORDER BY [Order] ASC"
+            Dim Command_String As String = "SELECT * FROM Tower_Light"
 
             Dim ds As New DataSet()
 

@@ -205,7 +205,7 @@ Partial Public Class Main_Settings
 
         dTable = New DataTable
 
-        sql_it = "Data Source=" & Settings_Path & ";Version=3;"
+        sql_it = "Data Source=" & Settings_Path & "Settings.db;Version=3;"
 
         Dim conn As New SQLiteConnection(sql_it)
         Dim exit_loop As Boolean

@@ -194,7 +194,7 @@ Partial Public Class Main_Settings
 
     Private Function Read_Socket_Tray_Data_From_DB() As DataTable
         Dim table As New DataTable
-        Dim db_path = "Data Source=" & Settings_Path & "\SocketTrayData.sql;"
+        Dim db_path = "Data Source=" & Settings_Path & "Settings.db;"
         Dim db_connect As New SQLiteConnection(db_path)
         ' An open failure is swallowed. The method then returns the initial empty table, which has
         ' no columns.
@@ -204,7 +204,7 @@ Partial Public Class Main_Settings
         End Try
         Dim Connected As Boolean = db_connect.State = ConnectionState.Open
         If Connected Then
-            Dim Command As String = "Select * From Socket_Tray_Data"
+            Dim Command As String = "SELECT * FROM Socket_Tray"
             Dim DB_Dataset As New DataSet
             Dim sql_adapter As New SQLiteDataAdapter
             sql_adapter.SelectCommand = New SQLiteCommand(Command, db_connect)

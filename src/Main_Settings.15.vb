@@ -103,7 +103,7 @@ Partial Public Class Main_Settings
         '返回Datatable
         Dim ASD_Data_Table As New DataTable
         'Open SQLieConnection
-        Dim SQLieFile As String = "Data Source=" & Settings_Path & "\Setting.db"
+        Dim SQLieFile As String = "Data Source=" & Settings_Path & "Settings.db"
         Dim SQLieConnection As New SQLite.SQLiteConnection(SQLieFile)
         Dim Result As Boolean
         Dim Data As DataSet
@@ -119,7 +119,7 @@ Partial Public Class Main_Settings
             End Try
             Console.WriteLine("Database connection success.")
         End If
-        Dim Sql_Day_String As String = "select * from ASD_Data order by ASD_Data.Name asc"
+        Dim Sql_Day_String As String = "SELECT * FROM ASD ORDER BY Name"
         Data = New DataSet
         Dim Day_sda = New SQLite.SQLiteDataAdapter
         Day_sda.SelectCommand = New SQLite.SQLiteCommand(Sql_Day_String, SQLieConnection)

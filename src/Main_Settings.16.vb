@@ -87,7 +87,7 @@ Partial Class Main_Settings
     End Sub
     Private Function Read_Vision_Data_From_DB() As DataTable
         Dim Intermediate_Datatable As New DataTable
-        Dim ConnectionString As String = "Data Source=" & Settings_Path & "\TELVIRIX_Settings.db"
+        Dim ConnectionString As String = "Data Source=" & Settings_Path & "Settings.db"
         Dim DBConn As New SQLiteConnection(ConnectionString)
         ' A failed open is swallowed. The state check below then skips the query, and the caller
         ' gets an empty table with no columns.
@@ -157,7 +157,7 @@ Partial Class Main_Settings
         End If
         Vision_DataTable = New DataTable
         'Add Values on Datatable
-        Vision_DataTable.Columns.Add("Objective_Name", GetType(String))
+        Vision_DataTable.Columns.Add("Name", GetType(String))
         ' Int16 rejects values outside -32768..32767 when a row is added.
         Vision_DataTable.Columns.Add("Type", GetType(Int16))
         Vision_DataTable.Columns.Add("Properties", GetType(String))
@@ -206,7 +206,7 @@ Partial Class Main_Settings
     End Sub
     Private Sub Pset_Vision_Name_Change(ByVal Old_Name As String, ByVal Name As String)
         Dim table1 As DataTable = Settings_Pset_DataTable
-        Dim Filter_String As String = "Objective_Name" & " = '" & Old_Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Old_Name & "'"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
         If Filter.Length > 0 Then

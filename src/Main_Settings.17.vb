@@ -42,9 +42,9 @@ Partial Public Class Main_Settings
             Audio_DataTable.Dispose()
         End If
         Audio_DataTable = New DataTable
-        Audio_DataTable.Columns.Add("语音播报", GetType(String))
-        Audio_DataTable.Columns.Add("语音文件类型", GetType(Short))
-        Audio_DataTable.Columns.Add("语音文件地址", GetType(String))
+        Audio_DataTable.Columns.Add("Name", GetType(String))
+        Audio_DataTable.Columns.Add("Type", GetType(Short))
+        Audio_DataTable.Columns.Add("Properties", GetType(String))
     End Sub
     Private Function Read_Audio_Data_From_DT(table As DataTable, Name As String) As String()   '利用DataTable对象进行数据操作，比使用SQL语句寻找数据更加简便
         Dim str() As String
@@ -54,7 +54,7 @@ Partial Public Class Main_Settings
         If Name.Contains("'") Then
             Name = Name.Replace("'", "")
         End If
-        selectedRows = table.Select($"名称 = '{Name}'")
+        selectedRows = table.Select($"Name = '{Name}'")
         ' Values come back only for exactly one match; no match or duplicate names give the
         ' single-element array {"none"}.
         Dim b As Boolean = selectedRows.Length = 1
@@ -83,7 +83,7 @@ Partial Public Class Main_Settings
         If Name.Contains("'") Then
             Name = Name.Replace("'", "")
         End If
-        selectedRows = table.Select($"名称 = '{Name}'")
+        selectedRows = table.Select($"Name = '{Name}'")
         ' Duplicate names leave the table unchanged, as does no match.
         If selectedRows.Length = 1 Then
             table.Rows.Remove(selectedRows(0))
@@ -95,7 +95,7 @@ Partial Public Class Main_Settings
             Old_Name = Old_Name.Replace("'", "")
         End If
         Dim selectedRows() As DataRow
-        selectedRows = table.Select($"名称 = '{Old_Name}'")
+        selectedRows = table.Select($"Name = '{Old_Name}'")
         ' The rename applies only when the old name is unique.
         If selectedRows.Length = 1 Then
             selectedRows(0)(0) = Name
@@ -129,7 +129,7 @@ Partial Public Class Main_Settings
             Name = Name.Replace("'", "")
         End If
         Dim selectedRows() As DataRow
-        selectedRows = table.Select($"名称 = '{Name}'")
+        selectedRows = table.Select($"Name = '{Name}'")
         ' With duplicate names only the first match is changed; index must be a valid column
         ' position.
         Dim b As Boolean = selectedRows.Length > 0
@@ -145,7 +145,7 @@ Partial Public Class Main_Settings
         If i Then
             NameValue = NameValue.Replace("'", "")
         End If
-        selectedRows = table.Select($"名称 = '{NameValue}'")
+        selectedRows = table.Select($"Name = '{NameValue}'")
         Dim B2 As Boolean = selectedRows.Length > 0
         If B2 Then
             ' The unstripped name is written back, so a quote removed for the lookup is kept in

@@ -20,14 +20,8 @@ Partial Public Class Main_Settings
         Dim ExistFlag As Boolean
         Dim ConnectFlag As Boolean
 
-        ' A missing database is replaced by the default copy shipped beside the executable,
-        ' because SQLite would otherwise create an empty file with no Device_Information table.
-        If File.Exists(Settings_Path & "\.SettingFile\Machine_Information.db") = False Then
-            FileCopy(Application.StartupPath() & "/.SettingFile/Machine_Information.db", Settings_Path & "\.SettingFile\Machine_Information.db")
-        End If
-
-        'Setting ConnectionString
-        scn = "Data Source=" & Settings_Path & "\.SettingFile\Machine_Information.db"
+        'Setting ConnectionString: the Plant table of Settings.db (docs/DATA_LAYOUT.md 2.1)
+        scn = "Data Source=" & Settings_Path & "Settings.db"
 
         'Initialize a conneciont
         cn = New SQLiteConnection(scn)
@@ -44,7 +38,7 @@ Partial Public Class Main_Settings
 
         If (ConnectFlag) Then
             'QE_SqlList
-            sCmd = "SELECT Serial_Number,Model_Name FROM Device_Information WHERE Active = 1;"
+            sCmd = "SELECT * FROM Plant"
             Table1Ds = New DataSet
             Table1Da = New SQLiteDataAdapter
             Table1Da.SelectCommand = New SQLiteCommand(sCmd, cn)
@@ -96,7 +90,7 @@ Partial Public Class Main_Settings
         Dim ConnectFlag As Boolean
 
         'Setting ConnectionString
-        scn = "Data Source=" + Settings_Path + "/.SettingFile/Station_Information.db"
+        scn = "Data Source=" + Settings_Path + "Settings.db"
 
         'Initialize a conneciont
         cn = New SQLiteConnection(scn)
@@ -111,7 +105,7 @@ Partial Public Class Main_Settings
 
         If ConnectFlag Then
             'MV_Cmd 
-            sCmd = "SELECT * FROM Station_Setting"
+            sCmd = "SELECT * FROM Station"
             Table1Ds = New DataSet
             Table1Da = New SQLiteDataAdapter
 

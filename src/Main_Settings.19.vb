@@ -109,11 +109,11 @@ Partial Public Class Main_Settings
         Dim SqlDataSet_DB As DataSet
         Dim SqlDapter_DB As SQLiteDataAdapter
         Dim DB_Status As ConnectionState
-        Dim Select_All_Data As String = "SELECT * FROM CH_IQC_Pset_List"
+        Dim Select_All_Data As String = "SELECT * FROM Pset"
 
         Pset_Data_From_DB = New DataTable
-        ' The database file is Hotspot.db3 inside Settings_Path.
-        DB_Path = String.Concat("Data Source=", Settings_Path, "\Hotspot.db3")
+        ' The database file is Settings.db inside Settings_Path (which ends in "\").
+        DB_Path = String.Concat("Data Source=", Settings_Path, "Settings.db")
         SqlConnection_DB = New SQLiteConnection(DB_Path)
 
         ' A failed open is swallowed. The state check below then skips the query, so the caller

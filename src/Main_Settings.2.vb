@@ -13,63 +13,67 @@ Partial Public Class Main_Settings
     Private Sub Initial_DataTable()
         Startup = Read_Startup()
 
-        Dim User_Exist = File.Exists(Settings_Path & "User_DataBase.sdf")
+        ' Every table below lives in Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2); when that
+        ' file is there the tables are read from it, whatever the older per-table files say.
+        Dim Settings_DB_Exist = File.Exists(Settings_Path & "Settings.db")
+
+        Dim User_Exist = File.Exists(Settings_Path & "User_DataBase.sdf") OrElse Settings_DB_Exist
         If User_Exist Then
             User_DataTable = Read_User_Data_From_DB()
         Else
             Create_User_DataTable()
         End If
 
-        Dim Station_Exist = File.Exists(Settings_Path & Decrypt_String(337746))
+        Dim Station_Exist = File.Exists(Settings_Path & Decrypt_String(337746)) OrElse Settings_DB_Exist
         If Station_Exist Then
             Station_DataTable = Read_Station_Data_From_DB()
         Else
             Create_Station_DataTable()
         End If
 
-        Dim Tool_Exist = File.Exists(Settings_Path & Decrypt_String(337782))
+        Dim Tool_Exist = File.Exists(Settings_Path & Decrypt_String(337782)) OrElse Settings_DB_Exist
         If Tool_Exist Then
             Tool_DataTable = Read_Tool_Data_From_DB()
         Else
             Create_Tool_DataTable()
         End If
 
-        Dim Socket_Exist = File.Exists(Settings_Path & Decrypt_String(124352))
+        Dim Socket_Exist = File.Exists(Settings_Path & Decrypt_String(124352)) OrElse Settings_DB_Exist
         If Socket_Exist Then
             Socket_DataTable = Read_Socket_Data_From_DB()
         Else
             Create_Socket_DataTable()
         End If
 
-        Dim Pset_Exist = File.Exists(Settings_Path & Decrypt_String(337812))
+        Dim Pset_Exist = File.Exists(Settings_Path & Decrypt_String(337812)) OrElse Settings_DB_Exist
         If Pset_Exist Then
             Pset_DataTable = Read_Pset_Data_From_DB()
         Else
             Create_Pset_DataTable()
         End If
 
-        Dim Barcode_Exist = File.Exists(Settings_Path & Decrypt_String(337936))
+        Dim Barcode_Exist = File.Exists(Settings_Path & Decrypt_String(337936)) OrElse Settings_DB_Exist
         If Barcode_Exist Then
             Barcode_DataTable = Read_Barcode_Data_From_DB()
         Else
             Create_Barcode_DataTable()
         End If
 
-        Dim Hotspot_Exist = File.Exists(Settings_Path & Decrypt_String(337842))
+        Dim Hotspot_Exist = File.Exists(Settings_Path & Decrypt_String(337842)) OrElse Settings_DB_Exist
         If Hotspot_Exist Then
             Hotspot_DataTable = Read_Hotspot_Data_From_DB()
         Else
             Create_Hotspot_DataTable()
         End If
 
-        Dim Job_Exist = System.IO.File.Exists(Settings_Path & Decrypt_String(337878))
+        Dim Job_Exist = System.IO.File.Exists(Settings_Path & Decrypt_String(337878)) OrElse Settings_DB_Exist
         If Job_Exist Then
             Job_DataTable = Read_Job_Data_From_DB()
         Else
             Create_Job_DataTable()
         End If
 
-        Dim Step_Exist = File.Exists(Settings_Path & Decrypt_String(337906))
+        Dim Step_Exist = File.Exists(Settings_Path & Decrypt_String(337906)) OrElse Settings_DB_Exist
         If Step_Exist Then
             Step_DataTable = Read_Step_Data_From_DB()
         Else
@@ -78,7 +82,7 @@ Partial Public Class Main_Settings
 
         ' One file decides all twelve device-related tables together. Either every one is read or
         ' every one is created empty, so a table added to this group must go in both branches.
-        Dim Device_Exist = File.Exists(Settings_Path & Decrypt_String(19204))
+        Dim Device_Exist = File.Exists(Settings_Path & Decrypt_String(19204)) OrElse Settings_DB_Exist
         If Device_Exist Then
             Device_DataTable = Read_Device_Data_From_DB()
             Barcode_Scanner_DataTable = Read_Barcode_Scanner_Data_From_DB()
@@ -109,7 +113,7 @@ Partial Public Class Main_Settings
 
         ' The local and remote database tables share this one file check and are always read or
         ' created as a pair.
-        Dim Local_DataBase_Exist = File.Exists(Settings_Path & Decrypt_String(337982))
+        Dim Local_DataBase_Exist = File.Exists(Settings_Path & Decrypt_String(337982)) OrElse Settings_DB_Exist
         If Local_DataBase_Exist Then
             Local_DataBase_DataTable = Read_Local_Database_Data_From_DB()
             Remote_DataBase_DataTable = Read_Remote_Database_Data_From_DB()

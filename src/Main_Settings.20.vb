@@ -217,8 +217,8 @@ Partial Public Class Main_Settings
         Dim Barcode_DB_DataSet As DataSet
 
         Barcode_Data_Table = New DataTable
-        ' Settings_Path is expected to have no trailing backslash.
-        Common_Hotspot_Setting_DB_Path = String.Format("{0}{1}", Settings_Path, "\HOTSPOT_SETTING.db")
+        ' Settings_Path ends in a backslash.
+        Common_Hotspot_Setting_DB_Path = String.Format("Data Source={0}{1}", Settings_Path, "Settings.db")
         Barcode_Data_Database = New SQLiteConnection(Common_Hotspot_Setting_DB_Path)
         Try
             ' A failed open is ignored, and the caller then receives an empty table.
@@ -229,7 +229,7 @@ Partial Public Class Main_Settings
         Connect_State = (Barcode_Data_Database.State = ConnectionState.Open)
         If Connect_State Then
             ' RowID is selected first so each record keeps its SQLite row id next to its columns.
-            cmd = "SELECT RowID,* FROM BARCODE"
+            cmd = "SELECT RowID,* FROM Barcode_Rule"
             Barcode_DB_DataSet = New DataSet
             Barcode_Data_Adapter = New SQLiteDataAdapter
             Barcode_Data_Adapter.SelectCommand = New SQLiteCommand(cmd, Barcode_Data_Database)

@@ -104,7 +104,7 @@ Partial Public Class Main_Settings
         Dim Location_DB As String
 
         hotspot = New DataTable
-        Location_DB = "Data Source=" & Settings_Path & "\DB\data.db"
+        Location_DB = "Data Source=" & Settings_Path & "Settings.db"
         cn = New SQLiteConnection(Location_DB)
 
         Try

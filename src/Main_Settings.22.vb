@@ -175,8 +175,8 @@ Partial Public Class Main_Settings
         Dim DS As DataSet
         Dim QueryString As String
 
-        ' The database file is expected at the DB subfolder of Settings_Path, named DB.db.
-        SqlConnectionString = "Data Source = " & Settings_Path & "\DB\" & "DB.db;" & "Version=3"
+        ' The database file is Settings.db in Settings_Path.
+        SqlConnectionString = "Data Source = " & Settings_Path & "Settings.db;" & "Version=3"
 
         sqlConnection1 = New SQLiteConnection(SqlConnectionString)
 
@@ -191,9 +191,7 @@ Partial Public Class Main_Settings
 
         If connected Then
 
-            ' DISTINCT collapses repeated identical id and name pairs. The same Job_ID with
-            ' different names still yields several rows.
-            QueryString = "SELECT DISTINCT Job_ID, Job_Name FROM Job"
+            QueryString = "SELECT * FROM Job"
 
             DS = New DataSet
 
@@ -244,14 +242,15 @@ Partial Public Class Main_Settings
             ReDim result(0)
             result(0) = "Not Found"
         Else
-            ReDim result(datasrow(0).ItemArray.Length - 1)
+            ' The record in the window's order (Job_Record_Columns); a place without a column is "".
+            ReDim result(Job_Record_Columns.Length - 1)
 
-            maxx = datasrow(0).ItemArray.Length - 1
+            maxx = Job_Record_Columns.Length - 1
 
             x = 0
 
             Do Until x > maxx
-                result(x) = Space_Remove(datasrow(0).ItemArray(x).ToString)
+                If Job_Record_Columns(x) <> "" AndAlso table.Columns.Contains(Job_Record_Columns(x)) Then result(x) = Space_Remove(datasrow(0).Item(Job_Record_Columns(x)).ToString) Else result(x) = ""
                 x = x + 1
             Loop
 

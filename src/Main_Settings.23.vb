@@ -14,30 +14,46 @@ Partial Public Class Main_Settings
 
         Job_DataTable = New DataTable()
 
-        '----- 조회 테이블 필드명 Setting
+        '----- 조회 테이블 필드명 Setting: the Job table of Settings.db (docs/DATA_LAYOUT.md 2.9)
         Job_DataTable.Columns.Add("Job_ID", GetType(Short))
-        Job_DataTable.Columns.Add("Date", GetType(String))
-        Job_DataTable.Columns.Add("Sub_No", GetType(String))
+        Job_DataTable.Columns.Add("Job_Name", GetType(String))
+        Job_DataTable.Columns.Add("Job_Cycle_Mode", GetType(Short))
         Job_DataTable.Columns.Add("Job_Step_Count", GetType(Short))
-        Job_DataTable.Columns.Add("Final_Result", GetType(Short))
-        Job_DataTable.Columns.Add("SerialNo", GetType(Short))
-        Job_DataTable.Columns.Add("OK_Flag", GetType(String))
-        Job_DataTable.Columns.Add("NG_Flag", GetType(String))
-        Job_DataTable.Columns.Add("WaferNo", GetType(Short))
-        Job_DataTable.Columns.Add("HBMNo", GetType(String))
-        Job_DataTable.Columns.Add("GroupNo", GetType(String))
-        Job_DataTable.Columns.Add("InspectionNo", GetType(String))
-        Job_DataTable.Columns.Add("Start_Time", GetType(String))
-        Job_DataTable.Columns.Add("End_Time", GetType(String))
-        Job_DataTable.Columns.Add("Transfer_Result", GetType(Short))
-        Job_DataTable.Columns.Add("Inspection_Time", GetType(String))
+        Job_DataTable.Columns.Add("Job_Barcode_Selection", GetType(String))
+        Job_DataTable.Columns.Add("Job_Type", GetType(String))
+        Job_DataTable.Columns.Add("Job_Signal_Device", GetType(String))
+        Job_DataTable.Columns.Add("Job_Step_Mode", GetType(Short))
+        Job_DataTable.Columns.Add("Job_Excel_Output", GetType(String))
+        Job_DataTable.Columns.Add("Job_OK_Picture", GetType(String))
+        Job_DataTable.Columns.Add("Job_NG_Picture", GetType(String))
+        Job_DataTable.Columns.Add("Job_Initial_Video", GetType(String))
+        Job_DataTable.Columns.Add("Job_External_Abort_Properties", GetType(String))
+        Job_DataTable.Columns.Add("Job_Data_Reserve", GetType(Short))
+        Job_DataTable.Columns.Add("Navigation_Steps", GetType(String))
 
     End Sub
 
+    ''' <summary>
+    ''' The Job column of each place in the window's job record (the argument order of
+    ''' Add_Job_Data_Transfer and Job_Data_Transfer, the array Read_Job_Data_From_DT returns).
+    ''' The description (2) and the signal settings text (9) have no column and are not kept.
+    ''' </summary>
+    Private Shared ReadOnly Job_Record_Columns() As String = {"Job_ID", "Job_Name", "", "Job_Step_Count", "Job_Cycle_Mode", "Job_Barcode_Selection", "Job_Type", "Job_Signal_Device",
+                                                              "Job_Step_Mode", "", "Job_Initial_Video", "Job_OK_Picture", "Job_NG_Picture", "Job_External_Abort_Properties", "Job_Data_Reserve", "Job_Excel_Output"}
+
+    ''' <summary>Writes a job record into a row, each value into its column of Job_Record_Columns.</summary>
+    Private Shared Sub Set_Job_Record(Row As DataRow, ParamArray Values() As Object)
+        For i As Integer = 0 To Values.Length - 1
+            If Job_Record_Columns(i) <> "" AndAlso Row.Table.Columns.Contains(Job_Record_Columns(i)) Then Row(Job_Record_Columns(i)) = Values(i)
+        Next
+    End Sub
+
     Private Sub Add_Job_Data_Transfer(ByVal Job_ID As Integer, ByVal Job_Name As String, ByVal Job_Description As String, ByVal Job_Step_Count As Integer, ByVal Job_Cycle_Mode As Integer, ByVal Job_Barcode_Select As String, ByVal Job_Type As String, ByVal Job_Signal_Device As String, ByVal Job_Step_Start_Type As Integer, ByVal Job_Signal_Settings_Properties As String, ByVal Job_Initial_Video As String, ByVal Job_OK_Picture As String, ByVal Job_NG_Picture As String, ByVal Job_Abort_Type As String, ByVal Job_Data_Reserve As Integer, ByVal Job_Excel_Output As String)
-        ' Values are added by position in column order. Every trimmed string must not be Nothing,
-        ' or Trim throws. Job_Type, Job_Abort_Type and Job_Excel_Output are stored untrimmed.
-        Settings_Job_DataTable.Rows.Add(Job_ID, Job_Name.Trim, Job_Description.Trim, Job_Step_Count, Job_Cycle_Mode, Job_Barcode_Select.Trim, Job_Type, Job_Signal_Device.Trim, Job_Step_Start_Type, Job_Signal_Settings_Properties.Trim, Job_Initial_Video.Trim, Job_OK_Picture.Trim, Job_NG_Picture.Trim, Job_Abort_Type, Job_Data_Reserve, Job_Excel_Output)
+        ' Values are placed in the columns of Job_Record_Columns. Every trimmed string must not be
+        ' Nothing, or Trim throws. Job_Type, Job_Abort_Type and Job_Excel_Output are stored untrimmed.
+        Dim Row As DataRow = Settings_Job_DataTable.NewRow
+        Set_Job_Record(Row, Job_ID, Job_Name.Trim, Job_Description.Trim, Job_Step_Count, Job_Cycle_Mode, Job_Barcode_Select.Trim, Job_Type, Job_Signal_Device.Trim, Job_Step_Start_Type, Job_Signal_Settings_Properties.Trim, Job_Initial_Video.Trim, Job_OK_Picture.Trim, Job_NG_Picture.Trim, Job_Abort_Type, Job_Data_Reserve, Job_Excel_Output)
+        Settings_Job_DataTable.Rows.Add(Row)
     End Sub
 
     Private Sub Delete_Job_Data(ByVal table As DataTable, ByVal Job_ID As Integer)
@@ -86,25 +102,9 @@ Partial Public Class Main_Settings
         Find_Result = Sel_Find_Row.Length > 0
 
         If Find_Result = True Then
-            ' Writes by position, so the columns of Settings_Job_DataTable must be in the same
-            ' order as the parameters. Only the first matching row is updated.
-            Sel_Find_Row(0).Item(0) = Job_ID
-            Sel_Find_Row(0).Item(1) = Job_Name.Trim
-            Sel_Find_Row(0).Item(2) = Job_Description.Trim
-            Sel_Find_Row(0).Item(3) = Job_Step_Count
-            Sel_Find_Row(0).Item(4) = Job_Cycle_Mode
-            Sel_Find_Row(0).Item(5) = Job_Barcode_Select.Trim
-            Sel_Find_Row(0).Item(6) = Job_Type
-            Sel_Find_Row(0).Item(7) = Job_Signal_Device.Trim
-            Sel_Find_Row(0).Item(8) = Job_Step_Start_Type
-            Sel_Find_Row(0).Item(9) = Job_Signal_Settings_Properties.Trim
-            Sel_Find_Row(0).Item(10) = Job_Initial_Video.Trim
-            Sel_Find_Row(0).Item(11) = Job_OK_Picture.Trim
-            Sel_Find_Row(0).Item(12) = Job_NG_Picture.Trim
-            Sel_Find_Row(0).Item(13) = Job_Abort_Type
-            Sel_Find_Row(0).Item(14) = Job_Data_Reserve
-            Sel_Find_Row(0).Item(15) = Job_Excel_Output
-
+            ' Writes each value into its column of Job_Record_Columns. Only the first matching row
+            ' is updated.
+            Set_Job_Record(Sel_Find_Row(0), Job_ID, Job_Name.Trim, Job_Description.Trim, Job_Step_Count, Job_Cycle_Mode, Job_Barcode_Select.Trim, Job_Type, Job_Signal_Device.Trim, Job_Step_Start_Type, Job_Signal_Settings_Properties.Trim, Job_Initial_Video.Trim, Job_OK_Picture.Trim, Job_NG_Picture.Trim, Job_Abort_Type, Job_Data_Reserve, Job_Excel_Output)
         End If
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class Main_Settings
         Final_Result = New DataTable()
 
         ' Settings_Path is joined directly to the file name, so it must end with a path separator.
-        db = "Data Source=" & Settings_Path & "SLTInfo.db"
+        db = "Data Source=" & Settings_Path & "Settings.db"
 
         Dim Select_Result As Boolean
 
@@ -223,7 +223,7 @@ Partial Public Class Main_Settings
         Select_Result = SQLite_Cnt.State = ConnectionState.Open
 
         If Select_Result = True Then
-            SelectQuery = "SELECT * FROM SLTINFO_STEP "
+            SelectQuery = "SELECT * FROM Step"
 
             SQLite_DS_Local = New DataSet
 

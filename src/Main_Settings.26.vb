@@ -7,7 +7,7 @@ Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
     ''' <summary>
-    ''' Reads the whole Settings_Remote_DataBase table from Settings.db3. If the file cannot be
+    ''' Reads the whole Remote_DataBase table from Settings.db. If the file cannot be
     ''' opened, the error is swallowed and an empty DataTable with no columns is returned.
     ''' </summary>
     Private Function Read_Remote_Database_Data_From_DB() As DataTable
@@ -15,7 +15,7 @@ Partial Public Class Main_Settings
         Dim result As New DataTable
         ' Settings_Path is joined as is, so it must end with a separator. For example, "C:\App\"
         ' gives "Data Source=C:\App\Settings.db3".
-        Dim SQLite_ConnectionString As String = "Data Source=" & Settings_Path & "Settings.db3"
+        Dim SQLite_ConnectionString As String = "Data Source=" & Settings_Path & "Settings.db"
         Dim SQLite_Connection As New SQLiteConnection(SQLite_ConnectionString)
 
         Dim Connection_State As Boolean = False
@@ -34,7 +34,7 @@ Partial Public Class Main_Settings
 
         If Connection_State Then
 
-            Dim SQL As String = "SELECT * FROM Settings_Remote_DataBase"
+            Dim SQL As String = "SELECT * FROM Remote_DataBase"
 
             Dim ds As New DataSet
             Dim ret As Integer

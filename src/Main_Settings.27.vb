@@ -133,6 +133,10 @@ Partial Public Class Main_Settings
         Me.Width = 1014
         Me.Height = 760
 
+        ' The first job's settings are shown once the window is up (Display_Delay_Timer_Elapsed),
+        ' which also lets the job tree show the fields of the job it focuses.
+        Display_Delay_Timer.Enabled = True
+
     End Sub
 
 End Class

@@ -70,8 +70,8 @@ Partial Public Class Main_Settings
         ' DataTable Flag for result output
         Dim Result_Table As DataTable = New DataTable()
 
-        ' For example, Settings_Path C:\Station gives "Data Source=C:\Station\TELVIRIX.db".
-        Dim DB_Full_Path As String = "Data Source=" & Settings_Path & "\TELVIRIX.db"
+        ' The users of Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2.3); Settings_Path ends in "\".
+        Dim DB_Full_Path As String = "Data Source=" & Settings_Path & "Settings.db"
         ' Set SQLite connection with DB
         Dim conn As New SQLiteConnection(DB_Full_Path)
 
@@ -87,7 +87,7 @@ Partial Public Class Main_Settings
 
         If conn.State = ConnectionState.Open Then
 
-            sql = "Select * from Settings_User Use_Enable = 1"
+            sql = "SELECT * FROM Users"
 
             ' Initialize a new DataSet
             Data_Set = New DataSet()
@@ -286,8 +286,8 @@ Partial Public Class Main_Settings
         User_DataTable.Columns.Add("User_Role", GetType(String))
         User_DataTable.Columns.Add("User_Level", GetType(Short))
         User_DataTable.Columns.Add("User_CN_Name", GetType(String))
-        User_DataTable.Columns.Add("User_Limitation", GetType(String))
-        User_DataTable.Columns.Add("User_Edit", GetType(String))
+        User_DataTable.Columns.Add("User_Module_Enable", GetType(String))
+        User_DataTable.Columns.Add("User_Module_Display", GetType(String))
     End Sub
 
     Private Sub Add_User_Data_Transfer(UID As Integer, User_Name As String, User_Password As String, User_Card_No As String,

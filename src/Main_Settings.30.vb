@@ -27,9 +27,8 @@ Partial Public Class Main_Settings
                 Dim Settings_Job_ID As Integer = CInt(Settings_Focus.GetValue("UniqueIdentifier"))
                 Dim Settings_Job_Array() As String = Read_Job_Data_From_DT(Settings_Job_DataTable, Settings_Job_ID)
 
-                ' Indexes 0 to 15 are filled below, so Job_DataTable must hold at least 16 rows
-                ' when this runs.
-                Dim Settings_Job_Values(Job_DataTable.Rows.Count - 1) As String
+                ' Indexes 0 to 15 are filled below: the sixteen places of the job record.
+                Dim Settings_Job_Values(15) As String
 
                 ' When no stored job matches the ID, every entry stays Nothing and
                 ' Job_Data_Transfer still receives all sixteen of them.

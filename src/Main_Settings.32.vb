@@ -17,14 +17,14 @@ Partial Public Class Main_Settings
 
     ''' <summary>
     ''' Returns True only when the connection opens and the UPDATE runs without an exception. With
-    ''' no WHERE clause it writes both names to every row of Multi_Stations_Settings_V3, and an
-    ''' empty table still gives True.
+    ''' no WHERE clause it writes both names to every row of Plant (Settings.db, one default row),
+    ''' and an empty table still gives True.
     ''' </summary>
     Private Function Save_Plant_Data() As Boolean
         Dim Res As Boolean = False
-        ' Pooling is off, so each call opens its own handle on Settings.SDB. Journal mode off and
+        ' Pooling is off, so each call opens its own handle on Settings.db. Journal mode off and
         ' synchronous=0 skip the rollback journal and the wait for the disk flush.
-        Dim Settings_Conn_String As String = "URI=file:" + Settings_Path + "\Settings.SDB;pooling=false;max pool size=2000;journal mode=off;synchronous=0"
+        Dim Settings_Conn_String As String = "Data Source=" + Settings_Path + "Settings.db;pooling=false;max pool size=2000;journal mode=off;synchronous=0"
         Dim Settings_Conn As SQLiteConnection
         Dim Settings_Command As SQLiteCommand
 
@@ -40,7 +40,7 @@ Partial Public Class Main_Settings
         Dim Table_Is_Open As Boolean = Settings_Conn.State = ConnectionState.Open
 
         If Table_Is_Open Then
-            SQL_String = "UPDATE Multi_Stations_Settings_V3 Set Factory_Name = @Factory_Name, Plant_Name = @Plant_Name"
+            SQL_String = "UPDATE Plant Set Factory_Name = @Factory_Name, Plant_Name = @Plant_Name"
             Settings_Command = New SQLiteCommand(SQL_String, Settings_Conn)
             ' Both names stay Nothing until their Leave handler has run, so an empty string is
             ' stored in place of NULL.
@@ -161,7 +161,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
     Private Sub Station_Login_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Login_Device_ComboBoxEdit.Leave
-        Station_Single_Data_Transfer("Login_Device", CType(sender, ComboBoxEdit).Text.Trim)
+        Station_Single_Data_Transfer("Station_Login_Device", CType(sender, ComboBoxEdit).Text.Trim)
     End Sub
     Private Sub Station_Barcode_Check_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Barcode_Check_Mode_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("Station_Barcode_Check_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
@@ -172,17 +172,17 @@ Partial Public Class Main_Settings
     End Sub
 
     Private Sub Station_Language_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Language_ComboBoxEdit.Leave
-        Station_Single_Data_Transfer("Station_Language", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
+        Station_Single_Data_Transfer("Station_Language_Type", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
     End Sub
 
     Private Sub Station_Tower_Light_Device_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Tower_Light_Device_ComboBoxEdit.Leave
         Station_Single_Data_Transfer("Station_Tower_Light_Device", CType(sender, ComboBoxEdit).Text.Trim)
     End Sub
     Private Sub Station_TroubleShooting_Mode_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_TroubleShooting_Mode_ComboBoxEdit.Leave
-        Station_Single_Data_Transfer("TroubleShooting_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
+        Station_Single_Data_Transfer("Station_Troubleshooting_Mode", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
     End Sub
     Private Sub Station_Login_Information_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Login_Information_ComboBoxEdit.Leave
-        Station_Single_Data_Transfer("Login_Information", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
+        Station_Single_Data_Transfer("Station_Login_Information_Reserve", CType(sender, ComboBoxEdit).SelectedIndex.ToString)
     End Sub
 #End Region
 End Class

@@ -8,7 +8,7 @@ Partial Public Class Main_Settings
         value = CType(sender, ComboBoxEdit)
         ' The value is saved when focus leaves the control, as the index text. With no selection
         ' this is "-1".
-        Station_Single_Data_Transfer("Main_View", value.SelectedIndex.ToString)
+        Station_Single_Data_Transfer("Station_Main_View", value.SelectedIndex.ToString)
     End Sub
 
     Private Sub Station_Main_View_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Station_Main_View_ComboBoxEdit.TextChanged
@@ -20,13 +20,13 @@ Partial Public Class Main_Settings
     Private Sub Station_Job_Information_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Job_Information_ComboBoxEdit.Leave
         Dim value As DevExpress.XtraEditors.ComboBoxEdit
         value = CType(sender, ComboBoxEdit)
-        Station_Single_Data_Transfer("Job_Information_Mode", value.SelectedIndex.ToString)
+        Station_Single_Data_Transfer("Station_Job_Information_Reserve", value.SelectedIndex.ToString)
     End Sub
 
     Private Sub Station_Multi_User_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Multi_User_ComboBoxEdit.Leave
         Dim value As DevExpress.XtraEditors.ComboBoxEdit
         value = CType(sender, ComboBoxEdit)
-        Station_Single_Data_Transfer("Multi_User_Mode", value.SelectedIndex.ToString)
+        Station_Single_Data_Transfer("Station_Multi_User", value.SelectedIndex.ToString)
     End Sub
 
     Private Sub Station_Default_Job_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Station_Default_Job_ComboBoxEdit.Leave

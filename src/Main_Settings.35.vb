@@ -31,11 +31,11 @@ Partial Public Class Main_Settings
             Current_GridView = Hardware_Data_GridView
             ' These three values come from the focused grid row, not from the table. The
             ' conversion to Integer is implicit, so a non-numeric cell fails here.
-            Settings_Current_Device_ID = Current_GridView.GetRowCellValue(Current_GridView.FocusedRowHandle, "ID")
+            Settings_Current_Device_ID = Current_GridView.GetRowCellValue(Current_GridView.FocusedRowHandle, "Device_ID")
 
 
-            Settings_Current_Device_Type = Current_GridView.GetRowCellValue(Current_GridView.FocusedRowHandle, "Settings_Device_Type")
-            Settings_Current_Device_Name = Current_GridView.GetRowCellValue(Current_GridView.FocusedRowHandle, "Settings_Device_Name").ToString
+            Settings_Current_Device_Type = Current_GridView.GetRowCellValue(Current_GridView.FocusedRowHandle, "Device_Type")
+            Settings_Current_Device_Name = Current_GridView.GetRowCellValue(Current_GridView.FocusedRowHandle, "Device_Name").ToString
             Result.Caption = rm.GetString("Message_Warning")
             ' The prompt is built from two localized pieces around the device name, so
             ' translations must allow the name in between.

@@ -72,8 +72,8 @@ Partial Public Class Main_Settings
             ' These reads assume the focused row has all three columns filled. A DBNull type makes
             ' CInt throw, and a Nothing name makes ToString throw.
             Settings_Current_Device_ID = View.GetRowCellValue(e.FocusedRowHandle, "Device_ID")
-            Settings_Current_Device_Type = CInt(View.GetRowCellValue(e.FocusedRowHandle, "Device_Type_ID"))
-            Settings_Current_Device_Name = View.GetRowCellValue(e.FocusedRowHandle, "Hardware_Data_Grid_Type_Name").ToString
+            Settings_Current_Device_Type = CInt(View.GetRowCellValue(e.FocusedRowHandle, "Device_Type"))
+            Settings_Current_Device_Name = View.GetRowCellValue(e.FocusedRowHandle, "Device_Name").ToString
         End If
     End Sub
 End Class

@@ -160,7 +160,12 @@ Partial Public Class Main_Settings
 
         ' Each MN_SQL_Single_Mark in the name was replaced by MN_SQL_double_Mark above, because
         ' the name is placed inside a filter that also ends with MN_SQL_Single_Mark.
-        error_Row = table.Select(MN_String.MN_Read_Device_SQL & Name & MN_String.MN_SQL_Single_Mark)
+        ' The device-type tables are keyed by Name; the tool table by its first column, Tool_Name.
+        If table.Columns.Contains("Name") Then
+            error_Row = table.Select(MN_String.MN_Read_Device_SQL & Name & MN_String.MN_SQL_Single_Mark)
+        Else
+            error_Row = table.Select("[" & table.Columns(0).ColumnName & "] = '" & Name & MN_String.MN_SQL_Single_Mark)
+        End If
         Error_Exist = (error_Row.Length = 1)
         ' All columns are returned as strings only when exactly one row matches. No match or
         ' several matches give a one-item array holding MN_Name_Default_Name, so the result is
@@ -200,7 +205,7 @@ Partial Public Class Main_Settings
 
             fanuc_Dt_Max = dt_Row_Total.Length - 1
             For Common_Steps = 0 To fanuc_Dt_Max
-                Result(Common_Steps + 1) = dt_Row_Total(Common_Steps).Item(MN_String.MN_Read_Device_TransferValue).ToString
+                Result(Common_Steps + 1) = dt_Row_Total(Common_Steps).Item(If(table.Columns.Contains(MN_String.MN_Read_Device_TransferValue), MN_String.MN_Read_Device_TransferValue, table.Columns(0).ColumnName)).ToString
             Next
 
             Return Result

@@ -32,7 +32,7 @@ Partial Public Class Main_Settings
             Dim view = CType(Pset_Data_GridControl.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
             ' GetRowCellValue returns Object and is converted implicitly here. A null ID or
             ' Pset_Type cell makes the conversion to Integer throw.
-            Settings_Current_Pset_ID = view.GetRowCellValue(CType(Pset_Data_GridControl.MainView, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedRowHandle, "ID")
+            Settings_Current_Pset_ID = view.GetRowCellValue(CType(Pset_Data_GridControl.MainView, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedRowHandle, "Pset_ID")
             Settings_Current_Pset_Name = view.GetRowCellValue(CType(Pset_Data_GridControl.MainView, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedRowHandle, "Pset_Name").ToString
             Settings_Current_Pset_Type = view.GetRowCellValue(CType(Pset_Data_GridControl.MainView, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedRowHandle, "Pset_Type")
             ' The ID is copied before the dialog opens, so refocusing afterwards uses the row that
@@ -207,7 +207,7 @@ Partial Public Class Main_Settings
 
         'Remove the Pset IDs that exist in the database
         For R As Integer = 0 To Settings_Pset_DataTable.Rows.Count - 1
-            Dim Row_Pset_ID As String = Settings_Pset_DataTable.Rows(R).Item("ID").ToString
+            Dim Row_Pset_ID As String = Settings_Pset_DataTable.Rows(R).Item("Pset_ID").ToString
             Dim PSet_Name As String = Settings_Pset_DataTable.Rows(R).Item("Pset_Name").ToString
 
             ' Items are removed by their text, so an ID only disappears when its ToString matches

@@ -8,12 +8,12 @@ Partial Public Class Main_Settings
 
 #Region "添加/删除検査設備"
     ''' <summary>
-    ''' Renames only when exactly one row has this 編号; no match or several matches returns False and
+    ''' Renames only when exactly one row has this Device_ID; no match or several matches returns False and
     ''' changes nothing.
     ''' </summary>
     Private Function Change_Device_Name(ByVal table As DataTable, ByVal Device_ID As Integer, ByVal New_Device_Name As String) As Boolean
         Try
-            Dim device As DataRow() = table.Select("編号 = " & Device_ID.ToString)
+            Dim device As DataRow() = table.Select("Device_ID = " & Device_ID.ToString)
             If device.Length = 1 Then
                 device(0).Item(2) = New_Device_Name
                 Return True
@@ -70,7 +70,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     Private Sub Delete_Device_Data(ByVal table As DataTable, ByVal ID As Integer)
         Try
-            Dim device As DataRow() = table.Select("編号 = " & ID.ToString)
+            Dim device As DataRow() = table.Select("Device_ID = " & ID.ToString)
             If device.Length = 1 Then
                 table.Rows.Remove(device(0))
 
@@ -104,7 +104,7 @@ Partial Public Class Main_Settings
         Dim suitable As Boolean
         Try
             ' Columns 0, 1 and 2 take ID, type and name; when no row matches, nothing is written.
-            Dim device As DataRow() = table.Select("編号 = " & ID.ToString)
+            Dim device As DataRow() = table.Select("Device_ID = " & ID.ToString)
             suitable = device.Length > 0
             If suitable = True Then
                 device(0).Item(0) = ID
@@ -120,7 +120,7 @@ Partial Public Class Main_Settings
     End Sub
 
     ''' <summary>
-    ''' Renumbers 編号 as 1..n in the order Select returns the rows, so IDs 1, 3, 4 become 1, 2, 3. An
+    ''' Renumbers Device_ID as 1..n in the order Select returns the rows, so IDs 1, 3, 4 become 1, 2, 3. An
     ''' empty table is left as is.
     ''' </summary>
     Private Sub Device_ID_Check()
@@ -136,7 +136,7 @@ Partial Public Class Main_Settings
         tool_Num = total_num - 1
         If suiable = True Then
             For i As Integer = 0 To tool_Num
-                rows1(i).Item("編号") = i + 1
+                rows1(i).Item("Device_ID") = i + 1
             Next
         Else : Exit Sub
         End If
@@ -149,14 +149,14 @@ Partial Public Class Main_Settings
 
         ' A failed Open is swallowed, and the state check below then skips the query, so the
         ' caller gets an empty DataTable.
-        Using SQLite_Connection As New SQLiteConnection(String.Concat("Data Source = ", Settings_Path, ";Version = 3;"))
+        Using SQLite_Connection As New SQLiteConnection(String.Concat("Data Source = ", Settings_Path, "Settings.db;Version = 3;"))
             Try
                 SQLite_Connection.Open()
             Catch ex As Exception : End Try
 
             Dim Is_Open As Boolean = SQLite_Connection.State = ConnectionState.Open
             If Is_Open = True Then
-                Dim Query As String = "select * from [Settings_Device] order by 編号"
+                Dim Query As String = "SELECT * FROM Tool"
                 Using SQLite_DataAdapter As New SQLiteDataAdapter
                     Using Data_Set As New DataSet
 

@@ -122,12 +122,12 @@ Partial Public Class Main_Settings
 
                 ' Both the stored step name and the tree's Name cell take the trimmed Description
                 ' just placed in the button edit, not the Value.
-                Step_Single_Data_Transfer(varProfileIndex, varStepIndex, "StepName", CStr(Step_Choose_ButtonEdit.Text).Trim)
+                Step_Single_Data_Transfer(varProfileIndex, varStepIndex, "Step_Name", CStr(Step_Choose_ButtonEdit.Text).Trim)
 
                 varSelectTreeListView.SetFocusedNodeCellValue("Name", CStr(Step_Choose_ButtonEdit.Text).Trim)
             End If
 
-            Step_Single_Data_Transfer(varProfileIndex, varStepIndex, "StepPresetName",
+            Step_Single_Data_Transfer(varProfileIndex, varStepIndex, "Step_Properties",
                                       varSelectStep.Value.ToString)
         End If
 
@@ -158,7 +158,7 @@ Partial Public Class Main_Settings
                 ' Work time and over-time action share one key as "time,index", for example
                 ' "00:05:00,1", with -1 when no action is chosen. Both Leave handlers write the
                 ' pair, so leaving either field saves both.
-                Step_Single_Data_Transfer(varLatestRowIndex, varLatestRowStepIndex, "Step work time",
+                Step_Single_Data_Transfer(varLatestRowIndex, varLatestRowStepIndex, "Step_Work_Time",
                                           varTimeSpanEdit.EditValue.ToString & "," & Step_Over_Time_Action_ComboBoxEdit.SelectedIndex.ToString)
             End If
         End If
@@ -179,7 +179,7 @@ Partial Public Class Main_Settings
                 varLatestStepProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("Index").ToString())
                 varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("Index").ToString())
 
-                Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "Step work time",
+                Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "Step_Work_Time",
                                           Step_Work_Time_TimeSpanEdit.EditValue.ToString & "," & varComboBoxEdit.SelectedIndex.ToString)
             End If
         End If
@@ -202,7 +202,7 @@ Partial Public Class Main_Settings
 
                 ' The finish delay is stored as TimeSpan text alone. EditValue must not be
                 ' Nothing.
-                Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "Finish Delay", varTimeSpanEdit.EditValue.ToString())
+                Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "Step_Finish_Delay", varTimeSpanEdit.EditValue.ToString())
             End If
         End If
     End Sub
@@ -223,7 +223,7 @@ Partial Public Class Main_Settings
                 varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("Index").ToString())
 
                 ' The signal is stored as the combo index, or -1 when nothing is selected.
-                Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "DataExportSignal", varComboBoxEdit.SelectedIndex.ToString())
+                Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "Step_Data_Export_Signal", varComboBoxEdit.SelectedIndex.ToString())
             End If
         End If
     End Sub

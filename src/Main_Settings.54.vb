@@ -34,7 +34,7 @@ Partial Public Class Main_Settings
             ' The signal is read back however the dialog was closed.
             Settings_Step_Start_Signal = Step_Socket_Tray_Setting.Step_Start_Signal
 
-            Step_Single_Data_Transfer(Work_Index, Step_Type_Index, "Step_Start_Signal_Load_Text", Settings_Step_Start_Signal)
+            Step_Single_Data_Transfer(Work_Index, Step_Type_Index, "Step_Start_Signal", Settings_Step_Start_Signal)
 
         End If
 
@@ -129,7 +129,7 @@ Partial Public Class Main_Settings
 
                 Work_Index = CType(selected_node.ParentNode.GetValue("Step_Selected_Text_Column").ToString, Integer)
                 Step_Type_Index = CType(selected_node.GetValue("Step_Selected_Text_Column").ToString, Integer)
-                Step_Single_Data_Transfer(Work_Index, Step_Type_Index, "Step_Audio_Load_Text", Settings_Step_Audio)
+                Step_Single_Data_Transfer(Work_Index, Step_Type_Index, "Step_Audio", Settings_Step_Audio)
 
             End If
         End If
@@ -166,9 +166,9 @@ Partial Public Class Main_Settings
         If Selected_Row_Status = True Then
 
             User_Data_Edit_View = CType(User_Data_GridView, GridView)
-            Settings_Current_User_ID = CType(User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "ID_Column"), Integer)
-            Settings_Current_User_Name = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "Name_Column").ToString
-            Settings_Current_User_Type = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "Type_Column").ToString
+            Settings_Current_User_ID = CType(User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "User_ID"), Integer)
+            Settings_Current_User_Name = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "User_Name").ToString
+            Settings_Current_User_Type = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "User_Role").ToString
             Edit_User_ID = Settings_Current_User_ID
 
             Edit_Role = Current_User_Role
@@ -225,9 +225,9 @@ Partial Public Class Main_Settings
         If Selected_Row_Status = True Then
 
             User_Data_Edit_View = CType(Me.User_Data_GridView, GridView)
-            Settings_Current_User_ID = CType(User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "ID_Column"), Integer)
-            Settings_Current_User_Name = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "Name_Column").ToString
-            Settings_Current_User_Type = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "Type_Column").ToString
+            Settings_Current_User_ID = CType(User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "User_ID"), Integer)
+            Settings_Current_User_Name = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "User_Name").ToString
+            Settings_Current_User_Type = User_Data_Edit_View.GetRowCellValue(User_Data_Edit_View.FocusedRowHandle, "User_Role").ToString
 
             Message_Box_Args = New XtraMessageBoxArgs
 

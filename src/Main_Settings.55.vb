@@ -30,11 +30,11 @@ Partial Public Class Main_Settings
 
                 ' ID, name and role are read again from the focused row once the copy is
                 ' confirmed.
-                Settings_Current_User_ID = CInt(Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "ID"))
+                Settings_Current_User_ID = CInt(Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "User_ID"))
 
-                Settings_Current_User_Name = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "Name").ToString
+                Settings_Current_User_Name = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "User_Name").ToString
 
-                Settings_Current_User_Type = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "Role").ToString
+                Settings_Current_User_Type = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "User_Role").ToString
 
                 ' The new ID is the row count plus one, e.g. 5 rows give ID 6, which assumes
                 ' existing IDs run 1 to n without gaps.
@@ -114,9 +114,9 @@ Partial Public Class Main_Settings
 
         ' Keeps the current user fields in step with the focused row; rename, copy and the dialog
         ' read them.
-        Settings_Current_User_ID = CInt(Settings_User_GridView.GetRowCellValue(e.FocusedRowHandle, "ID"))
-        Settings_Current_User_Name = Settings_User_GridView.GetRowCellValue(e.FocusedRowHandle, "Name").ToString
-        Settings_Current_User_Type = Settings_User_GridView.GetRowCellValue(e.FocusedRowHandle, "Role").ToString
+        Settings_Current_User_ID = CInt(Settings_User_GridView.GetRowCellValue(e.FocusedRowHandle, "User_ID"))
+        Settings_Current_User_Name = Settings_User_GridView.GetRowCellValue(e.FocusedRowHandle, "User_Name").ToString
+        Settings_Current_User_Type = Settings_User_GridView.GetRowCellValue(e.FocusedRowHandle, "User_Role").ToString
 
     End Sub
 
@@ -129,9 +129,9 @@ Partial Public Class Main_Settings
 
             Dim Settings_User_GridView = CType(sender, GridView)
 
-            Settings_Current_User_ID = CInt(Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "ID"))
-            Settings_Current_User_Name = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "Name").ToString
-            Settings_Current_User_Type = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "Role").ToString
+            Settings_Current_User_ID = CInt(Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "User_ID"))
+            Settings_Current_User_Name = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "User_Name").ToString
+            Settings_Current_User_Type = Settings_User_GridView.GetRowCellValue(Settings_User_GridView.FocusedRowHandle, "User_Role").ToString
 
             Dim User_Management_Form_ID = Settings_Current_User_ID
 

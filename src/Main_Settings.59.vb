@@ -82,7 +82,7 @@ Partial Public Class Main_Settings
                     Dim Destination_Settings_File_Path As String
                     Dim Target_Settings_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Device_Data_To_Database(Settings_Device_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Device", Settings_Device_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(1) = True
                     Else
@@ -108,7 +108,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Tool_Data_To_Database(Settings_Tool_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Tool", Settings_Tool_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(2) = True
                     Else
@@ -131,7 +131,7 @@ Partial Public Class Main_Settings
                     ' Socket data uses flag 21 even though it is stored third. Flags are tied to a
                     ' category, not to the position of its store call, so moving a block must not
                     ' renumber its index.
-                    Temp_DataBase_Store_Boolean = Store_Socket_Data_To_Database(Settings_Socket_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Socket_Data", Settings_Socket_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(21) = True
                     Else
@@ -151,7 +151,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Barcode_Scanner_Store_Success = Store_Barcode_Scanner_Data_To_Database(Settings_Barcode_Scanner_DataTable)
+                    Barcode_Scanner_Store_Success = Store_Settings_Table("Barcode_Scanner", Settings_Barcode_Scanner_DataTable)
                     If Barcode_Scanner_Store_Success = True Then
                         Store_Signal(3) = True
                     Else
@@ -171,7 +171,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Card_Reader_Store_Success = Store_Card_Reader_Data_To_Database(Settings_Card_Reader_DataTable)
+                    Card_Reader_Store_Success = Store_Settings_Table("Card_Reader", Settings_Card_Reader_DataTable)
                     If Card_Reader_Store_Success = True Then
                         Store_Signal(4) = True
                     Else
@@ -191,7 +191,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    IO_Box_Store_Success = Store_IO_Box_Data_To_Database(Settings_IO_Box_DataTable)
+                    IO_Box_Store_Success = Store_Settings_Table("IO_Box", Settings_IO_Box_DataTable)
                     If IO_Box_Store_Success = True Then
                         Store_Signal(5) = True
                     Else
@@ -211,7 +211,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    protocol_Module_Store_Success = Store_Protocol_Module_Data_To_Database(Settings_Protocol_Module_DataTable)
+                    protocol_Module_Store_Success = Store_Settings_Table("Protocol", Settings_Protocol_Module_DataTable)
                     If protocol_Module_Store_Success = True Then
                         Store_Signal(6) = True
                     Else
@@ -232,7 +232,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' Position module data uses flag 8. Flag 7 is skipped in both store sequences.
-                    Store_Database_Data_Success = Store_Position_Module_Data_To_Database(Settings_Position_Module_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Position_Module", Settings_Position_Module_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(8) = True
                     Else
@@ -252,7 +252,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Station_Data_To_Database(Settings_Station_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Station", Settings_Station_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(9) = True
                     Else
@@ -280,7 +280,7 @@ Partial Public Class Main_Settings
                     ' deleted.
                     Pset_DataTable = Settings_Pset_DataTable.Copy
                     Pset_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Pset_Data_To_Database(Pset_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Pset", Pset_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(10) = True
                     Else
@@ -300,7 +300,7 @@ Partial Public Class Main_Settings
                     Dim Temp_Current_Settings_Path As String
                     Dim Temp_After_Setings_Path As String
 
-                    Store_Barcode_Rule_Data_To_Database_Is_Success = Store_Barcode_Rule_Data_To_Database(Settings_Barcode_DataTable)
+                    Store_Barcode_Rule_Data_To_Database_Is_Success = Store_Settings_Table("Barcode_Rule", Settings_Barcode_DataTable)
                     If Store_Barcode_Rule_Data_To_Database_Is_Success = True Then
                         Store_Signal(11) = True
                     Else
@@ -325,7 +325,7 @@ Partial Public Class Main_Settings
                     ' the order the screen shows has no effect on the stored row order.
                     Temp_Show_DataTable = Settings_Hotspot_DataTable.Copy
                     Temp_Show_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Hotspot_Data_To_Database(Temp_Show_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Hotspot", Temp_Show_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(12) = True
                     Else
@@ -350,7 +350,7 @@ Partial Public Class Main_Settings
                     ' table's sort and filter are not touched.
                     Job_DataTable = Settings_Job_DataTable.Copy
                     Job_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Job_Data_To_Database(Job_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Job", Job_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(13) = True
                     Else
@@ -375,7 +375,7 @@ Partial Public Class Main_Settings
                     ' Hotspot and Job.
                     Step_DataTable = Settings_Step_DataTable.Copy
                     Step_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Step_Data_To_Database(Step_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Step", Step_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(14) = True
                     Else
@@ -396,7 +396,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' Remote database settings use flag 15 in both modes.
-                    Remote_Database_Store_Success = Store_Remote_DataBase_Data_To_Database(Settings_Remote_DataBase_DataTable)
+                    Remote_Database_Store_Success = Store_Settings_Table("Remote_DataBase", Settings_Remote_DataBase_DataTable)
                     If Remote_Database_Store_Success = True Then
                         Store_Signal(15) = True
                     Else
@@ -417,7 +417,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' Local database settings use flag 16 in both modes.
-                    Local_Database_Store_Success = Store_Local_DataBase_Data_To_Database(Settings_Local_DataBase_DataTable)
+                    Local_Database_Store_Success = Store_Settings_Table("Local_DataBase", Settings_Local_DataBase_DataTable)
                     If Local_Database_Store_Success = True Then
                         Store_Signal(16) = True
                     Else
@@ -437,7 +437,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Store_Database_Data_Success = Store_Tower_Light_Data_To_Database(Settings_Tower_Light_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Tower_Light", Settings_Tower_Light_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(17) = True
                     Else
@@ -457,7 +457,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Measure_Module_Data_To_Database(Settings_Measure_Module_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Measure_Module", Settings_Measure_Module_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(18) = True
                     Else
@@ -477,7 +477,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Store_Database_Data_Success = Store_Socket_Tray_Data_To_Database(Settings_Socket_Tray_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Socket_Tray", Settings_Socket_Tray_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(19) = True
                     Else
@@ -498,7 +498,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' ASD data uses flag 20. The name is used as it stands.
-                    Store_Database_Data_Success = Store_ASD_Data_To_Database(Settings_ASD_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("ASD", Settings_ASD_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(20) = True
                     Else
@@ -520,7 +520,7 @@ Partial Public Class Main_Settings
 
                     ' Vision data uses flag 22. It follows ASD in the store order, although socket
                     ' data took flag 21 earlier.
-                    Temp_DataBase_Store_Boolean = Store_Vision_Data_To_Database(Settings_Vision_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Vision", Settings_Vision_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(22) = True
                     Else
@@ -542,7 +542,7 @@ Partial Public Class Main_Settings
 
                     ' This block stores the audio table and sets flag 23. It is the last category
                     ' in mode 0, so no pause follows it.
-                    Warning_Box_Store_Success = Store_Audio_Data_To_Database(Settings_Audio_DataTable)
+                    Warning_Box_Store_Success = Store_Settings_Table("Audio", Settings_Audio_DataTable)
                     If Warning_Box_Store_Success = True Then
                         Store_Signal(23) = True
                     Else
@@ -564,7 +564,7 @@ Partial Public Class Main_Settings
                     Dim Operate_Current_File_Path As String
                     Dim Operate_After_File_Path As String
 
-                    Store_Database_Data_Success = Store_User_Data_To_Database(Settings_User_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Users", Settings_User_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(0) = True
                     Else
@@ -586,7 +586,7 @@ Partial Public Class Main_Settings
                     Dim Operate_Current_File_Path As String
                     Dim Operate_After_File_Path As String
 
-                    Store_Database_Data_Success = Store_User_Data_To_Database(Settings_User_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Users", Settings_User_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(0) = True
                     Else
@@ -608,7 +608,7 @@ Partial Public Class Main_Settings
                     Dim Destination_Settings_File_Path As String
                     Dim Target_Settings_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Device_Data_To_Database(Settings_Device_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Device", Settings_Device_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(1) = True
                     Else
@@ -628,7 +628,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Tool_Data_To_Database(Settings_Tool_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Tool", Settings_Tool_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(2) = True
                     Else
@@ -649,7 +649,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' Socket data again uses flag 21 in third position, the same as in mode 0.
-                    Temp_DataBase_Store_Boolean = Store_Socket_Data_To_Database(Settings_Socket_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Socket_Data", Settings_Socket_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(21) = True
                     Else
@@ -669,7 +669,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Barcode_Scanner_Store_Success = Store_Barcode_Scanner_Data_To_Database(Settings_Barcode_Scanner_DataTable)
+                    Barcode_Scanner_Store_Success = Store_Settings_Table("Barcode_Scanner", Settings_Barcode_Scanner_DataTable)
                     If Barcode_Scanner_Store_Success = True Then
                         Store_Signal(3) = True
                     Else
@@ -689,7 +689,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Card_Reader_Store_Success = Store_Card_Reader_Data_To_Database(Settings_Card_Reader_DataTable)
+                    Card_Reader_Store_Success = Store_Settings_Table("Card_Reader", Settings_Card_Reader_DataTable)
                     If Card_Reader_Store_Success = True Then
                         Store_Signal(4) = True
                     Else
@@ -709,7 +709,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    IO_Box_Store_Success = Store_IO_Box_Data_To_Database(Settings_IO_Box_DataTable)
+                    IO_Box_Store_Success = Store_Settings_Table("IO_Box", Settings_IO_Box_DataTable)
                     If IO_Box_Store_Success = True Then
                         Store_Signal(5) = True
                     Else
@@ -729,7 +729,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    protocol_Module_Store_Success = Store_Protocol_Module_Data_To_Database(Settings_Protocol_Module_DataTable)
+                    protocol_Module_Store_Success = Store_Settings_Table("Protocol", Settings_Protocol_Module_DataTable)
                     If protocol_Module_Store_Success = True Then
                         Store_Signal(6) = True
                     Else
@@ -750,7 +750,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' Position module data again uses flag 8. Flag 7 stays unused.
-                    Store_Database_Data_Success = Store_Position_Module_Data_To_Database(Settings_Position_Module_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Position_Module", Settings_Position_Module_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(8) = True
                     Else
@@ -770,7 +770,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Station_Data_To_Database(Settings_Station_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Station", Settings_Station_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(9) = True
                     Else
@@ -794,7 +794,7 @@ Partial Public Class Main_Settings
                     ' This is the same copy and unsorted ToTable step used for Pset in mode 0.
                     Pset_DataTable = Settings_Pset_DataTable.Copy
                     Pset_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Pset_Data_To_Database(Pset_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Pset", Pset_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(10) = True
                     Else
@@ -815,7 +815,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' This stores the same barcode rule table as mode 0 and sets flag 11.
-                    Store_Database_Data_Success = Store_Barcode_Rule_Data_To_Database(Settings_Barcode_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Barcode_Rule", Settings_Barcode_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(11) = True
                     Else
@@ -839,7 +839,7 @@ Partial Public Class Main_Settings
                     ' This is the same copy and unsorted ToTable step used for Hotspot in mode 0.
                     Temp_Show_DataTable = Settings_Hotspot_DataTable.Copy
                     Temp_Show_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Hotspot_Data_To_Database(Temp_Show_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Hotspot", Temp_Show_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(12) = True
                     Else
@@ -863,7 +863,7 @@ Partial Public Class Main_Settings
                     ' This is the same copy and unsorted ToTable step used for Job in mode 0.
                     Job_DataTable = Settings_Job_DataTable.Copy
                     Job_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Job_Data_To_Database(Job_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Job", Job_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(13) = True
                     Else
@@ -887,7 +887,7 @@ Partial Public Class Main_Settings
                     ' This is the same copy and unsorted ToTable step used for Step in mode 0.
                     Step_DataTable = Settings_Step_DataTable.Copy
                     Step_DataTable.DefaultView.Sort = ""
-                    Store_Data_Is_Success = Store_Step_Data_To_Database(Step_DataTable.DefaultView.ToTable)
+                    Store_Data_Is_Success = Store_Settings_Table("Step", Step_DataTable.DefaultView.ToTable)
                     If Store_Data_Is_Success = True Then
                         Store_Signal(14) = True
                     Else
@@ -907,7 +907,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Remote_DataBase_Data_To_Database(Settings_Remote_DataBase_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Remote_DataBase", Settings_Remote_DataBase_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(15) = True
                     Else
@@ -927,7 +927,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Local_DataBase_Data_To_Database(Settings_Local_DataBase_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Local_DataBase", Settings_Local_DataBase_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(16) = True
                     Else
@@ -947,7 +947,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Store_Database_Data_Success = Store_Tower_Light_Data_To_Database(Settings_Tower_Light_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("Tower_Light", Settings_Tower_Light_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(17) = True
                     Else
@@ -967,7 +967,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Measure_Module_Data_To_Database(Settings_Measure_Module_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Measure_Module", Settings_Measure_Module_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(18) = True
                     Else
@@ -987,7 +987,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Temp_DataBase_Store_Boolean = Store_Socket_Tray_Data_To_Database(Settings_Socket_Tray_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Socket_Tray", Settings_Socket_Tray_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(19) = True
                     Else
@@ -1007,7 +1007,7 @@ Partial Public Class Main_Settings
                     Dim Current_File_Path As String
                     Dim After_File_Path As String
 
-                    Store_Database_Data_Success = Store_ASD_Data_To_Database(Settings_ASD_DataTable)
+                    Store_Database_Data_Success = Store_Settings_Table("ASD", Settings_ASD_DataTable)
                     If Store_Database_Data_Success = True Then
                         Store_Signal(20) = True
                     Else
@@ -1028,7 +1028,7 @@ Partial Public Class Main_Settings
                     Dim After_File_Path As String
 
                     ' Vision data again uses flag 22, after ASD at flag 20.
-                    Temp_DataBase_Store_Boolean = Store_Vision_Data_To_Database(Settings_Vision_DataTable)
+                    Temp_DataBase_Store_Boolean = Store_Settings_Table("Vision", Settings_Vision_DataTable)
                     If Temp_DataBase_Store_Boolean = True Then
                         Store_Signal(22) = True
                     Else
@@ -1050,7 +1050,7 @@ Partial Public Class Main_Settings
 
                     ' Audio data sets flag 23 and is the last category in mode 2, so no pause
                     ' follows it.
-                    Warning_Box_Store_Success = Store_Audio_Data_To_Database(Settings_Audio_DataTable)
+                    Warning_Box_Store_Success = Store_Settings_Table("Audio", Settings_Audio_DataTable)
                     If Warning_Box_Store_Success = True Then
                         Store_Signal(23) = True
                     Else
@@ -1066,8 +1066,9 @@ Partial Public Class Main_Settings
         End Select
 
         ' Every early exit above returns before reaching this line. This line reads e.Result only
-        ' on a run in which no store reported failure.
-        Store_Result = CInt(e.Result.ToString)
+        ' on a run in which no store reported failure; no store sets it, so it is the argument
+        ' the save passed (0).
+        Store_Result = CInt(If(e.Result, e.Argument).ToString)
         ' The code is remapped as follows: 0 becomes 1, 1 becomes 2, and any other value is passed
         ' to the completion handler unchanged.
         Select Case Store_Result

@@ -10,39 +10,46 @@ Partial Public Class Main_Settings
 
     ''' <summary>
     ''' User_Settings_Signal picks the set: 0 copies the settings files, 1 the database, 2 both, and
-    ''' any other value copies nothing. A missing source file throws and stops the copy, leaving
-    ''' earlier files already copied.
+    ''' any other value copies nothing. Settings.db (every settings table) is in each set; a source
+    ''' file that is not there is left out.
     ''' </summary>
     Private Sub Settings_File_Copy(Origin_Address As String, Target_Address As String)
         Select Case User_Settings_Signal
             Case 0
-                FileCopy(Origin_Address & "\DataSetting.txt", Target_Address & "\DataSetting.txt")
-                FileCopy(Origin_Address & "\Machine.txt", Target_Address & "\Machine.txt")
-                FileCopy(Origin_Address & "\Motion.ini", Target_Address & "\Motion.ini")
-                FileCopy(Origin_Address & "\PartDate.txt", Target_Address & "\PartDate.txt")
-                FileCopy(Origin_Address & "\Settings.txt", Target_Address & "\Settings.txt")
-                FileCopy(Origin_Address & "\SSCR_Path.txt", Target_Address & "\SSCR_Path.txt")
-                FileCopy(Origin_Address & "\SystemCycleTime.ini", Target_Address & "\SystemCycleTime.ini")
-                FileCopy(Origin_Address & "\SystemSettingCycleTime.txt", Target_Address & "\SystemSettingCycleTime.txt")
-                FileCopy(Origin_Address & "\Vision.txt", Target_Address & "\Vision.txt")
-                FileCopy(Origin_Address & "\Settings_File_10.txt", Target_Address & "\Settings_File_10.txt")
-                FileCopy(Origin_Address & "\Settings_File_11.txt", Target_Address & "\Settings_File_11.txt")
+                Copy_If_Exists(Origin_Address & "\Settings.db", Target_Address & "\Settings.db")
+                Copy_If_Exists(Origin_Address & "\DataSetting.txt", Target_Address & "\DataSetting.txt")
+                Copy_If_Exists(Origin_Address & "\Machine.txt", Target_Address & "\Machine.txt")
+                Copy_If_Exists(Origin_Address & "\Motion.ini", Target_Address & "\Motion.ini")
+                Copy_If_Exists(Origin_Address & "\PartDate.txt", Target_Address & "\PartDate.txt")
+                Copy_If_Exists(Origin_Address & "\Settings.txt", Target_Address & "\Settings.txt")
+                Copy_If_Exists(Origin_Address & "\SSCR_Path.txt", Target_Address & "\SSCR_Path.txt")
+                Copy_If_Exists(Origin_Address & "\SystemCycleTime.ini", Target_Address & "\SystemCycleTime.ini")
+                Copy_If_Exists(Origin_Address & "\SystemSettingCycleTime.txt", Target_Address & "\SystemSettingCycleTime.txt")
+                Copy_If_Exists(Origin_Address & "\Vision.txt", Target_Address & "\Vision.txt")
+                Copy_If_Exists(Origin_Address & "\Settings_File_10.txt", Target_Address & "\Settings_File_10.txt")
+                Copy_If_Exists(Origin_Address & "\Settings_File_11.txt", Target_Address & "\Settings_File_11.txt")
             Case 1
-                FileCopy(Origin_Address & "\TELVIRIX_Gateway.db", Target_Address & "\TELVIRIX_Gateway.db")
+                Copy_If_Exists(Origin_Address & "\Settings.db", Target_Address & "\Settings.db")
+                Copy_If_Exists(Origin_Address & "\TELVIRIX_Gateway.db", Target_Address & "\TELVIRIX_Gateway.db")
             Case 2
-                FileCopy(Origin_Address & "\TELVIRIX_Gateway.db", Target_Address & "\TELVIRIX_Gateway.db")
-                FileCopy(Origin_Address & "\DataSetting.txt", Target_Address & "\DataSetting.txt")
-                FileCopy(Origin_Address & "\Machine.txt", Target_Address & "\Machine.txt")
-                FileCopy(Origin_Address & "\Motion.ini", Target_Address & "\Motion.ini")
-                FileCopy(Origin_Address & "\PartDate.txt", Target_Address & "\PartDate.txt")
-                FileCopy(Origin_Address & "\Settings.txt", Target_Address & "\Settings.txt")
-                FileCopy(Origin_Address & "\SSCR_Path.txt", Target_Address & "\SSCR_Path.txt")
-                FileCopy(Origin_Address & "\SystemCycleTime.ini", Target_Address & "\SystemCycleTime.ini")
-                FileCopy(Origin_Address & "\SystemSettingCycleTime.txt", Target_Address & "\SystemSettingCycleTime.txt")
-                FileCopy(Origin_Address & "\Vision.txt", Target_Address & "\Vision.txt")
-                FileCopy(Origin_Address & "\Settings_File_10.txt", Target_Address & "\Settings_File_10.txt")
-                FileCopy(Origin_Address & "\Settings_File_11.txt", Target_Address & "\Settings_File_11.txt")
+                Copy_If_Exists(Origin_Address & "\Settings.db", Target_Address & "\Settings.db")
+                Copy_If_Exists(Origin_Address & "\TELVIRIX_Gateway.db", Target_Address & "\TELVIRIX_Gateway.db")
+                Copy_If_Exists(Origin_Address & "\DataSetting.txt", Target_Address & "\DataSetting.txt")
+                Copy_If_Exists(Origin_Address & "\Machine.txt", Target_Address & "\Machine.txt")
+                Copy_If_Exists(Origin_Address & "\Motion.ini", Target_Address & "\Motion.ini")
+                Copy_If_Exists(Origin_Address & "\PartDate.txt", Target_Address & "\PartDate.txt")
+                Copy_If_Exists(Origin_Address & "\Settings.txt", Target_Address & "\Settings.txt")
+                Copy_If_Exists(Origin_Address & "\SSCR_Path.txt", Target_Address & "\SSCR_Path.txt")
+                Copy_If_Exists(Origin_Address & "\SystemCycleTime.ini", Target_Address & "\SystemCycleTime.ini")
+                Copy_If_Exists(Origin_Address & "\SystemSettingCycleTime.txt", Target_Address & "\SystemSettingCycleTime.txt")
+                Copy_If_Exists(Origin_Address & "\Vision.txt", Target_Address & "\Vision.txt")
+                Copy_If_Exists(Origin_Address & "\Settings_File_10.txt", Target_Address & "\Settings_File_10.txt")
+                Copy_If_Exists(Origin_Address & "\Settings_File_11.txt", Target_Address & "\Settings_File_11.txt")
         End Select
+    End Sub
+    ''' <summary>Copies a settings file when it is there; the folders hold only the files the station uses.</summary>
+    Private Shared Sub Copy_If_Exists(Origin_File As String, Target_File As String)
+        If IO.File.Exists(Origin_File) Then FileCopy(Origin_File, Target_File)
     End Sub
     Private Function Store_User_Data_To_Database(table As DataTable) As Boolean
         Dim status As Boolean

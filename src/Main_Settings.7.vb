@@ -27,7 +27,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     Private Function Read_Tool_Driver_From_DB() As String()
         Dim _ret() As String
-        Dim Connection_String As String = "Data Source=" & Application.StartupPath & "\Settings.db;Version=3;"
+        Dim Connection_String As String = "Data Source=" & Application.StartupPath & "\HMI_Database.db;Version=3;"
         Dim TELVIRIX_DB As New SQLiteConnection(Connection_String)
 
         ' An open failure is ignored here and shows up below only as a connection that is not
@@ -40,7 +40,7 @@ Partial Public Class Main_Settings
         Dim Is_Open As Boolean = TELVIRIX_DB.State = ConnectionState.Open
 
         If Is_Open = True Then
-            Dim sql As String = "SELECT Tool_Driver_Name FROM Tool_Driver_Setting_Table"
+            Dim sql As String = "SELECT Tool_Driver_Name FROM Tool_Driver_Table"
             Dim ds As New DataSet
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(sql, TELVIRIX_DB)
@@ -112,7 +112,7 @@ Partial Public Class Main_Settings
         Dim ret As DataTable
 
         ret = New DataTable
-        Dim Connection_String As String = "Data Source=" & Settings_Path & ";Version=3;"
+        Dim Connection_String As String = "Data Source=" & Settings_Path & "Settings.db;Version=3;"
         Dim TELVIRIX_DB As New SQLiteConnection(Connection_String)
 
         Try
@@ -123,7 +123,7 @@ Partial Public Class Main_Settings
         Dim Is_Open As Boolean = TELVIRIX_DB.State = ConnectionState.Open
 
         If Is_Open = True Then
-            Dim Sql As String = "SELECT * FROM Socket_Setting_Table"
+            Dim Sql As String = "SELECT * FROM Socket_Data"
             Dim ds As New DataSet
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(Sql, TELVIRIX_DB)
@@ -156,7 +156,7 @@ Partial Public Class Main_Settings
     Private Function Read_Barcode_Scanner_Data_From_DB() As DataTable
 
         Dim ret As DataTable = New DataTable
-        Dim Connection_String As String = "Data Source=" & Settings_Path & ";Version=3;"
+        Dim Connection_String As String = "Data Source=" & Settings_Path & "Settings.db;Version=3;"
         Dim TELVIRIX_DB As New SQLiteConnection(Connection_String)
 
         Try
@@ -167,7 +167,7 @@ Partial Public Class Main_Settings
         Dim Is_Open As Boolean = TELVIRIX_DB.State = ConnectionState.Open
 
         If Is_Open = True Then
-            Dim Sql As String = "SELECT * FROM Barcode_Scanner_Setting_Table"
+            Dim Sql As String = "SELECT * FROM Barcode_Scanner"
             Dim ds As New DataSet
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(Sql, TELVIRIX_DB)

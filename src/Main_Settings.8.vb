@@ -18,7 +18,7 @@ Partial Public Class Main_Settings
         If contains_backslash Then
             Name = Name.Replace("\", "\\")
         End If
-        Dim row_search As DataRow() = table.Select("""" & Name & """")
+        Dim row_search As DataRow() = table.Select("Name = '" & Name.Replace("'", "''") & "'")
         ' Only an exact single match is removed; zero or several matches leave the table
         ' unchanged.
         Dim done As Boolean = row_search.Length = 1
@@ -129,7 +129,7 @@ Partial Public Class Main_Settings
     Private Function Read_Card_Reader_Data_From_DB() As DataTable
         Dim result As DataTable = New DataTable
         ' The path is quoted inside the connection string so folders with spaces still work.
-        Dim TELVIRIX_Connection_String As String = "Data Source = """ & Settings_Path & "\Settings.db"""
+        Dim TELVIRIX_Connection_String As String = "Data Source = " & Settings_Path & "Settings.db"
         Dim SQLConnect As New SQLiteConnection(TELVIRIX_Connection_String)                                       'Connection to the database
         Dim SQL As String
         SQL = "SELECT * FROM Card_Reader"
@@ -163,7 +163,7 @@ Partial Public Class Main_Settings
         If contains_backslash Then
             Name = Name.Replace("\", "\\")
         End If
-        Dim row_search As DataRow() = table.Select("""" & Name & """")
+        Dim row_search As DataRow() = table.Select("Name = '" & Name.Replace("'", "''") & "'")
         Dim done As Boolean = row_search.Length = 1
 
         ' Zero or several matches both return the single-element array {"Failed"}, so callers must

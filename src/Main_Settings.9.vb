@@ -199,7 +199,7 @@ Partial Public Class Main_Settings
 
         result = New DataTable
         ' The database file is data.s3db inside Settings_Path.
-        sql_con = "Data Source=" & Settings_Path & "\" & "data.s3db;"
+        sql_con = "Data Source=" & Settings_Path & "Settings.db;"
         DBcon = New SQLiteConnection(sql_con)
         Try
             DBcon.Open()

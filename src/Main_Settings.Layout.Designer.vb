@@ -1051,17 +1051,17 @@ Partial Class Main_Settings
         Me.Hardware_Data_GridControl.MainView = Me.Hardware_Data_GridView
         Me.Hardware_Data_GridView.GridControl = Me.Hardware_Data_GridControl
         Me.Hardware_Data_GridView.Name = "Hardware_Data_GridView"
-        Me.ID_GridColumn.FieldName = "ID"
+        Me.ID_GridColumn.FieldName = "Device_ID"
         Me.ID_GridColumn.Caption = "ID"
         Me.ID_GridColumn.Name = "ID_GridColumn"
         Me.ID_GridColumn.Visible = True
         Me.ID_GridColumn.VisibleIndex = 0
-        Me.Hardware_Type_GridColumn.FieldName = "Settings_Device_Type"
+        Me.Hardware_Type_GridColumn.FieldName = "Device_Type"
         Me.Hardware_Type_GridColumn.Caption = "Settings Device Type"
         Me.Hardware_Type_GridColumn.Name = "Hardware_Type_GridColumn"
         Me.Hardware_Type_GridColumn.Visible = True
         Me.Hardware_Type_GridColumn.VisibleIndex = 1
-        Me.Hardware_Name_GridColumn.FieldName = "Name"
+        Me.Hardware_Name_GridColumn.FieldName = "Device_Name"
         Me.Hardware_Name_GridColumn.Caption = "Name"
         Me.Hardware_Name_GridColumn.Name = "Hardware_Name_GridColumn"
         Me.Hardware_Name_GridColumn.Visible = True
@@ -1078,17 +1078,17 @@ Partial Class Main_Settings
         Me.Pset_Data_GridControl.MainView = Me.Pset_Data_GridView
         Me.Pset_Data_GridView.GridControl = Me.Pset_Data_GridControl
         Me.Pset_Data_GridView.Name = "Pset_Data_GridView"
-        Me.Pset_ID_GridColumn.FieldName = "ID"
+        Me.Pset_ID_GridColumn.FieldName = "Pset_ID"
         Me.Pset_ID_GridColumn.Caption = "ID"
         Me.Pset_ID_GridColumn.Name = "Pset_ID_GridColumn"
         Me.Pset_ID_GridColumn.Visible = True
         Me.Pset_ID_GridColumn.VisibleIndex = 0
-        Me.Pset_Type_GridColumn.FieldName = "Type"
+        Me.Pset_Type_GridColumn.FieldName = "Pset_Type"
         Me.Pset_Type_GridColumn.Caption = "Type"
         Me.Pset_Type_GridColumn.Name = "Pset_Type_GridColumn"
         Me.Pset_Type_GridColumn.Visible = True
         Me.Pset_Type_GridColumn.VisibleIndex = 1
-        Me.Pset_Name_GridColumn.FieldName = "Name"
+        Me.Pset_Name_GridColumn.FieldName = "Pset_Name"
         Me.Pset_Name_GridColumn.Caption = "Name"
         Me.Pset_Name_GridColumn.Name = "Pset_Name_GridColumn"
         Me.Pset_Name_GridColumn.Visible = True
@@ -1104,17 +1104,17 @@ Partial Class Main_Settings
         Me.User_Data_GridControl.MainView = Me.User_Data_GridView
         Me.User_Data_GridView.GridControl = Me.User_Data_GridControl
         Me.User_Data_GridView.Name = "User_Data_GridView"
-        Me.UID_GridColumn.FieldName = "ID"
+        Me.UID_GridColumn.FieldName = "User_ID"
         Me.UID_GridColumn.Caption = "ID"
         Me.UID_GridColumn.Name = "UID_GridColumn"
         Me.UID_GridColumn.Visible = True
         Me.UID_GridColumn.VisibleIndex = 0
-        Me.User_Name_GridColumn.FieldName = "Name"
+        Me.User_Name_GridColumn.FieldName = "User_Name"
         Me.User_Name_GridColumn.Caption = "Name"
         Me.User_Name_GridColumn.Name = "User_Name_GridColumn"
         Me.User_Name_GridColumn.Visible = True
         Me.User_Name_GridColumn.VisibleIndex = 1
-        Me.User_Role_GridColumn.FieldName = "Role"
+        Me.User_Role_GridColumn.FieldName = "User_Role"
         Me.User_Role_GridColumn.Caption = "Role"
         Me.User_Role_GridColumn.Name = "User_Role_GridColumn"
         Me.User_Role_GridColumn.Visible = True
@@ -1662,6 +1662,8 @@ Partial Class Main_Settings
         Me.Add_Hardware_LayoutControl.Root = Me.Add_Hardware_Root
         Me.Add_Hardware_Root.GroupBordersVisible = False
         Me.Add_Hardware_Root.TextVisible = False
+        ' The device types in the order of the Add_Hardware_Confirm cases (0 tool ... 11 audio).
+        Me.Add_Hardware_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"Tool", "Barcode Scanner", "Card Reader", "IO Box", "Protocol Module", "位置模组", "Tower Light", "Measure Module", "Socket Tray", "ASD", "Vision", "播放器"})
         Me.Add_Hardware_LayoutControl.Controls.Add(Me.Add_Hardware_Type_ComboBoxEdit)
         Me.Add_Hardware_Type_ComboBoxEdit_LayoutControlItem.Control = Me.Add_Hardware_Type_ComboBoxEdit
         Me.Add_Hardware_Type_ComboBoxEdit_LayoutControlItem.Name = "Add_Hardware_Type_ComboBoxEdit_LayoutControlItem"

@@ -15,7 +15,8 @@ Partial Public Class Main_Settings
     ''' users, 1 users only, 2 users and everything (User_Settings_Signal).
     ''' </summary>
     Public Sub New(ByVal User_Name As String, ByVal User_Role As String, ByVal Mode As Integer)
-        rm = New System.Resources.ResourceManager(System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
+        ' The program's own language strings (TELVIRIX.Language), also when another program hosts this window.
+        rm = New System.Resources.ResourceManager(GetType(Main_Settings).Assembly.GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
 
         ' This call is required by the designer.
         InitializeComponent()
@@ -432,7 +433,7 @@ Partial Public Class Main_Settings
     Private Const Param_cmd_Properties As String = "Properties"
     Private Const Param_Samef As String = "''"
     Private Const Param_Pset As String = "Tower_Light"
-    Private Const Param_Measure_Module As String = "SELECT * FROM Measure_Data"
+    Private Const Param_Measure_Module As String = "SELECT * FROM Measure_Module"
     ''' <summary>What the readers return when no single row was found (callers test Length &gt; 1).</summary>
     Private Const Title_NA As String = ""
     Private Const Work_Station_Name As String = ""
@@ -447,7 +448,7 @@ Partial Public Class Main_Settings
             Return "Col" & Index.ToString
         End Get
     End Property
-    Private ReadOnly table_Name_Array() As String = {"Settings_Remote_DataBase"}
+    Private ReadOnly table_Name_Array() As String = {"Remote_DataBase"}
     Private Const SQL_Settings_Where_Value As String = "ID = 0"
     Private Const RW_DB_Path As String = "Settings.db"
 
@@ -456,6 +457,67 @@ Partial Public Class Main_Settings
         Public Const Device_Serial As String = "Device_Serial"
         Public Const Device_Inspection_Code As String = "Device_Inspection_Code"
     End Class
+#End Region
+
+#Region "Settings store"
+    ''' <summary>
+    ''' The save of one working table (docs/DATA_LAYOUT.md 2), in place of the store routines of
+    ''' Main_Settings.61-69: in After_Settings_Path\Settings.db the table's rows are deleted and every
+    ''' row of the working table is inserted, the working table's columns as parameters, in one
+    ''' transaction. Working columns the table lacks (grid helpers such as RowID) are left out. The
+    ''' table's marker file, which the runtime screen looks for before it reads the table, is written.
+    ''' </summary>
+    Private Function Store_Settings_Table(Table_Name As String, table As DataTable) As Boolean
+        If table Is Nothing Then Return False
+        Dim Settings_File As String = After_Settings_Path & "Settings.db"
+        Try
+            If Not File.Exists(Settings_File) AndAlso File.Exists(Settings_Path & "Settings.db") Then File.Copy(Settings_Path & "Settings.db", Settings_File)
+            Using Conn As New SQLiteConnection("Data Source=" & Settings_File)
+                Conn.Open()
+                Dim Stored_Columns As New List(Of String)
+                Using Cmd As New SQLiteCommand("PRAGMA table_info([" & Table_Name & "])", Conn)
+                    Using Reader = Cmd.ExecuteReader()
+                        While Reader.Read()
+                            Stored_Columns.Add(Reader("name").ToString)
+                        End While
+                    End Using
+                End Using
+                Dim Columns = table.Columns.Cast(Of DataColumn).Where(Function(c) Stored_Columns.Contains(c.ColumnName, StringComparer.OrdinalIgnoreCase)).ToList
+                If Columns.Count = 0 Then Return table.Rows.Count = 0
+                Using Tx = Conn.BeginTransaction()
+                    Using Delete_Cmd As New SQLiteCommand("DELETE FROM [" & Table_Name & "]", Conn, Tx)
+                        Delete_Cmd.ExecuteNonQuery()
+                    End Using
+                    Using Insert_Cmd As New SQLiteCommand("INSERT INTO [" & Table_Name & "] (" & String.Join(", ", Columns.Select(Function(c) "[" & c.ColumnName & "]")) &
+                                                          ") VALUES (" & String.Join(", ", Columns.Select(Function(c, i) "@P" & i.ToString)) & ")", Conn, Tx)
+                        For Each Row As DataRow In table.Rows
+                            If Row.RowState = DataRowState.Deleted Then Continue For
+                            Insert_Cmd.Parameters.Clear()
+                            For i = 0 To Columns.Count - 1
+                                Insert_Cmd.Parameters.AddWithValue("@P" & i.ToString, Row(Columns(i)))
+                            Next
+                            Insert_Cmd.ExecuteNonQuery()
+                        Next
+                    End Using
+                    Tx.Commit()
+                End Using
+            End Using
+        Catch ex As Exception
+            Return False
+        End Try
+        Dim Marker As String = Nothing
+        If Settings_Table_Marker.TryGetValue(Table_Name, Marker) AndAlso Not File.Exists(After_Settings_Path & Marker) Then
+            Try
+                File.WriteAllText(After_Settings_Path & Marker, "")
+            Catch ex As Exception
+            End Try
+        End If
+        Return True
+    End Function
+    ''' <summary>The marker files the runtime screen checks (Standard_Runtime.New_Start) per table.</summary>
+    Private Shared ReadOnly Settings_Table_Marker As New Dictionary(Of String, String) From {
+        {"Users", "User.ini"}, {"Station", "Station.ini"}, {"Tool", "Tool.ini"}, {"Pset", "Pset.ini"}, {"Barcode_Rule", "Barcode_Count.ini"},
+        {"Hotspot", "Hotspot.ini"}, {"Job", "Job.ini"}, {"Step", "Step.ini"}, {"Device", "Device.ini"}, {"Local_DataBase", "Database.ini"}}
 #End Region
 
 #Region "DB helpers"

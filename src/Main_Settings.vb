@@ -139,10 +139,10 @@ Partial Public Class Main_Settings
     Private Tool_Driver_Name() As String
 
     ''' <summary>
-    ''' Nothing until sized. ReDim without Preserve resets every element to False, so any flag
-    ''' already raised is lost.
+    ''' One flag per stored category of the save (indexes 1 to 23). ReDim without Preserve resets
+    ''' every element to False, so any flag already raised is lost.
     ''' </summary>
-    Private Store_Signal() As Boolean
+    Private Store_Signal(23) As Boolean
 
     ''' <summary>
     ''' Turns off WOW64 file system redirection for the calling thread only. While it is off, a

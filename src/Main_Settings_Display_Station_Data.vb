@@ -200,7 +200,7 @@ Partial Public Class Main_Settings
             'Reload Data
             For i As Integer = 0 To Number_Of_Job - 1
                 'Load Job Data
-                Job_DeviceText_ID = CInt(Settings_Job_DataTable.Rows(i)("ID").ToString)
+                Job_DeviceText_ID = CInt(Settings_Job_DataTable.Rows(i)("Job_ID").ToString)
                 Station_Default_Job_ComboBoxEdit.Properties.Items.Add(Job_DeviceText_ID)
 
                 'Create Job TreeList

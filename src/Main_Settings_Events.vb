@@ -177,7 +177,7 @@ Partial Public Class Main_Settings
             ' Removes each ID already used in the pset table, matching on its text form, so only
             ' free IDs stay in the list.
             For i As Integer = 0 To Settings_Pset_DataTable.Rows.Count - 1 Step +1
-                Dim Pset_Name As String = Settings_Pset_DataTable.Rows(i).Item("ID").ToString
+                Dim Pset_Name As String = Settings_Pset_DataTable.Rows(i).Item("Pset_ID").ToString
                 Add_Pset_ID_ComboBoxEdit.Properties.Items.Remove(Pset_Name)
             Next
         End If

@@ -59,12 +59,14 @@ Public Class Multi_Barcode_Enter
 
                 Dim dtMax As Integer = Count - 1
                 ' Row i of the table drives field i. There are only five fields, so the table must
-                ' hold at most five rows.
+                ' hold at most five rows. The rows are those of the Multi_Barcode table (ID, Name,
+                ' Initial_Value; docs/DATA_LAYOUT.md 2.8): the name is the field's title, the initial
+                ' value its list.
                 For i As Integer = 0 To dtMax
-                    Dim Barcode_Title As String = Multi_Barcode_DataTable.Rows(i)("Barcode_Name").ToString
+                    Dim Barcode_Title As String = Multi_Barcode_DataTable.Rows(i)("Name").ToString
                     Temp_Obj(i).Visibility = Global.DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                     Temp_Obj(i).Text = Barcode_Title
-                    Dim Barcode_Content As String = Multi_Barcode_DataTable.Rows(i)("Barcode_List").ToString
+                    Dim Barcode_Content As String = Multi_Barcode_DataTable.Rows(i)("Initial_Value").ToString
                     ' A blank list makes the field free text with the dropdown button hidden.
                     If Barcode_Content.Trim = "" Then
                         Temp_Edit(i).Properties.Buttons(0).Visible = False

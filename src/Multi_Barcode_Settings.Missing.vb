@@ -3,7 +3,7 @@
 Partial Public Class Multi_Barcode_Settings
 
     Public Sub New()
-        rm = New System.Resources.ResourceManager(System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
+        rm = New System.Resources.ResourceManager(GetType(Multi_Barcode_Settings).Assembly.GetName.Name & ".Language", System.Reflection.Assembly.GetExecutingAssembly)
 
         ' This call is required by the designer.
         InitializeComponent()

@@ -20,12 +20,7 @@ Public Class Multi_Barcode_Settings
         Dim strConnect As String
         Dim Sqlstring As String
 
-        ' Seed the per-user database from the copy next to the executable on first use.
-        Dim dbMissing As Boolean = Not File.Exists(Settings_Path & "\Settings.db")
-        If dbMissing Then
-            FileCopy(Application.StartupPath & "\Settings.db", Settings_Path & "\Settings.db")
-        End If
-
+        ' The multi-barcode list of the settings database (docs/DATA_LAYOUT.md 2.8).
         strConnect = "data source=" & Settings_Path & "\Settings.db"
         Dim SQLiteConn As SQLiteConnection = New SQLiteConnection(strConnect)
         Try
@@ -37,7 +32,7 @@ Public Class Multi_Barcode_Settings
         ' columns, not an exception.
         If SQLiteConn.State = ConnectionState.Open Then
 
-            Sqlstring = "SELECT * FROM Barcode"
+            Sqlstring = "SELECT * FROM Multi_Barcode"
 
             dsSearch = New DataSet
             adapter = New SQLiteDataAdapter
@@ -70,8 +65,6 @@ Public Class Multi_Barcode_Settings
         Dim strConnect As String
 
         success = False
-        FileCopy(Application.StartupPath & "\Settings.db", Settings_Path & "\Settings.db")
-        Thread.Sleep(100)
 
         strConnect = "data source=" & Settings_Path & "\Settings.db"
         Dim SQLiteConn As SQLiteConnection = New SQLiteConnection(strConnect)
@@ -84,12 +77,16 @@ Public Class Multi_Barcode_Settings
         Dim cmd As Common.DbCommand = SQLiteConn.CreateCommand()
         Dim transaction As SQLiteTransaction = SQLiteConn.BeginTransaction()
         Try
-            cmd.CommandText = "Delete From Barcode"
+            ' The stored list is replaced: its rows are deleted, then each row of the table is inserted.
+            cmd.CommandText = "DELETE FROM Multi_Barcode"
+            cmd.ExecuteNonQuery()
+            cmd.CommandText = "INSERT INTO Multi_Barcode (ID, Name, Initial_Value) VALUES (@P0, @P1, @P2)"
 
             Dim par As Common.DbParameter
             Dim i As Integer
             For i = 0 To 2
                 par = cmd.CreateParameter()
+                par.ParameterName = "@P" & i.ToString
                 cmd.Parameters.Add(par)
             Next
 

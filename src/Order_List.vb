@@ -19,7 +19,8 @@ Public Class Order_List
         InitializeComponent()
         ' 在 InitializeComponent() 呼叫之後加入任何初始設定。
         '----------------------------------------------------------
-        Data_Path = GetStrFromINI("Setting", "Data_Path", "", Application.StartupPath & "\Setting.ini")
+        ' The start's data folder (Data.ini [Path] Data, src/Program.Main.vb).
+        Data_Path = If(Program.Data_Path, "")
         Dim Is_Empty As Boolean
         Is_Empty = Data_Path.Trim = ""
         If Is_Empty = True Then
@@ -36,10 +37,12 @@ Public Class Order_List
         Order_Name_DataTable.Columns.Add("New_time", GetType(String))
         '開啟Data_Path\Order內所有的Order檔案，把檔案名稱存入到資料表的欄位中
         '----------------------------------------------
-        Dim csv_name_List As String()
+        Dim csv_name_List As String() = {}
         ' An empty Data_Path makes this "\Order" at the root of the current drive. A missing
-        ' folder throws here and stops the form from being built.
-        csv_name_List = System.IO.Directory.GetFiles(Data_Path & "\Order", "*.Order")
+        ' folder lists no orders.
+        If System.IO.Directory.Exists(Data_Path & "\Order") Then
+            csv_name_List = System.IO.Directory.GetFiles(Data_Path & "\Order", "*.Order")
+        End If
         Dim last_index As Integer
         last_index = csv_name_List.Length - 1
         Dim i As Integer

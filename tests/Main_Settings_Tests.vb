@@ -1,0 +1,135 @@
+Imports System.Data.SQLite
+Imports System.Reflection
+
+''' <summary>
+''' J12: the settings window as the runtime screen opens it (New Main_Settings(user, role, 2)), working
+''' on Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2, the template's tables): the window's add
+''' handlers, the save (Store_Database_BackgroundWorker_DoWork, run here on the test's thread) and a
+''' second window that reads the rows back.
+''' </summary>
+Public Class Main_Settings_Tests
+    Implements IDisposable
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+    Private ReadOnly Settings_Folder As String = Path.Combine(Path.GetTempPath(), "Main_Settings_Tests_" & Guid.NewGuid().ToString("N")) & "/"
+
+    Public Sub New()
+        Directory.CreateDirectory(Settings_Folder)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_Folder & "Settings.db")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Settings_Folder & """") With {.UseShellExecute = False})
+            Remove.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>A member of the window: a control, a working table or a field.</summary>
+    Private Shared Function Member(Form As Object, Name As String) As Object
+        Dim Prop = Form.GetType().GetProperty(Name, Flags)
+        If Prop IsNot Nothing Then Return Prop.GetValue(Form)
+        Return Form.GetType().GetField(Name, Flags).GetValue(Form)
+    End Function
+
+    Private Shared Function Call_Member(Form As Object, Name As String, ParamArray Args() As Object) As Object
+        Return Form.GetType().GetMethod(Name, Flags).Invoke(Form, Args)
+    End Function
+
+    ''' <summary>The window as the runtime screen opens it, reading the test's settings folder, shown (Load ran).</summary>
+    Private Function Open_Settings() As TELVIRIX.Main_Settings
+        Dim Form As New TELVIRIX.Main_Settings("administrator", "Administrator", 2)
+        GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Form, Settings_Folder)
+        Call_Member(Form, "Initial_DataTable")
+        Form.Show()
+        Application.DoEvents()
+        Return Form
+    End Function
+
+    ''' <summary>The save as the Save button's worker runs it; returns its result (1 = stored).</summary>
+    Private Shared Function Save(Form As TELVIRIX.Main_Settings) As Object
+        Dim Work As New System.ComponentModel.DoWorkEventArgs(0)
+        Call_Member(Form, "Store_Database_BackgroundWorker_DoWork", Nothing, Work)
+        Return Work.Result
+    End Function
+
+    Private Function Rows(Sql As String) As List(Of String)
+        Dim Result As New List(Of String)
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_Folder & "Settings.db")
+            Connection.Open()
+            Using Reader = New SQLiteCommand(Sql, Connection).ExecuteReader()
+                While Reader.Read()
+                    Result.Add(String.Join("|", Enumerable.Range(0, Reader.FieldCount).Select(Function(i) Reader(i).ToString)))
+                End While
+            End Using
+        End Using
+        Return Result
+    End Function
+
+    <Fact>
+    Public Sub A_New_Job_With_Two_Steps_Is_Saved_And_Read_Back()
+        Using Form = Open_Settings()
+            CType(Member(Form, "Add_Job_Number_TextEdit"), Control).Text = "1"
+            CType(Member(Form, "Add_Job_Name_TextEdit"), Control).Text = "Job_A"
+            Call_Member(Form, "Add_Job_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            Dim Tree = CType(Member(Form, "Job_Overview_TreeList"), DevExpress.XtraTreeList.TreeList)
+            For Each Step_Number In {1, 2}
+                Tree.FocusedNode = Tree.Nodes(0)
+                Call_Member(Form, "Insert_Step_BarButtonItem_ItemClick", Nothing, Nothing)
+            Next
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"1|Job_A|2"}, Rows("SELECT Job_ID, Job_Name, Navigation_Steps FROM Job"))
+        Assert.Equal({"1|1", "1|2"}, Rows("SELECT Job_ID, Step_ID FROM Step ORDER BY Step_ID"))
+        Assert.True(File.Exists(Settings_Folder & "Job.ini"))
+
+        Using Again = Open_Settings()
+            Dim Jobs = CType(Member(Again, "Settings_Job_DataTable"), DataTable)
+            Assert.Equal("Job_A", Jobs.Rows(0)("Job_Name").ToString)
+            Assert.Equal(2, CType(Member(Again, "Settings_Step_DataTable"), DataTable).Rows.Count)
+            Assert.Equal(2, CType(Member(Again, "Job_Overview_TreeList"), DevExpress.XtraTreeList.TreeList).Nodes(0).Nodes.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_Device_And_A_User_Added_In_Their_Panels_Are_Saved()
+        Using Form = Open_Settings()
+            Dim Type_List = CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit)
+            Type_List.SelectedIndex = 3
+            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "IO_Box_1"
+            Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            CType(Member(Form, "Add_User_FlyoutPanel_User_Name_TextEdit"), Control).Text = "Operator_B"
+            CType(Member(Form, "Add_User_FlyoutPanel_User_Role_ComboBoxEdit"), Control).Text = "admin"
+            Call_Member(Form, "Add_User_FlyoutPanel_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"1|3|IO_Box_1"}, Rows("SELECT * FROM Device"))
+        Assert.Equal({"IO_Box_1"}, Rows("SELECT Name FROM IO_Box"))
+        Assert.Equal({"1|Operator_B|admin"}, Rows("SELECT User_ID, User_Name, User_Role FROM Users"))
+        ' The station row the template holds is written back as it was read.
+        Assert.Equal({"0|Station"}, Rows("SELECT ID, Station_Name FROM Station"))
+    End Sub
+
+    <Fact>
+    Public Sub The_Store_Replaces_The_Rows_And_Leaves_Out_Columns_The_Table_Lacks()
+        Using Form = Open_Settings()
+            GetType(TELVIRIX.Main_Settings).GetField("After_Settings_Path", Flags).SetValue(Form, Settings_Folder)
+            Dim Rules As New DataTable
+            Rules.Columns.Add("RowID", GetType(Long))
+            Rules.Columns.Add("ID", GetType(Integer))
+            Rules.Columns.Add("Name", GetType(String))
+            Rules.Rows.Add(7, 1, "Rule_1")
+            Assert.True(CBool(Call_Member(Form, "Store_Settings_Table", "Barcode_Rule", Rules)))
+            Rules.Rows(0).Delete()
+            Rules.Rows.Add(8, 2, "Rule_2")
+            Assert.True(CBool(Call_Member(Form, "Store_Settings_Table", "Barcode_Rule", Rules)))
+            Assert.Equal({"2|Rule_2"}, Rows("SELECT ID, Name FROM Barcode_Rule"))
+            ' Rows no column of the table can hold are refused; an empty table of them stores nothing.
+            Dim Unknown As New DataTable
+            Unknown.Columns.Add("Nothing_Like_It")
+            Assert.True(CBool(Call_Member(Form, "Store_Settings_Table", "Barcode_Rule", Unknown)))
+            Unknown.Rows.Add("x")
+            Assert.False(CBool(Call_Member(Form, "Store_Settings_Table", "Barcode_Rule", Unknown)))
+        End Using
+    End Sub
+
+End Class
