@@ -50,7 +50,7 @@ Partial Public Class Statistics
 
                     ' The name is searched through all nested controls, and the first match is
                     ' printed, so at least one match is expected.
-                    Dim Statistics_View_DataTable_GridControl As Control() = Statistics_View_DataTable_XtraTabPage.Controls.Find("Statistics_View_DataTableGridControl", True)
+                    Dim Statistics_View_DataTable_GridControl As Control() = Statistics_View_DataTable_XtraTabPage.Controls.Find("Statistics_View_DataTable_GridControl", True)
 
                     Dim dg As GridControl = CType(Statistics_View_DataTable_GridControl(0), GridControl)
                     dg.Print()
@@ -79,7 +79,7 @@ Partial Public Class Statistics
 
                     Statistics_View_Trend_XtraTabPage = Me.Statistics_View_Trend_XtraTabControl.SelectedTabPage
 
-                    Dim t As Control() = Statistics_View_Trend_XtraTabPage.Controls.Find("Statistics_View_Trend_TableLayoutPanel", True)
+                    Dim t As Control() = Statistics_View_Trend_XtraTabPage.Controls.Find("Yield_Analysis_ChartControl", True)
 
                     Dim trendChart As ChartControl = CType(t(0), ChartControl)
 
@@ -107,7 +107,7 @@ Partial Public Class Statistics
 
                     Statistics_View_Signals_XtraTabPage = Me.Statistics_View_Signals_XtraTabControl.SelectedTabPage
 
-                    Dim tableLayoutPanel As Control() = Statistics_View_Signals_XtraTabPage.Controls.Find("Statistics_View_Signals_TableLayoutPanel", True)
+                    Dim tableLayoutPanel As Control() = Statistics_View_Signals_XtraTabPage.Controls.Find("Torque_Analysis_LayoutControl", True)
 
                     Dim sl As LayoutControl = CType(tableLayoutPanel(0), LayoutControl)
 

@@ -4,11 +4,11 @@ Partial Public Class Statistics
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Builds the filter expression for the inspection records, with each enabled criterion wrapped
-    ''' in parentheses and joined with "and". When every criterion is off, the result is an empty
-    ''' string.
+    ''' Builds the filter expression for the job results (Job_Process_Detail, docs/DATA_LAYOUT.md
+    ''' 3.1), with each enabled criterion wrapped in parentheses and joined with "and"; the values
+    ''' go into the query's parameters. When every criterion is off, the result is an empty string.
     ''' </summary>
-    Private Function DataTable_Search_String() As String
+    Private Function DataTable_Search_String(ByVal Query As Result_Query) As String
         Dim search_string As String = ""
 
         ' Each accordion element's first context button is the check toggle that switches its
@@ -85,36 +85,22 @@ Partial Public Class Statistics
                     end_time = Format(Now, "yyyy/MM/dd") & " 23:59:59"
                 Case 8
                     '自訂日期
-                    start_time = Statistics_View_DataTable_Start_Date_DateEdit.Text
-                    end_time = Statistics_View_DataTable_End_Date_DateEdit.Text
+                    start_time = Format(Statistics_View_DataTable_Start_Date_DateEdit.DateTime, "yyyy/MM/dd") & " 00:00:00"
+                    end_time = Format(Statistics_View_DataTable_End_Date_DateEdit.DateTime, "yyyy/MM/dd") & " 23:59:59"
             End Select
 
-            select_date_condition = "([Date] between " & Quote_Search_Value(start_time) & " and " & Quote_Search_Value(end_time)
+            select_date_condition = "(" & Update_Time_Column & " between " & Query.Value(start_time) & " and " & Query.Value(end_time) & ")"
         Else
             select_date_condition = "(1=1)"
         End If
 
         '選擇帳號
         If user_button.Checked Then
-            ' The checked items come back as one comma-separated string. That is why each piece is
-            ' split on "," and trimmed before it is quoted.
-            Dim user_string As String = CStr(Statistics_View_DataTable_User_CheckedComboBoxEdit.Properties.GetCheckedItems())
+            ' The ticked users, each a parameter of the IN list.
+            Dim users As List(Of String) = Checked_Values(Statistics_View_DataTable_User_CheckedComboBoxEdit)
 
-            If user_string <> "" Then
-                Dim users = user_string.Split(","c)
-
-                If users.Length > 0 Then
-                    user_string = ""
-
-                    For i = 0 To users.Length - 1
-                        user_string = user_string & Quote_Search_Value(Trim(users(i))) & ","
-                    Next
-
-                    ' Drops the trailing comma left by the loop, so 'a','b', becomes 'a','b'.
-                    user_string = Strings.Left(user_string, Len(user_string) - 1)
-                End If
-
-                select_user_condition = " ([User] in (" & user_string & "))"
+            If users.Count > 0 Then
+                select_user_condition = " (" & Query.In_List("USER_NAME", users) & ")"
             Else
                 select_user_condition = "(1=1)"
             End If
@@ -124,22 +110,10 @@ Partial Public Class Statistics
 
         'Job
         If job_name_button.Checked Then
-            Dim job_name_string As String = CStr(Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.GetCheckedItems())
+            Dim job_names As List(Of String) = Checked_Values(Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit)
 
-            If job_name_string <> "" Then
-                Dim job_names = job_name_string.Split(","c)
-
-                If job_names.Length > 0 Then
-                    job_name_string = ""
-
-                    For i = 0 To job_names.Length - 1
-                        job_name_string = job_name_string & Quote_Search_Value(Trim(job_names(i))) & ","
-                    Next
-
-                    job_name_string = Strings.Left(job_name_string, Len(job_name_string) - 1)
-                End If
-
-                select_job_name_condition = " ([Job Name] in (" & job_name_string & "))"
+            If job_names.Count > 0 Then
+                select_job_name_condition = " (" & Query.In_List("JOB_NAME", job_names) & ")"
             Else
                 select_job_name_condition = "(1=1)"
             End If
@@ -149,20 +123,15 @@ Partial Public Class Statistics
 
         'Barcode
         If barcode_button.Checked Then
-            Dim barcode_string As String = ""
+            Dim barcodes As New List(Of String)
 
             ' The barcode list comes from the rows in the search-condition table rather than from
-            ' a combo box.
-            If Search_Condition_Job_Barcode_DataTable.Rows.Count > 0 Then
-                For i = 0 To Search_Condition_Job_Barcode_DataTable.Rows.Count - 1
-                    ' Column 1 of each row holds the barcode value.
-                    barcode_string = barcode_string & Quote_Search_Value(Trim(Search_Condition_Job_Barcode_DataTable.Rows(i).ItemArray(1).ToString())) & ","
-                Next
+            ' a combo box. Column 1 of each row holds the barcode value (the job's JOB_CODE).
+            For i = 0 To Search_Condition_Job_Barcode_DataTable.Rows.Count - 1
+                barcodes.Add(Trim(Search_Condition_Job_Barcode_DataTable.Rows(i).ItemArray(1).ToString()))
+            Next
 
-                barcode_string = Strings.Left(barcode_string, Len(barcode_string) - 1)
-            End If
-
-            select_barcode_condition = " ([Barcode] in (" & barcode_string & "))"
+            select_barcode_condition = " (" & Query.In_List("JOB_CODE", barcodes) & ")"
         Else
             select_barcode_condition = "(1=1)"
         End If
@@ -201,14 +170,15 @@ Partial Public Class Statistics
                                 station_index = 6
                         End Select
 
-                        ' The index is written as a quoted literal, so '3' rather than 3.
-                        station_string = station_string & "'" & station_index.ToString() & "',"
+                        station_string = station_string & station_index.ToString() & ","
                     Next
 
                     station_string = Strings.Left(station_string, Len(station_string) - 1)
                 End If
 
-                select_station_condition = " ([Station] in (" & station_string & "))"
+                ' Job_Process_Detail holds the station's name, not an index: the index list
+                ' matches no row.
+                select_station_condition = " (" & Query.In_List("STATION_NAME", station_string.Split(","c)) & ")"
             Else
                 select_station_condition = "(1=1)"
             End If
@@ -244,7 +214,8 @@ Partial Public Class Statistics
                     work_time_string = Strings.Left(work_time_string, work_time_string.Length - 1)
                 End If
 
-                select_work_time_condition = " ([Work Time] in (" & work_time_string & "))"
+                ' Job_Process_Detail has no shift column: the shift filter picks every row.
+                select_work_time_condition = "(1=1)"
             Else
                 select_work_time_condition = "(1=1)"
             End If
@@ -254,32 +225,11 @@ Partial Public Class Statistics
 
         '結果
         If result_button.Checked Then
-            Dim result_string As String = CStr(Statistics_View_DataTable_Result_CheckedComboBoxEdit.Properties.GetCheckedItems())
+            ' The items stand for the step states the runtime stores in PROCESS_STATUS (PASS, FAIL).
+            Dim results As List(Of String) = Checked_Values(Statistics_View_DataTable_Result_CheckedComboBoxEdit)
 
-            If result_string <> "" Then
-                Dim results = result_string.Split(","c)
-
-                If results.Length > 0 Then
-                    result_string = ""
-
-                    For i = 0 To results.Length - 1
-                        Dim result_value As String = "1"
-                        Dim result_name As String = Trim(results(i))
-
-                        ' Records store the result as '1' for OK and '0' for NG.
-                        If result_name = rm.GetString("Result_OK") Then
-                            result_value = "1"
-                        ElseIf result_name = rm.GetString("Result_NG") Then
-                            result_value = "0"
-                        End If
-
-                        result_string = result_string & "'" & result_value & "',"
-                    Next
-
-                    result_string = Strings.Left(result_string, Len(result_string) - 1)
-                End If
-
-                select_result_condition = " ([Result] in (" & result_string & "))"
+            If results.Count > 0 Then
+                select_result_condition = " (" & Query.In_List("PROCESS_STATUS", results) & ")"
             Else
                 select_result_condition = "(1=1)"
             End If

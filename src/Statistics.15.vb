@@ -8,10 +8,11 @@ Partial Public Class Statistics
 #Region "       Jsons Auswertung"
 
     ''' <summary>
-    ''' Returns the grid filter expression. Each switched-off or empty filter first becomes "1=1" so
-    ''' the parts can always be joined with " And ".
+    ''' Returns the filter expression on Pset01_Detail_Data (columns as Torque_Analysis_Query names
+    ''' them), its values in the query's parameters. Each switched-off or empty filter first becomes
+    ''' "1=1" so the parts can always be joined with " And ".
     ''' </summary>
-    Private Function Torque_Analysis_Search_String() As String
+    Private Function Torque_Analysis_Search_String(ByVal Query As Result_Query) As String
 
         Dim Search_String As String = ""
 
@@ -53,16 +54,15 @@ Partial Public Class Statistics
         If Anzug_Text <> "" Then
             Prozess_Array = Anzug_Text.Split(",")
             If Prozess_Array.Length > 0 Then
-                Anzug_Text = ""
+                Dim Anzug_Values As New List(Of String)
                 For i = 0 To Prozess_Array.Length - 1
                     Schritt_Array = Prozess_Array(i).Split(":")
                     ' Each checked item must contain ":". Only the part after the first colon is
                     ' kept, e.g. "P1: 12" becomes '12'.
-                    Anzug_Text = Anzug_Text & "'" & Replace(Schritt_Array(1).Trim, "'", "''") & "',"
+                    Anzug_Values.Add(Schritt_Array(1).Trim)
                 Next
-                ' Drops the trailing comma, e.g. "'12','15'," becomes "'12','15'".
-                Anzug_Text = Strings.Left(Anzug_Text, Len(Anzug_Text) - 1)
-                Anzug_res = "[Anzugs-Nr] IN ( " & Anzug_Text & " )"
+                ' The tightening's number in its batch is the 9th column (Tightening_Batch).
+                Anzug_res = Query.In_List("Tightening_Batch", Anzug_Values)
             Else
                 Anzug_res = "1=1"
             End If
@@ -118,14 +118,14 @@ Partial Public Class Statistics
                 Case 8 'Benutzerdefiniert
                     ' The custom range takes the date edits' text as displayed. Quotes are doubled
                     ' so the text stays inside the string literal.
-                    Date_From = Replace(Statistics_View_Torque_Analysis_Date_From_DateEdit.Text, "'", "''")
-                    Date_To = Replace(Statistics_View_Torque_Analysis_Date_To_DateEdit.Text, "'", "''")
+                    Date_From = Format(Statistics_View_Torque_Analysis_Date_From_DateEdit.DateTime, "yyyy-MM-dd") & " 00:00:00"
+                    Date_To = Format(Statistics_View_Torque_Analysis_Date_To_DateEdit.DateTime, "yyyy-MM-dd") & " 23:59:59"
 
             End Select
 
             ' The bounds are inclusive. Preset ranges end at 23:59:59 so the whole current day is
-            ' included.
-            Date_String = "[Datum] >= '" & Date_From & "' And [Datum] <= '" & Date_To & "'"
+            ' included. The tightening time (yyyy-MM-dd HH:mm:ss) is the 2nd column.
+            Date_String = "PLC_Program_Batch_Number >= " & Query.Value(Date_From) & " And PLC_Program_Batch_Number <= " & Query.Value(Date_To)
 
         Else
             Date_String = "1=1"
@@ -135,14 +135,8 @@ Partial Public Class Statistics
             Line_Text = CStr(Statistics_View_Torque_Analysis_Line_ID_CheckedComboBoxEdit.Properties.GetCheckedItems)
             If Line_Text <> "" Then
                 Line_Array = Line_Text.Split(",")
-                If Line_Array.Length > 0 Then
-                    Line_Text = ""
-                    For i = 0 To Line_Array.Length - 1
-                        Line_Text = Line_Text & "'" & Replace(Line_Array(i).Trim, "'", "''") & "',"
-                    Next
-                    Line_Text = Strings.Left(Line_Text, Line_Text.Length - 1)
-                End If
-                Line_res = "[LineID] IN ( " & Line_Text & " )"
+                ' The tool serial is the 6th column (Engine_Number).
+                Line_res = Query.In_List("Engine_Number", Line_Array.Select(Function(Item) Item.Trim))
             Else
                 Line_res = "1=1"
             End If
@@ -154,14 +148,8 @@ Partial Public Class Statistics
             App_ID_Text = CStr(Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.GetCheckedItems)
             If App_ID_Text <> "" Then
                 App_ID_Array = App_ID_Text.Split(",")
-                If App_ID_Array.Length > 0 Then
-                    App_ID_Text = ""
-                    For i = 0 To App_ID_Array.Length - 1
-                        App_ID_Text = App_ID_Text & "'" & Replace(App_ID_Array(i).Trim, "'", "''") & "',"
-                    Next
-                    App_ID_Text = Strings.Left(App_ID_Text, App_ID_Text.Length - 1)
-                End If
-                App_ID_res = "[ProductionSiteNumber] IN ( " & App_ID_Text & " )"
+                ' The App ID is the 13th column (Controller_Name).
+                App_ID_res = Query.In_List("Controller_Name", App_ID_Array.Select(Function(Item) Item.Trim))
             Else
                 App_ID_res = "1=1"
             End If
@@ -173,14 +161,8 @@ Partial Public Class Statistics
             Result_Text = CStr(Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.Properties.GetCheckedItems)
             If Result_Text <> "" Then
                 Result_Array = Result_Text.Split(",")
-                If Result_Array.Length > 0 Then
-                    Result_Text = ""
-                    For i = 0 To Result_Array.Length - 1
-                        Result_Text = Result_Text & "'" & Replace(Result_Array(i), "'", "''") & "',"
-                    Next
-                    Result_Text = Strings.Left(Result_Text, Result_Text.Length - 1)
-                End If
-                Result_res = "[Ergebnis] IN ( " & Result_Text & " )"
+                ' The tightening state (OK, NG) is the 25th column (Tightening_Error_Status).
+                Result_res = Query.In_List("Tightening_Error_Status", Result_Array.Select(Function(Item) Item.Trim))
             Else
                 Result_res = "1=1"
             End If

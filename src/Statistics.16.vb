@@ -26,59 +26,22 @@ Partial Public Class Statistics
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub Search_DataTable_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Search_DataTable_BackgroundWorker.DoWork
-        Dim Search_Unit_ID As String = e.Argument.ToString
+        ' The job results the filters pick (Result.db / Job_Process_Detail, one row a step) and the
+        ' Pset detail rows of those steps, one table a Pset type (docs/DATA_LAYOUT.md 3.1, 3.2).
+        Dim Search_Query As Result_Query = CType(e.Argument, Result_Query)
 
         Dim All_Tables As System.Data.DataTable()
         ReDim All_Tables(7)
 
-        All_Tables(0) = Read_Job_Result_Data_From_DB(Search_Unit_ID)
+        All_Tables(0) = Read_Job_Result_Data_From_DB(Search_Query)
 
         UpdateText(All_Tables(0), "TELVIRIX_Job_Result")
 
-        Dim Search_String As String = Search_Unit_ID.Replace("'", "''")
-
-        Threading.Thread.Sleep(50)
-
-        Dim Search_Unit_Job_Result As String = "Select * from TELVIRIX_Job_Result WHERE Unit_ID ='" & Search_String & "'"
-        All_Tables(1) = Read_Job_Result_Data_From_DB(Search_Unit_Job_Result)
-
-        UpdateText(All_Tables(1), "Job_Inspection_Result_Supervisor_Information")
-        Threading.Thread.Sleep(50)
-
-        Dim Search_Unit_Job_Physical_Result As String = "Select * from TELVIRIX_Job_Result_Physical WHERE Unit_ID ='" & Search_String & "'"
-        All_Tables(2) = Read_Job_Result_Data_From_DB(Search_Unit_Job_Physical_Result)
-
-        UpdateText(All_Tables(2), "Inspection_QC_Result_Analysis")
-        Threading.Thread.Sleep(50)
-
-        Dim Search_Unit_Job_Analysis_Result As String = "Select * from TELVIRIX_Job_Result_Analysis WHERE Unit_ID ='" & Search_String & "'"
-        All_Tables(3) = Read_Job_Result_Data_From_DB(Search_Unit_Job_Analysis_Result)
-
-        UpdateText(All_Tables(3), "Inspection_Physical_Inspection_Results")
-        Threading.Thread.Sleep(50)
-
-        Dim Search_Lightup_Job_Result As String = "Select * from TELVIRIX_Job_Result_Lightup WHERE Unit_Aging_ID ='" & Search_String & "'"
-        All_Tables(4) = Read_Job_Result_Data_From_DB(Search_Lightup_Job_Result)
-
-        UpdateText(All_Tables(4), "Inspection_Lightup_Inspection_Results")
-        Threading.Thread.Sleep(50)
-
-        Dim Search_Lightup_Job_Analysis_Result As String = "Select * from TELVIRIX_Job_Result_Lightup_Analysis WHERE Unit_Aging_ID ='" & Search_String & "'"
-        All_Tables(5) = Read_Job_Result_Data_From_DB(Search_Lightup_Job_Analysis_Result)
-
-        UpdateText(All_Tables(5), "Lightup_Inspection_Results_Analysis")
-        Threading.Thread.Sleep(50)
-
-        Dim Search_Recipe_Settings As String = "Select * from TELVIRIX_Recipe_Settings WHERE Unit_ID ='" & Search_String & "'"
-        All_Tables(6) = Read_Job_Result_Data_From_DB(Search_Recipe_Settings)
-
-        UpdateText(All_Tables(6), "Inspection_Lightup_Inspection_Results_Analysis")
-        Threading.Thread.Sleep(50)
-
-        Dim Search_Retest_Result_Settings As String = "Select * from TELVIRIX_Retest_Result_Analysis WHERE Unit_ID ='" & Search_String & "'"
-        All_Tables(7) = Read_Job_Result_Data_From_DB(Search_Retest_Result_Settings)
-
-        UpdateText(All_Tables(7), "TELVIRIX_QC_Group_Settings_relation")
+        Dim Detail_Names As String() = {"Job_Inspection_Result_Supervisor_Information", "Inspection_QC_Result_Analysis", "Inspection_Physical_Inspection_Results", "Inspection_Lightup_Inspection_Results", "Lightup_Inspection_Results_Analysis", "Inspection_Lightup_Inspection_Results_Analysis", "TELVIRIX_QC_Group_Settings_relation"}
+        For Detail_Index As Integer = 1 To 7
+            All_Tables(Detail_Index) = Text_Key(Read_Job_Result_Data_From_DB(Detail_Query(Search_Query, Detail_Index - 1)))
+            UpdateText(All_Tables(Detail_Index), Detail_Names(Detail_Index - 1))
+        Next
 
         Dim TELVIRIX_DataSet As System.Data.DataSet
         TELVIRIX_DataSet = New DataSet()
@@ -108,7 +71,9 @@ Partial Public Class Statistics
     End Sub
 
     Private Sub Search_DataTable_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Search_DataTable_BackgroundWorker.RunWorkerCompleted
-        LoadingPanel.Visible = True
+        LoadingPanel.Visible = False
+        ' The search button was disabled when the search began; the next search may start.
+        Start_Search_BarButtonItem.Enabled = True
 
     End Sub
 

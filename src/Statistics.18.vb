@@ -54,11 +54,11 @@ Partial Public Class Statistics
     End Sub
 
     Private Sub Search_Yield_Analysis_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Search_Yield_Analysis_BackgroundWorker.DoWork
-        Dim ID As String = e.Argument.ToString()
-        Dim totalData As DataTable = Read_Job_Result_Data_From_DB(ID)
+        ' The passed steps by day, then the failed ones (Yield_Analysis_Query), each Date and Count.
+        Dim ID As Result_Query() = CType(e.Argument, Result_Query())
+        Dim totalData As DataTable = Read_Job_Result_Data_From_DB(ID(0))
         totalData.TableName = "Job_Result"
-        ' The torque table name comes from the result name, e.g. "X_Result" becomes "X_Torque".
-        Dim Torque As DataTable = Read_Job_Result_Data_From_DB(ID.Replace("_Result", "_Torque"))
+        Dim Torque As DataTable = Read_Job_Result_Data_From_DB(ID(1))
         Torque.TableName = CType(Con_NAME.TELVIRIX_Torque, String)
         Dim result As DataTable
         Dim torqueResult As DataTable
@@ -98,13 +98,14 @@ Partial Public Class Statistics
     End Sub
 
     Private Sub Search_Yield_Analysis_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Search_Yield_Analysis_BackgroundWorker.RunWorkerCompleted
-        Me.Loading_Panel.Visible = True
+        Me.Loading_Panel.Visible = False
+        Start_Search_BarButtonItem.Enabled = True
     End Sub
 
     Private Sub Yield_Analysis_Display(ByVal sender As Object, ByVal e As EventArgs)
         Dim results As DataSet = CType(sender, DataSet)
         Dim tabPage As XtraTabPage = Me.XtraTabPage22
-        Dim found As Control() = tabPage.Controls.Find("ChartControl1", True)
+        Dim found As Control() = tabPage.Controls.Find("Yield_Analysis_ChartControl", True)
         Dim chart As ChartControl = CType(found(0), ChartControl)
         ' Tables(1) holds torque and Tables(0) holds results, in the order set by AddRange.
         chart.Series(0).DataSource = results.Tables(1)

@@ -11,9 +11,11 @@ Partial Public Class Statistics
         Dim DR As DataRow
         Dim New_Row As DataRow
 
-        Cmd = e.Argument.ToString()
+        ' The tightenings of Torque_Analysis_Query: time, eight values, three states.
+        Dim Query As Result_Query = CType(e.Argument, Result_Query)
+        Cmd = Query.Text
 
-        Data_Table = Read_Job_Result_Data_From_DB(Cmd)
+        Data_Table = Read_Job_Result_Data_From_DB(Query)
         Need_Read_DB = (Data_Table.Rows.Count > 0)
 
         ' An empty result leaves the display as it is; the ribbon is still re-enabled when the
@@ -38,20 +40,17 @@ Partial Public Class Statistics
         New_DataTable.Columns(10).DataType = GetType(String)
         New_DataTable.Columns(11).DataType = GetType(String)
 
+        ' The values are stored as text: a blank or non-numeric one (a tool that reports no
+        ' limit) is left empty instead of ending the search.
         For Each DR In Data_Table.Rows
             New_Row = New_DataTable.NewRow()
-            New_Row("Data_Time") = CStr(DR("Data_Time"))
-            ' CSng and CStr throw on a DBNull field, which ends the search with an error.
-            New_Row("Torque_Value") = CSng(DR("Torque_Value"))
-            New_Row("Torque_Value_1") = CSng(DR("Torque_Value_1"))
-            New_Row("Torque_Value_2") = CSng(DR("Torque_Value_2"))
-            New_Row("Degree_Value") = CSng(DR("Degree_Value"))
-            New_Row("Clamp_Force_Value") = CSng(DR("Clamp_Force_Value"))
-            New_Row("Rundown_Value") = CSng(DR("Rundown_Value"))
-            New_Row("Gradient_Value") = CSng(DR("Gradient_Value"))
-            New_Row("Torque_Status") = CStr(DR("Torque_Status"))
-            New_Row("Degree_Status") = CStr(DR("Degree_Status"))
-            New_Row("Gradient_Status") = CStr(DR("Gradient_Status"))
+            New_Row(0) = CStr(DR(0))
+            For Column_Index As Integer = 1 To 8
+                If IsNumeric(DR(Column_Index)) Then New_Row(Column_Index) = CSng(DR(Column_Index))
+            Next
+            For Column_Index As Integer = 9 To 11
+                New_Row(Column_Index) = DR(Column_Index).ToString()
+            Next
             New_DataTable.Rows.Add(New_Row)
         Next
 
@@ -66,5 +65,6 @@ Partial Public Class Statistics
     ''' </summary>
     Private Sub Search_Torque_Analysis_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Search_Torque_Analysis_BackgroundWorker.RunWorkerCompleted
         Me.RibbonControl.Enabled = True
+        Start_Search_BarButtonItem.Enabled = True
     End Sub
 End Class

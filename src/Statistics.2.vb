@@ -46,6 +46,9 @@ Partial Public Class Statistics
         If Data_Path.Trim() = "" Then
             Data_Path = ""
         End If
+        ' The setting's names are hidden (docs/DATA_LAYOUT.md 6), so it is never stored: the
+        ' results are below the data folder the start read from Data.ini.
+        If Data_Path = Application.StartupPath OrElse Data_Path = "" Then Data_Path = Program.Data_Path
 
         Yield_Progress.EditValue = 0
         Torque_Progress.EditValue = 0

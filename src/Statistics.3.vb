@@ -49,10 +49,12 @@ Partial Public Class Statistics
             ' An empty user table leaves the three user filters exactly as they were rather than
             ' clearing them.
             job_index = User_DataTable.Rows.Count > 0
+            ' The lists show and stand for the one column their reader selects (the given member
+            ' names are hidden, blank).
             If job_index Then
                 Statistics_View_DataTable_User_CheckedComboBoxEdit.Properties.DataSource = User_DataTable
-                Statistics_View_DataTable_User_CheckedComboBoxEdit.Properties.DisplayMember = ""
-                Statistics_View_DataTable_User_CheckedComboBoxEdit.Properties.ValueMember = ""
+                Statistics_View_DataTable_User_CheckedComboBoxEdit.Properties.DisplayMember = List_Member(User_DataTable)
+                Statistics_View_DataTable_User_CheckedComboBoxEdit.Properties.ValueMember = List_Member(User_DataTable)
                 ' The tick loop walks Properties.Items built from the bound table; with no items,
                 ' Count - 1 is -1 and the loop body never runs.
                 Statistics_View_DataTable_User_CheckedComboBoxEdit.RefreshEditValue()
@@ -63,16 +65,16 @@ Partial Public Class Statistics
                 ' All three user filters share the same DataTable instance, so a change to its
                 ' rows shows in every one of them.
                 Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.DataSource = User_DataTable
-                Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.DisplayMember = ""
-                Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.ValueMember = ""
+                Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.DisplayMember = List_Member(User_DataTable)
+                Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.ValueMember = List_Member(User_DataTable)
                 Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.RefreshEditValue()
                 For User_Item_Index = 0 To Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.Items.Count - 1
                     Statistics_View_Yield_Analysis_User_CheckedComboBoxEdit.Properties.Items(User_Item_Index).CheckState = CheckState.Checked
                 Next
 
                 Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.Properties.DataSource = User_DataTable
-                Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.Properties.DisplayMember = ""
-                Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.Properties.ValueMember = ""
+                Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.Properties.DisplayMember = List_Member(User_DataTable)
+                Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.Properties.ValueMember = List_Member(User_DataTable)
                 Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.RefreshEditValue()
                 For Torque_User_Index = 0 To Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.Properties.Items.Count - 1
                     Statistics_View_Torque_Analysis_User_CheckedComboBoxEdit.Properties.Items(Torque_User_Index).CheckState = CheckState.Checked
@@ -85,16 +87,16 @@ Partial Public Class Statistics
             jobname_Bool = Job_Name_DataTable.Rows.Count > 0
             If jobname_Bool Then
                 Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.DataSource = Job_Name_DataTable
-                Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.DisplayMember = ""
-                Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.ValueMember = ""
+                Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.DisplayMember = List_Member(Job_Name_DataTable)
+                Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.ValueMember = List_Member(Job_Name_DataTable)
                 Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.RefreshEditValue()
                 For Job_Item_Index = 0 To Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.Items.Count - 1
                     Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit.Properties.Items(Job_Item_Index).CheckState = CheckState.Checked
                 Next
 
                 Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.DataSource = Job_Name_DataTable
-                Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.DisplayMember = ""
-                Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.ValueMember = ""
+                Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.DisplayMember = List_Member(Job_Name_DataTable)
+                Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.ValueMember = List_Member(Job_Name_DataTable)
                 Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.RefreshEditValue()
                 For Yield_Job_Item_Index = 0 To Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.Items.Count - 1
                     Statistics_View_Yield_Analysis_Job_Name_CheckedComboBoxEdit.Properties.Items(Yield_Job_Item_Index).CheckState = CheckState.Checked
@@ -125,7 +127,7 @@ Partial Public Class Statistics
     End Sub
 
     ''' <summary>
-    ''' Returns the distinct Job_Name values of tb_User_Name, or an empty table if the database
+    ''' Returns the distinct USER_NAME values of the job results, or an empty table if the database
     ''' cannot be opened; it never returns Nothing, so callers can read Rows.Count directly.
     ''' </summary>
     Private Function Read_User_Name_From_DB() As DataTable
@@ -136,7 +138,8 @@ Partial Public Class Statistics
         Dim JobBarcodeDS As DataSet
         Dim User_DataTable As DataTable
         Dim JobName_Tool_Serial As Boolean
-        SearchConditionConStr = "data source= " & Data_Path & ";password=YOUR_DB_PASSWORD"
+        ' The users who stored results (Result.db / Job_Process_Detail, docs/DATA_LAYOUT.md 3.1).
+        SearchConditionConStr = "data source= " & Data_Path & DB_File_Name
         SearchJobBarcodeDBCN = New SQLiteConnection(SearchConditionConStr)
         ' A failed Open is swallowed here; the State check below decides whether to query.
         Try
@@ -145,7 +148,7 @@ Partial Public Class Statistics
         End Try
         JobName_Tool_Serial = SearchJobBarcodeDBCN.State = ConnectionState.Open
         If JobName_Tool_Serial Then
-            JobBarcodeSQL = "select distinct tb_User_Name.Job_Name from tb_User_Name"
+            JobBarcodeSQL = "SELECT DISTINCT USER_NAME FROM Job_Process_Detail"
             JobBarcodeDS = New DataSet
             JobBarcodeSQLiteDataAdapter = New SQLiteDataAdapter
             JobBarcodeSQLiteDataAdapter.SelectCommand = New SQLiteCommand(JobBarcodeSQL, SearchJobBarcodeDBCN)

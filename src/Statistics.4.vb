@@ -15,7 +15,7 @@ Partial Public Class Statistics
         Dim Temp_DataTable As DataTable
         Dim sqlConnection As SQLiteConnection
 
-        ' Data_Path is joined with no separator added, so it must already end with one.
+        ' DB_File_Name starts with the separator (\Result\Result.db).
         Dim SQL_Connection_String As String = "Data Source=" + Data_Path + DB_File_Name
 
         Dim mySQLiteDataSet As DataSet
@@ -36,7 +36,7 @@ Partial Public Class Statistics
 
         If Is_OPEN = True Then
             ' DISTINCT returns one row per job name, and NULL names collapse into a single row.
-            SQL_Command_String = "SELECT DISTINCT(jC_Job_Name) FROM Job_Cycle"
+            SQL_Command_String = "SELECT DISTINCT JOB_NAME FROM Job_Process_Detail"
             mySQLiteDataSet = New DataSet
             mySQLiteDataAdapter = New SQLiteDataAdapter
             mySQLiteDataAdapter.SelectCommand = New SQLiteCommand(SQL_Command_String, sqlConnection)
@@ -83,8 +83,9 @@ Partial Public Class Statistics
         Dim Is_OPEN As Boolean = sqlConnection.State = ConnectionState.Open
 
         If Is_OPEN = True Then
-            ' Same pattern as the job name read, one row per distinct serial.
-            SQL_Command_String = "SELECT DISTINCT(jC_Tool_Serial) FROM Job_Cycle"
+            ' Same pattern as the job name read, one row per distinct serial: the tool serial is
+            ' the 6th column of the tightenings (Engine_Number, see Torque_Analysis_Query).
+            SQL_Command_String = "SELECT DISTINCT Engine_Number FROM Pset01_Detail_Data WHERE Engine_Number <> ''"
             mySQLiteDataSet = New DataSet
             mySQLiteDataAdapter = New SQLiteDataAdapter
             mySQLiteDataAdapter.SelectCommand = New SQLiteCommand(SQL_Command_String, sqlConnection)
@@ -130,7 +131,8 @@ Partial Public Class Statistics
         Dim Is_OPEN As Boolean = sqlConnection.State = ConnectionState.Open
 
         If Is_OPEN = True Then
-            SQL_Command_String = "SELECT * FROM Statistics WHERE Statistics_Tool_Serial = @Tool_Serial"
+            ' The App IDs (13th column, Controller_Name) the tool (6th, Engine_Number) ran.
+            SQL_Command_String = "SELECT DISTINCT Controller_Name FROM Pset01_Detail_Data WHERE Engine_Number = @Tool_Serial"
             mySQLiteDataSet = New DataSet
             mySQLiteDataAdapter = New SQLiteDataAdapter
             mySQLiteDataAdapter.SelectCommand = New SQLiteCommand(SQL_Command_String, sqlConnection)

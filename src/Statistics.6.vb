@@ -125,17 +125,16 @@ Partial Public Class Statistics
                 If Client_Select_Array.Length > 0 Then
                     Client_Select_String = ""
                     For i As Integer = 0 To Client_Select_Array.Length - 1
-                        ' Each checked item must contain a colon: only the text after the first
-                        ' colon is kept, trimmed, and an item without a colon throws
-                        ' IndexOutOfRangeException.
+                        ' Only the text after the last colon is kept, trimmed; an item without a
+                        ' colon (the tool serial alone) is kept whole.
                         Dim Client_Select_Item() As String = Client_Select_Array(i).Split(":"c)
-                        Client_Select_String = Client_Select_String & "" & Trim(Client_Select_Item(1)) & ""
+                        Client_Select_String = Client_Select_String & "" & Trim(Client_Select_Item(Client_Select_Item.Length - 1)) & ""
                     Next
                     Client_Select_String = Strings.Left(Client_Select_String, Len(Client_Select_String) - 1)
                     Dim appidDataTable As DataTable = Read_App_ID_From_DB(Client_Select_String)
                     Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.DataSource = appidDataTable
-                    Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.DisplayMember = ""
-                    Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.ValueMember = ""
+                    Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.DisplayMember = List_Member(appidDataTable)
+                    Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.ValueMember = List_Member(appidDataTable)
                     ' The edit value is refreshed after swapping the DataSource so it reflects the
                     ' new items before they are checked.
                     Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.RefreshEditValue()

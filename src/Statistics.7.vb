@@ -118,9 +118,9 @@ Partial Public Class Statistics
     End Sub
 
     Private Sub New_Page_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles New_Page_BarButtonItem.ItemClick
-        ' This needs a selected page whose Tag converts to an integer. With no page selected,
-        ' SelectedTabPage is Nothing and this line throws.
-        New_Page(CInt(Statistics_View_Torque_Analysis_XtraTabControl.SelectedTabPage.Tag))
+        ' The view shown (result table 0, yield 1, torque 2: the Tag of the view's page) gets a
+        ' new page.
+        New_Page(CInt(Statistics_View_XtraTabControl.SelectedTabPage.Tag))
         ' This runs after New_Page, so the page state includes the page just added.
         Update_Page_State()
     End Sub

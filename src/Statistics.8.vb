@@ -17,15 +17,9 @@ Partial Public Class Statistics
         ' worker.
         Select Case NavBarControl_Selected_GroupIndex(Statistics_View_NavBarControl)
             Case 0 '檢測結果查詢
-                ' Trimming makes a whitespace-only criteria string count as empty, so the
-                ' unfiltered base query is used.
-                Dim check_item As String = DataTable_Search_String().Trim
-                Dim sql As String = "SELECT * FROM Data_Analysis"
-                If check_item <> "" Then
-                    sql = sql & "" & check_item
-                Else
-                    sql = "SELECT * FROM Data_Analysis"
-                End If
+                ' The job results the filters pick (Result.db / Job_Process_Detail); with every
+                ' filter off, all of them.
+                Dim sql As Result_Query = Result_Table_Query()
 
                 ' Sorting is added only when the sort group's first context button is checked. The
                 ' cast throws InvalidCastException if that button is not a CheckContextButton.
@@ -33,33 +27,33 @@ Partial Public Class Statistics
                 If sort_button.Checked Then
                     Select Case Statistics_View_DataTable_Sort_ComboBoxEdit.SelectedIndex
                         Case 0
-                            sql &= ""
+                            sql.Text &= ""
                         Case 1
-                            sql &= ""
+                            sql.Text &= ""
                         Case 2
-                            sql &= ""
+                            sql.Text &= ""
                         Case 3
-                            sql &= ""
+                            sql.Text &= ""
                         Case 4
-                            sql &= ""
+                            sql.Text &= ""
                         Case 5
-                            sql &= ""
+                            sql.Text &= ""
                         Case 6
-                            sql &= ""
+                            sql.Text &= ""
                         Case 7
-                            sql &= ""
+                            sql.Text &= ""
                         Case 8
-                            sql &= ""
+                            sql.Text &= ""
                         Case 9
-                            sql &= ""
+                            sql.Text &= ""
                         Case 10
-                            sql &= ""
+                            sql.Text &= ""
                         Case 11
-                            sql &= ""
+                            sql.Text &= ""
                         Case 12
-                            sql &= ""
+                            sql.Text &= ""
                         Case 13
-                            sql &= ""
+                            sql.Text &= ""
                     End Select
                 End If
 
@@ -84,7 +78,8 @@ Partial Public Class Statistics
 
             Case 1 '各站良率分析
                 ' TrimEnd removes only trailing whitespace. Leading spaces in the key are kept.
-                Dim Yield_Analysis_Key = Yield_Analysis_Search_String(Statistics_View_ComboBoxEdit.SelectedIndex, Statistics_View_CheckEdit.CheckState).TrimEnd
+                ' The passed and the failed steps by day (Result.db / Job_Process_Detail).
+                Dim Yield_Analysis_Key As Result_Query() = {Yield_Analysis_Query(True), Yield_Analysis_Query(False)}
                 If Statistics_View_Yield_Analysis_XtraTabControl.TabPages.Count > 0 Then
                     Start_Search_BarButtonItem.Enabled = False
                     Search_Yield_Analysis_BackgroundWorker.RunWorkerAsync(Yield_Analysis_Key)
@@ -98,15 +93,8 @@ Partial Public Class Statistics
                 End If
 
             Case 2 '扭力分析
-                Dim torque_item As String = Torque_Analysis_Search_String().Trim
-                ' Every torque query keeps the Tightening_Key filter, and any extra criteria are
-                ' appended after it.
-                Dim torque_sql As String = "SELECT * FROM Data_Analysis WHERE Tightening_Key='Tightening'"
-                If torque_item <> "" Then
-                    torque_sql = torque_sql & "" & torque_item
-                Else
-                    torque_sql = "SELECT * FROM Data_Analysis WHERE Tightening_Key='Tightening'"
-                End If
+                ' The tightenings the filters pick (Result.db / Pset01_Detail_Data).
+                Dim torque_sql As Result_Query = Torque_Analysis_Query()
 
                 If Statistics_View_Torque_Analysis_XtraTabControl.TabPages.Count > 0 Then
                     Start_Search_BarButtonItem.Enabled = False

@@ -393,6 +393,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_Date_LayoutControlGroup.GroupBordersVisible = False
         Me.Statistics_View_DataTable_Date_LayoutControlGroup.Size = New System.Drawing.Size(280, 108)
         Me.Statistics_View_DataTable_Date_Type_ComboBoxEdit.Name = "Statistics_View_DataTable_Date_Type_ComboBoxEdit"
+        Me.Statistics_View_DataTable_Date_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"Today", "This week", "This month", "This year", "Last 7 days", "Last 30 days", "Last 90 days", "Last 365 days", "Custom"})
         Me.Statistics_View_DataTable_Date_LayoutControl.Controls.Add(Me.Statistics_View_DataTable_Date_Type_ComboBoxEdit)
         Me.Statistics_View_DataTable_Date_Type_ComboBoxEdit_LayoutControlItem.Control = Me.Statistics_View_DataTable_Date_Type_ComboBoxEdit
         Me.Statistics_View_DataTable_Date_Type_ComboBoxEdit_LayoutControlItem.Name = "Statistics_View_DataTable_Date_Type_ComboBoxEdit_LayoutControlItem"
@@ -507,6 +508,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_Job_Result_LayoutControlGroup.GroupBordersVisible = False
         Me.Statistics_View_DataTable_Job_Result_LayoutControlGroup.Size = New System.Drawing.Size(280, 40)
         Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit.Name = "Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit"
+        Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.CheckedListBoxItem() {New DevExpress.XtraEditors.Controls.CheckedListBoxItem("PASS", "OK", CheckState.Checked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem("FAIL", "NG", CheckState.Checked)})
         Me.Statistics_View_DataTable_Job_Result_LayoutControl.Controls.Add(Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit)
         Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit_LayoutControlItem.Control = Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit
         Me.Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit_LayoutControlItem.Name = "Statistics_View_DataTable_Job_Result_CheckedComboBoxEdit_LayoutControlItem"
@@ -579,6 +581,7 @@ Partial Class Statistics
         Me.Statistics_View_Yield_Analysis_Date_LayoutControlGroup.GroupBordersVisible = False
         Me.Statistics_View_Yield_Analysis_Date_LayoutControlGroup.Size = New System.Drawing.Size(280, 244)
         Me.Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit.Name = "Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit"
+        Me.Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"Today", "This week", "This month", "This year", "Last 7 days", "Last 30 days", "Last 90 days", "Last 365 days", "Custom"})
         Me.Statistics_View_Yield_Analysis_Date_LayoutControl.Controls.Add(Me.Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit)
         Me.Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit_LayoutControlItem.Control = Me.Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit
         Me.Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit_LayoutControlItem.Name = "Statistics_View_Yield_Analysis_Date_Type_ComboBoxEdit_LayoutControlItem"
@@ -756,6 +759,7 @@ Partial Class Statistics
         Me.Statistics_View_Torque_Analysis_Date_LayoutControlGroup.GroupBordersVisible = False
         Me.Statistics_View_Torque_Analysis_Date_LayoutControlGroup.Size = New System.Drawing.Size(280, 108)
         Me.Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit.Name = "Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit"
+        Me.Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"Today", "This week", "This month", "This year", "Last 7 days", "Last 30 days", "Last 90 days", "Last 365 days", "Custom"})
         Me.Statistics_View_Torque_Analysis_Date_LayoutControl.Controls.Add(Me.Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit)
         Me.Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit_LayoutControlItem.Control = Me.Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit
         Me.Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit_LayoutControlItem.Name = "Statistics_View_Torque_Analysis_Date_Type_ComboBoxEdit_LayoutControlItem"
@@ -834,6 +838,7 @@ Partial Class Statistics
         Me.Statistics_View_Torque_Analysis_Result_LayoutControlGroup.GroupBordersVisible = False
         Me.Statistics_View_Torque_Analysis_Result_LayoutControlGroup.Size = New System.Drawing.Size(280, 40)
         Me.Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.Name = "Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit"
+        Me.Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.CheckedListBoxItem() {New DevExpress.XtraEditors.Controls.CheckedListBoxItem("OK", "OK", CheckState.Checked), New DevExpress.XtraEditors.Controls.CheckedListBoxItem("NG", "NG", CheckState.Checked)})
         Me.Statistics_View_Torque_Analysis_Result_LayoutControl.Controls.Add(Me.Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit)
         Me.Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit_LayoutControlItem.Control = Me.Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit
         Me.Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit_LayoutControlItem.Name = "Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit_LayoutControlItem"
@@ -912,7 +917,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Statistics_View_DataTable_Date_AccordionControlElement.Name = "Statistics_View_DataTable_Date_AccordionControlElement"
         Me.Statistics_View_DataTable_Date_AccordionControlElement.Text = "Date"
-        Me.Statistics_View_DataTable_Date_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Date_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Date_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Date_AccordionContentContainer
         Me.Statistics_View_DataTable_Date_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 1, .Visible = True})
         Me.Statistics_View_DataTable_Date_AccordionContentContainer.Name = "Statistics_View_DataTable_Date_AccordionContentContainer"
@@ -921,7 +926,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Date_AccordionContentContainer)
         Me.Statistics_View_DataTable_User_AccordionControlElement.Name = "Statistics_View_DataTable_User_AccordionControlElement"
         Me.Statistics_View_DataTable_User_AccordionControlElement.Text = "User"
-        Me.Statistics_View_DataTable_User_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_User_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_User_AccordionControlElement.ContentContainer = Me.AccordionContentContainer1
         Me.Statistics_View_DataTable_User_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 2, .Visible = True})
         Me.AccordionContentContainer1.Name = "AccordionContentContainer1"
@@ -930,7 +935,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.AccordionContentContainer1)
         Me.Statistics_View_DataTable_Job_Name_AccordionControlElement.Name = "Statistics_View_DataTable_Job_Name_AccordionControlElement"
         Me.Statistics_View_DataTable_Job_Name_AccordionControlElement.Text = "Job Name"
-        Me.Statistics_View_DataTable_Job_Name_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Job_Name_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Job_Name_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Job_Name_AccordionContentContainer
         Me.Statistics_View_DataTable_Job_Name_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 3, .Visible = True})
         Me.Statistics_View_DataTable_Job_Name_AccordionContentContainer.Name = "Statistics_View_DataTable_Job_Name_AccordionContentContainer"
@@ -939,7 +944,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Job_Name_AccordionContentContainer)
         Me.Statistics_View_DataTable_Job_Barcode_AccordionControlElement.Name = "Statistics_View_DataTable_Job_Barcode_AccordionControlElement"
         Me.Statistics_View_DataTable_Job_Barcode_AccordionControlElement.Text = "Job Barcode"
-        Me.Statistics_View_DataTable_Job_Barcode_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Job_Barcode_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Job_Barcode_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Job_Barcode_AccordionContentContainer
         Me.Statistics_View_DataTable_Job_Barcode_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 4, .Visible = True})
         Me.Statistics_View_DataTable_Job_Barcode_AccordionContentContainer.Name = "Statistics_View_DataTable_Job_Barcode_AccordionContentContainer"
@@ -962,7 +967,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Job_Barcode_AccordionContentContainer)
         Me.Statistics_View_DataTable_Pset_Type_AccordionControlElement.Name = "Statistics_View_DataTable_Pset_Type_AccordionControlElement"
         Me.Statistics_View_DataTable_Pset_Type_AccordionControlElement.Text = "Pset Type"
-        Me.Statistics_View_DataTable_Pset_Type_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Pset_Type_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Pset_Type_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_AccordionContentContainer
         Me.Statistics_View_DataTable_Pset_Type_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 5, .Visible = True})
         Me.Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_AccordionContentContainer.Name = "Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_AccordionContentContainer"
@@ -971,7 +976,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Pset_Type_CheckedComboBoxEdit_AccordionContentContainer)
         Me.Statistics_View_DataTable_Station_AccordionControlElement.Name = "Statistics_View_DataTable_Station_AccordionControlElement"
         Me.Statistics_View_DataTable_Station_AccordionControlElement.Text = "Station"
-        Me.Statistics_View_DataTable_Station_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Station_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Station_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Station_AccordionContentContainer
         Me.Statistics_View_DataTable_Station_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 6, .Visible = True})
         Me.Statistics_View_DataTable_Station_AccordionContentContainer.Name = "Statistics_View_DataTable_Station_AccordionContentContainer"
@@ -980,7 +985,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Station_AccordionContentContainer)
         Me.Statistics_View_DataTable_Work_Time_AccordionControlElement.Name = "Statistics_View_DataTable_Work_Time_AccordionControlElement"
         Me.Statistics_View_DataTable_Work_Time_AccordionControlElement.Text = "Work Time"
-        Me.Statistics_View_DataTable_Work_Time_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Work_Time_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Work_Time_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Work_Time_AccordionContentContainer
         Me.Statistics_View_DataTable_Work_Time_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 7, .Visible = True})
         Me.Statistics_View_DataTable_Work_Time_AccordionContentContainer.Name = "Statistics_View_DataTable_Work_Time_AccordionContentContainer"
@@ -989,7 +994,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Work_Time_AccordionContentContainer)
         Me.Statistics_View_DataTable_Job_Result_AccordionControlElement.Name = "Statistics_View_DataTable_Job_Result_AccordionControlElement"
         Me.Statistics_View_DataTable_Job_Result_AccordionControlElement.Text = "Job Result"
-        Me.Statistics_View_DataTable_Job_Result_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Job_Result_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Job_Result_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Job_Result_AccordionContentContainer
         Me.Statistics_View_DataTable_Job_Result_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 8, .Visible = True})
         Me.Statistics_View_DataTable_Job_Result_AccordionContentContainer.Name = "Statistics_View_DataTable_Job_Result_AccordionContentContainer"
@@ -998,7 +1003,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Job_Result_AccordionContentContainer)
         Me.Statistics_View_DataTable_Sort_AccordionControlElement.Name = "Statistics_View_DataTable_Sort_AccordionControlElement"
         Me.Statistics_View_DataTable_Sort_AccordionControlElement.Text = "Sort"
-        Me.Statistics_View_DataTable_Sort_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_Sort_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_Sort_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_Sort_AccordionContentContainer
         Me.Statistics_View_DataTable_Sort_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 9, .Visible = True})
         Me.Statistics_View_DataTable_Sort_AccordionContentContainer.Name = "Statistics_View_DataTable_Sort_AccordionContentContainer"
@@ -1007,7 +1012,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Sort_AccordionContentContainer)
         Me.Statistics_View_DataTable_GridView_AccordionControlElement.Name = "Statistics_View_DataTable_GridView_AccordionControlElement"
         Me.Statistics_View_DataTable_GridView_AccordionControlElement.Text = "GridView"
-        Me.Statistics_View_DataTable_GridView_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_DataTable_GridView_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_DataTable_GridView_AccordionControlElement.ContentContainer = Me.Statistics_View_DataTable_GridView_AccordionContentContainer
         Me.Statistics_View_DataTable_GridView_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 10, .Visible = True})
         Me.Statistics_View_DataTable_GridView_AccordionContentContainer.Name = "Statistics_View_DataTable_GridView_AccordionContentContainer"
@@ -1022,7 +1027,7 @@ Partial Class Statistics
         Me.Statistics_View_Yield_Analysis_AccordionControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Statistics_View_Yield_Analysis_Date_AccordionControlElement.Name = "Statistics_View_Yield_Analysis_Date_AccordionControlElement"
         Me.Statistics_View_Yield_Analysis_Date_AccordionControlElement.Text = "Date"
-        Me.Statistics_View_Yield_Analysis_Date_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Yield_Analysis_Date_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Yield_Analysis_Date_AccordionControlElement.ContentContainer = Me.Statistics_View_Yield_Analysis_Date_AccordionContentContainer
         Me.Statistics_View_Yield_Analysis_Date_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 1, .Visible = True})
         Me.Statistics_View_Yield_Analysis_Date_AccordionContentContainer.Name = "Statistics_View_Yield_Analysis_Date_AccordionContentContainer"
@@ -1031,7 +1036,7 @@ Partial Class Statistics
         Me.Statistics_View_Yield_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Yield_Analysis_Date_AccordionContentContainer)
         Me.Statistics_View_Yield_Analysis_User_AccordionControlElement.Name = "Statistics_View_Yield_Analysis_User_AccordionControlElement"
         Me.Statistics_View_Yield_Analysis_User_AccordionControlElement.Text = "User"
-        Me.Statistics_View_Yield_Analysis_User_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Yield_Analysis_User_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Yield_Analysis_User_AccordionControlElement.ContentContainer = Me.Statistics_View_Yield_Analysis_User_AccordionContentContainer
         Me.Statistics_View_Yield_Analysis_User_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 2, .Visible = True})
         Me.Statistics_View_Yield_Analysis_User_AccordionContentContainer.Name = "Statistics_View_Yield_Analysis_User_AccordionContentContainer"
@@ -1040,7 +1045,7 @@ Partial Class Statistics
         Me.Statistics_View_Yield_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Yield_Analysis_User_AccordionContentContainer)
         Me.Statistics_View_Yield_Analysis_Job_Name_AccordionControlElement.Name = "Statistics_View_Yield_Analysis_Job_Name_AccordionControlElement"
         Me.Statistics_View_Yield_Analysis_Job_Name_AccordionControlElement.Text = "Job Name"
-        Me.Statistics_View_Yield_Analysis_Job_Name_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Yield_Analysis_Job_Name_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Yield_Analysis_Job_Name_AccordionControlElement.ContentContainer = Me.Statistics_View_Yield_Analysis_Job_Name_AccordionContentContainer
         Me.Statistics_View_Yield_Analysis_Job_Name_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 3, .Visible = True})
         Me.Statistics_View_Yield_Analysis_Job_Name_AccordionContentContainer.Name = "Statistics_View_Yield_Analysis_Job_Name_AccordionContentContainer"
@@ -1049,7 +1054,7 @@ Partial Class Statistics
         Me.Statistics_View_Yield_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Yield_Analysis_Job_Name_AccordionContentContainer)
         Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionControlElement.Name = "Statistics_View_Yield_Analysis_Pset_Type_AccordionControlElement"
         Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionControlElement.Text = "Pset Type"
-        Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionControlElement.ContentContainer = Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionContentContainer
         Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 4, .Visible = True})
         Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionContentContainer.Name = "Statistics_View_Yield_Analysis_Pset_Type_AccordionContentContainer"
@@ -1058,7 +1063,7 @@ Partial Class Statistics
         Me.Statistics_View_Yield_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Yield_Analysis_Pset_Type_AccordionContentContainer)
         Me.Statistics_View_Yield_Analysis_GridView_AccordionControlElement.Name = "Statistics_View_Yield_Analysis_GridView_AccordionControlElement"
         Me.Statistics_View_Yield_Analysis_GridView_AccordionControlElement.Text = "GridView"
-        Me.Statistics_View_Yield_Analysis_GridView_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Yield_Analysis_GridView_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Yield_Analysis_GridView_AccordionControlElement.ContentContainer = Me.Statistics_View_Yield_Analysis_GridView_AccordionContentContainer
         Me.Statistics_View_Yield_Analysis_GridView_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 5, .Visible = True})
         Me.Statistics_View_Yield_Analysis_GridView_AccordionContentContainer.Name = "Statistics_View_Yield_Analysis_GridView_AccordionContentContainer"
@@ -1067,7 +1072,7 @@ Partial Class Statistics
         Me.Statistics_View_Yield_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Yield_Analysis_GridView_AccordionContentContainer)
         Me.Statistics_View_Yield_Analysis_Criteria_AccordionControlElement.Name = "Statistics_View_Yield_Analysis_Criteria_AccordionControlElement"
         Me.Statistics_View_Yield_Analysis_Criteria_AccordionControlElement.Text = "Criteria"
-        Me.Statistics_View_Yield_Analysis_Criteria_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Yield_Analysis_Criteria_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Yield_Analysis_Criteria_AccordionControlElement.ContentContainer = Me.Statistics_View_Yield_Analysis_Criteria_AccordionContentContainer
         Me.Statistics_View_Yield_Analysis_Criteria_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 6, .Visible = True})
         Me.Statistics_View_Yield_Analysis_Criteria_AccordionContentContainer.Name = "Statistics_View_Yield_Analysis_Criteria_AccordionContentContainer"
@@ -1137,7 +1142,7 @@ Partial Class Statistics
         Me.Statistics_View_Torque_Analysis_AccordionControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Statistics_View_Torque_Analysis_Date_AccordionControlElement.Name = "Statistics_View_Torque_Analysis_Date_AccordionControlElement"
         Me.Statistics_View_Torque_Analysis_Date_AccordionControlElement.Text = "Date"
-        Me.Statistics_View_Torque_Analysis_Date_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Torque_Analysis_Date_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Torque_Analysis_Date_AccordionControlElement.ContentContainer = Me.Statistics_View_Torque_Analysis_Date_AccordionContentContainer
         Me.Statistics_View_Torque_Analysis_Date_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 1, .Visible = True})
         Me.Statistics_View_Torque_Analysis_Date_AccordionContentContainer.Name = "Statistics_View_Torque_Analysis_Date_AccordionContentContainer"
@@ -1146,7 +1151,7 @@ Partial Class Statistics
         Me.Statistics_View_Torque_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Torque_Analysis_Date_AccordionContentContainer)
         Me.Statistics_View_Torque_Analysis_User_AccordionControlElement.Name = "Statistics_View_Torque_Analysis_User_AccordionControlElement"
         Me.Statistics_View_Torque_Analysis_User_AccordionControlElement.Text = "User"
-        Me.Statistics_View_Torque_Analysis_User_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Torque_Analysis_User_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Torque_Analysis_User_AccordionControlElement.ContentContainer = Me.Statistics_View_Torque_Analysis_User_AccordionContentContainer
         Me.Statistics_View_Torque_Analysis_User_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 2, .Visible = True})
         Me.Statistics_View_Torque_Analysis_User_AccordionContentContainer.Name = "Statistics_View_Torque_Analysis_User_AccordionContentContainer"
@@ -1155,7 +1160,7 @@ Partial Class Statistics
         Me.Statistics_View_Torque_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Torque_Analysis_User_AccordionContentContainer)
         Me.Statistics_View_Torque_Analysis_App_ID_AccordionControlElement.Name = "Statistics_View_Torque_Analysis_App_ID_AccordionControlElement"
         Me.Statistics_View_Torque_Analysis_App_ID_AccordionControlElement.Text = "App ID"
-        Me.Statistics_View_Torque_Analysis_App_ID_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Torque_Analysis_App_ID_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Torque_Analysis_App_ID_AccordionControlElement.ContentContainer = Me.Statistics_View_Torque_Analysis_App_ID_AccordionContentContainer
         Me.Statistics_View_Torque_Analysis_App_ID_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 3, .Visible = True})
         Me.Statistics_View_Torque_Analysis_App_ID_AccordionContentContainer.Name = "Statistics_View_Torque_Analysis_App_ID_AccordionContentContainer"
@@ -1164,7 +1169,7 @@ Partial Class Statistics
         Me.Statistics_View_Torque_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Torque_Analysis_App_ID_AccordionContentContainer)
         Me.Statistics_View_Torque_Analysis_Result_AccordionControlElement.Name = "Statistics_View_Torque_Analysis_Result_AccordionControlElement"
         Me.Statistics_View_Torque_Analysis_Result_AccordionControlElement.Text = "Result"
-        Me.Statistics_View_Torque_Analysis_Result_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Torque_Analysis_Result_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Torque_Analysis_Result_AccordionControlElement.ContentContainer = Me.Statistics_View_Torque_Analysis_Result_AccordionContentContainer
         Me.Statistics_View_Torque_Analysis_Result_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 4, .Visible = True})
         Me.Statistics_View_Torque_Analysis_Result_AccordionContentContainer.Name = "Statistics_View_Torque_Analysis_Result_AccordionContentContainer"
@@ -1173,7 +1178,7 @@ Partial Class Statistics
         Me.Statistics_View_Torque_Analysis_AccordionControl.Controls.Add(Me.Statistics_View_Torque_Analysis_Result_AccordionContentContainer)
         Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement.Name = "Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement"
         Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement.Text = "Tool Select"
-        Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Item
+        Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement.Style = DevExpress.XtraBars.Navigation.ElementStyle.Group
         Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement.ContentContainer = Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionContentContainer
         Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionControlElement.ContextButtons.Add(New DevExpress.Utils.CheckContextButton() With {.Tag = 5, .Visible = True})
         Me.Statistics_View_Torque_Analysis_Tool_Select_AccordionContentContainer.Name = "Statistics_View_Torque_Analysis_Tool_Select_AccordionContentContainer"

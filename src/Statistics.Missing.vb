@@ -179,10 +179,10 @@ Partial Public Class Statistics
         End Get
     End Property
 
-    ''' <summary>The DB file of the statistics readers, from the resources.</summary>
+    ''' <summary>The DB file of the statistics readers below Data_Path: the results (docs/DATA_LAYOUT.md 3).</summary>
     Private ReadOnly Property DB_File_Name As String
         Get
-            Return My.Resources.DB_File_Name
+            Return "\Result\Result.db"
         End Get
     End Property
 
@@ -304,7 +304,10 @@ Partial Public Class Statistics
     ''' min, count, mean, sigma, Cp, Pp and Cpk labels.
     ''' </summary>
     Private Sub Add_Torque_Capability_Panel(ByVal Torque_Page As XtraTabPage)
-        Dim Capability_Panel As New PanelControl With {.Name = "Torque_Capability_PanelControl", .Dock = DockStyle.Bottom, .Height = 230}
+        ' Placed at the foot of the page by its bounds: the page does not lay out docked controls
+        ' while New_Page builds it.
+        Dim Capability_Panel As New PanelControl With {.Name = "Torque_Capability_PanelControl", .Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom,
+            .Bounds = New Rectangle(0, Math.Max(0, XtraTabControl6.Height - 260), Math.Max(600, XtraTabControl6.Width - 4), 230)}
         Dim Label_Panel As New TableLayoutPanel With {.Dock = DockStyle.Left, .Width = 260, .ColumnCount = 2, .RowCount = 9}
         Dim Captions As String() = {"Limits", "Max", "Min", "n", "Mean", "Stdev", "Cp", "Pp", "Cpk"}
         Dim Names As String() = {"Statistics_View_Torque_Limits_label", "Statistics_View_Torque_Max_label", "Statistics_View_Torque_Min_label", "SPG_PageCount", "Statistics_View_Torque_Mean_label", "Statistics_View_Torque_Stdev_label", "Statistics_View_Torque_Cp_label", "Statistics_View_Torque_Pp_label", "Statistics_View_Torque_CPK_label"}
@@ -324,6 +327,9 @@ Partial Public Class Statistics
         Capability_Panel.Controls.Add(Count_Chart)
         Capability_Panel.Controls.Add(Label_Panel)
         Torque_Page.Controls.Add(Capability_Panel)
+        ' In front of the page's layout control, which keeps its designed size.
+        Capability_Panel.BringToFront()
+        Capability_Panel.PerformLayout()
     End Sub
 
     ''' <summary>

@@ -81,15 +81,13 @@ Partial Public Class Statistics
         ' Counts are stored as Short, so each must stay within 32,767 for the row to be added.
         SPG_Count_Table.Columns.Add("Count", GetType(Short))
 
-        ' A bare column name as the filter means a row counts only where Data_Cycle_Time evaluates
-        ' true. The same condition is the first term of every other filter below.
-        SPG_PageCount_Rows = SPG_Table.Select("Data_Cycle_Time")
-        ' Pattern codes 2, 4 and 5 split the OK torque rows into the demand, CCW and CW
-        ' categories. Rows with other codes are counted only in the first and third totals.
-        SPG_Demand_Rows = SPG_Table.Select("Data_Cycle_Time AND is_Torque_OK AND Pattern_Code = 2")
-        SPG_CurrentSwitch_Rows = SPG_Table.Select("Data_Cycle_Time AND is_CurrentSwitch_OK AND is_TorqueSwitch_OK")
-        CCW_Rows = SPG_Table.Select("Data_Cycle_Time AND is_Torque_OK AND Pattern_Code = 4")
-        CW_Rows = SPG_Table.Select("Data_Cycle_Time AND is_Torque_OK AND Pattern_Code = 5")
+        ' The tightenings counted: all, passed, torque OK, angle OK, failed (the states the
+        ' writers store, Torque_Analysis_Query's Tightening_Status, Torque_Status, Angle_Status).
+        SPG_PageCount_Rows = SPG_Table.Select()
+        SPG_Demand_Rows = SPG_Table.Select("Tightening_Status = 'OK'")
+        SPG_CurrentSwitch_Rows = SPG_Table.Select("Torque_Status = 'OK'")
+        CCW_Rows = SPG_Table.Select("Angle_Status = 'OK'")
+        CW_Rows = SPG_Table.Select("Tightening_Status <> 'OK'")
 
         ' The category text comes from the resource manager rm, which must be set before this
         ' runs.
@@ -216,13 +214,13 @@ Partial Public Class Statistics
 #Region "Data Retrieval Statements"
     '****************************************************************************************
     'Subroutine:    Read_Job_Result_Data_From_DB
-    'Inputs:        Query string
+    'Inputs:        Query (a Result_Query with its parameters, or SQL text)
     'Outputs:       datatable with the query result
     '
     'Purpose: Reads the job result data from the database with the given query
     '
     '****************************************************************************************
-    Private Function Read_Job_Result_Data_From_DB(ByVal Search_String As String) As DataTable
+    Private Function Read_Job_Result_Data_From_DB(ByVal Search_String As Object) As DataTable
         ' This empty table, with no columns, is what the caller gets back when the database cannot
         ' be opened.
         Dim Temp_Table As DataTable = New DataTable
@@ -234,9 +232,9 @@ Partial Public Class Statistics
         Dim Result_DataSet As DataSet
 
 
-        ' The database file is expected directly under Data_Path, so Data_Path must be set and
+        ' The results are Data_Path\Result\Result.db (docs/DATA_LAYOUT.md 3); Data_Path must be set and
         ' must not end in a backslash.
-        Connection_String = "Data Source=" & Data_Path & "\Job_Results.db"
+        Connection_String = "Data Source=" & Data_Path & "\Result\Result.db"
 
         SqliteCon = New SQLiteConnection(Connection_String)
         ' A failed open is swallowed here. The connection state checked next decides whether any
@@ -251,19 +249,26 @@ Partial Public Class Statistics
 
         If (Success) Then
             ' The caller supplies the complete SQL text, and it is executed unchanged.
-            Query_String = Search_String
+            Query_String = Search_String.ToString()
 
             Result_DataSet = New DataSet()
 
             sqldata_Adpt = New SQLiteDataAdapter
 
             sqldata_Adpt.SelectCommand = New SQLiteCommand(Query_String, SqliteCon)
+            If TypeOf Search_String Is Result_Query Then
+                For Each Parameter In CType(Search_String, Result_Query).Parameters
+                    sqldata_Adpt.SelectCommand.Parameters.AddWithValue(Parameter.Key, Parameter.Value)
+                Next
+            End If
 
             sqldata_Adpt.Fill(Result_DataSet)
 
             ' Only the first result set is returned. Any further tables from the query are
             ' discarded.
             Temp_Table = Result_DataSet.Tables(0)
+            ' Taken out of the set, so the caller can put it in its own DataSet.
+            Result_DataSet.Tables.Remove(Temp_Table)
 
             sqldata_Adpt.SelectCommand.Dispose()
             sqldata_Adpt.Dispose()

@@ -10,7 +10,7 @@ Partial Public Class Tightening_Data_Search
 
     Private Function Read_Master_Result_Data_From_DB() As DataTable
         Dim Return_Data_Table As New DataTable
-        Dim DB_Connect As String = "Data Source=" & Data_Path & "Result.db"
+        Dim DB_Connect As String = "Data Source=" & Data_Path & "\Result\Result.db"
         Dim SQLite_Connection As SQLiteConnection
         Dim SQLite_Data_Adapter As SQLiteDataAdapter
         Dim Query As String
@@ -28,15 +28,16 @@ Partial Public Class Tightening_Data_Search
         ' result.
         Is_DB_Open = SQLite_Connection.State = ConnectionState.Open
         If Is_DB_Open Then
-            Query = "SELECT * FROM Tightening_Master_Result_Report_Table WHERE Date >= @Start_Date AND Date <= @End_Date"
+            ' The tightenings (Pset01_Detail_Data) whose time, the 2nd column (yyyy-MM-dd HH:mm:ss), is
+            ' in the date range.
+            Query = "SELECT * FROM Pset01_Detail_Data WHERE substr(PLC_Program_Batch_Number, 1, 10) >= @Start_Date AND substr(PLC_Program_Batch_Number, 1, 10) <= @End_Date"
 
             DB_Data_Set = New DataSet
             SQLite_Data_Adapter = New SQLiteDataAdapter
             SQLite_Data_Adapter.SelectCommand = New SQLiteCommand(Query, SQLite_Connection)
-            ' Both bounds are bound as the editors' displayed text, so they match only Dates
-            ' stored in that same text format.
-            SQLite_Data_Adapter.SelectCommand.Parameters.AddWithValue("@Start_Date", DateEdit1.Text)
-            SQLite_Data_Adapter.SelectCommand.Parameters.AddWithValue("@End_Date", DateEdit2.Text)
+            ' Both bounds are the editors' dates in the stored format.
+            SQLite_Data_Adapter.SelectCommand.Parameters.AddWithValue("@Start_Date", Format(DateEdit1.DateTime, "yyyy-MM-dd"))
+            SQLite_Data_Adapter.SelectCommand.Parameters.AddWithValue("@End_Date", Format(DateEdit2.DateTime, "yyyy-MM-dd"))
             SQLite_Data_Adapter.Fill(DB_Data_Set)
             Return_Data_Table = DB_Data_Set.Tables(0)
 
@@ -62,7 +63,7 @@ Partial Public Class Tightening_Data_Search
     Private Function Read_Slave_Result_Data_From_DB(str As String) As DataTable
 
         Dim Return_Data_Table As New DataTable
-        Dim DB_Connect As String = "Data Source=" & Data_Path & "Result.db"
+        Dim DB_Connect As String = "Data Source=" & Data_Path & "\Result\Result.db"
         Dim SQLite_Connection As SQLiteConnection
         Dim SQLite_Data_Adapter As SQLiteDataAdapter
         Dim Query As String

@@ -7,8 +7,8 @@ Partial Public Class Tightening_Data_Search
 
     Public Sub New()
         InitializeComponent()
-        ' Result.db is read from the program folder.
-        Data_Path = Application.StartupPath & IO.Path.DirectorySeparatorChar
+        ' The results are below the data folder the start read from Data.ini (docs/DATA_LAYOUT.md 3).
+        Data_Path = Program.Data_Path
         rm = My.Resources.ResourceManager
     End Sub
 
@@ -41,7 +41,8 @@ Partial Public Class Tightening_Data_Search
                 Keep = Row.ItemArray.Any(Function(Cell) Cell IsNot Nothing AndAlso Cell.ToString().IndexOf(Text_Filter, StringComparison.OrdinalIgnoreCase) >= 0)
             End If
             If Keep AndAlso Not String.IsNullOrEmpty(Worker_Filter) Then
-                Dim Worker_Columns = Table.Columns.Cast(Of DataColumn)().Where(Function(Column) Column.ColumnName.IndexOf("Worker", StringComparison.OrdinalIgnoreCase) >= 0).ToList()
+                ' The writers store the worker (user) in the 3rd column of Pset01_Detail_Data.
+                Dim Worker_Columns = Table.Columns.Cast(Of DataColumn)().Where(Function(Column) Column.Ordinal = 2).ToList()
                 Keep = Worker_Columns.Any(Function(Column) String.Equals(Row(Column).ToString(), Worker_Filter, StringComparison.OrdinalIgnoreCase))
             End If
             If Keep Then Result.ImportRow(Row)

@@ -19,7 +19,8 @@ Partial Public Class Torque_Curve_Display
     Private Trace_Length As Integer = 0
     Private Data_Path As String = "C:\Reader\Test_Data" + "\"
 
-    Dim rm As System.Resources.ResourceManager = New System.Resources.ResourceManager("My.Resources.Language", GetType(Language).Assembly)
+    ' The Language resources (src/Language.resx) under the name the build embeds them.
+    Dim rm As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Language).FullName, GetType(Language).Assembly)
 
     Public Sub New(ByVal Curve_GUID As String(), ByVal Mode As Integer, ByVal Curve_DataTable As DataTable)
         InitializeComponent()

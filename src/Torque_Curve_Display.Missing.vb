@@ -44,7 +44,7 @@ Public Class Language
     End Class
 
     Public Class Torque_Curve_Display_Strings
-        ''' <summary>The column holding the curve key of a result row.</summary>
-        Public ReadOnly Property Com As String = "Com"
+        ''' <summary>The column holding the curve key of a result row: the step's PROCESS_ID (Curve_Data.Result_ID).</summary>
+        Public ReadOnly Property Com As String = "PROCESS_ID"
     End Class
 End Class

@@ -46,7 +46,8 @@ Partial Public Class Torque_Curve_Display
         Dim Is_Open As Boolean
 
         Dim conn1 As SQLiteConnection
-        Dim DB_Name As String = "Data Source=" & Data_Path & "\Gathering.DB"
+        ' The curves are Data_Path\Result\Curve_Data.db / Curve_Data (docs/DATA_LAYOUT.md 3.3).
+        Dim DB_Name As String = "Data Source=" & Program.Data_Path & "\Result\Curve_Data.db"
 
         'open SQLite database
         conn1 = New SQLiteConnection(DB_Name)
@@ -62,18 +63,19 @@ Partial Public Class Torque_Curve_Display
         If (Is_Open) Then
             Dim sql As String = ""
 
-            sql = "select * from Torque_Curve_Data_Base_Tbl where CurveGUID=@CurveGUID"
+            ' The curve of a result: its rows by Result_ID (the step's PROCESS_ID).
+            sql = "SELECT * FROM Curve_Data WHERE Result_ID = @Result_ID"
 
             ds = New DataSet
             adp = New SQLiteDataAdapter
 
             cmd = New SQLiteCommand(sql, conn1)
             ' The GUID is trimmed so padded identifiers still match.
-            cmd.Parameters.AddWithValue("@CurveGUID", Curve_GUID.Trim)
+            cmd.Parameters.AddWithValue("@Result_ID", Curve_GUID.Trim)
             adp.SelectCommand = cmd
             adp.Fill(ds)
 
-            dt = ds.Tables(0)
+            dt = Curve_Points(ds.Tables(0))
 
             with_any_data = dt.Rows.Count > 0
 
@@ -96,6 +98,27 @@ Partial Public Class Torque_Curve_Display
     End Function
 
 #End Region
+
+    ''' <summary>
+    ''' The points of a stored curve as Angle and Torque: its Curve_Type "Angle" row and "Torque" row
+    ''' each hold the values in order in Curve_Data, separated by commas, semicolons or blanks.
+    ''' </summary>
+    Private Shared Function Curve_Points(ByVal Rows As DataTable) As DataTable
+        Dim Points As New DataTable
+        Points.Columns.Add("Angle", GetType(Double))
+        Points.Columns.Add("Torque", GetType(Double))
+        Dim Values As New Dictionary(Of String, Double())(StringComparer.OrdinalIgnoreCase)
+        For Each Row As DataRow In Rows.Rows
+            Values(Row("Curve_Type").ToString().Trim()) = Row("Curve_Data").ToString().Split({","c, ";"c, " "c}, StringSplitOptions.RemoveEmptyEntries).
+                Select(Function(Item) Val(Item)).ToArray()
+        Next
+        If Values.ContainsKey("Angle") AndAlso Values.ContainsKey("Torque") Then
+            For i As Integer = 0 To Math.Min(Values("Angle").Length, Values("Torque").Length) - 1
+                Points.Rows.Add(Values("Angle")(i), Values("Torque")(i))
+            Next
+        End If
+        Return Points
+    End Function
 
 #Region "Function Data_Output(Data_Byte, Data_Str, PID)"
 

@@ -208,14 +208,19 @@ Namespace DevExpress.XtraPrinting
                         End Using
                         e.HasMorePages = index < lines.Count
                     End Sub
-                If preview Then
-                    Using dlg As New PrintPreviewDialog()
-                        dlg.Document = doc
-                        dlg.ShowDialog()
-                    End Using
-                Else
-                    doc.Print()
-                End If
+                ' Without an installed printer the print system answers with its own message.
+                Try
+                    If preview Then
+                        Using dlg As New PrintPreviewDialog()
+                            dlg.Document = doc
+                            dlg.ShowDialog()
+                        End Using
+                    Else
+                        doc.Print()
+                    End If
+                Catch ex As InvalidPrinterException
+                    MessageBox.Show(ex.Message, "Print", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End Try
             End Using
         End Sub
 

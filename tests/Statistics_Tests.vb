@@ -1,0 +1,203 @@
+Imports System.ComponentModel
+Imports System.Data.SQLite
+Imports System.Reflection
+
+''' <summary>
+''' J17: the statistics window as the runtime opens it (New Statistics) on a Result.db holding two
+''' jobs' steps and tightenings in the writers' columns; its searches run their workers' DoWork on
+''' the test's thread.
+''' </summary>
+<Collection("Login")>
+Public Class Statistics_Tests
+    Implements IDisposable
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "Statistics_Tests_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Today As String = Format(Now, "yyyy/MM/dd")
+    Private ReadOnly Form As TELVIRIX.Statistics
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Folder, "Result"))
+        Dim Result_DB As String = Path.Combine(Folder, "Result", "Result.db")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Result.db"), Result_DB)
+        ' Job 1 passed yesterday and failed today (12.6 above its 12.0 maximum); job 2 passed today.
+        Using Connection As New SQLiteConnection("Data Source=" & Result_DB)
+            Connection.Open()
+            Step_Row(Connection, Format(Now.AddDays(-1), "yyyy/MM/dd"), "Wheel", "W-1", "PASS", "P1", {10.1, 9.9})
+            Step_Row(Connection, Today, "Wheel", "W-2", "FAIL", "P2", {10.4, 9.6, 12.6})
+            Step_Row(Connection, Today, "Door", "D-1", "PASS", "P3", {5.0})
+        End Using
+        GetType(TELVIRIX.Statistics).Assembly.GetType("TELVIRIX.Program").GetField("Data_Path", BindingFlags.Static Or Flags).SetValue(Nothing, Folder)
+        Form = New TELVIRIX.Statistics()
+        Dim Handle As IntPtr = Form.Handle
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Form.Dispose()
+        SQLiteConnection.ClearAllPools()
+        Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>A step of Job_Process_Detail and its tightenings, by position as the writers store them.</summary>
+    Private Shared Sub Step_Row(Connection As SQLiteConnection, Day As String, Job As String, Code As String, Status As String, ID As String, Torques As Double())
+        Using Command As New SQLiteCommand("INSERT INTO Job_Process_Detail (UPDATE_TIME, USER_NAME, JOB_NAME, JOB_CODE, PROCESS_STATUS, PROCESS_ID) VALUES (@t, 'administrator', @j, @c, @s, @i)", Connection)
+            Command.Parameters.AddWithValue("@t", Day & "-08:00:00") : Command.Parameters.AddWithValue("@j", Job)
+            Command.Parameters.AddWithValue("@c", Code) : Command.Parameters.AddWithValue("@s", Status) : Command.Parameters.AddWithValue("@i", ID)
+            Command.ExecuteNonQuery()
+        End Using
+        For Each Torque In Torques
+            Using Command As New SQLiteCommand("INSERT INTO Pset01_Detail_Data (Merge_Result_ID, PLC_Program_Batch_Number, Engine_Number, Controller_SW_Version, Tool_Serial_Number, Tool_Cal_Due_Date, Tool_Channel_ID, Torque_Status, Tightening_Error_Status) VALUES (@i, @t, 'TS-1', '10.5', @q, '12.0', '9.0', @s, @s)", Connection)
+                Command.Parameters.AddWithValue("@i", ID) : Command.Parameters.AddWithValue("@t", Day.Replace("/", "-") & " 08:00:00")
+                Command.Parameters.AddWithValue("@q", Torque.ToString(Globalization.CultureInfo.InvariantCulture)) : Command.Parameters.AddWithValue("@s", If(Torque <= 12, "OK", "NG"))
+                Command.ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+
+    Private Function Call_Private(Name As String, ParamArray Args As Object()) As Object
+        Return GetType(TELVIRIX.Statistics).GetMethod(Name, Flags).Invoke(Form, Args)
+    End Function
+
+    Private Function Field(Of T)(Name As String) As T
+        ' WithEvents fields are properties.
+        Return CType(GetType(TELVIRIX.Statistics).GetProperty(Name, Flags).GetValue(Form), T)
+    End Function
+
+    Private Sub Check_Filter(Element As String)
+        CType(Field(Of DevExpress.XtraBars.Navigation.AccordionControlElement)(Element).ContextButtons(0), DevExpress.Utils.CheckContextButton).Checked = True
+    End Sub
+
+    ''' <summary>
+    ''' The result table: the job list comes from the stored steps; today's date and the job
+    ''' Wheel pick its one step of today, with that step's three tightenings as its detail rows.
+    ''' </summary>
+    <Fact>
+    Public Sub Result_Table_Lists_The_Steps_The_Date_And_Job_Filters_Pick()
+        Dim Jobs = Field(Of DevExpress.XtraEditors.CheckedComboBoxEdit)("Statistics_View_DataTable_Job_Name_CheckedComboBoxEdit")
+        Assert.Equal({"Wheel", "Door"}, Jobs.Properties.Items.Cast(Of DevExpress.XtraEditors.Controls.CheckedListBoxItem).Select(Function(i) i.Value.ToString()).ToArray())
+        Jobs.Properties.Items(1).CheckState = CheckState.Unchecked
+        Check_Filter("Statistics_View_DataTable_Job_Name_AccordionControlElement")
+        Check_Filter("Statistics_View_DataTable_Date_AccordionControlElement")
+        Field(Of DevExpress.XtraEditors.ComboBoxEdit)("Statistics_View_DataTable_Date_Type_ComboBoxEdit").SelectedIndex = 0
+
+        Call_Private("Search_DataTable_BackgroundWorker_DoWork", Nothing, New DoWorkEventArgs(Call_Private("Result_Table_Query")))
+
+        Dim Grid = CType(Form.Controls.Find("Statistics_View_DataTable_GridControl", True)(0), DevExpress.XtraGrid.GridControl)
+        Dim Master As DataTable = CType(Grid.DataSource, DataTable)
+        Assert.Equal({"W-2"}, Master.Rows.Cast(Of DataRow).Select(Function(r) r("JOB_CODE").ToString()).ToArray())
+        Assert.Equal(3, Master.Rows(0).GetChildRows("Job_Inspection_Result_Supervisor_Information").Length)
+    End Sub
+
+    ''' <summary>A search with no match lists nothing (an empty table, no error).</summary>
+    <Fact>
+    Public Sub Result_Search_Without_A_Match_Shows_An_Empty_Table()
+        Check_Filter("Statistics_View_DataTable_Job_Barcode_AccordionControlElement")
+        Dim Query As Object = Call_Private("Result_Table_Query")
+        Call_Private("Search_DataTable_BackgroundWorker_DoWork", Nothing, New DoWorkEventArgs(Query))
+        Dim Grid = CType(Form.Controls.Find("Statistics_View_DataTable_GridControl", True)(0), DevExpress.XtraGrid.GridControl)
+        Assert.Equal(0, CType(Grid.DataSource, DataTable).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' The torque analysis of a new torque page: Cpk and the counts from the stored torques and
+    ''' limits (six tightenings, 9.0 to 12.0, one NG).
+    ''' </summary>
+    <Fact>
+    Public Sub Torque_Analysis_Shows_The_Capability_Of_The_Stored_Torques()
+        Field(Of DevExpress.XtraTab.XtraTabControl)("Statistics_View_XtraTabControl").SelectedTabPageIndex = 2
+        Call_Private("New_Page", 2)
+
+        Call_Private("Search_Torque_Analysis_BackgroundWorker_DoWork", Nothing, New DoWorkEventArgs(Call_Private("Torque_Analysis_Query")))
+
+        Dim Label = Function(Name As String) Form.Controls.Find(Name, True)(0).Text
+        Dim Expected As New TELVIRIX.CPK
+        Expected.Populate_Analysis({10.1, 9.9, 10.4, 9.6, 12.6, 5.0}, 9.0, 12.0)
+        Assert.Equal("6", Label("SPG_PageCount"))
+        Assert.Equal(CStr(Expected.CPk), Label("Statistics_View_Torque_CPK_label"))
+        Assert.Equal("10.5 (9 - 12)", Label("Statistics_View_Torque_Limits_label"))
+    End Sub
+    ''' <summary>
+    ''' J10 upload: the job synchronizer picks the rows not yet synced; with no SQL Server to take them
+    ''' the round fails and they stay pending; marking sets exactly the picked rows synced.
+    ''' </summary>
+    <Fact>
+    Public Sub Job_Synchronizer_Picks_The_Unsynced_Rows_And_Marks_Only_Those()
+        Dim DB As String = Path.Combine(Folder, "Sync.db")
+        Dim Columns As String = "ProcessStartTime, SN, WorkID, JobProcessKey, ProcessOP, ProcessID, AssignTime, ProcessEndTime, LineCode, AssignKey, ProcessName, ModelName, ShiftName, PackStr, ProcessRunTime, Remark, ResultFlag, RetryCount, ProcessState, PackTime, StationName, StationIP, Operator, WorkState, Reserve1, Reserve2, Reserve3"
+        Using Connection As New SQLiteConnection("Data Source=" & DB)
+            Connection.Open()
+            Using Command As New SQLiteCommand("CREATE TABLE JobProcess (ID INTEGER PRIMARY KEY, " & Columns & ", Synced INTEGER); INSERT INTO JobProcess (ID, SN, Synced) VALUES (1, 'A', 0), (2, 'B', 1), (3, 'C', 0);", Connection)
+                Command.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim Sync As New TELVIRIX.JobProcessSynchronizer(DB, "Data Source=127.0.0.1,1;Connect Timeout=1;User ID=x;Password=y")
+        Dim Pending As DataTable = CType(GetType(TELVIRIX.JobProcessSynchronizer).GetMethod("LoadPendingFromSqlite", Flags).Invoke(Sync, {1000}), DataTable)
+        Assert.Equal({"A", "C"}, Pending.Rows.Cast(Of DataRow).Select(Function(r) r("SN").ToString()).ToArray())
+
+        Assert.ThrowsAny(Of Exception)(Sub() Sync.SyncOnce())
+        Dim Synced = Function() As String
+                         Using Connection As New SQLiteConnection("Data Source=" & DB)
+                             Connection.Open()
+                             Return CStr(New SQLiteCommand("SELECT group_concat(Synced) FROM (SELECT Synced FROM JobProcess ORDER BY ID)", Connection).ExecuteScalar())
+                         End Using
+                     End Function
+        Assert.Equal("0,1,0", Synced())
+
+        GetType(TELVIRIX.JobProcessSynchronizer).GetMethod("MarkRowsUploadedInSqlite", Flags).Invoke(Sync, {Pending})
+        Assert.Equal("1,1,1", Synced())
+    End Sub
+    ''' <summary>
+    ''' The curves of a result as the result table's double-click opens them: the step's PROCESS_ID
+    ''' picks its Curve_Data rows, whose angle and torque values become the curve's points.
+    ''' </summary>
+    <Fact>
+    Public Sub Curve_Viewer_Plots_The_Stored_Curve_Of_A_Result()
+        Dim Curve_DB As String = Path.Combine(Folder, "Result", "Curve_Data.db")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Curve_Data.db"), Curve_DB)
+        Using Connection As New SQLiteConnection("Data Source=" & Curve_DB)
+            Connection.Open()
+            Using Command As New SQLiteCommand("INSERT INTO Curve_Data (Result_ID, Curve_Data, Curve_Type) VALUES ('P2', '0,10,20', 'Angle'), ('P2', '0,4.5,9.6', 'Torque'), ('P1', '0,5', 'Angle')", Connection)
+                Command.ExecuteNonQuery()
+            End Using
+        End Using
+        Using Viewer As New TELVIRIX.Torque_Curve_Display({"P2"}, 0, Nothing)
+            Dim Run = Sub(Name As String, Args As EventArgs) GetType(TELVIRIX.Torque_Curve_Display).GetMethod(Name, Flags).Invoke(Viewer, {Nothing, Args})
+            Run("Chart_Display_BackgroundWorker_DoWork", New DoWorkEventArgs(Nothing))
+            Run("Chart_Display_BackgroundWorker_RunWorkerCompleted", New RunWorkerCompletedEventArgs(Nothing, Nothing, False))
+            Dim Chart = CType(Viewer.Controls.Find("Torque_Curve_ChartControl", True)(0), DevExpress.XtraCharts.ChartControl)
+            Dim Points = CType(Chart.Series(0).DataSource, DataTable)
+            Assert.Equal({"0:0", "10:4.5", "20:9.6"}, Points.Rows.Cast(Of DataRow).Select(Function(r) r("Angle").ToString() & ":" & CDbl(r("Torque")).ToString(Globalization.CultureInfo.InvariantCulture)).ToArray())
+        End Using
+    End Sub
+    ''' <summary>Yield analysis: the passed and failed steps by day go to the yield chart's two series.</summary>
+    <Fact>
+    Public Sub Yield_Analysis_Counts_Passed_And_Failed_Steps_By_Day()
+        Field(Of DevExpress.XtraTab.XtraTabControl)("Statistics_View_XtraTabControl").SelectedTabPageIndex = 1
+        Call_Private("New_Page", 1)
+        Dim Queries As Array = Array.CreateInstance(Call_Private("Yield_Analysis_Query", True).GetType(), 2)
+        Queries.SetValue(Call_Private("Yield_Analysis_Query", True), 0) : Queries.SetValue(Call_Private("Yield_Analysis_Query", False), 1)
+        Call_Private("Search_Yield_Analysis_BackgroundWorker_DoWork", Nothing, New DoWorkEventArgs(Queries))
+        Application.DoEvents()
+        Dim Chart = CType(Form.Controls.Find("Yield_Analysis_ChartControl", True)(0), DevExpress.XtraCharts.ChartControl)
+        Dim Counts = Function(Series As Integer) String.Join(" ", CType(Chart.Series(Series).DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Date").ToString() & "=" & r("Count").ToString()))
+        Assert.Equal(Format(Now.AddDays(-1), "yyyy/MM/dd") & "=1 " & Today & "=1", Counts(1))
+        Assert.Equal(Today & "=1", Counts(0))
+    End Sub
+    ''' <summary>The tightening search (the runtime's button) lists the stored tightenings of its date range.</summary>
+    <Fact>
+    Public Sub Tightening_Search_Lists_The_Tightenings_Of_The_Date_Range()
+        Using Search As New TELVIRIX.Tightening_Data_Search()
+            Dim Handle As IntPtr = Search.Handle
+            Dim Member = Function(Name As String) GetType(TELVIRIX.Tightening_Data_Search).GetProperty(Name, Flags).GetValue(Search)
+            Member("DateEdit1").EditValue = Now.Date
+            Member("DateEdit2").EditValue = Now.Date
+            GetType(TELVIRIX.Tightening_Data_Search).GetMethod("Search_Button_Click", Flags).Invoke(Search, {Nothing, EventArgs.Empty})
+            Dim Grid = CType(Member("GridControl"), DevExpress.XtraGrid.GridControl)
+            Dim Until As Date = Now.AddSeconds(10)
+            Do While Grid.DataSource Is Nothing AndAlso Now < Until
+                Application.DoEvents()
+            Loop
+            Assert.Equal(4, CType(Grid.DataSource, DataTable).Rows.Count)
+        End Using
+    End Sub
+End Class
