@@ -30,7 +30,7 @@ Partial Class Multi_Runtime
 
 	Private Function Read_Hotspot_Data_From_DB() As DataTable
 		Dim Hotspot_Data_DT As New DataTable
-		Dim Conn_String As String = My.Resources.Data_Source & Settings_Path & My.Resources.Recipe_DB_Path
+		Dim Conn_String As String = My.Resources.Data_Source & Settings_Path & "\Settings.db"
 
 		Dim Hotspot_Conn As New SQLite.SQLiteConnection(Conn_String)
 		Try

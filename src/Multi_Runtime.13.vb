@@ -48,7 +48,7 @@ Partial Public Class Multi_Runtime
     Private Function Read_Job_Data_From_DB() As DataTable
         Dim dtTable As DataTable
         dtTable = New DataTable
-        Dim DB_Path As String = "Data Source=" & Settings_Path & "\TELVIRIX.sqlite"
+        Dim DB_Path As String = "Data Source=" & Settings_Path & "\Settings.db"
         Dim SelectSQL As String
         Dim m_dbConnection As New SQLiteConnection(DB_Path)
         Dim _dAdapter As SQLiteDataAdapter
@@ -64,7 +64,7 @@ Partial Public Class Multi_Runtime
         Dim con As Boolean = (m_dbConnection.State = ConnectionState.Open)
 
         If con Then
-            SelectSQL = "SELECT * FROM Recipe"
+            SelectSQL = "SELECT * FROM Job"
             _dSet = New DataSet
             _dAdapter = New SQLiteDataAdapter()
 
@@ -104,7 +104,7 @@ Partial Public Class Multi_Runtime
         Dim rows() As DataRow
         ' Job_ID is an integer, so the pattern holds no wildcard and LIKE only matches the exact
         ' text of the number.
-        rows = table.Select("Recipe_ID LIKE '" + Job_ID.ToString + "'")
+        rows = table.Select("Job_ID = " + Job_ID.ToString)
 
         ' Only a single match counts. No match and duplicate Recipe_ID rows both produce the
         ' one-element "EMPTY" array, so callers must test element 0 before reading any fields.
@@ -169,7 +169,7 @@ Partial Public Class Multi_Runtime
     Private Function Read_Step_Data_From_DB() As DataTable
         Dim dtTable As DataTable
         dtTable = New DataTable
-        Dim DB_Path As String = "Data Source=" & Settings_Path & "\TELVIRIX.sqlite"
+        Dim DB_Path As String = "Data Source=" & Settings_Path & "\Settings.db"
 
         Dim SelectSQL As String
 
@@ -185,7 +185,7 @@ Partial Public Class Multi_Runtime
         Dim con As Boolean = (m_dbConnection.State = ConnectionState.Open)
 
         If con Then
-            SelectSQL = "SELECT * FROM Inspection_Points"
+            SelectSQL = "SELECT * FROM Step"
             _dSet = New DataSet
             _dAdapter = New SQLiteDataAdapter()
 
@@ -218,7 +218,7 @@ Partial Public Class Multi_Runtime
         Dim rows() As DataRow
         ' Both Recipe_ID and Step_ID must match. As with recipes, more than one matching row is
         ' reported as "EMPTY".
-        rows = table.Select("Recipe_ID LIKE '" + Job_ID.ToString + "' AND Step_ID LIKE '" + Step_ID.ToString + "'")
+        rows = table.Select("Job_ID = " + Job_ID.ToString + " AND Step_ID = " + Step_ID.ToString)
 
         If rows.Length = 1 Then
             Read_Step_Data_From_DT = New String(rows(0).ItemArray.Length - 1) {}
@@ -241,7 +241,7 @@ Partial Public Class Multi_Runtime
     Private Function Read_Step_Properties_From_DT(table As DataTable, Job_ID As Integer) As String()
         Read_Step_Properties_From_DT = New String() {}
         Dim rows() As DataRow
-        rows = table.Select("Recipe_ID LIKE '" + Job_ID.ToString + "'")
+        rows = table.Select("Job_ID = " + Job_ID.ToString)
 
         If rows.Length > 0 Then
             Read_Step_Properties_From_DT = New String(rows.Length - 1) {}

@@ -45,7 +45,7 @@ Partial Public Class Multi_Runtime
 #End Region
 #Region "BARCODE RULE DB READ PART"
     ''' <summary>
-    ''' Loads every row of Barcode_Rule from Barcode_Rule.db under Settings_Path, so Settings_Path
+    ''' Loads every row of Barcode_Rule from Settings.db under Settings_Path, so Settings_Path
     ''' must be set first.
     ''' </summary>
     Private Function Read_Barcode_Rule_Data_From_DB() As DataTable
@@ -57,7 +57,7 @@ Partial Public Class Multi_Runtime
         Dim SQLiteDataAdapter1 As SQLiteDataAdapter
         Dim Sqlite_command As String
         tempDataTable = New DataTable
-        Path = "Data Source= " + Me.Settings_Path + "\Barcode_Rule.db"
+        Path = "Data Source= " + Me.Settings_Path + "\Settings.db"
         SqliteConnection1 = New SQLiteConnection(Path)
         ' A failed open is swallowed. The state check below then skips the query, and an empty
         ' table with no columns is returned.
@@ -141,8 +141,7 @@ Partial Public Class Multi_Runtime
 #Region "JOB ID READ PART"
     ''' <summary>
     ''' Collects the Job_ID of each row whose barcode channel equals Job_Barcode_Select, in row
-    ''' order. The table needs Barcode_Rule and Job_ID columns. With no match, Nothing is returned,
-    ''' not an empty array.
+    ''' order. The table needs Job_Barcode_Selection and Job_ID columns. With no match it gives {0}.
     ''' </summary>
     Private Function Read_Job_ID_From_DT(ByVal table As DataTable, ByVal Job_Barcode_Select As Integer) As Integer()
         Dim Job_ID As Integer()
@@ -160,7 +159,7 @@ Partial Public Class Multi_Runtime
         Dim tempDataString As String
         MaxCount = table.Rows.Count - 1
         For I = 0 To MaxCount
-            tempDataString = table.Rows(I)("Barcode_Rule").ToString
+            tempDataString = table.Rows(I)("Job_Barcode_Selection").ToString
             Scan_Parameters = tempDataString.Split(New Char() {";"c})
             Number_Of_Parameters = Scan_Parameters.Length
             ' A rule with exactly six ';' fields keeps the channel in its second field, and any
@@ -218,6 +217,8 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Next
+        ' No job for this rule: {0}, which the caller reads as "no job".
+        If Job_ID Is Nothing Then Job_ID = New Integer() {0}
         Return Job_ID
     End Function
 #End Region

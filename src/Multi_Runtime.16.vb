@@ -108,7 +108,7 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     Private Function Read_Multi_Barcode_Data_From_DB() As DataTable
         Try
-            Dim DB_File As String = Settings_Path & "Multi_Barcode.FDB"
+            Dim DB_File As String = Settings_Path & "\Settings.db"
             Dim DB_Connect As String = "Data Source=" & DB_File
             Dim DB_Con As New SQLiteConnection(DB_Connect)
             If ((Dir(DB_File) = "")) Then
@@ -116,7 +116,7 @@ Partial Public Class Multi_Runtime
                 Return (Nothing)
             End If
             Dim SQL_Command As String
-            SQL_Command = "SELECT * FROM Barcode_Info"
+            SQL_Command = "SELECT * FROM Multi_Barcode"
             Dim DB_OPEN As Boolean = False
 
             Dim dt As New DataTable
@@ -225,8 +225,8 @@ Partial Public Class Multi_Runtime
             End If
             Select_Job_List_DataTable = New DataTable
 
+            Select_Job_List_DataTable.Columns.Add("Job_ID", GetType(Integer))
             Select_Job_List_DataTable.Columns.Add("Job_Name", GetType(String))
-            Select_Job_List_DataTable.Columns.Add("BarcodeCount", GetType(Int16))
 
         Catch ex As Exception
 
@@ -246,12 +246,19 @@ Partial Public Class Multi_Runtime
             Job_Barcode_Select_DataTable = New DataTable
 
 
-            Job_Barcode_Select_DataTable.Columns.Add("Select_Cam", GetType(Int16))
-            Job_Barcode_Select_DataTable.Columns.Add("Model", GetType(String))
-            Job_Barcode_Select_DataTable.Columns.Add("Job_Name", GetType(String))
-            Job_Barcode_Select_DataTable.Columns.Add("Barcode_Number", GetType(Int16))
-            Job_Barcode_Select_DataTable.Columns.Add("Barcode_Data", GetType(String))
-            Job_Barcode_Select_DataTable.Columns.Add("Select_Barcode_Check", GetType(Int16))
+            ' One row per barcode rule in the column order of Settings.db Barcode_Rule (ID, Type, Usage,
+            ' Name, Length, Character, Start_Index, End_Index, Fixed_Text, Enabled), named as the
+            ' barcode search reads them.
+            Job_Barcode_Select_DataTable.Columns.Add("ID", GetType(Integer))
+            Job_Barcode_Select_DataTable.Columns.Add("Check_Type", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Store_Type", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Name", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Cut_Length", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Split_Char", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Cut_Start", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Split_Index", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Barcode_Define", GetType(String))
+            Job_Barcode_Select_DataTable.Columns.Add("Enabled", GetType(String))
 
             Select_Job_GridControl.DataSource = Job_Barcode_Select_DataTable
         Catch ex As Exception

@@ -72,13 +72,13 @@ Partial Public Class Multi_Runtime
                     FS.Close()
                     FS.Dispose()
                 Else
-                    Dim Default_Logo_Setting As String = GetSetting("", "", "", Application.StartupPath & "")
+                    Dim Default_Logo_Setting As String = Hidden_Setting("", "", "", Application.StartupPath & "")
                     If Default_Logo_Setting.ToLower = "" Then
                         Logo_PictureEdit.Image = My.Resources.Logo
                     End If
                 End If
             Else
-                Dim Default_Logo_Setting As String = GetSetting("", "", "", Application.StartupPath & "")
+                Dim Default_Logo_Setting As String = Hidden_Setting("", "", "", Application.StartupPath & "")
                 If Default_Logo_Setting.ToLower = "" Then
                     Logo_PictureEdit.Image = My.Resources.Logo
                 End If
@@ -158,9 +158,10 @@ Partial Public Class Multi_Runtime
         Dim Job_Number_Auto_Bind As Boolean = Job_DataTable.Rows.Count > 0
         If Job_Number_Auto_Bind Then
             For i = 0 To Job_DataTable.Rows.Count - 1
-                Dim Re_Confirm_Job As Integer = CInt(Job_DataTable.Rows(i).Item("Re_Confirm_Job").ToString)
-                Dim Re_Confirm_Job_Status As String = Job_DataTable.Rows(i).Item("Re_Confirm_Job_Status").ToString
-                Dim Re_Confirm_Job_Quantity As String = Job_DataTable.Rows(i).Item("Re_Confirm_Job_Quantity").ToString
+                ' The job's ID, name and barcode selection (Settings.db Job).
+                Dim Re_Confirm_Job As Integer = CInt(Job_DataTable.Rows(i).Item("Job_ID").ToString)
+                Dim Re_Confirm_Job_Status As String = Job_DataTable.Rows(i).Item("Job_Name").ToString
+                Dim Re_Confirm_Job_Quantity As String = Job_DataTable.Rows(i).Item("Job_Barcode_Selection").ToString
                 Select_Job_List_DataTable.Rows.Add(Re_Confirm_Job, Re_Confirm_Job_Status)
                 Dim Barcode_Rule_No As Integer = 0
                 ' The job's rule number is the text before '#' in the second ';' part when there

@@ -65,9 +65,10 @@ Partial Public Class Multi_Runtime
                             ' whose byte length differs from the scan is skipped without
                             ' comparing content.
                             If Define_Char_Array.Length = Barcode_Char_Array.Length Then
+                                ' An X of the rule stands for any character of the scan.
                                 For i = 0 To Barcode_Char_Array.Length - 1
                                     If Chr(Define_Char_Array(i)) = "X" Then
-                                        Barcode_Char_Array(i) = 120
+                                        Barcode_Char_Array(i) = Define_Char_Array(i)
                                     End If
                                 Next
                                 Tmp_Barcode_String = Encoding.UTF8.GetString(Barcode_Char_Array)
@@ -100,7 +101,7 @@ Partial Public Class Multi_Runtime
                             If Cut_Define_Char_Array.Length = Cut_Barcode_Char_Array.Length Then
                                 For j = 0 To Cut_Barcode_Char_Array.Length - 1
                                     If Chr(Cut_Define_Char_Array(j)) = "X" Then
-                                        Cut_Barcode_Char_Array(j) = 120
+                                        Cut_Barcode_Char_Array(j) = Cut_Define_Char_Array(j)
                                     End If
                                 Next
                                 Tmp_Cut_Barcode_String = Encoding.UTF8.GetString(Cut_Barcode_Char_Array)
@@ -146,7 +147,7 @@ Partial Public Class Multi_Runtime
                             If Split_Define_Char_Array.Length = Split_Barcode_Char_Array.Length Then
                                 For k = 0 To Split_Barcode_Char_Array.Length - 1
                                     If Chr(Split_Define_Char_Array(k)) = "X" Then
-                                        Split_Barcode_Char_Array(k) = 120
+                                        Split_Barcode_Char_Array(k) = Split_Define_Char_Array(k)
                                     End If
                                 Next
                                 Tmp_Split_Barcode_String = Encoding.UTF8.GetString(Split_Barcode_Char_Array)

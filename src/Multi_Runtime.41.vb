@@ -73,10 +73,10 @@ Partial Public Class Multi_Runtime
                     Job_Data_Array = Read_Job_Data_From_DT(Job_DataTable, Confirmed_Job_ID)
                     ' An empty first field means no job data was found for the confirmed ID.
                     If Job_Data_Array(0) <> "" Then
-                        ' Field 5 of the job holds the barcode setup split by ';'. Six parts are a
+                        ' Field 4 of the job (Job_Barcode_Selection) holds the barcode setup split by ';'. Six parts are a
                         ' header, a remark and 4 task entries; twelve parts are a header, a remark
                         ' and 10 task entries. Any other count keeps the single-barcode defaults.
-                        Barcode_Input_Parameter_Array = Job_Data_Array(5).Split(";"c)
+                        Barcode_Input_Parameter_Array = Job_Data_Array(4).Split(";"c)
                         Store_Barcode_Index = 0
                         ' Ten slots, each defaulting to length 0, order Index + 1 and an empty
                         ' remark, so unfilled entries map one to one onto Document.

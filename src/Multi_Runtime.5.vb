@@ -21,7 +21,7 @@ Partial Public Class Multi_Runtime
         Dim DS As DataSet
         Dim Is_Open As Boolean
         Table = New DataTable
-        DB_Path = "Data Source=" & Settings_Path & "\TELVIRIX_Database.db;"
+        DB_Path = "Data Source=" & Settings_Path & "\Settings.db;"
         Connection = New SQLiteConnection(DB_Path)
         ' An open failure is swallowed. The connection state below decides whether to query.
         Try
@@ -79,7 +79,7 @@ Partial Public Class Multi_Runtime
         Dim DS As DataSet
         Dim Is_Open As Boolean
         Table = New DataTable
-        DB_Path = "Data Source=" & Settings_Path & "\TELVIRIX_Database.db;"
+        DB_Path = "Data Source=" & Settings_Path & "\Settings.db;"
         Connection = New SQLiteConnection(DB_Path)
         Try
             Connection.Open()
@@ -116,7 +116,7 @@ Partial Public Class Multi_Runtime
         If Has_Quote Then
             Name = Name.Replace("'", "")
         End If
-        Rows = table.Select("[Tool]='" & Trim(Name) & "'")
+        Rows = table.Select("[Tool_Name]='" & Trim(Name) & "'")
         ' Only exactly one match is accepted. Zero or duplicate rows both give the single-element
         ' fallback array.
         One_Row = Rows.Length = 1
@@ -140,15 +140,15 @@ Partial Public Class Multi_Runtime
         Dim Rows() As DataRow
         Dim Last, Counter As Integer
         Dim Has_Rows As Boolean
-        ' A filter of "True" selects every row, in table order.
-        Rows = table.Select("True")
+        ' The tools of the device list (Device_Type 0), in table order.
+        Rows = table.Select("Device_Type = 0")
         Has_Rows = Rows.Length > 0
         If Has_Rows Then
             ReDim Result(Rows.Length - 1)
             Last = Rows.Length - 1
             For Counter = 0 To Last
-                ' Expects a "Name" column. Select throws if the table lacks it.
-                Result(Counter) = CStr(Rows(Counter)("Name").ToString.Trim)
+                ' Expects a "Device_Name" column. Select throws if the table lacks it.
+                Result(Counter) = CStr(Rows(Counter)("Device_Name").ToString.Trim)
             Next
         Else
             ReDim Result(0)
@@ -166,7 +166,7 @@ Partial Public Class Multi_Runtime
         Dim Count As Integer
         Dim Is_Open As Boolean
         Result = False
-        DB_Path = "Data Source=" & Settings_Path & "\TELVIRIX_Database.db;"
+        DB_Path = "Data Source=" & Settings_Path & "\Settings.db;"
         Connection = New SQLiteConnection(DB_Path)
         Try
             Connection.Open()
@@ -174,7 +174,7 @@ Partial Public Class Multi_Runtime
         End Try
         Is_Open = Connection.State = ConnectionState.Open
         If Is_Open Then
-            Query = "SELECT * FROM [Work] WHERE [Tool]=@Tool AND [Daily_Production]=1"
+            Query = "SELECT * FROM Hotspot WHERE Hotspot_Tool_Name = @Tool"
             DS = New DataSet
             Adapter = New SQLiteDataAdapter
             Adapter.SelectCommand = New SQLiteCommand(Query, Connection)
@@ -193,7 +193,7 @@ Partial Public Class Multi_Runtime
             Adapter.Dispose()
             DS.Dispose()
         Else
-            ' An unreachable database reads as "no daily work", the same as no matching rows.
+            ' An unreachable database reads as "not used by a hotspot", the same as no matching rows.
             Result = False
         End If
         Try

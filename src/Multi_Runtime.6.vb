@@ -5,7 +5,7 @@ Partial Public Class Multi_Runtime
 
 #Region "Read From DB"
     ''' <summary>
-    ''' Returns True only when at least one HS_Tool_Work row has exactly this Name; a database that
+    ''' Returns True only when at least one Hotspot row names this tool; a database that
     ''' cannot be opened also gives False.
     ''' </summary>
     Private Function Read_Hotspot_Tool_Work_From_DB(Name As String) As Boolean
@@ -18,9 +18,8 @@ Partial Public Class Multi_Runtime
         Dim SQLite_Com As String
         Dim Barcode_Connection As SQLite.SQLiteConnection
         Dim InTrans As Boolean
-        ' Settings_Path is joined straight onto the file name, so it must end with a path
-        ' separator for the database file to be found inside that folder.
-        TELVIRIX_Lite_database = "Data Source  = " & Settings_Path & "TELVIRIX.db"
+        ' A tool works when a hotspot (Settings.db Hotspot) names it.
+        TELVIRIX_Lite_database = "Data Source  = " & Settings_Path & "\Settings.db"
         Barcode_Connection = New SQLite.SQLiteConnection(TELVIRIX_Lite_database)
         Try
             Barcode_Connection.Open()
@@ -32,7 +31,7 @@ Partial Public Class Multi_Runtime
         InTrans = (Barcode_Connection.State = ConnectionState.Open)
 
         If (InTrans) Then
-            SQLite_Com = "SELECT * FROM HS_Tool_Work WHERE Name = @Name"
+            SQLite_Com = "SELECT * FROM Hotspot WHERE Hotspot_Tool_Name = @Name"
             dataSet = New DataSet()
             dataAdapter = New SQLite.SQLiteDataAdapter()
             dataAdapter.SelectCommand = New SQLite.SQLiteCommand(SQLite_Com, Barcode_Connection)
@@ -101,7 +100,7 @@ Partial Public Class Multi_Runtime
         Dim dataSet As DataSet
         Dim TELVIRIX_Lite_database As String
         barcodeTable = New DataTable
-        TELVIRIX_Lite_database = "Data Source  = " & Settings_Path & "TELVIRIX.db"
+        TELVIRIX_Lite_database = "Data Source  = " & Settings_Path & "\Settings.db"
         Barcode_Connection = New SQLite.SQLiteConnection(TELVIRIX_Lite_database)
 
         Try
@@ -112,7 +111,7 @@ Partial Public Class Multi_Runtime
         InTrans = (Barcode_Connection.State = ConnectionState.Open)
 
         If (InTrans) Then
-            SQLite_Com = "SELECT * FROM hotspot_ASD_Data"
+            SQLite_Com = "SELECT * FROM ASD"
             dataSet = New DataSet()
             dataAdapter = New SQLite.SQLiteDataAdapter()
             dataAdapter.SelectCommand = New SQLite.SQLiteCommand(SQLite_Com, Barcode_Connection)
@@ -214,7 +213,7 @@ Partial Public Class Multi_Runtime
         Dim dataSet As DataSet
         Dim TELVIRIX_Lite_database As String
         barcodeTable = New DataTable
-        TELVIRIX_Lite_database = "Data Source  = " & Settings_Path & "TELVIRIX.db"
+        TELVIRIX_Lite_database = "Data Source  = " & Settings_Path & "\Settings.db"
         Barcode_Connection = New SQLite.SQLiteConnection(TELVIRIX_Lite_database)
 
         Try
@@ -225,7 +224,7 @@ Partial Public Class Multi_Runtime
         InTrans = (Barcode_Connection.State = ConnectionState.Open)
 
         If (InTrans) Then
-            SQLite_Com = "SELECT * FROM BarcodeSettings"
+            SQLite_Com = "SELECT * FROM Barcode_Scanner"
             dataSet = New DataSet()
             dataAdapter = New SQLite.SQLiteDataAdapter()
             dataAdapter.SelectCommand = New SQLite.SQLiteCommand(SQLite_Com, Barcode_Connection)

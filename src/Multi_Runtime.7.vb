@@ -72,8 +72,8 @@ Partial Public Class Multi_Runtime
         Dim oSQLAdapter As SQLiteDataAdapter
         Dim ds As DataSet
 
-        ' Card reader and I/O box settings are both read from Alarm_DB.db under Settings_Path.
-        S = "Data Source = " & Settings_Path & "\Alarm_DB.db; Version = 3;"
+        ' Card reader and I/O box settings are both read from Settings.db under Settings_Path.
+        S = "Data Source = " & Settings_Path & "\Settings.db; Version = 3;"
         ConDB = New SQLiteConnection(S)
         Try
             ConDB.Open()
@@ -168,7 +168,7 @@ Partial Public Class Multi_Runtime
         Dim oSQLAdapter As SQLiteDataAdapter
         Dim ds As DataSet
 
-        S = "Data Source = " & Settings_Path & "\Alarm_DB.db; Version = 3;"
+        S = "Data Source = " & Settings_Path & "\Settings.db; Version = 3;"
         ConDB = New SQLiteConnection(S)
         Try
             ConDB.Open()

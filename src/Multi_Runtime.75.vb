@@ -110,12 +110,14 @@ Partial Public Class Multi_Runtime
         Store_Job_Process_Detail_Data_To_Database = False
 
         Dim isEmptyTable As Boolean
-        isEmptyTable = Not File.Exists(Data_Path & "/Mushare.db")
+        ' Job results: Data_Path\Result\Result.db, made from Template\Result.db when absent.
+        isEmptyTable = Not File.Exists(Data_Path & "\Result\Result.db")
         If isEmptyTable Then
-            File.Copy(My.Application.Info.DirectoryPath & "/Setup/Mushare.db", Data_Path & "/Mushare.db")
+            Directory.CreateDirectory(Data_Path & "\Result")
+            File.Copy(My.Application.Info.DirectoryPath & "\Template\Result.db", Data_Path & "\Result\Result.db")
         End If
 
-        Dim Sqlite_Connection_String As String = "Data Source=" & Data_Path & "/Mushare.db"
+        Dim Sqlite_Connection_String As String = "Data Source=" & Data_Path & "\Result\Result.db"
         Dim Sqlite_Connection As New System.Data.SQLite.SQLiteConnection(Sqlite_Connection_String)
         Try
             Sqlite_Connection.Open()
@@ -129,7 +131,8 @@ Partial Public Class Multi_Runtime
         Dim Sqlite_Transaction As System.Data.SQLite.SQLiteTransaction = Sqlite_Connection.BeginTransaction
 
         Try
-            Sqlite_Command.CommandText = "SELECT * FROM Job_Process_Detail limit 0;"
+            ' One row of the 29 Job_Process_Detail columns, in their order, per table row.
+            Sqlite_Command.CommandText = "INSERT INTO Job_Process_Detail VALUES (" & String.Join(", ", Enumerable.Repeat("?", 29)) & ")"
 
             Const COLUMN_COUNT As Integer = 28
             Dim Row_Count As Integer

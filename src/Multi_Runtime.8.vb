@@ -55,7 +55,7 @@ Partial Public Class Multi_Runtime
     Private Function Read_Protocol_Module_Data_From_DB() As DataTable
         Dim Result As DataTable = New DataTable
         Dim cnn As SQLiteConnection
-        Dim db_path As String = "Data Source=" & Settings_Path & ";"
+        Dim db_path As String = "Data Source=" & Settings_Path & "\Settings.db;"
         Dim sql As String
         Dim dataadapter As SQLiteDataAdapter
         Dim ds As DataSet
@@ -144,7 +144,7 @@ Partial Public Class Multi_Runtime
     Private Function Read_Position_Module_Data_From_DB() As DataTable
         Dim Result As DataTable = New DataTable
         Dim cnn As SQLiteConnection
-        Dim db_path As String = "Data Source=" & Settings_Path & ";"
+        Dim db_path As String = "Data Source=" & Settings_Path & "\Settings.db;"
         Dim sql As String
         Dim dataadapter As SQLiteDataAdapter
         Dim ds As DataSet
@@ -159,7 +159,7 @@ Partial Public Class Multi_Runtime
         ' If opening failed, an empty table with no columns is returned.
         open = cnn.State = ConnectionState.Open
         If open Then
-            sql = "SELECT * FROM Save_Position"
+            sql = "SELECT * FROM Position_Module"
 
             ds = New DataSet()
             dataadapter = New SQLiteDataAdapter()

@@ -26,16 +26,21 @@ Partial Class Multi_Runtime
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
         '配置文件初始化
-        Settings_Path = INI.GetStrFromINI("Path", "Settings", "Data_Files\Settings.ini", System.Windows.Forms.Application.StartupPath + "\Data.ini")
+        Settings_Path = INI.GetStrFromINI("Path", "Settings", System.Windows.Forms.Application.StartupPath + "\Data_Files\Settings", System.Windows.Forms.Application.StartupPath + "\Data.ini")
         '数据保存目录
         Data_Path = INI.GetStrFromINI("Path", "Data", System.Windows.Forms.Application.StartupPath + "\Data_Files", System.Windows.Forms.Application.StartupPath + "\Data.ini")
         '图片目录
         Pic_Path = INI.GetStrFromINI("Path", "PIC", System.Windows.Forms.Application.StartupPath + "\Data_Files\Pic", System.Windows.Forms.Application.StartupPath + "\Data.ini")
         '历史数据单独文件夹
         Log_Path = INI.GetStrFromINI("Path", "Log", System.Windows.Forms.Application.StartupPath + "\Data_History", System.Windows.Forms.Application.StartupPath + "\Data.ini")
+        ' The start (Program.Main) read the same Data.ini keys; its folders are taken when it set them.
+        If Not String.IsNullOrEmpty(Program.Settings_Path) Then Settings_Path = Program.Settings_Path
+        If Not String.IsNullOrEmpty(Program.Data_Path) Then Data_Path = Program.Data_Path
+        If Not String.IsNullOrEmpty(Program.Pic_Path) Then Pic_Path = Program.Pic_Path
+        If Not String.IsNullOrEmpty(Program.Log_Path) Then Log_Path = Program.Log_Path
         '最后检查Settings_Path参数
         If Settings_Path.Trim() = "" Then
-            Settings_Path = "Data_Files\Settings.ini"
+            Settings_Path = System.Windows.Forms.Application.StartupPath + "\Data_Files\Settings"
         End If
         '最后检查Data_Path
         If Data_Path.Trim() = "" Then

@@ -51,7 +51,7 @@ Partial Public Class Multi_Runtime
     End Sub
     Private Function Read_Tower_Light_Data_From_DB() As DataTable
         Dim DataTable As New DataTable
-        Dim File As String = "Data Source=" & Settings_Path & "\Setting_TELVIRIX.db"
+        Dim File As String = "Data Source=" & Settings_Path & "\Settings.db"
         Dim conn As New SQLiteConnection(File)
         ' A failed open is ignored. The state check below then skips the query and returns an
         ' empty DataTable with no columns.
@@ -149,7 +149,7 @@ Partial Public Class Multi_Runtime
     End Sub
     Private Function Read_Measure_Module_Data_From_DB() As DataTable
         Dim dt1 As New DataTable
-        Dim File As String = "Data Source=" & Settings_Path & "\Setting_TELVIRIX.db"
+        Dim File As String = "Data Source=" & Settings_Path & "\Settings.db"
         Dim conn As New SQLiteConnection(File)
         Dim Do_Connect As Boolean
         Dim query As String

@@ -124,7 +124,7 @@ Partial Public Class Multi_Runtime
         Public Shared ReadOnly Array19() As String = {"", ""}
     End Class
 
-    ' Resource texts and SQL the code reads as Resources.X; absent resources answer Nothing.
+    ' Resource texts and SQL the code reads as Resources.X; absent texts answer Nothing, absent SQL the decided table's SELECT.
     Private NotInheritable Class Resources
         Public Shared ReadOnly Property Names As String
             Get
@@ -138,12 +138,12 @@ Partial Public Class Multi_Runtime
         End Property
         Public Shared ReadOnly Property Card_Reader_Data As String
             Get
-                Return My.Resources.ResourceManager.GetString("Card_Reader_Data")
+                Return If(My.Resources.ResourceManager.GetString("Card_Reader_Data"), "SELECT * FROM Card_Reader")
             End Get
         End Property
         Public Shared ReadOnly Property IO_Box_Data As String
             Get
-                Return My.Resources.ResourceManager.GetString("IO_Box_Data")
+                Return If(My.Resources.ResourceManager.GetString("IO_Box_Data"), "SELECT * FROM IO_Box")
             End Get
         End Property
     End Class
@@ -198,6 +198,12 @@ Partial Public Class Multi_Runtime
         End Sub
     End Class
 
+    ''' <summary>GetSetting for a registry name the code hides (blank): the default, since blank names throw.</summary>
+    Private Function Hidden_Setting(ByVal App_Name As String, ByVal Section As String, ByVal Key As String, ByVal [Default] As String) As String
+        If App_Name = "" OrElse Section = "" OrElse Key = "" Then Return [Default]
+        Return GetSetting(App_Name, Section, Key, [Default])
+    End Function
+
     Private Function RuntimeEnvironment() As String
         Return System.Windows.Forms.Application.StartupPath & "\"
     End Function
@@ -231,10 +237,14 @@ Partial Public Class Multi_Runtime
     End Sub
 
     ''' <summary>
-    ''' Reads every settings table into memory, in the order the start-up code uses them.
+    ''' Reads every settings table into memory from Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2).
+    ''' Each table starts as the empty table of its Create_* routine and is replaced by the read
+    ''' when the read gives a table. The plant, station, Pset, user and local/remote database
+    ''' readers name hidden files (CONFIG_DB_NAME, DATA_DB_NAME, AGStr...), so those reads give
+    ''' nothing; the station row is then the one the start read (Program).
     ''' </summary>
     Private Sub Initial_Read_DataTable(ByVal Refresh_Signal As Boolean)
-        Dim Readers As Action() = {
+        Dim Creators As Action() = {
             AddressOf Create_Station_DataTable, AddressOf Create_Device_DataTable, AddressOf Create_Tool_DataTable, AddressOf Create_ASD_DataTable,
             AddressOf Create_Barcode_Scanner_DataTable, AddressOf Create_Card_Reader_DataTable, AddressOf Create_IO_Box_DataTable,
             AddressOf Create_Protocol_Module_DataTable, AddressOf Create_Position_Module_DataTable, AddressOf Create_Tower_Light_DataTable,
@@ -242,17 +252,63 @@ Partial Public Class Multi_Runtime
             AddressOf Create_Pset_DataTable, AddressOf Create_Hotspot_DataTable, AddressOf Create_Job_DataTable, AddressOf Create_Step_DataTable,
             AddressOf Create_Barcode_Rule_DataTable, AddressOf Create_User_DataTable, AddressOf Create_Local_Database_DataTable,
             AddressOf Create_Barcode_Main_Display_DataTable, AddressOf Create_Multi_Barcode_DataTable}
-        For Each Reader As Action In Readers
+        For Each Creator As Action In Creators
             Try
-                Reader()
+                Creator()
             Catch ex As Exception
                 log.add_log(ex)
             End Try
         Next
+        Take_Table(AddressOf Read_Station_Data_From_DB, Sub(t) Station_DataTable = t)
+        If Station_DataTable.Rows.Count = 0 Then Station_DataTable = Start_Station_DataTable()
+        Take_Table(AddressOf Read_Device_Data_From_DB, Sub(t) Device_DataTable = t)
+        Take_Table(AddressOf Read_Tool_Data_From_DB, Sub(t) Tool_DataTable = t)
+        Take_Table(AddressOf Read_ASD_Data_From_DB, Sub(t) ASD_DataTable = t)
+        Take_Table(AddressOf Read_Barcode_Scanner_Data_From_DB, Sub(t) Barcode_Scanner_DataTable = t)
+        Take_Table(AddressOf Read_Card_Reader_Data_From_DB, Sub(t) Card_Reader_DataTable = t)
+        Take_Table(AddressOf Read_IO_Box_Data_From_DB, Sub(t) IO_Box_DataTable = t)
+        Take_Table(AddressOf Read_Protocol_Module_Data_From_DB, Sub(t) Protocol_Module_DataTable = t)
+        Take_Table(AddressOf Read_Position_Module_Data_From_DB, Sub(t) Position_Module_DataTable = t)
+        Take_Table(AddressOf Read_Tower_Light_Data_From_DB, Sub(t) Tower_Light_DataTable = t)
+        Take_Table(AddressOf Read_Measure_Module_Data_From_DB, Sub(t) Measure_Module_DataTable = t)
+        Take_Table(AddressOf Read_Socket_Tray_Data_From_DB, Sub(t) Socket_Tray_DataTable = t)
+        Take_Table(AddressOf Read_Audio_Data_From_DB, Sub(t) Audio_DataTable = t)
+        Take_Table(AddressOf Read_Pset_Data_From_DB, Sub(t) Pset_DataTable = t)
+        Take_Table(AddressOf Read_Hotspot_Data_From_DB, Sub(t) Hotspot_DataTable = t)
+        Take_Table(AddressOf Read_Job_Data_From_DB, Sub(t) Job_DataTable = t)
+        Take_Table(AddressOf Read_Step_Data_From_DB, Sub(t) Step_DataTable = t)
+        Take_Table(AddressOf Read_Barcode_Rule_Data_From_DB, Sub(t) Barcode_Rule_DataTable = t)
+        Take_Table(AddressOf Read_User_Data_From_DB, Sub(t) User_DataTable = t)
+        Take_Table(AddressOf Read_Local_Database_Data_From_DB, Sub(t) Local_DataBase_DataTable = t)
+        Take_Table(AddressOf Read_Remote_Database_Data_From_DB, Sub(t) Remote_DataBase_DataTable = t)
+        Take_Table(AddressOf Read_Multi_Barcode_Data_From_DB, Sub(t) Multi_Barcode_DataTable = t)
         If Remote_DataBase_DataTable Is Nothing Then Remote_DataBase_DataTable = New DataTable()
         ' Four dashboard slots, all free (0) until AddDocuments claims them.
         If Windows_Task_ID Is Nothing Then Windows_Task_ID = New Integer(3) {}
+        If Task_ID_In_Used Is Nothing Then Task_ID_In_Used = New Boolean(3) {}
     End Sub
+
+    ''' <summary>Keeps a settings read when it gives a table with columns; a failed read is logged.</summary>
+    Private Sub Take_Table(ByVal Reader As Func(Of DataTable), ByVal Keep As Action(Of DataTable))
+        Try
+            Dim Table As DataTable = Reader()
+            If Table IsNot Nothing AndAlso Table.Columns.Count > 0 Then Keep(Table)
+        Catch ex As Exception
+            log.add_log(ex)
+        End Try
+    End Sub
+
+    ''' <summary>The station row the start read from Settings.db (Program), as a one-row table.</summary>
+    Private Function Start_Station_DataTable() As DataTable
+        Dim Table As New DataTable
+        Dim Station_Row() As String = Program.Read_Station_Data_From_DB()
+        If Station_Row.Length < 2 Then Return Table
+        For Index As Integer = 0 To Station_Row.Length - 1
+            Table.Columns.Add("Column_" & Index.ToString, GetType(String))
+        Next
+        Table.Rows.Add(Station_Row)
+        Return Table
+    End Function
 
     Private Sub Font_Change()
         Dim Scale As Single = Math.Max(0.6F, Math.Min(2.0F, CSng(Me.Width) / 1280.0F))
@@ -288,10 +344,9 @@ Partial Public Class Multi_Runtime
         If Connection IsNot Nothing AndAlso Connection.State <> ConnectionState.Closed Then Connection.Close()
     End Sub
 
-    ''' <summary>The settings database beside the settings file, as an SQLite connection string.</summary>
-    Private Function GET_Data_Base_Path(ByVal Settings_File As String) As String
-        Dim Folder As String = Path.GetDirectoryName(Path.GetFullPath(If(Settings_File, "")))
-        Return "Data Source=" & Path.Combine(Folder, "Setting_TELVIRIX.db")
+    ''' <summary>The settings database in the settings folder, as an SQLite connection string.</summary>
+    Private Function GET_Data_Base_Path(ByVal Settings_Folder As String) As String
+        Return "Data Source=" & Settings_Folder & "\Settings.db"
     End Function
 
     Private Function ConvertToInteger(ByVal Value As Object) As Integer

@@ -81,7 +81,7 @@ Partial Public Class Order_Overview
     Private Function Read_Job_Data_From_DT(table As DataTable, Job_ID As Integer) As String()
         Dim Columns As String() = Nothing
         ' The filter is built from an Integer, so it never needs quoting.
-        Dim Rows As DataRow() = table.Select("Order_ID = " & Job_ID.ToString())
+        Dim Rows As DataRow() = table.Select("Job_ID = " & Job_ID.ToString())
         Dim Count As Integer
         Dim len_Columns As Integer
 
@@ -109,7 +109,7 @@ Partial Public Class Order_Overview
     ''' </summary>
     Private Function Read_Step_Name_From_DT(table As DataTable, Job_ID As Integer, Column_Name As String) As String()
         Dim Columns As String() = Nothing
-        Dim Rows As DataRow() = table.Select("Order_ID = " & Job_ID.ToString())
+        Dim Rows As DataRow() = table.Select("Job_ID = " & Job_ID.ToString())
         Dim Count As Integer
         Dim len_Columns As Integer
 
@@ -133,7 +133,7 @@ Partial Public Class Order_Overview
 
     Private Function Read_Step_Data_From_DT(table As DataTable, Job_ID As Integer, Step_ID As Integer) As String()
         Dim Columns As String() = Nothing
-        Dim Rows As DataRow() = table.Select("Order_ID = " & Job_ID.ToString() & " and Step_ID = " & Step_ID.ToString())
+        Dim Rows As DataRow() = table.Select("Job_ID = " & Job_ID.ToString() & " and Step_ID = " & Step_ID.ToString())
         Dim Count As Integer
         Dim len_Columns As Integer
 
@@ -161,7 +161,7 @@ Partial Public Class Order_Overview
     ''' </summary>
     Private Function Read_Step_Start_Signal_From_DT(table As DataTable, Job_ID As Integer) As String()
         Dim Columns As String() = Nothing
-        Dim Rows As DataRow() = table.Select("Order_ID = " & Job_ID.ToString())
+        Dim Rows As DataRow() = table.Select("Job_ID = " & Job_ID.ToString())
         Dim Count As Integer
         Dim len_Columns As Integer
 

@@ -125,11 +125,15 @@ Partial Public Class Order_Overview
         Dim Job_Process_Detail_Temp_Data As String()
         Dim i As Integer
 
-        ' If the temp file is absent, the backup copy is brought into place before connecting, so
-        ' the deletes act on the restored file.
+        ' If the task's temp file is absent, it is made from Template\Temp_Result.db (same tables)
+        ' before connecting, so the deletes act on it.
         Dim bFileNotExist As Boolean = Not System.IO.File.Exists(Data_Path + "\Result\Temp\" + Temp_Result_Data_File_Name)
         If bFileNotExist Then
-            Move_File(Application.StartupPath + "\Result\Temp\Backup\Temp_Result.db", Data_Path + "\Result\Temp\" + Temp_Result_Data_File_Name)
+            Try
+                Directory.CreateDirectory(Data_Path + "\Result\Temp")
+                File.Copy(Application.StartupPath + "\Template\Temp_Result.db", Data_Path + "\Result\Temp\" + Temp_Result_Data_File_Name)
+            Catch ex As Exception
+            End Try
         End If
 
         Dim Connection_String As String = "Data Source=" + Data_Path + "\Result\Temp\" + Temp_Result_Data_File_Name

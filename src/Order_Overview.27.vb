@@ -26,7 +26,7 @@ Partial Public Class Order_Overview
             SQLiteCommand = "SELECT * FROM [A01_Camera_Order] WHERE [Order_ID]='" & Job_ID.ToString & "' AND [Step_ID]='" & Step_ID.ToString & "'"
             ' Application.StartupPath has no trailing backslash, so Data_Path must begin with one,
             ' e.g. "C:\App" & "\Data\" & "Job.db" gives "C:\App\Data\Job.db".
-            Data_Base_Connection_String = "Data Source=" & Application.StartupPath & Data_Path & Temp_Result_Data_File_Name
+            Data_Base_Connection_String = "Data Source=" & Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name
             SQLiteConnection = New SQLiteConnection(Data_Base_Connection_String)
 
             Try
@@ -105,16 +105,16 @@ Partial Public Class Order_Overview
 
         Try
             SQLiteCommand = "SELECT * FROM [A01_Camera_Order] WHERE [Order_ID]='" & Job_ID.ToString & "' AND [Step_ID]='" & Step_ID.ToString & "'"
-            Data_Base_Connection_String = "Data Source=" & Application.StartupPath & Data_Path & Temp_Result_Data_File_Name
+            Data_Base_Connection_String = "Data Source=" & Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name
             SQLiteConnection = New SQLiteConnection(Data_Base_Connection_String)
 
             Database_Exist = False
-            ' A missing working database is seeded from the template of the same name under
-            ' \Temp_DB\. If that template is also missing, File.Copy throws and the result is 0.
-            If File.Exists(Application.StartupPath & Data_Path & Temp_Result_Data_File_Name) = True Then
+            ' A missing task temp file (Data_Path\Result\Temp) is made from Template\Temp_Result.db.
+            ' If that template is also missing, File.Copy throws and the result is 0.
+            If File.Exists(Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name) = True Then
                 Database_Exist = True
             Else
-                System.IO.File.Copy(Application.StartupPath & "\Temp_DB\" & Temp_Result_Data_File_Name, Application.StartupPath & Data_Path & Temp_Result_Data_File_Name)
+                System.IO.File.Copy(Application.StartupPath & "\Template\Temp_Result.db", Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name)
             End If
 
             Try
@@ -187,7 +187,7 @@ Partial Public Class Order_Overview
 
         Try
             SQLiteCommand_Text = "UPDATE [A01_Camera_Order] SET [Redo_Count]='" & Redo_Count.ToString & "' WHERE [Order_ID]='" & Job_ID.ToString & "' AND [Step_ID]='" & Step_ID.ToString & "'"
-            Data_Base_Connection_String = "Data Source=" & Application.StartupPath & Data_Path & Temp_Result_Data_File_Name
+            Data_Base_Connection_String = "Data Source=" & Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name
             SQLiteConnection = New SQLiteConnection(Data_Base_Connection_String)
             SQLiteCommand = New SQLiteCommand(SQLiteCommand_Text, SQLiteConnection)
 
@@ -257,14 +257,14 @@ Partial Public Class Order_Overview
 
         Try
             SQLiteCommand = ""
-            Data_Base_Connection_String = "Data Source=" & Application.StartupPath & Data_Path & Temp_Result_Data_File_Name
+            Data_Base_Connection_String = "Data Source=" & Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name
             SQLiteConnection = New SQLiteConnection(Data_Base_Connection_String)
 
             Database_Exist = False
-            If File.Exists(Application.StartupPath & Data_Path & Temp_Result_Data_File_Name) = True Then
+            If File.Exists(Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name) = True Then
                 Database_Exist = True
             Else
-                System.IO.File.Copy(Application.StartupPath & "\Temp_DB\" & Temp_Result_Data_File_Name, Application.StartupPath & Data_Path & Temp_Result_Data_File_Name)
+                System.IO.File.Copy(Application.StartupPath & "\Template\Temp_Result.db", Data_Path & "\Result\Temp\" & Temp_Result_Data_File_Name)
             End If
 
             Try

@@ -24,14 +24,14 @@ Partial Public Class Order_Overview
 
 
         ' 1. DB Connection String
-        bOrderMainFileExist = Not File.Exists(String.Concat(Data_Path, "\", Temp_Result_Data_File_Name))
+        bOrderMainFileExist = Not File.Exists(String.Concat(Data_Path, "\Result\Temp\", Temp_Result_Data_File_Name))
         ' This flag is True when the results file is missing. The message is only a warning, and
         ' the method still tries to open the path.
         If bOrderMainFileExist = True Then
-            MessageBox.Show(My.Resources.ResourceManager.GetString("Tab_Page_30_Dlg01"), String.Concat(Data_Path, "\", Temp_Result_Data_File_Name))
+            MessageBox.Show(My.Resources.ResourceManager.GetString("Tab_Page_30_Dlg01"), String.Concat(Data_Path, "\Result\Temp\", Temp_Result_Data_File_Name))
         End If
 
-        sDB_Connect = String.Format("Data Source={0}{1}{2}", Data_Path, "\", Temp_Result_Data_File_Name)
+        sDB_Connect = String.Format("Data Source={0}{1}{2}", Data_Path, "\Result\Temp\", Temp_Result_Data_File_Name)
         Dim cnData As New SQLite.SQLiteConnection(sDB_Connect)
         Try
             ' Open errors are ignored on purpose. The state check below is what gates the query,

@@ -212,7 +212,13 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Private Function Show_Dialog_Then_Dispose(owner As IWin32Window) As DialogResult
+            ' Mono leaves the other forms disabled when a modal form ends by hiding itself, as the
+            ' program's dialogs do (.NET enables them again): the forms enabled before come back.
+            Dim Enabled_Before As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(Open_Form) Open_Form IsNot Me AndAlso Open_Form.Enabled).ToList()
             Dim Result As DialogResult = If(owner Is Nothing, MyBase.ShowDialog(), MyBase.ShowDialog(owner))
+            For Each Open_Form As Form In Enabled_Before
+                If Not Open_Form.IsDisposed AndAlso Not Open_Form.Enabled Then Open_Form.Enabled = True
+            Next
             If Dispose_After_Dialog Then
                 Dispose_After_Dialog = False
                 MyBase.Dispose(True)

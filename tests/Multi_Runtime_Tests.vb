@@ -1,0 +1,138 @@
+Imports System.ComponentModel
+Imports System.Data.SQLite
+Imports System.Reflection
+
+''' <summary>
+''' J11: the multi runtime as Program.Main opens it when the station's main view is 1, on the
+''' template Settings.db with trial rows, in folders of the test's own (Program's Friend folders).
+''' </summary>
+<Collection("Login")>
+Public Class Multi_Runtime_Tests
+    Implements IDisposable
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+    Private ReadOnly Work_Folder As String = Path.Combine(Path.GetTempPath(), "Multi_Runtime_Tests_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Settings_DB As String
+
+    ''' <summary>Two tools of the stand-in driver, a rule per barcode family, job A on rule 1, jobs B1 and B2 on rule 2.</summary>
+    Private Const Trial_Rows As String =
+        "UPDATE Station SET Station_Main_View = 1, Station_Start_Select_Mode = 1;" &
+        "INSERT INTO Device VALUES (1, 0, 'Tool_A'), (2, 0, 'Tool_B');" &
+        "INSERT INTO Tool VALUES ('Tool_A', 1, 'Default', 'SA01', '127.0.0.1', 0, 0, 0, '', '0', ''), ('Tool_B', 2, 'Default', 'SB01', '127.0.0.1', 0, 0, 0, '', '0', '');" &
+        "INSERT INTO Barcode_Rule VALUES (1, '', 0, 'Rule A', '6', '', 1, 6, 'AAXXXX', 1), (2, '', 0, 'Rule B', '6', '', 1, 6, 'BBXXXX', 1);" &
+        "INSERT INTO Job (Job_ID, Job_Name, Job_Cycle_Mode, Job_Step_Count, Job_Barcode_Selection) VALUES (1, 'Job A', 0, 1, '1#1'), (2, 'Job B1', 0, 1, '2#1'), (3, 'Job B2', 0, 1, '2#1');" &
+        "INSERT INTO Step (Job_ID, Step_ID, Step_Name, Step_Properties) VALUES (1, 1, 'Tighten A', 1), (2, 1, 'Tighten B', 2), (3, 1, 'Tighten B', 2);" &
+        "INSERT INTO Hotspot (Pset_ID, Hotspot_ID, Hotspot_Tool_Name, Hotspot_Size) VALUES (1, 1, 'Tool_A', '30'), (2, 1, 'Tool_B', '30');"
+
+    Public Sub New()
+        Dim Program_Type As Type = GetType(TELVIRIX.Multi_Runtime).Assembly.GetType("TELVIRIX.Program")
+        For Each Folder As String In {"Settings", "Data", "Pic", "Log"}
+            Directory.CreateDirectory(Path.Combine(Work_Folder, Folder))
+            Program_Type.GetField(Folder & "_Path", Flags).SetValue(Nothing, Path.Combine(Work_Folder, Folder))
+        Next
+        Directory.CreateDirectory(Path.Combine(Work_Folder, "Data", "Result"))
+        For Each Name As String In {"Result.db", "Temp_Result.db", "Curve_Data.db"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", Name), Path.Combine(Work_Folder, "Data", "Result", Name))
+        Next
+        Settings_DB = Path.Combine(Work_Folder, "Settings", "Settings.db")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_DB)
+        Execute(Trial_Rows)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
+            Remove.WaitForExit()
+        End Using
+    End Sub
+
+    Private Sub Execute(Sql As String)
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_DB)
+            Connection.Open()
+            Using Command As New SQLiteCommand(Sql, Connection)
+                Command.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Function Open_Runtime() As TELVIRIX.Multi_Runtime
+        Return New TELVIRIX.Multi_Runtime("administrator", "Administrator", "", 9, "1234", "", "", "")
+    End Function
+
+    Private Shared Function Member(Form As Object, Name As String) As Object
+        Dim Field As FieldInfo = Form.GetType().GetField(Name, Flags)
+        If Field IsNot Nothing Then Return Field.GetValue(Form)
+        Return Form.GetType().GetProperty(Name, Flags).GetValue(Form)
+    End Function
+
+    Private Shared Sub Member(Form As Object, Name As String, Value As Object)
+        Form.GetType().GetField(Name, Flags).SetValue(Form, Value)
+    End Sub
+
+    ''' <summary>The barcode search as the scan starts it, then its completion on the form.</summary>
+    Private Shared Function Scan(Form As Object, Barcode As String) As Object
+        Member(Form, "Current_Barcode", Barcode)
+        Dim Work As New DoWorkEventArgs(Nothing)
+        Form.GetType().GetMethod("Search_Barcode_BackgroundWorker_DoWork", Flags).Invoke(Form, {Nothing, Work})
+        Form.GetType().GetMethod("Search_Barcode_BackgroundWorker_RunWorkerCompleted", Flags).Invoke(Form, {Nothing, New RunWorkerCompletedEventArgs(Work.Result, Nothing, False)})
+        Return Work.Result
+    End Function
+
+    <Fact>
+    Public Sub Runtime_Reads_The_Settings_Tables()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Assert.Equal("Station", CStr(Member(Form, "Station_Name")))
+            Assert.Equal(1, CInt(Member(Form, "Station_Start_Select_Mode")))
+            Assert.Equal(3, CType(Member(Form, "Job_DataTable"), DataTable).Rows.Count)
+            ' One search row per job's rule.
+            Assert.Equal(3, CType(Member(Form, "Job_Barcode_Select_DataTable"), DataTable).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_Scanned_Barcode_Opens_Its_Job_In_A_Task_Panel()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+            Dim View As Object = Member(Form, "WidgetView")
+            Assert.Equal(1, CInt(View.Documents.Count))
+            Assert.Equal(1, CInt(View.Documents(0).Tag))
+            ' The claimed scan is kept in Data_Path\order_data.db.
+            Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "order_data.db"))
+                Connection.Open()
+                Using Command As New SQLiteCommand("SELECT fnr FROM order_data", Connection)
+                    Assert.Equal("AA1234", CStr(Command.ExecuteScalar()))
+                End Using
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_Barcode_Matching_No_Rule_Gets_The_Codes_Answer()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            ' Same length as the rules but other fixed letters, then a length no rule has.
+            Assert.Equal(-1, CInt(Scan(Form, "ZZ1234")))
+            Assert.Equal(-1, CInt(Scan(Form, "AA12345")))
+            Assert.Equal(0, CInt(Member(Form, "WidgetView").Documents.Count))
+            Assert.Equal("", CType(Member(Form, "Barcode_ButtonEdit"), Control).Text)
+            Assert.Equal(Color.Yellow, Member(Form, "Bottom_Message_LabelControl").Appearance.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Job_Results_Are_Stored_In_Result_Db()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Dim Results As New DataTable("Job_Process_Detail")
+            For Column As Integer = 0 To 28
+                Results.Columns.Add("C" & Column)
+            Next
+            Results.Rows.Add(Enumerable.Range(0, 29).Select(Function(i) CObj("v" & i)).ToArray())
+            Assert.True(CBool(Form.GetType().GetMethod("Store_Job_Process_Detail_Data_To_Database", Flags).Invoke(Form, {Results})))
+        End Using
+        Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "Result", "Result.db"))
+            Connection.Open()
+            Using Command As New SQLiteCommand("SELECT USER_NAME || JOB_CODE || EXTRA_CODE_10 FROM Job_Process_Detail", Connection)
+                Assert.Equal("v1v4v28", CStr(Command.ExecuteScalar()))
+            End Using
+        End Using
+    End Sub
+
+End Class
