@@ -26,8 +26,8 @@ Partial Public Class Standard_Runtime
 
         Dim DT_Array As DataRow() = table.Select($"[Name] = '{Name}'")
 
-        ' Only exactly one match counts. Zero matches and duplicate names both return the single
-        ' entry "Nothing".
+        ' Only exactly one match counts. Zero matches and duplicate names both return a single
+        ' empty entry, which Initial reads as no card reader.
         Dim mode As Boolean = (DT_Array.Length = 1)
 
         Dim Result_String_Array() As String
@@ -45,7 +45,7 @@ Partial Public Class Standard_Runtime
         Else
             Debug.Print($"Table Name : {table.TableName}")
             Array.Resize(Result_String_Array, 1)
-            Result_String_Array(0) = "Nothing"
+            Result_String_Array(0) = ""
         End If
 
         Return Result_String_Array
@@ -58,25 +58,25 @@ Partial Public Class Standard_Runtime
         End If
         Card_Reader_DataTable = New DataTable
 
-        ' The order of these columns sets the index order of the array returned by
-        ' Read_Card_Reader_Data_From_DT.
+        ' The Card_Reader columns of docs/DATA_LAYOUT.md 2.4. Their order sets the index order of
+        ' the array returned by Read_Card_Reader_Data_From_DT.
         Card_Reader_DataTable.Columns.Add("Name", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Scan_Rate", GetType(Short))
-        Card_Reader_DataTable.Columns.Add("Brand", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Card_Reader_Port_Name", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Eqp_Type", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Zone", GetType(String))
-        Card_Reader_DataTable.Columns.Add("IP_Address", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Baud_Rate", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Parity", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Port_Num", GetType(Integer))
-        Card_Reader_DataTable.Columns.Add("Stop_Bits", GetType(String))
+        Card_Reader_DataTable.Columns.Add("ID", GetType(String))
+        Card_Reader_DataTable.Columns.Add("Company_Name", GetType(Integer))
+        Card_Reader_DataTable.Columns.Add("Type_Value", GetType(String))
+        Card_Reader_DataTable.Columns.Add("Port_Name", GetType(String))
+        Card_Reader_DataTable.Columns.Add("Barcode_Format", GetType(String))
+        Card_Reader_DataTable.Columns.Add("Barcode_Encryption", GetType(String))
+        Card_Reader_DataTable.Columns.Add("Barcode_Message", GetType(String))
+        Card_Reader_DataTable.Columns.Add("HF_Format", GetType(String))
+        Card_Reader_DataTable.Columns.Add("HF_Encryption", GetType(String))
+        Card_Reader_DataTable.Columns.Add("HF_Message", GetType(String))
     End Sub
     Private Function Read_IO_Box_Data_From_DB() As DataTable
 
         Dim dt As DataTable = New DataTable
 
-        Dim conn As SQLiteConnection = New SQLiteConnection($"Data Source={Settings_Path}")
+        Dim conn As SQLiteConnection = New SQLiteConnection($"Data Source={Settings_Path}{Settings_DB}")
 
         Try
             conn.Open()
@@ -154,9 +154,9 @@ Partial Public Class Standard_Runtime
                 Result_String_Array(i) = data_array(i).ItemArray(0).ToString
             Next
         Else
-            ' An empty table gives the single entry "Nothing".
+            ' An empty table gives a single empty entry, which Initial reads as no IO box.
             ReDim Result_String_Array(0)
-            Result_String_Array(0) = "Nothing"
+            Result_String_Array(0) = ""
         End If
 
         Return Result_String_Array
@@ -184,24 +184,25 @@ Partial Public Class Standard_Runtime
         End If
         IO_Box_DataTable = New DataTable
 
-        ' With these six columns, Read_IO_Box_Data_From_DT returns six strings, and index 2 is
-        ' Eqp_type, which Read_IO_Box_Type_From_DT reads.
+        ' The IO_Box columns of docs/DATA_LAYOUT.md 2.4: Read_IO_Box_Data_From_DT returns seven
+        ' strings, and index 2 is Module_Type, which Read_IO_Box_Type_From_DT reads.
         IO_Box_DataTable.Columns.Add("Name", GetType(String))
-        IO_Box_DataTable.Columns.Add("Pollbox_Data_Request_Period", GetType(Integer))
-        IO_Box_DataTable.Columns.Add("Eqp_type", GetType(Short))
-        IO_Box_DataTable.Columns.Add("Remote_Xb", GetType(String))
-        IO_Box_DataTable.Columns.Add("Remote_Yb", GetType(String))
-        IO_Box_DataTable.Columns.Add("Remote_Xw", GetType(Short))
+        IO_Box_DataTable.Columns.Add("Input_Delay", GetType(Integer))
+        IO_Box_DataTable.Columns.Add("Module_Type", GetType(Integer))
+        IO_Box_DataTable.Columns.Add("IP_Address", GetType(String))
+        IO_Box_DataTable.Columns.Add("Port_No", GetType(String))
+        IO_Box_DataTable.Columns.Add("Input_Type", GetType(Integer))
+        IO_Box_DataTable.Columns.Add("UART_Port", GetType(String))
 
     End Sub
     ''' <summary>
-    ''' The column list fixes each column's position in the returned table, with Name first.
+    ''' The Protocol columns of docs/DATA_LAYOUT.md 2.4, with Name first.
     ''' </summary>
     Private Function Read_Protocol_Module_Data_From_DB() As DataTable
 
         Dim dt As DataTable = New DataTable
 
-        Dim conn As SQLiteConnection = New SQLiteConnection($"Data Source={Settings_Path}")
+        Dim conn As SQLiteConnection = New SQLiteConnection($"Data Source={Settings_Path}{Settings_DB}")
 
         Try
             conn.Open()
@@ -214,8 +215,7 @@ Partial Public Class Standard_Runtime
             ' All Protocol
 
             '전문 Layout을 읽어온다!
-            Dim Read_Protocol_Character_SQl As String =
-                    $"SELECT Name, Eqp_Type, STX, Separator, ETX, CRC, Delay_Fail_Time, Retry_Command_Error, RS_485_232C_Port_Num, RS_485_232C_Timeout, TPC_IP_Port_Num, TPC_IP_Timeout, UDP_IP_Port_Num, UDP_IP_Timeout, SPS_IP_Port_Num, SPS_IP_Timeout FROM Protocol"
+            Dim Read_Protocol_Character_SQl As String = "SELECT * FROM Protocol"
 
             Dim dset As DataSet = New DataSet
             Dim adapt As SQLiteDataAdapter = New SQLiteDataAdapter

@@ -7,6 +7,16 @@ Partial Public Class Main_Pset_Settings
     ''' <summary>Separator of the fields in the Pset and hotspot property strings (they are read back with Split(",")).</summary>
     Private Const ctrl As String = ","
 
+    ''' <summary>
+    ''' The columns of table Pset (docs/DATA_LAYOUT.md 2.6) that hold this form's 14 values, in the order
+    ''' Read_Pset_Data returns them and Pset_Data_Transfer writes them: ID, name, type, barcode selection,
+    ''' device name, hotspot count, properties, background image, width, height, help document, help
+    ''' video, display message, multi device.
+    ''' </summary>
+    Public Shared ReadOnly Pset_Columns() As String = {"Pset_ID", "Pset_Name", "Pset_Type", "Object_Finder", "Handling_Device", "Model_Count",
+                                                      "Turn_On_Off_Device_Name", "Camera_Device_Name", "PLC_Reg", "PLC_Must", "Default_Model_Name",
+                                                      "Measure_Device_Name", "PLC_Dev", "PLC_Add"}
+
     ''' <summary>First field of Read_Pset_Data when no row is found.</summary>
     Private ReadOnly Property Msg_NO_DATA As String
         Get

@@ -92,17 +92,9 @@ Partial Public Class Standard_Runtime
         Dim Data_Adapter As SQLiteDataAdapter
         Dim Datas As DataSet
         Dim Connection_Status As Boolean
-        Dim File_Not_Exist As Boolean
 
-        File_Not_Exist = Not My.Computer.FileSystem.FileExists(Data_Path & File_Temp_Job_Process_Data) 'Check DB File Exist
-
-        If File_Not_Exist Then
-            ' The template file must exist in the application folder, or FileCopy throws before
-            ' any data is read.
-            FileCopy(Application.StartupPath & "\Default_Temp_Job_Process_Data", Data_Path & File_Temp_Job_Process_Data)
-        End If
-
-        Temp_Data_Connection_String = "Data Source=" & Data_Path & File_Temp_Job_Process_Data
+        ' The running job's steps are the rows of Temp_Result.db / Job_Process_Detail.
+        Temp_Data_Connection_String = Result_Connection_String(Temp_Result_DB)
 
         Temp_Data_Connection = New SQLiteConnection(Temp_Data_Connection_String) 'Setup Database Path
 
@@ -117,7 +109,7 @@ Partial Public Class Standard_Runtime
         If Connection_Status Then 'If Sucessfull Open Data Connection , Do Loading Data
 
             ' The database file name is also used as the table name.
-            Selectcommand = "SELECT * FROM " & File_Temp_Job_Process_Data
+            Selectcommand = "SELECT * FROM Job_Process_Detail"
             Datas = New DataSet
             Data_Adapter = New SQLiteDataAdapter
 
@@ -167,7 +159,6 @@ Partial Public Class Standard_Runtime
         Dim Temp_Data_Connection_String As String
         Dim Temp_Data_Connection As SQLiteConnection
         Dim Temp_Return_Table As DataTable
-        Dim File_Not_Exist As Boolean
         Dim Selectcommand As String
         Dim Data_Adapter As SQLiteDataAdapter
         Dim Datas As DataSet
@@ -175,13 +166,8 @@ Partial Public Class Standard_Runtime
 
         Temp_Return_Table = New DataTable
 
-        File_Not_Exist = Not My.Computer.FileSystem.FileExists(Data_Path & File_Temp_Job_Process_Data) 'Check DB File Exist
-
-        If File_Not_Exist Then
-            FileCopy(Application.StartupPath & "\Default_Temp_Job_Process_Data", Data_Path & File_Temp_Job_Process_Data)
-        End If
-
-        Temp_Data_Connection_String = "Data Source=" & Data_Path & File_Temp_Job_Process_Data
+        ' The running job's steps are the rows of Temp_Result.db / Job_Process_Detail.
+        Temp_Data_Connection_String = Result_Connection_String(Temp_Result_DB)
 
         Temp_Data_Connection = New SQLiteConnection(Temp_Data_Connection_String) 'Setup Database Path
 
@@ -195,7 +181,7 @@ Partial Public Class Standard_Runtime
 
         If Connection_Status Then 'If Sucessfull Open Data Connection , Do Loading Data
 
-            Selectcommand = "SELECT * FROM " & File_Temp_Job_Process_Data ' Command Select All Data From Table
+            Selectcommand = "SELECT * FROM Job_Process_Detail" ' Command Select All Data From Table
             Datas = New DataSet
             Data_Adapter = New SQLiteDataAdapter
 

@@ -15,16 +15,11 @@ Partial Public Class Standard_Runtime
         Dim Tbl As DataTable
         Dim dbPath As String
         Dim myConnection As SQLiteConnection
-        Dim IsConnectDB, IsConnectionOpen As Boolean
+        Dim IsConnectionOpen As Boolean
 
         Tbl = New DataTable
-        ' Paths are joined by plain concatenation with no separator added, so the trailing
-        ' separator must come from Data_Path or ConDB2.
-        IsConnectDB = Not System.IO.File.Exists(Data_Path & ConDB2)
-        ' The template is copied before opening, because opening a missing file would create an
-        ' empty database without the Temp_Job_Process table.
-        If IsConnectDB = True Then System.IO.File.Copy(Application.StartupPath & "\Temp_Job.db", Data_Path & ConDB2)
-        dbPath = "Data Source=" & Data_Path & ConDB2
+        ' The running job's steps are the rows of Temp_Result.db / Job_Process_Detail.
+        dbPath = Result_Connection_String(Temp_Result_DB)
         myConnection = New SQLiteConnection(dbPath)
 
         Try
@@ -35,7 +30,7 @@ Partial Public Class Standard_Runtime
         ' instead of an exception.
         IsConnectionOpen = (myConnection.State = ConnectionState.Open)
         If IsConnectionOpen = True Then
-            SQLStr = "select * from Temp_Job_Process where Status='FINISH'"
+            SQLStr = "SELECT * FROM Job_Process_Detail WHERE PROCESS_STATUS <> ''"
             Ds = New DataSet
             Adapter = New SQLiteDataAdapter()
 
@@ -64,15 +59,13 @@ Partial Public Class Standard_Runtime
         ' Return codes: 0 means no result or unknown, 1 means PASS, 2 means FAIL.
         Dim Status As Integer = 0
         Dim myConnection As SQLiteConnection
-        Dim IsConnectDB, IsConnectionOpen As Boolean
+        Dim IsConnectionOpen As Boolean
         Dim dbPath As String
         Dim Row_Count As Integer
         Dim Col_Count As Integer
         Dim Ans As String
 
-        IsConnectDB = Not System.IO.File.Exists(Data_Path & ConDB2)
-        If IsConnectDB = True Then System.IO.File.Copy(Application.StartupPath & "\Temp_Job.db", Data_Path & ConDB2)
-        dbPath = "Data Source=" & Data_Path & ConDB2
+        dbPath = Result_Connection_String(Temp_Result_DB)
         myConnection = New SQLiteConnection(dbPath)
 
         Try
@@ -81,20 +74,20 @@ Partial Public Class Standard_Runtime
         End Try
         IsConnectionOpen = (myConnection.State = ConnectionState.Open)
         If IsConnectionOpen = True Then
-            SQLStr = "select * from Temp_Job_Process Where Job_ID=@Job_ID and Step_ID=@Step_ID Order by T_id Desc"
+            SQLStr = "SELECT * FROM Job_Process_Detail WHERE JOB_ID = @Job_ID AND PROCESS_NO = @Step_ID"
             Ds = New DataSet
             Adapter = New SQLiteDataAdapter()
             Adapter.SelectCommand = New SQLiteCommand(SQLStr, myConnection)
-            Adapter.SelectCommand.Parameters.AddWithValue("@Job_ID", Job_ID)
-            Adapter.SelectCommand.Parameters.AddWithValue("@Step_ID", Step_ID)
+            Adapter.SelectCommand.Parameters.AddWithValue("@Job_ID", Job_ID.ToString)
+            Adapter.SelectCommand.Parameters.AddWithValue("@Step_ID", Step_ID.ToString)
             Adapter.Fill(Ds)
             Row_Count = Ds.Tables(0).Rows.Count
             Col_Count = Ds.Tables(0).Columns.Count
             ' A status is read only when exactly one row matches; zero or several rows give 0.
             If Row_Count = 1 Then
-                ' The result is taken by column position 13, so it depends on the table's column
-                ' order. Any text other than the three below leaves Status at 0.
-                Ans = Ds.Tables(0).Rows(0).ItemArray(13).ToString
+                ' The step state is PROCESS_STATUS. Any text other than the three below leaves
+                ' Status at 0.
+                Ans = Ds.Tables(0).Rows(0)("PROCESS_STATUS").ToString
                 If Ans = "NONE" Then
                     Status = 0
                 ElseIf Ans = "PASS" Then

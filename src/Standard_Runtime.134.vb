@@ -31,22 +31,24 @@ Partial Public Class Standard_Runtime
                 If Not Barcode_Right Then
                     doPicking = False
 
-                    Dim barcode_Template As String = Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)(4).ToString
-                    Dim barcode_Part As String = Trim(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)(12).ToString)
-                    Dim barcode_data_content As String = Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)(13).ToString
-                    Dim get_barcode_identify_length1 As Integer = CInt(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)(11).ToString)
-                    Dim get_barcode_length1 As Integer = CInt(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)(3).ToString)
+                    ' The row is a Barcode_Rule row (docs/DATA_LAYOUT.md 2.8): Character is the template,
+                    ' Type the identify mode, Usage the data content, Start_Index the 1-based identify
+                    ' start, Length the identify length, Fixed_Text the separator, End_Index the part.
+                    Dim barcode_Template As String = Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)("Character").ToString
+                    Dim barcode_Part As String = Trim(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)("Type").ToString)
+                    Dim barcode_data_content As String = Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)("Usage").ToString
+                    Dim get_barcode_identify_length1 As Integer = CInt(Val(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)("Start_Index").ToString))
+                    Dim get_barcode_length1 As Integer = CInt(Val(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)("Length").ToString))
                     ' Trim would strip a literal space, so a space separator is configured as the
                     ' word "Space" and restored here.
-                    Dim barcode_Separator As String = Trim(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)(14).ToString)
+                    Dim barcode_Separator As String = Trim(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)("Fixed_Text").ToString)
                     If barcode_Separator.Contains("Space") Then
                         barcode_Separator = barcode_Separator.Replace("Space", " ")
                     End If
-                    ' Columns 3, 11 and 15 must hold integers, because CInt throws on empty or
-                    ' non-numeric text.
-                    Dim barcode_Part_Index As Integer = CInt(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)(15).ToString)
+                    ' A blank or non-numeric number field reads as 0.
+                    Dim barcode_Part_Index As Integer = CInt(Val(Job_Barcode_Select_DataTable.Rows(cureent_barcode_Index)("End_Index").ToString))
 
-                    ' Column 12 must hold the localized text for the same culture. A row whose
+                    ' Type must hold the localized text for the same culture. A row whose
                     ' value matches none of the cases is skipped.
                     Select Case barcode_Part
                         Case rm.GetString("Barcode_Identify_Whole", CultureInfo)

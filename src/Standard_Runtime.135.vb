@@ -12,6 +12,7 @@ Partial Public Class Standard_Runtime
     ''' mode 1 checks the barcode against the database and hands over to Barcode_Operate.
     ''' </summary>
     Private Sub Search_Barcode_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Search_Barcode_BackgroundWorker.RunWorkerCompleted
+        Create_Job_Arrays()
         Enter_Signal = False
         If Barcode_Right Then
             Select Case Station_Barcode_Check_Mode
@@ -255,10 +256,10 @@ Partial Public Class Standard_Runtime
                                 If Current_Job_Excel_Output_Path = "" Then
                                     Current_Job_Excel_Output_Path = ""
                                 End If
-                                Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                                If Current_Job_Excel_Output_Path <> "" Then Directory.CreateDirectory(Current_Job_Excel_Output_Path)
                             Catch ex As Exception
                                 Current_Job_Excel_Output_Path = ""
-                                Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                                If Current_Job_Excel_Output_Path <> "" Then Directory.CreateDirectory(Current_Job_Excel_Output_Path)
                             End Try
 
                             Current_Job_Step_Start_Signal = Read_Step_Start_Signal_From_DT(Step_DataTable, Current_Job_ID)
@@ -641,7 +642,7 @@ Partial Public Class Standard_Runtime
                                         Current_Step_Properties = CInt(Step_Data(5))
 
                                         ' Field 6 is "work time[,over time action]", and the
-                                        ' work time is parsed by CDate into Work_Time_Target.
+                                        ' work time is read as a time or seconds into Work_Time_Target.
                                         ' A missing action gives 0. Any other field count
                                         ' leaves the previous values.
                                         Dim Work_Time_Array As String() = Step_Data(6).Split(","c)
@@ -649,11 +650,11 @@ Partial Public Class Standard_Runtime
                                             Case 1
                                                 Current_Step_Work_Time = Work_Time_Array(0)
                                                 Current_Step_Over_Time_Action = 0
-                                                Work_Time_Target = CDate(Current_Step_Work_Time)
+                                                Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                                             Case 2
                                                 Current_Step_Work_Time = Work_Time_Array(0)
                                                 Current_Step_Over_Time_Action = CInt(Work_Time_Array(1))
-                                                Work_Time_Target = CDate(Current_Step_Work_Time)
+                                                Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                                         End Select
 
                                         Current_Step_Finish_Delay = Step_Data(7)

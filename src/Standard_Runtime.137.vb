@@ -22,6 +22,7 @@ Partial Public Class Standard_Runtime
     ''' Barcode_TextEdit so the operator can scan again.
     ''' </summary>
     Private Sub Barcode_Operate()
+        Create_Job_Arrays()
         Dim Job_ID_List() As Integer
         Dim Selected_Job_ID As Integer
         Dim Job_Data() As String
@@ -266,10 +267,10 @@ Partial Public Class Standard_Runtime
                     If Current_Job_Excel_Output_Path = "" Then
                         Current_Job_Excel_Output_Path = ""
                     End If
-                    IO.Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    If Current_Job_Excel_Output_Path <> "" Then IO.Directory.CreateDirectory(Current_Job_Excel_Output_Path)
                 Catch ex As Exception
                     Current_Job_Excel_Output_Path = ""
-                    IO.Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    If Current_Job_Excel_Output_Path <> "" Then IO.Directory.CreateDirectory(Current_Job_Excel_Output_Path)
                 End Try
 
                 ' This must follow the job fields because it is keyed on Current_Job_ID.

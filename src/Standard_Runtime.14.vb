@@ -43,8 +43,8 @@ Partial Public Class Standard_Runtime
     End Sub
 
     ''' <summary>
-    ''' Returns the first column of each row. When the table is empty or the database will not open,
-    ''' it returns one element, "Fail", so the array is never empty.
+    ''' Returns the first column of each row. When the table is empty or missing or the database is
+    ''' missing or will not open, it returns one element, "Fail", so the array is never empty.
     ''' </summary>
     Private Function Read_Tool_Driver_From_DB() As String()
         Dim I As Integer
@@ -60,8 +60,9 @@ Partial Public Class Standard_Runtime
         ' count readers create.
         Database_Location = "Data Source=" + Application.StartupPath + "\HMI_Database.db;Version=3;"
         Database_Connection = New SQLiteConnection(Database_Location)
+        ' A missing file is not opened: SQLite would create an empty one without the table.
         Try
-            Database_Connection.Open()
+            If File.Exists(Application.StartupPath + "\HMI_Database.db") Then Database_Connection.Open()
         Catch ex As Exception
         End Try
 
@@ -73,8 +74,13 @@ Partial Public Class Standard_Runtime
             Database_Queue_Dataset = New DataSet
             Database_Adapter = New SQLiteDataAdapter
             Database_Adapter.SelectCommand = New SQLiteCommand(Sql_Command, Database_Connection)
-            Database_Adapter.Fill(Database_Queue_Dataset)
-            DB_Rec_Count = Database_Queue_Dataset.Tables(0).Rows.Count
+            ' A file without the table reads as an empty table.
+            Try
+                Database_Adapter.Fill(Database_Queue_Dataset)
+                DB_Rec_Count = Database_Queue_Dataset.Tables(0).Rows.Count
+            Catch ex As Exception
+                DB_Rec_Count = 0
+            End Try
             If DB_Rec_Count > 0 Then
                 ReDim Tempstring(DB_Rec_Count - 1)
 

@@ -155,7 +155,7 @@ Partial Public Class Standard_Runtime
         Dim Data_Set As DataSet
         ' Failing to open Settings.db returns this empty table with no columns.
         Local_User_DataTable = New DataTable
-        Connection_String = "Data Source=" + Settings_Path + "Settings.db"
+        Connection_String = "Data Source=" + Settings_Path + Settings_DB
         DB_Connection = New SQLiteConnection(Connection_String)
         Try
             DB_Connection.Open()
@@ -163,7 +163,7 @@ Partial Public Class Standard_Runtime
         End Try
         Connection_Open = DB_Connection.State = ConnectionState.Open
         If Connection_Open = True Then
-            SQL_Query = " SELECT * FROM users"
+            SQL_Query = " SELECT * FROM Users"
             Data_Set = New DataSet
             Data_Adaptive = New SQLiteDataAdapter
             Data_Adaptive.SelectCommand = New SQLiteCommand(SQL_Query, DB_Connection)
@@ -189,15 +189,15 @@ Partial Public Class Standard_Runtime
             User_DataTable.Dispose()
         End If
         User_DataTable = New DataTable
-        ' ID and Disable are Short; the other fields are text.
-        User_DataTable.Columns.Add(const_ID, GetType(Short))
-        User_DataTable.Columns.Add(const_Authority, GetType(String))
-        User_DataTable.Columns.Add(const_Number, GetType(String))
-        User_DataTable.Columns.Add(const_UserName, GetType(String))
-        User_DataTable.Columns.Add(const_Password, GetType(String))
-        User_DataTable.Columns.Add(const_Disable, GetType(Short))
-        User_DataTable.Columns.Add("Name", GetType(String))
-        User_DataTable.Columns.Add("Surname", GetType(String))
-        User_DataTable.Columns.Add("Card_Number", GetType(String))
+        ' The Users columns of docs/DATA_LAYOUT.md 2.3.
+        User_DataTable.Columns.Add("User_ID", GetType(Integer))
+        User_DataTable.Columns.Add("User_Name", GetType(String))
+        User_DataTable.Columns.Add("User_Password", GetType(String))
+        User_DataTable.Columns.Add("User_Card_No", GetType(String))
+        User_DataTable.Columns.Add("User_Role", GetType(String))
+        User_DataTable.Columns.Add("User_Level", GetType(Integer))
+        User_DataTable.Columns.Add("User_CN_Name", GetType(String))
+        User_DataTable.Columns.Add("User_Module_Enable", GetType(String))
+        User_DataTable.Columns.Add("User_Module_Display", GetType(String))
     End Sub
 End Class

@@ -14,7 +14,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Read_Device_Data_From_DB() As DataTable
         Dim Data As New DataTable
-        Dim connectionString As String = "Data Source=" & Settings_Path & "\Controller.db"
+        Dim connectionString As String = "Data Source=" & Settings_Path & Settings_DB
         Dim connect As New SQLiteConnection(connectionString)
 
         Dim _Query As String
@@ -32,7 +32,7 @@ Partial Public Class Standard_Runtime
         Open = connect.State = ConnectionState.Open
 
         If Open Then
-            _Query = "SELECT * FROM `Hardware Devices`"
+            _Query = "SELECT * FROM Device"
             _DataSet = New DataSet
             _SQLDataAdapter = New SQLiteDataAdapter
 
@@ -67,10 +67,10 @@ Partial Public Class Standard_Runtime
             Device_DataTable.Dispose()
         End If
         Device_DataTable = New DataTable
-        ' ID and Comm are Short, so values must fit in -32768 to 32767.
-        Device_DataTable.Columns.Add("ID", GetType(Short))
-        Device_DataTable.Columns.Add("Comm", GetType(Short))
-        Device_DataTable.Columns.Add("Name", GetType(String))
+        ' The Device columns of docs/DATA_LAYOUT.md 2.4.
+        Device_DataTable.Columns.Add("Device_ID", GetType(Integer))
+        Device_DataTable.Columns.Add("Device_Type", GetType(Integer))
+        Device_DataTable.Columns.Add("Device_Name", GetType(String))
 
     End Sub
 
@@ -80,7 +80,7 @@ Partial Public Class Standard_Runtime
 
     Private Function Read_Tool_Data_From_DB() As DataTable
         Dim Data As New DataTable
-        Dim connectionString As String = "Data Source=" & Settings_Path & "\Controller.db"
+        Dim connectionString As String = "Data Source=" & Settings_Path & Settings_DB
         Dim connect As New SQLiteConnection(connectionString)
 
         Dim Open As Boolean
@@ -96,7 +96,7 @@ Partial Public Class Standard_Runtime
         Open = connect.State = ConnectionState.Open
 
         If Open Then
-            _Query = "SELECT * FROM Tool_Data"
+            _Query = "SELECT * FROM Tool"
             _DataSet = New DataSet
             _SQLDataAdapter = New SQLiteDataAdapter
 
@@ -136,7 +136,7 @@ Partial Public Class Standard_Runtime
         If QuotePresent Then
             Name = Name.Replace("'", ":")
         End If
-        Rows = table.Select("Name = '" & Name & "'")
+        Rows = table.Select("Tool_Name = '" & Name & "'")
 
         ' Only exactly one match counts. Zero rows or duplicate names both give the single "No
         ' Data Present" entry.
@@ -167,16 +167,16 @@ Partial Public Class Standard_Runtime
         Dim RowPresent As Boolean
         Dim RowsCountCol As Integer
 
-        ' Only names that contain a space are listed. When no name has one, the result is the
-        ' single "No Data Present" entry.
-        Rows = table.Select("Name like '%" & " " & "%'")
+        ' The tools are the devices of type 0 (docs/DATA_LAYOUT.md 2.4). When there is none, the
+        ' result is a single empty entry, which Initial reads as no tool.
+        Rows = table.Select("Device_Type = 0")
         RowPresent = Rows.Length > 0
 
         If RowPresent Then
             ReDim Values(Rows.Length - 1)
         Else
             ReDim Values(0)
-            Values(0) = "No Data Present"
+            Values(0) = ""
             Return Values
         End If
 
@@ -184,7 +184,7 @@ Partial Public Class Standard_Runtime
 
         For i As Integer = 0 To RowsCountCol
 
-            Values(i) = Rows(i)("Name").ToString
+            Values(i) = Rows(i)("Device_Name").ToString
         Next
 
         Return Values
@@ -194,7 +194,7 @@ Partial Public Class Standard_Runtime
     Private Function Read_Tool_Work_From_DB(Name As String) As Boolean
         Dim _Work As Boolean
         _Work = False
-        Dim connectionString As String = "Data Source=" & Settings_Path & "\Controller.db"
+        Dim connectionString As String = "Data Source=" & Settings_Path & Settings_DB
         Dim connect As New SQLiteConnection(connectionString)
 
         Dim _Query As String
@@ -211,9 +211,10 @@ Partial Public Class Standard_Runtime
 
         Open = connect.State = ConnectionState.Open
         If Open Then
-            ' The match is against the Selection column, not Name. The value is bound as a
-            ' parameter, so quotes in it need no replacing.
-            _Query = "SELECT * FROM Tool_Data WHERE Selection = @Name"
+            ' The tool work table is written by nobody; a tool is in work when a hotspot names it
+            ' (docs/DATA_LAYOUT.md 2.4). The value is bound as a parameter, so quotes in it need
+            ' no replacing.
+            _Query = "SELECT * FROM Hotspot WHERE Hotspot_Tool_Name = @Name"
             _DataSet = New DataSet
             _SQLDataAdapter = New SQLiteDataAdapter
             _SQLDataAdapter.SelectCommand = New SQLiteCommand(_Query, connect)

@@ -231,16 +231,16 @@ Partial Public Class Standard_Runtime
                 Try
                     ' An empty or missing path falls back to the default folder. If
                     ' CreateDirectory fails on the configured path, the default is used
-                    ' instead. A failure on the default path itself is not caught here.
+                    ' instead. A blank folder (the default is hidden) creates nothing.
                     Current_Job_Excel_Output_Path = Trim(Excel_Output_Array(1))
                     If Current_Job_Excel_Output_Path = "" Then
                         Current_Job_Excel_Output_Path = Decode_Text(376310)
                     End If
                     ' CreateDirectory does nothing if the folder already exists.
-                    Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    If Current_Job_Excel_Output_Path <> "" Then Directory.CreateDirectory(Current_Job_Excel_Output_Path)
                 Catch ex As Exception
                     Current_Job_Excel_Output_Path = Decode_Text(376310)
-                    Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    If Current_Job_Excel_Output_Path <> "" Then Directory.CreateDirectory(Current_Job_Excel_Output_Path)
                 End Try
 
                 ' The step start signal is read before the in-position check, so it is updated
@@ -574,11 +574,11 @@ Partial Public Class Standard_Runtime
                                 Case 1
                                     Current_Step_Work_Time = Work_Time_Array(0)
                                     Current_Step_Over_Time_Action = 0
-                                    Work_Time_Target = CDate(Current_Step_Work_Time)
+                                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                                 Case 2
                                     Current_Step_Work_Time = Work_Time_Array(0)
                                     Current_Step_Over_Time_Action = CInt(Work_Time_Array(1))
-                                    Work_Time_Target = CDate(Current_Step_Work_Time)
+                                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                             End Select
 
                             Current_Step_Finish_Delay = Step_Data(7)

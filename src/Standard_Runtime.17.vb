@@ -22,14 +22,15 @@ Partial Public Class Standard_Runtime
             Dim SqlCommandString As String
             Dim SqlCommand As SQLiteCommand
 
-            ' Single quotes in the name are doubled so that a name with an apostrophe stays inside
-            ' the quoted SQL literal.
-            SqlCommandString = My.Resources.SELECT_OS_File_Output_Work_WHERE_Name & Replace(Name, "'", "''") & My.Resources.Query_End
+            ' The hotspot work table is written by nobody; the hotspots name their tool
+            ' (docs/DATA_LAYOUT.md 2.4). The name is bound as a parameter.
+            SqlCommandString = "SELECT * FROM Hotspot WHERE Hotspot_Tool_Name = @Name"
 
             DB_DataSet = New DataSet()
             DB_DataAdapter = New SQLiteDataAdapter()
 
             SqlCommand = New SQLiteCommand(SqlCommandString, sql_Connection)
+            SqlCommand.Parameters.AddWithValue("@Name", Name)
             DB_DataAdapter.SelectCommand = SqlCommand
             DB_DataAdapter.Fill(DB_DataSet)
 
@@ -67,17 +68,18 @@ Partial Public Class Standard_Runtime
         Dim b_Tool_DataTable_Exists As Boolean = (Not Tool_DataTable Is Nothing)
         If b_Tool_DataTable_Exists Then Tool_DataTable.Dispose()
         Tool_DataTable = New DataTable()
-        Tool_DataTable.Columns.Add(My.Resources.Tool_Name, GetType(String))
-        Tool_DataTable.Columns.Add(My.Resources.Tool_Index, GetType(Short))
-        Tool_DataTable.Columns.Add(My.Resources.Product_Name, GetType(String))
-        Tool_DataTable.Columns.Add(My.Resources.Property_System_Comments, GetType(String))
-        Tool_DataTable.Columns.Add(My.Resources.cn_post_processing, GetType(String))
-        Tool_DataTable.Columns.Add(My.Resources.Pattern_Model_ID, GetType(Short))
-        Tool_DataTable.Columns.Add(My.Resources.Selected_Pattern_Model, GetType(Short))
-        Tool_DataTable.Columns.Add(My.Resources.Height, GetType(Short))
-        Tool_DataTable.Columns.Add(My.Resources.Selected_Datagrid_Cell_Dictionary, GetType(String))
-        Tool_DataTable.Columns.Add(My.Resources.Height_Table, GetType(String))
-        Tool_DataTable.Columns.Add(My.Resources.Tool_Comments, GetType(String))
+        ' The Tool columns of docs/DATA_LAYOUT.md 2.4, in the order Initial reads them.
+        Tool_DataTable.Columns.Add("Tool_Name", GetType(String))
+        Tool_DataTable.Columns.Add("Tool_ID", GetType(Integer))
+        Tool_DataTable.Columns.Add("Tool_Type", GetType(String))
+        Tool_DataTable.Columns.Add("Tool_Serial", GetType(String))
+        Tool_DataTable.Columns.Add("Tool_Communication_Parameter", GetType(String))
+        Tool_DataTable.Columns.Add("Tool_Tightening_Mode", GetType(Integer))
+        Tool_DataTable.Columns.Add("Tool_Torque_Curve_Mode", GetType(Integer))
+        Tool_DataTable.Columns.Add("Tool_Enable_Mode", GetType(Integer))
+        Tool_DataTable.Columns.Add("Tool_Starting_Conditions", GetType(String))
+        Tool_DataTable.Columns.Add("Tool_Last_Tightening_ID", GetType(String))
+        Tool_DataTable.Columns.Add("Tool_Inpos_Properties", GetType(String))
 
     End Sub
 
@@ -137,7 +139,7 @@ Partial Public Class Standard_Runtime
         row_array = table.Select(My.Resources.Select_Name_Filter & Name & My.Resources.SELECT_by_Name)
 
         ' Settings are returned only when exactly one row matches; zero or several matches give a
-        ' one-element array holding NO_Value_Found.
+        ' one-element empty array, which Initial reads as no scanner.
         b_Is_only_One_Row = (row_array.Length = 1)
         If b_Is_only_One_Row Then
             ' The result has one entry per column, in column order, and each value is converted
@@ -149,7 +151,7 @@ Partial Public Class Standard_Runtime
             Next
         Else
             ReDim Result(0)
-            Result(0) = My.Resources.NO_Value_Found
+            Result(0) = ""
         End If
         Return Result
     End Function

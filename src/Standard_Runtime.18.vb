@@ -42,10 +42,9 @@ Partial Public Class Standard_Runtime
         Protocol_Module_DataTable = New DataTable()
         ' Columns are added in a fixed order that callers rely on. Name stays first.
         Protocol_Module_DataTable.Columns.Add("Name", GetType(String))
-        Protocol_Module_DataTable.Columns.Add("Seq", GetType(String))
-        Protocol_Module_DataTable.Columns.Add("Command_Name", GetType(String))
-        Protocol_Module_DataTable.Columns.Add("Description", GetType(String))
-        Protocol_Module_DataTable.Columns.Add("Parameter", GetType(String))
+        Protocol_Module_DataTable.Columns.Add("Type", GetType(String))
+        Protocol_Module_DataTable.Columns.Add("Communication_Parameter", GetType(String))
+        Protocol_Module_DataTable.Columns.Add("Properties", GetType(String))
     End Sub
     Private Function Read_Position_Module_Data_From_DB() As DataTable
         Dim ReturnDataTable As DataTable
@@ -58,9 +57,8 @@ Partial Public Class Standard_Runtime
         Dim HasDataTable As Boolean
 
         dt = New DataTable()
-        ' The database path is placed between two fixed settings strings to form the connection
-        ' string.
-        dbconnectionstr = My.Settings.Open_Connection & Settings_Path & My.Settings.Close_Connection
+        ' The settings file follows the connection start of the settings.
+        dbconnectionstr = My.Settings.Open_Connection & Settings_Path & Settings_DB
         conn = New SQLiteConnection(dbconnectionstr)
         ' An open failure is swallowed here. The state check below decides whether to query at
         ' all.
@@ -133,7 +131,7 @@ Partial Public Class Standard_Runtime
         Dim indexer As Integer
 
         foundRows = table.Select()
-        ' An empty table returns the single "Module Not Found" entry rather than an empty array.
+        ' An empty table returns a single empty entry, which Initial reads as no module.
         Found_Module = foundRows.Length > 0
         If Found_Module Then
             ReDim ReturnStringArray(0 To foundRows.Length - 1)
@@ -147,7 +145,7 @@ Partial Public Class Standard_Runtime
             Next
         Else
             ReDim ReturnStringArray(0)
-            ReturnStringArray(0) = "Module Not Found"
+            ReturnStringArray(0) = ""
 
         End If
         Return ReturnStringArray
@@ -159,14 +157,14 @@ Partial Public Class Standard_Runtime
         If HasDataTable Then Position_Module_DataTable.Dispose()
         Position_Module_DataTable = New DataTable()
 
+        ' The Position_Module columns of docs/DATA_LAYOUT.md 2.4, in the order Initial reads them.
         Position_Module_DataTable.Columns.Add("Name", GetType(String))
-        ' Seq, X and Y are Short here, while Seq is String in the protocol table.
-        Position_Module_DataTable.Columns.Add("Seq", GetType(Short))
-        Position_Module_DataTable.Columns.Add("Description", GetType(String))
-        Position_Module_DataTable.Columns.Add("X", GetType(Short))
-        Position_Module_DataTable.Columns.Add("Y", GetType(Short))
-        Position_Module_DataTable.Columns.Add("Parameter", GetType(String))
-        Position_Module_DataTable.Columns.Add("Value", GetType(String))
+        Position_Module_DataTable.Columns.Add("Type", GetType(Integer))
+        Position_Module_DataTable.Columns.Add("Communication_Parameter", GetType(String))
+        Position_Module_DataTable.Columns.Add("Sensor_Count", GetType(Integer))
+        Position_Module_DataTable.Columns.Add("Display_Sensor_Data", GetType(Integer))
+        Position_Module_DataTable.Columns.Add("Properties", GetType(String))
+        Position_Module_DataTable.Columns.Add("Zero_Data", GetType(String))
 
     End Sub
     Private Function Read_Tower_Light_Data_From_DB() As DataTable
@@ -181,7 +179,7 @@ Partial Public Class Standard_Runtime
 
         ' An unopened database yields this empty table with no columns.
         dt = New DataTable()
-        dbconnectionstr = My.Settings.Open_Connection & Settings_Path & My.Settings.Close_Connection
+        dbconnectionstr = My.Settings.Open_Connection & Settings_Path & Settings_DB
         conn = New SQLiteConnection(dbconnectionstr)
         Try
             conn.Open()
@@ -225,6 +223,8 @@ Partial Public Class Standard_Runtime
 
         foundRows = table.Select("Name = '" & Name & "'")
 
+        ' No match or duplicates give a single empty entry, which Initial reads as no tower light.
+
         If foundRows.Length = 1 Then
             ReDim ReturnStringArray(0 To foundRows(0).ItemArray.Length - 1)
 
@@ -237,7 +237,7 @@ Partial Public Class Standard_Runtime
 
         Else
             ReDim ReturnStringArray(0)
-            ReturnStringArray(0) = "Module Not Found"
+            ReturnStringArray(0) = ""
 
         End If
         Return ReturnStringArray

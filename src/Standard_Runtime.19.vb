@@ -43,8 +43,8 @@ Partial Public Class Standard_Runtime
         Tower_Light_DataTable = New DataTable
         With Tower_Light_DataTable
             .Columns.Add("Name", GetType(String))
-            .Columns.Add("Buzzer", GetType(Short))
-            .Columns.Add("Red", GetType(String))
+            .Columns.Add("Type", GetType(Integer))
+            .Columns.Add("Properties", GetType(String))
         End With
     End Sub
 #End Region
@@ -58,8 +58,7 @@ Partial Public Class Standard_Runtime
         Dim oSqlite_Conn As SQLite.SQLiteConnection
         Dim isOpen As Boolean
         RtnTable = New DataTable
-        ' The settings file is PLC_IO.mdb under Settings_Path, opened through SQLite.
-        StrConnectionString = "Data Source=" & Settings_Path & "\PLC_IO.mdb;"
+        StrConnectionString = "Data Source=" & Settings_Path & Settings_DB & ";"
         oSqlite_Conn = New SQLite.SQLiteConnection(StrConnectionString)
         ' A failed open is ignored. The caller then gets an empty table with no columns instead of
         ' an exception.
@@ -123,7 +122,7 @@ Partial Public Class Standard_Runtime
         Return RtnData
     End Function
     ''' <summary>
-    ''' Builds the same Name, Buzzer and Red columns as the tower-light table.
+    ''' Builds the same Name, Type and Properties columns as the tower-light table.
     ''' </summary>
     Private Sub Create_Measure_Module_DataTable()
         Dim isEmpty As Boolean
@@ -134,8 +133,8 @@ Partial Public Class Standard_Runtime
         Measure_Module_DataTable = New DataTable
         With Measure_Module_DataTable
             .Columns.Add("Name", GetType(String))
-            .Columns.Add("Buzzer", GetType(Short))
-            .Columns.Add("Red", GetType(String))
+            .Columns.Add("Type", GetType(Integer))
+            .Columns.Add("Properties", GetType(String))
         End With
     End Sub
 #End Region
@@ -152,7 +151,7 @@ Partial Public Class Standard_Runtime
         Dim oSqlite_Conn As SQLite.SQLiteConnection
         Dim isOpen As Boolean
         RtnTable = New DataTable
-        StrConnectionString = "Data Source=" & Settings_Path & "\PLC_IO.mdb;"
+        StrConnectionString = "Data Source=" & Settings_Path & Settings_DB & ";"
         oSqlite_Conn = New SQLite.SQLiteConnection(StrConnectionString)
         Try
             oSqlite_Conn.Open()
@@ -228,8 +227,9 @@ Partial Public Class Standard_Runtime
                 iContCount += 1
             Loop
         Else
+            ' A single empty entry, which Initial reads as no tray.
             ReDim RtnData(0)
-            RtnData(0) = My.Resources.Null
+            RtnData(0) = ""
         End If
         Return RtnData
     End Function

@@ -31,14 +31,14 @@ Partial Public Class Standard_Runtime
         Dim Data_Check As Boolean
 
         ' DB_Exist holds True when the database file is missing.
-        DB_Exist = Not IO.File.Exists(Settings_Path & Data_File_DB)
+        DB_Exist = Not IO.File.Exists(Settings_Path & Settings_DB)
 
         If DB_Exist = True Then
             Show_Error_MSG(General.GL_Lang.ENG_text("Database Not Found!", "Database Not Found!"))
             Return Nothing
         End If
 
-        strSQL = "Data Source = " & Settings_Path & Data_File_DB
+        strSQL = "Data Source = " & Settings_Path & Settings_DB
         connSQLite = New SQLiteConnection(strSQL)
 
         Try
@@ -101,7 +101,7 @@ Partial Public Class Standard_Runtime
 
         Data_OK = False
 
-        connection_string = "Data Source = " & Settings_Path & Data_File_DB
+        connection_string = "Data Source = " & Settings_Path & Settings_DB
         connSQLite = New SQLiteConnection(connection_string)
 
         Try
@@ -164,7 +164,7 @@ Partial Public Class Standard_Runtime
         ' rather than Nothing.
         Return_Data = New DataTable()
 
-        strSQL = "Data Source = " & Settings_Path & Data_Vision_DB
+        strSQL = "Data Source = " & Settings_Path & Settings_DB
 
         connSQLite = New SQLiteConnection(strSQL)
 
@@ -177,7 +177,7 @@ Partial Public Class Standard_Runtime
 
         If SQLConn = True Then
 
-            Command = "SELECT * FROM Data "
+            Command = "SELECT * FROM Vision"
 
             Table_Data = New DataSet()
             MyNewAdapter = New SQLiteDataAdapter()
@@ -200,7 +200,7 @@ Partial Public Class Standard_Runtime
 
     End Function
     ''' <summary>
-    ''' Returns every value of the row whose ID equals Name, as text in column order, or "!" when
+    ''' Returns every value of the row whose Name equals Name, as text in column order, or "!" when
     ''' there is no single match.
     ''' </summary>
     Private Function Read_Vision_Data_From_DT(table As DataTable, Name As String) As String()
@@ -213,7 +213,7 @@ Partial Public Class Standard_Runtime
         Dim Data_Check As Boolean
 
         ' Apostrophes are dropped because Name goes inside a quoted literal in the Select filter
-        ' below, so an ID such as "A'1" is looked up as "A1".
+        ' below, so a name such as "A'1" is looked up as "A1".
         Data_Check = Name.Contains("'")
 
         If Data_Check = True Then
@@ -222,7 +222,7 @@ Partial Public Class Standard_Runtime
 
         End If
 
-        dataItem = table.Select("ID = '" & Name & "'")
+        dataItem = table.Select("Name = '" & Name & "'")
 
         ' Only exactly one matching row returns values; zero or several matches both give the
         ' one-element array "!".
@@ -250,7 +250,8 @@ Partial Public Class Standard_Runtime
 
     End Function
     ''' <summary>
-    ''' Returns the first column of every row as text, or "!" when the table is empty.
+    ''' Returns the first column of every row as text, or one empty entry (no camera) when the table
+    ''' is empty.
     ''' </summary>
     Private Function Read_Vision_Name_From_DT(table As DataTable) As String()
 
@@ -279,7 +280,7 @@ Partial Public Class Standard_Runtime
         Else
 
             ReDim ret(0)
-            ret(0) = "!"
+            ret(0) = ""
 
         End If
 

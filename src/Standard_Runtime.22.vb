@@ -29,8 +29,7 @@ Partial Class Standard_Runtime
 #Region "Read Audio Work from DB"
 
     ''' <summary>
-    ''' Returns True only when the database opens and Vision_Work_&lt;Name&gt; holds at least one
-    ''' row.
+    ''' Returns True only when the database opens and a hotspot names the camera.
     ''' </summary>
     Private Function Read_Vision_Work_From_DB(ByVal Name As String) As Boolean
         'Check Settings Database Condition
@@ -43,7 +42,7 @@ Partial Class Standard_Runtime
         Dim Database_Record_Count As Integer
         Dim Database_has_Record As Boolean
 
-        Database_Connection_String = "Data Source=" & Settings_Path & "\Settings.SQLite;"
+        Database_Connection_String = "Data Source=" & Settings_Path & Settings_DB & ";"
         Database_connection = New SQLiteConnection(Database_Connection_String)
         Try
             Database_connection.Open()
@@ -58,15 +57,15 @@ Partial Class Standard_Runtime
             GoTo Loop_Forever
         End If
 
-        'Create Vision Work DataRows in DataTable
-        Query = "Select * from [Vision_Work_" & Replace(Name, "]", "]]") & "]"
+        ' The vision work tables are written by nobody; a camera is in work when a hotspot names
+        ' it (docs/DATA_LAYOUT.md 2.4).
+        Query = "SELECT * FROM Hotspot WHERE Hotspot_Tool_Name = @Name"
 
         Database_DataSet = New DataSet()
 
         Database_Adapter = New SQLiteDataAdapter()
-        ' Each ] in Name is doubled so it stays inside the bracketed table name, e.g. Name "A]B"
-        ' reads from [Vision_Work_A]]B].
         Database_Adapter.SelectCommand = New SQLiteCommand(Query, Database_connection)
+        Database_Adapter.SelectCommand.Parameters.AddWithValue("@Name", Name)
 
         Database_Adapter.Fill(Database_DataSet)
 
@@ -109,9 +108,8 @@ Loop_Forever:
 
         'Add [Name] COLUMs
         Vision_DataTable.Columns.Add("Name", GetType(String))
-        ' Int16 holds -32768 to 32767; a larger index cannot be stored in this column.
-        Vision_DataTable.Columns.Add("Arrow_Index", GetType(Int16))
-        Vision_DataTable.Columns.Add("Description", GetType(String))
+        Vision_DataTable.Columns.Add("Type", GetType(Integer))
+        Vision_DataTable.Columns.Add("Properties", GetType(String))
     End Sub
 
 #End Region
@@ -130,7 +128,7 @@ Loop_Forever:
 
         ReturnTable = New DataTable
 
-        Database_Connection_String = "Data Source=" & Settings_Path & "\Settings.SQLite;Version=3;"
+        Database_Connection_String = "Data Source=" & Settings_Path & Settings_DB & ";Version=3;"
         Database_connection = New SQLiteConnection(Database_Connection_String)
         Try
             Database_connection.Open()
@@ -144,7 +142,7 @@ Loop_Forever:
         End If
 
         'Create Audio Work DataRows in DataTable
-        Query = "Select * from Setting_List"
+        Query = "Select * from Audio"
 
         Database_DataSet = New DataSet()
 
@@ -183,8 +181,8 @@ Loop_Forever:
         End If
 
         ' Quotes are stripped rather than doubled so the filter text stays well formed, which
-        ' means a Description holding a quote is looked up without it.
-        Data_Rows = table.Select("Description='" & Name & "'")
+        ' means a name holding a quote is looked up without it.
+        Data_Rows = table.Select("Name='" & Name & "'")
         isSingleRecord = (Data_Rows.Length = 1)
         ' Zero matches and duplicate matches both give the one-element "Record Not Found!" array;
         ' only a single match returns data.
@@ -210,11 +208,11 @@ Loop_Forever:
 
         Data_Rows = table.Select
         DataRow_Available = (Data_Rows.Length > 0)
-        ' An empty table, including the one returned when the database failed to open, yields the
-        ' "Record Not Found!" marker.
+        ' An empty table, including the one returned when the database failed to open, yields one
+        ' empty entry, which Initial reads as no audio device.
         If Not DataRow_Available Then
             ReDim ReturnValue(0)
-            ReturnValue(0) = "Record Not Found!"
+            ReturnValue(0) = ""
             GoTo End_Sub
         End If
 
@@ -231,8 +229,8 @@ End_Sub:
 #End Region
 
     ''' <summary>
-    ''' Same as the vision check, but reads Audio_Work_&lt;Name&gt;; True only for an open database
-    ''' and at least one row.
+    ''' Same as the vision check, for an audio device; True only for an open database and at least
+    ''' one hotspot.
     ''' </summary>
     Private Function Read_Audio_Work_From_DB(ByVal Name As String) As Boolean
         'Check Settings Database Condition
@@ -245,7 +243,7 @@ End_Sub:
         Dim Database_Record_Count As Integer
         Dim Database_has_Record As Boolean
 
-        Database_Connection_String = "Data Source=" & Settings_Path & "\Settings.SQLite;"
+        Database_Connection_String = "Data Source=" & Settings_Path & Settings_DB & ";"
         Database_connection = New SQLiteConnection(Database_Connection_String)
         Try
             Database_connection.Open()
@@ -258,13 +256,15 @@ End_Sub:
             GoTo Loop_Forever
         End If
 
-        'Create Audio Work DataRows in DataTable
-        Query = "Select * from [Audio_Work_" & Replace(Name, "]", "]]") & "]"
+        ' The audio work tables are written by nobody; an audio device is in work when a hotspot
+        ' names it (docs/DATA_LAYOUT.md 2.4).
+        Query = "SELECT * FROM Hotspot WHERE Hotspot_Tool_Name = @Name"
 
         Database_DataSet = New DataSet()
 
         Database_Adapter = New SQLiteDataAdapter()
         Database_Adapter.SelectCommand = New SQLiteCommand(Query, Database_connection)
+        Database_Adapter.SelectCommand.Parameters.AddWithValue("@Name", Name)
 
         Database_Adapter.Fill(Database_DataSet)
 
@@ -302,8 +302,8 @@ Loop_Forever:
         Audio_DataTable = New DataTable
 
         Audio_DataTable.Columns.Add("Name", GetType(String))
-        Audio_DataTable.Columns.Add("Arrow_Index", GetType(Int16))
-        Audio_DataTable.Columns.Add("Description", GetType(String))
+        Audio_DataTable.Columns.Add("Type", GetType(Integer))
+        Audio_DataTable.Columns.Add("Properties", GetType(String))
     End Sub
 #End Region
 

@@ -24,14 +24,7 @@ Partial Public Class Standard_Runtime
 
         Dim adapter As SQLiteDataAdapter
 
-        ' The bundled default database is copied only when no file exists yet, so an existing
-        ' settings file is never overwritten. Settings_Path is joined straight to the file name,
-        ' so it must end with a separator.
-        If My.Computer.FileSystem.FileExists(Settings_Path & "Settings.bmz") = False Then
-            File.Copy(Application.StartupPath & "\Settings\Settings.bmz", Settings_Path & "Settings.bmz")
-        End If
-
-        conStr = "Data Source = " & Settings_Path & "Settings.bmz"
+        conStr = "Data Source = " & Settings_Path & Settings_DB
 
         cn = New SQLiteConnection(conStr)
 
@@ -110,9 +103,7 @@ Partial Public Class Standard_Runtime
 
         dtAppData = New DataTable
 
-        ' Unlike Read_Plant_Data_From_DB, this does not copy the default database when the file is
-        ' missing.
-        conStr = "Data Source = " & Settings_Path & "Settings.bmz;"
+        conStr = "Data Source = " & Settings_Path & Settings_DB & ";"
 
         cn = New SQLiteConnection(conStr)
 
@@ -174,7 +165,7 @@ Partial Public Class Standard_Runtime
         Dim bCheck As Boolean
 
         ' Only a table with exactly one row yields values, one string per column in column order.
-        ' Any other count gives a single "No Data" entry, which is not taken from the resources.
+        ' Any other count gives a single empty entry, which the caller reads as no station.
         bCheck = (readdata.Length = 1)
         If bCheck = True Then
 
@@ -193,7 +184,7 @@ Partial Public Class Standard_Runtime
 
             ReDim stStationList(0)
 
-            stStationList(0) = "No Data"
+            stStationList(0) = ""
 
         End If
 
@@ -220,39 +211,25 @@ Partial Public Class Standard_Runtime
 
         Station_DataTable = New DataTable
 
-        ' The sixteen columns are added in this order, so ID is at ItemArray index 0 and Status at
-        ' index 15.
-        Station_DataTable.Columns.Add("ID", GetType(Short))
-
-        Station_DataTable.Columns.Add("Name", GetType(String))
-
-        Station_DataTable.Columns.Add("Rev", GetType(Short))
-
-        Station_DataTable.Columns.Add("IP Address", GetType(String))
-
-        Station_DataTable.Columns.Add("MAC Address", GetType(String))
-
-        Station_DataTable.Columns.Add("Description", GetType(String))
-
-        Station_DataTable.Columns.Add("Permission Level", GetType(Short))
-
-        Station_DataTable.Columns.Add("Plant ID", GetType(Short))
-
-        Station_DataTable.Columns.Add("Area ID", GetType(Short))
-
-        Station_DataTable.Columns.Add("Area Name", GetType(String))
-
-        Station_DataTable.Columns.Add("Area Sequence", GetType(Short))
-
-        Station_DataTable.Columns.Add("Address", GetType(String))
-
-        Station_DataTable.Columns.Add("Format", GetType(Short))
-
-        Station_DataTable.Columns.Add("Label Type", GetType(Short))
-
-        Station_DataTable.Columns.Add("Printer ID", GetType(Short))
-
-        Station_DataTable.Columns.Add("Status", GetType(Short))
+        ' The Station columns of docs/DATA_LAYOUT.md 2.2, in their order (Initial reads them by
+        ' position).
+        Station_DataTable.Columns.Add("ID", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Name", GetType(String))
+        Station_DataTable.Columns.Add("Station_Start_Select_Mode", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Start_Select_Device", GetType(String))
+        Station_DataTable.Columns.Add("Station_Login_Mode", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Login_Device", GetType(String))
+        Station_DataTable.Columns.Add("Station_Barcode_Check_Mode", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Order_Mode", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Language_Type", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Tower_Light_Device", GetType(String))
+        Station_DataTable.Columns.Add("Station_Troubleshooting_Mode", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Logo", GetType(String))
+        Station_DataTable.Columns.Add("Station_Login_Information_Reserve", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Main_View", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Job_Information_Reserve", GetType(Integer))
+        Station_DataTable.Columns.Add("Station_Multi_User", GetType(Integer))
+        Station_DataTable.Columns.Add("Default_Job", GetType(Integer))
 
     End Sub
 

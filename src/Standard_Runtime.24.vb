@@ -6,7 +6,7 @@ Partial Public Class Standard_Runtime
     Private Function Read_Multi_Barcode_Data_From_DB() As String()
         Dim result_ls(2) As String
         Dim conn As SQLiteConnection
-        Dim dbpath As String = "Data Source= " & Settings_Path & "\TELVIRIX.db"
+        Dim dbpath As String = "Data Source= " & Settings_Path & Settings_DB
         Dim sql As String
         Dim DA As SQLiteDataAdapter
         Dim DT As DataTable
@@ -25,7 +25,7 @@ Partial Public Class Standard_Runtime
 
         DA_Conn_Open = (conn.State = ConnectionState.Open)
         If DA_Conn_Open Then
-            sql = "Select * from [CCD_Multi_Read_Setting]"
+            sql = "Select * from [Multi_Barcode]"
             DS = New DataSet
             DA = New SQLiteDataAdapter
             DA.SelectCommand = New SQLiteCommand(sql, conn)
@@ -40,9 +40,9 @@ Partial Public Class Standard_Runtime
             ' An empty table and a closed connection return the same defaults: "", "@" and "\".
             hasRows = (DT.Rows.Count > 0)
             If hasRows Then
-                result_ls(0) = DT.Rows(0).Item("CheckCode_Valid").ToString
-                ' Columns 1 and 2 are read by position, so the column order of this table must not
-                ' change.
+                ' The columns are read by position (ID, Name, Initial_Value), so the column order of
+                ' this table must not change.
+                result_ls(0) = DT.Rows(0)(0).ToString
                 result_ls(1) = DT.Rows(0)(1).ToString
                 result_ls(2) = DT.Rows(0)(2).ToString
             Else
@@ -71,7 +71,7 @@ Partial Public Class Standard_Runtime
         Dim DA As SQLiteDataAdapter
         Dim DS As DataSet
         Dim conn As SQLiteConnection
-        Dim dbpath As String = "Data Source= " & Settings_Path & "\TELVIRIX.db"
+        Dim dbpath As String = "Data Source= " & Settings_Path & Settings_DB
         Dim sql As String
         Dim DA_Conn_Open As Boolean
 
@@ -86,7 +86,7 @@ Partial Public Class Standard_Runtime
         ' no rows.
         DA_Conn_Open = (conn.State = ConnectionState.Open)
         If DA_Conn_Open Then
-            sql = "Select * from [Production_Sequence]"
+            sql = "Select * from [Pset]"
             DS = New DataSet
             DA = New SQLiteDataAdapter
             DA.SelectCommand = New SQLiteCommand(sql, conn)
@@ -118,11 +118,12 @@ Partial Public Class Standard_Runtime
         ' single entry "N/A".
         Rows_Exist = Rows.Length = 1
         If Rows_Exist Then
-            Dim max_ColIndex As Integer = Rows(0).ItemArray.Length - 1
-            '0:pset index; 1: pset name; 2: pset type; 3~ma_ColIndex: step index+device name
+            ' The values in the order the Pset settings hand them over (Main_Pset_Settings.Pset_Columns,
+            ' docs/DATA_LAYOUT.md 2.6): 0 ID, 1 name, 2 type, 3 barcode select, 4 device name, ...
+            Dim max_ColIndex As Integer = Main_Pset_Settings.Pset_Columns.Length - 1
             ReDim result_ls(max_ColIndex)
             For i As Integer = 0 To max_ColIndex
-                result_ls(i) = Rows(0).ItemArray(i).ToString
+                result_ls(i) = Rows(0)(Main_Pset_Settings.Pset_Columns(i)).ToString
             Next
         Else
             ReDim result_ls(0)
@@ -138,7 +139,7 @@ Partial Public Class Standard_Runtime
         Dim Rows() As DataRow
         Dim Rows_Exist As Boolean
 
-        ' Rows are sorted by Pset_ID, and column 1 is read as the name.
+        ' Rows are sorted by Pset_ID.
         Rows = table.Select("", "Pset_ID")
         Rows_Exist = Rows.Length > 0
         If Rows_Exist Then
@@ -148,7 +149,7 @@ Partial Public Class Standard_Runtime
             ReDim result_ls(max_Index + 1)
             result_ls(0) = "N/A"
             For i As Integer = 0 To max_Index
-                result_ls(i + 1) = Rows(i).Item(1).ToString
+                result_ls(i + 1) = Rows(i).Item("Pset_Name").ToString
             Next
         Else
             ReDim result_ls(0)
@@ -186,9 +187,9 @@ Partial Public Class Standard_Runtime
         Rows_Exist = Rows.Length = 1
 
         If Rows_Exist Then
-            ' An empty column 13 marks a hotspot sequence, whose device names come from the
-            ' hotspot tool table.
-            Is_Hotspot = (Rows(0)(13).ToString = "")
+            ' An empty value 13 (multi device, Main_Pset_Settings.Pset_Columns) marks a hotspot
+            ' sequence, whose device names come from the hotspot tool table.
+            Is_Hotspot = (Rows(0)(Main_Pset_Settings.Pset_Columns(13)).ToString = "")
 
             If Is_Hotspot Then
                 Device_Name = Read_Hotspot_Tool_Name_From_DT(Hotspot_DataTable, Pset_ID)
@@ -205,8 +206,8 @@ Partial Public Class Standard_Runtime
                     result = result.Remove(result.Length - 1, 1)
                 End If
             Else
-                ' Only the first name in the comma-separated column 4 is returned.
-                Device_List = Rows(0)(4).ToString.Split(","c)
+                ' Only the first name in the comma-separated value 4 (device name) is returned.
+                Device_List = Rows(0)(Main_Pset_Settings.Pset_Columns(4)).ToString.Split(","c)
                 result = Device_List(0)
             End If
         End If
@@ -227,7 +228,7 @@ Partial Public Class Standard_Runtime
         Rows_Exist = Rows.Length = 1
 
         If Rows_Exist Then
-            result = CInt(Rows(0)(2))
+            result = CInt(Rows(0)("Pset_Type"))
         End If
 
         Return result

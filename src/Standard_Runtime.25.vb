@@ -15,21 +15,23 @@ Partial Public Class Standard_Runtime
         End If
         Pset_DataTable = New DataTable
 
-        ' Add column without setting the Caption property 
-        Pset_DataTable.Columns.Add("keyID", GetType(Short))
-        Pset_DataTable.Columns.Add("CH", GetType(String))
-        Pset_DataTable.Columns.Add("Step_Index", GetType(Short))
-        Pset_DataTable.Columns.Add("Step_Name", GetType(Short))
-        Pset_DataTable.Columns.Add("HV", GetType(Short))
-        Pset_DataTable.Columns.Add("LV_DEC", GetType(Short))
-        Pset_DataTable.Columns.Add("LV_STR", GetType(Short))
-        Pset_DataTable.Columns.Add("UV_DEC", GetType(String))
-        Pset_DataTable.Columns.Add("UV_STR", GetType(Short))
-        Pset_DataTable.Columns.Add("Time_Delay", GetType(Short))
-        Pset_DataTable.Columns.Add("Wait_Ready_Time", GetType(String))
-        Pset_DataTable.Columns.Add("Run_Mode", GetType(String))
-        Pset_DataTable.Columns.Add("ACC_Ratio_CW", GetType(String))
-        Pset_DataTable.Columns.Add("CW", GetType(String))
+        ' The Pset columns of docs/DATA_LAYOUT.md 2.6.
+        Pset_DataTable.Columns.Add("PSet_Document_Guid", GetType(String))
+        Pset_DataTable.Columns.Add("Pset_ID", GetType(Integer))
+        Pset_DataTable.Columns.Add("Station_ID", GetType(Integer))
+        Pset_DataTable.Columns.Add("Pset_Type", GetType(Integer))
+        Pset_DataTable.Columns.Add("Handling_Device", GetType(String))
+        Pset_DataTable.Columns.Add("Object_Finder", GetType(String))
+        Pset_DataTable.Columns.Add("Turn_On_Off_Device_Name", GetType(String))
+        Pset_DataTable.Columns.Add("Measure_Device_Name", GetType(String))
+        Pset_DataTable.Columns.Add("Camera_Device_Name", GetType(String))
+        Pset_DataTable.Columns.Add("Model_Count", GetType(Integer))
+        Pset_DataTable.Columns.Add("Default_Model_Name", GetType(String))
+        Pset_DataTable.Columns.Add("PLC_Dev", GetType(String))
+        Pset_DataTable.Columns.Add("PLC_Add", GetType(String))
+        Pset_DataTable.Columns.Add("PLC_Reg", GetType(Integer))
+        Pset_DataTable.Columns.Add("Pset_Name", GetType(String))
+        Pset_DataTable.Columns.Add("PLC_Must", GetType(Integer))
     End Sub
 
     Private Function Read_Barcode_Data_From_DB() As DataTable
@@ -40,8 +42,7 @@ Partial Public Class Standard_Runtime
         Dim sql_connect_Successful As Boolean
         Dim connectionString As String
 
-        ' The database file is System.db directly inside Settings_Path.
-        connectionString = "Data Source=" & Settings_Path & "\System.db"
+        connectionString = "Data Source=" & Settings_Path & Settings_DB
         oSqlite_connect = New SQLiteConnection(connectionString)
         Try
             oSqlite_connect.Open()
@@ -53,7 +54,7 @@ Partial Public Class Standard_Runtime
         sql_connect_Successful = oSqlite_connect.State = ConnectionState.Open
 
         If sql_connect_Successful Then
-            Dim Sql_String As String = "SELECT * FROM Barcode"
+            Dim Sql_String As String = "SELECT * FROM Barcode_Rule"
 
             ds = New DataSet
             adapter = New SQLiteDataAdapter
@@ -87,13 +88,13 @@ Partial Public Class Standard_Runtime
         Dim foundRows() As DataRow
         foundRows = table.Select(CH_STRING & " = " & ID.ToString)
 
-        ' Zero matches and more than one match both give the single-element {"NULL"} result, so a
-        ' duplicated key reads as not found.
+        ' Zero matches and more than one match both give a single empty entry, so a duplicated key
+        ' reads as not found.
         Dim IsFound As Boolean = foundRows.Length = 1
 
         If IsFound = False Then
             Dim str(0) As String
-            str(0) = "NULL"
+            str(0) = ""
             Return str
         End If
 
@@ -116,17 +117,17 @@ Partial Public Class Standard_Runtime
         End If
         Barcode_DataTable = New DataTable
 
-        ' Add column without setting the Caption property 
-        Barcode_DataTable.Columns.Add("KeyID", GetType(Short))
-        Barcode_DataTable.Columns.Add("Motor_Enable", GetType(String))
-        Barcode_DataTable.Columns.Add("Motor_Select_End", GetType(Short))
-        Barcode_DataTable.Columns.Add("Barcode_Name", GetType(String))
-        Barcode_DataTable.Columns.Add("Motor_Select_Start", GetType(String))
-        Barcode_DataTable.Columns.Add("Motor_Select", GetType(String))
-        Barcode_DataTable.Columns.Add("Column7", GetType(Short))
-        Barcode_DataTable.Columns.Add("Column8", GetType(Short))
-        Barcode_DataTable.Columns.Add("Column9", GetType(String))
-        Barcode_DataTable.Columns.Add("Column10", GetType(Short))
+        ' The Barcode_Rule columns of docs/DATA_LAYOUT.md 2.8.
+        Barcode_DataTable.Columns.Add("ID", GetType(Integer))
+        Barcode_DataTable.Columns.Add("Type", GetType(String))
+        Barcode_DataTable.Columns.Add("Usage", GetType(Integer))
+        Barcode_DataTable.Columns.Add("Name", GetType(String))
+        Barcode_DataTable.Columns.Add("Length", GetType(String))
+        Barcode_DataTable.Columns.Add("Character", GetType(String))
+        Barcode_DataTable.Columns.Add("Start_Index", GetType(Integer))
+        Barcode_DataTable.Columns.Add("End_Index", GetType(Integer))
+        Barcode_DataTable.Columns.Add("Fixed_Text", GetType(String))
+        Barcode_DataTable.Columns.Add("Enabled", GetType(Integer))
     End Sub
 
     ''' <summary>

@@ -73,8 +73,9 @@ Partial Public Class Standard_Runtime
         End If
 
         Dim row() As DataRow
-        ' Master rows are those whose Tool_Master_ID holds the text '-1', ordered by Hotspot_ID.
-        row = table.Select("Pset_ID=" & Pset_ID.ToString & " AND Hotspot_Source_Tool_Name='" & Tool_Name & "' AND Tool_Master_ID='-1'", "Hotspot_ID")
+        ' The hotspots of the tool, ordered by Hotspot_ID. The layout keeps no master/slave column
+        ' (docs/DATA_LAYOUT.md 2.7), so every hotspot of a tool is its own master.
+        row = table.Select("Pset_ID=" & Pset_ID.ToString & " AND Hotspot_Tool_Name='" & Tool_Name & "'", "Hotspot_ID")
 
         Dim int As Integer
         Dim Data(0) As String
@@ -131,8 +132,8 @@ Partial Public Class Standard_Runtime
             ReDim Data(row.Length - 1)
 
             For int = 0 To row.Length - 1
-                ' Hotspot_Area is read by name and is stored as text.
-                Data(int) = row(int).Item("Hotspot_Area").ToString
+                ' Hotspot_Size is read by name and is stored as text.
+                Data(int) = row(int).Item("Hotspot_Size").ToString
             Next
         Else
             ReDim Data(0)
@@ -162,7 +163,7 @@ Partial Public Class Standard_Runtime
 
             View = sorted_table.DefaultView
             ' Distinct names only, e.g. rows with tools A, A and B give {A, B}.
-            Tool_Name_table = View.ToTable(True, New String() {"Hotspot_Source_Tool_Name"})
+            Tool_Name_table = View.ToTable(True, New String() {"Hotspot_Tool_Name"})
             ReDim Data(Tool_Name_table.Rows.Count - 1)
             For int = 0 To Tool_Name_table.Rows.Count - 1
                 Data(int) = Tool_Name_table.Rows(int)(0).ToString
@@ -181,25 +182,26 @@ Partial Public Class Standard_Runtime
             Hotspot_DataTable.Dispose()
         End If
         Hotspot_DataTable = New DataTable
-        ' Int16 columns hold only -32768 to 32767.
-        Hotspot_DataTable.Columns.Add("Pset_ID", GetType(Int16))
-        Hotspot_DataTable.Columns.Add("Hotspot_ID", GetType(Int16))
-        Hotspot_DataTable.Columns.Add("Hotspot_Source_Tool_Name", GetType(String))
-        Hotspot_DataTable.Columns.Add("Hotspot_Area", GetType(String))
-        Hotspot_DataTable.Columns.Add("Hotspot_Name", GetType(Int16))
-        Hotspot_DataTable.Columns.Add("Hotspot_Inspection_Tool", GetType(String))
-        Hotspot_DataTable.Columns.Add("Tool_Type", GetType(String))
-        Hotspot_DataTable.Columns.Add("Hotspot_Tool_Mode", GetType(String))
-        ' Stored as text, so filters compare it with quoted values such as '-1'.
-        Hotspot_DataTable.Columns.Add("Tool_Master_ID", GetType(String))
-        Hotspot_DataTable.Columns.Add("Input_Signal", GetType(String))
-        Hotspot_DataTable.Columns.Add("Input_Name", GetType(String))
-        Hotspot_DataTable.Columns.Add("Output_Signal", GetType(Int16))
-        Hotspot_DataTable.Columns.Add("Output_Name", GetType(String))
-        Hotspot_DataTable.Columns.Add("Is_Free_Run_Hotspot", GetType(Int16))
-        Hotspot_DataTable.Columns.Add("Hotspot_Disable", GetType(Int16))
-        Hotspot_DataTable.Columns.Add("", GetType(String))
-        Hotspot_DataTable.Columns.Add("", GetType(Int16))
+        ' The Hotspot columns of docs/DATA_LAYOUT.md 2.7.
+        Hotspot_DataTable.Columns.Add("Pset_ID", GetType(Integer))
+        Hotspot_DataTable.Columns.Add("Hotspot_ID", GetType(Integer))
+        Hotspot_DataTable.Columns.Add("Hotspot_Tool_Name", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Size", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Parameter_ID", GetType(Integer))
+        Hotspot_DataTable.Columns.Add("Hotspot_Properities", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Position_Value", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Position_Offset_Value", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Start_Color", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_OK_Color", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_NG_Color", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Oval_Type", GetType(Integer))
+        Hotspot_DataTable.Columns.Add("Hotspot_Starting_Condition_Properties", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Pset_Check", GetType(Integer))
+        Hotspot_DataTable.Columns.Add("Hotspot_Torque_Value_Unit", GetType(Integer))
+        Hotspot_DataTable.Columns.Add("Hotspot_Starting_Condition_Output_Properties", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Starting_Condition_All_Signal", GetType(Integer))
+        Hotspot_DataTable.Columns.Add("Hotspot_Socket_Tray_Properties", GetType(String))
+        Hotspot_DataTable.Columns.Add("Hotspot_Socket_Properties", GetType(String))
 
     End Sub
 End Class

@@ -63,6 +63,15 @@ Partial Public Class Standard_Runtime
 
     End Function
 
+    ''' <summary>
+    ''' The Job columns (docs/DATA_LAYOUT.md 2.9) in the order the job's readers take them by
+    ''' position: 0 ID, 1 name, 2 description, 3 step count, 4 cycle mode, 5 barcode selection, 6 type,
+    ''' 7 signal device, 8 step mode, 9 signal properties, 10 initial video, 11 OK picture, 12 NG
+    ''' picture, 13 external abort, 14 data reserve, 15 Excel output. The layout keeps no description
+    ''' and no signal properties (Nothing here), which come back empty.
+    ''' </summary>
+    Private Shared ReadOnly Job_Data_Columns() As String = {"Job_ID", "Job_Name", Nothing, "Job_Step_Count", "Job_Cycle_Mode", "Job_Barcode_Selection", "Job_Type", "Job_Signal_Device", "Job_Step_Mode", Nothing, "Job_Initial_Video", "Job_OK_Picture", "Job_NG_Picture", "Job_External_Abort_Properties", "Job_Data_Reserve", "Job_Excel_Output"}
+
     Private Function Read_Job_Data_From_DT(table As DataTable, Job_ID As Integer) As String()
         Dim Temp_Select() As DataRow
         Dim Temp_string() As String
@@ -81,11 +90,11 @@ Partial Public Class Standard_Runtime
         End If
 
         If If_One_Row Then
-            Temp_string = New String(Temp_Select(0).ItemArray.Length - 1) {}
+            Temp_string = New String(Job_Data_Columns.Length - 1) {}
 
-            For i = 0 To Temp_Select(0).ItemArray.Length - 1 Step 1
+            For i = 0 To Job_Data_Columns.Length - 1 Step 1
                 ' A DBNull field becomes an empty string here.
-                Temp_string(i) = Temp_Select(0).ItemArray(i).ToString
+                Temp_string(i) = If(Job_Data_Columns(i) Is Nothing, "", Temp_Select(0)(Job_Data_Columns(i)).ToString)
             Next
 
         Else
@@ -121,15 +130,15 @@ Partial Public Class Standard_Runtime
             Temp_string = New String(Temp_Select.Length - 1) {}
 
             For i = 0 To Temp_Select.Length - 1 Step 1
-                ' The barcode column must hold no DBNull, because the cast to String would throw.
-                Temp_string(i) = CType(Temp_Select(i)(My.Resources.UI_Job_Barcode), String)
+                ' A job without a barcode selection (DBNull) gives an empty entry.
+                Temp_string(i) = Temp_Select(i)(My.Resources.UI_Job_Barcode).ToString()
             Next
         Else
-            ' An empty table yields one element holding the no-job text rather than an empty
-            ' array.
+            ' An empty table yields one empty element rather than an empty array, which Initial
+            ' reads as no barcode selection.
             Temp_string = New String(0) {}
 
-            Temp_string(0) = My.Resources.UI_No_Job_Selected
+            Temp_string(0) = ""
         End If
 
         Back_Temp_string = Temp_string
@@ -149,25 +158,23 @@ Partial Public Class Standard_Runtime
 
         Job_DataTable = New DataTable
 
-        ' Job_Single_Data_Transfer_1 addresses these columns by position, so adding or reordering
-        ' columns shifts its index meaning.
-        Job_DataTable.Columns.Add(My.Resources.UI_Job_ID, GetType(Short))
-        Job_DataTable.Columns.Add(My.Resources.UI_Barcode, GetType(String))
-        Job_DataTable.Columns.Add(My.Resources.UI_Step_Name, GetType(String))
-
-        Job_DataTable.Columns.Add(My.Resources.UI_Step_ID, GetType(Short))
-        Job_DataTable.Columns.Add(My.Resources.UI_Status, GetType(Short))
-        Job_DataTable.Columns.Add(My.Resources.UI_Job_Barcode, GetType(String))
-        Job_DataTable.Columns.Add(My.Resources.UI_Step_Count, GetType(Short))
-        Job_DataTable.Columns.Add(My.Resources.UI_Measured_Value, GetType(String))
-        Job_DataTable.Columns.Add(My.Resources.UI_Result, GetType(Short))
-        Job_DataTable.Columns.Add(My.Resources.UI_Min_Value, GetType(String))
-
-        Job_DataTable.Columns.Add(My.Resources.UI_Max_Value, GetType(String))
-        Job_DataTable.Columns.Add(My.Resources.UI_Unit, GetType(String))
-        Job_DataTable.Columns.Add(My.Resources.UI_Description, GetType(String))
-        Job_DataTable.Columns.Add(My.Resources.UI_Tab_Index, GetType(Short))
-        Job_DataTable.Columns.Add(My.Resources.UI_Retry_Count, GetType(Short))
+        ' The Job columns of docs/DATA_LAYOUT.md 2.9. Job_Single_Data_Transfer_1 addresses them by
+        ' position.
+        Job_DataTable.Columns.Add("Job_ID", GetType(Integer))
+        Job_DataTable.Columns.Add("Job_Name", GetType(String))
+        Job_DataTable.Columns.Add("Job_Cycle_Mode", GetType(Integer))
+        Job_DataTable.Columns.Add("Job_Step_Count", GetType(Integer))
+        Job_DataTable.Columns.Add("Job_Barcode_Selection", GetType(String))
+        Job_DataTable.Columns.Add("Job_Type", GetType(String))
+        Job_DataTable.Columns.Add("Job_Signal_Device", GetType(String))
+        Job_DataTable.Columns.Add("Job_Step_Mode", GetType(Integer))
+        Job_DataTable.Columns.Add("Job_Excel_Output", GetType(String))
+        Job_DataTable.Columns.Add("Job_OK_Picture", GetType(String))
+        Job_DataTable.Columns.Add("Job_NG_Picture", GetType(String))
+        Job_DataTable.Columns.Add("Job_Initial_Video", GetType(String))
+        Job_DataTable.Columns.Add("Job_External_Abort_Properties", GetType(String))
+        Job_DataTable.Columns.Add("Job_Data_Reserve", GetType(Integer))
+        Job_DataTable.Columns.Add("Navigation_Steps", GetType(String))
     End Sub
 
     Private Sub Job_Single_Data_Transfer_1(Job_ID As Integer, index As Integer, Change_Value As String)
@@ -226,12 +233,12 @@ Partial Public Class Standard_Runtime
                 Step_ID = 3
                 Uknown_Byte = Unused_Byte
 
-                ' Columns 0, 1, 2 and 5 of the source row are read by position, so the source
-                ' table's column order must stay fixed. Numeric values must fit in Short.
-                Current_Job_DataTable.Rows.Add(Temp_Select(i).Item(0),
-                                               Temp_Select(i)(1),
-                                               Temp_Select(i).Item(2),
-                                               Temp_Select(i)(5),
+                ' One row per step of the job, from the Step columns of docs/DATA_LAYOUT.md 2.9.
+                ' Numeric values must fit in Short.
+                Current_Job_DataTable.Rows.Add(Temp_Select(i)("Job_ID"),
+                                               Temp_Select.Length,
+                                               Temp_Select(i)("Step_Name"),
+                                               Temp_Select(i)("Step_ID"),
                                                Step_ID,
                                                Uknown_Byte)
 
@@ -253,10 +260,9 @@ Partial Public Class Standard_Runtime
 
         Not_Nothing = table IsNot Nothing
         If Not_Nothing Then
-            ' The step filter text is appended straight after the job number, so the two resource
-            ' strings together must form one valid DataTable.Select expression. Only the first
-            ' matching row changes.
-            Select_Rows = table.Select(My.Resources.UI_Job_ID_Filter & Job_ID.ToString & My.Resources.UI_Step_ID_Filter & Step_ID.ToString)
+            ' The step is found by the Current_Step_ID column of Create_Current_Job_DataTable. Only
+            ' the first matching row changes.
+            Select_Rows = table.Select(My.Resources.UI_Job_ID_Filter & Job_ID.ToString & " AND " & My.Resources.UI_Current_Step_ID & " = " & Step_ID.ToString)
             Selected_Row_Exists = Select_Rows.Length > 0
             If Selected_Row_Exists Then
                 Select_Rows(0)(4) = Status

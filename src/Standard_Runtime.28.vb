@@ -16,7 +16,7 @@ Partial Public Class Standard_Runtime
         Dim ds As DataSet
         Dim sql As String
 
-        db_connection_string = "Data Source=" & Settings_Path & "\" & "Data_Base.db;"
+        db_connection_string = "Data Source=" & Settings_Path & Settings_DB & ";"
         sqliteconn = New SQLite.SQLiteConnection(db_connection_string)
 
         Try
@@ -36,9 +36,9 @@ Partial Public Class Standard_Runtime
             ds = New DataSet
             Sqlitecommand = New SQLiteCommand
 
-            ' The column order here sets the ItemArray positions that the lookups below read by
-            ' index. Step_Number ordering loads each job's rows in step order.
-            sql = "SELECT Job_ID,Job_Active,Job_Name,Step_ID,Step_Active,Function_Name,Function_Value_1,Function_Value_2,Function_Value_3,Start_Signal,Event_Signal,Step_Start,Result,Note From Step Order by Step_Number;"
+            ' The Step column order (docs/DATA_LAYOUT.md 2.9) sets the ItemArray positions that the
+            ' lookups below read by index. Step_ID ordering loads each job's rows in step order.
+            sql = "SELECT * From Step Order by Job_ID, Step_ID;"
             With Sqlitecommand
                 .Connection = sqliteconn
                 .CommandText = sql
@@ -79,8 +79,8 @@ Partial Public Class Standard_Runtime
         Job_Found = (Job_Found_Row.Length = 1)
 
         If Job_Found Then
-            ' There is one entry per column in row order. For the 14 selected columns that is
-            ' value(0) to value(13), and DBNull becomes an empty string through ToString.
+            ' There is one entry per column in row order. For the 11 Step columns that is value(0)
+            ' to value(10), and DBNull becomes an empty string through ToString.
             ReDim value(Job_Found_Row(0).ItemArray.Length - 1) 'one row only
             Column_Index_Max = Job_Found_Row(0).ItemArray.Length - 1
             For Column_Index = 0 To Column_Index_Max
@@ -109,7 +109,7 @@ Partial Public Class Standard_Runtime
             ReDim value(Job_Found_Row.Length - 1)
             Row_Index_Max = Job_Found_Row.Length - 1
             For Row_Index = 0 To Row_Index_Max
-                ' Index 5 is Function_Name in both the query at the top and the
+                ' Index 5 is Step_Properties (the step's Pset_ID) in both the Step table and the
                 ' Create_Step_DataTable layout. Reordering columns in either place changes what
                 ' this returns.
                 value(Row_Index) = Job_Found_Row(Row_Index).ItemArray(5).ToString
@@ -152,8 +152,8 @@ Partial Public Class Standard_Runtime
             ReDim value(Job_Found_Row.Length - 1)
             Row_Index_Max = Job_Found_Row.Length - 1
             For Row_Index = 0 To Row_Index_Max
-                ' Index 9 is Start_Signal in both the query and the Create_Step_DataTable layout,
-                ' so this depends on column order, not on the column name.
+                ' Index 9 is Step_Start_Signal in both the Step table and the Create_Step_DataTable
+                ' layout, so this depends on column order, not on the column name.
                 value(Row_Index) = Job_Found_Row(Row_Index).ItemArray(9).ToString
             Next
 
@@ -176,21 +176,18 @@ Partial Public Class Standard_Runtime
         bIs_DataTable_Created = (Step_DataTable Is Nothing = False)
         If bIs_DataTable_Created = 0 Then Exit Sub
 
-        ' Job_ID, Step_ID and Step_Start are Short, so their values must fit in -32768 to 32767.
-        Step_DataTable.Columns.Add("Job_ID", GetType(Short)) ' Job_ID
-        Step_DataTable.Columns.Add("Job_Active", GetType(String)) '  Job_Active
-        Step_DataTable.Columns.Add("Job_Name", GetType(String)) '  Job_Name
-        Step_DataTable.Columns.Add("Step_ID", GetType(Short)) ' Step_ID
-        Step_DataTable.Columns.Add("Step_Active", GetType(String)) '   Step_Active
-        Step_DataTable.Columns.Add("Function_Name", GetType(String)) ' Function_Name
-        Step_DataTable.Columns.Add("Function_Value_1", GetType(String)) '  Function_Value_1
-        Step_DataTable.Columns.Add("Function_Value_2", GetType(String)) '  Function_Value_2
-        Step_DataTable.Columns.Add("Function_Value_3", GetType(String)) '  Function_Value_3
-        Step_DataTable.Columns.Add("Start_Signal", GetType(String)) '  Start_Signal
-        Step_DataTable.Columns.Add("Event_Signal", GetType(String)) '    Event_Signal
-        Step_DataTable.Columns.Add("Step_Start", GetType(Short)) '   Step_Start
-        Step_DataTable.Columns.Add("Result", GetType(String)) '     Result
-        Step_DataTable.Columns.Add("Note", GetType(String))
+        ' The Step columns of docs/DATA_LAYOUT.md 2.9.
+        Step_DataTable.Columns.Add("Job_ID", GetType(Integer))
+        Step_DataTable.Columns.Add("Step_ID", GetType(Integer))
+        Step_DataTable.Columns.Add("Step_Name", GetType(String))
+        Step_DataTable.Columns.Add("Step_Description", GetType(String))
+        Step_DataTable.Columns.Add("Step_Screen_Message", GetType(String))
+        Step_DataTable.Columns.Add("Step_Properties", GetType(Integer))
+        Step_DataTable.Columns.Add("Step_Work_Time", GetType(String))
+        Step_DataTable.Columns.Add("Step_Finish_Delay", GetType(String))
+        Step_DataTable.Columns.Add("Step_Data_Export_Signal", GetType(Integer))
+        Step_DataTable.Columns.Add("Step_Start_Signal", GetType(String))
+        Step_DataTable.Columns.Add("Step_Audio", GetType(String))
     End Sub
 
     Private Function Read_Local_Database_Data_From_DB() As DataTable
@@ -203,7 +200,7 @@ Partial Public Class Standard_Runtime
         Dim ds As DataSet
         Dim sql As String
 
-        db_connection_string = "Data Source=" & Settings_Path & "\" & "Data_Base.db;"
+        db_connection_string = "Data Source=" & Settings_Path & Settings_DB & ";"
         sqliteconn = New SQLite.SQLiteConnection(db_connection_string)
 
         Try
@@ -221,8 +218,9 @@ Partial Public Class Standard_Runtime
             ds = New DataSet
             Sqlitecommand = New SQLiteCommand
 
-            ' ROWID ordering keeps the settings rows in the order they were stored.
-            sql = "SELECT Item,Value,Remark From Local_DataBase order by ROWID;"
+            ' ROWID ordering keeps the settings rows in the order they were stored. Initial reads
+            ' the Local_DataBase columns (docs/DATA_LAYOUT.md 2.11) by position.
+            sql = "SELECT * From Local_DataBase order by ROWID;"
             With Sqlitecommand
                 .Connection = sqliteconn
                 .CommandText = sql
@@ -255,9 +253,13 @@ Partial Public Class Standard_Runtime
         Dim bIs_DataTable_Created As Boolean
         bIs_DataTable_Created = (Local_DataBase_DataTable Is Nothing = False)
 
-        Local_DataBase_DataTable.Columns.Add("Item", GetType(String))
-        Local_DataBase_DataTable.Columns.Add("Value", GetType(String))
-        Local_DataBase_DataTable.Columns.Add("Remark", GetType(String))
+        Local_DataBase_DataTable.Columns.Add("UniqueIdentifier", GetType(Integer))
+        Local_DataBase_DataTable.Columns.Add("Type", GetType(String))
+        Local_DataBase_DataTable.Columns.Add("Location", GetType(String))
+        Local_DataBase_DataTable.Columns.Add("InitialCatalog", GetType(String))
+        Local_DataBase_DataTable.Columns.Add("UserID", GetType(String))
+        Local_DataBase_DataTable.Columns.Add("Password", GetType(String))
+        Local_DataBase_DataTable.Columns.Add("Table_Name", GetType(String))
     End Sub
 
     Private Function Read_Local_Database_Data_From_DT(ByVal table As DataTable) As String()
@@ -268,12 +270,11 @@ Partial Public Class Standard_Runtime
 
         Selected_Rows = table.Select()
         ' Values come back only when the table holds exactly one row. An empty table or several
-        ' rows give {"Null"}.
+        ' rows give one empty entry, which Initial reads as no local database.
         Found = Selected_Rows.Length = 1
 
         If Found Then
-            ' The array has one entry per column, so with Item, Value and Remark it is value(0) to
-            ' value(2).
+            ' The array has one entry per column, value(0) to value(6).
             ReDim value(Selected_Rows(0).ItemArray.Length - 1) 'one row only
             Row_Index_Max = Selected_Rows(0).ItemArray.Length - 1
             For Row_Index = 0 To Row_Index_Max
@@ -281,7 +282,7 @@ Partial Public Class Standard_Runtime
             Next
         Else
             ReDim value(0)
-            value(0) = "Null"
+            value(0) = ""
         End If
 
         Return value

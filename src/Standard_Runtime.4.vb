@@ -249,6 +249,13 @@ Partial Public Class Standard_Runtime
         If Pic_Path = "" Then Pic_Path = Program.Pic_Path
         If Log_Path = "" Then Log_Path = Program.Log_Path
 
+        ' The loggers come first: New_Start's device starts write to them.
+        Dim loggerStartTime As DateTime = DateTime.Now
+        Dim loggerTimeText As String = loggerStartTime.ToString("")
+        First_Logger_Name = loggerTimeText
+        logger = TELVIRIX_Logger.EasyLoggerManager.GetLogger("", First_Logger_Name & "", Log_Path)
+        MES_logger = TELVIRIX_Logger.EasyLoggerManager.GetLogger("", First_Logger_Name & "", Log_Path)
+
         Create_Device_Status()
         New_Start()
 
@@ -271,12 +278,6 @@ Partial Public Class Standard_Runtime
         Pset_Type01_Cycle_Scanner_6.SynchronizingObject = Me
         Pset_Type01_Cycle_Scanner_7.SynchronizingObject = Me
         Pset_Type01_Cycle_Scanner_8.SynchronizingObject = Me
-
-        Dim loggerStartTime As DateTime = DateTime.Now
-        Dim loggerTimeText As String = loggerStartTime.ToString("")
-        First_Logger_Name = loggerTimeText
-        logger = TELVIRIX_Logger.EasyLoggerManager.GetLogger("", First_Logger_Name & "", Log_Path)
-        MES_logger = TELVIRIX_Logger.EasyLoggerManager.GetLogger("", First_Logger_Name & "", Log_Path)
 
         Try
             CPK_Display_Signal = CInt(INI.GetStrFromINI("", "", "", Application.StartupPath & ""))

@@ -37,56 +37,59 @@ Partial Public Class Standard_Runtime
 
     ''' <summary>
     ''' Loads every settings table, prepares the status images, fills the header labels and starts
-    ''' both timers. Settings_Path is joined to file names directly, so it must end with a path
-    ''' separator.
+    ''' both timers. Settings_Path carries no trailing separator.
     ''' </summary>
     Private Sub New_Start()
 
-        ' Each table is read when its .ini file exists and created otherwise.
-        If File.Exists(Settings_Path & "User.ini") Then
+        ' Each table is read when its .ini file or its table in Settings.db exists and created
+        ' otherwise.
+        If Settings_Exist("User.ini", "Users") Then
             User_DataTable = Read_User_Data_From_DB()
         Else
             Create_User_DataTable()
         End If
 
-        If File.Exists(Settings_Path & "Station.ini") Then
+        If Settings_Exist("Station.ini", "Station") Then
             Station_DataTable = Read_Station_Data_From_DB()
         Else
             Create_Station_DataTable()
         End If
 
-        If File.Exists(Settings_Path & "Tool.ini") Then
+        If Settings_Exist("Tool.ini", "Tool") Then
             Tool_DataTable = Read_Tool_Data_From_DB()
         Else
             Create_Tool_DataTable()
         End If
 
-        If File.Exists(Settings_Path & "Pset.ini") Then
+        If Settings_Exist("Pset.ini", "Pset") Then
             Pset_DataTable = Read_Pset_Data_From_DB()
         Else
             Create_Pset_DataTable()
         End If
 
         ' This table depends on Barcode_Count.ini, not on a file named after the table.
-        If Not File.Exists(Settings_Path & "Barcode_Count.ini") Then
+        If Not Settings_Exist("Barcode_Count.ini", "Barcode_Rule") Then
             Create_Barcode_DataTable()
         Else
             Barcode_DataTable = Read_Barcode_Data_From_DB()
         End If
 
-        If File.Exists(Settings_Path & "Hotspot.ini") Then
+        If Settings_Exist("Hotspot.ini", "Hotspot") Then
             Hotspot_DataTable = Read_Hotspot_Data_From_DB()
+            ' The hotspot read's connection and query are hidden (docs/DATA_LAYOUT.md 6): it gives a
+            ' table without columns, which the hotspot filters cannot search.
+            If Hotspot_DataTable.Columns.Count = 0 Then Create_Hotspot_DataTable()
         Else
             Create_Hotspot_DataTable()
         End If
 
-        If File.Exists(Settings_Path & "Job.ini") Then
+        If Settings_Exist("Job.ini", "Job") Then
             Job_DataTable = Read_Job_Data_From_DB()
         Else
             Create_Job_DataTable()
         End If
 
-        If File.Exists(Settings_Path & "Step.ini") Then
+        If Settings_Exist("Step.ini", "Step") Then
             Step_DataTable = Read_Step_Data_From_DB()
         Else
             Create_Step_DataTable()
@@ -94,7 +97,7 @@ Partial Public Class Standard_Runtime
 
         ' One file, Device.ini, decides for all twelve device tables together, so they are always
         ' all read or all created.
-        If File.Exists(Settings_Path & "Device.ini") Then
+        If Settings_Exist("Device.ini", "Device") Then
             Device_DataTable = Read_Device_Data_From_DB()
             Barcode_Scanner_DataTable = Read_Barcode_Scanner_Data_From_DB()
             Card_Reader_DataTable = Read_Card_Reader_Data_From_DB()
@@ -123,7 +126,7 @@ Partial Public Class Standard_Runtime
         End If
 
         ' Database.ini decides for both the local and the remote database tables.
-        If File.Exists(Settings_Path & "Database.ini") Then
+        If Settings_Exist("Database.ini", "Local_DataBase") Then
             Local_DataBase_DataTable = Read_Local_Database_Data_From_DB()
             Remote_DataBase_DataTable = Read_Remote_Database_Data_From_DB()
         Else

@@ -23,6 +23,9 @@ Partial Public Class Standard_Runtime
         ' this handler depends on the worker completing normally.
         work_Result = e.Result
 
+        ' The step has ended: its state goes on its row of the running job (an NG or aborted step fails).
+        Update_Temp_Step_Status(Current_Job_ID, Current_Step_ID, If(Current_Step_Data = "NG", "FAIL", "PASS"))
+
         ' This is a late-bound comparison on Object. A result of 0 leaves flag False and any
         ' other numeric result sets it. Only cycle jobs (job type 1) read flag; when it is
         ' True the job ends at once without checking the database count.

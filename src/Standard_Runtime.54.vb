@@ -32,11 +32,11 @@ Partial Public Class Standard_Runtime
                 Case 1
                     Current_Step_Work_Time = Step_Properties(0)
                     Current_Step_Over_Time_Action = 0
-                    Work_Time_Target = Date.MinValue.AddSeconds(CDec(Current_Step_Work_Time))
+                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                 Case 2
                     Current_Step_Work_Time = Step_Properties(0)
                     Current_Step_Over_Time_Action = CInt(Step_Properties(1))
-                    Work_Time_Target = Date.MinValue.AddSeconds(CDec(Current_Step_Work_Time))
+                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
             End Select
             Current_Step_Finish_Delay = Step_Data(7)
             Current_Step_Data_Export_Signal = CInt(Step_Data(8))

@@ -619,11 +619,11 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                 Case 1
                                     Current_Step_Work_Time = Work_Time_Data(0)
                                     Current_Step_Over_Time_Action = 0
-                                    Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
+                                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                                 Case 2
                                     Current_Step_Work_Time = Work_Time_Data(0)
                                     Current_Step_Over_Time_Action = CInt(Work_Time_Data(1))
-                                    Work_Time_Target = Date.MinValue.Add(TimeSpan.Parse(Current_Step_Work_Time))
+                                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                             End Select
                             Current_Step_Finish_Delay = Step_Data(7)
                             Current_Step_Data_Export_Signal = CInt(Step_Data(8))

@@ -46,11 +46,11 @@ Partial Public Class Standard_Runtime
                 Case 1
                     Current_Step_Work_Time = Work_Time_Settings(0)
                     Current_Step_Over_Time_Action = 0
-                    Work_Time_Target = Date.MinValue.AddSeconds(CSng(Current_Step_Work_Time))
+                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
                 Case 2
                     Current_Step_Work_Time = Work_Time_Settings(0)
                     Current_Step_Over_Time_Action = CInt(Work_Time_Settings(1))
-                    Work_Time_Target = Date.MinValue.AddSeconds(CSng(Current_Step_Work_Time))
+                    Work_Time_Target = Calculate_Work_Time_Millisecond(Current_Step_Work_Time)
             End Select
 
             Current_Step_Finish_Delay = Step_Info_Strs(7)

@@ -692,9 +692,10 @@ Partial Public Class Standard_Runtime
         End If
 
         ' The list table is created before rows are added. It is bound to the grid only when jobs
-        ' exist.
+        ' exist and the Job table has the list's two columns, whose names are hidden (blank,
+        ' docs/DATA_LAYOUT.md 6); no Job table column is named so, so the list stays empty.
         Create_Select_List_DataTable()
-        If Job_DataTable.Rows.Count > 0 Then
+        If Job_DataTable.Rows.Count > 0 AndAlso Job_DataTable.Columns.Contains("") Then
             For r = 0 To Job_DataTable.Rows.Count - 1
                 Dim Job_No As Integer = CInt(Job_DataTable.Rows(r)("").ToString())
                 Dim Job_Text As String = Job_DataTable.Rows(r)("").ToString()
@@ -706,7 +707,9 @@ Partial Public Class Standard_Runtime
         Job_Barcode_Select_Array = Read_Job_Barcode_Select_From_DT(Job_DataTable)
         ' An empty first element means no job has barcode selections.
         If Job_Barcode_Select_Array(0) <> "" Then
-            Create_Job_Barcode_Select_DataTable()
+            ' The rows are Barcode_Rule rows, so the table takes that table's columns
+            ' (docs/DATA_LAYOUT.md 2.8).
+            Job_Barcode_Select_DataTable = Barcode_DataTable.Clone()
             For j = 0 To Job_Barcode_Select_Array.Length - 1
                 Dim Barcode_Index As Integer = 0
                 ' Entries are separated by ';'. With 6 or 12 fields the barcode index sits before

@@ -8,24 +8,15 @@ Partial Public Class Standard_Runtime
 #Region "Database Code"
 
     ''' <summary>
-    ''' Returns True only after the commit succeeds. A missing database file is first created by
-    ''' copying the empty template. Data_Path is joined directly to the file name, so it must end
-    ''' with a path separator.
+    ''' Returns True only after the commit succeeds. The rows go to Data_Path\Result\Result.db
+    ''' (copied from the template when missing).
     ''' </summary>
     Private Function Store_Job_Process_Detail_Data_To_Database(Job_Process_Detail_DataTable As DataTable) As Boolean
 
         Store_Job_Process_Detail_Data_To_Database = False
 
-        'Check Database File Is Exist 
-        If File.Exists(Data_Path & "Database.db") = False Then
-
-            'Copy Empty Database
-            FileCopy(My.Application.Info.DirectoryPath & "\Database\Database_Empty.db", Data_Path & "Database.db")
-
-        End If
-
         'Open SQLite Database
-        Dim SQLite_ConnectString As String = "Data Source=" & Data_Path & "Database.db"
+        Dim SQLite_ConnectString As String = Result_Connection_String(Result_DB)
         Dim SQLite_Connect As New SQLiteConnection(SQLite_ConnectString)   ' Create SQLite Connection
 
         Try

@@ -12,23 +12,13 @@ Partial Public Class Standard_Runtime
 #Region "Design Update"
 #End Region
     ''' <summary>
-    ''' Writes every row of the table into Job_Process_Detail_Temp in one transaction, so either all
+    ''' Writes every row of the table into Temp_Result.db / Job_Process_Detail in one transaction, so either all
     ''' rows are stored or none are. Returns False if the file cannot be opened or any insert fails.
     ''' </summary>
     Private Function Store_Job_Process_Detail_Temp_Data_To_Database(Job_Process_Detail_Temp_DataTable As DataTable) As Boolean
         Store_Job_Process_Detail_Temp_Data_To_Database = False
         'Job Process Detail Temp Data
-        Dim Database_Exist As Boolean
-
-        Database_Exist = File.Exists(Data_Path & Database_Name)
-
-        ' If the file is missing, the template from the application folder is copied in first. A
-        ' failed copy is not caught here and reaches the caller.
-        If Not Database_Exist = True Then
-            FileCopy(My.Application.Info.DirectoryPath & Data_Base_Directory_Name & Database_Name, Data_Path & Database_Name)
-        End If
-
-        Dim ConnectionString As String = "Data Source= " & Data_Path & Database_Name
+        Dim ConnectionString As String = Result_Connection_String(Temp_Result_DB)
         Dim sqlConnection As New SQLiteConnection(ConnectionString)
         Dim cmd As DbCommand
         Dim transaction As SQLiteTransaction
@@ -46,7 +36,7 @@ Partial Public Class Standard_Runtime
         transaction = sqlConnection.BeginTransaction()
 
         Try
-            cmd.CommandText = "INSERT INTO [Job_Process_Detail_Temp] ([Job_ID], [Process_ID], [Step_ID], [LOT_ID], [D_NO], [INSP_VER], [LINE_NO], [MC_NO], [PROCESS_NO], [HANSU_CODE], [HANSU_VALUE], [MODEL_CODE], [PROD_NAME], [PACKAGE_CODE], [PCB_CODE], [PCB_REV], [LOT_QTY], [MFG_DATE], [PCB_SEAL_NO], [INPUT_DATE], [WORKER_NAME], [Hopper_Code_In], [Hopper_Code_Out], [Hopper_Weight_In], [Hopper_Weight_Out], [Package_Weight], [Cut], [Total_Package_Qty], [Total_Package_Weight], [Total_PCB_Weight], [Amount_Used_Torque], [Setting_Torque_Min], [Setting_Torque_Max], [Torque_Spec_Min], [Torque_Spec_Max], [Solder_Paste_Code], [Solder_Paste_Lot_No], [LOT_FIN_NO], [ST_TIME], [ED_TIME], [DAY_WEIGHT], [CONFIRM], [BIN_GR], [Operator_ID], [Created_On_Local], [Created_On], [Updated_On_Local], [Updated_On]) VALUES (@Job_ID, @Process_ID, @Step_ID, @LOT_ID, @D_NO, @INSP_VER, @LINE_NO, @MC_NO, @PROCESS_NO, @HANSU_CODE, @HANSU_VALUE, @MODEL_CODE, @PROD_NAME, @PACKAGE_CODE, @PCB_CODE, @PCB_REV, @LOT_QTY, @MFG_DATE, @PCB_SEAL_NO, @INPUT_DATE, @WORKER_NAME, @Hopper_Code_In, @Hopper_Code_Out, @Hopper_Weight_In, @Hopper_Weight_Out, @Package_Weight, @Cut, @Total_Package_Qty, @Total_Package_Weight, @Total_PCB_Weight, @Amount_Used_Torque, @Setting_Torque_Min, @Setting_Torque_Max, @Torque_Spec_Min, @Torque_Spec_Max, @Solder_Paste_Code, @Solder_Paste_Lot_No, @LOT_FIN_NO, @ST_TIME, @ED_TIME, @DAY_WEIGHT, @CONFIRM, @BIN_GR, @Operator_ID, @Created_On_Local, @Created_On, @Updated_On_Local, @Updated_On)"
+            cmd.CommandText = "INSERT INTO Job_Process_Detail (UPDATE_TIME, USER_NAME, JOB_ID, JOB_NAME, JOB_CODE, PROCESS_NO, PROCESS_NAME, PROCESS_STATUS, PSET_TYPE, PROCESS_ID, ACTION_CODE, STATION_NAME, ACTION_NAME, ACTION_KEY, PROCESS_TYPE, PROCESS_TYPE_NAME, ACTION_STATUS, ACTION_SCORE, PSET_NAME, EXTRA_CODE_01, EXTRA_CODE_02, EXTRA_CODE_03, EXTRA_CODE_04, EXTRA_CODE_05, EXTRA_CODE_06, EXTRA_CODE_07, EXTRA_CODE_08, EXTRA_CODE_09, EXTRA_CODE_10) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
             Dim Create_By_id As DbParameter
 
             ' Creates 29 parameters once and reuses them for every row, changing only their
@@ -99,7 +89,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Update_Job_Process_Detail_Temp_Database(Job_Process_Detail_Temp_Data() As String, Job_ID As Integer, Step_ID As Integer) As Boolean
         Update_Job_Process_Detail_Temp_Database = False
-        Dim ConnectionString As String = "Data Source= " & Data_Path & Database_Name
+        Dim ConnectionString As String = Result_Connection_String(Temp_Result_DB)
 
         Dim Str_Update_Job_Process_Detail_Temp As String
 
@@ -180,7 +170,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Update_Job_Code_Database(Job_Code As String) As Boolean
         Update_Job_Code_Database = False
-        Dim ConnectionString As String = "Data Source= " & Data_Path & Database_Name
+        Dim ConnectionString As String = Result_Connection_String(Temp_Result_DB)
         Dim str_Query As String
 
         Dim SqliteConn As New SQLiteConnection(ConnectionString)

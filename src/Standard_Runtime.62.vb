@@ -22,9 +22,7 @@ Partial Public Class Standard_Runtime
         Dim Return_Value As Boolean = False
         Dim Temp_Boolean As Boolean
 
-        ' Data_Path is passed to SQLiteConnection as the whole connection string, not just a file
-        ' path.
-        Database_Path = "" & Data_Path & ""
+        Database_Path = Result_Connection_String(Temp_Result_DB)
         Connection_Temp = New SQLiteConnection(Database_Path)
         Try
             Connection_Temp.Open()
@@ -62,7 +60,7 @@ Partial Public Class Standard_Runtime
     End Function
 
     ''' <summary>
-    ''' Empties the temporary job, process, step and result tables in the listed order. The table
+    ''' Empties the running job's tables of Temp_Result.db in the listed order. The table
     ''' definitions remain for the next job.
     ''' </summary>
     Private Function Delete_Job_Process_Detail_Temp_Database() As Boolean
@@ -76,7 +74,7 @@ Partial Public Class Standard_Runtime
         Dim Array_Len As Integer
         Dim Temp_Query As String
 
-        Database_Path = "" & Data_Path & ""
+        Database_Path = Result_Connection_String(Temp_Result_DB)
         Connection_Temp = New SQLiteConnection(Database_Path)
         Try
             Connection_Temp.Open()
@@ -84,16 +82,8 @@ Partial Public Class Standard_Runtime
             Return_Value = False
         End Try
 
-        ' ReDim (7) gives eight slots, indexes 0 to 7; adding a table means raising this bound.
-        ReDim Table_Name(7)
-        Table_Name(0) = "Job_Master"
-        Table_Name(1) = "Job_Detail"
-        Table_Name(2) = "Job_Process_Master"
-        Table_Name(3) = "Process_Data_Master"
-        Table_Name(4) = "Process_Data_Detail"
-        Table_Name(5) = "Step_Master"
-        Table_Name(6) = "Step_Detail"
-        Table_Name(7) = "Result_Master"
+        ' The running job's tables in Temp_Result.db.
+        Table_Name = {"Job_Process_Detail", "Pset01_Detail_Data", "Pset02_Detail_Data", "Pset03_Detail_Data", "Pset04_Detail_Data", "Pset05_Detail_Data", "Pset06_Detail_Data"}
 
         Temp_Query = ""
         Temp_Boolean = If(Connection_Temp.State = ConnectionState.Open, True, False)
@@ -112,7 +102,6 @@ Partial Public Class Standard_Runtime
                     Return_Value = False
                 End Try
                 Command_Temp.Dispose()
-                ' Waits 20 ms after each delete, so eight tables add about 160 ms per call.
                 System.Threading.Thread.Sleep(20)
             Next
         Else
@@ -142,7 +131,7 @@ Partial Public Class Standard_Runtime
         Dim Data_Set As DataSet
         Dim Adapter As SQLiteDataAdapter
 
-        Database_Path = "" & Data_Path & ""
+        Database_Path = Result_Connection_String(Temp_Result_DB)
         Connection_Temp = New SQLiteConnection(Database_Path)
         Try
             Connection_Temp.Open()
@@ -152,11 +141,13 @@ Partial Public Class Standard_Runtime
 
         Temp_Boolean = If(Connection_Temp.State = ConnectionState.Open, True, False)
         If Temp_Boolean = True Then
-            Query = "SELECT * FROM Process_Data_Master WHERE Job_ID = " & Job_ID.ToString & " AND Step_ID = " & Step_ID.ToString
+            Query = "SELECT * FROM Job_Process_Detail WHERE JOB_ID = @Job_ID AND PROCESS_NO = @Step_ID"
 
             Data_Set = New DataSet()
             Adapter = New SQLiteDataAdapter()
             Adapter.SelectCommand = New SQLiteCommand(Query, Connection_Temp)
+            Adapter.SelectCommand.Parameters.AddWithValue("@Job_ID", Job_ID.ToString)
+            Adapter.SelectCommand.Parameters.AddWithValue("@Step_ID", Step_ID.ToString)
 
             Adapter.Fill(Data_Set)
             Data_Table = Data_Set.Tables.Item(0)
@@ -164,7 +155,7 @@ Partial Public Class Standard_Runtime
             ' No matching row and more than one matching row both give "".
             Return_Boolean = If(Data_Table.Rows.Count = 1, True, False)
             If Return_Boolean = True Then
-                ' Index 15 is a position in the SELECT * column order of Process_Data_Master, so
+                ' Index 15 is a position in the SELECT * column order of Job_Process_Detail (PROCESS_TYPE_NAME), so
                 ' inserting or reordering columns shifts it. A DBNull value becomes "".
                 Return_Result = Data_Table.Rows(0).ItemArray(15).ToString
             Else
@@ -200,7 +191,7 @@ Partial Public Class Standard_Runtime
         Dim Data_Set As DataSet
         Dim Adapter As SQLiteDataAdapter
 
-        Database_Path = "" & Data_Path & ""
+        Database_Path = Result_Connection_String(Temp_Result_DB)
         Connection_Temp = New SQLiteConnection(Database_Path)
         Try
             Connection_Temp.Open()
@@ -210,11 +201,13 @@ Partial Public Class Standard_Runtime
 
         Temp_Boolean = If(Connection_Temp.State = ConnectionState.Open, True, False)
         If Temp_Boolean = True Then
-            Query = "SELECT * FROM Process_Data_Master WHERE Job_ID = " & Job_ID.ToString & " AND Step_ID = " & Step_ID.ToString
+            Query = "SELECT * FROM Job_Process_Detail WHERE JOB_ID = @Job_ID AND PROCESS_NO = @Step_ID"
 
             Data_Set = New DataSet()
             Adapter = New SQLiteDataAdapter()
             Adapter.SelectCommand = New SQLiteCommand(Query, Connection_Temp)
+            Adapter.SelectCommand.Parameters.AddWithValue("@Job_ID", Job_ID.ToString)
+            Adapter.SelectCommand.Parameters.AddWithValue("@Step_ID", Step_ID.ToString)
 
             Adapter.Fill(Data_Set)
             Data_Table = Data_Set.Tables.Item(0)

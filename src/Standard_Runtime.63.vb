@@ -13,7 +13,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Read_Redo_Count_From_Database(Job_ID As Integer, Step_ID As Integer) As Integer
         Dim Result As Integer = 0
-        Dim SQL_Connection_String As String = "Data Source=" & Data_Path & "\Tightening.db3" & ";"
+        Dim SQL_Connection_String As String = Result_Connection_String(Temp_Result_DB)
         Dim SQL_Statement As String
         Dim SQLite_Connection As New SQLiteConnection(SQL_Connection_String)
         Dim SQLite_DataAdapter As SQLiteDataAdapter
@@ -37,7 +37,12 @@ Partial Public Class Standard_Runtime
             DS = New DataSet()
             SQLite_DataAdapter = New SQLiteDataAdapter()
             SQLite_DataAdapter.SelectCommand = New SQLiteCommand(SQL_Statement, SQLite_Connection)
-            SQLite_DataAdapter.Fill(DS)
+            ' Tightening_Step is not a table of Temp_Result.db (docs/DATA_LAYOUT.md §7): the read gives 0.
+            Try
+                SQLite_DataAdapter.Fill(DS)
+            Catch ex As Exception
+                DS.Tables.Add()
+            End Try
             DT = DS.Tables(0)
             ' Exactly one row must match. Zero rows or duplicate rows both give 0.
             Check = DT.Rows.Count = 1
@@ -71,7 +76,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Update_Redo_Count_Database(Redo_Count As Integer, Job_ID As Integer, Step_ID As Integer) As Boolean
         Dim Result As Boolean = False
-        Dim SQL_Connection_String As String = "Data Source=" & Data_Path & "\Tightening.db3" & ";"
+        Dim SQL_Connection_String As String = Result_Connection_String(Temp_Result_DB)
         Dim SQL_Statement As String
         Dim SQLite_Connection As SQLiteConnection = New SQLiteConnection(SQL_Connection_String)
         Dim Connection_State As Boolean
@@ -113,7 +118,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Read_Finished_Count_From_Database() As Integer
         Dim Result As Integer = 0
-        Dim SQL_Connection_String As String = "Data Source=" & Data_Path & "\" & "Tightening.db3" & ";"
+        Dim SQL_Connection_String As String = Result_Connection_String(Temp_Result_DB)
         Dim SQL_Statement As String
         Dim SQLite_Connection As SQLiteConnection = New SQLiteConnection(SQL_Connection_String)
         Dim Connection_State As Boolean
@@ -133,7 +138,11 @@ Partial Public Class Standard_Runtime
             DS = New DataSet()
             SQLite_DataAdapter = New SQLiteDataAdapter()
             SQLite_DataAdapter.SelectCommand = New SQLiteCommand(SQL_Statement, SQLite_Connection)
-            SQLite_DataAdapter.Fill(DS)
+            Try
+                SQLite_DataAdapter.Fill(DS)
+            Catch ex As Exception
+                DS.Tables.Add()
+            End Try
             DT = DS.Tables(0)
             Result = DT.Rows.Count
             SQLite_DataAdapter.SelectCommand.Dispose()

@@ -34,9 +34,9 @@ Partial Public Class Standard_Runtime
         Pset01_Detail_DataTable.Columns.Add("Controller_SW_Version", GetType(String))
         Pset01_Detail_DataTable.Columns.Add("Tool_Serial_Number", GetType(String))
         Pset01_Detail_DataTable.Columns.Add("Tool_Cal_Due_Date", GetType(String))
-        ' This is the only non-string column. A field that cannot convert to Short, such as empty
-        ' or non-numeric text, makes Rows.Add throw, and the row is rejected.
-        Pset01_Detail_DataTable.Columns.Add("Tool_Channel_ID", GetType(Short))
+        ' Text like the others: a run without limits leaves this field empty, which a Short column
+        ' would reject with the whole row.
+        Pset01_Detail_DataTable.Columns.Add("Tool_Channel_ID", GetType(String))
         Pset01_Detail_DataTable.Columns.Add("Tightening_Id_Count", GetType(String))
         Pset01_Detail_DataTable.Columns.Add("Target_Angle", GetType(String))
         Pset01_Detail_DataTable.Columns.Add("Final_Target_Torque", GetType(String))
@@ -83,6 +83,7 @@ Partial Public Class Standard_Runtime
         ' Starting at False means any exception path reports the row as not stored. The caller
         ' gets no exception detail.
         Store_Pset01_Data_To_DataTable = False
+        Create_Pset01_Detail_DataTable()
 
         Try
             ' Null characters are removed before trimming because Trim does not strip them. For

@@ -5,8 +5,8 @@ Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Mode 0 writes to System.db and Mode 1 to Beitragsinfo.db. Returns True only after the commit
-    ''' succeeds.
+    ''' Stores the step's bolts in Result.db / Pset01_Detail_Data (both modes). Returns True only after
+    ''' the commit succeeds.
     ''' </summary>
     Private Function Store_Pset01_Detail_Data_To_Database(Mode As Integer, Pset01_Detail_DataTable As DataTable) As Boolean
         Store_Pset01_Detail_Data_To_Database = False
@@ -15,36 +15,11 @@ Partial Public Class Standard_Runtime
         Dim connection As SQLiteConnection
         Dim command As Common.DbCommand
         Dim transaction As SQLiteTransaction
-        Dim database_exist As Boolean
-        Dim storage_exist As Boolean
         Dim parameter As Common.DbParameter
-        Dim i, j, n As Integer
+        Dim i, j As Integer
 
-        connection_string = ""
-
-        If Mode = 0 Then
-            database_exist = File.Exists(Data_Path & "\System.db")
-
-            If database_exist = False Then
-                ' The template is copied only when the file is missing, so existing data is never
-                ' overwritten.
-                File.Copy(Application.StartupPath & "\Storage\System.db", Data_Path & "\System.db")
-            End If
-
-            connection_string = "Data Source=" & Data_Path & "\System.db"
-        End If
-
-        If Mode = 1 Then
-            storage_exist = File.Exists(Data_Path & "\Beitragsinfo.db")
-
-            If storage_exist = False Then
-                ' Beitragsinfo.db starts as a copy of the System.db template, so both begin with
-                ' the same schema.
-                File.Copy(TELVIRIX_Application_Path & "\Storage\System.db", Data_Path & "\Beitragsinfo.db")
-            End If
-
-            connection_string = "Data Source=" & Data_Path & "\Beitragsinfo.db"
-        End If
+        ' Both modes store into Data_Path\Result\Result.db / Pset01_Detail_Data (mode 1 is the retry).
+        connection_string = Result_Connection_String(Result_DB)
 
         connection = New SQLiteConnection(connection_string)
 
@@ -61,19 +36,20 @@ Partial Public Class Standard_Runtime
         transaction = connection.BeginTransaction()
 
         Try
-            command.CommandText = "insert into production_example (u_1_1, u_1_2, u_1_3, u_1_4, u_1_5, u_1_6, u_1_7, u_1_8, u_1_9, u_1_10, u_1_11, u_1_12, u_1_13, u_1_14, u_1_15, u_1_16, u_1_17, u_1_18, u_1_19, u_1_20, u_1_21, u_1_22, u_1_23, u_1_24, u_1_25, u_1_26, u_1_27, u_1_28, u_1_29, u_1_30, u_1_31, u_1_32, u_1_33, u_1_34, u_1_35) Values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
-
-            For n = 0 To 35
+            ' One parameter a column of the in-memory table, whose columns are those of Pset01_Detail_Data.
+            Dim column_names As New List(Of String)
+            For Each column As DataColumn In Pset01_Detail_DataTable.Columns
+                column_names.Add(column.ColumnName)
                 parameter = command.CreateParameter
                 command.Parameters.Add(parameter)
             Next
+            command.CommandText = "INSERT INTO Pset01_Detail_Data (" & String.Join(", ", column_names) & ") VALUES (" & String.Join(", ", Enumerable.Repeat("?", column_names.Count)) & ")"
 
             ' Parameters are created once and reused for every row; only their values change
             ' between inserts.
             For j = 0 To Pset01_Detail_DataTable.Rows.Count - 1
-                For i = 0 To 35
-                    ' Values are matched by position, so the table's column order must follow the
-                    ' insert's column order. Every value is stored as the text from ToString.
+                For i = 0 To column_names.Count - 1
+                    ' Every value is stored as the text from ToString (DBNull gives "").
                     command.Parameters(i).Value = Pset01_Detail_DataTable.Rows(j).ItemArray(i).ToString
                 Next
 
@@ -81,6 +57,8 @@ Partial Public Class Standard_Runtime
             Next
 
             transaction.Commit()
+            ' The stored bolts are not stored again with the next step.
+            Pset01_Detail_DataTable.Rows.Clear()
 
             Store_Pset01_Detail_Data_To_Database = True
         Catch Ex As Exception

@@ -20,13 +20,8 @@ Partial Public Class Standard_Runtime
 
         Connection_String = ""
 
-        ' Data_Path is joined to the file name without a separator, so it must end with a
-        ' backslash.
-        If Not System.IO.File.Exists(Data_Path & ("DB\TELVIRIX.db")) Then
-            Call System.IO.File.Copy(System.Windows.Forms.Application.StartupPath & ("\DB"), Data_Path & ("DB\TELVIRIX.db"))
-        End If
-
-        Connection_String = String.Format("Data Source={0}{1}", Data_Path, "DB\TELVIRIX.db")
+        ' The running job's bolts go to Data_Path\Result\Temp_Result.db.
+        Connection_String = Result_Connection_String(Temp_Result_DB)
         Sqlite_Connection = New SQLiteConnection(Connection_String)
 
         Try

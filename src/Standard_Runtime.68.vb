@@ -10,12 +10,8 @@ Partial Public Class Standard_Runtime
         Dim connection As SQLiteConnection
         Dim command As DbCommand
         Dim Transaction As SQLiteTransaction
-        ' The template is copied only when the file is missing, so an existing database keeps
-        ' its rows. An exception from this copy reaches the caller instead of returning False.
-        If Not IO.File.Exists(Data_Path & "\Pset02_Data.DB") Then
-            IO.File.Copy(Application.StartupPath & "\Template\Pset02_Data.DB", Data_Path & "\Pset02_Data.DB")
-        End If
-        DB_Path = "Data Source=" & Data_Path & "\Pset02_Data.DB"
+        ' Curves go to Data_Path\Result\Curve_Data.db / Curve_Data.
+        DB_Path = Result_Connection_String(Curve_Data_DB)
 
         connection = New SQLiteConnection(DB_Path)
         Try
@@ -30,7 +26,7 @@ Partial Public Class Standard_Runtime
         Transaction = connection.BeginTransaction()
         Try
             ' 构建插入语句
-            command.CommandText = "INSERT INTO Pset02_Detail_Data (Key, Variable, Value) VALUES (?, ?, ?)"
+            command.CommandText = "INSERT INTO Curve_Data (Key, Variable, Value) VALUES (?, ?, ?)"
             Dim Parameter_Index As Integer
             ' Eleven positional parameters are filled from columns 0 to 10 of each row. The
             ' table needs at least 11 columns, or Item throws and everything rolls back.

@@ -9,21 +9,8 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Store_Pset02_Detail_Data_To_Database(Mode As Integer, Pset02_Detail_DataTable As DataTable) As Boolean
         Store_Pset02_Detail_Data_To_Database = False
-        Dim JobPath As String = ""
-        Select Case Mode
-            Case 0
-                ' The template is copied only when the file is missing, so an existing file keeps
-                ' its earlier rows.
-                If Not IO.File.Exists(Data_Path & "\Detail.accdb") Then
-                    FileCopy(Application.StartupPath & "\Templates\Detail_Data\Detail.accdb", Data_Path & "\Detail.accdb")
-                End If
-                JobPath = "Data Source=" & Data_Path & "\Detail.accdb"
-            Case 1
-                If Not IO.File.Exists(Data_Path & "\Detail.accdb") Then
-                    FileCopy(Application.StartupPath & "\Templates\Detail_Data\Detail.accdb", Data_Path & "\Detail.accdb")
-                End If
-                JobPath = "Data Source=" & Data_Path & "\Detail.accdb"
-        End Select
+        ' Both modes store into Data_Path\Result\Result.db / Pset02_Detail_Data (mode 1 is the retry).
+        Dim JobPath As String = Result_Connection_String(Result_DB)
 
         Dim Parameter As Data.Common.DbParameter
         Dim DB_Connection As Data.SQLite.SQLiteConnection
@@ -44,7 +31,7 @@ Partial Public Class Standard_Runtime
         Try
             ' Values are bound by position, so the table must have exactly eight columns in the
             ' order of the DataTable columns.
-            DB_Command.CommandText = "INSERT INTO [Pset02_Detail] VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
+            DB_Command.CommandText = "INSERT INTO [Pset02_Detail_Data] VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
             For m As Integer = 0 To 7
                 Parameter = DB_Command.CreateParameter
                 DB_Command.Parameters.Add(Parameter)

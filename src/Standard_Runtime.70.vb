@@ -13,20 +13,8 @@ Partial Public Class Standard_Runtime
 		Dim Command As DbCommand
 		Dim Transaction As SQLiteTransaction
 		Dim ConnectionString As String = ""
-		Select Case Mode
-			Case 0
-				' The template is copied only when the target is missing, so an existing database
-				' is never overwritten.
-				If Not File.Exists(Data_Path & "\" & "Work_Order.bak") Then
-					FileCopy(System.Windows.Forms.Application.StartupPath & "\" & "Data\" & "Work_Order.bak", Data_Path & "\" & "Work_Order.bak")
-				End If
-				ConnectionString = "Data Source=" & Data_Path & "\" & "Work_Order.bak"
-			Case 1
-				If Not File.Exists(String.Concat(Data_Path, "\" & "Backup\" & "Work_Order.bak")) Then
-					File.Copy(String.Concat(System.Windows.Forms.Application.StartupPath, "\" & "Data\" & "Backup\" & "Work_Order.bak"), String.Concat(Data_Path, "\" & "Backup\" & "Work_Order.bak"))
-				End If
-				ConnectionString = "Data Source=" & Data_Path & "\" & "Backup\" & "Work_Order.bak"
-		End Select
+		' Both modes store into Data_Path\Result\Result.db (mode 1 is the retry).
+		ConnectionString = Result_Connection_String(Result_DB)
 		Connection = New SQLiteConnection(ConnectionString)
 		Try
 			' A failed open returns False before any command or transaction exists.
@@ -40,7 +28,7 @@ Partial Public Class Standard_Runtime
 		' inserted in this call.
 		Transaction = Connection.BeginTransaction
 		Try
-			Command.CommandText = "INSERT INTO Work_Order VALUES(@User_Lot_Number, @Main_Lot_Number, @Sub_Lot_Number, @Walking_Test_Result, @Walking_Test_Remark, @Fine_Gross_Check_Result, " & "@Fine_Gross_Check_Remark, @Work_Order_Number)"
+			Command.CommandText = "INSERT INTO Pset03_Detail_Data VALUES(@User_Lot_Number, @Main_Lot_Number, @Sub_Lot_Number, @Walking_Test_Result, @Walking_Test_Remark, @Fine_Gross_Check_Result, " & "@Fine_Gross_Check_Remark, @Work_Order_Number)"
 			Dim Parameter As DbParameter
 			For Q As Integer = 0 To 8
 				Parameter = Command.CreateParameter

@@ -14,31 +14,10 @@ Partial Public Class Standard_Runtime
         Dim Connection_STR As String
         Dim conn As SQLiteConnection
         Dim cmd As DbCommand
-        Dim Copy_Database_File As Boolean
         OK = False
         Connection_STR = ""
-        If Mode = 0 Then
-            Copy_Database_File = False
-            ' The template is copied only when the target file is missing, so an existing
-            ' database and its rows are kept.
-            If File.Exists(Data_Path & Data_DB) = False Then
-                Copy_Database_File = True
-            End If
-            If Copy_Database_File = True Then
-                FileCopy(Restart_Path & "TRACK DATA.db", Data_Path & Data_DB)
-            End If
-            Connection_STR = "Data Source=" & Data_Path & Data_DB
-        ElseIf Mode = 1 Then
-            Copy_Database_File = False
-            If File.Exists(Data_Path & Data_Backup_DB) = False Then
-                Copy_Database_File = True
-            End If
-            If Copy_Database_File = True Then
-                FileCopy(Restart_Path & "ERROR TRACK DATA.db", Data_Path & Data_Backup_DB)
-            End If
-            Connection_STR = "Data Source=" & Data_Path & Data_Backup_DB
-        End If
-        ' A Mode other than 0 or 1 leaves the connection string empty.
+        ' Both modes store into Data_Path\Result\Result.db (mode 1 is the retry).
+        Connection_STR = Result_Connection_String(Result_DB)
         conn = New SQLiteConnection(Connection_STR)
         Try
             conn.Open()
@@ -51,7 +30,7 @@ Partial Public Class Standard_Runtime
         ' together.
         myTrans = conn.BeginTransaction()
         Try
-            cmd.CommandText = "INSERT INTO Pset04_Detail_Table(Pset04_Date,Pset04_Time,Pset04_Index,Pset04_Data,Pset04_Value)VALUES(?,?,?,?,?) "
+            cmd.CommandText = "INSERT INTO Pset04_Detail_Data(Pset04_Date,Pset04_Time,Pset04_Index,Pset04_Data,Pset04_Value)VALUES(?,?,?,?,?) "
             With cmd
                 Dim Param As DbParameter
                 Dim I As Integer

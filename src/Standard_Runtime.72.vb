@@ -16,21 +16,8 @@ Partial Public Class Standard_Runtime
     Private Function Store_Pset05_Detail_Data_To_Database(Mode As Integer, Pset05_Detail_DataTable As DataTable) As Boolean
         Store_Pset05_Detail_Data_To_Database = False
         Dim strSQL As String = ""
-        Select Case Mode '0=> Zentanor,1=>Melriza
-            Case 0
-                ' The template is copied only when the file is missing, so an existing database
-                ' keeps its rows. Data_Path is joined without a separator, so it must end with
-                ' one.
-                If Not IO.File.Exists(String.Concat(Data_Path, "Zentanor_Index.db")) Then
-                    FileCopy(String.Concat(CONFIG_PATH, "\Data\Zentanor_Index.db"), String.Concat(Data_Path, "Zentanor_Index.db"))
-                End If
-                strSQL = String.Concat("Data Source = ", Data_Path, "Zentanor_Index.db")
-            Case 1
-                If Not IO.File.Exists(String.Concat(Data_Path, "Melriza_Index.db")) Then
-                    FileCopy(String.Concat(Application.StartupPath, "\Melriza_Index.db"), String.Concat(Data_Path, "Melriza_Index.db"))
-                End If
-                strSQL = String.Concat("Data Source = ", Data_Path, "Melriza_Index.db")
-        End Select
+        ' Both modes store into Data_Path\Result\Result.db (mode 1 is the retry).
+        strSQL = Result_Connection_String(Result_DB)
 
         Dim SQL_Conn As New SQLiteConnection(strSQL)
         Try
@@ -50,7 +37,7 @@ Partial Public Class Standard_Runtime
         ' is returned.
         SQL_Trans = SQL_Conn.BeginTransaction
         Try
-            SQL_Cmd.CommandText = "Insert Into Pset05_Detail (Job_Identify_Num, Product_Num, Unit, Pass_Flag, Zentanor_Final_Class, Cutting_Final_Class, Machine_Final_Class) Values (?, ?, ?, ?, ?, ?, ?)"
+            SQL_Cmd.CommandText = "Insert Into Pset05_Detail_Data (Job_Identify_Num, Product_Num, Unit, Pass_Flag, Zentanor_Final_Class, Cutting_Final_Class, Machine_Final_Class) Values (?, ?, ?, ?, ?, ?, ?)"
             Dim i As Integer
             For i = 0 To 7 Step 1
                 Param = SQL_Cmd.CreateParameter

@@ -21,7 +21,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Update_Curve_Data_N_HSK_From_DB() As Boolean
         Dim Returnvalue As Boolean = False
-        Dim Job_Result_db_name As String = String.Concat("URI=file:", Data_Path, "\Job\Result\ResultDB.db")
+        Dim Job_Result_db_name As String = Result_Connection_String(Curve_Data_DB)
         Dim ResultDB As New SQLiteConnection(Job_Result_db_name)
         Try
             SQLite_Create_Database_Connection(ResultDB)

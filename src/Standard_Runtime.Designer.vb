@@ -1248,38 +1248,38 @@ Partial Class Standard_Runtime
         Me.User_Name_SidePanel.Dock = System.Windows.Forms.DockStyle.Top
         Me.User_Name_SidePanel.Height = 64
         Me.Logo_PictureEdit.Dock = System.Windows.Forms.DockStyle.Left
-        Me.Logo_PictureEdit.Width = 180
+        Me.Logo_PictureEdit.Width = 100
         Me.Logo_PictureEdit.Properties.SizeMode = DevExpress.XtraEditors.Controls.PictureSizeMode.Zoom
-        Me.Station_Title_LabelControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Station_Title_LabelControl.Appearance.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Bold)
-        Me.Station_Title_LabelControl.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
+        Me.LabelControl8.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LabelControl8.Appearance.Font = New System.Drawing.Font("Tahoma", 18.0!, System.Drawing.FontStyle.Bold)
+        Me.LabelControl8.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
         Me.Datetime_LabelControl.Dock = System.Windows.Forms.DockStyle.Right
         Me.Datetime_LabelControl.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
         Me.Datetime_LabelControl.Width = 200
         Me.User_Name_LabelControl.Dock = System.Windows.Forms.DockStyle.Right
         Me.User_Name_LabelControl.AutoSizeMode = DevExpress.XtraEditors.LabelAutoSizeMode.None
-        Me.User_Name_LabelControl.Width = 160
+        Me.User_Name_LabelControl.Width = 120
         Me.User_Info_Button.Dock = System.Windows.Forms.DockStyle.Right
         Me.User_Info_Button.Width = 64
         Me.Runtime_SimpleButton.Dock = System.Windows.Forms.DockStyle.Right
-        Me.Runtime_SimpleButton.Width = 90
+        Me.Runtime_SimpleButton.Width = 75
         Me.System_Settings_SimpleButton.Dock = System.Windows.Forms.DockStyle.Right
-        Me.System_Settings_SimpleButton.Width = 90
+        Me.System_Settings_SimpleButton.Width = 75
         Me.Data_Analysis_SimpleButton.Dock = System.Windows.Forms.DockStyle.Right
-        Me.Data_Analysis_SimpleButton.Width = 90
+        Me.Data_Analysis_SimpleButton.Width = 75
         Me.Show_Desktop_SimpleButton.Dock = System.Windows.Forms.DockStyle.Right
-        Me.Show_Desktop_SimpleButton.Width = 90
+        Me.Show_Desktop_SimpleButton.Width = 75
         Me.About_SimpleButton.Dock = System.Windows.Forms.DockStyle.Right
-        Me.About_SimpleButton.Width = 90
+        Me.About_SimpleButton.Width = 75
         Me.Exit_System_SimpleButton.Dock = System.Windows.Forms.DockStyle.Right
-        Me.Exit_System_SimpleButton.Width = 90
+        Me.Exit_System_SimpleButton.Width = 75
         Me.Runtime_SimpleButton.Text = "Runtime"
         Me.System_Settings_SimpleButton.Text = "Settings"
         Me.Data_Analysis_SimpleButton.Text = "Statistics"
         Me.Show_Desktop_SimpleButton.Text = "Desktop"
         Me.About_SimpleButton.Text = "About"
         Me.Exit_System_SimpleButton.Text = "Exit"
-        Me.User_Name_SidePanel.Controls.Add(Me.Station_Title_LabelControl)
+        Me.User_Name_SidePanel.Controls.Add(Me.LabelControl8)
         Me.User_Name_SidePanel.Controls.Add(Me.Logo_PictureEdit)
         Me.User_Name_SidePanel.Controls.Add(Me.User_Name_LabelControl)
         Me.User_Name_SidePanel.Controls.Add(Me.User_Info_Button)

@@ -16,22 +16,14 @@ Partial Public Class Standard_Runtime
     Private Const Data_Base_Directory_Name As String = "\Database"
     Private Const Data_DB As String = "\TRACK DATA.db"
     Private Const Data_Backup_DB As String = "\ERROR TRACK DATA.db"
-    Private Const Data_File_DB As String = "\Data.db"
-    Private Const Data_Vision_DB As String = "\Vision_Data.db"
     Private ReadOnly Restart_Path As String = Application.StartupPath & "\"
     Private ReadOnly TELVIRIX_Application_Path As String = Application.StartupPath
     Private ReadOnly Project_INI_File As String = Application.StartupPath & "\Project.ini"
     Private ReadOnly CONFIG_PATH As String = Application.StartupPath & "\Config"
 
-    ' Column names of the device status table (the grid columns bind to them) and of the user table.
+    ' Column names of the device status table (the grid columns bind to them).
     Private Const const_Name As String = "Name"
     Private Const const_Status As String = "Status"
-    Private Const const_ID As String = "ID"
-    Private Const const_Authority As String = "Authority"
-    Private Const const_Number As String = "Number"
-    Private Const const_UserName As String = "UserName"
-    Private Const const_Password As String = "Password"
-    Private Const const_Disable As String = "Disable"
     Private Const CH_STRING As String = "ID"
     Private Const Const_Date_Format As String = "yyyy-MM-dd"
     Private Const Const_Registery As String = "SOFTWARE\TELVIRIX_Station"

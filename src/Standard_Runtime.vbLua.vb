@@ -31,7 +31,7 @@ Partial Public Class Standard_Runtime
     Private Function Read_Remote_Database_Data_From_DB() As DataTable
         Dim Table As DataTable
         Table = New DataTable
-        Dim path As String = Settings_Path & "\BarCodeReader.db"
+        Dim path As String = Settings_Path & Settings_DB
 
         Dim ConStr As String = "Data Source=" & path
 
@@ -49,7 +49,7 @@ Partial Public Class Standard_Runtime
 
         If open Then
             Dim sql As String
-            sql = "SELECT * FROM Setup ORDER BY Item  ASC"
+            sql = "SELECT * FROM Remote_DataBase ORDER BY ID ASC"
 
             Dim ds As DataSet = New DataSet()
             Dim adapter As New SQLiteDataAdapter
@@ -80,9 +80,8 @@ Partial Public Class Standard_Runtime
         Dim Row() As DataRow
         Row = table.Select
 
-        ' Only exactly one row is turned into values. Zero or several rows give a one-element
-        ' array holding the message, so a single-column record and the message share the same
-        ' length.
+        ' Only exactly one row is turned into values. Zero or several rows give one empty entry,
+        ' which Initial reads as no remote database.
         If Row.Length = 1 Then
             ReDim Record_Data(0 To Row(0).ItemArray.Length - 1)
 
@@ -96,7 +95,7 @@ Partial Public Class Standard_Runtime
 
         Else
             ReDim Record_Data(0)
-            Record_Data(0) = "No Board scanned before,  Try to use Cable or Wirless to read the Remote Database before update."
+            Record_Data(0) = ""
 
         End If
 
@@ -112,16 +111,15 @@ Partial Public Class Standard_Runtime
 
         Remote_DataBase_DataTable = New Data.DataTable
 
-        Remote_DataBase_DataTable.Columns.Add("Item", GetType(System.Int16))
-        Remote_DataBase_DataTable.Columns.Add("Description", GetType(System.String))
-        ' The spaces in these column names are part of the names; lookups by name must include
-        ' them exactly.
-        Remote_DataBase_DataTable.Columns.Add("  Range  ", GetType(System.String))
-        Remote_DataBase_DataTable.Columns.Add("    Value    ", GetType(System.String))
-        Remote_DataBase_DataTable.Columns.Add("Comment", GetType(System.String))
-        Remote_DataBase_DataTable.Columns.Add("Column6", GetType(System.String))
-        Remote_DataBase_DataTable.Columns.Add("Column7", GetType(System.String))
-        Remote_DataBase_DataTable.Columns.Add("Column8", GetType(System.String))
+        ' The Remote_DataBase columns of docs/DATA_LAYOUT.md 2.11, in the order Initial reads them.
+        Remote_DataBase_DataTable.Columns.Add("ID", GetType(System.Int32))
+        Remote_DataBase_DataTable.Columns.Add("Database_Type", GetType(System.String))
+        Remote_DataBase_DataTable.Columns.Add("Data_Source", GetType(System.String))
+        Remote_DataBase_DataTable.Columns.Add("Initial_Catalog", GetType(System.String))
+        Remote_DataBase_DataTable.Columns.Add("User_ID", GetType(System.String))
+        Remote_DataBase_DataTable.Columns.Add("Password", GetType(System.String))
+        Remote_DataBase_DataTable.Columns.Add("Addition_Data", GetType(System.String))
+        Remote_DataBase_DataTable.Columns.Add("Web_Address", GetType(System.String))
     End Sub
 
     Private Sub Add_Hotspot_ShapeContainer()

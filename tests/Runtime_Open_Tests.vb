@@ -1,0 +1,154 @@
+Imports System.Data.SQLite
+Imports System.Net.Sockets
+Imports System.Reflection
+
+''' <summary>
+''' J04: the standard runtime as Program.Main opens it after the login, on the template station
+''' (Template\Settings.db) with trial rows. The runtime reads the start's folders (Program's Friend
+''' fields, as the start sets them from Data.ini), which the tests point at a folder of their own.
+''' </summary>
+<Collection("Login")>
+Public Class Runtime_Open_Tests
+    Implements IDisposable
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+    Private ReadOnly Work_Folder As String = Path.Combine(Path.GetTempPath(), "Runtime_Open_Tests_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Settings_DB As String
+
+    ''' <summary>A device 'Default' of the stand-in driver's type, two Psets, a hotspot, a rule and a job of two steps.</summary>
+    Private Const Trial_Rows As String =
+        "INSERT INTO Device VALUES (1, 0, 'Default');" &
+        "INSERT INTO Tool VALUES ('Default', 1, 'Default', 'SN-0001', '127.0.0.1', 0, 0, 1, '', '0', '');" &
+        "INSERT INTO Pset VALUES ('PSET-1', 1, 0, 0, 'Default', '', '', '', '', 1, '', '', '0', 0, 'Tighten M6', 0);" &
+        "INSERT INTO Pset VALUES ('PSET-2', 2, 0, 1, '', '', '', '', '', 1, '', '', '', 0, 'Confirm part', 0);" &
+        "INSERT INTO Hotspot (Pset_ID, Hotspot_ID, Hotspot_Tool_Name, Hotspot_Size) VALUES (1, 1, 'Default', '40');" &
+        "INSERT INTO Barcode_Rule VALUES (1, '0', 0, 'Part', '10', '', 1, 4, 'ABCD', 1);" &
+        "INSERT INTO Job VALUES (1, 'Trial Job', 0, 2, '1#Part', '', '', 0, '', '', '', '', '', 0, '');" &
+        "INSERT INTO Step VALUES (1, 1, 'Tighten', '', 'Tighten the M6 bolt', 1, '0', '0', 0, '', '');" &
+        "INSERT INTO Step VALUES (1, 2, 'Confirm', '', 'Confirm the part', 2, '0', '0', 0, '', '');"
+
+    Public Sub New()
+        Dim Program_Type As Type = GetType(TELVIRIX.Standard_Runtime).Assembly.GetType("TELVIRIX.Program")
+        For Each Folder As String In {"Settings", "Data", "Pic", "Log"}
+            Directory.CreateDirectory(Path.Combine(Work_Folder, Folder))
+            Program_Type.GetField(Folder & "_Path", Flags).SetValue(Nothing, Path.Combine(Work_Folder, Folder))
+        Next
+        Directory.CreateDirectory(Path.Combine(Work_Folder, "Data", "Result"))
+        For Each Name As String In {"Result.db", "Temp_Result.db", "Curve_Data.db"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", Name), Path.Combine(Work_Folder, "Data", "Result", Name))
+        Next
+        ' The count readers' database, which the runtime otherwise copies from beside the exe.
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty_Database", "HMI_Database.db"), Path.Combine(Work_Folder, "Data", "HMI_Database.db"))
+        Settings_DB = Path.Combine(Work_Folder, "Settings", "Settings.db")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_DB)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
+            Remove.WaitForExit()
+        End Using
+    End Sub
+
+    Private Sub Execute(Sql As String)
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_DB)
+            Connection.Open()
+            Using Command As New SQLiteCommand(Sql, Connection)
+                Command.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The runtime as Program.Main creates it with the login of a user row.</summary>
+    Private Shared Function Open_Runtime() As TELVIRIX.Standard_Runtime
+        Return New TELVIRIX.Standard_Runtime("boss", "Administrator", "", 9, "pw1", "", "1,1,1,1,1,1,1,1,1,1,1,1,1,1,1,1", "1,1,1,1,1,1", "")
+    End Function
+
+    Private Shared Function Member(Form As Object, Name As String) As Object
+        Dim Field As FieldInfo = GetType(TELVIRIX.Standard_Runtime).GetField(Name, Flags)
+        If Field IsNot Nothing Then Return Field.GetValue(Form)
+        Return GetType(TELVIRIX.Standard_Runtime).GetProperty(Name, Flags).GetValue(Form)
+    End Function
+
+    Private Shared Function Run(Form As Object, Name As String, ParamArray Args() As Object) As Object
+        Return GetType(TELVIRIX.Standard_Runtime).GetMethod(Name, Flags).Invoke(Form, Args)
+    End Function
+
+    <Fact>
+    Public Sub Runtime_Opens_With_The_Settings_Rows_It_Read()
+        Execute(Trial_Rows)
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            ' The header shows the station row and the user; the screen saver takes Parameters.ini's default.
+            Assert.Equal("Station", CType(Member(Form, "LabelControl8"), Control).Text)
+            Assert.Equal(60000.0, CType(Member(Form, "Screen_Protect_Timer"), Timers.Timer).Interval)
+            Assert.Equal({"Default"}, CType(Member(Form, "Tool_Name"), String()))
+            ' The job's readers take its values by position: 3 step count, 4 cycle mode, 5 barcode selection.
+            Dim Job_Data() As String = Run(Form, "Read_Job_Data_From_DT", Member(Form, "Job_DataTable"), 1)
+            Assert.Equal({"1", "Trial Job", "", "2", "0", "1#Part"}, Job_Data.Take(6))
+            ' The tightening step's tool comes from its Pset's device name.
+            Assert.Equal("Default", Run(Form, "Read_Pset_Device_Name", Member(Form, "Pset_DataTable"), 1))
+            Assert.Equal(1, Run(Form, "Read_Pset_Type", Member(Form, "Pset_DataTable"), 2))
+            Dim Steps As DataTable = CType(Member(Form, "Step_DataTable"), DataTable)
+            Assert.Equal({"Tighten", "Confirm"}, Steps.Rows.Cast(Of DataRow).Select(Function(Row) Row("Step_Name").ToString()))
+            Assert.Equal({"Tighten M6", "Confirm part"}, CType(Member(Form, "Pset_DataTable"), DataTable).Rows.Cast(Of DataRow).Select(Function(Row) Row("Pset_Name").ToString()))
+            ' The job's barcode selection names rule 1, so the rule is offered for the barcode search.
+            Assert.Equal("Part", CType(Member(Form, "Job_Barcode_Select_DataTable"), DataTable).Rows(0)("Name"))
+            Assert.Equal("boss", CType(Member(Form, "User_Name_LabelControl"), Control).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Remote_Mode_Starts_The_Open_Protocol_Server()
+        Execute("UPDATE Remote_DataBase SET Database_Type = '1' WHERE ID = 0")
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            Dim Server As Object = Member(Form, "Remote_Op_Server")
+            Try
+                Using Client As New TcpClient()
+                    Dim Tries As Integer = 0
+                    Do
+                        Try
+                            Client.Connect("127.0.0.1", 4545)
+                        Catch ex As SocketException When Tries < 30
+                            Threading.Thread.Sleep(100)
+                        End Try
+                        Tries += 1
+                    Loop Until Client.Connected
+                    Dim Stream As NetworkStream = Client.GetStream()
+                    Stream.ReadTimeout = 5000
+                    Dim Request() As Byte = Text.Encoding.ASCII.GetBytes("00200001001         " & vbNullChar)
+                    Stream.Write(Request, 0, Request.Length)
+                    Dim Answer As New Text.StringBuilder()
+                    Dim One As Integer = Stream.ReadByte()
+                    While One > 0
+                        Answer.Append(ChrW(One))
+                        One = Stream.ReadByte()
+                    End While
+                    ' MID 0002, the communication start acknowledge, 57 characters long.
+                    Assert.StartsWith("00570002", Answer.ToString())
+                End Using
+            Finally
+                Server.StopServer()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_Tool_Whose_Driver_File_Is_Missing_Is_Not_Started()
+        Execute(Trial_Rows & "UPDATE Tool SET Tool_Type = 'No_Such_Driver';")
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            Assert.Equal({"Default"}, CType(Member(Form, "Tool_Name"), String()))
+            Assert.Null(CType(Member(Form, "Tool_Object"), Object())(0))
+            Assert.False(CType(Member(Form, "Tool_In_Used"), Boolean())(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Empty_Settings_Tables_Open_A_Runtime_Without_Devices_Or_Jobs()
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            Assert.Equal("Station", Member(Form, "Station_Name"))
+            Assert.Equal({""}, CType(Member(Form, "Tool_Name"), String()))
+            Assert.Null(Member(Form, "Tool_Object"))
+            Assert.Equal(0, CType(Member(Form, "Job_DataTable"), DataTable).Rows.Count)
+        End Using
+    End Sub
+
+End Class
