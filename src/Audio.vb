@@ -81,7 +81,7 @@ Public Class Audio
 
         Dim Log_Path As String = "LOG"
         Try
-            Log_Path = INI.GetStrFromINI("Path", "LOGPath", "LOG", Application.StartupPath & "\Setting.ini")
+            Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
             If Trim(Log_Path) = "" Then Log_Path = "LOG"
         Catch ex As Exception
         End Try

@@ -21,7 +21,7 @@ Public Class Barcode_Sanner_Test
         Me.Barcode_Communication_Parameter = Barcode_Communication_Parameter
         Me.Barcode_Type = Barcode_Type
         Me.Properties = Properties
-        Log_Path = INI.GetStrFromINI("Path_Information", "Log_Path", "Log", Application.StartupPath & "\Setting\Config.ini")
+        Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
         ' A blank or whitespace-only INI value falls back to the relative "Log" folder.
         If Log_Path.Trim = "" Then
             Log_Path = "Log"
@@ -39,9 +39,9 @@ Public Class Barcode_Sanner_Test
                 Me.Text = Me.Text & rm.GetString("在线")
             Case Else
                 Barcoder_Test_MemoEdit.Properties.ReadOnly = True
-                ' Barcode_Communication_Parameter needs at least eight entries, and entries 1 and
-                ' 7 must parse as integers or CInt throws.
-                Barcode_Scanner = New Barcode_Scanner(Device_Name, Barcode_Type, Barcode_Communication_Parameter(0), CInt(Barcode_Communication_Parameter(1)), Barcode_Communication_Parameter(2), Barcode_Communication_Parameter(3), Barcode_Communication_Parameter(4), Barcode_Communication_Parameter(5), Barcode_Communication_Parameter(6), CInt(Barcode_Communication_Parameter(7)), Properties, True)
+                ' Barcode_Communication_Parameter needs at least eight entries; entries 1 (baud
+                ' rate) and 7 (port) are numbers, blank (0) where the type does not use them.
+                Barcode_Scanner = New Barcode_Scanner(Device_Name, Barcode_Type, Barcode_Communication_Parameter(0), CInt(Val(Barcode_Communication_Parameter(1))), Barcode_Communication_Parameter(2), Barcode_Communication_Parameter(3), Barcode_Communication_Parameter(4), Barcode_Communication_Parameter(5), Barcode_Communication_Parameter(6), CInt(Val(Barcode_Communication_Parameter(7))), Properties, True)
                 AddHandler Barcode_Scanner.CodeChanged, AddressOf ReceiveBarcode_CodeChangeCatched
                 Barcode_Scanner.Start_Work()
         End Select

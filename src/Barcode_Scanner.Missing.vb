@@ -54,7 +54,7 @@ Partial Public Class Barcode_Scanner
 		Barcode_Scanner_Properties = If(Properties, "")
 		Me.Test_Signal = Test_Signal
 
-		Log_Path = INI.GetStrFromINI("Path_Information", "Log_Path", "Log", Application.StartupPath & "\Setting\Config.ini")
+		Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
 		If Log_Path.Trim = "" Then
 			Log_Path = "Log"
 		End If

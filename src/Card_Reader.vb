@@ -102,7 +102,7 @@ Public Class Card_Reader
         Feedback_Timeout.Enabled = False
 
         ' A blank Log_Path in the INI falls back to the same default folder.
-        Log_Path = INI.GetStrFromINI("Card_Reader", "Log_Path", "D:\Log\Card_Reader", Application.StartupPath + "\Config.ini")
+        Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
         If Log_Path.Trim = "" Then
             Log_Path = "D:\Log\Card_Reader"
         End If

@@ -132,7 +132,7 @@ Partial Public Class Main_Device_Settings
 
         ' Exactly one match is updated and no match adds a row; two or more matches leave the
         ' table untouched.
-        DR = TempDT.Select("[Name] = '" & Name & "'")
+        DR = TempDT.Select(Name_Column(TempDT) & " = '" & Name & "'")
         If DR.Length = 1 Then
             ' Item indexes follow the column order Name, Type, Port, BaudRate, Parity, DataBits,
             ' StopBits, NewLine, Ethernet_IP, Ethernet_Port, Properties. The new-row array below

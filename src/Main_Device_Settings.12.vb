@@ -171,10 +171,9 @@ Partial Public Class Main_Device_Settings
             Name = Name.Replace("_Head", "_Undefined")
         End If
 
-        ' The filter matches Name with "_Head" appended. With exactly one match that row is
-        ' updated in place, with none a row is added, and with two or more matches nothing is
-        ' written.
-        IO_Box_Row = IO_Box_Data.Select("Name = '" & Name & "_Head" & "'")
+        ' With exactly one row of that name the row is updated in place, with none a row is added,
+        ' and with two or more nothing is written.
+        IO_Box_Row = IO_Box_Data.Select("Name = '" & Name.Replace("'", "''") & "'")
         Row_Found = IO_Box_Row.Length = 1
 
         If Row_Found Then

@@ -109,7 +109,7 @@ Partial Public Class Main_Device_Settings
         End If
         ' DataTable.Select raises an exception when the built expression is not valid or names a
         ' column the table lacks.
-        Protocol_Module_DataRow = Protocol_Module_DataTable.Select(String.Format("{0}='{1}'", Name, "Fet"))
+        Protocol_Module_DataRow = Protocol_Module_DataTable.Select(String.Format("{0}='{1}'", Name_Column(Protocol_Module_DataTable), Name.Replace("'", "''")))
         ' Exactly one match updates that row and no match adds a row. Two or more matches leave
         ' the table unchanged.
         Dim Update As Boolean = Protocol_Module_DataRow.Length = 1

@@ -144,13 +144,13 @@ Partial Public Class Main_Device_Settings
     Private Sub Position_Module_Test_SimpleButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Test_SimpleButton.Click
         Dim Display_Type_Info As String = Position_Module_Communication_Parameter(0)
         Dim Loop_Index As Integer
-        ' Element 0 is always taken, even when empty, and later slots join with "-" only when
-        ' non-empty. Unused slots hold Nothing, which VB compares as equal to "", so they are
-        ' skipped. Serial fields COM3, 9600, None, 8, One give "COM3-9600-None-8-One"; network
-        ' mode gives the IP text, "-", then the port, for example "-502" after an empty IP.
+        ' Element 0 is always taken, even when empty, and later slots join with the separator of
+        ' the stored parameter (as Position_Module splits it) only when non-empty. Unused slots
+        ' hold Nothing, which VB compares as equal to "", so they are skipped. Serial fields COM3,
+        ' 9600, None, 8, One give "COM3,9600,None,8,One"; network mode gives "IP,port".
         For Loop_Index = 1 To Position_Module_Communication_Parameter.Length - 1
             If Position_Module_Communication_Parameter(Loop_Index) <> "" Then
-                Display_Type_Info = Display_Type_Info & "-" & Position_Module_Communication_Parameter(Loop_Index)
+                Display_Type_Info = Display_Type_Info & Configuration_Seperate_String & Position_Module_Communication_Parameter(Loop_Index)
             End If
         Next
         ' The last argument is the zero calibration flag. Here it is 0, and the zero data is only
@@ -166,7 +166,7 @@ Partial Public Class Main_Device_Settings
         ' connection text.
         For Loop_Index = 1 To Position_Module_Communication_Parameter.Length - 1
             If Position_Module_Communication_Parameter(Loop_Index) <> "" Then
-                Display_Type_Info = Display_Type_Info & "-" & Position_Module_Communication_Parameter(Loop_Index)
+                Display_Type_Info = Display_Type_Info & Configuration_Seperate_String & Position_Module_Communication_Parameter(Loop_Index)
             End If
         Next
         ' Flag 1 opens the dialog for zero calibration, and the current zero data is passed in.

@@ -56,7 +56,7 @@ Partial Public Class Main_Device_Settings
             Name = Name.Replace("'", "''")
         End If
 
-        rows = table.Select("Name LIKE '" & Name & "'")
+        rows = table.Select(Name_Column(table) & " LIKE '" & Name & "'")
 
         ' Exactly one match is required; zero or several matches both fall through to the
         ' placeholder.

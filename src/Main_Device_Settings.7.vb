@@ -87,12 +87,12 @@ Partial Public Class Main_Device_Settings
         If Name.Contains("'") Then
             Name = Name.Replace("'", "''")
         End If
-        Dim Tool_Row() As DataRow = Tool_DataTable.Select("NAME='" + Name + "'")
+        Dim Tool_Row() As DataRow = Tool_DataTable.Select(Name_Column(Tool_DataTable) & "='" + Name + "'")
 
         ' One match is updated in place and no match adds a row; with duplicate names nothing is
         ' written.
         If Tool_Row.Length = 1 Then
-            ' Column 0 holds NAME, and columns 1 to 10 follow the parameter order.
+            ' Column 0 holds the name, and columns 1 to 10 follow the parameter order.
             Tool_Row(0).Item(1) = Tool_ID
             Tool_Row(0).Item(2) = Tool_Type
             Tool_Row(0).Item(3) = Tool_Serial
@@ -104,7 +104,7 @@ Partial Public Class Main_Device_Settings
             Tool_Row(0).Item(9) = Tool_Last_Tightening_ID
             Tool_Row(0).Item(10) = Tool_Inpos_Properties
         ElseIf Tool_Row.Length = 0 Then
-            ' Values must follow the table's column order, with NAME first.
+            ' Values must follow the table's column order, with the name first.
             Tool_DataTable.Rows.Add(Name, Tool_ID, Tool_Type, Tool_Serial, Tool_Communication_Parameter, Tool_Tightening_Mode, Tool_Torque_Curve_Mode, Tool_Enable_Mode, Tool_Starting_Conditions, Tool_Last_Tightening_ID, Tool_Inpos_Properties)
         End If
     End Sub

@@ -33,8 +33,8 @@ Partial Public Class Main_Device_Settings
         If Current_State = True Then
             ' DirectCast throws if the sender is not a ComboBoxEdit.
             Dim senderComboBox_Mode As ComboBoxEdit = DirectCast(sender, ComboBoxEdit)
-            ' The match against the case labels is exact. Text that matches none of the four modes
-            ' leaves every row as it was.
+            ' The match against the case labels is exact; the network modes after Ethernet (types 4
+            ' to 7 of the mode list) show the Ethernet rows. Other text leaves every row as it was.
             Dim selectedItem As String = senderComboBox_Mode.Text
 
             ' Set up decision-making based on the selected item
@@ -143,7 +143,7 @@ Partial Public Class Main_Device_Settings
 
                     Barcode_Scanner_EmptySpaceItem.Visibility = LayoutVisibility.Always
 
-                Case "Ethernet"
+                Case "Ethernet", "Tcp", "HF", "Tcp_Server", "Http_Server"
                     Serial_LayoutControlItem.Visibility = LayoutVisibility.Never
 
                     Ethernet_LayoutControlItem.Visibility = LayoutVisibility.Always

@@ -18,6 +18,14 @@ Partial Public Class Main_Device_Settings
     ''' <summary>The name column of every device table (Select filters are built on it).</summary>
     Private Const Name_Text As String = "Name"
 
+    ''' <summary>
+    ''' The name column of a device table as a filter term: its first column, Tool_Name for tools
+    ''' and barcode scanners, Name for the other types (docs/DATA_LAYOUT.md §2.4).
+    ''' </summary>
+    Private Shared Function Name_Column(ByVal table As DataTable) As String
+        Return "[" & table.Columns(0).ColumnName & "]"
+    End Function
+
     ''' <summary>The tool types offered by Tool_Type_ComboBoxEdit: the driver names handed in.</summary>
     Private Tool_Driver_Name() As String
 
@@ -147,7 +155,7 @@ Partial Public Class Main_Device_Settings
         End If
         Dim Settings() As Object = {Device_Name, Tool_ID, Driver_Name, Tool_Serial, Parameter, Tool_Tightening_Mode, Tool_Torque_Curve_Mode,
                                     Tool_Enable_Mode, Tool_Starting_Conditions, Tool_Last_Tightening_ID, 0, False, 0,
-                                    IO.Path.Combine(Application.StartupPath, "Log")}
+                                    INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")}
         Dim Driver As Object
         Try
             Driver = Tool_Driver_Loader.Create_Tool_Driver(Driver_Name, Settings)

@@ -30,10 +30,10 @@ Public Class Socket_Management
     ''' </summary>
     Dim Settings_Form_Signal As Integer = 1
     ''' <summary>
-    ''' The base name comes from the entry assembly's name, but strings are looked up in the
-    ''' executing assembly. A missing key yields Nothing.
+    ''' The form's own resources (Socket_Management.resx), where its message keys are. A missing
+    ''' key yields Nothing.
     ''' </summary>
-    Dim rm As ResourceManager = New ResourceManager(System.Reflection.Assembly.GetEntryAssembly().GetName().Name & ".Resources.Form_Main.", System.Reflection.Assembly.GetExecutingAssembly())
+    Dim rm As ResourceManager = New ResourceManager(GetType(Socket_Management).FullName, GetType(Socket_Management).Assembly)
     Sub New(ByVal Socket_DataTable As DataTable, ByVal Settings_Form_Signal As Integer, ByVal Settings_Path As String)
 
         ' 此為設計工具所需的呼叫。

@@ -41,7 +41,7 @@ Partial Public Class Socket_Tray
         AskTimer = New System.Timers.Timer(1000)
         AskTimer.Enabled = False
 
-        Log_Path = INI.GetStrFromINI("Path_Information", "Log_Path", "Log", Application.StartupPath & "\Setting\Config.ini")
+        Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
         If Log_Path.Trim = "" Then
             Log_Path = "Log"
         End If

@@ -42,9 +42,9 @@ Public Class Tool_Calibration
 
         Me.Language_Type = Language_Type
 
-        ' A blank setting is replaced by the literal text Log4net_Path, which is then used as the
-        ' log path.
-        Log_Path = INI.GetStrFromINI("Path", "Log4net_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"), ".\設置\設置.ini")
+        ' The program's folders (Data.ini [Path]); a blank log setting is replaced by the literal
+        ' text Log4net_Path, which is then used as the log path.
+        Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
 
         If Log_Path.Trim = "" Then
             Log_Path = "Log4net_Path"
@@ -54,8 +54,8 @@ Public Class Tool_Calibration
 
         logger = EasyLoggerManager.GetLogger("Tool_Calibration", Date_String, Log_Path)
 
-        Data_Path = INI.GetStrFromINI("Path", "Calibration_Data_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"), ".\設置\設置.ini")
-        Settings_Path = INI.GetStrFromINI("Path", "Calibration_Settings_Path", String.Concat(Application.StartupPath, "\tb_Calibration.db3"), ".\設置\設置.ini")
+        Data_Path = INI.GetStrFromINI("Path", "Data", Application.StartupPath & "\Data_Files", Application.StartupPath & "\Data.ini")
+        Settings_Path = INI.GetStrFromINI("Path", "Settings", Application.StartupPath & "\Data_Files\Settings", Application.StartupPath & "\Data.ini")
 
         Dim strArray() As String = Read_Calibration_Settings_From_DB()
 
@@ -360,12 +360,8 @@ Public Class Tool_Calibration
     Private Function Read_Calibration_Settings_From_DB() As String()
         Dim strConn As String
 
-        If Not System.IO.File.Exists(String.Concat(Settings_Path, "\tb_Calibration_Settings.db3")) Then
-            FileCopy(String.Concat(Application.StartupPath, "\tb_Calibration_Settings.db3"), String.Concat(Settings_Path, "\tb_Calibration_Settings.db3"))
-        End If
-
         '数据库连接字符串
-        strConn = String.Concat("Data Source=", Settings_Path, "\tb_Calibration_Settings.db3")
+        strConn = String.Concat("Data Source=", Settings_Path, "\Settings.db")
 
         Dim str_Result() As String
 
@@ -378,7 +374,7 @@ Public Class Tool_Calibration
         Dim IsOpen As Boolean = SqliteConnection.State = ConnectionState.Open
 
         If IsOpen Then
-            Dim strSql As String = "select * from tb_Calibration_Settings"
+            Dim strSql As String = "select * from Calibration_Settings"
             Dim dataSet As New DataSet()
             Dim dataAdapter As New SQLite.SQLiteDataAdapter()
             dataAdapter.SelectCommand = New SQLite.SQLiteCommand(strSql, SqliteConnection)

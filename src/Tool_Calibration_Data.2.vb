@@ -35,10 +35,8 @@ Partial Public Class Tool_Calibration_Data
         RM = New ResourceManager(Me.GetType().FullName, System.Reflection.Assembly.GetExecutingAssembly())
         Call InitializeComponent()
 
-        ' The file path is built by plain concatenation, so Get_Equipment_RecipeID must already
-        ' end with a directory separator or the name runs into the last folder.
-        Data_Path = INI.GetStrFromINI("Path", "Tool_Calibration_Data",
-                                      "Data_Path", Get_Equipment_RecipeID & "Tool.ini")
+        ' The program's data folder (Data.ini [Path]), where Tool_Calibration stores the data.
+        Data_Path = INI.GetStrFromINI("Path", "Data", Application.StartupPath & "\Data_Files", Application.StartupPath & "\Data.ini")
         ' A blank or whitespace-only setting is replaced, so Data_Path is never empty after
         ' construction.
         If Trim(Data_Path) = "" Then Data_Path = "Data_Path"

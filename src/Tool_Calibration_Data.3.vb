@@ -9,15 +9,15 @@ Partial Public Class Tool_Calibration_Data
     Private Function Read_Calibration_Data_From_DB() As DataTable
 
         Dim DT_Temp As New DataTable
-        ' File.Copy without overwrite throws if the target exists, so the default is copied
+        ' File.Copy without overwrite throws if the target exists, so the template is copied
         ' only when the file is missing. A failed copy throws out of this function.
-        Dim Is_Update As Boolean = Not File.Exists(Data_Path & "\Database.db")
+        Dim Is_Update As Boolean = Not File.Exists(Data_Path & "\tb_Calibration.db3")
 
         If Is_Update = True Then
-            File.Copy(Application.StartupPath & "\Database_Default.db", Data_Path & "\Database.db")
+            File.Copy(Application.StartupPath & "\tb_Calibration.db3", Data_Path & "\tb_Calibration.db3")
         End If
 
-        Dim Cs As String = "Data Source = " & Data_Path & "\Database.db"
+        Dim Cs As String = "Data Source = " & Data_Path & "\tb_Calibration.db3"
         Dim Connect As New SQLiteConnection(Cs)
 
         Try

@@ -16,17 +16,15 @@ Partial Public Class Tool_Calibration_Settings
 
         rm = New System.Resources.ResourceManager(Me.GetType().FullName, Me.GetType().Assembly)
 
-        ' The code appends file names straight to these folders, so they end with a separator.
-        Settings_Path = INI.GetStrFromINI("Path", "Calibration_Settings_Path", Application.StartupPath, ".\設置\設置.ini")
-        Data_Path = INI.GetStrFromINI("Path", "Calibration_Data_Path", Application.StartupPath, ".\設置\設置.ini")
-        If Not Settings_Path.EndsWith("\") Then Settings_Path &= "\"
-        If Not Data_Path.EndsWith("\") Then Data_Path &= "\"
+        ' The program's settings and data folders (Data.ini [Path]).
+        Settings_Path = INI.GetStrFromINI("Path", "Settings", Application.StartupPath & "\Data_Files\Settings", Application.StartupPath & "\Data.ini")
+        Data_Path = INI.GetStrFromINI("Path", "Data", Application.StartupPath & "\Data_Files", Application.StartupPath & "\Data.ini")
 
         Dim Stored As String() = {""}
         Try
             Stored = Read_Calibration_Settings_From_DB()
         Catch ex As Exception
-            ' No settings database and no default copy: the editors keep their first values.
+            ' No settings database: the editors keep their first values.
         End Try
 
         ' Columns in the order Save_Calibration_Settings writes them: signal, time, address, next time.

@@ -14,7 +14,6 @@ Public Class Tool_Calibration_Settings
         Dim Data_String() As String
         Dim Source_String As String
         Dim Settings_Table_Connection As SQLiteConnection
-        Dim File_EXIST_Flag As Boolean
         Dim Is_Connected_Flag As Boolean
         Dim Search_Command_String As String
         Dim Settings_LOT_Table_DataSet As DataSet
@@ -23,16 +22,8 @@ Public Class Tool_Calibration_Settings
         Dim LOTs_Count As Integer
         Dim i As Integer
         Dim Have_Data_Flag As Boolean
-        '檢查資料庫
-        File_EXIST_Flag = Not (System.IO.File.Exists(Settings_Path & "參數資料庫.db"))
-        ' The flag is True when the settings file is missing; the default copy from the Default
-        ' folder under the startup path then takes its place.
-        If File_EXIST_Flag = True Then
-            '--若資料庫不存在則
-            FileCopy(Application.StartupPath & "\Default\參數資料庫.db", Settings_Path & "參數資料庫.db")
-        End If
         '開啟資料庫
-        Source_String = "Data Source=" & Settings_Path & "參數資料庫.db"
+        Source_String = "Data Source=" & Settings_Path & "\Settings.db"
         Settings_Table_Connection = New SQLiteConnection(Source_String)
         Try
             Settings_Table_Connection.Open()
@@ -44,7 +35,7 @@ Public Class Tool_Calibration_Settings
         '若資料庫連結開啟成功則讀取資料庫內之資料
         If Is_Connected_Flag = True Then
             '查找是否有資料存在於LOT資料表內
-            Search_Command_String = "SELECT * FROM 一般設定True"
+            Search_Command_String = "SELECT * FROM Calibration_Settings"
             Settings_LOT_Table_DataSet = New DataSet
             Settings_Table_Data_Adapter = New SQLiteDataAdapter
             Settings_Table_Data_Adapter.SelectCommand = New SQLiteCommand(Search_Command_String, Settings_Table_Connection)
@@ -83,7 +74,7 @@ Public Class Tool_Calibration_Settings
         '設定回傳值
         Return_Value = False
         '連結資料庫
-        Source_String = "Data Source=" & Settings_Path & "參數資料庫.db"
+        Source_String = "Data Source=" & Settings_Path & "\Settings.db"
         Settings_Table_Connection = New SQLiteConnection(Source_String)
         Try
             Settings_Table_Connection.Open()
@@ -95,7 +86,7 @@ Public Class Tool_Calibration_Settings
         '若資料庫連結成功則將LOT資料存入資料庫
         If Is_Connected_Flag = True Then
             '建立IO紀錄內容指令
-            Save_LOT_Command_String = "INSERT INTO 一般設定True (
+            Save_LOT_Command_String = "INSERT INTO Calibration_Settings (
                 CF_Code,г┤гёЁ,гёА,гёѓ,гёЃ,
                 гё„,гёЉ,гём,ь╝еЃ╝ь╝Ъь╝’,Location,
                 ь╝Ъь╝Ъь╝Џь╝¤,ь╝Ъь╝Ъь╝ёь╝Ё,ь╝Ъь╝Ъь╝ёь╝ђ,Test_Position,Machine_No,

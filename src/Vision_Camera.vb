@@ -223,8 +223,8 @@ Public Class Vision_Camera
             Case 1
         End Select
 
-        ' A blank path in Setting.ini falls back to the relative folder "Log".
-        Log_Path = INI.GetStrFromINI("Path", "Log_Path", "Log", Application.StartupPath & "\Setting.ini")
+        ' A blank path in Data.ini falls back to the relative folder "Log".
+        Log_Path = INI.GetStrFromINI("Path", "Log", Application.StartupPath & "\Data_History", Application.StartupPath & "\Data.ini")
         If Log_Path.Trim() = "" Then
             Log_Path = "Log"
         End If

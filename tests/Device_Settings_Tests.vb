@@ -1,0 +1,214 @@
+Imports System.Data.SQLite
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' J13 (notes/settings.md D1-D3): Main_Device_Settings opened as Main_Settings opens it (ID, name,
+''' type, the type's table as read from the settings database, the IO box table, the tool drivers,
+''' the sockets); Confirm hands the edited device back in Device_DataTable; the test buttons reach
+''' the device peer and, through the driver loading, the stand-in tool driver.
+''' </summary>
+Public Class Device_Settings_Tests
+
+    Private Shared ReadOnly Output As String = AppDomain.CurrentDomain.BaseDirectory
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    ''' <summary>A device table with the columns of docs/DATA_LAYOUT.md 2.4 (the template's table).</summary>
+    Private Shared Function Layout_Table(Name As String) As DataTable
+        Dim Table As New DataTable
+        Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Output, "Template", "Settings.db") & ";Read Only=True;")
+            Connection.Open()
+            Using Adapter As New SQLiteDataAdapter("SELECT * FROM " & Name, Connection)
+                Adapter.Fill(Table)
+            End Using
+        End Using
+        Return Table
+    End Function
+
+    ''' <summary>A control or field of a form, by name.</summary>
+    Private Shared Function Member(Target As Object, Name As String) As Object
+        Dim Prop As PropertyInfo = Target.GetType().GetProperty(Name, Flags)
+        Return If(Prop IsNot Nothing, Prop.GetValue(Target), Target.GetType().GetField(Name, Flags).GetValue(Target))
+    End Function
+
+    ''' <summary>Raises a control's event (OnClick, OnLeave) to the handler the form joined.</summary>
+    Private Shared Sub Raise(Target As Object, Method As String)
+        GetType(Control).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Opens Form (non-modal, as ShowDialog would, with a UI synchronization context so the workers'
+    ''' completions come back to this thread) and runs Body while a timer passes every open dialog to
+    ''' Answer; after 15 s the modal dialogs are answered OK.
+    ''' </summary>
+    Private Shared Sub With_Form(Form As Main_Device_Settings, Body As Action, Optional Answer As Action(Of Form) = Nothing)
+        Dim Saved As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Dim Timed_Out As New HashSet(Of Form)
+        Using Ticker As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Ticker.Tick, Sub()
+                                        For Each Open_Form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                            If Open_Form IsNot Form AndAlso Answer IsNot Nothing Then Answer(Open_Form)
+                                            If Watch.ElapsedMilliseconds > 15000 AndAlso Open_Form.Modal AndAlso Timed_Out.Add(Open_Form) Then Open_Form.BeginInvoke(Sub() Open_Form.DialogResult = DialogResult.OK)
+                                        Next
+                                    End Sub
+            Try
+                Form.Show()
+                Ticker.Start()
+                Body()
+            Finally
+                Ticker.Stop()
+                Form.Device_Result = 1
+                If Not Form.IsDisposed Then Form.Close()
+                SynchronizationContext.SetSynchronizationContext(Saved)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Closes a form after the timer's turn (its closing question opens a dialog of its own).</summary>
+    Private Shared Sub Close_Later(Open_Form As Form)
+        Open_Form.BeginInvoke(New MethodInvoker(AddressOf Open_Form.Close))
+    End Sub
+
+    Private Shared Sub Pump_Until(Done As Func(Of Boolean), What As String)
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Do Until Done()
+            Application.DoEvents()
+            Thread.Sleep(20)
+            If Watch.ElapsedMilliseconds > 15000 Then Assert.Fail("timed out waiting for " & What)
+        Loop
+    End Sub
+
+    ''' <summary>The text of Mono's message box (MessageBox.Show), Nothing for other forms.</summary>
+    Private Shared Function Message_Of(Box As Form) As String
+        If Box.GetType().Name <> "MessageBoxForm" Then Return Nothing
+        Return CStr(Box.GetType().GetField("msgbox_text", Flags).GetValue(Box))
+    End Function
+
+    <Fact>
+    Public Sub Scanner_Edit_Goes_Back_In_The_Table_Main_Settings_Gave()
+        Dim Table As DataTable = Layout_Table("Barcode_Scanner")
+        Table.Rows.Add("Scanner1", 4, "", "", "", "", "", "0,0", "127.0.0.1", "9103", "0,0")
+        Dim Form As New Main_Device_Settings(1, "Scanner1", 1, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
+        With_Form(Form, Sub()
+                            Dim Port As Object = Member(Form, "Barcode_Scanner_Port_SpinEdit")
+                            Assert.Equal(9103D, CDec(Port.Value))
+                            Port.Value = 9200D
+                            Raise(Port, "OnLeave")
+                            Raise(Member(Form, "Confirm_SimpleButton"), "OnClick")
+                            Pump_Until(Function() Form.Device_Result = 1, "the save")
+                        End Sub)
+        Assert.Same(Table, Form.Device_DataTable)
+        Assert.Equal(1, Table.Rows.Count)
+        Assert.Equal({"Scanner1", "4", "127.0.0.1", "9200"}, {0, 1, 8, 9}.Select(Function(i) Table.Rows(0)(i).ToString()).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub IO_Box_Edit_Updates_Its_Own_Row()
+        Dim Table As DataTable = Layout_Table("IO_Box")
+        Table.Rows.Add("Box1", 100, 0, "127.0.0.1", "9100", 0, "COM1")
+        Dim Form As New Main_Device_Settings(3, "Box1", 3, Table, Table, {"Default"}, Nothing)
+        With_Form(Form, Sub()
+                            Raise(Member(Form, "Confirm_SimpleButton"), "OnClick")
+                            Pump_Until(Function() Form.Device_Result = 1, "the save")
+                        End Sub)
+        Assert.Equal(1, Table.Rows.Count)
+        Assert.Equal("9100", Table.Rows(0)("Port_No").ToString())
+    End Sub
+
+    <Fact>
+    Public Sub Scanner_Test_Button_Shows_The_Code_The_Peer_Sent()
+        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
+        Listener.Stop()
+        Dim Peer As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Output, "Device_Peers.exe") & """ barcode-tcp " & Port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Peer.BeginOutputReadLine()
+            Pump_Until(Function()
+                           Try
+                               Using Probe As New TcpClient("127.0.0.1", Port)
+                                   Return True
+                               End Using
+                           Catch ex As SocketException
+                               Return False
+                           End Try
+                       End Function, "the peer")
+            Dim Table As DataTable = Layout_Table("Barcode_Scanner")
+            Table.Rows.Add("Scanner1", 4, "", "", "", "", "", "0,0", "127.0.0.1", Port.ToString(), "0,0")
+            Dim Form As New Main_Device_Settings(1, "Scanner1", 1, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
+            Dim Shown As String = Nothing
+            With_Form(Form, Sub() Raise(Member(Form, "Barcode_Scanner_Test_SimpleButton"), "OnClick"),
+                      Sub(Open_Form)
+                          If TypeOf Open_Form Is Barcode_Sanner_Test Then
+                              Dim Text As String = CType(Member(Open_Form, "Barcoder_Test_MemoEdit"), Control).Text
+                              If Shown Is Nothing AndAlso Text.Contains("CODE") Then Shown = Text : Close_Later(Open_Form)
+                          ElseIf Open_Form.Modal Then
+                              Open_Form.DialogResult = DialogResult.OK ' the test screen's closing question
+                          End If
+                      End Sub)
+            Assert.StartsWith("CODE0001", Shown)
+        Finally
+            Peer.Kill()
+            Peer.WaitForExit(3000)
+        End Try
+    End Sub
+
+    ''' <summary>Runs the tool page's connection test with a tool of Tool_Type; returns the message shown and the driver loaded.</summary>
+    Private Shared Function Tool_Test(Tool_Type As String) As Object()
+        Dim Table As DataTable = Layout_Table("Tool")
+        Table.Rows.Add("Tool1", 7, Tool_Type, "SN1", "127.0.0.1,4545", 0, 0, 0, "", "", "")
+        Dim Form As New Main_Device_Settings(2, "Tool1", 0, Table, Layout_Table("IO_Box"), {Tool_Type}, Layout_Table("Socket_Data"))
+        Dim Message As String = Nothing
+        Dim Driver As Object = Nothing
+        With_Form(Form, Sub()
+                            Raise(Member(Form, "Tool_Test_Connect_SimpleButton"), "OnClick")
+                            Pump_Until(Function() Message IsNot Nothing, "the test's message")
+                            Driver = Member(Form, "Tool_Object")
+                        End Sub,
+                  Sub(Box)
+                      If Message_Of(Box) IsNot Nothing Then Message = Message_Of(Box) : Box.DialogResult = DialogResult.OK
+                  End Sub)
+        Return {Message, Driver}
+    End Function
+
+    <Fact>
+    Public Sub Tool_Test_Connection_Starts_The_Stand_In_Driver()
+        ' The program loads StartupPath\Tool_Driver\<type>.dll; here the type names a copy of the
+        ' stand-in driver built beside the program (a rooted type keeps Path.Combine on it).
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "Device_Settings_Tests_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Dim Config As String = New DirectoryInfo(Output.TrimEnd("/"c, "\"c)).Parent.Name
+        File.Copy(Path.GetFullPath(Path.Combine(Output, "..", "..", "..", "..", "src", "bin", Config, "net48", "Tool_Driver", "Default.dll")), Path.Combine(Folder, "Default.dll"))
+        Try
+            Dim Result As Object() = Tool_Test(Path.Combine(Folder, "Default"))
+            Assert.Equal("device_connection", Result(0))
+            Assert.Equal("Tool_Driver.Tool", Result(1).GetType().FullName)
+            Assert.True(File.Exists(Path.Combine(Folder, "7_runs.txt")))
+        Finally
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Tool_Test_Connection_Without_Its_Driver_Says_No_Hardware()
+        Dim Result As Object() = Tool_Test("No_Such_Driver")
+        Assert.Equal("No_Hardware", Result(0))
+        Assert.Null(Result(1))
+    End Sub
+
+    <Fact>
+    Public Sub Scanner_With_An_Empty_Name_Loads_Nothing_Of_Its_Row()
+        Dim Table As DataTable = Layout_Table("Barcode_Scanner")
+        Table.Rows.Add("", 4, "", "", "", "", "", "0,0", "10.0.0.9", "9103", "0,0")
+        Dim Form As New Main_Device_Settings(1, "", 1, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
+        With_Form(Form, Sub()
+                            Assert.Equal(-1, CInt(Member(Form, "Barcode_Scanner_Mode_ComboBoxEdit").SelectedIndex))
+                            Assert.Equal("", CType(Member(Form, "Barcode_Scanner_IP_TextEdit"), Control).Text)
+                        End Sub)
+    End Sub
+
+End Class
