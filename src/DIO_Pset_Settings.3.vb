@@ -10,6 +10,8 @@ Partial Public Class DIO_Pset_Settings
         ' Fields are separated by '#'. If there are fewer than 16 fields, or a field CInt cannot
         ' convert, an exception is thrown partway through, and controls already set keep their new
         ' values.
+        ' A new Pset has no settings yet (Nothing or ""): the form keeps its designer state.
+        If String.IsNullOrEmpty(IO_Settings_Properties) Then Exit Sub
         Dim Value As String() = IO_Settings_Properties.Split("#")
         Dim Temp As Integer = IO_Type
         Dim count As Integer

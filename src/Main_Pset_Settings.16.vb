@@ -131,13 +131,13 @@ Partial Public Class Main_Pset_Settings
             Name = Name.Replace("'", "''")
         End If
 
-        Dim row = table.Select("Item_Name='" & Name & "'")
+        Dim row = table.Select("Name='" & Name & "'")
 
         Dim Valid_Row As Boolean
         ' Only a single match counts. No match or a duplicate name both give -1.
         Valid_Row = row.Length = 1
         If Valid_Row = True Then
-            ' The third column of the device table holds the I/O box type.
+            ' The third column of the device table (IO_Box.Module_Type) holds the I/O box type.
             Temp_Handling_Type = CInt(row(0).ItemArray(2).ToString)
         Else
             Temp_Handling_Type = -1

@@ -35,10 +35,10 @@ Partial Public Class Main_Pset_Settings
     ''' </summary>
     Private Tool_Selection_ComboBoxEdit(7) As ComboBoxEdit
     ''' <summary>
-    ''' The base name comes from the entry assembly's file name, but resources are looked up in the
-    ''' executing assembly.
+    ''' The base name comes from the entry assembly's file name (the executing one's when the host
+    ''' has no entry assembly, as a test runner), but resources are looked up in the executing assembly.
     ''' </summary>
-    Private rm As New ResourceManager(Path.GetFileNameWithoutExtension(Assembly.GetEntryAssembly().Location) & "", Assembly.GetExecutingAssembly())
+    Private rm As New ResourceManager(Path.GetFileNameWithoutExtension(If(Assembly.GetEntryAssembly(), Assembly.GetExecutingAssembly()).Location) & "", Assembly.GetExecutingAssembly())
     Private Pset_Displayed As Boolean = False
     Private Hotspot_Create_In_Progress As Boolean = False
     ''' <summary>

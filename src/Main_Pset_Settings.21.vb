@@ -54,21 +54,20 @@ Partial Public Class Main_Pset_Settings
         Dim Rows As DataRow()
         ' DataTable.Select reads the filter as an expression in which single quotes delimit a
         ' string literal, so each quote inside the name is doubled. For example, O'Ring becomes
-        ' O''Ring and the filter reads [Pset Name] = 'O''Ring'. Without this, a name containing a
+        ' O''Ring and the filter reads Pset_Name = 'O''Ring'. Without this, a name containing a
         ' quote breaks the expression and Select throws.
         If Pset_Name.Contains("'") Then
             Pset_Name = Pset_Name.Replace("'", "''")
         End If
-        ' The column name is in brackets because it contains a space. The match is exact, with no
-        ' wildcards. Whether letter case counts follows the table's CaseSensitive setting, which
-        ' is False by default.
-        Rows = table.Select("[Pset Name] = '" + Pset_Name + "'")
+        ' The match is exact, with no wildcards. Whether letter case counts follows the table's
+        ' CaseSensitive setting, which is False by default.
+        Rows = table.Select("Pset_Name = '" + Pset_Name + "'")
         If Rows.Length > 0 Then
-            ' Only the first matching row is compared, and its first column is read as the
-            ' template ID. That column must hold a value CInt can convert, because a DBNull there
-            ' makes CInt throw. For example, if the table holds ID 3 named "Door" and we save ID 3
+            ' Only the first matching row is compared, and its Pset_ID is read as the template ID.
+            ' That column must hold a value CInt can convert, because a DBNull there makes CInt
+            ' throw. For example, if the table holds ID 3 named "Door" and we save ID 3
             ' as "Door", the result is False. Saving ID 5 as "Door" gives True.
-            If CInt(Rows(0)(0)) = Pset_ID Then
+            If CInt(Rows(0)("Pset_ID")) = Pset_ID Then
                 Result = False
             Else
                 Result = True

@@ -171,15 +171,15 @@ Partial Public Class Main_Pset_Settings
         Dim Check As Boolean
 
         ' The ID is an Integer, so the filter needs no quoting.
-        dataRows = table.Select("MP_ID = " & Pset_ID.ToString)
+        dataRows = table.Select("Pset_ID = " & Pset_ID.ToString)
 
-        ' Zero or several rows with this MP_ID both yield a one-element array holding only the
+        ' Zero or several rows with this Pset_ID both yield a one-element array holding only the
         ' placeholder.
         Check = dataRows.Length = 1
         If Check = True Then
-            ReDim Temp(dataRows(0).ItemArray.Length - 1)
-            For i As Integer = 0 To dataRows(0).ItemArray.Length - 1
-                Temp(i) = dataRows(0).ItemArray(i).ToString
+            ReDim Temp(Pset_Columns.Length - 1)
+            For i As Integer = 0 To Pset_Columns.Length - 1
+                Temp(i) = dataRows(0)(Pset_Columns(i)).ToString
             Next
 
             Result = Temp
@@ -202,29 +202,20 @@ Partial Public Class Main_Pset_Settings
         ' itself.
         Temp_Table = Pset_DataTable
 
-        dataRows = Temp_Table.Select("MP_ID = " & Pset_ID.ToString)
+        dataRows = Temp_Table.Select("Pset_ID = " & Pset_ID.ToString)
 
-        ' Only an exact single match is written. A missing or duplicated MP_ID leaves the table
+        ' Only an exact single match is written. A missing or duplicated Pset_ID leaves the table
         ' unchanged and reports nothing.
         Check = dataRows.Length = 1
 
         If Check = True Then
-            ' Columns are set by position, so indices 0 to 13 must follow the table's column
-            ' order.
-            dataRows(0)(0) = Pset_ID
-            dataRows(0)(1) = Pset_Name
-            dataRows(0)(2) = Pset_Type
-            dataRows(0)(3) = Pset_Barcode_Select
-            dataRows(0)(4) = Pset_Device_Name
-            dataRows(0)(5) = Pset_Hotspot_Count
-            dataRows(0)(6) = Pset_Properties
-            dataRows(0)(7) = Pset_Screen_Background_Image
-            dataRows(0)(8) = Pset_Screen_Background_Width
-            dataRows(0)(9) = Pset_Screen_Background_Height
-            dataRows(0)(10) = Pset_Help_Document
-            dataRows(0)(11) = Pset_Help_Video
-            dataRows(0)(12) = Pset_Display_Message
-            dataRows(0)(13) = Pset_Multi_Device
+            ' The values go to the columns Pset_Columns names, in its order.
+            Dim Values() As Object = {Pset_ID, Pset_Name, Pset_Type, Pset_Barcode_Select, Pset_Device_Name, Pset_Hotspot_Count, Pset_Properties,
+                                      Pset_Screen_Background_Image, Pset_Screen_Background_Width, Pset_Screen_Background_Height, Pset_Help_Document,
+                                      Pset_Help_Video, Pset_Display_Message, Pset_Multi_Device}
+            For i As Integer = 0 To Pset_Columns.Length - 1
+                dataRows(0)(Pset_Columns(i)) = Values(i)
+            Next
         End If
 
     End Sub

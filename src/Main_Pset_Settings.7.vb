@@ -136,8 +136,8 @@ Partial Public Class Main_Pset_Settings
 
     Private Sub Pset_Type01_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type01_Name_TextEdit.Leave
         Dim Name_TextEdit As DevExpress.XtraEditors.TextEdit = sender
-        ' The form's Tag must hold the TreeList, or the cast fails.
-        Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Tag
+        ' The overview tree of the type 01 page (the form's Tag holds nothing).
+        Dim TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode = TreeList.FocusedNode
         Pset_Name = Name_TextEdit.Text
         TreeList.Text = Name_TextEdit.Text

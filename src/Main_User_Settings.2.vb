@@ -131,7 +131,7 @@ Partial Public Class Main_User_Settings
     'อ่านขัอมูลจาก DataTable
     Private Function Read_User_Data_From_DT(ByVal table As DataTable, ByVal UID As Integer) As String()
 
-        Dim User_Data_Row() As DataRow = table.Select("UID=" & UID.ToString) 'อ่านข้อมูลของ UID ที่ต้องการ
+        Dim User_Data_Row() As DataRow = table.Select("User_ID=" & UID.ToString) 'อ่านข้อมูลของ UID ที่ต้องการ
 
         Dim Read_User_Data() As String
 

@@ -97,9 +97,9 @@ Partial Public Class Main_User_Settings
 
     Private Sub User_Data_Transfer(User_DataTable As DataTable, UID As Integer, User_Name As String, User_Password As String, User_Card_No As String, User_Role As String, User_Level As Integer, User_CN_Name As String, User_Module_Enable As String, User_Module_Display As String)
         Dim User_List_Infom_DataTable As DataTable = User_DataTable
-        ' UID is an Integer, so the quoted filter holds only digits. Unless exactly one row
-        ' matches, the table is left unchanged without any message.
-        Dim User_List_Infom_DataRow As DataRow() = User_List_Infom_DataTable.Select("UID='" & UID.ToString & "'")
+        ' UID is an Integer, so the filter holds only digits. Unless exactly one row matches, the
+        ' table is left unchanged without any message.
+        Dim User_List_Infom_DataRow As DataRow() = User_List_Infom_DataTable.Select("User_ID=" & UID.ToString)
         Dim User_List_Infom_DataRow_Exist = User_List_Infom_DataRow.Length = 1
         If User_List_Infom_DataRow_Exist = True Then
             ' Columns are written by position 1 to 8, so the table must keep this column order.

@@ -19,7 +19,7 @@ Partial Public Class Permission
         Dim Users_DT As New DataTable
 
         ' Settings_Path is expected without a trailing backslash.
-        DB_path = "Data Source=" & Settings_Path & "\Settings.sqlite;Version=3;foreign keys=true;"
+        DB_path = "Data Source=" & Settings_Path & "\Settings.db;Version=3;foreign keys=true;"
         DB_conn = New SQLiteConnection(DB_path)
         Try
             DB_conn.Open()
@@ -29,7 +29,7 @@ Partial Public Class Permission
         ' A failed open is swallowed, and the connection state decides whether to query.
         DB_ok = DB_conn.State = ConnectionState.Open
         If DB_ok Then
-            Query = "Select User_ID,User_Name,Card_No from Users_Table"
+            Query = "Select User_ID,User_Name,User_Card_No from Users"
             DB_Data_DS = New DataSet
             Adapter = New SQLiteDataAdapter
             Adapter.SelectCommand = New SQLiteCommand(Query, DB_conn)

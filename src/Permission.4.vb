@@ -17,7 +17,7 @@ Partial Public Class Permission
         Dim sqliteConn As SQLiteConnection
         Dim bFlag As Boolean
         Flag = 0
-        Connect_String = "data source=" & Settings_Path & "/Settings/User_Permission_Settings.db"
+        Connect_String = "data source=" & Settings_Path & "\Settings.db"
         sqliteConn = New SQLiteConnection(Connect_String)
         ' An open failure is swallowed here and detected through the connection state below.
         Try
@@ -36,7 +36,7 @@ Partial Public Class Permission
         Dim Check_Num As Integer
         Dim Row_Num As Integer
         If bFlag Then
-            sqlCommand = "SELECT * FROM User_Permission_Setting_Table WHERE User_Card_No = @User_Card_No"
+            sqlCommand = "SELECT * FROM Users WHERE User_Card_No = @User_Card_No"
 
             Reader_DS = New DataSet()
             sqliteDA = New SQLiteDataAdapter()         '填充DateSet

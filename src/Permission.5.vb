@@ -8,7 +8,7 @@ Partial Public Class Permission
     Private Function Manual_Input_Login(User_Name As String, User_Password As String) As Integer
         Dim iRet As Integer = 0
         Dim Sqlite_conn As SQLiteConnection
-        Dim Parameter_Connection_String As String = "Data Source=" + Settings_Path + Global_Variables.inifilename
+        Dim Parameter_Connection_String As String = "Data Source=" + Settings_Path + "\Settings.db"
         Dim Data_Connection_State As Boolean
         Dim Query_String As String
         Dim SQL_Dataadapter As SQLiteDataAdapter

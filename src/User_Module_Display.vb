@@ -4,7 +4,7 @@ Public Class User_Module_Display
     Public am As String = "0,0,0,0,0,0,0"
     ' The form's own table, as User_Module_Enable reads: in the program's Resources table "save"
     ' and "information" are images, which GetString refuses.
-    Private rm As Resources.ResourceManager = New Resources.ResourceManager((System.Reflection.Assembly.GetEntryAssembly().GetName.Name & ".User_Module_Display"), System.Reflection.Assembly.GetExecutingAssembly)
+    Private rm As Resources.ResourceManager = New Resources.ResourceManager((If(System.Reflection.Assembly.GetEntryAssembly(), System.Reflection.Assembly.GetExecutingAssembly()).GetName.Name & ".User_Module_Display"), System.Reflection.Assembly.GetExecutingAssembly)
 
     Public Sub New(ByVal User_Module_Display As String)
 

@@ -8,7 +8,7 @@ Public Class User_Module_Enable
     ''' The resource base name follows the entry assembly name, so renaming the executable changes
     ''' which resource the message box texts come from.
     ''' </summary>
-    Dim rm As ResourceManager = New ResourceManager(System.Reflection.Assembly.GetEntryAssembly.GetName.Name & ".User_Module_Enable", _
+    Dim rm As ResourceManager = New ResourceManager(If(System.Reflection.Assembly.GetEntryAssembly, System.Reflection.Assembly.GetExecutingAssembly).GetName.Name & ".User_Module_Enable", _
                                 Reflection.Assembly.GetExecutingAssembly)
 
     Sub New(ByVal User_Module_Enable As String)

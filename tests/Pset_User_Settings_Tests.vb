@@ -1,0 +1,225 @@
+Imports System.Reflection
+
+''' <summary>
+''' J14 and J15 in the settings window: Main_Pset_Settings as Main_Settings' Pset list opens it (type 01
+''' with hotspots, type 05 with outputs through DIO_Pset_Settings) and Main_User_Settings as the user
+''' list opens it (module flags, the password typed twice). Each dialog is created with the working
+''' tables Main_Settings passes (docs/DATA_LAYOUT.md 2.3, 2.6, 2.7) and hands its tables back.
+''' </summary>
+<Collection("Login")>
+Public Class Pset_User_Settings_Tests
+
+#Region "Helpers"
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    Private Shared Function Member_Of(Target As Object, Name As String) As Object
+        Dim T As Type = Target.GetType()
+        Dim P As PropertyInfo = T.GetProperty(Name, Flags)
+        If P IsNot Nothing Then Return P.GetValue(Target)
+        If T.GetField(Name, Flags) Is Nothing Then Throw New MissingMemberException(T.FullName, Name)
+        Return T.GetField(Name, Flags).GetValue(Target)
+    End Function
+
+    ''' <summary>Raises a handler the form joined, as the control's event would.</summary>
+    Private Shared Sub Raise(Target As Object, Handler As String, Optional Sender As Object = Nothing, Optional Args As EventArgs = Nothing)
+        Target.GetType().GetMethod(Handler, Flags).Invoke(Target, {If(Sender, Target), If(Args, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>The texts of a box and its controls; Mono's MessageBox paints its text from a field.</summary>
+    Private Shared Function All_Text(C As Control) As String
+        Dim Fields = C.GetType().GetFields(Flags).Where(Function(Field) Field.FieldType Is GetType(String)).Select(Function(Field) CStr(Field.GetValue(C)))
+        Return C.Text & "|" & String.Join("|", Fields) & "|" & String.Join("|", C.Controls.Cast(Of Control).Select(Function(Child) All_Text(Child)))
+    End Function
+
+    ''' <summary>
+    ''' While the code shows a dialog modally: Act runs once on each dialog of the program (to set its
+    ''' controls and close it; posted, so the clock keeps answering the boxes its closing shows), and
+    ''' each message box is answered with OK and its text kept.
+    ''' </summary>
+    Private Shared Function Answer_Dialogs(Texts As List(Of String), Optional Act As Action(Of Form) = Nothing) As Timer
+        Dim Clock As New Timer With {.Interval = 100}
+        Dim Done As New List(Of Form)
+        AddHandler Clock.Tick, Sub()
+                                   For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If Not Box.Modal Then Continue For
+                                       If Box.GetType().Assembly Is GetType(Main_Pset_Settings).Assembly Then
+                                           If Act IsNot Nothing AndAlso Not Done.Contains(Box) Then Done.Add(Box) : Dim Target As Form = Box : Box.BeginInvoke(Sub() Act(Target))
+                                       Else
+                                           Texts.Add(All_Text(Box))
+                                           Box.DialogResult = DialogResult.OK
+                                       End If
+                                   Next
+                               End Sub
+        Clock.Start()
+        Return Clock
+    End Function
+
+    ''' <summary>The working tables Main_Settings hands the Pset dialog (Create_Pset/Hotspot_DataTable), one Pset row.</summary>
+    Private Shared Function Pset_Table(Pset_ID As Integer, Pset_Type As Integer, Properties As String) As DataTable
+        Dim T As New DataTable
+        For Each Name As String In {"PSet_Document_Guid", "Pset_ID", "Station_ID", "Pset_Type", "Handling_Device", "Object_Finder", "Turn_On_Off_Device_Name", "Measure_Device_Name",
+                                    "Camera_Device_Name", "Model_Count", "Default_Model_Name", "PLC_Dev", "PLC_Add", "PLC_Reg", "Pset_Name", "PLC_Must"}
+            T.Columns.Add(Name, If(Name Like "*_ID" OrElse Name = "Pset_Type" OrElse Name = "Model_Count" OrElse Name = "PLC_Reg" OrElse Name = "PLC_Must", GetType(Short), GetType(String)))
+        Next
+        Dim Row As DataRow = T.NewRow()
+        Dim Values() As Object = {Pset_ID, "Pset_" & Pset_ID, Pset_Type, "0", "None", 0, Properties, "", 0, 0, "", "", "", "", "", "0"}
+        For i As Integer = 0 To Main_Pset_Settings.Pset_Columns.Length - 1
+            Row(Main_Pset_Settings.Pset_Columns(i)) = Values(i)
+        Next
+        T.Rows.Add(Row)
+        Return T
+    End Function
+
+    Private Shared Function Hotspot_Table() As DataTable
+        Dim T As New DataTable
+        For Each Name As String In {"Pset_ID", "Hotspot_ID", "Hotspot_Tool_Name", "Hotspot_Size", "Hotspot_Parameter_ID", "Hotspot_Properities", "Hotspot_Position_Value",
+                                    "Hotspot_Position_Offset_Value", "Hotspot_Start_Color", "Hotspot_OK_Color", "Hotspot_NG_Color", "Hotspot_Oval_Type",
+                                    "Hotspot_Starting_Condition_Properties", "Hotspot_Pset_Check", "Hotspot_Torque_Value_Unit", "Hotspot_Starting_Condition_Output_Properties",
+                                    "Hotspot_Starting_Condition_All_Signal", "Hotspot_Socket_Tray_Properties", "Hotspot_Socket_Properties"}
+            T.Columns.Add(Name, If(Name.EndsWith("_ID") OrElse Name = "Hotspot_Oval_Type" OrElse Name = "Hotspot_Pset_Check" OrElse Name = "Hotspot_Torque_Value_Unit" OrElse Name = "Hotspot_Starting_Condition_All_Signal", GetType(Short), GetType(String)))
+        Next
+        Return T
+    End Function
+
+    ''' <summary>The 13 device tables of Edit_Pset_BarButtonItem_ItemClick; table 0 (tools) and 3 (IO boxes) hold one device.</summary>
+    Private Shared Function Device_Tables() As DataTable()
+        Dim S(12) As DataTable
+        For i As Integer = 0 To 12
+            S(i) = New DataTable
+            S(i).Columns.Add("Name", GetType(String))
+        Next
+        S(0).Rows.Add("Tool_1")
+        S(3).Rows.Add("IO_Box_1")
+        Return S
+    End Function
+
+    Private Shared Function Open_Pset(Pset_Type As Integer, Properties As String) As Main_Pset_Settings
+        Dim Simple As New DataTable
+        Simple.Columns.Add("Name", GetType(String))
+        Simple.Columns.Add("Value", GetType(String))
+        Dim F As New Main_Pset_Settings(1, "Pset_1", Pset_Type, Pset_Table(1, Pset_Type, Properties), Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple.Clone())
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+#End Region
+
+    <Fact>
+    Public Sub Type01_Pset_Hands_Back_Two_Hotspots()
+        Using F As Main_Pset_Settings = Open_Pset(0, "0,0,,0,,0,0")
+            Dim Count As DevExpress.XtraEditors.SpinEdit = Member_Of(F, "Pset_Type01_Hotspot_Count_SpinEdit")
+            Count.Value = 2
+            Raise(F, "Pset_Type01_Hotspot_Count_SpinEdit_Leave", Count)
+            Raise(F, "Confirm_SimpleButton_Click")
+
+            Assert.Equal(1, F.Device_Result)
+            Assert.Equal({1, 2}, F.Hotspot_DataTable.Select("Pset_ID = 1").Select(Function(r) CInt(r("Hotspot_ID"))).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Type05_Pset_Hands_Back_Its_Outputs_And_Shows_Them_Again()
+        Dim Texts As New List(Of String)
+        Dim Returned As DataTable
+        Using F As Main_Pset_Settings = Open_Pset(4, "1,")
+            Dim IO_Boxes As DataTable = CType(Member_Of(F, "Device_DataTable"), DataTable())(3)
+            IO_Boxes.Columns.Add("Input_Delay", GetType(Integer))
+            IO_Boxes.Columns.Add("Module_Type", GetType(Integer))
+            IO_Boxes.Rows(0)("Module_Type") = 0
+            Dim Device As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type05_Device_Type_ComboBoxEdit")
+            Device.Text = "IO_Box_1"
+            Raise(F, "Pset_Type05_Device_Type_ComboBoxEdit_Leave", Device)
+            Using Clock As Timer = Answer_Dialogs(Texts, Sub(D)
+                                                             CType(Member_Of(D, "Output1_Select_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 2
+                                                             CType(Member_Of(D, "Output1_Delay_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 500
+                                                             D.Close()
+                                                         End Sub)
+                Raise(F, "Pset_Type05_IO_Settings_SimpleButton_Click")
+            End Using
+            Raise(F, "Confirm_SimpleButton_Click")
+            Assert.Equal(1, F.Device_Result)
+            Returned = F.Pset_DataTable
+        End Using
+
+        Dim Properties As String = Returned.Rows(0)(Main_Pset_Settings.Pset_Columns(6)).ToString
+        Assert.StartsWith("1,2#", Properties)
+        Assert.Equal("500", Properties.Split(","c)(1).Split("#"c)(8))
+        Assert.Equal("IO_Box_1", Returned.Rows(0)(Main_Pset_Settings.Pset_Columns(4)))
+
+        Dim Simple As New DataTable
+        Simple.Columns.Add("Name", GetType(String))
+        Using Again As New Main_Pset_Settings(1, "Pset_1", 4, Returned, Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple)
+            Again.Show()
+            Application.DoEvents()
+            Assert.Equal(1, CType(Member_Of(Again, "Pset_Type05_IO_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex)
+            Assert.Equal("IO_Box_1", CType(Member_Of(Again, "Pset_Type05_Device_Type_ComboBoxEdit"), Control).Text)
+        End Using
+    End Sub
+
+    Private Shared Function Open_User() As Main_User_Settings
+        Dim Users As New DataTable
+        For Each Name As String In {"User_ID", "User_Name", "User_Password", "User_Card_No", "User_Role", "User_Level", "User_CN_Name", "User_Module_Enable", "User_Module_Display"}
+            Users.Columns.Add(Name, If(Name = "User_ID" OrElse Name = "User_Level", GetType(Short), GetType(String)))
+        Next
+        ' The row Main_Settings' Add_User flyout makes for a new operator.
+        Users.Rows.Add(1, "Operator_B", "一般", "", "一般使用者", 0, "", "user", "")
+        Dim Readers As New DataTable
+        Readers.Columns.Add("Name", GetType(String))
+        Dim F As New Main_User_Settings(0, 1, Users, Readers)
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    Private Shared Sub Type_Password(F As Main_User_Settings, First As String, Again As String)
+        Dim Box As Control = Member_Of(F, "Login_Password_TextEdit")
+        Box.Text = First
+        Raise(F, "User_Settings_Login_Password_TextEdit_Leave", Box)
+        Box = Member_Of(F, "Login_Password_Again_TextEdit")
+        Box.Text = Again
+        Raise(F, "User_Settings_Login_Password_Again_TextEdit_Leave", Box)
+    End Sub
+
+    <Fact>
+    Public Sub User_With_Two_Modules_Disabled_Is_Handed_Back()
+        Dim Texts As New List(Of String)
+        Using F As Main_User_Settings = Open_User()
+            Using Clock As Timer = Answer_Dialogs(Texts, Sub(D)
+                                                             Dim List As DevExpress.XtraEditors.CheckedListBoxControl = Member_Of(D, "User_Module_Enable_CheckedListBoxControl")
+                                                             ' The stand-in list (a CheckedListBox) takes no check while its SelectionMode is None.
+                                                             List.SelectionMode = SelectionMode.One
+                                                             For i As Integer = 0 To 15
+                                                                 List.Items(i).CheckState = If(i = 2 OrElse i = 5, CheckState.Unchecked, CheckState.Checked)
+                                                             Next
+                                                             D.Close()
+                                                         End Sub)
+                Raise(F, "User_Settings_Module_Enable_SimpleButton_Click")
+                Type_Password(F, "pw-B", "pw-B")
+                Raise(F, "Confirm_SimpleButton_Click")
+                Dim Until As Date = Now.AddSeconds(10)
+                While F.User_Result = 0 AndAlso Now < Until
+                    Application.DoEvents()
+                End While
+            End Using
+            Assert.Equal(1, F.User_Result)
+            Dim Row As DataRow = F.User_DataTable.Rows(0)
+            Assert.Equal("1,1,0,1,1,0,1,1,1,1,1,1,1,1,1,1", Row("User_Module_Enable"))
+            Assert.Equal("pw-B", Row("User_Password"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Password_Typed_Twice_Differently_Gets_The_Codes_Answer()
+        Dim Texts As New List(Of String)
+        Using F As Main_User_Settings = Open_User()
+            Type_Password(F, "pw-B", "pw-C")
+            Using Clock As Timer = Answer_Dialogs(Texts)
+                Raise(F, "Confirm_SimpleButton_Click")
+            End Using
+            Assert.Equal(0, F.User_Result)
+            Assert.Contains("Inconsistent password", String.Join(" ", Texts))
+            Assert.Equal("一般", F.User_DataTable.Rows(0)("User_Password"))
+        End Using
+    End Sub
+
+End Class
