@@ -45,7 +45,7 @@ Partial Public Class Multi_Runtime
             Dim RT_Sql_Cmd = New SQLite.SQLiteCommand
 
             'Alle PLant Werte aus Tabelle auslesen
-            RT_Sql_Cmd.CommandText = "SELECT * FROM dbo_Plant"
+            RT_Sql_Cmd.CommandText = "SELECT * FROM Plant"
 
             Dim RT_Sql_Connect = New SQLite.SQLiteConnection(source)
 
@@ -69,12 +69,12 @@ Partial Public Class Multi_Runtime
             RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
 
             ' Zero or several plant rows are both treated as no data. The values come from columns
-            ' 1 and 2 by position, so the table's column order must not change.
+            ' 0 and 1 (Factory_Name, Plant_Name) by position, so the table's column order must not change.
             If RT_Sql_DataSet.Tables(0).Rows.Count = 1 Then
 
-                PLANT_TABLE(0) = RT_Sql_DataSet.Tables(0).Rows(0).ItemArray(1).ToString
+                PLANT_TABLE(0) = RT_Sql_DataSet.Tables(0).Rows(0).ItemArray(0).ToString
 
-                PLANT_TABLE(1) = RT_Sql_DataSet.Tables(0).Rows(0).ItemArray(2).ToString
+                PLANT_TABLE(1) = RT_Sql_DataSet.Tables(0).Rows(0).ItemArray(1).ToString
 
             End If
 
@@ -133,7 +133,7 @@ Partial Public Class Multi_Runtime
             Dim RT_Sql_Cmd = New SQLite.SQLiteCommand
 
             'Alle Station Werte aus Tabelle auslesen
-            RT_Sql_Cmd.CommandText = "SELECT * FROM dbo_Station"
+            RT_Sql_Cmd.CommandText = "SELECT * FROM Station"
 
             Dim RT_Sql_Connect = New SQLite.SQLiteConnection(source)
 
@@ -263,7 +263,7 @@ Partial Public Class Multi_Runtime
             Dim RT_Sql_Cmd = New SQLite.SQLiteCommand
 
             'Alle Speicher Daten aus _Pset_HMI_Data auslesen
-            RT_Sql_Cmd.CommandText = "SELECT * FROM _Pset_HMI_Data"
+            RT_Sql_Cmd.CommandText = "SELECT * FROM Pset"
 
             Dim RT_Sql_Connect = New SQLite.SQLiteConnection(source)
 

@@ -152,9 +152,9 @@ Partial Public Class Multi_Runtime
         Dim Tool_ID As Integer = CType(inputArgs(0), Integer)
         Select Case Tool_ID
             Case 0 : Exit Sub
-            Case 1
+            Case 2
                 Application.DoEvents()
-            Case 2 '2
+            Case 1 '2 (the place of tool 2 is 1, as Tool_2_Starting_Conditions_Finished_Event hands it)
                 '加入條件排除未選用的Tool
                 Try
                     ' Tool slot 1 is looked up here, whatever index the payload carries.

@@ -37,7 +37,8 @@ Partial Public Class Multi_Runtime
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     Private Sub Device_Status_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Device_Status_Scanner.Elapsed
-        If Tool_Name IsNot Nothing AndAlso Tool_Name.Length > 0 Then
+        ' The device status table is made by nobody, so its rows are updated only when it exists.
+        If Tool_Name IsNot Nothing AndAlso Tool_Name.Length > 0 AndAlso Device_Status_DataTable IsNot Nothing Then
             ' "無" in the first slot means no tools are configured, and the whole tool section is
             ' skipped.
             If Tool_Name(0) <> "無" Then
@@ -74,7 +75,7 @@ Partial Public Class Multi_Runtime
         End If
 
         ' An empty name and "無" both mean no scanner is configured.
-        If If(Barcode_Scanner_Device_Name <> "" And Barcode_Scanner_Device_Name <> "無", True, False) Then
+        If If(Barcode_Scanner_Device_Name <> "" And Barcode_Scanner_Device_Name <> "無", True, False) AndAlso Device_Status_DataTable IsNot Nothing Then
             Dim TB_Name As String = Barcode_Scanner_Device_Name
 
             If TB_Name.Contains("'") Then
@@ -90,7 +91,7 @@ Partial Public Class Multi_Runtime
             End If
         End If
 
-        If If(Tower_Light_Device_Name <> "" And Tower_Light_Device_Name <> "無", True, False) Then
+        If If(Tower_Light_Device_Name <> "" And Tower_Light_Device_Name <> "無", True, False) AndAlso Device_Status_DataTable IsNot Nothing Then
             Dim TB_Name As String = Tower_Light_Device_Name
 
             If TB_Name.Contains("'") Then
@@ -104,7 +105,7 @@ Partial Public Class Multi_Runtime
             End If
         End If
 
-        If IO_Box_Name IsNot Nothing AndAlso IO_Box_Name.Length > 0 Then
+        If IO_Box_Name IsNot Nothing AndAlso IO_Box_Name.Length > 0 AndAlso Device_Status_DataTable IsNot Nothing Then
             If IO_Box_Name(0) <> "無" Then
                 For i As Integer = 0 To IO_Box_Name.Length - 1
                     Dim TB_Name As String = IO_Box_Name(i)

@@ -59,7 +59,7 @@ Partial Public Class Multi_Runtime
                         logger.Info(Format(DateTime.Now, "{0:N0}") & LNG("Logger", "Info") & Tag2 & LNG("Logger", "InsertFail"))
                     End If
 
-                ElseIf TableName = "PSet01" Then
+                ElseIf TableName = "Pset01_Detail" Then
 
                     PSet01_Data_Exist = Store_Pset01_Detail_Data_To_Database(0, DataTable)
 

@@ -5,13 +5,13 @@ Partial Public Class Multi_Runtime
     Inherits XtraForm
 
     Private Function Read_IO_Box_Name_From_DT(ByVal table As DataTable) As String()
-        ' With no wildcard, only rows whose whole Name is IO_Box match.
-        Dim Row_IO_Box() As DataRow = table.Select("Name LIKE 'IO_Box'")
+        ' The IO boxes of the device list (Device_Type 3, docs/DATA_LAYOUT.md 2.4).
+        Dim Row_IO_Box() As DataRow = table.Select("Device_Type = 3")
         ' With no rows, Length - 1 is -1, which declares an empty array. It is replaced below.
         Dim Name_Item_IO_Box(Row_IO_Box.Length - 1) As String
 
         For i As Integer = 0 To Row_IO_Box.Length - 1
-            Name_Item_IO_Box(i) = Row_IO_Box(i).Item("name").ToString.Trim
+            Name_Item_IO_Box(i) = Row_IO_Box(i).Item("Device_Name").ToString.Trim
         Next
 
         ' Callers always get at least one element. "---" marks that no row matched.

@@ -21,12 +21,13 @@ Partial Public Class Multi_Runtime
     Private Const AGStr16 As String = "" : Private Const AGStr17 As String = "" : Private Const AGStr18 As String = ""
     Private Const AGStr19 As String = "" : Private Const AGStr20 As String = "" : Private Const AGStr21 As String = ""
     Private Const AGStr22 As String = ""
-    Private Const CONFIG_DB_NAME As String = ""
-    Private Const DATA_DB_NAME As String = ""
+    ' The settings file of the plant, station and Pset reads (joined to Settings_Path).
+    Private Const CONFIG_DB_NAME As String = "\Settings.db"
+    Private Const DATA_DB_NAME As String = "\Settings.db"
     Private Const DB_TEMPLATES As String = ""
     Private Const DB_Name As String = ""
     Private Const Main_Barcode As String = ""
-    Private Const My_File_Name As String = "\Device_Runtime.db"
+    Private Const My_File_Name As String = "\Result\Result.db"
     Private Const Event_Log_Path As String = "Event_Log"
     Private ReadOnly Template_CNC_Path As String = System.Windows.Forms.Application.StartupPath & "\Template\"
     Private Const FM_Proximity_String As String = "FM_Proximity"
@@ -239,9 +240,9 @@ Partial Public Class Multi_Runtime
     ''' <summary>
     ''' Reads every settings table into memory from Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2).
     ''' Each table starts as the empty table of its Create_* routine and is replaced by the read
-    ''' when the read gives a table. The plant, station, Pset, user and local/remote database
-    ''' readers name hidden files (CONFIG_DB_NAME, DATA_DB_NAME, AGStr...), so those reads give
-    ''' nothing; the station row is then the one the start read (Program).
+    ''' when the read gives a table. The user and local/remote database readers name hidden
+    ''' names (AGStr...), so those reads give nothing; without a station row the station is the
+    ''' one the start read (Program).
     ''' </summary>
     Private Sub Initial_Read_DataTable(ByVal Refresh_Signal As Boolean)
         Dim Creators As Action() = {

@@ -487,7 +487,7 @@ Partial Public Class Multi_Runtime
     Private WithEvents Task_Tool_Inpos_Cycle_Scanner_4 As Timers.Timer
 
     '记录需要存储的数据 
-    Private DataTable_Standby As ArrayList
+    Private DataTable_Standby As ArrayList = ArrayList.Synchronized(New ArrayList)
     Private Store_Sqlite_Signal As Boolean
     ''' <summary>
     ''' RunWorkerAsync throws InvalidOperationException while this worker is still busy. A second

@@ -57,15 +57,19 @@ Partial Public Class Order_Overview
         ' rejected tool returns 10.
         Select_Pset_Type01 = 9
         Dim Pset_Data() As String = Read_Pset_Data_From_DT(Pset_DataTable, Pset_ID)
-        ' A nonzero first field turns on VIN mode, in which the scanned barcode becomes
+        ' Pset_Data is in Main_Pset_Settings.Pset_Columns order (Read_Pset_Data_From_DT); the
+        ' tightening properties are NG size, NG action, position control, ... (Pset_Properties).
+        ' A nonzero barcode select turns on VIN mode, in which the scanned barcode becomes
         ' Current_VIN.
-        Dim VIN_Mode = CInt(Pset_Data(0)) <> 0
+        Dim Pset_Properties() As String = Pset_Data(6).Split(","c)
+        Dim VIN_Mode = CInt(Val(Pset_Data(3))) <> 0
         If VIN_Mode Then
             Current_VIN = Barcode
         End If
-        Current_Pset_ID = CInt(Pset_Data(1))
-        Current_Pset_Name = Pset_Data(2)
-        Current_Pset_Type = CInt(Pset_Data(3))
+        Current_Pset_ID = CInt(Pset_Data(0))
+        Current_Pset_Name = Pset_Data(1)
+        Current_Pset_Type = CInt(Pset_Data(2))
+        Current_Pset_Device_Name = Pset_Data(4)
 
         ' Type 2 parameter sets take this short path and return 0 here. They skip the hotspot
         ' colour, the production check, the tool checks and the background worker.
@@ -135,15 +139,9 @@ Partial Public Class Order_Overview
             Return 0
         End If
 
-        ' When field 11 is 0 the start colour is transparent; any other value uses the mixed
-        ' colour.
-        If CInt(Pset_Data(11)) = 0 Then
-            Current_Hotspot_Start_Color = Hotspot_Start_Color.Transparent
-        Else
-            Current_Hotspot_Start_Color = Hotspot_Mix_Color
-        End If
-        Current_Hotspot_Starting_Condition_Device_Name = Pset_Data(13) '顯示在螢幕左上角
-        Current_Hotspot_Starting_Condition_Display_Message = Pset_Data(14)
+        ' The start colour and the starting condition device are the hotspot's (Hotspot_Data_Detail).
+        Current_Hotspot_Starting_Condition_Device_Name = "" '顯示在螢幕左上角
+        Current_Hotspot_Starting_Condition_Display_Message = Pset_Data(12)
         '----------------------------過站檢查-------------------------
         '將Production_Check()拆成Production_Check_Preparation()檢查與Production_Check()動作 
         If SFC_Offline_Check AndAlso Current_Pset_Type = 2 Then
@@ -185,10 +183,10 @@ Partial Public Class Order_Overview
 
         End If
         '------------------------------------------------------------
-        Current_Pset_NG_Size = CInt(Pset_Data(4)) '顯示狀態和工單ID同一行
-        Current_Pset_NG_Action = CInt(Pset_Data(5))
+        Current_Pset_NG_Size = CInt(Val(Pset_Properties(0))) '顯示狀態和工單ID同一行
+        Current_Pset_NG_Action = CInt(Val(Pset_Properties(1)))
         Current_Pset_Properties = Pset_Data(6) '10=停機warning選項使用
-        Current_Pset_Batch_Size = CInt(Pset_Data(7))
+        Current_Pset_Batch_Size = CInt(Pset_Data(5))
         ' Batch and NG counters restart for every scanned barcode.
         Current_Pset_Batch_Count = 0 '顯示Width狀態和工單ID同一行
         Current_Pset_NG_Count = 0
@@ -196,11 +194,11 @@ Partial Public Class Order_Overview
         Current_Pset_Screen_Background_Width = 600
         Current_Pset_Screen_Background_Height = 450
 
-        Current_Pset_Position_Device = Pset_Data(18)
+        Current_Pset_Position_Device = Pset_Data(4)
         ' A missing multi-device field is stored as "" so later string handling does not meet
         ' Nothing.
-        If Pset_Data(17) Is Nothing Then
-            Pset_Data(17) = ""
+        If Pset_Data(13) Is Nothing Then
+            Pset_Data(13) = ""
         End If
 
         Current_Pset_Screen_Background_Image = Pset_Data(7)
@@ -218,7 +216,7 @@ Partial Public Class Order_Overview
             Change_task_Form(2) '改變工單螢幕使用背景圖片作為背板
         End If
 
-        Current_Pset_Multi_Device = Pset_Data(17)
+        Current_Pset_Multi_Device = Pset_Data(13)
 
         '---------------------
         BG_SQLite_Checking()
@@ -228,7 +226,7 @@ Partial Public Class Order_Overview
         '-----------
         '--------------------------
 
-        Current_Pset_Position_Control = CInt(Pset_Data(16))
+        Current_Pset_Position_Control = CInt(Val(Pset_Properties(2)))
         Current_VIN = Barcode
         Current_Pset_Help_Document = Pset_Data(10)
         If Not VIN_Mode Then
@@ -251,15 +249,14 @@ Partial Public Class Order_Overview
         MultiDevice_OpNo_IP_Port = ""
         '-------------------
         ' 將同時施打的device分開成多個進行
-        Current_Pset_NG_Size = CInt(Pset_Data(4))
+        Current_Pset_NG_Size = CInt(Val(Pset_Properties(0)))
 
-        ' Fields 1 and 2 are comma-separated lists of tool types. Fields 19 and 20 are parallel
-        ' lists: entry n of field 19 is a position in the field 2 list, and entry n of field 20 is
-        ' the tool ID to use there.
-        Dim Pset_Para1() As String = Pset_Data(1).Split(",")
-        Dim Pset_Para2() As String = Pset_Data(2).Split(",")
-        Dim Pset_Para19() As String = Pset_Data(19).Split(",")
-        Dim Pset_Para20() As String = Pset_Data(20).Split(",")
+        ' The device name is a comma-separated list of tool types. The Pset table holds no shared
+        ' tool list (Para2) nor its positions and tool IDs (Para19, Para20), so those are empty.
+        Dim Pset_Para1() As String = Pset_Data(4).Split(",")
+        Dim Pset_Para2() As String = New String() {}
+        Dim Pset_Para19() As String = New String() {}
+        Dim Pset_Para20() As String = New String() {}
         Dim Reject_Array(0) As String
         Dim Reject_Count As Integer = -1
 
@@ -286,7 +283,7 @@ Partial Public Class Order_Overview
             Current_Use_Tool_Name = Pset_Para1(Current_Pset_NG_Count)
             '改變字串內的特殊文字"\n" 對照要選擇工具索引數字
             Current_Use_Tool_Name = Current_Use_Tool_Name
-            Select_Tool_PN = Tool_DataTable.Select("{Tool_Type}" & "='" & Current_Use_Tool_Name & "'", "{Tool_ID}" & " ASC")
+            Select_Tool_PN = Tool_DataTable.Select("Tool_Type" & "='" & Current_Use_Tool_Name & "'", "Tool_ID" & " ASC")
             '計算拒絕工具串列
             '---------------------
             '將Pset_Para20(Current_Pset_NG_Count)轉換成文字，並檢查int(Pset_Para19(Current_Pset_NG_Count))是否為工具資料庫裡面的東西
@@ -330,9 +327,9 @@ Partial Public Class Order_Overview
             Current_Tool_ID = CInt(Select_Tool_PN(0).Item("Tool_ID"))
             Current_Tool_Name = CType(Select_Tool_PN(0).Item("Tool_Name"), String)
             Current_Use_Tool_Name = Current_Tool_Name
-            Current_Tool_Type = CType(Select_Tool_PN(0).Item("DeviceType"), String)
-            Current_Tool_Serial = CType(Select_Tool_PN(0).Item("HeartBeat"), String)
-            Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("IP_Port"), String)
+            Current_Tool_Type = CType(Select_Tool_PN(0).Item("Tool_Type"), String)
+            Current_Tool_Serial = CType(Select_Tool_PN(0).Item("Tool_Serial"), String)
+            Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("Tool_Communication_Parameter"), String)
             Real_Time_Torque = 0
             Real_Time_Seat = 0
         Next
@@ -341,7 +338,7 @@ Partial Public Class Order_Overview
             '確認工具設定模式，模式違反時，進入拒絕
             Current_Use_Tool_Name = Pset_Para2(Current_Pset_NG_Count)
             Dim Select_Tool_PN() As DataRow
-            Select_Tool_PN = Tool_DataTable.Select("{Tool_Type}" & "='" & Current_Use_Tool_Name & "'", "{Tool_ID}" & " ASC")
+            Select_Tool_PN = Tool_DataTable.Select("Tool_Type" & "='" & Current_Use_Tool_Name & "'", "Tool_ID" & " ASC")
             '計算拒絕工具串列
             '---------------------
             '將Pset_Para20(Current_Pset_NG_Count)轉換成文字，並檢查int(Pset_Para19(Current_Pset_NG_Count))是否為工具資料庫裡面的東西
@@ -378,10 +375,10 @@ Partial Public Class Order_Overview
                 Select Case Current_Pset_NG_Count
                     Case Is = CType(Pset_Para19(Cycle), Integer)
                         '可執行
-                        Current_Tool_Serial = CType(Select_Tool_PN(0).Item("HeartBeat"), String)
-                        Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("IP_Port"), String)
+                        Current_Tool_Serial = CType(Select_Tool_PN(0).Item("Tool_Serial"), String)
+                        Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("Tool_Communication_Parameter"), String)
                         Current_Tool_ID = CInt(Pset_Para20(Cycle))
-                        Current_Tool_Type = CType(Select_Tool_PN(0).Item("DeviceType"), String) & "," '只用逗號代表鎖所有同型號的工具(Changed 20241202 Original:逗號只有一個代表鎖在同一台螺釘機)
+                        Current_Tool_Type = CType(Select_Tool_PN(0).Item("Tool_Type"), String) & "," '只用逗號代表鎖所有同型號的工具(Changed 20241202 Original:逗號只有一個代表鎖在同一台螺釘機)
                         Current_Tool_Name = CType(Select_Tool_PN(0).Item("Tool_Name"), String)
                         Current_Use_Tool_Name = Current_Tool_Name
                         Real_Time_Torque = 0
@@ -429,9 +426,9 @@ Partial Public Class Order_Overview
             Current_Tool_Communication_Parameter = ""
             Dev_Common_Parameter = ""
             Current_Tool_Type = Nothing
-            Select_Tool_PN = Tool_DataTable.Select("{Tool_Type} " & "='" & Current_Use_Tool_Name & "'", "{Tool_ID}" & " ASC") '根據型號選擇
-            Current_Tool_Serial = CType(Select_Tool_PN(0).Item("HeartBeat"), String)
-            Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("IP_Port"), String)
+            Select_Tool_PN = Tool_DataTable.Select("Tool_Type " & "='" & Current_Use_Tool_Name & "'", "Tool_ID" & " ASC") '根據型號選擇
+            Current_Tool_Serial = CType(Select_Tool_PN(0).Item("Tool_Serial"), String)
+            Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("Tool_Communication_Parameter"), String)
             '選擇工具型別名稱,如果選擇的名字無法在資料庫中找到時,就回傳-1
             Current_Tool_Index = Tool_DataTable.Rows.IndexOf(Select_Tool_PN(0))
             Real_Time_Torque = 0
@@ -447,15 +444,20 @@ Partial Public Class Order_Overview
             ' The common parameter is the tool type with a leading dash, for example "-" followed
             ' by the type name.
             Dev_Common_Parameter = "-" & Current_Use_Tool_Name
-            Select_Tool_PN = Tool_DataTable.Select("{Tool_Type} " & "='" & Current_Use_Tool_Name & "'", "{Tool_ID}" & " ASC") '根據型號選擇
-            Current_Tool_Serial = CType(Select_Tool_PN(0).Item("HeartBeat"), String)
-            Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("IP_Port"), String)
+            Select_Tool_PN = Tool_DataTable.Select("Tool_Type " & "='" & Current_Use_Tool_Name & "'", "Tool_ID" & " ASC") '根據型號選擇
+            Current_Tool_Serial = CType(Select_Tool_PN(0).Item("Tool_Serial"), String)
+            Current_Tool_Communication_Parameter = CType(Select_Tool_PN(0).Item("Tool_Communication_Parameter"), String)
             '選擇工具型別名稱,如果選擇的名字無法在資料庫中找到時,就回傳-1
             Current_Tool_Index = Tool_DataTable.Rows.IndexOf(Select_Tool_PN(0))
             Real_Time_Torque = 0
             Real_Time_Seat = 0
         Next
         Erase Reject_Array
+
+        ' The task takes its tool (the runtime's Tool_In_Used) and loads its first hotspot, which
+        ' sends the hotspot's parameters to the tool once it is connected.
+        RaiseEvent Tool_Start_Used(New Integer() {Task_ID, Current_Tool_Index}, Nothing)
+        Hotspot_Data_Detail(Read_Hotspot_Data_From_DT(Hotspot_DataTable, Current_Pset_ID, 1), True, 0)
 
         ' RunWorkerAsync throws InvalidOperationException if BackgroundWorker3 is still busy from
         ' an earlier start.

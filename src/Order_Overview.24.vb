@@ -191,11 +191,15 @@ Partial Public Class Order_Overview
 
         If Rows.Length = 1 Then
 
-            ReDim Columns(Rows(0).ItemArray.Length - 1)
-            len_Columns = Rows(0).ItemArray.Length - 1
+            ' The values in the order the Pset settings hand them over (Main_Pset_Settings.Pset_Columns,
+            ' docs/DATA_LAYOUT.md 2.6): 0 ID, 1 name, 2 type, 3 barcode select, 4 device name, 5 hotspot
+            ' count, 6 properties, 7 background image, 8 width, 9 height, 10 help document, 11 help
+            ' video, 12 display message, 13 multi device.
+            len_Columns = Main_Pset_Settings.Pset_Columns.Length - 1
+            ReDim Columns(len_Columns)
             For Count = 0 To len_Columns
 
-                Columns(Count) = Rows(0).ItemArray(Count).ToString
+                Columns(Count) = Rows(0)(Main_Pset_Settings.Pset_Columns(Count)).ToString
 
             Next
 
@@ -208,7 +212,7 @@ Partial Public Class Order_Overview
     End Function
 
     ''' <summary>
-    ''' 999 means the Pset was not found exactly once. A DBNull in column 2 makes CInt throw.
+    ''' 999 means the Pset was not found exactly once. A DBNull type makes CInt throw.
     ''' </summary>
     Private Function Read_Pset_Type(table As DataTable, Pset_ID As Integer) As Integer
         Dim Columns As Integer = 999
@@ -218,7 +222,7 @@ Partial Public Class Order_Overview
         Exist = Rows.Length = 1
 
         If Exist = True Then
-            Columns = CInt(Rows(0).Item(2))
+            Columns = CInt(Rows(0).Item("Pset_Type"))
         End If
         Return Columns
     End Function

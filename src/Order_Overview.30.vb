@@ -22,18 +22,18 @@ Partial Public Class Order_Overview
         Select Case Mode
             Case 1
                 '檢查結果資料庫是否存在
-                If Not File.Exists(Data_Path & "\Data\Result.db") Then
+                If Not File.Exists(Data_Path & "\Result\Result.db") Then
                     '複製Template DataBase For Result File
-                    FileCopy(My.Application.Info.DirectoryPath & "\Template\Result.db", Data_Path & "\Data\" & Temp_Result_Data_File_Name)
+                    FileCopy(My.Application.Info.DirectoryPath & "\Template\Result.db", Data_Path & "\Result\Result.db")
                 End If
-                DBName = "Data Source=" & Data_Path & "\Data\" & Temp_Result_Data_File_Name
+                DBName = "Data Source=" & Data_Path & "\Result\Result.db"
             Case 0
                 '檢查暫存資料庫是否存在
-                If Not File.Exists(Data_Path & "\Data\Temp.db") Then
+                If Not File.Exists(Data_Path & "\Result\Temp_Result.db") Then
                     '複製Template DataBase For Temp File
-                    FileCopy(My.Application.Info.DirectoryPath & "\Template\Temp.db", Data_Path & "\Data\Temp.db")
+                    FileCopy(My.Application.Info.DirectoryPath & "\Template\Temp_Result.db", Data_Path & "\Result\Temp_Result.db")
                 End If
-                DBName = "Data Source=" & Data_Path & "\Data\Temp.db"
+                DBName = "Data Source=" & Data_Path & "\Result\Temp_Result.db"
         End Select
 
         Dim TempDBConnection As New SQLiteConnection(DBName)
@@ -47,7 +47,9 @@ Partial Public Class Order_Overview
         SQLiteTransaction = TempDBConnection.BeginTransaction
 
         Try
-            Cmd.CommandText = "INSERT INTO Pset01_Detail VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+            ' The 35 values fill the first 35 columns of Pset01_Detail_Data by position (as
+            ' Tool_Data_Display lays them out); the other 15 stay empty.
+            Cmd.CommandText = "INSERT INTO Pset01_Detail_Data VALUES (" & String.Join(", ", Enumerable.Repeat("?", 35).Concat(Enumerable.Repeat("NULL", 15))) & ")"
 
             Dim Detail_Parameter As DbParameter
             ' There are 35 positional parameters, one per "?" placeholder, so the DataTable must

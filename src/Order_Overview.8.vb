@@ -143,12 +143,14 @@ Partial Public Class Order_Overview
 
         Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
         ' e.Result stays the Integer 0 unless Pset type is 0. In that case it becomes the String
-        ' from Select_Pset_Type01, so the completion handler must accept either type.
+        ' of Select_Pset_Type01's answer, whose completed start (0) the completion shows as a
+        ' started step (1); its failures (9, 10) stay as they are.
         e.Result = 0
 
         Select Case Current_Pset_Type
             Case 0
-                e.Result = Select_Pset_Type01(Current_Step_Properties, Current_Job_Code, Redo_Signal).ToString
+                Dim Start_Code As Integer = Select_Pset_Type01(Current_Step_Properties, Current_Job_Code, Redo_Signal)
+                e.Result = If(Start_Code = 0, 1, Start_Code).ToString
             Case 1
         End Select
 

@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 Imports System.Data.SQLite
 Imports System.Reflection
+Imports System.Threading.Tasks
 
 ''' <summary>
 ''' J11: the multi runtime as Program.Main opens it when the station's main view is 1, on the
@@ -53,6 +54,32 @@ Public Class Multi_Runtime_Tests
             End Using
         End Using
     End Sub
+
+    ''' <summary>Job A tightens: Tool_A's type is a copy of the stand-in driver (rooted), Pset 1 names it.</summary>
+    Private Sub Tightening_Rows()
+        Dim Driver As String = Path.Combine(Work_Folder, "Default")
+        Dim Config As String = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)).Parent.Name
+        File.Copy(Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "src", "bin", Config, "net48", "Tool_Driver", "Default.dll")), Driver & ".dll")
+        Execute("UPDATE Tool SET Tool_Type = '" & Driver & "' WHERE Tool_Name = 'Tool_A';" &
+                "UPDATE Step SET Step_Work_Time = '00:00:30', Step_Finish_Delay = '00:00:01', Step_Data_Export_Signal = 0;" &
+                "INSERT INTO Pset (Pset_ID, Pset_Name, Pset_Type, Object_Finder, Handling_Device, Model_Count, Turn_On_Off_Device_Name) VALUES (1, 'Pset A', 0, '0', '" & Driver & "', 1, '3,0,0,0,,0,0');" &
+                "UPDATE Hotspot SET Hotspot_Size = '100,100,60,60', Hotspot_Parameter_ID = 1, Hotspot_Properities = '1,1,10,12,8,1,30,40,20,1,1', Hotspot_Oval_Type = 0," &
+                " Hotspot_Pset_Check = 0, Hotspot_Torque_Value_Unit = 0, Hotspot_Starting_Condition_All_Signal = 0;")
+    End Sub
+
+    ''' <summary>Runs the form's timers and invokes until the condition holds (20 s at most).</summary>
+    Private Shared Function Wait(Condition As Func(Of Boolean)) As Boolean
+        Dim Deadline As Date = Date.Now.AddSeconds(20)
+        Do
+            Application.DoEvents()
+            Try
+                If Condition() Then Return True
+            Catch ex As IOException
+            End Try
+            Threading.Thread.Sleep(50)
+        Loop While Date.Now < Deadline
+        Return False
+    End Function
 
     Private Shared Function Open_Runtime() As TELVIRIX.Multi_Runtime
         Return New TELVIRIX.Multi_Runtime("administrator", "Administrator", "", 9, "1234", "", "", "")
@@ -132,6 +159,24 @@ Public Class Multi_Runtime_Tests
             Using Command As New SQLiteCommand("SELECT USER_NAME || JOB_CODE || EXTRA_CODE_10 FROM Job_Process_Detail", Connection)
                 Assert.Equal("v1v4v28", CStr(Command.ExecuteScalar()))
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_Started_Task_Sends_Its_Hotspot_Parameters_To_The_Tool()
+        Tightening_Rows()
+        Dim Log As String = Path.Combine(Work_Folder, "Log", "Tool_Driver_1_" & Date.Now.ToString("yyyyMMdd") & ".log")
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Form.Show()
+            Try
+                Assert.True(Wait(Function() File.Exists(Log) AndAlso File.ReadAllText(Log).Contains("Connected")))
+                Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+                ' The step starts: the task takes Tool_A and sends it the hotspot's limits.
+                Assert.True(Wait(Function() File.ReadAllText(Log).Contains("Transfer_Parameter Pset 1 App 1 torque 8..12 angle 20..40")))
+            Finally
+                Member(Form, "Store_Sqlite_Signal", False)
+                CType(Member(Form, "Tool_Object"), Object())(0).Stop_Work()
+            End Try
         End Using
     End Sub
 

@@ -1,4 +1,7 @@
-﻿''' <summary>
+﻿' The program's forms share Mono's one WinForms driver: test classes that open them run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
 ''' J01: the program's start, run as the exe runs it, in a process started from the test's output
 ''' folder (Start_Harness runs Program.Main there and reports the forms that open).
 ''' </summary>
