@@ -19,9 +19,9 @@ Public Module Global_Variables
 #Region "Files"
     ''' <summary>
     ''' The users database below the settings folder ("Data Source=" &amp; Settings_Path &amp;
-    ''' inifilename): the file the Program module reads the users from.
+    ''' inifilename): Settings.db, whose Users table holds the users (docs/DATA_LAYOUT.md 2.3).
     ''' </summary>
-    Public inifilename As String = "\DB\TELVIRIX.Sqlite"
+    Public inifilename As String = "\Settings.db"
 #End Region
 
 End Module

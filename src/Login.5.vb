@@ -61,8 +61,7 @@ Partial Public Class Login
             Dim ML As Boolean = (Login_User_Name_ComboBoxEdit.EditValue = MySettingVal.Lan_Setting_Login_Monitor) And (Login_User_Password_TextEdit.EditValue = MySettingVal.Lan_Setting_Login_MonitorPSD)
             If ML Then
                 Login_Signal = True
-                ' Monitor success leaves here, so the success log entry below is not written for
-                ' it.
+                ' Monitor success goes on to the success entry below.
                 Me.Hide()
             Else
                 Login_Signal = False
@@ -107,15 +106,8 @@ Partial Public Class Login
                 End If
             Else
                 ' The local check takes the name from SP_UI_Login_Name, not from the combo box. A
-                ' match sets the level 9 admin profile.
+                ' match has already taken the user's values from the Users row (Manual_Input_Login).
                 If Manual_Input_Login(SP_UI_Login_Name(), Login_User_Password_TextEdit.EditValue) = True Then
-                    User_Name = Login_User_Name_ComboBoxEdit.EditValue
-                    User_CN_Name = rm.GetString("Lan_CN_Admin")
-                    User_Role = "Admin"
-                    User_Leavel = 9
-                    User_Module_Enable = "TELVIRIX"
-                    User_Module_Display = "TELVIRIX"
-                    User_Card_No = "105456778"
                     Login_Signal = True
                 Else
                     Login_Signal = False
@@ -129,8 +121,9 @@ Partial Public Class Login
         ' The success entry uses the same name, source tag and store type as failure entries, so
         ' attempts can be matched up in the log.
         AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+        ' As the Enter path: hide, and the close timer ends the window, so the start goes on.
         Me.Hide()
-        Me.Show()
+        Close_Timer.Enabled = True
 
     End Sub
 

@@ -66,11 +66,12 @@ Partial Public Module Program
         Dim Count_User_Result As Boolean
         Dim Fields_No, i As Integer
 
-        Is_DataBase_Not_Found = Not My.Computer.FileSystem.FileExists(Settings_Path & "\DB\TELVIRIX.Sqlite")
+        ' The users of Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2.3).
+        Is_DataBase_Not_Found = Not My.Computer.FileSystem.FileExists(Settings_Path & "\Settings.db")
 
         If Is_DataBase_Not_Found Then Return Nothing
 
-        Conn_String = "data source=" & Settings_Path & "\DB\TELVIRIX.Sqlite"
+        Conn_String = "data source=" & Settings_Path & "\Settings.db"
         Conn = New SQLiteConnection(Conn_String)
 
         ' An open failure is ignored here; the state check below routes it to the "-1" result.

@@ -34,6 +34,10 @@ Partial Public Module Program
         Language_Type = CInt(Val(Station_Data(8)))
         Station_Logo = Station_Data(11)
         Login_Information_Reserve = CInt(Val(Station_Data(12)))
+        ' Field 4 holds "mode,user", as the runtimes read it: the user is the station's default user
+        ' (an INTEGER Station_Login_Mode column reads back as the mode alone: no default user).
+        Dim Station_Login_Data() As String = Station_Data(4).Split(","c)
+        If Station_Login_Data.Length > 1 Then Station_Default_User = Station_Login_Data(1).Trim()
 
         Dim Splash As New SplashScreen
         Splash.Show()
@@ -72,10 +76,23 @@ Partial Public Module Program
             End If
         End If
 
-        Dim Login_Form As New Login(Station_Data(5), Login_Information_Reserve)
-        Login_Form.ShowDialog()
-        If Login_Form.Login_Signal = False Then
-            Exit Sub
+        ' Login mode 0 (no login) with a default user: that user's Users row (User_ID, User_Name,
+        ' User_Password, User_Card_No, User_Role, User_Level, User_CN_Name, User_Module_Enable,
+        ' User_Module_Display); otherwise, or when the row is not there, the login window.
+        Dim User_Data() As String = Nothing
+        If Station_Login_Mode = 0 AndAlso Station_Default_User <> "" Then
+            User_Data = Read_User_Data_From_DB(Station_Default_User)
+        End If
+        If User_Data IsNot Nothing AndAlso User_Data.Length >= 9 Then
+            Station_Default_CN_Name = User_Data(6)
+            User_Data = {User_Data(1), User_Data(4), User_Data(3), User_Data(5), User_Data(2), User_Data(6), User_Data(7), User_Data(8), ""}
+        Else
+            Dim Login_Form As New Login(Station_Data(5), Login_Information_Reserve)
+            Login_Form.ShowDialog()
+            If Login_Form.Login_Signal = False Then
+                Exit Sub
+            End If
+            User_Data = {Login_Form.User_Name, Login_Form.User_Role, Login_Form.User_Card_No, CStr(Login_Form.User_Leavel), Login_Form.User_Password, Login_Form.User_CN_Name, Login_Form.User_Module_Enable, Login_Form.User_Module_Display, Login_Form.MES_Station_Name}
         End If
 
         ' The station's main view setting (field 13 of the station row, 工站主界面) picks the runtime
@@ -85,9 +102,9 @@ Partial Public Module Program
             Integer.TryParse(Station_Data(13), Station_Main_View)
         End If
         If Station_Main_View = 1 Then
-            Application.Run(New Multi_Runtime(Login_Form.User_Name, Login_Form.User_Role, Login_Form.User_Card_No, Login_Form.User_Leavel, Login_Form.User_Password, Login_Form.User_CN_Name, Login_Form.User_Module_Enable, Login_Form.User_Module_Display))
+            Application.Run(New Multi_Runtime(User_Data(0), User_Data(1), User_Data(2), CInt(Val(User_Data(3))), User_Data(4), User_Data(5), User_Data(6), User_Data(7)))
         Else
-            Application.Run(New Standard_Runtime(Login_Form.User_Name, Login_Form.User_Role, Login_Form.User_Card_No, Login_Form.User_Leavel, Login_Form.User_Password, Login_Form.User_CN_Name, Login_Form.User_Module_Enable, Login_Form.User_Module_Display, Login_Form.MES_Station_Name))
+            Application.Run(New Standard_Runtime(User_Data(0), User_Data(1), User_Data(2), CInt(Val(User_Data(3))), User_Data(4), User_Data(5), User_Data(6), User_Data(7), User_Data(8)))
         End If
     End Sub
 

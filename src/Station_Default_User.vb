@@ -11,12 +11,14 @@ Public Class Station_Default_User
         ' InitializeComponent() 호출 뒤에 초기화 코드를 추가하세요.
         Me.Default_User = Default_User
 
+        ' The default user is kept by name ("mode,user" in the station row; the start reads Users by
+        ' User_Name, Main_Settings renames it with the user).
         For i = 0 To User_DataTable.Rows.Count - 1
-            Me.Default_User_ComboBoxEdit.Properties.Items.Add(User_DataTable.Rows(i)("User_ID"))
+            Me.Default_User_ComboBoxEdit.Properties.Items.Add(User_DataTable.Rows(i)("User_Name"))
         Next
 
         If Default_User = "" Then
-            ' Index 0 is the resource-loaded entry, listed before the user IDs.
+            ' Index 0 is the resource-loaded entry, listed before the user names.
             Me.Default_User_ComboBoxEdit.SelectedIndex = 0
         Else
             Me.Default_User_ComboBoxEdit.Text = Default_User

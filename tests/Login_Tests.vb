@@ -82,6 +82,20 @@ Public Class Login_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Login_Button_Hands_On_The_Users_Row_And_Ends_The_Window()
+        Using Form As New Login("", 0)
+            Create_Users_Database(Form)
+            Control_Of(Form, "Login_User_Name_ComboBoxEdit").Text = "Operator_A"
+            Control_Of(Form, "Login_User_Password_TextEdit").Text = "pw-A"
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control_Of(Form, "Login_In_SimpleButton"), {EventArgs.Empty})
+
+            Assert.True(Form.Login_Signal)
+            Assert.Equal({"Operator_A", "Operator", "C-77", "1,0,1", "0,1,0"}, {Form.User_Name, Form.User_Role, Form.User_Card_No, Form.User_Module_Enable, Form.User_Module_Display})
+            Assert.True(CType(Form.GetType().GetProperty("Close_Timer", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(Form), Timers.Timer).Enabled)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("wrong")>
     <InlineData("")>
