@@ -216,7 +216,7 @@ Partial Public Class Multi_Runtime
             If ToolIndex = 0 Then
 
                 Try
-                    Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
                 Catch ex As Exception
 
                 End Try

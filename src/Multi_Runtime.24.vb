@@ -89,10 +89,8 @@ Partial Public Class Multi_Runtime
                 If hasDocuments Then
                     For index = 0 To WidgetView.Documents.Count - 1
                         Dim documentChild As BaseDocument = WidgetView.Documents.Item(index)
-                        ' A document's caption must be the run number as text. A caption that is
-                        ' not numeric throws in CInt, which ends the whole search through the
-                        ' outer Catch.
-                        Dim selected As Boolean = Tool_In_Used(toolIndex) = CInt((documentChild.Caption.ToString()))
+                        ' A document's Tag holds its run (task) number.
+                        Dim selected As Boolean = Tool_In_Used(toolIndex) = CInt((documentChild.Tag.ToString()))
                         If selected Then
                             Dim items As String() = CType(objArray(3), String())
                             ' The document must host an Order_Overview; any other control throws,

@@ -30,10 +30,8 @@ Partial Public Class Multi_Runtime
                         For i As Integer = 0 To Item_Qty
 
                             document_Order = WidgetView.Documents.Item(Open_Item_Cont)
-                            ' Each document's ToString must be a numeric work-order number. A
-                            ' non-numeric one makes Convert.ToInt32 throw, which ends the search
-                            ' in the Catch.
-                            Dim Compare_Box As Boolean = (Tool_In_Used(Tool_Index) = System.Convert.ToInt32(document_Order.ToString))
+                            ' Each document's Tag holds its work-order (task) number.
+                            Dim Compare_Box As Boolean = (Tool_In_Used(Tool_Index) = System.Convert.ToInt32(document_Order.Tag.ToString))
                             If Compare_Box = True Then
                                 Overview = document_Order.Control
                                 Dim firstName() As String = {}

@@ -92,7 +92,7 @@ Partial Public Class Multi_Runtime
 
         Try
             ' Zero means no order is assigned. A positive value is matched against a document
-            ' caption.
+            ' Tag.
             Dim _any_tool_in_use As Boolean = Tool_In_Used(Tool_ID) > 0
             If _any_tool_in_use Then
                 Dim _any_document As Boolean = WidgetView.Documents.Count > 0
@@ -100,13 +100,12 @@ Partial Public Class Multi_Runtime
                     For _Order_Overview_Index As Integer = 0 To WidgetView.Documents.Count - 1
                         Dim _base_document As DevExpress.XtraBars.Docking2010.Views.BaseDocument = WidgetView.Documents(_Order_Overview_Index)
 
-                        ' The caption must parse as an integer. A non-numeric caption throws, and
-                        ' the catch below ends the whole search.
-                        Dim _tool_in_use As Boolean = (Tool_In_Used(Tool_ID) = CInt(_base_document.Caption.ToString))
+                        ' The document's Tag holds its task number.
+                        Dim _tool_in_use As Boolean = (Tool_In_Used(Tool_ID) = CInt(_base_document.Tag.ToString))
                         If _tool_in_use Then
                             Dim _Order_Overview As Order_Overview = CType(_base_document.Control, Order_Overview)
                             _Order_Overview.SetStatus(False, Nothing, Part_Num)
-                            ' Only the first document with a matching caption is updated.
+                            ' Only the first document with a matching Tag is updated.
                             Exit For
                         End If
                     Next

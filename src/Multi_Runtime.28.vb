@@ -116,7 +116,7 @@ Partial Public Class Multi_Runtime
             ' This handler always serves slot index 4, whatever slot the sender names.
             Tool_Index = 4
 
-            ' A value above zero is matched against each widget's text; zero or less means no
+            ' A value above zero is matched against each widget's Tag; zero or less means no
             ' widget receives the reading.
             Tool_Used = (Tool_In_Used(Tool_Index) > 0)
 
@@ -132,9 +132,8 @@ Partial Public Class Multi_Runtime
 
                         Doc = Me.WidgetView.Documents(Index)
 
-                        ' CInt throws if a widget's text is not numeric, which ends the search and
-                        ' discards the reading.
-                        Thread_View = (Tool_In_Used(Tool_Index) = CInt(Doc.Text.ToString))
+                        ' A widget's Tag holds its task number.
+                        Thread_View = (Tool_In_Used(Tool_Index) = CInt(Doc.Tag.ToString))
 
                         If Thread_View = True Then
 

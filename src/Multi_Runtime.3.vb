@@ -5,6 +5,7 @@ Partial Public Class Multi_Runtime
 
     Private Sub Initial_Display()
         Station_Name_LabelControl.Text = Station_Name
+        Create_User_List()
     End Sub
 
 

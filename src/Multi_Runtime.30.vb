@@ -47,14 +47,13 @@ Partial Public Class Multi_Runtime
             Dim Doc_Count As Integer = WidgetView.Documents.Count - 1
             For i As Integer = 0 To Doc_Count
                 Dim doc As BaseDocument = WidgetView.Documents(i)
-                ' Document captions must parse as integers. A non-numeric caption makes CInt
-                ' throw, the Catch ends the search, and no record is written.
-                Dim Doc_ToolID_Matched As Boolean = Tool_In_Used(Tool_Index) = CInt(doc.Caption.ToString)
+                ' A document's Tag holds its task number.
+                Dim Doc_ToolID_Matched As Boolean = Tool_In_Used(Tool_Index) = CInt(doc.Tag.ToString)
                 If Doc_ToolID_Matched Then
                     Dim NG_Items() As String = Nothing
                     Dim Order_Overview_Form As Order_Overview = CType(doc.Control, Order_Overview)
                     Order_Overview_Form.Add_NG_Record(False, NG_Items, Failure_Content)
-                    ' Only the first document whose caption matches gets the record.
+                    ' Only the first document whose Tag matches gets the record.
                     Exit For
                 End If
             Next

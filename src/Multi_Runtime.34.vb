@@ -124,9 +124,8 @@ Partial Public Class Multi_Runtime
 
                     While (DocumentNum1 <= Docnum)
                         Tool_Order_Docs = Me.DocumentManager.View.Documents(DocumentNum1)
-                        ' The document's ControlName must be the assigned order number as text. A
-                        ' non-numeric name throws, which ends the search without showing anything.
-                        isequal = Tool_In_Used(tool_num) = CInt(Tool_Order_Docs.ControlName.ToString)
+                        ' The document's Tag holds the assigned order (task) number.
+                        isequal = Tool_In_Used(tool_num) = CInt(Tool_Order_Docs.Tag.ToString)
                         If isequal Then
                             ' Index 3 of the notice must hold a String() with the news lines.
                             Dim Ara As String() = value(3)

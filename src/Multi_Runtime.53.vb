@@ -145,7 +145,7 @@ Partial Public Class Multi_Runtime
                 Login_Form_Loading_Signal = User_Login.Login_Signal
 
                 If Login_Form_Loading_Signal = True Then
-                    Call Initial_User(User_Login.User_Name, User_Login.User_Role, User_Login.User_Level, User_Login.User_Password, User_Login.User_CN_Name, User_Login.User_Module_Enable, User_Login.User_Module_Display, User_Login.User_Card_No, False)
+                    Call Initial_User(User_Login.User_Name, User_Login.User_Role, User_Login.User_Card_No, User_Login.User_Level, User_Login.User_Password, User_Login.User_CN_Name, User_Login.User_Module_Enable, User_Login.User_Module_Display, False)
                     ' This blocks the UI thread for two seconds before the change is logged.
                     Threading.Thread.Sleep(2000)
                     Call New Log_DataBase_Data().Log_Trace(Me, Form.ActiveForm, rm.GetString("User_Changed"), Format(DateTime.Now, "") & " User " & User_Login.User_Name & rm.GetString("has_changed"), Event_Log_Path)

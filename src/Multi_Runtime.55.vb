@@ -19,6 +19,7 @@ Partial Public Class Multi_Runtime
         ' The dialog is disposed at the end of this block, so every value it returns is read
         ' inside it.
         Using Task_Login As New Task_Login(Logo_PictureEdit.Image, User_DataTable, Station_Login_Device, Card_Reader_DataTable, -1, User_List_DataTable)
+            Task_Login.ShowDialog()
 
             If Task_Login.Login_Signal = True Then
 

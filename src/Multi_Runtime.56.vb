@@ -44,16 +44,14 @@ Partial Public Class Multi_Runtime
                         Thread_Tasks_Initial.ShowDialog()
                         Dim new_system_login_process_finished As Boolean = Thread_Tasks_Initial.Login_Signal
                         If new_system_login_process_finished Then
-                            ' CInt throws unless the returned password text converts to an
-                            ' integer.
                             Initial_User(Thread_Tasks_Initial.User_Name,
                                          Thread_Tasks_Initial.User_Role,
+                                         Thread_Tasks_Initial.User_Card_No,
                                          Thread_Tasks_Initial.User_Level,
-                                         CInt(Thread_Tasks_Initial.User_Password),
+                                         Thread_Tasks_Initial.User_Password,
                                          Thread_Tasks_Initial.User_CN_Name,
                                          Thread_Tasks_Initial.User_Module_Enable,
-                                         Thread_Tasks_Initial.User_Module_Display,
-                                         Thread_Tasks_Initial.User_Card_No, False)
+                                         Thread_Tasks_Initial.User_Module_Display, False)
                         Else
                             Dim new_loginpage_process_start As Boolean = XtraMessageBox.Show(rm.GetString("Terminate_TELVIRIX_Reset"), rm.GetString("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK
                             If new_loginpage_process_start Then
@@ -96,12 +94,12 @@ Partial Public Class Multi_Runtime
                                 If new_system_login_process_finished Then
                                     Initial_User(Thread_Tasks_Initial.User_Name,
                                                  Thread_Tasks_Initial.User_Role,
+                                                 Thread_Tasks_Initial.User_Card_No,
                                                  Thread_Tasks_Initial.User_Level,
-                                                 CInt(Thread_Tasks_Initial.User_Password),
+                                                 Thread_Tasks_Initial.User_Password,
                                                  Thread_Tasks_Initial.User_CN_Name,
                                                  Thread_Tasks_Initial.User_Module_Enable,
-                                                 Thread_Tasks_Initial.User_Module_Display,
-                                                 Thread_Tasks_Initial.User_Card_No, False)
+                                                 Thread_Tasks_Initial.User_Module_Display, False)
                                 Else
                                     Dim new_loginpage_process_start As Boolean = XtraMessageBox.Show(rm.GetString("Terminate_TELVIRIX_Reset"), rm.GetString("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK
                                     If new_loginpage_process_start Then
@@ -127,12 +125,12 @@ Partial Public Class Multi_Runtime
                             If new_system_login_process_finished Then
                                 Initial_User(Thread_Tasks_Initial.User_Name,
                                              Thread_Tasks_Initial.User_Role,
+                                             Thread_Tasks_Initial.User_Card_No,
                                              Thread_Tasks_Initial.User_Level,
-                                             CInt(Thread_Tasks_Initial.User_Password),
+                                             Thread_Tasks_Initial.User_Password,
                                              Thread_Tasks_Initial.User_CN_Name,
                                              Thread_Tasks_Initial.User_Module_Enable,
-                                             Thread_Tasks_Initial.User_Module_Display,
-                                             Thread_Tasks_Initial.User_Card_No, False)
+                                             Thread_Tasks_Initial.User_Module_Display, False)
                             Else
                                 Dim new_loginpage_process_start As Boolean = XtraMessageBox.Show(rm.GetString("Terminate_TELVIRIX_Reset"), rm.GetString("Warning"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK
                                 If new_loginpage_process_start Then

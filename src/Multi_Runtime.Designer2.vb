@@ -666,8 +666,8 @@ Partial Class Multi_Runtime
             New KeyValuePair(Of Panel, Control)(Me.About_SimpleButton_Panel, Me.About_SimpleButton),
             New KeyValuePair(Of Panel, Control)(Me.Show_Desktop_SimpleButton_Panel, Me.Show_Desktop_SimpleButton),
             New KeyValuePair(Of Panel, Control)(Me.MES_UpLoad_SimpleButton_Panel, Me.Product_Data_Information_SimpleButton),
-            New KeyValuePair(Of Panel, Control)(Me.Close_System_SimpleButton_Panel, Me.Close_System_SimpleButton),
-            New KeyValuePair(Of Panel, Control)(Me.System_Exit_SimpleButton_Panel, Me.System_Exit_SimpleButton)}
+            New KeyValuePair(Of Panel, Control)(Me.Close_System_SimpleButton_Panel, Me.System_Exit_SimpleButton),
+            New KeyValuePair(Of Panel, Control)(Me.System_Exit_SimpleButton_Panel, Me.Close_System_SimpleButton)}
             Panel_Button.Key.SetBounds(0, Row_Top, 200, 46)
             Panel_Button.Value.Dock = System.Windows.Forms.DockStyle.Fill
             Panel_Button.Value.Text = Panel_Button.Value.Name.Replace("_SimpleButton", "")

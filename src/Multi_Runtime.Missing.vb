@@ -217,7 +217,7 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     Private Sub Initial_User(ByVal User_Name As String, ByVal User_Role As String, ByVal User_Card_No As String, ByVal User_Level As String, ByVal User_Password As String, ByVal User_CN_Name As String, ByVal User_Module_Enable As String, ByVal User_Module_Display As String, ByVal Refresh_Signal As Boolean)
         ' The texts are read from the resources (hidden ones answer Nothing).
-        If rm Is Nothing Then rm = My.Resources.ResourceManager
+        If rm Is Nothing Then rm = New Text_Resources()
         Me.User_Name = User_Name
         Me.User_Role = User_Role
         Me.User_Card_No = User_Card_No
@@ -241,8 +241,8 @@ Partial Public Class Multi_Runtime
     ''' Reads every settings table into memory from Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2).
     ''' Each table starts as the empty table of its Create_* routine and is replaced by the read
     ''' when the read gives a table. The user and local/remote database readers name hidden
-    ''' names (AGStr...), so those reads give nothing; without a station row the station is the
-    ''' one the start read (Program).
+    ''' names (AGStr...), so those reads give nothing (the users then come from Settings.db Users);
+    ''' without a station row the station is the one the start read (Program).
     ''' </summary>
     Private Sub Initial_Read_DataTable(ByVal Refresh_Signal As Boolean)
         Dim Creators As Action() = {
@@ -280,6 +280,7 @@ Partial Public Class Multi_Runtime
         Take_Table(AddressOf Read_Step_Data_From_DB, Sub(t) Step_DataTable = t)
         Take_Table(AddressOf Read_Barcode_Rule_Data_From_DB, Sub(t) Barcode_Rule_DataTable = t)
         Take_Table(AddressOf Read_User_Data_From_DB, Sub(t) User_DataTable = t)
+        If Not User_DataTable.Columns.Contains("User_Name") Then Take_Table(AddressOf Read_Users_From_Settings, Sub(t) User_DataTable = t)
         Take_Table(AddressOf Read_Local_Database_Data_From_DB, Sub(t) Local_DataBase_DataTable = t)
         Take_Table(AddressOf Read_Remote_Database_Data_From_DB, Sub(t) Remote_DataBase_DataTable = t)
         Take_Table(AddressOf Read_Multi_Barcode_Data_From_DB, Sub(t) Multi_Barcode_DataTable = t)
@@ -288,6 +289,29 @@ Partial Public Class Multi_Runtime
         If Windows_Task_ID Is Nothing Then Windows_Task_ID = New Integer(3) {}
         If Task_ID_In_Used Is Nothing Then Task_ID_In_Used = New Boolean(3) {}
     End Sub
+
+    ''' <summary>
+    ''' The screen's texts from My.Resources: a name that holds an image there (Warning) answers
+    ''' Nothing, as a missing name does, instead of throwing.
+    ''' </summary>
+    Private Class Text_Resources
+        Inherits System.Resources.ResourceManager
+        Public Sub New()
+            MyBase.New("TELVIRIX.Resources", GetType(Multi_Runtime).Assembly)
+        End Sub
+        Public Overrides Function GetString(ByVal name As String, ByVal culture As Globalization.CultureInfo) As String
+            Return TryCast(GetObject(name, culture), String)
+        End Function
+    End Class
+
+    ''' <summary>The users of Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2.3).</summary>
+    Private Function Read_Users_From_Settings() As DataTable
+        Dim Users As New DataTable
+        Using Adapter As New SQLite.SQLiteDataAdapter("SELECT * FROM Users", "Data Source=" & Settings_Path & "\Settings.db")
+            Adapter.Fill(Users)
+        End Using
+        Return Users
+    End Function
 
     ''' <summary>Keeps a settings read when it gives a table with columns; a failed read is logged.</summary>
     Private Sub Take_Table(ByVal Reader As Func(Of DataTable), ByVal Keep As Action(Of DataTable))

@@ -39,17 +39,17 @@ Partial Public Class Task_Login
             End Try
             Close_Timer.Enabled = True
         Else
-            Dim User_Condition = User_DataTable.Select("User_ID = '" & User_ID_TextEdit.Text.Trim.Replace("'", "''") & "'")
+            Dim User_Condition = User_DataTable.Select("User_Name = '" & User_ID_TextEdit.Text.Trim.Replace("'", "''") & "'")
             Dim User_Check_Result As Boolean = User_Condition.Length = 1
             If User_Check_Result Then
-                If User_Pwd_TextEdit.Text.Trim = User_Condition(0)("User_Pwd").ToString() Then
+                If User_Pwd_TextEdit.Text.Trim = User_Condition(0)("User_Password").ToString() Then
                     User_Name = CStr(User_Condition(0)("User_Name"))
-                    User_Password = CStr(User_Condition(0)("User_Pwd"))
+                    User_Password = CStr(User_Condition(0)("User_Password"))
                     User_Role = CStr(User_Condition(0)("User_Role"))
                     User_Level = CStr(User_Condition(0)("User_Level"))
-                    User_CN_Name = CStr(User_Condition(0)("User_CNName"))
-                    User_Card_No = CStr(User_Condition(0)("User_CardNo"))
-                    Me.User_Module_Enable = CStr(User_Condition(0)("User_Module"))
+                    User_CN_Name = CStr(User_Condition(0)("User_CN_Name"))
+                    User_Card_No = CStr(User_Condition(0)("User_Card_No"))
+                    Me.User_Module_Enable = CStr(User_Condition(0)("User_Module_Enable"))
                     Me.User_Module_Display = CStr(User_Condition(0)("User_Module_Display"))
                     If Module_Enable_Index > -1 Then
                         Dim User_Module_List() As String = Me.User_Module_Enable.Split(","c)
@@ -110,7 +110,7 @@ Partial Public Class Task_Login
                             End Try
                             Close_Timer.Enabled = True
                         Else
-                            Dim Online_Condition = User_List.Select("User_ID = '" & User_Name.Replace("'", "''") & "'")
+                            Dim Online_Condition = User_List.Select("User_Name = '" & User_Name.Replace("'", "''") & "'")
                             If Online_Condition.Length = 0 Then
                                 Login_Signal = True
                                 Me.Enabled = False

@@ -238,6 +238,7 @@ Partial Class Task_Login
         'Task_Login
         '
         resources.ApplyResources(Me, "$this")
+        Me.ClientSize = New System.Drawing.Size(354, 381)
         Me.BackColor = System.Drawing.Color.White
         Me.Appearance.BackColor = System.Drawing.Color.White
         Me.Appearance.Options.UseBackColor = True

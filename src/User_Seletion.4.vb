@@ -39,10 +39,10 @@ Partial Public Class User_Seletion
             '记录登录信息
             logger.Info("Login success: " & User_Name)
         Else
-            Dim User_Access As DataRow() = User_DataTable.Select("User_ID = '" & UCase(Trim(User_ID_TextEdit.Text)).Replace("'", "''") & "'")
+            Dim User_Access As DataRow() = User_DataTable.Select("User_Name = '" & UCase(Trim(User_ID_TextEdit.Text)).Replace("'", "''") & "'")
             If User_Access.Length = 1 Then
                 If Trim(User_Pwd_TextEdit.Text) = User_Access(0)("User_Password").ToString() Then
-                    User_Name = CStr(User_Access(0)("User_ID"))
+                    User_Name = CStr(User_Access(0)("User_Name"))
                     User_Password = CStr(User_Access(0)("User_Password"))
                     User_Role = CStr(User_Access(0)("User_Role"))
                     User_Level = CStr(User_Access(0)("User_Level"))
@@ -51,7 +51,7 @@ Partial Public Class User_Seletion
                     User_Module_Display = CStr(User_Access(0)("User_Module_Display"))
                     User_Card_No = CStr(User_Access(0)("User_Card_No"))
 
-                    Dim User_Logged As DataRow() = User_List.Select("User_ID = '" & User_Name.Replace("'", "''") & "'")
+                    Dim User_Logged As DataRow() = User_List.Select("User_Name = '" & User_Name.Replace("'", "''") & "'")
                     If User_Logged.Length = 0 Then
                         Login_Status = 1
                         Me.Visible = False

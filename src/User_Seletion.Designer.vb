@@ -90,6 +90,7 @@ Partial Class User_Seletion
         'Change_Login_LayoutControl
         '
         resources.ApplyResources(Me.Change_Login_LayoutControl, "Change_Login_LayoutControl")
+        Me.Change_Login_LayoutControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Change_Login_LayoutControl.AllowCustomization = False
         Me.Change_Login_LayoutControl.BackColor = System.Drawing.Color.Transparent
         Me.Change_Login_LayoutControl.Controls.Add(Me.User_List_SimpleButton)
@@ -325,6 +326,7 @@ Partial Class User_Seletion
         'User_List_GridControl
         '
         resources.ApplyResources(Me.User_List_GridControl, "User_List_GridControl")
+        Me.User_List_GridControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.User_List_GridControl.EmbeddedNavigator.AccessibleDescription = resources.GetString("User_List_GridControl.EmbeddedNavigator.AccessibleDescription")
         Me.User_List_GridControl.EmbeddedNavigator.AccessibleName = resources.GetString("User_List_GridControl.EmbeddedNavigator.AccessibleName")
         Me.User_List_GridControl.EmbeddedNavigator.AllowHtmlTextInToolTip = CType(resources.GetObject("User_List_GridControl.EmbeddedNavigator.AllowHtmlTextInToolTip"), DevExpress.Utils.DefaultBoolean)
@@ -459,6 +461,7 @@ Partial Class User_Seletion
         'Panel1
         '
         resources.ApplyResources(Me.Panel1, "Panel1")
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Panel1.Controls.Add(Me.New_Login_SimpleButton)
         Me.Panel1.Controls.Add(Me.User_List_OK_SimpleButton)
         Me.Panel1.Name = "Panel1"
@@ -496,6 +499,7 @@ Partial Class User_Seletion
         'User_Seletion
         '
         resources.ApplyResources(Me, "$this")
+        Me.ClientSize = New System.Drawing.Size(354, 381)
         Me.ActiveGlowColor = System.Drawing.Color.Gold
         Me.Appearance.BackColor = System.Drawing.Color.White
         Me.Appearance.Options.UseBackColor = True

@@ -180,4 +180,36 @@ Public Class Multi_Runtime_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub A_Users_Row_Switches_In_And_A_Wrong_Password_Is_Refused()
+        Execute("INSERT INTO Users VALUES (1, 'worker', '5678', 'C001', 'Operator', 1, 'Worker One', '1,1', '1,1');")
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            ' The re-login as Change_User opens it, on the screen's user table.
+            Using Login As New TELVIRIX.Task_Login(Nothing, CType(Member(Form, "User_DataTable"), DataTable), "", CType(Member(Form, "Card_Reader_DataTable"), DataTable), -1, Nothing)
+                Dim OK As MethodInfo = GetType(TELVIRIX.Task_Login).GetMethod("OK_SimpleButton_Click", Flags)
+                Member(Login, "User_ID_TextEdit").Text = "worker"
+                Member(Login, "User_Pwd_TextEdit").Text = "1111"
+                OK.Invoke(Login, {Nothing, EventArgs.Empty})
+                Assert.False(Login.Login_Signal)
+                Assert.Equal(Color.Red, Member(Login, "Bottom_EmptySpaceItem").AppearanceItemCaption.ForeColor)
+                Member(Login, "User_Pwd_TextEdit").Text = "5678"
+                OK.Invoke(Login, {Nothing, EventArgs.Empty})
+                Assert.True(Login.Login_Signal)
+                Assert.Equal("C001", Login.User_Card_No)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tool_3_Starting_Conditions_Reach_The_Panel_Of_Its_Place()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+            ' Task 1 uses the tool at place 2 (tool 3); its panel shows the limits the tool reports.
+            Member(Form, "Tool_In_Used", New Integer() {0, 0, 1})
+            Form.GetType().GetMethod("Tool_3_Starting_Conditions_Finished_Display", Flags).Invoke(Form, {New Object() {2, 3, Nothing, New String() {"8", "12", "10", "20", "40", "30"}, ""}, EventArgs.Empty})
+            Dim Panel As Object = Member(Form, "WidgetView").Documents(0).Control
+            Assert.Equal("8", CStr(Member(Panel, "Pset_Type01_Min_Torque_EmptySpaceItem").Text))
+        End Using
+    End Sub
+
 End Class
