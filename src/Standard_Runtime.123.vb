@@ -51,6 +51,8 @@ Partial Public Class Standard_Runtime
             Case 1
                 Pset_Type02_Timer.Enabled = False
                 Pset_Type02_Confirm_TileItem.Visible = False
+                ' A confirm disables the tile; the next confirm step shows it enabled again.
+                Pset_Type02_Confirm_TileItem.Enabled = True
             Case 2
                 Pset_Type03_GroupControl.AppearanceCaption.ForeColor = Color.White
                 Pset_Type03_Confirm_TileItem.Enabled = False

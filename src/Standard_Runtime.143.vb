@@ -120,13 +120,13 @@ Partial Public Class Standard_Runtime
                                 Current_Step_Data = rm.GetString("#5113", CultureInfo)
                         End Select
                         Store_Pset02_Data_To_DataTable(Data)
-                        ' Status 1 is set in the in-memory job table before the worker rereads the
-                        ' database.
+                        ' Status 1 is set in the in-memory job table before the Pset finish worker ends
+                        ' the step.
                         Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 1)
                         Try
                             ' RunWorkerAsync throws if the worker is already running, and the
                             ' empty catch then drops this start.
-                            Action_Confirm_BackgroundWorker.RunWorkerAsync("")
+                            Pset_Finish_BackgroundWorker.RunWorkerAsync("")
                         Catch ex As Exception
                         End Try
                     End If
@@ -170,7 +170,7 @@ Partial Public Class Standard_Runtime
             Store_Pset02_Data_To_DataTable(Data)
             Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 1)
             Try
-                Action_Confirm_BackgroundWorker.RunWorkerAsync("")
+                Pset_Finish_BackgroundWorker.RunWorkerAsync("")
             Catch ex As Exception
             End Try
             ' Disabled after storing so a second tap cannot record the step again.

@@ -16,22 +16,22 @@ Partial Public Class Standard_Runtime
         Pset_DataTable = New DataTable
 
         ' The Pset columns of docs/DATA_LAYOUT.md 2.6.
-        Pset_DataTable.Columns.Add("PSet_Document_Guid", GetType(String))
         Pset_DataTable.Columns.Add("Pset_ID", GetType(Integer))
-        Pset_DataTable.Columns.Add("Station_ID", GetType(Integer))
+        Pset_DataTable.Columns.Add("Pset_Name", GetType(String))
         Pset_DataTable.Columns.Add("Pset_Type", GetType(Integer))
-        Pset_DataTable.Columns.Add("Handling_Device", GetType(String))
         Pset_DataTable.Columns.Add("Object_Finder", GetType(String))
-        Pset_DataTable.Columns.Add("Turn_On_Off_Device_Name", GetType(String))
-        Pset_DataTable.Columns.Add("Measure_Device_Name", GetType(String))
-        Pset_DataTable.Columns.Add("Camera_Device_Name", GetType(String))
+        Pset_DataTable.Columns.Add("Handling_Device", GetType(String))
         Pset_DataTable.Columns.Add("Model_Count", GetType(Integer))
+        Pset_DataTable.Columns.Add("Turn_On_Off_Device_Name", GetType(String))
+        Pset_DataTable.Columns.Add("Camera_Device_Name", GetType(String))
+        Pset_DataTable.Columns.Add("PLC_Reg", GetType(Integer))
+        Pset_DataTable.Columns.Add("PLC_Must", GetType(Integer))
         Pset_DataTable.Columns.Add("Default_Model_Name", GetType(String))
+        Pset_DataTable.Columns.Add("Measure_Device_Name", GetType(String))
         Pset_DataTable.Columns.Add("PLC_Dev", GetType(String))
         Pset_DataTable.Columns.Add("PLC_Add", GetType(String))
-        Pset_DataTable.Columns.Add("PLC_Reg", GetType(Integer))
-        Pset_DataTable.Columns.Add("Pset_Name", GetType(String))
-        Pset_DataTable.Columns.Add("PLC_Must", GetType(Integer))
+        Pset_DataTable.Columns.Add("PSet_Document_Guid", GetType(String))
+        Pset_DataTable.Columns.Add("Station_ID", GetType(Integer))
     End Sub
 
     Private Function Read_Barcode_Data_From_DB() As DataTable
@@ -144,11 +144,11 @@ Partial Public Class Standard_Runtime
 
         '先找出開頭相同數值 (以同樣開頭數字表示為相同類別/範圍 做動作)
         For row As Integer = 0 To table.Rows.Count - 1
-            Dim CompareStr_3 As String = table.Rows(row).Item("Barcode_Name").ToString.Trim
+            Dim CompareStr_3 As String = table.Rows(row).Item("Job_Barcode_Selection").ToString.Trim
             Dim Split As String() = CompareStr_3.Split(";")
             Dim Split_Size As Integer = Split.Length
 
-            ' Only a 6- or 12-field Barcode_Name takes its prefix from the second field. Every
+            ' Only a 6- or 12-field Job_Barcode_Selection takes its prefix from the second field. Every
             ' other size, including a single field, uses the first field. Example:
             ' "A;12#3;B;C;D;E" gives "12#3", while "7#1" gives "7#1".
             Select Case Split_Size
@@ -171,15 +171,15 @@ Partial Public Class Standard_Runtime
                             Dim ID_Is_Nothing As Boolean = ID Is Nothing
                             If ID_Is_Nothing Then
                                 ReDim ID(0)
-                                ' This is outside the Try, so a non-numeric Motor_Select_Start
+                                ' This is outside the Try, so a non-numeric Job_ID
                                 ' throws and ends the whole search.
-                                ID(0) = Convert.ToInt32(table.Rows(row).Item("Motor_Select_Start").ToString)
+                                ID(0) = Convert.ToInt32(table.Rows(row).Item("Job_ID").ToString)
                             Else
                                 ' Grows the array by one per match, keeping table order and
                                 ' duplicates. A length of 2 becomes 3, and the new start goes in
                                 ' index 2.
                                 ReDim Preserve ID(ID.Length)
-                                ID(ID.Length - 1) = CInt(table.Rows(row).Item("Motor_Select_Start").ToString)
+                                ID(ID.Length - 1) = CInt(table.Rows(row).Item("Job_ID").ToString)
                             End If
                         End If
                     End If
@@ -200,10 +200,10 @@ Partial Public Class Standard_Runtime
                             Dim ID_Is_Nothing As Boolean = ID Is Nothing
                             If ID_Is_Nothing Then
                                 ReDim ID(0)
-                                ID(0) = CInt(table.Rows(row).Item("Motor_Select_Start").ToString)
+                                ID(0) = CInt(table.Rows(row).Item("Job_ID").ToString)
                             Else
                                 ReDim Preserve ID(ID.Length)
-                                ID(ID.Length - 1) = Convert.ToInt32(table.Rows(row).Item("Motor_Select_Start").ToString)
+                                ID(ID.Length - 1) = Convert.ToInt32(table.Rows(row).Item("Job_ID").ToString)
                             End If
                         End If
                     End If

@@ -67,10 +67,10 @@ Partial Public Class Standard_Runtime
     ''' The Job columns (docs/DATA_LAYOUT.md 2.9) in the order the job's readers take them by
     ''' position: 0 ID, 1 name, 2 description, 3 step count, 4 cycle mode, 5 barcode selection, 6 type,
     ''' 7 signal device, 8 step mode, 9 signal properties, 10 initial video, 11 OK picture, 12 NG
-    ''' picture, 13 external abort, 14 data reserve, 15 Excel output. The layout keeps no description
-    ''' and no signal properties (Nothing here), which come back empty.
+    ''' picture, 13 external abort, 14 data reserve, 15 Excel output. The signal properties have no
+    ''' column of their own (Nothing here) and come back empty.
     ''' </summary>
-    Private Shared ReadOnly Job_Data_Columns() As String = {"Job_ID", "Job_Name", Nothing, "Job_Step_Count", "Job_Cycle_Mode", "Job_Barcode_Selection", "Job_Type", "Job_Signal_Device", "Job_Step_Mode", Nothing, "Job_Initial_Video", "Job_OK_Picture", "Job_NG_Picture", "Job_External_Abort_Properties", "Job_Data_Reserve", "Job_Excel_Output"}
+    Private Shared ReadOnly Job_Data_Columns() As String = {"Job_ID", "Job_Name", "Job_Description", "Job_Step_Count", "Job_Cycle_Mode", "Job_Barcode_Selection", "Job_Type", "Job_Signal_Device", "Job_Step_Mode", Nothing, "Job_Initial_Video", "Job_OK_Picture", "Job_NG_Picture", "Job_External_Abort_Properties", "Job_Data_Reserve", "Job_Excel_Output"}
 
     Private Function Read_Job_Data_From_DT(table As DataTable, Job_ID As Integer) As String()
         Dim Temp_Select() As DataRow
@@ -162,19 +162,20 @@ Partial Public Class Standard_Runtime
         ' position.
         Job_DataTable.Columns.Add("Job_ID", GetType(Integer))
         Job_DataTable.Columns.Add("Job_Name", GetType(String))
-        Job_DataTable.Columns.Add("Job_Cycle_Mode", GetType(Integer))
+        Job_DataTable.Columns.Add("Job_Description", GetType(String))
         Job_DataTable.Columns.Add("Job_Step_Count", GetType(Integer))
+        Job_DataTable.Columns.Add("Job_Cycle_Mode", GetType(Integer))
         Job_DataTable.Columns.Add("Job_Barcode_Selection", GetType(String))
         Job_DataTable.Columns.Add("Job_Type", GetType(String))
         Job_DataTable.Columns.Add("Job_Signal_Device", GetType(String))
         Job_DataTable.Columns.Add("Job_Step_Mode", GetType(Integer))
-        Job_DataTable.Columns.Add("Job_Excel_Output", GetType(String))
+        Job_DataTable.Columns.Add("Navigation_Steps", GetType(String))
+        Job_DataTable.Columns.Add("Job_Initial_Video", GetType(String))
         Job_DataTable.Columns.Add("Job_OK_Picture", GetType(String))
         Job_DataTable.Columns.Add("Job_NG_Picture", GetType(String))
-        Job_DataTable.Columns.Add("Job_Initial_Video", GetType(String))
         Job_DataTable.Columns.Add("Job_External_Abort_Properties", GetType(String))
         Job_DataTable.Columns.Add("Job_Data_Reserve", GetType(Integer))
-        Job_DataTable.Columns.Add("Navigation_Steps", GetType(String))
+        Job_DataTable.Columns.Add("Job_Excel_Output", GetType(String))
     End Sub
 
     Private Sub Job_Single_Data_Transfer_1(Job_ID As Integer, index As Integer, Change_Value As String)

@@ -214,6 +214,13 @@ Partial Public Class Standard_Runtime
                 End Select
         End Select
 
+        ' Users without display flags ("Null", or "" for the built-in administrator) get blank ones, as the enable flags below.
+        If User_Module_Display_Array.Length < 7 Then
+            Dim oldDisplayCount As Integer = User_Module_Display_Array.Length
+            ReDim Preserve User_Module_Display_Array(6)
+            For index As Integer = oldDisplayCount To 6 : User_Module_Display_Array(index) = "" : Next
+        End If
+
         User_Module_Enable_Array = Me.User_Module_Enable.Split(","c)
         Dim moduleMaxCount As Integer = 16
         If User_Module_Enable_Array.Length < moduleMaxCount Then

@@ -188,9 +188,11 @@ Partial Public Class Standard_Runtime
                                 Catch ex As Exception
                                 End Try
                         End Select
-                        ' Stopping the timer here holds the job on this step. Steps without a pset
-                        ' leave the timer running.
+                        ' Stopping the timer here holds the job on this step, whose worker starts
+                        ' as the job start's does (Show_Pset_Pages). Steps without a pset leave the
+                        ' timer running.
                         Step_Delay_Timer.Enabled = False
+                        Show_Pset_Pages()
                     End If
                 Case 1, 2
                     ' The job ends once Current_Step_ID reaches Current_Job_Step_Count.

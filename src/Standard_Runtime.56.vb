@@ -29,8 +29,8 @@ Partial Public Class Standard_Runtime
         Current_Order_Name = e.Argument.ToString & ""
 
         ' This is used only on the path without abort. There, any row it returns keeps the job
-        ' open.
-        Dim Unfinish_DataRow() As DataRow = Temp_DataTable.Select("")
+        ' open: a step whose state on its row (Read_Step_Status) is still 0, neither PASS nor FAIL.
+        Dim Unfinish_DataRow() As DataRow = Temp_DataTable.Select("").Where(Function(Row) Read_Step_Status(CInt(Row("JOB_ID")), CInt(Row("PROCESS_NO"))) = 0).ToArray()
 
         If Abort_Signal = True Then
 

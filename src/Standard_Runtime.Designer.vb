@@ -1506,7 +1506,6 @@ Partial Class Standard_Runtime
         Me.Picture_Display_NavigationPage_SidePanel.Controls.Add(Me.Hotspot_Data_Panel)
         Me.Picture_Display_PanelControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Picture_Display_PanelControl.Controls.Add(Me.Picture_Display_NavigationPage_SidePanel)
-        Me.Picture_Display_PanelControl.Controls.Add(Me.Bottom_XtraTabControl)
         '
         ' Flyouts and message panels start hidden on the form
         '
@@ -1565,6 +1564,7 @@ Partial Class Standard_Runtime
         Me.Controls.Add(Me.Job_Inpos_PanelControl)
         Me.Controls.Add(Me.Keyboard_Panel)
         Me.Controls.Add(Me.Picture_Display_PanelControl)
+        Me.Controls.Add(Me.Bottom_XtraTabControl)
         Me.Controls.Add(Me.XtraTabControl1)
         Me.Controls.Add(Me.Barcode_SidePanel)
         Me.Controls.Add(Me.User_Name_SidePanel)

@@ -19,11 +19,11 @@ Public Class Runtime_Open_Tests
     Private Const Trial_Rows As String =
         "INSERT INTO Device VALUES (1, 0, 'Default');" &
         "INSERT INTO Tool VALUES ('Default', 1, 'Default', 'SN-0001', '127.0.0.1', 0, 0, 1, '', '0', '');" &
-        "INSERT INTO Pset VALUES ('PSET-1', 1, 0, 0, 'Default', '', '', '', '', 1, '', '', '0', 0, 'Tighten M6', 0);" &
-        "INSERT INTO Pset VALUES ('PSET-2', 2, 0, 1, '', '', '', '', '', 1, '', '', '', 0, 'Confirm part', 0);" &
+        "INSERT INTO Pset VALUES (1, 'Tighten M6', 0, '', 'Default', 1, '', '', 0, 0, '', '', '', '0', 'PSET-1', 0);" &
+        "INSERT INTO Pset VALUES (2, 'Confirm part', 1, '', '', 1, '', '', 0, 0, '', '', '', '', 'PSET-2', 0);" &
         "INSERT INTO Hotspot (Pset_ID, Hotspot_ID, Hotspot_Tool_Name, Hotspot_Size) VALUES (1, 1, 'Default', '40');" &
         "INSERT INTO Barcode_Rule VALUES (1, '0', 0, 'Part', '10', '', 1, 4, 'ABCD', 1);" &
-        "INSERT INTO Job VALUES (1, 'Trial Job', 0, 2, '1#Part', '', '', 0, '', '', '', '', '', 0, '');" &
+        "INSERT INTO Job VALUES (1, 'Trial Job', '', 2, 0, '1#Part', '', '', 0, '', '', '', '', '', 0, '');" &
         "INSERT INTO Step VALUES (1, 1, 'Tighten', '', 'Tighten the M6 bolt', 1, '0', '0', 0, '', '');" &
         "INSERT INTO Step VALUES (1, 2, 'Confirm', '', 'Confirm the part', 2, '0', '0', 0, '', '');"
 
