@@ -35,6 +35,8 @@ Partial Public Class Main_Settings
         ' Device_Number above is taken from the row count before the new row is added, so a table
         ' holding 3 devices gives the new one number 4.
         Device_Sequence = Add_Hardware_Type_ComboBoxEdit.SelectedIndex
+        ' An empty name is refused like a missing type: nothing is written and the panel stays open.
+        If Add_Hardware_Name_TextEdit.Text.Trim = "" Then Exit Sub
 
         ' The twelve branches repeat the same checks and steps. A change to the flow has to be
         ' made in each of them, or the types will behave differently.
@@ -560,5 +562,6 @@ Partial Public Class Main_Settings
                 ' message is shown, nothing is written, and the panel stays open.
                 Exit Sub
         End Select
+        Add_Hardware_BarButtonItem.Enabled = True
     End Sub
 End Class

@@ -18,6 +18,7 @@ Partial Public Class Main_Settings
     Private Sub Add_Hardware_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_Hardware_Cancel_SimpleButton.Click
         Add_Hardware_PanelControl.Hide()
         Hardware_GridControl.Enabled = True
+        Add_Hardware_BarButtonItem.Enabled = True
     End Sub
 
     ''' <summary>

@@ -94,6 +94,7 @@ Partial Public Class Main_Settings
 
         ' Confirm and Cancel end the same way: the menu lock is reapplied and the type combo is
         ' enabled again.
+        Add_Pset_FlyoutPanel.HidePopup()
         Set_Form_Main_ModeSelector_Menu_Lock(Me)
         Add_Pset_Type_ComboBoxEdit.Enabled = True
 
@@ -101,6 +102,7 @@ Partial Public Class Main_Settings
 
     Private Sub Add_Pset_Cancel_SimpleButton_Click(sender As System.Object, e As System.EventArgs) Handles Add_Pset_Cancel_SimpleButton.Click
 
+        Add_Pset_FlyoutPanel.HidePopup()
         Set_Form_Main_ModeSelector_Menu_Lock(Me)
         Add_Pset_Type_ComboBoxEdit.Enabled = True
 

@@ -136,7 +136,7 @@ Partial Public Class Main_Settings
 
         'If the display data is Pset Status, set the name into readable format
         'to increase user readability (instead of showing only integer value).
-        If e.Column Is DirectCast(sender, ColumnView).Columns(4) Then
+        If DirectCast(sender, ColumnView).Columns.Count > 4 AndAlso e.Column Is DirectCast(sender, ColumnView).Columns(4) Then
 
             'Variable for Pset Status.
             Dim PsetStatus As Integer = CType(e.Value, Integer)

@@ -82,6 +82,7 @@ Partial Public Class Main_Settings
                 'Add Step Data to the DataTable
                 Add_Step_Data_Transfer(param_Job_ID, Insert_ID, param_Step_Type_Code, param_Name, param_Description, param_Mandatory, param_Settings,
                                        param_Sequence_Instruction, param_Absolute_Sequence, param_Sequence_Next_Step, param_Sequence_Next_Step_Fail)
+                Job_Step_Count_Change(param_Job_ID, True)
 
                 'Recreate the Job TreeList
                 Job_Single_Data_Transfer(param_Job_ID, "Navigation_Steps", CStr(Insert_Page_Incrementer))
@@ -141,6 +142,7 @@ Partial Public Class Main_Settings
                 'Add Step Data to the DataTable
                 Add_Step_Data_Transfer(param_Job_ID, Insert_ID, param_Step_Type_Code, param_Name, param_Description, param_Mandatory, param_Settings,
                                        param_Sequence_Instruction, param_Absolute_Sequence, param_Sequence_Next_Step, param_Sequence_Next_Step_Fail)
+                Job_Step_Count_Change(param_Job_ID, True)
 
                 'Recreate the Job TreeList
                 Job_Single_Data_Transfer(param_Job_ID, "Navigation_Steps", CStr(Insert_Page_Incrementer))

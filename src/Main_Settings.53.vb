@@ -10,8 +10,13 @@ Partial Public Class Main_Settings
 
     Private Sub Step_Choose_ButtonEdit_Click(sender As Object, e As EventArgs) Handles Step_Choose_ButtonEdit.Click
         Dim Editor As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
-        ' The popup opens first and the preset is then pre-checked from the editor text, so the
-        ' list is already populated and visible when the item is chosen.
+        ' The list holds the Psets as "ID.Name" with the Pset ID as value and tag, as the step
+        ' reads them back. The popup opens first and the preset is then pre-checked from the
+        ' editor text, so the list is already populated and visible when the item is chosen.
+        Pset_List_Select_CheckedListBoxControl.Items.Clear()
+        For Each Pset_Row As DataRow In Settings_Pset_DataTable.Rows
+            Pset_List_Select_CheckedListBoxControl.Items.Add(New DevExpress.XtraEditors.Controls.CheckedListBoxItem(Pset_Row("Pset_ID"), Pset_Row("Pset_ID").ToString & "." & Pset_Row("Pset_Name").ToString) With {.Tag = Pset_Row("Pset_ID")})
+        Next
         Pset_List_Select_FlyoutPanel.ShowPopup()
 
         Try
@@ -104,8 +109,8 @@ Partial Public Class Main_Settings
             Dim varSelectStep As DevExpress.XtraEditors.Controls.CheckedListBoxItem
 
             'StepSevArray
-            varProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("Index").ToString())
-            varStepIndex = CInt(varLatestRowNode.GetValue("Index").ToString())
+            varProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("ID").ToString())
+            varStepIndex = CInt(varLatestRowNode.GetValue("ID").ToString())
 
             varStepSecArray = Read_Step_Data_From_DT(Settings_Step_DataTable, varProfileIndex, varStepIndex)
 
@@ -133,6 +138,7 @@ Partial Public Class Main_Settings
 
         RibbonControl.Visible = True
         RibbonControl.Visible = True
+        varSelectTreeListView.Enabled = True
     End Sub
 
     Private Sub Step_Work_Time_TimeSpanEdit_Leave(sender As Object, e As EventArgs) Handles Step_Work_Time_TimeSpanEdit.Leave
@@ -151,8 +157,8 @@ Partial Public Class Main_Settings
             ' Only steps whose node Tag equals the marker save edits from these fields. The Tag
             ' must not be Nothing.
             If (varLatestRowName = "AT_备用20*20AT") Then
-                varLatestRowIndex = CInt(varLatestRowNode.ParentNode.GetValue("Index").ToString())
-                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("Index").ToString())
+                varLatestRowIndex = CInt(varLatestRowNode.ParentNode.GetValue("ID").ToString())
+                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("ID").ToString())
 
 
                 ' Work time and over-time action share one key as "time,index", for example
@@ -176,8 +182,8 @@ Partial Public Class Main_Settings
             Dim varLatestStepProfileIndex As Integer
 
             If (varLatestRowName = "AT_备用20*20AT") Then
-                varLatestStepProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("Index").ToString())
-                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("Index").ToString())
+                varLatestStepProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("ID").ToString())
+                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("ID").ToString())
 
                 Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "Step_Work_Time",
                                           Step_Work_Time_TimeSpanEdit.EditValue.ToString & "," & varComboBoxEdit.SelectedIndex.ToString)
@@ -197,8 +203,8 @@ Partial Public Class Main_Settings
             Dim varLatestStepProfileIndex As Integer
 
             If (varLatestRowName = "AT_备用20*20AT") Then
-                varLatestStepProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("Index").ToString())
-                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("Index").ToString())
+                varLatestStepProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("ID").ToString())
+                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("ID").ToString())
 
                 ' The finish delay is stored as TimeSpan text alone. EditValue must not be
                 ' Nothing.
@@ -219,8 +225,8 @@ Partial Public Class Main_Settings
             Dim varLatestStepProfileIndex As Integer
 
             If (varLatestRowName = "AT_备用20*20AT") Then
-                varLatestStepProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("Index").ToString())
-                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("Index").ToString())
+                varLatestStepProfileIndex = CInt(varLatestRowNode.ParentNode.GetValue("ID").ToString())
+                varLatestRowStepIndex = CInt(varLatestRowNode.GetValue("ID").ToString())
 
                 ' The signal is stored as the combo index, or -1 when nothing is selected.
                 Step_Single_Data_Transfer(varLatestStepProfileIndex, varLatestRowStepIndex, "Step_Data_Export_Signal", varComboBoxEdit.SelectedIndex.ToString())

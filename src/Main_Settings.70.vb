@@ -155,7 +155,8 @@ Partial Public Class Main_Settings
     Private Sub RibbonControl_EnabledChanged(sender As Object, e As EventArgs) Handles RibbonControl.EnabledChanged
         If RibbonControl.Enabled Then
             RibbonControl.Enabled = True
-        Else
+        ElseIf Me.Enabled Then
+            ' A modal dialog disables the whole window under Mono; the ribbon follows the window back.
 
             RibbonControl.Enabled = False
 

@@ -1664,6 +1664,8 @@ Partial Class Main_Settings
         Me.Add_Hardware_Root.TextVisible = False
         ' The device types in the order of the Add_Hardware_Confirm cases (0 tool ... 11 audio).
         Me.Add_Hardware_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"Tool", "Barcode Scanner", "Card Reader", "IO Box", "Protocol Module", "位置模组", "Tower Light", "Measure Module", "Socket Tray", "ASD", "Vision", "播放器"})
+        ' The Pset types in the order of Pset_Type (0 tightening ... 6 vision).
+        Me.Add_Pset_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"Tightening", "Confirm", "Data Input", "Data Output", "IO", "Pick To Light", "Vision"})
         Me.Add_Hardware_LayoutControl.Controls.Add(Me.Add_Hardware_Type_ComboBoxEdit)
         Me.Add_Hardware_Type_ComboBoxEdit_LayoutControlItem.Control = Me.Add_Hardware_Type_ComboBoxEdit
         Me.Add_Hardware_Type_ComboBoxEdit_LayoutControlItem.Name = "Add_Hardware_Type_ComboBoxEdit_LayoutControlItem"
@@ -2273,9 +2275,14 @@ Partial Class Main_Settings
         Me.Station_Log_Path_ButtonEdit.Properties.Buttons.Clear()
         Me.Station_Log_Path_ButtonEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 1})
         Me.Station_Log_Path_ButtonEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Glyph) With {.Tag = 2})
+        Me.Station_Start_Select_Device_ComboBoxEdit.Properties.Buttons.Clear()
+        Me.Station_Start_Select_Device_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
+        Me.Station_Start_Select_Device_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})
         Me.Station_Start_Select_Mode_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Station_Start_Select_Mode_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Station_Start_Select_Mode_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})
+        ' The start modes by the index the station row stores (1 part barcode, 4 route, 5 multi barcode).
+        Me.Station_Start_Select_Mode_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6"})
         Me.Station_Login_Mode_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Station_Login_Mode_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Station_Login_Mode_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})

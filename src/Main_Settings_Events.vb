@@ -185,6 +185,7 @@ Partial Public Class Main_Settings
         Add_Pset_ID_ComboBoxEdit.SelectedIndex = 0
         Add_Pset_FlyoutPanel.BringToFront()
         Add_Pset_FlyoutPanel.ShowPopup(False)
+        Set_Form_Main_ModeSelector_Menu_Lock(Me)
     End Sub
     Private Sub Add_Pset_ID_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Add_Pset_ID_ComboBoxEdit.SelectedIndexChanged
         ' The default name is the localized pset prefix followed by the chosen ID, for example ID

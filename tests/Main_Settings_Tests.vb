@@ -78,7 +78,7 @@ Public Class Main_Settings_Tests
             Next
             Assert.Equal(1, Save(Form))
         End Using
-        Assert.Equal({"1|Job_A|2"}, Rows("SELECT Job_ID, Job_Name, Navigation_Steps FROM Job"))
+        Assert.Equal({"1|Job_A|2|2"}, Rows("SELECT Job_ID, Job_Name, Navigation_Steps, Job_Step_Count FROM Job"))
         Assert.Equal({"1|1", "1|2"}, Rows("SELECT Job_ID, Step_ID FROM Step ORDER BY Step_ID"))
         Assert.True(File.Exists(Settings_Folder & "Job.ini"))
 
