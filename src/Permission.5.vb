@@ -107,7 +107,8 @@ Partial Public Class Permission
     End Function
 
     Private Sub Permission_User_Name_TextEdit_Enter(sender As Object, e As EventArgs) Handles Permission_User_Name_ComboBoxEdit.Enter
-        Dim Text_Edit_Control As DevExpress.XtraEditors.TextEdit
+        ' The handler serves the name box, a ComboBoxEdit (a TextEdit in the library, not in the stand-in).
+        Dim Text_Edit_Control As DevExpress.XtraEditors.ComboBoxEdit
         Text_Edit_Control = sender
         Dim Compare_Result As Boolean
         Compare_Result = Text_Edit_Control.Text = rm.GetString(My.Resources.S_Only_Numeric_On_Card_No, CultureInfo)
@@ -118,7 +119,8 @@ Partial Public Class Permission
         Text_Edit_Control.BackColor = Color.White
     End Sub
     Private Sub Permission_User_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Permission_User_Name_ComboBoxEdit.Leave
-        Dim Text_Edit_Control As DevExpress.XtraEditors.TextEdit
+        ' The handler serves the name box, a ComboBoxEdit (a TextEdit in the library, not in the stand-in).
+        Dim Text_Edit_Control As DevExpress.XtraEditors.ComboBoxEdit
         Text_Edit_Control = sender
         Dim Compare_Result As Boolean
         Compare_Result = Trim(Text_Edit_Control.Text) = ""
