@@ -17,28 +17,29 @@ Partial Public Class Main_Settings
         '----- 조회 테이블 필드명 Setting: the Job table of Settings.db (docs/DATA_LAYOUT.md 2.9)
         Job_DataTable.Columns.Add("Job_ID", GetType(Short))
         Job_DataTable.Columns.Add("Job_Name", GetType(String))
-        Job_DataTable.Columns.Add("Job_Cycle_Mode", GetType(Short))
+        Job_DataTable.Columns.Add("Job_Description", GetType(String))
         Job_DataTable.Columns.Add("Job_Step_Count", GetType(Short))
+        Job_DataTable.Columns.Add("Job_Cycle_Mode", GetType(Short))
         Job_DataTable.Columns.Add("Job_Barcode_Selection", GetType(String))
         Job_DataTable.Columns.Add("Job_Type", GetType(String))
         Job_DataTable.Columns.Add("Job_Signal_Device", GetType(String))
         Job_DataTable.Columns.Add("Job_Step_Mode", GetType(Short))
-        Job_DataTable.Columns.Add("Job_Excel_Output", GetType(String))
+        Job_DataTable.Columns.Add("Navigation_Steps", GetType(String))
+        Job_DataTable.Columns.Add("Job_Initial_Video", GetType(String))
         Job_DataTable.Columns.Add("Job_OK_Picture", GetType(String))
         Job_DataTable.Columns.Add("Job_NG_Picture", GetType(String))
-        Job_DataTable.Columns.Add("Job_Initial_Video", GetType(String))
         Job_DataTable.Columns.Add("Job_External_Abort_Properties", GetType(String))
         Job_DataTable.Columns.Add("Job_Data_Reserve", GetType(Short))
-        Job_DataTable.Columns.Add("Navigation_Steps", GetType(String))
+        Job_DataTable.Columns.Add("Job_Excel_Output", GetType(String))
 
     End Sub
 
     ''' <summary>
     ''' The Job column of each place in the window's job record (the argument order of
     ''' Add_Job_Data_Transfer and Job_Data_Transfer, the array Read_Job_Data_From_DT returns).
-    ''' The description (2) and the signal settings text (9) have no column and are not kept.
+    ''' The signal settings text (9) has no column and is not kept.
     ''' </summary>
-    Private Shared ReadOnly Job_Record_Columns() As String = {"Job_ID", "Job_Name", "", "Job_Step_Count", "Job_Cycle_Mode", "Job_Barcode_Selection", "Job_Type", "Job_Signal_Device",
+    Private Shared ReadOnly Job_Record_Columns() As String = {"Job_ID", "Job_Name", "Job_Description", "Job_Step_Count", "Job_Cycle_Mode", "Job_Barcode_Selection", "Job_Type", "Job_Signal_Device",
                                                               "Job_Step_Mode", "", "Job_Initial_Video", "Job_OK_Picture", "Job_NG_Picture", "Job_External_Abort_Properties", "Job_Data_Reserve", "Job_Excel_Output"}
 
     ''' <summary>Writes a job record into a row, each value into its column of Job_Record_Columns.</summary>
