@@ -31,7 +31,7 @@ Partial Class Barcode_Overview_Settings
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         Barcode_After_DataTable = Barcode_DataTable
-        For i As Integer = 0 To Barcode_DataTable.Rows.Count - 1
+        For i As Integer = 0 To If(Barcode_DataTable.Columns.Contains("new"), Barcode_DataTable.Rows.Count - 1, -1)
             ' CInt on ToString throws if the cell is DBNull, because it becomes "", so every row
             ' needs a numeric "new" value.
             If CInt(Barcode_DataTable.Rows(i)("new").ToString()) = 0 Then

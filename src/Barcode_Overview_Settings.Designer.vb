@@ -56,6 +56,7 @@ Partial Class Barcode_Overview_Settings
         layoutControl.AllowCustomization = False
         layoutControl.Controls.Add(Barcode_GridControl)
         resources.ApplyResources(layoutControl, "layoutControl")
+        layoutControl.Dock = System.Windows.Forms.DockStyle.Fill
         layoutControl.Name = "layoutControl"
         layoutControl.Root = layoutControlGroup
         ' 
@@ -455,6 +456,7 @@ Partial Class Barcode_Overview_Settings
             New DevExpress.XtraBars.Docking2010.WindowsUIButton(resources.GetString("windowsUIButtonPanel.Buttons78"), CType(resources.GetObject("windowsUIButtonPanel.Buttons79"), Boolean), WindowsUIButtonImageOptions7, CType(resources.GetObject("windowsUIButtonPanel.Buttons80"), DevExpress.XtraBars.Docking2010.ButtonStyle), resources.GetString("windowsUIButtonPanel.Buttons81"), CType(resources.GetObject("windowsUIButtonPanel.Buttons82"), Integer), CType(resources.GetObject("windowsUIButtonPanel.Buttons83"), Boolean), CType(resources.GetObject("windowsUIButtonPanel.Buttons84"), DevExpress.Utils.SuperToolTip), CType(resources.GetObject("windowsUIButtonPanel.Buttons85"), Boolean), CType(resources.GetObject("windowsUIButtonPanel.Buttons86"), Boolean), CType(resources.GetObject("windowsUIButtonPanel.Buttons87"), Boolean), resources.GetObject("windowsUIButtonPanel.Buttons88"), CType(resources.GetObject("windowsUIButtonPanel.Buttons89"), Integer), CType(resources.GetObject("windowsUIButtonPanel.Buttons90"), Boolean)),
             New DevExpress.XtraBars.Docking2010.WindowsUIButton(resources.GetString("windowsUIButtonPanel.Buttons91"), CType(resources.GetObject("windowsUIButtonPanel.Buttons92"), Boolean), WindowsUIButtonImageOptions8, CType(resources.GetObject("windowsUIButtonPanel.Buttons93"), DevExpress.XtraBars.Docking2010.ButtonStyle), resources.GetString("windowsUIButtonPanel.Buttons94"), CType(resources.GetObject("windowsUIButtonPanel.Buttons95"), Integer), CType(resources.GetObject("windowsUIButtonPanel.Buttons96"), Boolean), CType(resources.GetObject("windowsUIButtonPanel.Buttons97"), DevExpress.Utils.SuperToolTip), CType(resources.GetObject("windowsUIButtonPanel.Buttons98"), Boolean), CType(resources.GetObject("windowsUIButtonPanel.Buttons99"), Boolean), CType(resources.GetObject("windowsUIButtonPanel.Buttons100"), Boolean), resources.GetString("windowsUIButtonPanel.Buttons101"), CType(resources.GetObject("windowsUIButtonPanel.Buttons102"), Integer), CType(resources.GetObject("windowsUIButtonPanel.Buttons103"), Boolean))})
         resources.ApplyResources(windowsUIButtonPanel, "windowsUIButtonPanel")
+        windowsUIButtonPanel.Dock = System.Windows.Forms.DockStyle.Bottom : windowsUIButtonPanel.Height = 80
         windowsUIButtonPanel.EnableImageTransparency = True
         windowsUIButtonPanel.ForeColor = Color.White
         windowsUIButtonPanel.Name = "windowsUIButtonPanel"
@@ -465,6 +467,7 @@ Partial Class Barcode_Overview_Settings
         Appearance.BackColor = Color.White
         Appearance.Options.UseBackColor = True
         resources.ApplyResources(Me, "$this")
+        ClientSize = New System.Drawing.Size(1121, 865)
         AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         ControlBox = False
         Controls.Add(layoutControl)

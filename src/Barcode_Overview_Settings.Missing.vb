@@ -65,11 +65,13 @@ Partial Class Barcode_Overview_Settings
         Next
         If Table.Columns.Count > 0 Then
             Dim Next_ID As Integer = 1
+            ' The rule's own ID column (a table read from Settings.db has RowID first).
+            Dim ID_Column As DataColumn = If(Table.Columns.Contains("ID"), Table.Columns("ID"), Table.Columns(0))
             For Each Existing As DataRow In Table.Rows
                 Dim Value As Integer
-                If Integer.TryParse(Existing(0).ToString, Value) AndAlso Value >= Next_ID Then Next_ID = Value + 1
+                If Integer.TryParse(Existing(ID_Column).ToString, Value) AndAlso Value >= Next_ID Then Next_ID = Value + 1
             Next
-            Row(0) = Convert.ChangeType(Next_ID, Table.Columns(0).DataType)
+            Row(ID_Column) = Convert.ChangeType(Next_ID, ID_Column.DataType)
         End If
         If Table.Columns.Contains("new") Then Row("new") = Convert.ChangeType(1, Table.Columns("new").DataType)
         If Table.Columns.Contains("Barcode_Name") Then Row("Barcode_Name") = rm.GetString("Neuer_Barcode_Type")

@@ -55,7 +55,7 @@ Partial Public Class Main_Settings
 
     End Sub
     ''' <summary>
-    ''' Each entry joins column 0 and the trimmed column 1 with a space, e.g. "3" and " QR " give "3
+    ''' Each entry joins the rule's ID and trimmed Name with a space, e.g. "3" and " QR " give "3
     ''' QR".
     ''' </summary>
     Private Function Read_Barcode_Name(table As DataTable) As String()
@@ -69,8 +69,8 @@ Partial Public Class Main_Settings
                 Last_index = row.Length - 1
                 For i = 0 To Last_index
 
-                    Data_Column(i) = row(i).ItemArray(0).ToString & " " & _
-                        row(i).Item(1).ToString.Trim
+                    Data_Column(i) = row(i).Item("ID").ToString & " " & _
+                        row(i).Item("Name").ToString.Trim
                 Next
             Else
                 ReDim Data_Column(0)

@@ -93,7 +93,7 @@ Partial Public Class Main_Settings
                     Settings_Step_Values(4) = Step_Description_TextEdit.Text
                     ' Only the text before the first "." is kept, and only when there is at least
                     ' one ".". For example, "3.Start" gives "3", while "3" alone gives "0".
-                    Dim Settings_Step_Signal_Values() As String = Step_Signals_TextEdit.Text.Split("."c)
+                    Dim Settings_Step_Signal_Values() As String = Step_Choose_ButtonEdit.Text.Split("."c)
                     If (Settings_Step_Signal_Values.Length >= 2) Then
                         Settings_Step_Values(5) = Settings_Step_Signal_Values(0)
                     Else

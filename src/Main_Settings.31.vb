@@ -375,15 +375,10 @@ Partial Public Class Main_Settings
                 'Step Choose
                 Step_Index = CInt(Step_Value(5))
                 Step_Name = ""
-                ' The stored value is matched against the list items' Tag values, not their
-                ' positions. With no match the button text stays empty. A Tag that CInt cannot
-                ' convert throws.
-                P1 = Step_Choose_ListBoxControl.Items.Count - 1
-                For P0 = 0 To P1
-                    If CInt(CType(Step_Choose_ListBoxControl.Items(P0), ListBoxItem).Tag) = Step_Index Then
-                        Step_Name = Step_Choose_ListBoxControl.GetItemText(P0)
-                        Exit For
-                    End If
+                ' The stored Pset ID is shown as "ID.Name", as the Pset list offers it. With no
+                ' such Pset the button text stays empty.
+                For Each Pset_Row As DataRow In Settings_Pset_DataTable.Select("Pset_ID = " & Step_Index.ToString)
+                    Step_Name = Pset_Row("Pset_ID").ToString & "." & Pset_Row("Pset_Name").ToString
                 Next
                 Step_Choose_ButtonEdit.Text = Step_Name
 

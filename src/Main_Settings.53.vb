@@ -123,7 +123,7 @@ Partial Public Class Main_Settings
             Else
                 varPsetNameEdit.Text = varSelectStep.Description
 
-                Step_Name_TextEdit.Text = varSelectStep.Value.ToString
+                Step_Name_TextEdit.Text = CStr(Step_Choose_ButtonEdit.Text).Trim
 
                 ' Both the stored step name and the tree's Name cell take the trimmed Description
                 ' just placed in the button edit, not the Value.

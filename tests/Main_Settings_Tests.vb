@@ -132,4 +132,22 @@ Public Class Main_Settings_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub A_Barcode_Rule_Added_In_The_Job_Barcode_Window_Is_Saved()
+        Using Form = Open_Settings()
+            ' As Job_Barcode_Settings_SimpleButton_Click opens it, with the window's rule table.
+            Using Dialog As New TELVIRIX.Barcode_Overview_Settings(CType(Member(Form, "Settings_Barcode_DataTable"), DataTable))
+                Dialog.Show()
+                Dim Panel = CType(Member(Dialog, "windowsUIButtonPanel"), DevExpress.XtraBars.Docking2010.WindowsUIButtonPanel)
+                Assert.True(Panel.Height > 0 AndAlso Dialog.ClientSize.Height > Panel.Height)
+                Call_Member(Dialog, "windowsUIButtonPanel_ButtonClick", Panel, New DevExpress.XtraBars.Docking2010.ButtonEventArgs(Panel.Buttons(0)))
+                Dialog.Barcode_After_DataTable.Rows(0)("Name") = "QR"
+                GetType(TELVIRIX.Main_Settings).GetField("Settings_Barcode_DataTable", Flags).SetValue(Form, Dialog.Barcode_After_DataTable)
+            End Using
+            Assert.Equal({"1 QR"}, CType(Call_Member(Form, "Read_Barcode_Name", Member(Form, "Settings_Barcode_DataTable")), String()))
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"1|QR"}, Rows("SELECT ID, Name FROM Barcode_Rule"))
+    End Sub
+
 End Class
