@@ -18,12 +18,12 @@ Partial Public Class Barcode_Overview_Settings
         ' column sets the length rule (index 2) and which sets the mode (index 4).
         If intFocusedColumn = 2 Then
 
-            ' BARCODE_LENGTH holds the stored barcode text. BarCodeLength below holds the allowed
-            ' length for it.
-            Dim strLastCellValue As String = Barcode_GridView.GetRowCellValue(intFocusedRow, "BARCODE_LENGTH").ToString()
+            ' Character holds the rule's barcode text, Length the allowed length for it
+            ' (Barcode_Rule, docs/DATA_LAYOUT.md 2.8).
+            Dim strLastCellValue As String = Barcode_GridView.GetRowCellValue(intFocusedRow, "Character").ToString()
             Dim intLastCellLength As Integer = Len(strLastCellValue)
 
-            Dim intBarcodeMaxLength As Integer = CInt(Barcode_GridView.GetRowCellValue(intFocusedRow, "BarCodeLength"))
+            Dim intBarcodeMaxLength As Integer = CInt(Val(Barcode_GridView.GetRowCellValue(intFocusedRow, "Length")))
 
             ' RepositoryItemTextEdit1 is one editor shared by every row, so this limit applies to
             ' all cells using it until another row sets its own. A length of zero or less makes
@@ -43,12 +43,12 @@ Partial Public Class Barcode_Overview_Settings
                     strLastCellValue = strLastCellValue & "0"
                 Next
 
-                ' The table row is found by BARCODE_ID = row handle + 1. This expects the IDs to
+                ' The table row is found by ID = row handle + 1. This expects the IDs to
                 ' run 1, 2, 3… in the grid's display order. If no row or several rows match,
                 ' nothing is written.
-                Dim row = Barcode_After_DataTable.Select("BARCODE_ID = " & (intFocusedRow + 1).ToString())
+                Dim row = Barcode_After_DataTable.Select("ID = " & (intFocusedRow + 1).ToString())
                 If row.Length = 1 Then
-                    row(0)("BARCODE_LENGTH") = strLastCellValue
+                    row(0)("Character") = strLastCellValue
                 End If
             End If
 
@@ -57,9 +57,9 @@ Partial Public Class Barcode_Overview_Settings
             If intBarcodeMaxLength < intLastCellLength Then
                 strLastCellValue = Strings.Left(strLastCellValue, intBarcodeMaxLength)
 
-                Dim rowCut = Barcode_After_DataTable.Select("BARCODE_ID = " & (intFocusedRow + 1).ToString())
+                Dim rowCut = Barcode_After_DataTable.Select("ID = " & (intFocusedRow + 1).ToString())
                 If rowCut.Length = 1 Then
-                    rowCut(0)("BARCODE_LENGTH") = strLastCellValue
+                    rowCut(0)("Character") = strLastCellValue
                 End If
             End If
 
@@ -139,7 +139,7 @@ Partial Public Class Barcode_Overview_Settings
         Dim intFocusedRow = e.FocusedRowHandle
 
         ' This read happens before the check for a negative row handle below.
-        intRowFocusIndexCell = CInt(Barcode_GridView.GetRowCellValue(intFocusedRow, "BarCodeLength"))
+        intRowFocusIndexCell = CInt(Val(Barcode_GridView.GetRowCellValue(intFocusedRow, "Length")))
 
         blnValidIndex = (intRowFocusIndexCell > 0)
 

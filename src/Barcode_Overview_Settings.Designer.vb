@@ -172,7 +172,8 @@ Partial Class Barcode_Overview_Settings
         Barcode_Rule_GridColumn.AppearanceHeader.TextOptions.VAlignment = DevExpress.Utils.VertAlignment.Center
         resources.ApplyResources(Barcode_Rule_GridColumn, "Barcode_Rule_GridColumn")
         Barcode_Rule_GridColumn.ColumnEdit = RepositoryItemTextEdit1
-        Barcode_Rule_GridColumn.FieldName = "rule"
+        ' The rule text is the template the runtime's barcode search compares (Barcode_Rule.Character).
+        Barcode_Rule_GridColumn.FieldName = "Character"
         Barcode_Rule_GridColumn.Name = "Barcode_Rule_GridColumn"
         ' 
         ' RepositoryItemTextEdit1

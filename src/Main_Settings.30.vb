@@ -40,36 +40,36 @@ Partial Public Class Main_Settings
                     Settings_Job_Values(4) = Job_Cycle_Mode_ComboBoxEdit.SelectedIndex.ToString
 
                     Dim Settings_Barcode_Count_Value As String = Settings_Job_Barcode_Scan_Count
-                    Dim Settings_Identification_Value As String = Settings_Job_Identification_Code & "," & Settings_Job_Identification_Code_Store
+                    Dim Settings_Identification_Value As String = Settings_Job_Identification_Code & "#" & Settings_Job_Identification_Code_Store
                     Dim Settings_Barcode_Selection_Value As String = ""
                     ' Each selection is joined with the entry at the same index in the Store and
                     ' Desc arrays, so those arrays must be at least as long. Only the last triple
                     ' has no trailing ";". With no selections, this part is "".
                     For i As Integer = 0 To Settings_Job_Barcode_Selection.Length - 1
                         If (i = Settings_Job_Barcode_Selection.Length - 1) Then
-                            Settings_Barcode_Selection_Value = Settings_Barcode_Selection_Value & Settings_Job_Barcode_Selection(i) & "," & Settings_Job_Barcode_Selection_Store(i) & "," & Settings_Job_Barcode_Selection_Desc(i)
+                            Settings_Barcode_Selection_Value = Settings_Barcode_Selection_Value & Settings_Job_Barcode_Selection(i) & "#" & Settings_Job_Barcode_Selection_Store(i) & "#" & Settings_Job_Barcode_Selection_Desc(i)
                         Else
-                            Settings_Barcode_Selection_Value = Settings_Barcode_Selection_Value & Settings_Job_Barcode_Selection(i) & "," & Settings_Job_Barcode_Selection_Store(i) & "," & Settings_Job_Barcode_Selection_Desc(i) & ";"
+                            Settings_Barcode_Selection_Value = Settings_Barcode_Selection_Value & Settings_Job_Barcode_Selection(i) & "#" & Settings_Job_Barcode_Selection_Store(i) & "#" & Settings_Job_Barcode_Selection_Desc(i) & ";"
                         End If
                     Next
-                    ' Layout is count;code,store;selection,store,desc;... For example, count "2",
-                    ' code "X", store "Y" and two selections A/1/x and B/2/y give
-                    ' "2;X,Y;A,1,x;B,2,y".
+                    ' Layout is count;code#store;selection#store#desc;... as the runtime's job search
+                    ' and job start read it. For example, count "2", code "1", store "0" and two
+                    ' selections A/1/x and B/2/y give "2;1#0;A#1#x;B#2#y".
                     Dim Settings_Barcode_Value As String = Settings_Barcode_Count_Value & ";" & Settings_Identification_Value & ";" & Settings_Barcode_Selection_Value
 
                     Settings_Job_Values(5) = Settings_Barcode_Value
-                    ' Stored as "typeIndex.endBarcode". For example, index 1 and end barcode "E"
-                    ' give "1.E".
-                    Settings_Job_Values(6) = Job_Type_ComboBoxEdit.SelectedIndex.ToString & "." & Settings_Job_End_Barcode
+                    ' Stored as "typeIndex,endBarcode", as the display and the runtime split it. For
+                    ' example, index 1 and end barcode "E" give "1,E".
+                    Settings_Job_Values(6) = Job_Type_ComboBoxEdit.SelectedIndex.ToString & "," & Settings_Job_End_Barcode
                     Settings_Job_Values(7) = Job_Signal_Device_ComboBoxEdit.Text
                     Settings_Job_Values(8) = Job_Step_Start_ComboBoxEdit.SelectedIndex.ToString
                     Settings_Job_Values(9) = Settings_Job_Signal_Settings_Properties
                     Settings_Job_Values(10) = Settings_Job_Initial_Video
                     Settings_Job_Values(11) = Settings_Job_OK_Picture
                     Settings_Job_Values(12) = Settings_Job_NG_Picture
-                    Settings_Job_Values(13) = Job_External_Abort_ComboBoxEdit.SelectedIndex.ToString & "." & Settings_Job_External_Abort_Properties
+                    Settings_Job_Values(13) = Job_External_Abort_ComboBoxEdit.SelectedIndex.ToString & "," & Settings_Job_External_Abort_Properties
                     Settings_Job_Values(14) = Settings_Job_Data_Reserve.ToString
-                    Settings_Job_Values(15) = Job_Excel_Ouput_ComboBoxEdit.SelectedIndex.ToString & "." & Settings_Job_Excel_Output_Path
+                    Settings_Job_Values(15) = Job_Excel_Ouput_ComboBoxEdit.SelectedIndex.ToString & "," & Settings_Job_Excel_Output_Path
                 End If
 
                 Job_Data_Transfer(Settings_Job_Values(0), Settings_Job_Values(1), Settings_Job_Values(2), Settings_Job_Values(3), Settings_Job_Values(4), Settings_Job_Values(5), Settings_Job_Values(6), Settings_Job_Values(7), Settings_Job_Values(8), Settings_Job_Values(9), Settings_Job_Values(10), Settings_Job_Values(11), Settings_Job_Values(12), Settings_Job_Values(13), Settings_Job_Values(14), Settings_Job_Values(15))
@@ -90,7 +90,7 @@ Partial Public Class Main_Settings
                     ' Index 3 is copied from the stored step, not from an editor, so it passes
                     ' through unchanged.
                     Settings_Step_Values(3) = Settings_Step_Array(3)
-                    Settings_Step_Values(4) = Step_Description_TextEdit.Text
+                    Settings_Step_Values(4) = Step_Screen_Message_MemoEdit.Text
                     ' Only the text before the first "." is kept, and only when there is at least
                     ' one ".". For example, "3.Start" gives "3", while "3" alone gives "0".
                     Dim Settings_Step_Signal_Values() As String = Step_Choose_ButtonEdit.Text.Split("."c)
@@ -99,12 +99,12 @@ Partial Public Class Main_Settings
                     Else
                         Settings_Step_Values(5) = 0
                     End If
-                    ' Work time and mode index are joined with ".". For example, 1 minute 30
-                    ' seconds with index 2 gives "00:01:30.2". A TimeSpan with days or fractions
-                    ' already contains dots of its own.
-                    Settings_Step_Values(6) = Step_Work_Time_TimeSpanEdit.TimeSpan.ToString & "." & Step_Work_Time_ComboBoxEdit.SelectedIndex.ToString
-                    Settings_Step_Values(7) = Step_Warning_Time_TimeSpanEdit.TimeSpan.ToString
-                    Settings_Step_Values(8) = Step_Warning_ComboBoxEdit.SelectedIndex.ToString
+                    ' Work time and over-time action are joined with ",", as the single-field Leave
+                    ' handlers write them. For example, 1 minute 30 seconds with action 2 gives
+                    ' "00:01:30,2".
+                    Settings_Step_Values(6) = Step_Work_Time_TimeSpanEdit.EditValue.ToString & "," & Step_Over_Time_Action_ComboBoxEdit.SelectedIndex.ToString
+                    Settings_Step_Values(7) = Step_Finish_Delay_TimeSpinEdit.EditValue.ToString
+                    Settings_Step_Values(8) = Step_Data_Export_Signal_ComboBoxEdit.SelectedIndex.ToString
                     Settings_Step_Values(9) = Settings_Step_Start_Signal
                     Settings_Step_Values(10) = Settings_Step_Audio
                 End If

@@ -382,25 +382,25 @@ Partial Public Class Main_Settings
                 Next
                 Step_Choose_ButtonEdit.Text = Step_Name
 
-                'Step Start Delay
+                'Step Work Time
                 D_T_Value_Split = Step_Value(6).Split(","c)
-                ' Start delay is "time" or "time,unit index"; a bare time uses unit 0. Split
-                ' always returns at least one part, and with three or more parts both controls
-                ' are left unchanged.
+                ' Work time is "time" or "time,over-time action", as the work time Leave handlers
+                ' write it; a bare time uses action 0. Split always returns at least one part, and
+                ' with three or more parts both controls are left unchanged.
                 Select Case D_T_Value_Split.Length
                     Case 1
-                        Step_Start_Delay_TimeSpinEdit.EditValue = D_T_Value_Split(0)
-                        Step_Start_Delay_ComboBoxEdit.SelectedIndex = 0
+                        Step_Work_Time_TimeSpanEdit.EditValue = D_T_Value_Split(0)
+                        Step_Over_Time_Action_ComboBoxEdit.SelectedIndex = 0
                     Case 2
-                        Step_Start_Delay_TimeSpinEdit.EditValue = D_T_Value_Split(0)
-                        Step_Start_Delay_ComboBoxEdit.SelectedIndex = CInt(D_T_Value_Split(1))
+                        Step_Work_Time_TimeSpanEdit.EditValue = D_T_Value_Split(0)
+                        Step_Over_Time_Action_ComboBoxEdit.SelectedIndex = CInt(D_T_Value_Split(1))
                 End Select
 
                 'Step Finish Delay
                 Step_Finish_Delay_TimeSpinEdit.EditValue = Step_Value(7)
 
                 'Step Signal
-                Step_Signal_ComboBoxEdit.SelectedIndex = CInt(Step_Value(8))
+                Step_Data_Export_Signal_ComboBoxEdit.SelectedIndex = CInt(Step_Value(8))
                 Settings_Step_Start_Signal = Step_Value(9)
 
                 'Step Audio

@@ -271,25 +271,26 @@ Partial Public Class Main_Settings
                 Settings_Job_Barcode_Selection_Store(Selection_Index) = Job_Barcode_Selection_Store_ComboBoxEdit(Selection_Index).SelectedIndex.ToString
                 Settings_Job_Barcode_Selection_Desc(Selection_Index) = Job_Barcode_Selection_Desc_TextEdit(Selection_Index).Text
 
-                ' A line feed goes between entries but not after the last. Example with two
-                ' entries: "2,0,Lot" & vbLf & "1,1,Serial".
+                ' A ";" goes between entries but not after the last. Example with two entries:
+                ' "2#0#Lot;1#1#Serial".
                 Selection_Last = (Selection_Index = Settings_Job_Barcode_Selection.Length - 1)
                 If Selection_Last Then
                     Barcode_Selection_1 = Barcode_Selection_1 & Settings_Job_Barcode_Selection(Selection_Index) &
-                            "," & Settings_Job_Barcode_Selection_Store(Selection_Index) &
-                            "," & Settings_Job_Barcode_Selection_Desc(Selection_Index)
+                            "#" & Settings_Job_Barcode_Selection_Store(Selection_Index) &
+                            "#" & Settings_Job_Barcode_Selection_Desc(Selection_Index)
                 Else
                     Barcode_Selection_1 = Barcode_Selection_1 & Settings_Job_Barcode_Selection(Selection_Index) &
-                            "," & Settings_Job_Barcode_Selection_Store(Selection_Index) &
-                            "," & Settings_Job_Barcode_Selection_Desc(Selection_Index) & vbLf
+                            "#" & Settings_Job_Barcode_Selection_Store(Selection_Index) &
+                            "#" & Settings_Job_Barcode_Selection_Desc(Selection_Index) & ";"
                 End If
             Next
 
             Barcode_Scan_Count = Settings_Job_Barcode_Scan_Count
-            ' There is a trailing comma after the store index, giving e.g. "1,0,".
-            Barcode_Selection_2 = Settings_Job_Identification_Code & "," & Settings_Job_Identification_Code_Store & ","
+            ' The identification part is "code#store", e.g. "1#0": the runtime's job search compares
+            ' the code before the "#" with the matched Barcode_Rule ID.
+            Barcode_Selection_2 = Settings_Job_Identification_Code & "#" & Settings_Job_Identification_Code_Store
 
-            Barcode_Selection_3 = Barcode_Scan_Count & vbLf & Barcode_Selection_2 & vbLf & Barcode_Selection_1
+            Barcode_Selection_3 = Barcode_Scan_Count & ";" & Barcode_Selection_2 & ";" & Barcode_Selection_1
 
             This_Job_ID = CInt(Job_Node_Node.GetValue(Column_Id).ToString)
             Job_Single_Data_Transfer(This_Job_ID, Barcode_Tracking_Settings_Select_Field_Name, Barcode_Selection_3)

@@ -45,9 +45,9 @@ Partial Public Class Main_Settings
             Dim Focus As String = Focused_Job_ID_Node.Tag.ToString
             If Focus = "Job" Then
 
-                ' The uid text is converted to Integer implicitly, so a non-numeric uid throws
-                ' here.
-                Dim Job_ID As Integer = Focused_Job_ID_Node.GetValue("uid").ToString
+                ' The node's ID column text is converted to Integer implicitly, so a non-numeric ID
+                ' throws here.
+                Dim Job_ID As Integer = Focused_Job_ID_Node.GetValue(Column_ID).ToString
 
                 Job_Single_Data_Transfer(Job_ID, "Job_Initial_Video", Settings_Job_Initial_Video)
                 Job_Single_Data_Transfer(Job_ID, "Job_OK_Picture", Settings_Job_OK_Picture)
@@ -74,11 +74,12 @@ Partial Public Class Main_Settings
             Dim Focus As String = Focused_Job_ID_Node.Tag.ToString
             If Focus = "Job" Then
 
-                Dim Job_ID As Integer = Focused_Job_ID_Node.GetValue("uid").ToString
+                Dim Job_ID As Integer = Focused_Job_ID_Node.GetValue(Column_ID).ToString
 
-                ' The stored value is the selected index, a colon, then the last abort properties
-                ' from the dialog. For example, index 3 with properties "A" is saved as "3:A".
-                Job_Single_Data_Transfer(Job_ID, "Job_External_Abort_Properties", ComboBoxEdit.SelectedIndex.ToString + ":" + Settings_Job_External_Abort_Properties)
+                ' The stored value is the selected index, a comma, then the last abort properties
+                ' from the dialog, as the display and the runtime split it. For example, index 3
+                ' with properties "A" is saved as "3,A".
+                Job_Single_Data_Transfer(Job_ID, "Job_External_Abort_Properties", ComboBoxEdit.SelectedIndex.ToString + "," + Settings_Job_External_Abort_Properties)
 
             End If
 
@@ -131,8 +132,8 @@ Partial Public Class Main_Settings
 
                 ' A Step node is expected to sit under a parent node whose uid is used here. A
                 ' step without a parent would throw.
-                Dim Firmware_ID As Integer = CInt(Focused_Job_ID_Node.ParentNode.GetValue("uid").ToString)
-                Dim Step_ID As Integer = CInt(Focused_Job_ID_Node.GetValue("uid").ToString)
+                Dim Firmware_ID As Integer = CInt(Focused_Job_ID_Node.ParentNode.GetValue(Column_ID).ToString)
+                Dim Step_ID As Integer = CInt(Focused_Job_ID_Node.GetValue(Column_ID).ToString)
 
                 ' The saved name is only trimmed. The tree caption below goes through
                 ' TELVIRIX_Char_Remover instead.
@@ -158,8 +159,8 @@ Partial Public Class Main_Settings
             Dim Focus As String = Focused_Job_ID_Node.Tag.ToString
             If Focus = "Step" Then
 
-                Dim Firmware_ID As Integer = CInt(Focused_Job_ID_Node.ParentNode.GetValue("uid").ToString)
-                Dim Step_ID As Integer = CInt(Focused_Job_ID_Node.GetValue("uid").ToString)
+                Dim Firmware_ID As Integer = CInt(Focused_Job_ID_Node.ParentNode.GetValue(Column_ID).ToString)
+                Dim Step_ID As Integer = CInt(Focused_Job_ID_Node.GetValue(Column_ID).ToString)
 
                 ' Only the stored message is changed. The tree node is left as it is.
                 Step_Single_Data_Transfer(Firmware_ID, Step_ID, "Step_Screen_Message", TELVIRIX_Char_Remover(MemoEdit.Text))

@@ -21,7 +21,6 @@ Partial Class Main_Settings
 
     Friend WithEvents ABI_Timer As System.Timers.Timer
     Friend WithEvents About_System_BarButtonItem As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents Assign_Barcode_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents BarStaticItem_time_notification As DevExpress.XtraBars.BarStaticItem
     Friend WithEvents Barcode_Scanner_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents Card_Reader_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
@@ -75,15 +74,8 @@ Partial Class Main_Settings
     Friend WithEvents Station_Vision_ComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents Step_Audio_ButtonEdit As DevExpress.XtraEditors.ButtonEdit
     Friend WithEvents Step_Choose_ListBoxControl As DevExpress.XtraEditors.ListBoxControl
-    Friend WithEvents Step_Description_TextEdit As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents Step_Signal_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents Step_Signals_TextEdit As DevExpress.XtraEditors.TextEdit
-    Friend WithEvents Step_Start_Delay_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents Step_Start_Delay_TimeSpinEdit As DevExpress.XtraEditors.TimeSpanEdit
     Friend WithEvents Step_Type_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents Step_Warning_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
-    Friend WithEvents Step_Warning_Time_TimeSpanEdit As DevExpress.XtraEditors.TimeSpanEdit
-    Friend WithEvents Step_Work_Time_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit
     Friend WithEvents Test_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
     Friend WithEvents Thickness_Data_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents Tool_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
@@ -147,7 +139,6 @@ Partial Class Main_Settings
         Me.Add_User_FlyoutPanel_User_Name_TextEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Add_User_FlyoutPanel_User_Role_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Add_User_FlyoutPanel_User_Role_ComboBoxEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Assign_Barcode_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Audio_Mode_CheckedComboBoxEdit = New DevExpress.XtraEditors.CheckedComboBoxEdit()
         Me.Audio_Mode_CheckedComboBoxEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Audio_Selection_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
@@ -520,7 +511,6 @@ Partial Class Main_Settings
         Me.Step_Choose_ListBoxControl = New DevExpress.XtraEditors.ListBoxControl()
         Me.Step_Data_Export_Signal_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Step_Data_Export_Signal_ComboBoxEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Description_TextEdit = New DevExpress.XtraEditors.TextEdit()
         Me.Step_Detail_Data_LayoutControl = New DevExpress.XtraLayout.LayoutControl()
         Me.Step_Detail_Data_LayoutControlGroup = New DevExpress.XtraLayout.LayoutControlGroup()
         Me.Step_Detail_Data_NavigationPage = New DevExpress.XtraBars.Navigation.NavigationPage()
@@ -533,16 +523,10 @@ Partial Class Main_Settings
         Me.Step_Over_Time_Action_ComboBoxEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Step_Screen_Message_MemoEdit = New DevExpress.XtraEditors.MemoEdit()
         Me.Step_Screen_Message_MemoEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Signal_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Step_Signals_TextEdit = New DevExpress.XtraEditors.TextEdit()
-        Me.Step_Start_Delay_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.Step_Start_Delay_TimeSpinEdit = New DevExpress.XtraEditors.TimeSpanEdit()
         Me.Step_Start_Signal_DropDownButton = New DevExpress.XtraEditors.DropDownButton()
         Me.Step_Start_Signal_DropDownButton_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Step_Type_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Warning_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
-        Me.Step_Warning_Time_TimeSpanEdit = New DevExpress.XtraEditors.TimeSpanEdit()
-        Me.Step_Work_Time_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Step_Work_Time_TimeSpanEdit = New DevExpress.XtraEditors.TimeSpanEdit()
         Me.Step_Work_Time_TimeSpanEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Store_Database_BackgroundWorker = New System.ComponentModel.BackgroundWorker()
@@ -969,15 +953,6 @@ Partial Class Main_Settings
         Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Location = New System.Drawing.Point(390, 390)
         Me.Station_Log_Path_ButtonEdit_LayoutControlItem.Size = New System.Drawing.Size(390, 30)
         Me.Station_Data_LayoutControlGroup.Items.Add(Me.Station_Log_Path_ButtonEdit_LayoutControlItem)
-        Dim Item_6 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Station_Data_LayoutControl.Controls.Add(Me.Assign_Barcode_ComboBoxEdit)
-        Item_6.Control = Me.Assign_Barcode_ComboBoxEdit
-        Item_6.Name = "Item_6"
-        Item_6.Text = "Assign Barcode"
-        Item_6.TextSize = New System.Drawing.Size(150, 20)
-        Item_6.Location = New System.Drawing.Point(0, 420)
-        Item_6.Size = New System.Drawing.Size(390, 30)
-        Me.Station_Data_LayoutControlGroup.Items.Add(Item_6)
         Dim Item_7 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Station_Data_LayoutControl.Controls.Add(Me.Barcode_Scanner_ComboBoxEdit)
         Item_7.Control = Me.Barcode_Scanner_ComboBoxEdit
@@ -1307,15 +1282,6 @@ Partial Class Main_Settings
         Me.Step_Name_TextEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 0)
         Me.Step_Name_TextEdit_LayoutControlItem.Size = New System.Drawing.Size(600, 30)
         Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Me.Step_Name_TextEdit_LayoutControlItem)
-        Dim Item_17 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Description_TextEdit)
-        Item_17.Control = Me.Step_Description_TextEdit
-        Item_17.Name = "Item_17"
-        Item_17.Text = "Step Description"
-        Item_17.TextSize = New System.Drawing.Size(130, 20)
-        Item_17.Location = New System.Drawing.Point(0, 30)
-        Item_17.Size = New System.Drawing.Size(600, 30)
-        Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_17)
         Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Choose_ButtonEdit)
         Me.Step_Choose_ButtonEdit_LayoutControlItem.Control = Me.Step_Choose_ButtonEdit
         Me.Step_Choose_ButtonEdit_LayoutControlItem.Name = "Step_Choose_ButtonEdit_LayoutControlItem"
@@ -1332,33 +1298,6 @@ Partial Class Main_Settings
         Me.Step_Work_Time_TimeSpanEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 90)
         Me.Step_Work_Time_TimeSpanEdit_LayoutControlItem.Size = New System.Drawing.Size(600, 30)
         Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Me.Step_Work_Time_TimeSpanEdit_LayoutControlItem)
-        Dim Item_18 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Work_Time_ComboBoxEdit)
-        Item_18.Control = Me.Step_Work_Time_ComboBoxEdit
-        Item_18.Name = "Item_18"
-        Item_18.Text = "Step Work Time"
-        Item_18.TextSize = New System.Drawing.Size(130, 20)
-        Item_18.Location = New System.Drawing.Point(0, 120)
-        Item_18.Size = New System.Drawing.Size(600, 30)
-        Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_18)
-        Dim Item_19 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Warning_Time_TimeSpanEdit)
-        Item_19.Control = Me.Step_Warning_Time_TimeSpanEdit
-        Item_19.Name = "Item_19"
-        Item_19.Text = "Step Warning Time"
-        Item_19.TextSize = New System.Drawing.Size(130, 20)
-        Item_19.Location = New System.Drawing.Point(0, 150)
-        Item_19.Size = New System.Drawing.Size(600, 30)
-        Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_19)
-        Dim Item_20 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Warning_ComboBoxEdit)
-        Item_20.Control = Me.Step_Warning_ComboBoxEdit
-        Item_20.Name = "Item_20"
-        Item_20.Text = "Step Warning"
-        Item_20.TextSize = New System.Drawing.Size(130, 20)
-        Item_20.Location = New System.Drawing.Point(0, 180)
-        Item_20.Size = New System.Drawing.Size(600, 30)
-        Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_20)
         Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Over_Time_Action_ComboBoxEdit)
         Me.Step_Over_Time_Action_ComboBoxEdit_LayoutControlItem.Control = Me.Step_Over_Time_Action_ComboBoxEdit
         Me.Step_Over_Time_Action_ComboBoxEdit_LayoutControlItem.Name = "Step_Over_Time_Action_ComboBoxEdit_LayoutControlItem"
@@ -1383,15 +1322,6 @@ Partial Class Main_Settings
         Me.Step_Data_Export_Signal_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 270)
         Me.Step_Data_Export_Signal_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(600, 30)
         Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Me.Step_Data_Export_Signal_ComboBoxEdit_LayoutControlItem)
-        Dim Item_21 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Signal_ComboBoxEdit)
-        Item_21.Control = Me.Step_Signal_ComboBoxEdit
-        Item_21.Name = "Item_21"
-        Item_21.Text = "Step Signal"
-        Item_21.TextSize = New System.Drawing.Size(130, 20)
-        Item_21.Location = New System.Drawing.Point(0, 300)
-        Item_21.Size = New System.Drawing.Size(600, 30)
-        Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_21)
         Dim Item_22 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Signals_TextEdit)
         Item_22.Control = Me.Step_Signals_TextEdit
@@ -1401,24 +1331,6 @@ Partial Class Main_Settings
         Item_22.Location = New System.Drawing.Point(0, 330)
         Item_22.Size = New System.Drawing.Size(600, 30)
         Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_22)
-        Dim Item_23 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Start_Delay_TimeSpinEdit)
-        Item_23.Control = Me.Step_Start_Delay_TimeSpinEdit
-        Item_23.Name = "Item_23"
-        Item_23.Text = "Step Start Delay"
-        Item_23.TextSize = New System.Drawing.Size(130, 20)
-        Item_23.Location = New System.Drawing.Point(0, 360)
-        Item_23.Size = New System.Drawing.Size(600, 30)
-        Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_23)
-        Dim Item_24 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Start_Delay_ComboBoxEdit)
-        Item_24.Control = Me.Step_Start_Delay_ComboBoxEdit
-        Item_24.Name = "Item_24"
-        Item_24.Text = "Step Start Delay"
-        Item_24.TextSize = New System.Drawing.Size(130, 20)
-        Item_24.Location = New System.Drawing.Point(0, 390)
-        Item_24.Size = New System.Drawing.Size(600, 30)
-        Me.Step_Detail_Data_LayoutControlGroup.Items.Add(Item_24)
         Dim Item_25 As New DevExpress.XtraLayout.LayoutControlItem()
         Me.Step_Detail_Data_LayoutControl.Controls.Add(Me.Step_Audio_ButtonEdit)
         Item_25.Control = Me.Step_Audio_ButtonEdit

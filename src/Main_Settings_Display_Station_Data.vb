@@ -145,11 +145,10 @@ Partial Public Class Main_Settings
 
         Barcode_Data = Read_Barcode_Name(Settings_Barcode_DataTable)
 
-        'Assign_BarCode_ComboBoxEdit_Item
-        Assign_Barcode_ComboBoxEdit.Properties.Items.Clear()
+        Job_Identification_Code_ComboBoxEdit.Properties.Items.Clear()
         ' The blank first item lets the user clear a barcode assignment. It is also the only item
         ' left when no barcodes exist.
-        Assign_Barcode_ComboBoxEdit.Properties.Items.Add("")
+        Job_Identification_Code_ComboBoxEdit.Properties.Items.Add("")
 
         'Load Barcode Item
         For i As Integer = 0 To Settings_Job_Barcode_Selection.Length - 1
@@ -163,7 +162,7 @@ Partial Public Class Main_Settings
         ' one element for this check.
         If Barcode_Data(0) <> "" Then
             For i As Integer = 0 To Barcode_Data.Length - 1
-                Assign_Barcode_ComboBoxEdit.Properties.Items.Add(Barcode_Data(i))
+                Job_Identification_Code_ComboBoxEdit.Properties.Items.Add(Barcode_Data(i))
 
                 For j As Integer = 0 To Settings_Job_Barcode_Selection.Length - 1
                     Job_Barcode_Selection_ComboBoxEdit(j).Properties.Items.Add(Barcode_Data(i))

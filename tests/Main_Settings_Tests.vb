@@ -65,17 +65,24 @@ Public Class Main_Settings_Tests
         Return Result
     End Function
 
+    ''' <summary>Job 1 "Job_A" with Steps steps through the add-job panel and Insert Step, shown as the delay timer shows it.</summary>
+    Private Function Add_Job(Form As Object, Steps As Integer) As DevExpress.XtraTreeList.TreeList
+        CType(Member(Form, "Add_Job_Number_TextEdit"), Control).Text = "1"
+        CType(Member(Form, "Add_Job_Name_TextEdit"), Control).Text = "Job_A"
+        Call_Member(Form, "Add_Job_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+        Dim Tree = CType(Member(Form, "Job_Overview_TreeList"), DevExpress.XtraTreeList.TreeList)
+        For Step_Number = 1 To Steps
+            Tree.FocusedNode = Tree.Nodes(0)
+            Call_Member(Form, "Insert_Step_BarButtonItem_ItemClick", Nothing, Nothing)
+        Next
+        Call_Member(Form, "Job_Node_Change_Delay_Timer_Elapsed", Nothing, Nothing)
+        Return Tree
+    End Function
+
     <Fact>
     Public Sub A_New_Job_With_Two_Steps_Is_Saved_And_Read_Back()
         Using Form = Open_Settings()
-            CType(Member(Form, "Add_Job_Number_TextEdit"), Control).Text = "1"
-            CType(Member(Form, "Add_Job_Name_TextEdit"), Control).Text = "Job_A"
-            Call_Member(Form, "Add_Job_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
-            Dim Tree = CType(Member(Form, "Job_Overview_TreeList"), DevExpress.XtraTreeList.TreeList)
-            For Each Step_Number In {1, 2}
-                Tree.FocusedNode = Tree.Nodes(0)
-                Call_Member(Form, "Insert_Step_BarButtonItem_ItemClick", Nothing, Nothing)
-            Next
+            Add_Job(Form, 2)
             Assert.Equal(1, Save(Form))
         End Using
         Assert.Equal({"1|Job_A|2|2"}, Rows("SELECT Job_ID, Job_Name, Navigation_Steps, Job_Step_Count FROM Job"))
@@ -87,6 +94,44 @@ Public Class Main_Settings_Tests
             Assert.Equal("Job_A", Jobs.Rows(0)("Job_Name").ToString)
             Assert.Equal(2, CType(Member(Again, "Settings_Step_DataTable"), DataTable).Rows.Count)
             Assert.Equal(2, CType(Member(Again, "Job_Overview_TreeList"), DevExpress.XtraTreeList.TreeList).Nodes(0).Nodes.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_Job_Saved_From_The_Window_Is_Found_By_The_Runtime_Under_Its_Barcode_Rule_ID()
+        Rows("INSERT INTO Barcode_Rule (ID, Name) VALUES (1, 'QR')")
+        Using Form = Open_Settings()
+            Dim Tree = Add_Job(Form, 1)
+            ' The identification combo as the window's load fills it from Barcode_Rule: blank, then rule 1.
+            Dim Code = CType(Member(Form, "Job_Identification_Code_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit)
+            Code.SelectedIndex = 1
+            Call_Member(Form, "Job_Barcode_Settings_PopupControlContainer_CloseUp", Nothing, EventArgs.Empty)
+            ' Leaving the job node stores the job's editors again (BeforeFocusNode).
+            Tree.FocusedNode = Tree.Nodes(0).Nodes(0)
+            Assert.Equal(1, Save(Form))
+        End Using
+        Dim Jobs As New DataTable
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_Folder & "Settings.db")
+            Call New SQLiteDataAdapter("SELECT * FROM Job", Connection).Fill(Jobs)
+        End Using
+        Assert.Equal(12, Jobs.Rows(0)("Job_Barcode_Selection").ToString.Split(";"c).Length)
+        ' The runtime screen's job search, given the ID of the rule the scanned barcode matched.
+        Dim Screen = System.Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TELVIRIX.Standard_Runtime))
+        Assert.Equal({1}, CType(Call_Member(Screen, "Read_Job_ID_From_DT", Jobs, 1), Integer()))
+    End Sub
+
+    <Fact>
+    Public Sub Leaving_A_Step_Keeps_Its_Screen_Message_Work_Time_And_Finish_Delay()
+        Using Form = Open_Settings()
+            Dim Tree = Add_Job(Form, 1)
+            Dim Step_Row = CType(Member(Form, "Settings_Step_DataTable"), DataTable).Rows(0)
+            Step_Row("Step_Screen_Message") = "Fit the cover"
+            Step_Row("Step_Work_Time") = "00:00:30,0"
+            Step_Row("Step_Finish_Delay") = "00:00:01"
+            Tree.FocusedNode = Tree.Nodes(0).Nodes(0)
+            Tree.FocusedNode = Tree.Nodes(0)
+            Assert.Equal({"Fit the cover", "00:00:30", "00:00:01"},
+                         {Step_Row("Step_Screen_Message").ToString, Step_Row("Step_Work_Time").ToString.Split(","c)(0), Step_Row("Step_Finish_Delay").ToString})
         End Using
     End Sub
 
