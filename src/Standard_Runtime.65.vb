@@ -76,8 +76,8 @@ Partial Public Class Standard_Runtime
 
     ''' <summary>
     ''' Needs at least 36 elements with none Nothing. A shorter array or a Nothing element throws,
-    ''' and the function returns False. The 36 values fill the first 36 columns in order. The later
-    ''' columns, from Tightening_Error_Code on, are left DBNull.
+    ''' and the function returns False. Each value fills the column of its index (the table's order
+    ''' above); columns past the array's end are left DBNull.
     ''' </summary>
     Private Function Store_Pset01_Data_To_DataTable(ByVal Tightening_Detail_Data As String()) As Boolean
         ' Starting at False means any exception path reports the row as not stored. The caller
@@ -89,7 +89,11 @@ Partial Public Class Standard_Runtime
             ' Null characters are removed before trimming because Trim does not strip them. For
             ' example, "AB \0\0" becomes "AB " and then "AB". Trimming first would leave it
             ' unchanged.
-            Pset01_Detail_DataTable.Rows.Add(Tightening_Detail_Data(0).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(1).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(2).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(3).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(4).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(5).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(6).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(7).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(8).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(9).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(10).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(11).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(12).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(13).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(14).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(15).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(16).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(17).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(18).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(19).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(20).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(21).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(22).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(23).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(24).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(25).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(26).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(27).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(28).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(29).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(30).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(31).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(32).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(33).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(34).Replace(vbNullChar, String.Empty).Trim, Tightening_Detail_Data(35).Replace(vbNullChar, String.Empty).Trim)
+            Dim Row As DataRow = Pset01_Detail_DataTable.NewRow()
+            For Index As Integer = 0 To Math.Max(35, Tightening_Detail_Data.Length - 1)
+                Row(Index) = Tightening_Detail_Data(Index).Replace(vbNullChar, String.Empty).Trim
+            Next
+            Pset01_Detail_DataTable.Rows.Add(Row)
 
             Store_Pset01_Data_To_DataTable = True
         Catch ex As Exception

@@ -672,40 +672,32 @@ Partial Public Class Standard_Runtime
         Dim Passed As Boolean = String.Equals(Status.Trim(), "OK", StringComparison.OrdinalIgnoreCase)
         Dim Bolt_No As Integer = Current_Pset_Batch_Count + 1
 
-        Dim Record(35) As String
-        Record(0) = Current_Pset_Result_ID
-        Record(1) = Text(0)
-        Record(2) = User_Name
-        Record(3) = Text(1)
-        Record(4) = Text(2)
-        Record(5) = Text(3)
-        Record(6) = If(Text(21) = "", Tool_Name(Place), Text(21))
-        Record(7) = Tool_ID(Place).ToString()
-        Record(8) = Bolt_No.ToString()
-        Record(9) = Current_Pset_Batch_Size.ToString()
-        Record(10) = Text(5)
-        Record(11) = If(Text(25) = "", Current_Pset_Name, Text(25))
-        Record(12) = Text(4)
-        Record(13) = Current_Job_Code
-        For i As Integer = 0 To 7
-            Record(14 + i) = Text(7 + i)
+        ' One value a column of Pset01_Detail_Data (docs/DATA_LAYOUT.md 3.2), each under its name.
+        Create_Pset01_Detail_DataTable()
+        Dim Record(Pset01_Detail_DataTable.Columns.Count - 1) As String
+        For i As Integer = 0 To Record.Length - 1
+            Record(i) = ""
         Next
-        Record(22) = Text(15)
-        Record(23) = Text(16)
-        Record(24) = Status
-        Record(25) = Text(18)
-        Record(26) = ""
-        Record(27) = ""
-        Record(28) = ""
-        Record(29) = Text(22)
-        Record(30) = ""
-        Record(31) = Current_Pset_Redo_Count.ToString()
-        Record(32) = Text(23)
-        Record(33) = Text(24)
-        Record(34) = Current_Step_ID.ToString()
-        Record(35) = Current_Job_ID.ToString()
+        Dim Column As Func(Of String, Integer) = Function(Name) Pset01_Detail_DataTable.Columns(Name).Ordinal
+        Record(Column("Merge_Result_ID")) = Current_Pset_Result_ID
+        Record(Column("VIN_Number")) = Text(6)
+        Record(Column("Tightening_Batch")) = Bolt_No.ToString()
+        Record(Column("Tightening_ID")) = Text(18)
+        Record(Column("Controller_Name")) = Text(2)
+        Record(Column("Program_Number")) = Text(4)
+        Record(Column("Tool_Serial_Number")) = Text(3)
+        Record(Column("Tool_Channel_ID")) = Tool_ID(Place).ToString()
+        Record(Column("Target_Angle")) = Text(11)
+        Record(Column("Final_Target_Torque")) = Text(7)
+        Record(Column("Tightening_Status")) = Status
+        Record(Column("Torque_Status")) = Text(15)
+        Record(Column("Angle_Status")) = Text(16)
+        Record(Column("Final_Angle")) = Text(12)
+        Record(Column("Final_Torque")) = Text(8)
+        Record(Column("Tightening_Date")) = Format(Now, "yyyy-MM-dd")
+        Record(Column("Tightening_Hour_Time")) = Format(Now, "HH:mm:ss")
         Store_Pset01_Data_To_DataTable(Record)
-        Store_Pset01_Overview_To_DataTable(Bolt_No, Record(6), Text(8), Text(12), Status, Text(22), Text(15), Text(16), Text(9), Text(10), Text(13), Text(14), CShort(Bolt_No))
+        Store_Pset01_Overview_To_DataTable(Bolt_No, If(Text(21) = "", Tool_Name(Place), Text(21)), Text(8), Text(12), Status, Text(22), Text(15), Text(16), Text(9), Text(10), Text(13), Text(14), CShort(Bolt_No))
 
         Current_Min_Torque_Display_SimpleLabelItem.Text = Text(10)
         Current_Max_Torque_Display_SimpleLabelItem.Text = Text(9)
@@ -803,10 +795,14 @@ Partial Public Class Standard_Runtime
     End Function
 
     ''' <summary>
-    ''' Aborts the tightening of the tool at a place: stops and disables it, stores the open
-    ''' bolts as NG and lets the Pset finish worker end the step.
+    ''' Aborts the tightening of the tool at a place: stops and disables it and lets the Pset
+    ''' finish worker end the step, which stores the bolts tightened so far (an aborted step stores
+    ''' no row for a bolt never tightened, as the Job_Aborted displays say; the step is stored FAIL).
     ''' </summary>
     Private Sub Abort_Assembly(ByVal Place As Integer)
+        ' The tool answers Tool_Abort_Job with Job_Aborted, whose display calls this again: once
+        ' the tightening is stopped, nothing is left to do.
+        If Not Current_Pset_Type01_Status Then Exit Sub
         If Tool_Object IsNot Nothing AndAlso Place < Tool_Object.Length Then
             Stop_Tool(Place)
             If Tool_Object(Place) IsNot Nothing Then
@@ -820,28 +816,6 @@ Partial Public Class Standard_Runtime
         Stop_Current_Tightening()
         IO_Stop_Work_Signal = True
 
-        If Trim(Current_Pset_Result_ID) = "" Or Current_Pset_Result_ID Is Nothing Then
-            Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
-        End If
-        For Bolt_No As Integer = Current_Pset_Batch_Count + 1 To Math.Max(Current_Pset_Batch_Size, Current_Pset_Batch_Count + 1)
-            Dim Record(35) As String
-            For i As Integer = 0 To 35
-                Record(i) = ""
-            Next
-            Record(0) = Current_Pset_Result_ID
-            Record(1) = Format(Now, "yyyy-MM-dd HH:mm:ss")
-            Record(2) = User_Name
-            Record(6) = If(Tool_Name IsNot Nothing AndAlso Place < Tool_Name.Length, Tool_Name(Place), "")
-            Record(8) = Bolt_No.ToString()
-            Record(9) = Current_Pset_Batch_Size.ToString()
-            Record(11) = Current_Pset_Name
-            Record(13) = Current_Job_Code
-            Record(24) = "NG"
-            Record(31) = Current_Pset_Redo_Count.ToString()
-            Record(34) = Current_Step_ID.ToString()
-            Record(35) = Current_Job_ID.ToString()
-            Store_Pset01_Data_To_DataTable(Record)
-        Next
         Current_Step_Data = "NG"
         If Not Pset_Finish_BackgroundWorker.IsBusy Then
             Pset_Finish_BackgroundWorker.RunWorkerAsync("Abort")

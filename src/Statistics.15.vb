@@ -61,7 +61,7 @@ Partial Public Class Statistics
                     ' kept, e.g. "P1: 12" becomes '12'.
                     Anzug_Values.Add(Schritt_Array(1).Trim)
                 Next
-                ' The tightening's number in its batch is the 9th column (Tightening_Batch).
+                ' The tightening's number in its batch.
                 Anzug_res = Query.In_List("Tightening_Batch", Anzug_Values)
             Else
                 Anzug_res = "1=1"
@@ -124,8 +124,8 @@ Partial Public Class Statistics
             End Select
 
             ' The bounds are inclusive. Preset ranges end at 23:59:59 so the whole current day is
-            ' included. The tightening time (yyyy-MM-dd HH:mm:ss) is the 2nd column.
-            Date_String = "PLC_Program_Batch_Number >= " & Query.Value(Date_From) & " And PLC_Program_Batch_Number <= " & Query.Value(Date_To)
+            ' included. The tightening time is yyyy-MM-dd HH:mm:ss.
+            Date_String = Tightening_Time_Column & " >= " & Query.Value(Date_From) & " And " & Tightening_Time_Column & " <= " & Query.Value(Date_To)
 
         Else
             Date_String = "1=1"
@@ -135,8 +135,7 @@ Partial Public Class Statistics
             Line_Text = CStr(Statistics_View_Torque_Analysis_Line_ID_CheckedComboBoxEdit.Properties.GetCheckedItems)
             If Line_Text <> "" Then
                 Line_Array = Line_Text.Split(",")
-                ' The tool serial is the 6th column (Engine_Number).
-                Line_res = Query.In_List("Engine_Number", Line_Array.Select(Function(Item) Item.Trim))
+                Line_res = Query.In_List("Tool_Serial_Number", Line_Array.Select(Function(Item) Item.Trim))
             Else
                 Line_res = "1=1"
             End If
@@ -148,8 +147,8 @@ Partial Public Class Statistics
             App_ID_Text = CStr(Statistics_View_Torque_Analysis_App_ID_CheckedComboBoxEdit.Properties.GetCheckedItems)
             If App_ID_Text <> "" Then
                 App_ID_Array = App_ID_Text.Split(",")
-                ' The App ID is the 13th column (Controller_Name).
-                App_ID_res = Query.In_List("Controller_Name", App_ID_Array.Select(Function(Item) Item.Trim))
+                ' The App ID is the controller's program number.
+                App_ID_res = Query.In_List("Program_Number", App_ID_Array.Select(Function(Item) Item.Trim))
             Else
                 App_ID_res = "1=1"
             End If
@@ -161,8 +160,7 @@ Partial Public Class Statistics
             Result_Text = CStr(Statistics_View_Torque_Analysis_Result_CheckedComboBoxEdit.Properties.GetCheckedItems)
             If Result_Text <> "" Then
                 Result_Array = Result_Text.Split(",")
-                ' The tightening state (OK, NG) is the 25th column (Tightening_Error_Status).
-                Result_res = Query.In_List("Tightening_Error_Status", Result_Array.Select(Function(Item) Item.Trim))
+                Result_res = Query.In_List("Tightening_Status", Result_Array.Select(Function(Item) Item.Trim))
             Else
                 Result_res = "1=1"
             End If

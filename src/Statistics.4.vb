@@ -83,9 +83,8 @@ Partial Public Class Statistics
         Dim Is_OPEN As Boolean = sqlConnection.State = ConnectionState.Open
 
         If Is_OPEN = True Then
-            ' Same pattern as the job name read, one row per distinct serial: the tool serial is
-            ' the 6th column of the tightenings (Engine_Number, see Torque_Analysis_Query).
-            SQL_Command_String = "SELECT DISTINCT Engine_Number FROM Pset01_Detail_Data WHERE Engine_Number <> ''"
+            ' Same pattern as the job name read, one row per distinct tool serial of the tightenings.
+            SQL_Command_String = "SELECT DISTINCT Tool_Serial_Number FROM Pset01_Detail_Data WHERE Tool_Serial_Number <> ''"
             mySQLiteDataSet = New DataSet
             mySQLiteDataAdapter = New SQLiteDataAdapter
             mySQLiteDataAdapter.SelectCommand = New SQLiteCommand(SQL_Command_String, sqlConnection)
@@ -131,8 +130,8 @@ Partial Public Class Statistics
         Dim Is_OPEN As Boolean = sqlConnection.State = ConnectionState.Open
 
         If Is_OPEN = True Then
-            ' The App IDs (13th column, Controller_Name) the tool (6th, Engine_Number) ran.
-            SQL_Command_String = "SELECT DISTINCT Controller_Name FROM Pset01_Detail_Data WHERE Engine_Number = @Tool_Serial"
+            ' The App IDs (the controller's program numbers) the tool ran.
+            SQL_Command_String = "SELECT DISTINCT Program_Number FROM Pset01_Detail_Data WHERE Tool_Serial_Number = @Tool_Serial"
             mySQLiteDataSet = New DataSet
             mySQLiteDataAdapter = New SQLiteDataAdapter
             mySQLiteDataAdapter.SelectCommand = New SQLiteCommand(SQL_Command_String, sqlConnection)

@@ -40,6 +40,9 @@ Partial Public Class Statistics
     ''' <summary>UPDATE_TIME as the writer stores it (yyyy/MM/dd-HH:mm:ss) made comparable with "yyyy/MM/dd HH:mm:ss".</summary>
     Private Const Update_Time_Column As String = "(substr(UPDATE_TIME, 1, 10) || ' ' || substr(UPDATE_TIME, 12))"
 
+    ''' <summary>A tightening's time, yyyy-MM-dd HH:mm:ss, from its stored date and time of day.</summary>
+    Private Const Tightening_Time_Column As String = "(Tightening_Date || ' ' || Tightening_Hour_Time)"
+
     ''' <summary>
     ''' The Pset detail tables of a step and the column that holds the step's PROCESS_ID: the
     ''' writers put the result ID first (Pset01 Merge_Result_ID), the search relates each table's
@@ -91,22 +94,19 @@ Partial Public Class Statistics
 
     ''' <summary>
     ''' The tightenings the torque filters pick, in the twelve columns the torque worker converts
-    ''' (time, eight values, three states). The writers fill Pset01_Detail_Data by position
-    ''' (src/Order_Overview.20.vb, Standard_Runtime's Tool_Tightening_Result): the time is in the
-    ''' 2nd column, the tool serial in the 6th, the App ID in the 13th, the target, actual, maximum
-    ''' and minimum torque in the 15th to 18th, the angles in the 19th to 22nd and the torque,
-    ''' angle and tightening states in the 23rd to 25th, whatever the columns are called.
-    ''' Tightenings without a torque (an aborted step's NG rows) are left out.
+    ''' (time, eight values, three states), from the Pset01_Detail_Data columns the runtime stores
+    ''' them in. The table has no torque or angle limits, so those four stay empty (the capability
+    ''' then has limits 0). Tightenings without a torque are left out.
     ''' </summary>
     Private Function Torque_Analysis_Query() As Result_Query
         Dim Query As New Result_Query("")
-        Query.Where = "Tool_Serial_Number <> ''"
+        Query.Where = "Final_Torque <> ''"
         Dim Filter As String = Torque_Analysis_Search_String(Query)
         If Filter <> "1=1" Then Query.Where &= " AND " & Filter
-        Query.Text = "SELECT PLC_Program_Batch_Number AS Data_Time, Tool_Serial_Number AS Torque, Tool_Cal_Due_Date AS Max_Torque, " &
-                     "Tool_Channel_ID AS Min_Torque, Controller_SW_Version AS Target_Torque, Target_Angle AS Angle, Final_Target_Torque AS Max_Angle, " &
-                     "Tightening_Status AS Min_Angle, Tightening_Id_Count AS Target_Angle, Torque_Status, Angle_Status, Tightening_Error_Status AS Tightening_Status " &
-                     "FROM Pset01_Detail_Data WHERE " & Query.Where & " ORDER BY PLC_Program_Batch_Number"
+        Query.Text = "SELECT " & Tightening_Time_Column & " AS Data_Time, Final_Torque AS Torque, '' AS Max_Torque, " &
+                     "'' AS Min_Torque, Final_Target_Torque AS Target_Torque, Final_Angle AS Angle, '' AS Max_Angle, " &
+                     "'' AS Min_Angle, Target_Angle, Torque_Status, Angle_Status, Tightening_Status " &
+                     "FROM Pset01_Detail_Data WHERE " & Query.Where & " ORDER BY 1"
         Return Query
     End Function
 

@@ -28,9 +28,10 @@ Partial Public Class Tightening_Data_Search
         ' result.
         Is_DB_Open = SQLite_Connection.State = ConnectionState.Open
         If Is_DB_Open Then
-            ' The tightenings (Pset01_Detail_Data) whose time, the 2nd column (yyyy-MM-dd HH:mm:ss), is
-            ' in the date range.
-            Query = "SELECT * FROM Pset01_Detail_Data WHERE substr(PLC_Program_Batch_Number, 1, 10) >= @Start_Date AND substr(PLC_Program_Batch_Number, 1, 10) <= @End_Date"
+            ' The tightenings (Pset01_Detail_Data) whose date (yyyy-MM-dd) is in the date range, with
+            ' the worker of their step (Job_Process_Detail, whose PROCESS_ID is their result ID).
+            Query = "SELECT Pset01_Detail_Data.*, Job_Process_Detail.USER_NAME FROM Pset01_Detail_Data LEFT JOIN Job_Process_Detail ON PROCESS_ID = Merge_Result_ID " &
+                    "WHERE Tightening_Date >= @Start_Date AND Tightening_Date <= @End_Date"
 
             DB_Data_Set = New DataSet
             SQLite_Data_Adapter = New SQLiteDataAdapter

@@ -41,8 +41,8 @@ Partial Public Class Tightening_Data_Search
                 Keep = Row.ItemArray.Any(Function(Cell) Cell IsNot Nothing AndAlso Cell.ToString().IndexOf(Text_Filter, StringComparison.OrdinalIgnoreCase) >= 0)
             End If
             If Keep AndAlso Not String.IsNullOrEmpty(Worker_Filter) Then
-                ' The writers store the worker (user) in the 3rd column of Pset01_Detail_Data.
-                Dim Worker_Columns = Table.Columns.Cast(Of DataColumn)().Where(Function(Column) Column.Ordinal = 2).ToList()
+                ' The worker (user) of the tightening's step, which the master read joins in.
+                Dim Worker_Columns = Table.Columns.Cast(Of DataColumn)().Where(Function(Column) Column.ColumnName = "USER_NAME").ToList()
                 Keep = Worker_Columns.Any(Function(Column) String.Equals(Row(Column).ToString(), Worker_Filter, StringComparison.OrdinalIgnoreCase))
             End If
             If Keep Then Result.ImportRow(Row)

@@ -38,7 +38,7 @@ Public Class Statistics_Tests
         Directory.Delete(Folder, True)
     End Sub
 
-    ''' <summary>A step of Job_Process_Detail and its tightenings, by position as the writers store them.</summary>
+    ''' <summary>A step of Job_Process_Detail and its tightenings, in the columns the runtime stores them in.</summary>
     Private Shared Sub Step_Row(Connection As SQLiteConnection, Day As String, Job As String, Code As String, Status As String, ID As String, Torques As Double())
         Using Command As New SQLiteCommand("INSERT INTO Job_Process_Detail (UPDATE_TIME, USER_NAME, JOB_NAME, JOB_CODE, PROCESS_STATUS, PROCESS_ID) VALUES (@t, 'administrator', @j, @c, @s, @i)", Connection)
             Command.Parameters.AddWithValue("@t", Day & "-08:00:00") : Command.Parameters.AddWithValue("@j", Job)
@@ -46,8 +46,8 @@ Public Class Statistics_Tests
             Command.ExecuteNonQuery()
         End Using
         For Each Torque In Torques
-            Using Command As New SQLiteCommand("INSERT INTO Pset01_Detail_Data (Merge_Result_ID, PLC_Program_Batch_Number, Engine_Number, Controller_SW_Version, Tool_Serial_Number, Tool_Cal_Due_Date, Tool_Channel_ID, Torque_Status, Tightening_Error_Status) VALUES (@i, @t, 'TS-1', '10.5', @q, '12.0', '9.0', @s, @s)", Connection)
-                Command.Parameters.AddWithValue("@i", ID) : Command.Parameters.AddWithValue("@t", Day.Replace("/", "-") & " 08:00:00")
+            Using Command As New SQLiteCommand("INSERT INTO Pset01_Detail_Data (Merge_Result_ID, Tightening_Date, Tightening_Hour_Time, Tool_Serial_Number, Final_Target_Torque, Final_Torque, Torque_Status, Tightening_Status) VALUES (@i, @t, '08:00:00', 'TS-1', '10.5', @q, @s, @s)", Connection)
+                Command.Parameters.AddWithValue("@i", ID) : Command.Parameters.AddWithValue("@t", Day.Replace("/", "-"))
                 Command.Parameters.AddWithValue("@q", Torque.ToString(Globalization.CultureInfo.InvariantCulture)) : Command.Parameters.AddWithValue("@s", If(Torque <= 12, "OK", "NG"))
                 Command.ExecuteNonQuery()
             End Using
@@ -99,8 +99,8 @@ Public Class Statistics_Tests
     End Sub
 
     ''' <summary>
-    ''' The torque analysis of a new torque page: Cpk and the counts from the stored torques and
-    ''' limits (six tightenings, 9.0 to 12.0, one NG).
+    ''' The torque analysis of a new torque page: the figures of the stored torques (six
+    ''' tightenings, target 10.5; Pset01_Detail_Data keeps no limits).
     ''' </summary>
     <Fact>
     Public Sub Torque_Analysis_Shows_The_Capability_Of_The_Stored_Torques()
@@ -111,10 +111,10 @@ Public Class Statistics_Tests
 
         Dim Label = Function(Name As String) Form.Controls.Find(Name, True)(0).Text
         Dim Expected As New TELVIRIX.CPK
-        Expected.Populate_Analysis({10.1, 9.9, 10.4, 9.6, 12.6, 5.0}, 9.0, 12.0)
+        Expected.Populate_Analysis({10.1, 9.9, 10.4, 9.6, 12.6, 5.0}, 0, 0)
         Assert.Equal("6", Label("SPG_PageCount"))
-        Assert.Equal(CStr(Expected.CPk), Label("Statistics_View_Torque_CPK_label"))
-        Assert.Equal("10.5 (9 - 12)", Label("Statistics_View_Torque_Limits_label"))
+        Assert.Equal({CStr(Expected.Mean), "12.6", "5"}, {Label("Statistics_View_Torque_Mean_label"), Label("Statistics_View_Torque_Max_label"), Label("Statistics_View_Torque_Min_label")})
+        Assert.Equal("10.5 (0 - 0)", Label("Statistics_View_Torque_Limits_label"))
     End Sub
     ''' <summary>
     ''' J10 upload: the job synchronizer picks the rows not yet synced; with no SQL Server to take them
