@@ -175,7 +175,7 @@ Partial Public Class Standard_Runtime
                     Dim Action_List() As String = Row(i).Item(6).ToString.Split(","c)                               'Split Action List (Separator = ",")
 
                     ' Add Job Process Detail Temp Table
-                    Job_Process_Detail_Temp_DataTable.Rows.Add(Update_Time, Current_User_Name, Job_ID, Current_Job_Name, Job_Code, Row(i).Item(1), Row(i).Item(2), "", PsetType, System.Guid.NewGuid.ToString, Action_List(0), "MachineName", "Process", "0", 0, "", "Process_Start", 0, "Process_Start", Job_Extra_Code(0), Job_Extra_Code(1), Job_Extra_Code(2), Job_Extra_Code(3), Job_Extra_Code(4), Job_Extra_Code(5), Job_Extra_Code(6), Job_Extra_Code(7), Job_Extra_Code(8), Job_Extra_Code(9))
+                    Job_Process_Detail_Temp_DataTable.Rows.Add(Update_Time, User_Name, Job_ID, Current_Job_Name, Job_Code, Row(i).Item(1), Row(i).Item(2), "", PsetType, System.Guid.NewGuid.ToString, Action_List(0), "MachineName", "Process", "0", 0, "", "Process_Start", 0, "Process_Start", Job_Extra_Code(0), Job_Extra_Code(1), Job_Extra_Code(2), Job_Extra_Code(3), Job_Extra_Code(4), Job_Extra_Code(5), Job_Extra_Code(6), Job_Extra_Code(7), Job_Extra_Code(8), Job_Extra_Code(9))
 
                 End If
 

@@ -96,6 +96,26 @@ Public Class Runtime_Open_Tests
         End Using
     End Sub
 
+    ''' <summary>The barcode search's end starts the job: its step rows carry the logged-in user's name.</summary>
+    <Fact>
+    Public Sub Started_Job_Rows_Carry_The_Login_User()
+        Execute(Trial_Rows & "UPDATE Station SET Station_Start_Select_Mode = 1;")
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            For Each Field As String In {"Barcode_Right:True", "Current_Barcode_Selected_ID:1", "Current_Store_Barcode:ABCD1234"}
+                Dim Parts() As String = Field.Split(":"c)
+                Dim Info As FieldInfo = GetType(TELVIRIX.Standard_Runtime).GetField(Parts(0), Flags)
+                Info.SetValue(Form, Convert.ChangeType(Parts(1), Info.FieldType))
+            Next
+            Run(Form, "Search_Barcode_BackgroundWorker_RunWorkerCompleted", Nothing, New ComponentModel.RunWorkerCompletedEventArgs(Nothing, Nothing, False))
+        End Using
+        Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "Result", "Temp_Result.db"))
+            Connection.Open()
+            Using Command As New SQLiteCommand("SELECT DISTINCT USER_NAME || '|' || JOB_CODE FROM Job_Process_Detail", Connection)
+                Assert.Equal("boss|ABCD1234", Command.ExecuteScalar())
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Remote_Mode_Starts_The_Open_Protocol_Server()
         Execute("UPDATE Remote_DataBase SET Database_Type = '1' WHERE ID = 0")
