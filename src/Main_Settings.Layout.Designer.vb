@@ -2201,6 +2201,8 @@ Partial Class Main_Settings
         Me.Job_Type_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Job_Type_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Job_Type_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})
+        ' The job types by the index the job row stores (1 end barcode; 0, 2 and 3 start step 1 at once).
+        Me.Job_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1", "2", "3"})
         Me.Job_Signal_Device_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Job_Signal_Device_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Job_Signal_Device_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})

@@ -115,6 +115,7 @@ Public Class Main_Settings_Tests
             Call New SQLiteDataAdapter("SELECT * FROM Job", Connection).Fill(Jobs)
         End Using
         Assert.Equal(12, Jobs.Rows(0)("Job_Barcode_Selection").ToString.Split(";"c).Length)
+        Assert.Equal("0,", Jobs.Rows(0)("Job_Type").ToString)
         ' The runtime screen's job search, given the ID of the rule the scanned barcode matched.
         Dim Screen = System.Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(TELVIRIX.Standard_Runtime))
         Assert.Equal({1}, CType(Call_Member(Screen, "Read_Job_ID_From_DT", Jobs, 1), Integer()))
