@@ -101,7 +101,9 @@ Public Class Barcode_Sanner_Test
             Return
         Else
             Try
-                ' The Try absorbs the failure when no scanner was created for types 0 and 1.
+                ' The Try absorbs the failure when no scanner was created for types 0 and 1. A code
+                ' arriving while the scanner stops no longer reaches this disposed form.
+                RemoveHandler Barcode_Scanner.CodeChanged, AddressOf ReceiveBarcode_CodeChangeCatched
                 Barcode_Scanner.Stop_Work()
             Catch ex As Exception
             End Try

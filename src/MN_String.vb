@@ -26,8 +26,8 @@ Public NotInheritable Class MN_String
     Public Const MN_SQL_02 As String = "User_ID = "
     ''' <summary>Device row by name: MN_Read_Device_SQL &amp; name &amp; MN_SQL_Single_Mark.</summary>
     Public Const MN_Read_Device_SQL As String = "Name = '"
-    ''' <summary>Device row by name, for the name check.</summary>
-    Public Const MN_SQL_Read_Device_Type As String = "Name = '"
+    ''' <summary>Device row by name in the Device table, for the name check.</summary>
+    Public Const MN_SQL_Read_Device_Type As String = "Device_Name = '"
     ''' <summary>Device rows of one type: MN_Check_Device_Type &amp; type.</summary>
     Public Const MN_Check_Device_Type As String = "Device_Type = "
     Public Const MN_SQL_Single_Mark As String = "'"

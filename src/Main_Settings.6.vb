@@ -135,7 +135,7 @@ Partial Public Class Main_Settings
         End If
 
         ' Datensatz mit dem Name 
-        Tool_Datarows = DataTable_Tool.Select("Tool_ID = '" & Old_Name & "'")
+        Tool_Datarows = DataTable_Tool.Select("Tool_Name = '" & Old_Name & "'")
         ' Prüfen der Zeilenanzahl
         DB_exists = Tool_Datarows.Length = 1
 
@@ -167,7 +167,7 @@ Partial Public Class Main_Settings
             mysearch_name = mysearch_name.Replace("'", "''") 'Replace for finding apostroph in string
         End If
         ' Datensatz mit dem Name 
-        Pset_Datarows = DataTable_Pset.Select("Work_Step_Assigned_Tool = '" & mysearch_name & "'")
+        Pset_Datarows = DataTable_Pset.Select("Handling_Device = '" & mysearch_name & "'")
 
         If Pset_Datarows.Length > 0 Then ' Prüfen ob Zeilen gefunden wurden
 
@@ -201,7 +201,7 @@ Partial Public Class Main_Settings
         End If
 
         ' Datensätze mit dem Name 
-        Hotspot_Datarows = DataTable_Hotspot.Select("Assigned_Tool = '" & Old_Name & "'")
+        Hotspot_Datarows = DataTable_Hotspot.Select("Hotspot_Tool_Name = '" & Old_Name & "'")
 
         If Hotspot_Datarows.Length > 0 Then ' Prüfen ob Zeilen gefunden wurden
 
@@ -230,11 +230,11 @@ Partial Public Class Main_Settings
         End If
 
         ' Rows die aus der Konfiguration gelöscht werden sollen
-        Hotspot_Datarows = table.Select("Tool_ID = '" & Name & "'")
+        Hotspot_Datarows = table.Select("Tool_Name = '" & Name & "'")
 
         Dim delete_rows_count As Boolean
 
-        ' Removes the row only when exactly one row matches, so duplicate Tool_IDs are left in
+        ' Removes the row only when exactly one row matches, so duplicate tool names are left in
         ' place.
         delete_rows_count = (Hotspot_Datarows.Length = 1) ' Bei 1 löschen geht das ohne Fehler
 

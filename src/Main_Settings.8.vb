@@ -18,7 +18,7 @@ Partial Public Class Main_Settings
         If contains_backslash Then
             Name = Name.Replace("\", "\\")
         End If
-        Dim row_search As DataRow() = table.Select("Name = '" & Name.Replace("'", "''") & "'")
+        Dim row_search As DataRow() = table.Select("[" & table.Columns(0).ColumnName & "] = '" & Name.Replace("'", "''") & "'")
         ' Only an exact single match is removed; zero or several matches leave the table
         ' unchanged.
         Dim done As Boolean = row_search.Length = 1
@@ -32,7 +32,7 @@ Partial Public Class Main_Settings
         If contains_backslash Then
             Old_Name = Old_Name.Replace("\", "\\")
         End If
-        Dim Find_row As DataRow() = Table.Select("""" & Old_Name & """")
+        Dim Find_row As DataRow() = Table.Select("[" & Table.Columns(0).ColumnName & "] = '" & Old_Name.Replace("'", "''") & "'")
 
         ' Zero or several matches leave the scanner unrenamed, while the station and parameter-set
         ' renames change every matching row.
@@ -47,7 +47,7 @@ Partial Public Class Main_Settings
         If contains_backslash Then
             Old_Name = Old_Name.Replace("\", "\\")
         End If
-        Dim Find_row As DataRow() = Table.Select("""" & Old_Name & """")
+        Dim Find_row As DataRow() = Table.Select("[" & Table.Columns(4).ColumnName & "] = '" & Old_Name.Replace("'", "''") & "'")
         ' Every parameter set that uses the old scanner name is moved to the new name in column 4.
         Dim rowfound As Boolean = Find_row.Length > 0
         If rowfound Then
@@ -62,7 +62,7 @@ Partial Public Class Main_Settings
         If contains_backslash Then
             Old_Name = Old_Name.Replace("\", "\\")
         End If
-        Dim Find_row As DataRow() = Table.Select("""" & Old_Name & """")
+        Dim Find_row As DataRow() = Table.Select("[" & Table.Columns(3).ColumnName & "] = '" & Old_Name.Replace("'", "''") & "'")
         ' Every station that uses the old scanner name is moved to the new name in column 3.
         Dim rowfound As Boolean = Find_row.Length > 0
         If rowfound Then

@@ -211,4 +211,98 @@ Public Class Device_Settings_Tests
                         End Sub)
     End Sub
 
+    ''' <summary>Body on the settings window as the runtime opens it, over a template Settings.db holding Rows.</summary>
+    Private Shared Sub With_Settings(Body As Action(Of Main_Settings, String), ParamArray Rows() As String)
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "Device_Settings_Tests_" & Guid.NewGuid().ToString("N")) & "/"
+        Directory.CreateDirectory(Folder)
+        File.Copy(Path.Combine(Output, "Template", "Settings.db"), Folder & "Settings.db")
+        Try
+            For Each Sql As String In Rows
+                Query(Folder, Sql)
+            Next
+            Using Form As New Main_Settings("administrator", "Administrator", 2)
+                GetType(Main_Settings).GetField("Settings_Path", Flags).SetValue(Form, Folder)
+                Form.GetType().GetMethod("Initial_DataTable", Flags).Invoke(Form, Nothing)
+                Form.Show()
+                Application.DoEvents()
+                Body(Form, Folder)
+            End Using
+        Finally
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    Private Shared Function Query(Folder As String, Sql As String) As List(Of String)
+        Dim Result As New List(Of String)
+        Using Connection As New SQLiteConnection("Data Source=" & Folder & "Settings.db")
+            Connection.Open()
+            Using Reader = New SQLiteCommand(Sql, Connection).ExecuteReader()
+                While Reader.Read()
+                    Result.Add(String.Join("|", Enumerable.Range(0, Reader.FieldCount).Select(Function(i) Reader(i).ToString())))
+                End While
+            End Using
+        End Using
+        Return Result
+    End Function
+
+    ''' <summary>Runs a handler while a timer hands each new dialog to Answer; Save runs the save's work.</summary>
+    Private Shared Sub Handle(Form As Main_Settings, Handler As String, Optional Answer As Action(Of Form) = Nothing, Optional Save As Boolean = False)
+        Dim Answered As New HashSet(Of Form)
+        Using Ticker As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Ticker.Tick, Sub()
+                                        For Each Open_Form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                            If Open_Form IsNot Form AndAlso Answer IsNot Nothing AndAlso Answered.Add(Open_Form) Then Answer(Open_Form)
+                                        Next
+                                    End Sub
+            Ticker.Start()
+            Form.GetType().GetMethod(Handler, Flags).Invoke(Form, {Nothing, Nothing})
+        End Using
+        If Save Then Form.GetType().GetMethod("Store_Database_BackgroundWorker_DoWork", Flags).Invoke(Form, {Nothing, New System.ComponentModel.DoWorkEventArgs(0)})
+    End Sub
+
+    Private Shared Sub Add_Device(Form As Main_Settings, Type As Integer, Name As String, Optional Answer As Action(Of Form) = Nothing)
+        Member(Form, "Add_Hardware_Type_ComboBoxEdit").SelectedIndex = Type
+        Member(Form, "Add_Hardware_Name_TextEdit").Text = Name
+        Handle(Form, "Add_Hardware_Confirm_SimpleButton_Click", Answer)
+    End Sub
+
+    <Fact>
+    Public Sub A_Tool_Added_And_Edited_Through_The_Settings_Window_Is_Saved_With_Its_Driver()
+        With_Settings(Sub(Form, Folder)
+                          Add_Device(Form, 0, "Tool1")
+                          Handle(Form, "Edit_Hardware_BarButtonItem_ItemClick", Sub(Dialog)
+                                                                                    Member(Dialog, "Tool_Type_ComboBoxEdit").Text = "Default"
+                                                                                    Raise(Member(Dialog, "Tool_Type_ComboBoxEdit"), "OnLeave")
+                                                                                    Raise(Member(Dialog, "Confirm_SimpleButton"), "OnClick")
+                                                                                End Sub, Save:=True)
+                          Assert.Equal({"1|0|Tool1"}, Query(Folder, "SELECT * FROM Device"))
+                          Assert.Equal({"Tool1|1|Default"}, Query(Folder, "SELECT Tool_Name, Tool_ID, Tool_Type FROM Tool"))
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_Device_Name_In_Use_Gets_The_Warning_And_Adds_Nothing()
+        With_Settings(Sub(Form, Folder)
+                          Dim Shown As String = Nothing
+                          Add_Device(Form, 1, " Tool1 ", Sub(Box)
+                                                             Shown = Box.Controls(0).Controls.OfType(Of Label)().First().Text
+                                                             Box.DialogResult = DialogResult.OK
+                                                         End Sub)
+                          Assert.StartsWith("Tool1", Shown)
+                          Assert.Equal(1, Member(Form, "Settings_Device_DataTable").Rows.Count)
+                          Assert.Equal(0, Member(Form, "Settings_Barcode_Scanner_DataTable").Rows.Count)
+                      End Sub, "INSERT INTO Device VALUES (1, 0, 'Tool1')")
+    End Sub
+
+    <Fact>
+    Public Sub Deleting_A_Tool_Points_Its_Psets_And_Hotspots_At_No_Tool()
+        With_Settings(Sub(Form, Folder)
+                          Handle(Form, "Delete_Hardware_BarButtonItem_ItemClick", Sub(Box) Box.DialogResult = DialogResult.Yes, Save:=True)
+                          Assert.Empty(Query(Folder, "SELECT * FROM Device"))
+                          Assert.Empty(Query(Folder, "SELECT * FROM Tool"))
+                          Assert.Equal({"Modbus_PLC_and_PC|Modbus_PLC_and_PC"}, Query(Folder, "SELECT Handling_Device, Hotspot_Tool_Name FROM Pset, Hotspot"))
+                      End Sub, "INSERT INTO Device VALUES (1, 0, 'Tool1')", "INSERT INTO Tool (Tool_Name, Tool_ID) VALUES ('Tool1', 1)",
+                      "INSERT INTO Pset (Pset_ID, Pset_Name, Pset_Type, Handling_Device) VALUES (1, 'P1', 0, 'Tool1')", "INSERT INTO Hotspot (Pset_ID, Hotspot_ID, Hotspot_Tool_Name) VALUES (1, 1, 'Tool1')")
+    End Sub
+
 End Class

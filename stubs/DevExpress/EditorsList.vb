@@ -963,7 +963,8 @@ Namespace DevExpress.XtraEditors
                     If MyBase.GetItemCheckState(i) <> _Items(i).CheckState Then MyBase.SetItemCheckState(i, _Items(i).CheckState)
                 Next
                 EndUpdate()
-                If selected < MyBase.Items.Count Then MyBase.SelectedIndex = selected
+                ' A list without selection (SelectionMode.None) refuses SelectedIndex; its check states are set all the same.
+                If selected < MyBase.Items.Count AndAlso SelectionMode <> SelectionMode.None Then MyBase.SelectedIndex = selected
             Finally
                 _Syncing = False
             End Try

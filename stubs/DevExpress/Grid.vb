@@ -16,6 +16,7 @@ Namespace DevExpress.XtraGrid
         Private _mainView As BaseView
         Private _initializing As Boolean
         Private _binding As Boolean
+        Private _boundList As IBindingList
 
         Public Sub New()
             Grid = New DataGridView()
@@ -138,10 +139,19 @@ Namespace DevExpress.XtraGrid
                     ApplyViewOptions(view)
                 End If
                 If list IsNot Nothing Then Grid.DataSource = list
+                If _boundList IsNot Nothing Then RemoveHandler _boundList.ListChanged, AddressOf List_Changed
+                _boundList = TryCast(list, IBindingList)
+                If _boundList IsNot Nothing Then AddHandler _boundList.ListChanged, AddressOf List_Changed
             Finally
                 _binding = False
             End Try
             If view IsNot Nothing AndAlso resetFocus Then view.ResetFocus()
+        End Sub
+
+        ''' <summary>The first row added to an empty view takes the focus.</summary>
+        Private Sub List_Changed(sender As Object, e As ListChangedEventArgs)
+            Dim view = ColumnViewMain
+            If view IsNot Nothing AndAlso e.ListChangedType = ListChangedType.ItemAdded AndAlso view.FocusedRowHandle < 0 Then view.ResetFocus()
         End Sub
 
         Friend Sub ApplyViewOptions(view As ColumnView)
