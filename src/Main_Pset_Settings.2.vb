@@ -37,8 +37,9 @@ Partial Public Class Main_Pset_Settings
     ''' <summary>
     ''' The base name comes from the entry assembly's file name (the executing one's when the host
     ''' has no entry assembly, as a test runner), but resources are looked up in the executing assembly.
+    ''' That table is My.Resources' (TELVIRIX.resources), where some names (Warning) are images: Text_Resources.
     ''' </summary>
-    Private rm As New ResourceManager(Path.GetFileNameWithoutExtension(If(Assembly.GetEntryAssembly(), Assembly.GetExecutingAssembly()).Location) & "", Assembly.GetExecutingAssembly())
+    Private rm As New Text_Resources(Path.GetFileNameWithoutExtension(If(Assembly.GetEntryAssembly(), Assembly.GetExecutingAssembly()).Location) & "", Assembly.GetExecutingAssembly())
     Private Pset_Displayed As Boolean = False
     Private Hotspot_Create_In_Progress As Boolean = False
     ''' <summary>
@@ -152,9 +153,11 @@ Partial Public Class Main_Pset_Settings
 
                 ' ReDim takes the upper bound, so (6) gives seven slots, indexed 0 to 6.
                 ReDim Pset_Properties_Array(6)
-            ' Type 1 fills no selectors and only sizes the property array.
+            ' Type 1 fills no selectors; its two slots start as the page shows them (what the Leave
+            ' handlers store), so a Pset confirmed untouched stores "-1,00:00:00", which this page
+            ' and the runtime read back.
             Case 1
-                ReDim Pset_Properties_Array(1)
+                Pset_Properties_Array = {Pset_Type02_Confirm_Type_ComboBoxEdit.SelectedIndex.ToString, Pset_Type02_Delay_TimeSpanEdit.EditValue.ToString}
             Case 2
                 Pset_Type03_Device_Type_ComboBoxEdit.Properties.Items.Clear()
                 Dim Device01_Array() As String = Read_Device_Name(Device_DataTable(1))

@@ -917,6 +917,8 @@ Partial Class Main_Pset_Settings
             .Size = New System.Drawing.Size(340, 32)
         End With
         Me.Pset_Type02_Confirm_Type_ComboBoxEdit.Name = "Pset_Type02_Confirm_Type_ComboBoxEdit"
+        ' The confirm types by the index the runtime reads (0 to 3); the socket dialog replaces them with socket names.
+        Me.Pset_Type02_Confirm_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1", "2", "3"})
         Me.Pset_Type02_Detail_Data_LayoutControl.Controls.Add(Me.Pset_Type02_Confirm_Type_ComboBoxEdit)
         Me.Pset_Type02_Confirm_Type_ComboBoxEdit_LayoutControlItem.Control = Me.Pset_Type02_Confirm_Type_ComboBoxEdit
         Me.Pset_Type02_Confirm_Type_ComboBoxEdit_LayoutControlItem.Name = "Pset_Type02_Confirm_Type_ComboBoxEdit_LayoutControlItem"

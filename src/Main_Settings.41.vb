@@ -120,9 +120,9 @@ Partial Public Class Main_Settings
             Dim View As GridView = CType(Settings_Pset_GridControl.MainView, GridView)
             ' The column names must match the set table's columns exactly, or no value is read for
             ' the focused row.
-            Settings_Current_Pset_ID = CInt(View.GetRowCellValue(View.FocusedRowHandle, "參考資料編號ID"))
-            Settings_Current_Pset_Name = View.GetRowCellValue(View.FocusedRowHandle, "參考資料名稱Name").ToString()
-            Settings_Current_Pset_Type = CInt(View.GetRowCellValue(View.FocusedRowHandle, "參考檢測模式Type"))
+            Settings_Current_Pset_ID = CInt(View.GetRowCellValue(View.FocusedRowHandle, "Pset_ID"))
+            Settings_Current_Pset_Name = View.GetRowCellValue(View.FocusedRowHandle, "Pset_Name").ToString()
+            Settings_Current_Pset_Type = CInt(View.GetRowCellValue(View.FocusedRowHandle, "Pset_Type"))
 
             '---資訊訊息視窗實體---
             Dim Simple_MessageBox As New DevExpress.XtraEditors.XtraMessageBoxArgs

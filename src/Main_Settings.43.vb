@@ -30,7 +30,7 @@ Partial Public Class Main_Settings
         ' not the values last stored by the focus event.
         Settings_Current_Pset_ID = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_ID")
         Settings_Current_Pset_Name = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_Name").ToString
-        Settings_Current_Pset_Type = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Operation_Mode")
+        Settings_Current_Pset_Type = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_Type")
 
         '建立新Pset
         New_Pset_ID = CInt(Copy_Pset_ID_ComboBoxEdit.Text)
@@ -107,7 +107,7 @@ Partial Public Class Main_Settings
             Dim Pset_Data_GridView As DevExpress.XtraGrid.Views.Grid.GridView = sender
             Settings_Current_Pset_ID = Pset_Data_GridView.GetRowCellValue(e.FocusedRowHandle, "Pset_ID")
             Settings_Current_Pset_Name = Pset_Data_GridView.GetRowCellValue(e.FocusedRowHandle, "Pset_Name").ToString
-            Settings_Current_Pset_Type = Pset_Data_GridView.GetRowCellValue(e.FocusedRowHandle, "Operation_Mode")
+            Settings_Current_Pset_Type = Pset_Data_GridView.GetRowCellValue(e.FocusedRowHandle, "Pset_Type")
         Else
             Settings_Current_Pset_ID = 0
             Settings_Current_Pset_Name = ""
@@ -144,7 +144,7 @@ Partial Public Class Main_Settings
             '讀取目前pset index
             Settings_Current_Pset_ID = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_ID")
             Settings_Current_Pset_Name = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_Name").ToString
-            Settings_Current_Pset_Type = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Operation_Mode")
+            Settings_Current_Pset_Type = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_Type")
             ' The Pset ID is kept for restoring focus after the grid is rebound. It becomes row
             ' handle ID - 1, so Pset 3 goes back to handle 2. This lands on the same set only
             ' while IDs run 1, 2, 3 and so on in grid row order.

@@ -8,6 +8,7 @@ Imports System.Reflection
 ''' </summary>
 <Collection("Login")>
 Public Class Pset_User_Settings_Tests
+    Implements IDisposable
 
 #Region "Helpers"
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
@@ -25,6 +26,11 @@ Public Class Pset_User_Settings_Tests
         Target.GetType().GetMethod(Handler, Flags).Invoke(Target, {If(Sender, Target), If(Args, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Raises a ribbon item's handler.</summary>
+    Private Shared Sub Item_Click(Target As Object, Handler As String)
+        Target.GetType().GetMethod(Handler, Flags).Invoke(Target, {Nothing, Nothing})
+    End Sub
+
     ''' <summary>The texts of a box and its controls; Mono's MessageBox paints its text from a field.</summary>
     Private Shared Function All_Text(C As Control) As String
         Dim Fields = C.GetType().GetFields(Flags).Where(Function(Field) Field.FieldType Is GetType(String)).Select(Function(Field) CStr(Field.GetValue(C)))
@@ -36,7 +42,7 @@ Public Class Pset_User_Settings_Tests
     ''' controls and close it; posted, so the clock keeps answering the boxes its closing shows), and
     ''' each message box is answered with OK and its text kept.
     ''' </summary>
-    Private Shared Function Answer_Dialogs(Texts As List(Of String), Optional Act As Action(Of Form) = Nothing) As Timer
+    Private Shared Function Answer_Dialogs(Texts As List(Of String), Optional Act As Action(Of Form) = Nothing, Optional Answer As DialogResult = DialogResult.OK) As Timer
         Dim Clock As New Timer With {.Interval = 100}
         Dim Done As New List(Of Form)
         AddHandler Clock.Tick, Sub()
@@ -46,7 +52,7 @@ Public Class Pset_User_Settings_Tests
                                            If Act IsNot Nothing AndAlso Not Done.Contains(Box) Then Done.Add(Box) : Dim Target As Form = Box : Box.BeginInvoke(Sub() Act(Target))
                                        Else
                                            Texts.Add(All_Text(Box))
-                                           Box.DialogResult = DialogResult.OK
+                                           Box.DialogResult = Answer
                                        End If
                                    Next
                                End Sub
@@ -93,11 +99,11 @@ Public Class Pset_User_Settings_Tests
         Return S
     End Function
 
-    Private Shared Function Open_Pset(Pset_Type As Integer, Properties As String) As Main_Pset_Settings
+    Private Shared Function Open_Pset(Pset_Type As Integer, Properties As String, Optional Table As DataTable = Nothing) As Main_Pset_Settings
         Dim Simple As New DataTable
         Simple.Columns.Add("Name", GetType(String))
         Simple.Columns.Add("Value", GetType(String))
-        Dim F As New Main_Pset_Settings(1, "Pset_1", Pset_Type, Pset_Table(1, Pset_Type, Properties), Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple.Clone())
+        Dim F As New Main_Pset_Settings(1, "Pset_1", Pset_Type, If(Table, Pset_Table(1, Pset_Type, Properties)), Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple.Clone())
         F.Show()
         Application.DoEvents()
         Return F
@@ -221,5 +227,105 @@ Public Class Pset_User_Settings_Tests
             Assert.Equal("一般", F.User_DataTable.Rows(0)("User_Password"))
         End Using
     End Sub
+
+#Region "Through the settings window and the login window"
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "Pset_User_Tests_" & Guid.NewGuid().ToString("N"))
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+    End Sub
+
+    ''' <summary>Main_Settings as the runtime opens it, on a copy of the template Settings.db.</summary>
+    Private Function Open_Settings() As Main_Settings
+        Directory.CreateDirectory(Folder)
+        If Not File.Exists(Path.Combine(Folder, "Settings.db")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Path.Combine(Folder, "Settings.db"))
+        Dim F As New Main_Settings("administrator", "Administrator", 2)
+        GetType(Main_Settings).GetField("Settings_Path", Flags).SetValue(F, Folder & "/")
+        GetType(Main_Settings).GetMethod("Initial_DataTable", Flags).Invoke(F, Nothing)
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    ''' <summary>Save as the Save button's worker runs it (1 = stored).</summary>
+    Private Shared Function Save(F As Main_Settings) As Object
+        Dim Work As New System.ComponentModel.DoWorkEventArgs(0)
+        Raise(F, "Store_Database_BackgroundWorker_DoWork", Nothing, Work)
+        Return Work.Result
+    End Function
+
+    <Fact>
+    Public Sub User_Made_In_The_Settings_Window_Logs_In_At_The_Login_Window()
+        Using F As Main_Settings = Open_Settings()
+            CType(Member_Of(F, "Add_User_FlyoutPanel_User_Name_TextEdit"), Control).Text = "Operator_C"
+            CType(Member_Of(F, "Add_User_FlyoutPanel_User_Role_ComboBoxEdit"), Control).Text = "一般使用者"
+            Raise(F, "Add_User_FlyoutPanel_Confirm_SimpleButton_Click")
+            ' Edit User opens Main_User_Settings modally; the password is typed twice and confirmed there.
+            Using Clock As Timer = Answer_Dialogs(New List(Of String), Sub(D)
+                                                                          Type_Password(D, "pw-C", "pw-C")
+                                                                          Raise(D, "Confirm_SimpleButton_Click")
+                                                                      End Sub)
+                Item_Click(F, "Edit_User_BarButtonItem_ItemClick")
+            End Using
+            Assert.Equal(1, Save(F))
+        End Using
+        Using L As New Login("", 0)
+            GetType(Login).GetField("Settings_Path", Flags).SetValue(L, Folder)
+            CType(Member_Of(L, "Login_User_Name_ComboBoxEdit"), Control).Text = "Operator_C"
+            CType(Member_Of(L, "Login_User_Password_TextEdit"), Control).Text = "pw-C"
+            GetType(Control).GetMethod("OnClick", Flags).Invoke(Member_Of(L, "Login_In_SimpleButton"), {EventArgs.Empty})
+            Assert.True(L.Login_Signal)
+            Assert.Equal({"Operator_C", "一般使用者", "user"}, {L.User_Name, L.User_Role, L.User_Module_Enable})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pset_Deleted_In_The_Settings_Window_Is_Gone_After_Save()
+        Using F As Main_Settings = Open_Settings()
+            For Each Name As String In {"Check_A", "Check_B"}
+                Item_Click(F, "Add_Pset_BarButtonItem_ItemClick")
+                CType(Member_Of(F, "Add_Pset_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 1
+                CType(Member_Of(F, "Add_Pset_Name_TextEdit"), Control).Text = Name
+                Raise(F, "Add_Pset_Confirm_SimpleButton_Click")
+            Next
+            CType(Member_Of(F, "Pset_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+            Dim Texts As New List(Of String)
+            Using Clock As Timer = Answer_Dialogs(Texts, Answer:=DialogResult.Yes)
+                Item_Click(F, "Delete_Pset_BarButtonItem_ItemClick")
+            End Using
+            Assert.Contains("Check_A", String.Join(" ", Texts))
+            Assert.Equal(1, Save(F))
+        End Using
+        Using F As Main_Settings = Open_Settings()
+            Assert.Equal({"2 Check_B 1"}, CType(Member_Of(F, "Settings_Pset_DataTable"), DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Pset_ID") & " " & r("Pset_Name") & " " & r("Pset_Type")).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pset_Warning_Shows_Its_Box_Instead_Of_Throwing()
+        Dim Texts As New List(Of String)
+        Using F As Main_Pset_Settings = Open_Pset(3, "11146")
+            Dim Video As DevExpress.XtraEditors.ButtonEdit = Member_Of(F, "Pset_Type04_Help_Video_ButtonEdit")
+            Video.Text = ""
+            Using Clock As Timer = Answer_Dialogs(Texts)
+                Video.PerformClick(Video.Properties.Buttons(1))
+            End Using
+        End Using
+        Assert.Equal(1, Texts.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Confirm_Pset_Confirmed_Untouched_Opens_Again_And_Reads_As_The_Runtime_Does()
+        Dim Returned As DataTable
+        Using F As Main_Pset_Settings = Open_Pset(1, "IMAGE")
+            Raise(F, "Confirm_SimpleButton_Click")
+            Returned = F.Pset_DataTable
+        End Using
+        Dim Properties As String() = Returned.Rows(0)(Main_Pset_Settings.Pset_Columns(6)).ToString.Split(","c)
+        Assert.Equal(-1, CInt(Properties(0)))
+        Assert.Equal(TimeSpan.Zero, CDate(Properties(1)).TimeOfDay)
+        Open_Pset(1, "", Returned).Dispose()
+    End Sub
+#End Region
 
 End Class

@@ -183,7 +183,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Friend Sub FocusFromGrid(rowIndex As Integer)
-            ChangeFocus(rowIndex)
+            ' While a data row is being removed the grid still counts it; its last index is no row here.
+            If IsValidRow(rowIndex) Then ChangeFocus(rowIndex)
         End Sub
 
         Friend Sub SyncFocusToGrid()
