@@ -8,7 +8,7 @@ Partial Public Class Main_Settings
         Dim TL As DevExpress.XtraTreeList.TreeList = CType(Me, Main_Settings).TreeList1
         If TL.Nodes.Count > 0 Then
             Dim Selected_Node As DevExpress.XtraTreeList.Nodes.TreeListNode = TL.FocusedNode
-            Dim Selected_Node_Type As String = Selected_Node.GetValue(0).ToString()
+            Dim Selected_Node_Type As String = Selected_Node.Tag.ToString()
             If Selected_Node_Type = Sequence_Home Then
                 Dim DT As DataTable = Settings_Step_DataTable
                 ' The job number is appended to the constant as it is, so the constant has to

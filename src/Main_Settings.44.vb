@@ -219,7 +219,7 @@ Partial Public Class Main_Settings
             For i As Integer = 0 To maxRow Step 1
 
                 'Variable for Job ID.
-                Dim JobID As String = Settings_Job_DataTable.Rows(i)("JobID").ToString
+                Dim JobID As String = Settings_Job_DataTable.Rows(i)("Job_ID").ToString
 
                 'Check if the Job ID is equal to the TMP_Count_ID.
                 If JobID = CStr(TMP_Count_ID) Then
@@ -235,7 +235,8 @@ Partial Public Class Main_Settings
 
         'Count the ID to integer from the Setting file.
         Dim mCount As Integer = TMP_Count_ID
-        'Write the new ID to the ID ComboBoxEdit Item collection.
+        'Write the new ID to the ID ComboBoxEdit Item collection, in place of the last one offered.
+        Add_Job_ID_ComboBoxEdit.Properties.Items.Clear()
         Add_Job_ID_ComboBoxEdit.Properties.Items.Add(mCount.ToString)
 
         'Clear the Add Job ID Combobox selected value field.

@@ -34,7 +34,7 @@ Partial Public Class Main_Settings
 
         If Job_TreeList.FocusedNode IsNot Nothing Then
             Job_Node_Selected = Job_TreeList.FocusedNode
-            ' The focused node must carry a Tag. Only the tags "Job_Node" and "Step_Node" lead to
+            ' The focused node must carry a Tag. Only the tags "Job" and "Step" lead to
             ' a deletion; any other tag leaves everything as it is.
             Node_Selected_String = Job_Node_Selected.Tag.ToString()
             If Node_Selected_String = "Job" Then
@@ -51,9 +51,9 @@ Partial Public Class Main_Settings
                     Dim Step_Length As Integer
                     Dim Jobs_Found As Boolean
 
-                    ' The "Job#" cell is turned into text and then into an Integer, so it must
+                    ' The job's ID cell is turned into text and then into an Integer, so it must
                     ' hold a whole number.
-                    Job_Selected = CInt(Job_Node_Selected.GetValue("Job#").ToString())
+                    Job_Selected = CInt(Job_Node_Selected.GetValue("UniqueIdentifier").ToString())
                     ' The step count is read before any step row is removed, so the loop below
                     ' still knows how many steps the job had.
                     Step_Length = Read_Step_Data_Length(Settings_Step_DataTable, Job_Selected)
@@ -123,7 +123,7 @@ Partial Public Class Main_Settings
                         Job_Detail_NavigationFrame.SelectedPageIndex = 2
                     End If
                 End If
-            ElseIf Node_Selected_String = "Step_Node" Then
+            ElseIf Node_Selected_String = "Step" Then
                 Dim args As New DevExpress.XtraEditors.XtraMessageBoxArgs
                 Dim result As DialogResult
 
@@ -140,7 +140,7 @@ Partial Public Class Main_Settings
                     Dim Jobs_Found As Boolean
 
                     ' A step node's parent is its job node, and the parent holds the job number.
-                    Job_Selected = CInt(Job_Node_Selected.ParentNode.GetValue("Job#").ToString())
+                    Job_Selected = CInt(Job_Node_Selected.ParentNode.GetValue("UniqueIdentifier").ToString())
                     Step_Length = Read_Step_Data_Length(Settings_Step_DataTable, Job_Selected)
                     Delete_Job_Data(Settings_Job_DataTable, Job_Selected)
                     Settings_Job_Displayed = False

@@ -84,7 +84,7 @@ Partial Public Class Main_Settings
             ' Level 0 is a job node and level 1 is a step node. Any deeper level does nothing.
             If hold_node = "0" Then
                 'A job node is selected
-                Dim node_index As Integer = CInt(Selected_Node.GetValue("Index").ToString)
+                Dim node_index As Integer = CInt(Selected_Node.GetValue("UniqueIdentifier").ToString)
 
                 'Get the values of the selected job
                 Dim NewJobRowValues As String()
@@ -171,7 +171,7 @@ Partial Public Class Main_Settings
 
             ElseIf hold_node = "1" Then
                 'A step node is selected, copy its parent job
-                Dim parent_index As Integer = CInt(Selected_Node.ParentNode.GetValue("Index").ToString)
+                Dim parent_index As Integer = CInt(Selected_Node.ParentNode.GetValue("UniqueIdentifier").ToString)
 
                 'Get the values of the parent job
                 Dim NewJobRowValues As String()

@@ -316,6 +316,7 @@ Partial Public Class Main_Settings
 
                     'Add Step Data to the DataTable
                     Add_Step_Data_Transfer(param_Job_ID, default_Insert_ID, old_Step_Type_Code, old_Step_Name, old_Step_Description, old_Step_Mandatory, old_Settings, old_Sequence_Instruction, old_Absolute_Sequence, old_Sequence_Next_Step, old_Sequence_Next_Step_Fail)
+                    Job_Step_Count_Change(param_Job_ID, True)
 
                     'Recreate the Job TreeList
                     Job_Single_Data_Transfer(param_Job_ID, "Navigation_Steps", CStr(default_Insert_Page_Number))

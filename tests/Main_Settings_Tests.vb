@@ -196,4 +196,60 @@ Public Class Main_Settings_Tests
         Assert.Equal({"1|QR"}, Rows("SELECT ID, Name FROM Barcode_Rule"))
     End Sub
 
+    ''' <summary>Answers each box the window shows modally with Yes while the returned clock runs.</summary>
+    Private Shared Function Answer_Yes() As Timer
+        Dim Clock As New Timer With {.Interval = 100}
+        AddHandler Clock.Tick, Sub()
+                                   For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If Box.Modal Then Box.DialogResult = DialogResult.Yes
+                                   Next
+                               End Sub
+        Clock.Start()
+        Return Clock
+    End Function
+
+    <Fact>
+    Public Sub Add_Job_Offers_The_Next_Free_Number_Each_Time()
+        Using Form = Open_Settings()
+            Add_Job(Form, 0)
+            Dim Number = CType(Member(Form, "Add_Job_ID_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit)
+            Call_Member(Form, "Add_Job_BarButtonItem_ItemClick", Nothing, Nothing)
+            Assert.Equal("2", Number.Text)
+            Call_Member(Form, "Add_Job_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            Call_Member(Form, "Add_Job_BarButtonItem_ItemClick", Nothing, Nothing)
+            Assert.Equal({"3"}, Number.Properties.Items.Cast(Of Object).Select(Function(Item) Item.ToString))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Copy_Job_And_Delete_Job_From_A_Step_Take_The_Job_Of_The_Tree_Node()
+        Using Form = Open_Settings()
+            Dim Tree = Add_Job(Form, 1)
+            Tree.FocusedNode = Tree.Nodes(0)
+            Call_Member(Form, "Copy_Job_BarButtonItem_ItemClick", Nothing, Nothing)
+            Call_Member(Form, "Copy_Job_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            Tree.FocusedNode = Tree.Nodes(0).Nodes(0)
+            Using Answer_Yes()
+                Call_Member(Form, "Delete_Job_BarButtonItem_ItemClick", Nothing, Nothing)
+            End Using
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"2|1"}, Rows("SELECT Job_ID, Job_Step_Count FROM Job"))
+        Assert.Equal({"2|1"}, Rows("SELECT Job_ID, Step_ID FROM Step"))
+    End Sub
+
+    <Fact>
+    Public Sub Copy_Step_Puts_The_Copy_After_Its_Step_And_Counts_It()
+        Using Form = Open_Settings()
+            Dim Tree = Add_Job(Form, 2)
+            Tree.FocusedNode = Tree.Nodes(0).Nodes(0)
+            Using Answer_Yes()
+                Call_Member(Form, "Copy_Step_BarButtonItem_ItemClick", Nothing, Nothing)
+            End Using
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"3"}, Rows("SELECT Job_Step_Count FROM Job"))
+        Assert.Equal({"1|1", "2|1", "3|2"}, Rows("SELECT Step_ID, Step_Name FROM Step ORDER BY Step_ID"))
+    End Sub
+
 End Class
