@@ -293,7 +293,7 @@ Partial Public Class Main_Settings
                 End Try
 
                 'Job Signal Setting
-                Job_Signal_TextEdit.Text = D_T_Value(7)
+                Job_Signal_Device_ComboBoxEdit.Text = D_T_Value(7)
                 ' This and the CInt/CDec conversions without Try have no fallback. A bad value
                 ' throws to the caller after the earlier controls have already been filled.
                 Job_Signal_Settings_ComboBoxEdit.SelectedIndex = CInt(D_T_Value(8))

@@ -71,7 +71,7 @@ Partial Public Class Main_Settings
                 ' links.
                 Dim param_Mandatory As Integer = 0
                 Dim param_Settings As String = ""
-                Dim param_Sequence_Instruction As String = ""
+                Dim param_Sequence_Instruction As String = "00:00:00"
                 Dim param_Absolute_Sequence As Integer = 0
                 Dim param_Sequence_Next_Step As String = ""
                 Dim param_Sequence_Next_Step_Fail As String = ""
@@ -131,7 +131,7 @@ Partial Public Class Main_Settings
                 Dim param_Description As String = ""
                 Dim param_Mandatory As Integer = 0
                 Dim param_Settings As String = ""
-                Dim param_Sequence_Instruction As String = ""
+                Dim param_Sequence_Instruction As String = "00:00:00"
                 Dim param_Absolute_Sequence As Integer = 0
                 Dim param_Sequence_Next_Step As String = ""
                 Dim param_Sequence_Next_Step_Fail As String = ""

@@ -41,7 +41,6 @@ Partial Class Main_Settings
     Friend WithEvents Job_End_Barcode_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents Job_End_Barcode_TextEdit As DevExpress.XtraEditors.TextEdit
     Friend WithEvents Job_Settings_XtraTabControl As DevExpress.XtraTab.XtraTabControl
-    Friend WithEvents Job_Signal_TextEdit As DevExpress.XtraEditors.TextEdit
     Friend WithEvents Line_Name_TextEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents New_Job_Timer As System.Timers.Timer
     Friend WithEvents Remote_Addition_Data_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
@@ -338,7 +337,6 @@ Partial Class Main_Settings
         Me.Job_Settings_XtraTabControl = New DevExpress.XtraTab.XtraTabControl()
         Me.Job_Signal_Device_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Job_Signal_Device_ComboBoxEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Job_Signal_TextEdit = New DevExpress.XtraEditors.TextEdit()
         Me.Job_Step_Count_SpinEdit = New DevExpress.XtraEditors.SpinEdit()
         Me.Job_Step_Count_SpinEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Job_Step_Start_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
@@ -1189,15 +1187,6 @@ Partial Class Main_Settings
         Me.Job_Signal_Device_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 150)
         Me.Job_Signal_Device_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(600, 30)
         Me.Job_Detail_Data_LayoutControlGroup.Items.Add(Me.Job_Signal_Device_ComboBoxEdit_LayoutControlItem)
-        Dim Item_15 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Job_Detail_Data_LayoutControl.Controls.Add(Me.Job_Signal_TextEdit)
-        Item_15.Control = Me.Job_Signal_TextEdit
-        Item_15.Name = "Item_15"
-        Item_15.Text = "Job Signal"
-        Item_15.TextSize = New System.Drawing.Size(130, 20)
-        Item_15.Location = New System.Drawing.Point(0, 180)
-        Item_15.Size = New System.Drawing.Size(600, 30)
-        Me.Job_Detail_Data_LayoutControlGroup.Items.Add(Item_15)
         Me.Job_Detail_Data_LayoutControl.Controls.Add(Me.Job_Step_Start_ComboBoxEdit)
         Me.Job_Step_Start_ComboBoxEdit_LayoutControlItem.Control = Me.Job_Step_Start_ComboBoxEdit
         Me.Job_Step_Start_ComboBoxEdit_LayoutControlItem.Name = "Job_Step_Start_ComboBoxEdit_LayoutControlItem"

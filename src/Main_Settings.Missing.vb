@@ -318,7 +318,7 @@ Partial Public Class Main_Settings
     End Property
     Private ReadOnly Property Job_Signal_Settings_ComboBoxEdit As ComboBoxEdit
         Get
-            Return Job_Signal_Device_ComboBoxEdit
+            Return Job_Step_Start_ComboBoxEdit
         End Get
     End Property
     Private ReadOnly Property Step_Comment_MemoEdit As MemoEdit

@@ -86,7 +86,7 @@ Public Class Main_Settings_Tests
             Assert.Equal(1, Save(Form))
         End Using
         Assert.Equal({"1|Job_A|2|2"}, Rows("SELECT Job_ID, Job_Name, Navigation_Steps, Job_Step_Count FROM Job"))
-        Assert.Equal({"1|1", "1|2"}, Rows("SELECT Job_ID, Step_ID FROM Step ORDER BY Step_ID"))
+        Assert.Equal({"1|1|00:00:00", "1|2|00:00:00"}, Rows("SELECT Job_ID, Step_ID, Step_Finish_Delay FROM Step ORDER BY Step_ID"))
         Assert.True(File.Exists(Settings_Folder & "Job.ini"))
 
         Using Again = Open_Settings()
