@@ -9,11 +9,8 @@ Imports System.Threading.Tasks
 ''' </summary>
 <Collection("Login")>
 Public Class Multi_Runtime_Tests
-    Implements IDisposable
+    Inherits Station_Folder
 
-    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
-    Private ReadOnly Work_Folder As String = Path.Combine(Path.GetTempPath(), "Multi_Runtime_Tests_" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly Settings_DB As String
 
     ''' <summary>Two tools of the stand-in driver, a rule per barcode family, job A on rule 1, jobs B1 and B2 on rule 2.</summary>
     Private Const Trial_Rows As String =
@@ -26,33 +23,8 @@ Public Class Multi_Runtime_Tests
         "INSERT INTO Hotspot (Pset_ID, Hotspot_ID, Hotspot_Tool_Name, Hotspot_Size) VALUES (1, 1, 'Tool_A', '30'), (2, 1, 'Tool_B', '30');"
 
     Public Sub New()
-        Dim Program_Type As Type = GetType(TELVIRIX.Multi_Runtime).Assembly.GetType("TELVIRIX.Program")
-        For Each Folder As String In {"Settings", "Data", "Pic", "Log"}
-            Directory.CreateDirectory(Path.Combine(Work_Folder, Folder))
-            Program_Type.GetField(Folder & "_Path", Flags).SetValue(Nothing, Path.Combine(Work_Folder, Folder))
-        Next
-        Directory.CreateDirectory(Path.Combine(Work_Folder, "Data", "Result"))
-        For Each Name As String In {"Result.db", "Temp_Result.db", "Curve_Data.db"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", Name), Path.Combine(Work_Folder, "Data", "Result", Name))
-        Next
-        Settings_DB = Path.Combine(Work_Folder, "Settings", "Settings.db")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_DB)
+        MyBase.New("Multi_Runtime_Tests")
         Execute(Trial_Rows)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
-            Remove.WaitForExit()
-        End Using
-    End Sub
-
-    Private Sub Execute(Sql As String)
-        Using Connection As New SQLiteConnection("Data Source=" & Settings_DB)
-            Connection.Open()
-            Using Command As New SQLiteCommand(Sql, Connection)
-                Command.ExecuteNonQuery()
-            End Using
-        End Using
     End Sub
 
     ''' <summary>Job A tightens: Tool_A's type is a copy of the stand-in driver (rooted), Pset 1 names it.</summary>

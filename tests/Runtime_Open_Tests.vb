@@ -9,11 +9,8 @@ Imports System.Reflection
 ''' </summary>
 <Collection("Login")>
 Public Class Runtime_Open_Tests
-    Implements IDisposable
+    Inherits Station_Folder
 
-    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
-    Private ReadOnly Work_Folder As String = Path.Combine(Path.GetTempPath(), "Runtime_Open_Tests_" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly Settings_DB As String
 
     ''' <summary>A device 'Default' of the stand-in driver's type, two Psets, a hotspot, a rule and a job of two steps.</summary>
     Private Const Trial_Rows As String =
@@ -28,34 +25,7 @@ Public Class Runtime_Open_Tests
         "INSERT INTO Step VALUES (1, 2, 'Confirm', '', 'Confirm the part', 2, '0', '0', 0, '', '');"
 
     Public Sub New()
-        Dim Program_Type As Type = GetType(TELVIRIX.Standard_Runtime).Assembly.GetType("TELVIRIX.Program")
-        For Each Folder As String In {"Settings", "Data", "Pic", "Log"}
-            Directory.CreateDirectory(Path.Combine(Work_Folder, Folder))
-            Program_Type.GetField(Folder & "_Path", Flags).SetValue(Nothing, Path.Combine(Work_Folder, Folder))
-        Next
-        Directory.CreateDirectory(Path.Combine(Work_Folder, "Data", "Result"))
-        For Each Name As String In {"Result.db", "Temp_Result.db", "Curve_Data.db"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", Name), Path.Combine(Work_Folder, "Data", "Result", Name))
-        Next
-        ' The count readers' database, which the runtime otherwise copies from beside the exe.
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty_Database", "HMI_Database.db"), Path.Combine(Work_Folder, "Data", "HMI_Database.db"))
-        Settings_DB = Path.Combine(Work_Folder, "Settings", "Settings.db")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_DB)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
-            Remove.WaitForExit()
-        End Using
-    End Sub
-
-    Private Sub Execute(Sql As String)
-        Using Connection As New SQLiteConnection("Data Source=" & Settings_DB)
-            Connection.Open()
-            Using Command As New SQLiteCommand(Sql, Connection)
-                Command.ExecuteNonQuery()
-            End Using
-        End Using
+        MyBase.New("Runtime_Open_Tests", Path.Combine("Empty_Database", "HMI_Database.db"))
     End Sub
 
     ''' <summary>The runtime as Program.Main creates it with the login of a user row.</summary>
