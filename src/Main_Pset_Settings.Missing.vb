@@ -105,17 +105,6 @@ Partial Public Class Main_Pset_Settings
         Public Const Message3 As String = "Message3"
     End Class
 
-    ''' <summary>rm's texts: a name that holds an image there answers Nothing, as a missing name does, instead of throwing.</summary>
-    Private NotInheritable Class Text_Resources
-        Inherits System.Resources.ResourceManager
-        Public Sub New(Base_Name As String, Assembly As System.Reflection.Assembly)
-            MyBase.New(Base_Name, Assembly)
-        End Sub
-        Public Overrides Function GetString(name As String, culture As Globalization.CultureInfo) As String
-            Return TryCast(GetObject(name, culture), String)
-        End Function
-    End Class
-
     ''' <summary>Message boxes the code calls under these names.</summary>
     Private NotInheritable Class RJMessageBox
         Public Shared Function Show(Text As String, Caption As String, Buttons As MessageBoxButtons, Icon As MessageBoxIcon) As DialogResult

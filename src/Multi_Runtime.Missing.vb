@@ -217,7 +217,7 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     Private Sub Initial_User(ByVal User_Name As String, ByVal User_Role As String, ByVal User_Card_No As String, ByVal User_Level As String, ByVal User_Password As String, ByVal User_CN_Name As String, ByVal User_Module_Enable As String, ByVal User_Module_Display As String, ByVal Refresh_Signal As Boolean)
         ' The texts are read from the resources (hidden ones answer Nothing).
-        If rm Is Nothing Then rm = New Text_Resources()
+        If rm Is Nothing Then rm = New Text_Resources("TELVIRIX.Resources", GetType(Multi_Runtime).Assembly)
         Me.User_Name = User_Name
         Me.User_Role = User_Role
         Me.User_Card_No = User_Card_No
@@ -289,20 +289,6 @@ Partial Public Class Multi_Runtime
         If Windows_Task_ID Is Nothing Then Windows_Task_ID = New Integer(3) {}
         If Task_ID_In_Used Is Nothing Then Task_ID_In_Used = New Boolean(3) {}
     End Sub
-
-    ''' <summary>
-    ''' The screen's texts from My.Resources: a name that holds an image there (Warning) answers
-    ''' Nothing, as a missing name does, instead of throwing.
-    ''' </summary>
-    Private Class Text_Resources
-        Inherits System.Resources.ResourceManager
-        Public Sub New()
-            MyBase.New("TELVIRIX.Resources", GetType(Multi_Runtime).Assembly)
-        End Sub
-        Public Overrides Function GetString(ByVal name As String, ByVal culture As Globalization.CultureInfo) As String
-            Return TryCast(GetObject(name, culture), String)
-        End Function
-    End Class
 
     ''' <summary>The users of Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2.3).</summary>
     Private Function Read_Users_From_Settings() As DataTable
