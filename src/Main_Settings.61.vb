@@ -14,42 +14,23 @@ Partial Public Class Main_Settings
     ''' file that is not there is left out.
     ''' </summary>
     Private Sub Settings_File_Copy(Origin_Address As String, Target_Address As String)
+        Dim Settings_Files As String() = {"DataSetting.txt", "Machine.txt", "Motion.ini", "PartDate.txt", "Settings.txt", "SSCR_Path.txt",
+            "SystemCycleTime.ini", "SystemSettingCycleTime.txt", "Vision.txt", "Settings_File_10.txt", "Settings_File_11.txt"}
+        Dim Files As New List(Of String)
         Select Case User_Settings_Signal
             Case 0
-                Copy_If_Exists(Origin_Address & "\Settings.db", Target_Address & "\Settings.db")
-                Copy_If_Exists(Origin_Address & "\DataSetting.txt", Target_Address & "\DataSetting.txt")
-                Copy_If_Exists(Origin_Address & "\Machine.txt", Target_Address & "\Machine.txt")
-                Copy_If_Exists(Origin_Address & "\Motion.ini", Target_Address & "\Motion.ini")
-                Copy_If_Exists(Origin_Address & "\PartDate.txt", Target_Address & "\PartDate.txt")
-                Copy_If_Exists(Origin_Address & "\Settings.txt", Target_Address & "\Settings.txt")
-                Copy_If_Exists(Origin_Address & "\SSCR_Path.txt", Target_Address & "\SSCR_Path.txt")
-                Copy_If_Exists(Origin_Address & "\SystemCycleTime.ini", Target_Address & "\SystemCycleTime.ini")
-                Copy_If_Exists(Origin_Address & "\SystemSettingCycleTime.txt", Target_Address & "\SystemSettingCycleTime.txt")
-                Copy_If_Exists(Origin_Address & "\Vision.txt", Target_Address & "\Vision.txt")
-                Copy_If_Exists(Origin_Address & "\Settings_File_10.txt", Target_Address & "\Settings_File_10.txt")
-                Copy_If_Exists(Origin_Address & "\Settings_File_11.txt", Target_Address & "\Settings_File_11.txt")
+                Files.Add("Settings.db")
+                Files.AddRange(Settings_Files)
             Case 1
-                Copy_If_Exists(Origin_Address & "\Settings.db", Target_Address & "\Settings.db")
-                Copy_If_Exists(Origin_Address & "\TELVIRIX_Gateway.db", Target_Address & "\TELVIRIX_Gateway.db")
+                Files.AddRange({"Settings.db", "TELVIRIX_Gateway.db"})
             Case 2
-                Copy_If_Exists(Origin_Address & "\Settings.db", Target_Address & "\Settings.db")
-                Copy_If_Exists(Origin_Address & "\TELVIRIX_Gateway.db", Target_Address & "\TELVIRIX_Gateway.db")
-                Copy_If_Exists(Origin_Address & "\DataSetting.txt", Target_Address & "\DataSetting.txt")
-                Copy_If_Exists(Origin_Address & "\Machine.txt", Target_Address & "\Machine.txt")
-                Copy_If_Exists(Origin_Address & "\Motion.ini", Target_Address & "\Motion.ini")
-                Copy_If_Exists(Origin_Address & "\PartDate.txt", Target_Address & "\PartDate.txt")
-                Copy_If_Exists(Origin_Address & "\Settings.txt", Target_Address & "\Settings.txt")
-                Copy_If_Exists(Origin_Address & "\SSCR_Path.txt", Target_Address & "\SSCR_Path.txt")
-                Copy_If_Exists(Origin_Address & "\SystemCycleTime.ini", Target_Address & "\SystemCycleTime.ini")
-                Copy_If_Exists(Origin_Address & "\SystemSettingCycleTime.txt", Target_Address & "\SystemSettingCycleTime.txt")
-                Copy_If_Exists(Origin_Address & "\Vision.txt", Target_Address & "\Vision.txt")
-                Copy_If_Exists(Origin_Address & "\Settings_File_10.txt", Target_Address & "\Settings_File_10.txt")
-                Copy_If_Exists(Origin_Address & "\Settings_File_11.txt", Target_Address & "\Settings_File_11.txt")
+                Files.AddRange({"Settings.db", "TELVIRIX_Gateway.db"})
+                Files.AddRange(Settings_Files)
         End Select
-    End Sub
-    ''' <summary>Copies a settings file when it is there; the folders hold only the files the station uses.</summary>
-    Private Shared Sub Copy_If_Exists(Origin_File As String, Target_File As String)
-        If IO.File.Exists(Origin_File) Then FileCopy(Origin_File, Target_File)
+        ' The folders hold only the files the station uses: a file that is not there is left out.
+        For Each File_Name As String In Files
+            If IO.File.Exists(Origin_Address & "\" & File_Name) Then FileCopy(Origin_Address & "\" & File_Name, Target_Address & "\" & File_Name)
+        Next
     End Sub
     Private Function Store_User_Data_To_Database(table As DataTable) As Boolean
         Dim status As Boolean
