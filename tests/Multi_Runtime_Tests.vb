@@ -153,6 +153,33 @@ Public Class Multi_Runtime_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Closed_Task_Panel_Ends_Its_Task_And_The_Next_Scan_Claims_The_Tool_Again()
+        Tightening_Rows()
+        Dim Log As String = Path.Combine(Work_Folder, "Log", "Tool_Driver_1_" & Date.Now.ToString("yyyyMMdd") & ".log")
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Form.Show()
+            Try
+                Assert.True(Wait(Function() File.Exists(Log) AndAlso File.ReadAllText(Log).Contains("Connected")))
+                Dim View As Object = Member(Form, "WidgetView")
+                Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+                Assert.True(Wait(Function() CType(Member(Form, "Tool_In_Used"), Integer())(0) = 1))
+                ' X and Yes on the panel: its FormClose. The tool is free, then the panel and its slot.
+                View.Documents(0).Control.FormClose()
+                Assert.Equal(0, CType(Member(Form, "Tool_In_Used"), Integer())(0))
+                Assert.True(Wait(Function() View.Documents.Count = 0))
+                Assert.False(CType(Member(Form, "Task_ID_In_Used"), Boolean())(0))
+                ' The next scan opens task 1 again, which claims Tool_A again.
+                Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+                Assert.Equal(1, CInt(View.Documents(0).Tag))
+                Assert.True(Wait(Function() CType(Member(Form, "Tool_In_Used"), Integer())(0) = 1))
+            Finally
+                Member(Form, "Store_Sqlite_Signal", False)
+                CType(Member(Form, "Tool_Object"), Object())(0).Stop_Work()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_Users_Row_Switches_In_And_A_Wrong_Password_Is_Refused()
         Execute("INSERT INTO Users VALUES (1, 'worker', '5678', 'C001', 'Operator', 1, 'Worker One', '1,1', '1,1');")
         Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
