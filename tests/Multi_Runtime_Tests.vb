@@ -180,6 +180,19 @@ Public Class Multi_Runtime_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Jobs_Excel_Output_Reaches_Its_Task_Panel()
+        Dim Folder As String = Path.Combine(Work_Folder, "Excel")
+        Execute("UPDATE Job SET Job_Excel_Output = '3," & Folder & "' WHERE Job_ID = 1;")
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+            Dim Panel As Object = Member(Form, "WidgetView").Documents(0).Control
+            Assert.Equal(3, CInt(Member(Panel, "Current_Job_Excel_Output_Signal")))
+            Assert.Equal(Folder, CStr(Member(Panel, "Current_Job_Excel_Output_Path")))
+            Assert.True(Directory.Exists(Folder))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_Users_Row_Switches_In_And_A_Wrong_Password_Is_Refused()
         Execute("INSERT INTO Users VALUES (1, 'worker', '5678', 'C001', 'Operator', 1, 'Worker One', '1,1', '1,1');")
         Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
