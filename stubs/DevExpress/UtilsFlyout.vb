@@ -169,6 +169,8 @@ Namespace DevExpress.Utils
             If Parent Is Nothing AndAlso OwnerControl IsNot Nothing Then
                 Dim host = If(TypeOf OwnerControl Is Form OrElse OwnerControl.Parent Is Nothing, OwnerControl, OwnerControl.FindForm())
                 If host IsNot Nothing Then host.Controls.Add(Me)
+                ' Hosted on the form, it goes with its owner as DevExpress's popup does.
+                If host IsNot OwnerControl Then AddHandler OwnerControl.Disposed, Sub(s, a) Dispose()
             End If
             Build_Button_Strip()
             Place()
