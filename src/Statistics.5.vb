@@ -28,8 +28,8 @@ Partial Public Class Statistics
 
             Case 2
                 Dim View As GridView = CType(Me.Statistics_View_DataTable_Job_Barcode_GridControl.FocusedView, GridView)
-                ' The row to delete is found by its "No" value, not by its grid position.
-                Dim ID As Integer = CInt(View.GetRowCellValue(View.FocusedRowHandle, "No"))
+                ' The row to delete is found by its "Condition" number, not by its grid position.
+                Dim ID As Integer = CInt(View.GetRowCellValue(View.FocusedRowHandle, "Condition"))
 
                 ' At least one search row always stays, so deleting the only row does nothing.
                 If Search_Condition_Job_Barcode_DataTable.Rows.Count <= 1 Then Exit Sub
@@ -50,11 +50,11 @@ Partial Public Class Statistics
         Dim add_rows() As DataRow
         ' Removes only when exactly one row has this number. With no match or a duplicate, nothing
         ' is removed, but the rows are still renumbered.
-        add_rows = table.Select("No=" + ID.ToString)
+        add_rows = table.Select("Condition=" + ID.ToString)
         If add_rows.Length = 1 Then
             table.Rows.Remove(add_rows(0))
         End If
-        ' Renumbers after every delete so "No" stays 1..n. Deleting 2 from 1,2,3 leaves 1,3, which
+        ' Renumbers after every delete so "Condition" stays 1..n. Deleting 2 from 1,2,3 leaves 1,3, which
         ' becomes 1,2.
         Call Check_Search_Condition_Job_Barcode(Search_Condition_Job_Barcode_DataTable)
     End Sub
@@ -66,7 +66,7 @@ Partial Public Class Statistics
         If add_rows.Length > 0 Then
             For i As Integer = 0 To add_rows.Length - 1
                 ' Writes the position as text into the first column, the same form Add uses, so
-                ' "No=" lookups keep matching.
+                ' "Condition=" lookups keep matching.
                 add_rows(i)(0) = (i + 1).ToString
             Next
         End If

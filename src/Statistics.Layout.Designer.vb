@@ -957,9 +957,11 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_Job_Barcode_GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Statistics_View_DataTable_Job_Barcode_ID_GridColumn, Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn})
         Me.Statistics_View_DataTable_Job_Barcode_ID_GridColumn.Name = "Statistics_View_DataTable_Job_Barcode_ID_GridColumn"
         Me.Statistics_View_DataTable_Job_Barcode_ID_GridColumn.Caption = "ID"
+        Me.Statistics_View_DataTable_Job_Barcode_ID_GridColumn.FieldName = "Condition"
         Me.Statistics_View_DataTable_Job_Barcode_ID_GridColumn.Visible = True
         Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.Name = "Statistics_View_DataTable_Job_Barcode_Code_GridColumn"
         Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.Caption = "Barcode"
+        Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.FieldName = "Condition_Value"
         Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.ColumnEdit = Me.Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit
         Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.Visible = True
         Me.Statistics_View_DataTable_Job_Barcode_GridControl.RepositoryItems.Add(Me.Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit)

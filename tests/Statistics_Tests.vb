@@ -88,6 +88,18 @@ Public Class Statistics_Tests
         Assert.Equal(3, Master.Rows(0).GetChildRows("Job_Inspection_Result_Supervisor_Information").Length)
     End Sub
 
+    ''' <summary>The barcode filter: a barcode typed into its grid picks just the steps of that barcode.</summary>
+    <Fact>
+    Public Sub Barcode_Filter_Picks_The_Steps_Of_The_Typed_Barcode()
+        Field(Of DevExpress.XtraGrid.GridControl)("Statistics_View_DataTable_Job_Barcode_GridControl").Controls.OfType(Of DataGridView)().Single().Rows(0).Cells(1).Value = "W-2"
+        Check_Filter("Statistics_View_DataTable_Job_Barcode_AccordionControlElement")
+
+        Call_Private("Search_DataTable_BackgroundWorker_DoWork", Nothing, New DoWorkEventArgs(Call_Private("Result_Table_Query")))
+
+        Dim Grid = CType(Form.Controls.Find("Statistics_View_DataTable_GridControl", True)(0), DevExpress.XtraGrid.GridControl)
+        Assert.Equal({"W-2"}, CType(Grid.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("JOB_CODE").ToString()).ToArray())
+    End Sub
+
     ''' <summary>A search with no match lists nothing (an empty table, no error).</summary>
     <Fact>
     Public Sub Result_Search_Without_A_Match_Shows_An_Empty_Table()
