@@ -17,6 +17,8 @@ Partial Class Statistics
     Friend WithEvents Statistics_View_Yield_Analysis_XtraTabPage As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents Statistics_View_Torque_Analysis_XtraTabPage As DevExpress.XtraTab.XtraTabPage
     Friend WithEvents Export_Data_Dockable_Form As DevExpress.XtraEditors.XtraForm
+    Friend WithEvents Export_Data_Format_ComboBox As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Export_Data_Format_ComboBox_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents Off_Line_Data_SaveFileDialog As System.Windows.Forms.SaveFileDialog
     Friend WithEvents Stage_RepositoryItemButtonEdit As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
     Friend WithEvents Statistics_View_DataTable_Station_AccordionControlElement As DevExpress.XtraBars.Navigation.AccordionControlElement
@@ -56,6 +58,8 @@ Partial Class Statistics
         Me.AccordionContentContainer1 = New DevExpress.XtraBars.Navigation.AccordionContentContainer()
         Me.Export_Data_BarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.Export_Data_Dockable_Form = New DevExpress.XtraEditors.XtraForm()
+        Me.Export_Data_Format_ComboBox = New DevExpress.XtraEditors.ComboBoxEdit()
+        Me.Export_Data_Format_ComboBox_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Export_Data_Format_Cancel_SimpleButton = New DevExpress.XtraEditors.SimpleButton()
         Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Export_Data_Format_Confirm_SimpleButton = New DevExpress.XtraEditors.SimpleButton()
@@ -882,22 +886,31 @@ Partial Class Statistics
         Me.Export_Data_Format_FlyoutPanel_LayoutControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.Name = "Export_Data_Format_FlyoutPanel_LayoutControlGroup"
         Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.GroupBordersVisible = False
-        Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.Size = New System.Drawing.Size(280, 108)
+        Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.Size = New System.Drawing.Size(280, 142)
         Me.Export_Data_Format_Select_ComboBoxEdit.Name = "Export_Data_Format_Select_ComboBoxEdit"
         Me.Export_Data_Format_FlyoutPanel_LayoutControl.Controls.Add(Me.Export_Data_Format_Select_ComboBoxEdit)
         Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem.Control = Me.Export_Data_Format_Select_ComboBoxEdit
         Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem.Name = "Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem"
         Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 0)
         Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem.Size = New System.Drawing.Size(276, 32)
-        Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem.Text = "Select"
+        Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem.Text = "View"
         Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem.TextSize = New System.Drawing.Size(90, 14)
         Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.Items.Add(Me.Export_Data_Format_Select_ComboBoxEdit_LayoutControlItem)
+        Me.Export_Data_Format_ComboBox.Name = "Export_Data_Format_ComboBox"
+        Me.Export_Data_Format_FlyoutPanel_LayoutControl.Controls.Add(Me.Export_Data_Format_ComboBox)
+        Me.Export_Data_Format_ComboBox_LayoutControlItem.Control = Me.Export_Data_Format_ComboBox
+        Me.Export_Data_Format_ComboBox_LayoutControlItem.Name = "Export_Data_Format_ComboBox_LayoutControlItem"
+        Me.Export_Data_Format_ComboBox_LayoutControlItem.Location = New System.Drawing.Point(0, 34)
+        Me.Export_Data_Format_ComboBox_LayoutControlItem.Size = New System.Drawing.Size(276, 32)
+        Me.Export_Data_Format_ComboBox_LayoutControlItem.Text = "Format"
+        Me.Export_Data_Format_ComboBox_LayoutControlItem.TextSize = New System.Drawing.Size(90, 14)
+        Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.Items.Add(Me.Export_Data_Format_ComboBox_LayoutControlItem)
         Me.Export_Data_Format_Confirm_SimpleButton.Name = "Export_Data_Format_Confirm_SimpleButton"
         Me.Export_Data_Format_Confirm_SimpleButton.Text = "Confirm"
         Me.Export_Data_Format_FlyoutPanel_LayoutControl.Controls.Add(Me.Export_Data_Format_Confirm_SimpleButton)
         Me.Export_Data_Format_Confirm_SimpleButton_LayoutControlItem.Control = Me.Export_Data_Format_Confirm_SimpleButton
         Me.Export_Data_Format_Confirm_SimpleButton_LayoutControlItem.Name = "Export_Data_Format_Confirm_SimpleButton_LayoutControlItem"
-        Me.Export_Data_Format_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 34)
+        Me.Export_Data_Format_Confirm_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 68)
         Me.Export_Data_Format_Confirm_SimpleButton_LayoutControlItem.Size = New System.Drawing.Size(276, 32)
         Me.Export_Data_Format_Confirm_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.Items.Add(Me.Export_Data_Format_Confirm_SimpleButton_LayoutControlItem)
@@ -906,7 +919,7 @@ Partial Class Statistics
         Me.Export_Data_Format_FlyoutPanel_LayoutControl.Controls.Add(Me.Export_Data_Format_Cancel_SimpleButton)
         Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem.Control = Me.Export_Data_Format_Cancel_SimpleButton
         Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem.Name = "Export_Data_Format_Cancel_SimpleButton_LayoutControlItem"
-        Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 68)
+        Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem.Location = New System.Drawing.Point(0, 102)
         Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem.Size = New System.Drawing.Size(276, 32)
         Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Export_Data_Format_FlyoutPanel_LayoutControlGroup.Items.Add(Me.Export_Data_Format_Cancel_SimpleButton_LayoutControlItem)
@@ -1272,11 +1285,11 @@ Partial Class Statistics
         '
         'Export_Data_Format_FlyoutPanel
         '
-        Me.Export_Data_Format_Select_ComboBoxEdit.Properties.Items.AddRange(New Object() {"XLS", "XLSX", "CSV", "PDF", "TXT"})
-        Me.Export_Data_Format_Select_ComboBoxEdit.SelectedIndex = 1
+        Me.Export_Data_Format_ComboBox.Properties.Items.AddRange(New Object() {"XLS", "XLSX", "CSV", "PDF", "TXT"})
+        Me.Export_Data_Format_ComboBox.SelectedIndex = 1
         Me.Export_Data_Format_FlyoutPanel.Name = "Export_Data_Format_FlyoutPanel"
         Me.Export_Data_Format_FlyoutPanel.OwnerControl = Me
-        Me.Export_Data_Format_FlyoutPanel.Size = New System.Drawing.Size(290, 116)
+        Me.Export_Data_Format_FlyoutPanel.Size = New System.Drawing.Size(290, 150)
         Me.Export_Data_Format_FlyoutPanel.Controls.Add(Me.Export_Data_Format_FlyoutPanel_LayoutControl)
         '
         'Stage_Result_FlyoutPanel

@@ -69,13 +69,6 @@ Partial Public Class Statistics
         End Get
     End Property
 
-    ''' <summary>The export format list of the export panel.</summary>
-    Private ReadOnly Property Export_Data_Format_ComboBox As ComboBoxEdit
-        Get
-            Return Export_Data_Format_Select_ComboBoxEdit
-        End Get
-    End Property
-
     ''' <summary>The sort filter's switch is the context button of its accordion element.</summary>
     Private ReadOnly Property Statistics_View_DataTable_Sort_GroupControl As DevExpress.XtraBars.Navigation.AccordionControlElement
         Get

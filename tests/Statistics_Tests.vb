@@ -100,6 +100,43 @@ Public Class Statistics_Tests
         Assert.Equal({"W-2"}, CType(Grid.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("JOB_CODE").ToString()).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' Export: the format picked in the export panel stays picked when a navigation group refills the
+    ''' view list beside it; CSV writes the rows the result table shows (the save dialog answered).
+    ''' </summary>
+    <Fact>
+    Public Sub Export_Writes_The_Shown_Rows_In_The_Format_Picked_Beside_The_View()
+        Call_Private("Search_DataTable_BackgroundWorker_DoWork", Nothing, New DoWorkEventArgs(Call_Private("Result_Table_Query")))
+        Dim Format_List = Field(Of DevExpress.XtraEditors.ComboBoxEdit)("Export_Data_Format_ComboBox")
+        Format_List.SelectedIndex = Format_List.Properties.Items.IndexOf("CSV")
+        Dim Groups = Field(Of DevExpress.XtraNavBar.NavBarControl)("Statistics_View_NavBarControl")
+        Groups.ActiveGroup = Groups.Groups(1)
+        Groups.ActiveGroup = Groups.Groups(0)
+        Dim Csv_File As String = Path.Combine(Folder, "Export.csv")
+
+        Answer_Save_Dialog(Csv_File)
+        Call_Private("Export_Data_Format_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+
+        Dim Lines = File.ReadAllLines(Csv_File)
+        Dim Code As Integer = Array.IndexOf(Lines(0).Split(","c), "JOB_CODE")
+        Assert.Equal({"W-1", "W-2", "D-1"}, Lines.Skip(1).Select(Function(l) l.Split(","c)(Code)).ToArray())
+    End Sub
+
+    ''' <summary>Answers the next save dialog (Mono's file dialog form) with File_Name.</summary>
+    Private Shared Sub Answer_Save_Dialog(File_Name As String)
+        Dim Clock As New Timer With {.Interval = 100}
+        AddHandler Clock.Tick, Sub()
+                                   Dim Box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(Open) Open.Modal)
+                                   If Box Is Nothing Then Return
+                                   Clock.Dispose()
+                                   Dim Dialog As Object = Box.GetType().GetField("owner", Flags).GetValue(Box)
+                                   Dim Dialog_Field = Function(Name As String) GetType(FileDialog).GetField(Name, Flags).GetValue(Dialog)
+                                   CType(Dialog_Field("fileNameComboBox"), ComboBox).Text = File_Name
+                                   CType(Dialog_Field("openSaveButton"), Button).PerformClick()
+                               End Sub
+        Clock.Start()
+    End Sub
+
     ''' <summary>A search with no match lists nothing (an empty table, no error).</summary>
     <Fact>
     Public Sub Result_Search_Without_A_Match_Shows_An_Empty_Table()
