@@ -133,7 +133,8 @@ Partial Public Class Main_Settings
 
                 Device_Name = Add_Hardware_Name_TextEdit.Text.Trim
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
-                Add_Barcode_Scanner_Data_Transfer(Device_Name, 0, "", "", "", "", "", "", "", 1030, "")
+                ' The runtime reads the baud rate as a number, so it starts at the device page's first rate.
+                Add_Barcode_Scanner_Data_Transfer(Device_Name, 0, "", "9600", "", "", "", "", "", 1030, "")
 
                 '------------------------显示已经添加的设备--------------------
                 Station_Start_Select_Device_ComboBoxEdit.Properties.Items.Clear()
@@ -230,7 +231,8 @@ Partial Public Class Main_Settings
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
                 ' The IO box type argument is read from Settings_IO_Box_DataTable while this
                 ' call's arguments are evaluated, before the new IO box row is written.
-                Add_IO_Box_Data_Transfer(Device_Name, 0, Read_IO_Box_Type_From_DT(Settings_IO_Box_DataTable), "", "", 0, "")
+                ' The runtime reads the port as a number: the device page's port for module type 0.
+                Add_IO_Box_Data_Transfer(Device_Name, 0, Read_IO_Box_Type_From_DT(Settings_IO_Box_DataTable), "", "9128", 0, "")
 
                 '------------------------显示已经添加的设备--------------------
                 IO_Box_Read_SerialPort_ComboBoxEdit.Properties.Items.Clear()
@@ -315,7 +317,9 @@ Partial Public Class Main_Settings
 
                 Device_Name = Add_Hardware_Name_TextEdit.Text.Trim
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
-                Add_Position_Module_Data_Transfer(Device_Name, 0, "", 2, 0, "", "")
+                ' The display setting holds two digits, error display mode then sensor data, as the
+                ' device page stores it (mode 1 and 0 here); the runtime reads both digits.
+                Add_Position_Module_Data_Transfer(Device_Name, 0, "", 2, 10, "", "")
 
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
@@ -438,7 +442,9 @@ Partial Public Class Main_Settings
 
                 Device_Name = Add_Hardware_Name_TextEdit.Text.Trim
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
-                Add_Socket_Tray_Data_Transfer(Device_Name, 0, "")
+                ' Type 0 holds "device,input mode,socket count,start index" as Socket_Tray_Settings
+                ' writes it; the runtime reads all four fields.
+                Add_Socket_Tray_Data_Transfer(Device_Name, 0, ",0,1,0")
 
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
