@@ -59,7 +59,7 @@ Partial Public Class Standard_Runtime
                             If Tracking_Temp_Barcode_Data.Length = Tracking_Temp_Barcode_1_Data.Length Then
                                 For i = 0 To Tracking_Temp_Barcode_1_Data.Length - 1
                                     If Chr(Tracking_Temp_Barcode_Data(i)) = "*" Then
-                                        Tracking_Temp_Barcode_1_Data(i) = Asc("x")
+                                        Tracking_Temp_Barcode_1_Data(i) = Asc("*")
                                     End If
                                 Next
 
@@ -105,7 +105,7 @@ Partial Public Class Standard_Runtime
                             If Tracking_Temp_Barcode_Data.Length = Tracking_Temp_Barcode_1_Data.Length Then
                                 For i = 0 To Tracking_Temp_Barcode_1_Data.Length - 1
                                     If Chr(Tracking_Temp_Barcode_Data(i)) = "*" Then
-                                        Tracking_Temp_Barcode_1_Data(i) = Asc("x")
+                                        Tracking_Temp_Barcode_1_Data(i) = Asc("*")
                                     End If
                                 Next
 
@@ -163,7 +163,7 @@ Partial Public Class Standard_Runtime
                             If Tracking_Temp_Barcode_Data.Length = Tracking_Temp_Barcode_1_Data.Length Then
                                 For i = 0 To Tracking_Temp_Barcode_1_Data.Length - 1
                                     If Chr(Tracking_Temp_Barcode_Data(i)) = "*" Then
-                                        Tracking_Temp_Barcode_1_Data(i) = Asc("x")
+                                        Tracking_Temp_Barcode_1_Data(i) = Asc("*")
                                     End If
                                 Next
 
