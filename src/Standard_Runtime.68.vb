@@ -103,7 +103,7 @@ Partial Public Class Standard_Runtime
                                              Trim(Replace(Detail_Data(3), "0", "000")),
                                              Replace(Detail_Data(4), "0", "000").Trim(),
                                              Trim(Replace(Detail_Data(5), "0", "000")),
-                                             Trim(Detail_Data(6).Replace("0", "000")),
+                                             Trim(Replace(Detail_Data(6), "0", "000")),
                                              Trim(Replace(Detail_Data(7), "0", "000")))
             Result = True
         Catch ex As Exception
