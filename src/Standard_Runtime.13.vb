@@ -56,6 +56,7 @@ Partial Public Class Standard_Runtime
         Dim Device_Index As Integer
         '***********************************************************************
 
+        Create_Job_Arrays()
         User_Module_Array = Read_Job_Data_From_DT(Job_DataTable, Job_ID)
 
         If User_Module_Array(0) <> "<none>" Then

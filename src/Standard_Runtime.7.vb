@@ -33,6 +33,10 @@ Partial Public Class Standard_Runtime
 
         End If
 
+        ' Once the screen is up, a job left unfinished in the temp results is offered again
+        ' (Continue_Work); the timer's handler runs once.
+        First_Run_Timer.Enabled = True
+
         Dim Work_piece_ID As Integer = 0
 
         Dim Community As Microsoft.Win32.RegistryKey
