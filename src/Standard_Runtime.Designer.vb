@@ -1375,6 +1375,8 @@ Partial Class Standard_Runtime
         Me.Status_GridColumn.Visible = True
         Me.Name_GridColumn.FieldName = "Name"
         Me.Status_GridColumn.FieldName = "Status"
+        ' The status is an image as bytes (Device_Status_OK_Byte / _NG_Byte): a picture editor shows it.
+        Me.Status_GridColumn.ColumnEdit = Me.RepositoryItemPictureEdit4
         ' The barcode image is item 4 of the form's ImageList (New_Start reads it by position).
         Me.ImageList.ImageSize = New System.Drawing.Size(24, 24)
         For Image_Index As Integer = 0 To 3

@@ -344,7 +344,9 @@ Partial Public Class Standard_Runtime
         Dim Full_Name As String = Path.Combine(If(Pic_Path, ""), File_Name)
         If Not File.Exists(Full_Name) Then Full_Name = Path.Combine(Application.StartupPath, File_Name)
         If File.Exists(Full_Name) Then
-            Using Source As Image = Image.FromFile(Full_Name)
+            ' Read through a stream: the file name may hold backslashes (Pic_Path), which only
+            ' the managed file calls map under Mono.
+            Using Source_Stream As New FileStream(Full_Name, FileMode.Open, FileAccess.Read), Source As Image = Image.FromStream(Source_Stream)
                 Return New Bitmap(Source)
             End Using
         End If

@@ -123,6 +123,10 @@ Namespace DevExpress.XtraGrid
                         Dim col As DataGridViewColumn
                         If pd IsNot Nothing AndAlso pd.PropertyType Is GetType(Boolean) Then
                             col = New DataGridViewCheckBoxColumn()
+                        ElseIf TypeOf c.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit Then
+                            ' A picture editor shows the cell's image (an Image or image file bytes).
+                            col = New DataGridViewImageColumn() With {.ImageLayout = DataGridViewImageCellLayout.Zoom}
+                            col.DefaultCellStyle.NullValue = Nothing
                         Else
                             col = New DataGridViewTextBoxColumn()
                         End If
@@ -234,7 +238,10 @@ Namespace DevExpress.XtraGrid
             If c Is Nothing Then Return
             Dim raw = view.GetRowCellValue(e.RowIndex, c.FieldName)
             Dim text = view.DisplayTextOf(e.RowIndex, c, raw)
-            If Not TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then
+            If TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewImageColumn Then
+                e.Value = ImageOf(raw)
+                e.FormattingApplied = True
+            ElseIf Not TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then
                 e.Value = text
                 e.FormattingApplied = True
             End If
@@ -246,6 +253,16 @@ Namespace DevExpress.XtraGrid
                 ApplyAppearance(args.Appearance, e.CellStyle)
             End If
         End Sub
+
+        ''' <summary>The image of a picture cell: an Image as it is, image file bytes decoded once.</summary>
+        Private Function ImageOf(value As Object) As Image
+            If TypeOf value Is Image Then Return DirectCast(value, Image)
+            Dim bytes = TryCast(value, Byte())
+            If bytes Is Nothing OrElse bytes.Length = 0 Then Return Nothing
+            Return _images.GetValue(bytes, Function(b) Image.FromStream(New MemoryStream(b)))
+        End Function
+
+        Private ReadOnly _images As New System.Runtime.CompilerServices.ConditionalWeakTable(Of Byte(), Image)
 
         Private Sub Grid_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs)
             Dim gv = TryCast(_mainView, GridView)
