@@ -34,9 +34,9 @@ Public Class Runtime_Open_Tests
     End Function
 
     Private Shared Function Member(Form As Object, Name As String) As Object
-        Dim Field As FieldInfo = GetType(TELVIRIX.Standard_Runtime).GetField(Name, Flags)
+        Dim Field As FieldInfo = Form.GetType().GetField(Name, Flags)
         If Field IsNot Nothing Then Return Field.GetValue(Form)
-        Return GetType(TELVIRIX.Standard_Runtime).GetProperty(Name, Flags).GetValue(Form)
+        Return Form.GetType().GetProperty(Name, Flags).GetValue(Form)
     End Function
 
     Private Shared Function Run(Form As Object, Name As String, ParamArray Args() As Object) As Object
@@ -128,6 +128,44 @@ Public Class Runtime_Open_Tests
             Assert.Equal({"Default"}, CType(Member(Form, "Tool_Name"), String()))
             Assert.Null(CType(Member(Form, "Tool_Object"), Object())(0))
             Assert.False(CType(Member(Form, "Tool_In_Used"), Boolean())(0))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' J12: a tool, a scanner, an IO box, a position module and a socket tray added on the settings
+    ''' window's Hardware page and saved start with the runtime's reload after Save (New_Start again).
+    ''' </summary>
+    <Fact>
+    Public Sub Devices_Added_In_The_Settings_Window_Start_With_The_Reloaded_Runtime()
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            Using Settings As New TELVIRIX.Main_Settings("boss", "Administrator", 2)
+                GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Settings, Path.GetDirectoryName(Settings_DB) & "/")
+                Settings.GetType().GetMethod("Initial_DataTable", Flags).Invoke(Settings, Nothing)
+                Settings.Show()
+                For Each Device As String In {"0:T1", "1:SC1", "3:IO1", "5:PM1", "8:ST1"}
+                    CType(Member(Settings, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = CInt(Device.Split(":"c)(0))
+                    CType(Member(Settings, "Add_Hardware_Name_TextEdit"), Control).Text = Device.Split(":"c)(1)
+                    Settings.GetType().GetMethod("Add_Hardware_Confirm_SimpleButton_Click", Flags).Invoke(Settings, {Nothing, EventArgs.Empty})
+                Next
+                Settings.GetType().GetMethod("Store_Database_BackgroundWorker_DoWork", Flags).Invoke(Settings, {Nothing, New ComponentModel.DoWorkEventArgs(0)})
+            End Using
+            Execute("UPDATE Station SET Station_Start_Select_Device = 'SC1'")
+            Run(Form, "Create_Device_Status")
+            Run(Form, "New_Start")
+            Assert.Equal(9600, Member(Form, "Barcode_Scanner_BaudRate"))
+            Assert.Equal({9128}, CType(Member(Form, "IO_Box_Port"), Integer()))
+            Assert.Equal({1}, CType(Member(Form, "Position_Module_Error_Display_Mode"), Integer()))
+            Assert.Equal({1}, CType(Member(Form, "Socket_Tray_Number"), Integer()))
+        End Using
+    End Sub
+
+    ''' <summary>J08: the device status panel shows each device's status (image bytes) as a picture.</summary>
+    <Fact>
+    Public Sub The_Device_Status_Grid_Shows_Pictures()
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            Run(Form, "Add_Device_Status_Transfer", "Default", Member(Form, "Device_Status_OK_Byte"))
+            Dim Grid As DataGridView = CType(Member(Form, "Device_Status_GridControl"), Control).Controls.OfType(Of DataGridView)().Single()
+            Assert.IsAssignableFrom(Of Image)(Grid.Rows(0).Cells("Status").FormattedValue)
         End Using
     End Sub
 
