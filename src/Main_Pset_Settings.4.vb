@@ -193,7 +193,7 @@ Partial Public Class Main_Pset_Settings
         If (read = True) Then
             Name = Replace(Name, "讀寫", "_R/W")
         End If
-        Dvice_row = table.Select("Device_Name Like " + "'" + Name + "讀寫")
+        Dvice_row = table.Select("Name Like " + "'" + Name + "'")
         ' As in Read_Hotspot_Data, anything other than exactly one device row gives the
         ' one-element marker array.
         [single] = (Dvice_row.Length = 1)

@@ -185,7 +185,7 @@ Partial Public Class Main_Pset_Settings
         End If
     End Sub
 
-    Private Sub Pset_Type01_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type01_Background_Settings_SimpleButton.Click
+    Private Sub Pset_Type01_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type01_Background_Settings_SimpleButton.Click, Pset_Type01_Hotspot_Settings_SimpleButton.Click
         Dim device_treelist As DevExpress.XtraTreeList.TreeList
         Dim device_isSelected As Boolean
         Dim hotspot_count_isValid As Boolean
