@@ -1042,7 +1042,7 @@ Partial Class Main_Pset_Settings
             .Size = New System.Drawing.Size(340, 32)
         End With
         Me.Pset_Type03_Data_Type_ComboBoxEdit.Name = "Pset_Type03_Data_Type_ComboBoxEdit"
-        Me.Pset_Type03_Data_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1", "2", "3"})
+        Me.Pset_Type03_Data_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1", "2", "3", "4"})
         Me.Pset_Type03_Detail_Data_LayoutControl.Controls.Add(Me.Pset_Type03_Data_Type_ComboBoxEdit)
         Me.Pset_Type03_Data_Type_ComboBoxEdit_LayoutControlItem.Control = Me.Pset_Type03_Data_Type_ComboBoxEdit
         Me.Pset_Type03_Data_Type_ComboBoxEdit_LayoutControlItem.Name = "Pset_Type03_Data_Type_ComboBoxEdit_LayoutControlItem"
