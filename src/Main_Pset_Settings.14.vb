@@ -27,6 +27,7 @@ Partial Public Class Main_Pset_Settings
             ' Pset_Name is not read from Pset_Data; the editor shows whatever the field already
             ' holds.
             Pset_Type03_Name_TextEdit.Text = Pset_Name
+            Display_Barcode_Data(Pset_Type)
             Pset_Type03_Barcode_Select_ComboBoxEdit.SelectedIndex = Pset_Barcode_Select
             Pset_Type03_Device_Type_ComboBoxEdit.Text = Pset_Device_Name
 
