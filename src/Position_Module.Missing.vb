@@ -152,7 +152,16 @@ Partial Public Class Position_Module
 #End Region
 
 #Region "呼叫端使用的名稱"
-    ' Open/Close are in Shared.Hotspot_Settings.vb (Start_Work/Stop_Work).
+    ''' <summary>Connects to the module and starts reading (Start_Work); Hotspot_Settings calls it.</summary>
+    Public Sub Open()
+        Start_Work()
+    End Sub
+
+    ''' <summary>Stops reading and disconnects (Stop_Work).</summary>
+    Public Sub Close()
+        Stop_Work()
+    End Sub
+
     ''' <summary>
     ''' 狀態改變事件(CodeChanged的其他名稱)
     ''' </summary>
