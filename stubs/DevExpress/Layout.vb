@@ -647,6 +647,8 @@ Namespace DevExpress.XtraLayout
                 Dim hosted = TryCast(item, LayoutControlItem)
                 If hosted Is Nothing OrElse hosted.Control Is Nothing OrElse item.Size.Width <= 0 OrElse item.Size.Height <= 0 Then Continue For
                 Dim r = Control_Area(hosted)
+                ' Scrolled, the controls sit shifted by the scroll position, as the painted captions do.
+                r.Offset(AutoScrollPosition)
                 If r.Width > 0 AndAlso r.Height > 0 AndAlso hosted.Control.Parent Is Me Then
                     Dim c = hosted.Control
                     c.Bounds = r
@@ -705,6 +707,7 @@ Namespace DevExpress.XtraLayout
             For Each item In _Root.All_Items()
                 If Not item.Visible Then Continue For
                 Dim r = item.Placed_Bounds
+                r.Offset(AutoScrollPosition)
                 If r.Width <= 0 OrElse r.Height <= 0 Then Continue For
                 Dim fore = If(item.AppearanceItemCaption.ForeColor.IsEmpty, ForeColor, item.AppearanceItemCaption.ForeColor)
                 If TypeOf item Is LayoutControlGroup Then
@@ -771,8 +774,20 @@ Namespace DevExpress.XtraLayout
         ''' <summary>Clicks on a label or empty item reach that item's Click and DoubleClick.</summary>
         Private Function Item_At(p As Point) As BaseLayoutItem
             If _Root Is Nothing Then Return Nothing
+            p.Offset(-AutoScrollPosition.X, -AutoScrollPosition.Y)
             Return _Root.All_Items().LastOrDefault(Function(i) i.Visible AndAlso Not TypeOf i Is LayoutControlGroup AndAlso i.Placed_Bounds.Contains(p))
         End Function
+
+        ''' <summary>After a scroll the controls and captions are placed and painted again at the new scroll position.</summary>
+        Protected Overrides Sub OnScroll(se As ScrollEventArgs)
+            MyBase.OnScroll(se)
+            Layout_Items()
+        End Sub
+
+        Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
+            MyBase.OnMouseWheel(e)
+            Layout_Items()
+        End Sub
 
         Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
             MyBase.OnMouseClick(e)
