@@ -27,7 +27,7 @@ Public Class Background_Settings
         If Screen_Background_Image IsNot Nothing And Screen_Background_Image IsNot "" Then
 
             Dim Screen_Image_Path As String = Pic_Path + "\" + Screen_Background_Image
-            Dim Default_Image_Path As String = Application.StartupPath + "\Background.jpg"
+            Dim Default_Image_Path As String = Path.Combine(Application.StartupPath, "Background.jpg")
             Dim Screen_Image_IO_isExist As Boolean = File.Exists(Screen_Image_Path)
             Dim bg_img As Image
 
@@ -57,7 +57,7 @@ Public Class Background_Settings
 
         Else
 
-            Dim Default_Image_Path As String = Application.StartupPath + "\Background.jpg"
+            Dim Default_Image_Path As String = Path.Combine(Application.StartupPath, "Background.jpg")
             Dim bg_img As Image = System.Drawing.Image.FromFile(Default_Image_Path)
 
             Dim Background_Settings_Background_Picture_PictureBox_Width As Integer = Background_Picture_SidePanel.Width
