@@ -2,8 +2,9 @@ Imports System.Reflection
 
 ''' <summary>
 ''' J14 and J15 in the settings window: Main_Pset_Settings as Main_Settings' Pset list opens it (type 01
-''' with hotspots, type 05 with outputs through DIO_Pset_Settings) and Main_User_Settings as the user
-''' list opens it (module flags, the password typed twice). Each dialog is created with the working
+''' with hotspots and Hotspot_Settings, type 03 with its check table and barcode, type 05 with outputs
+''' through DIO_Pset_Settings) and Main_User_Settings as the user list opens it (module flags, the
+''' password typed twice). Each dialog is created with the working
 ''' tables Main_Settings passes (docs/DATA_LAYOUT.md 2.3, 2.6, 2.7) and hands its tables back.
 ''' </summary>
 <Collection("Login")>
@@ -120,6 +121,62 @@ Public Class Pset_User_Settings_Tests
 
             Assert.Equal(1, F.Device_Result)
             Assert.Equal({1, 2}, F.Hotspot_DataTable.Select("Pset_ID = 1").Select(Function(r) CInt(r("Hotspot_ID"))).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Type01_Settings_Button_Opens_Hotspot_Settings_For_The_Pset()
+        Dim Stopped As Exception = Nothing
+        Using F As Main_Pset_Settings = Open_Pset(0, "0,0,,0,,0,0")
+            Dim Count As DevExpress.XtraEditors.SpinEdit = Member_Of(F, "Pset_Type01_Hotspot_Count_SpinEdit")
+            Count.Value = 1
+            Raise(F, "Pset_Type01_Hotspot_Count_SpinEdit_Leave", Count)
+            Try
+                CType(Member_Of(F, "Pset_Type01_Hotspot_Settings_SimpleButton"), Button).PerformClick()
+            Catch ex As Exception
+                Stopped = ex
+            End Try
+        End Using
+        ' Hotspot_Settings is made for Pset 1 and stops at its first table filter, a hidden string before the Pset ID.
+        Assert.Contains("Hotspot_Settings..ctor", Stopped.StackTrace)
+        Assert.Contains("'1'", Stopped.Message)
+    End Sub
+
+    <Fact>
+    Public Sub Data_Input_Pset_Of_Type_4_Keeps_Its_Check_Table_And_Barcode_Choice()
+        Dim Barcodes As New DataTable
+        Barcodes.Columns.Add("ID", GetType(Integer))
+        Barcodes.Columns.Add("Type", GetType(String))
+        Barcodes.Rows.Add(1, "A")
+        Barcodes.Rows.Add(2, "B")
+        Dim Returned As DataTable
+        Using F As New Main_Pset_Settings(1, "Pset_1", 2, Pset_Table(1, 2, "0,,0,0"), Barcodes, Hotspot_Table(), Device_Tables(), 0, 0, Barcodes.Clone())
+            F.Show()
+            Application.DoEvents()
+            Dim Data_Type As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type03_Data_Type_ComboBoxEdit")
+            Data_Type.SelectedIndex = 4
+            Raise(F, "Pset_Type03_Data_Type_ComboBoxEdit_Leave", Data_Type)
+            Dim Data_Name As DevExpress.XtraEditors.ButtonEdit = Member_Of(F, "Pset_Type03_Data_Name_ButtonEdit")
+            Using Clock As Timer = Answer_Dialogs(New List(Of String), Sub(D)
+                                                                          CType(Member_Of(D, "Check_Table_Source_File_ButtonEdit"), Control).Text = "/check/table.xlsx"
+                                                                          CType(Member_Of(D, "Check_Table_Destination_File_ButtonEdit"), Control).Text = "/check/out"
+                                                                          D.Close()
+                                                                      End Sub)
+                Data_Name.PerformClick(Data_Name.Properties.Buttons(0))
+            End Using
+            Dim Barcode As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type03_Barcode_Select_ComboBoxEdit")
+            Barcode.SelectedIndex = 2
+            Raise(F, "Pset_Type03_Barcode_Select_ComboBoxEdit_Leave", Barcode)
+            Raise(F, "Confirm_SimpleButton_Click")
+            Returned = F.Pset_DataTable
+        End Using
+        Assert.StartsWith("4,/check/table.xlsx#/check/out,", Returned.Rows(0)(Main_Pset_Settings.Pset_Columns(6)).ToString)
+
+        Using Again As New Main_Pset_Settings(1, "Pset_1", 2, Returned, Barcodes, Hotspot_Table(), Device_Tables(), 0, 0, Barcodes.Clone())
+            Again.Show()
+            Application.DoEvents()
+            Assert.Equal(4, CType(Member_Of(Again, "Pset_Type03_Data_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex)
+            Assert.Equal("2: B", CType(Member_Of(Again, "Pset_Type03_Barcode_Select_ComboBoxEdit"), Control).Text)
         End Using
     End Sub
 
