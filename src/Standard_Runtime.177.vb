@@ -18,9 +18,8 @@ Partial Public Class Standard_Runtime
             Me.Job_Code_TextEdit.Properties.AllowFocused = False
         End If
 
-        'Show page Pset Type 02 (its confirm tile is on the Type02 page of the result view)
+        'Show page Pset Type 02
         Me.XtraTabbed_Panel.SelectedPageIndex = 1
-        Me.Pset_Type_Result_View_NavigationFrame.SelectedPageIndex = 2
 
         Pset_Data_Array = Read_Pset_Data_From_DT(Pset_DataTable, Pset_ID)
 

@@ -346,7 +346,6 @@ Partial Class Standard_Runtime
         Me.Data_Input_BackgroundWorker = New System.ComponentModel.BackgroundWorker()
         Me.Data_Input_TextEdit = New DevExpress.XtraEditors.TextEdit()
         Me.Data_Output_BackgroundWorker = New System.ComponentModel.BackgroundWorker()
-        Me.Database_Type01_Button_Panel_NavigationFrame = New DevExpress.XtraBars.Navigation.NavigationFrame()
         Me.Datetime_LabelControl = New DevExpress.XtraEditors.LabelControl()
         Me.Datetime_SidePanel = New DevExpress.XtraEditors.SidePanel()
         Me.Datetime_SidePanel_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
@@ -359,7 +358,6 @@ Partial Class Standard_Runtime
         Me.Device_Status_GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.Device_Status_ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.Device_Status_XtraTabPage = New DevExpress.XtraTab.XtraTabPage()
-        Me.Display_NavigationFrame = New DevExpress.XtraBars.Navigation.NavigationFrame()
         Me.E1_Real_EmptySpaceItem = New DevExpress.XtraLayout.EmptySpaceItem()
         Me.E1_Target_EmptySpaceItem = New DevExpress.XtraLayout.EmptySpaceItem()
         Me.E2_Real_EmptySpaceItem = New DevExpress.XtraLayout.EmptySpaceItem()
@@ -412,7 +410,6 @@ Partial Class Standard_Runtime
         Me.Help_Button_TileItem = New DevExpress.XtraEditors.TileItem()
         Me.Help_Type_Cancel_SimpleButton = New DevExpress.XtraEditors.SimpleButton()
         Me.Help_Type_Cancel_SimpleButton_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Help_Type_Check_Edit_Group = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Help_Type_Confirm_SimpleButton = New DevExpress.XtraEditors.SimpleButton()
         Me.Help_Type_Confirm_SimpleButton_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Help_Type_Select_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
@@ -657,7 +654,6 @@ Partial Class Standard_Runtime
         Me.Pset_Type07_Show_Export_TileItem = New DevExpress.XtraEditors.TileItem()
         Me.Pset_Type07_Start_Act_TileItem = New DevExpress.XtraEditors.TileItem()
         Me.Pset_Type07_VisionControl = New DevExpress.XtraEditors.PanelControl()
-        Me.Pset_Type_NavigationFrame = New DevExpress.XtraBars.Navigation.NavigationFrame()
         Me.Pset_Type_Result_View_NavigationFrame = New DevExpress.XtraBars.Navigation.NavigationFrame()
         Me.Pset_Type_Result_View_NavigationFrame_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Pset_info_TextEdit = New DevExpress.XtraEditors.TextEdit()
@@ -678,7 +674,6 @@ Partial Class Standard_Runtime
         Me.RepositoryItemTextEdit5 = New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
         Me.Reset_Job_Button_TileItem = New DevExpress.XtraEditors.TileItem()
         Me.Runtime_ListBox = New System.Windows.Forms.ListBox()
-        Me.Runtime_NavigationFrame = New DevExpress.XtraBars.Navigation.NavigationFrame()
         Me.Runtime_Navigation_Frame = New DevExpress.XtraBars.Navigation.NavigationFrame()
         Me.Runtime_Panel = New DevExpress.XtraEditors.PanelControl()
         Me.Runtime_SimpleButton = New DevExpress.XtraEditors.SimpleButton()
@@ -812,7 +807,6 @@ Partial Class Standard_Runtime
         Me.XtraTabPage6 = New DevExpress.XtraTab.XtraTabPage()
         Me.XtraTabPage7 = New DevExpress.XtraTab.XtraTabPage()
         Me.XtraTabPage8 = New DevExpress.XtraTab.XtraTabPage()
-        Me.XtraTabbed_Panel = New DevExpress.XtraBars.Navigation.NavigationFrame()
         Me.barDockControlBottom = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlLeft = New DevExpress.XtraBars.BarDockControl()
         Me.barDockControlRight = New DevExpress.XtraBars.BarDockControl()
@@ -880,7 +874,6 @@ Partial Class Standard_Runtime
         Me.Data_Input_BackgroundWorker.WorkerSupportsCancellation = True
         Me.Data_Input_TextEdit.Name = "Data_Input_TextEdit"
         Me.Data_Output_BackgroundWorker.WorkerSupportsCancellation = True
-        Me.Database_Type01_Button_Panel_NavigationFrame.Name = "Database_Type01_Button_Panel_NavigationFrame"
         Me.Datetime_LabelControl.Name = "Datetime_LabelControl"
         Me.Datetime_SidePanel.Name = "Datetime_SidePanel"
         Me.Delay_Abort_Timer.Enabled = False
@@ -890,7 +883,6 @@ Partial Class Standard_Runtime
         Me.Device_Status_GridControl.Name = "Device_Status_GridControl"
         Me.Device_Status_GridView.Name = "Device_Status_GridView"
         Me.Device_Status_XtraTabPage.Name = "Device_Status_XtraTabPage"
-        Me.Display_NavigationFrame.Name = "Display_NavigationFrame"
         Me.Emulate_Tag_SimpleButton.Name = "Emulate_Tag_SimpleButton"
         Me.Exit_SimpleButton.Name = "Exit_SimpleButton"
         Me.Exit_System_SimpleButton.Name = "Exit_System_SimpleButton"
@@ -934,7 +926,6 @@ Partial Class Standard_Runtime
         Me.GroupControl5.Name = "GroupControl5"
         Me.GroupControl6.Name = "GroupControl6"
         Me.Help_Type_Cancel_SimpleButton.Name = "Help_Type_Cancel_SimpleButton"
-        Me.Help_Type_Check_Edit_Group.Name = "Help_Type_Check_Edit_Group"
         Me.Help_Type_Confirm_SimpleButton.Name = "Help_Type_Confirm_SimpleButton"
         Me.Help_Type_Select_ComboBoxEdit.Name = "Help_Type_Select_ComboBoxEdit"
         Me.Help_Type_Select_FlyoutPanel.Name = "Help_Type_Select_FlyoutPanel"
@@ -1107,7 +1098,6 @@ Partial Class Standard_Runtime
         Me.Pset_Type07_Result_PanelControl.Name = "Pset_Type07_Result_PanelControl"
         Me.Pset_Type07_Result_View_NavigationPage.Name = "Pset_Type07_Result_View_NavigationPage"
         Me.Pset_Type07_VisionControl.Name = "Pset_Type07_VisionControl"
-        Me.Pset_Type_NavigationFrame.Name = "Pset_Type_NavigationFrame"
         Me.Pset_Type_Result_View_NavigationFrame.Name = "Pset_Type_Result_View_NavigationFrame"
         Me.Pset_info_TextEdit.Name = "Pset_info_TextEdit"
         Me.Redisplay_Oval_Timer_1.Enabled = False
@@ -1128,7 +1118,6 @@ Partial Class Standard_Runtime
         Me.Redisplay_Oval_Timer_8.SynchronizingObject = Me
         Me.Remote_Web_XtraTabPage.Name = "Remote_Web_XtraTabPage"
         Me.Runtime_ListBox.Name = "Runtime_ListBox"
-        Me.Runtime_NavigationFrame.Name = "Runtime_NavigationFrame"
         Me.Runtime_Navigation_Frame.Name = "Runtime_Navigation_Frame"
         Me.Runtime_Panel.Name = "Runtime_Panel"
         Me.Runtime_SimpleButton.Name = "Runtime_SimpleButton"
@@ -1236,7 +1225,6 @@ Partial Class Standard_Runtime
         Me.XtraTabPage6.Name = "XtraTabPage6"
         Me.XtraTabPage7.Name = "XtraTabPage7"
         Me.XtraTabPage8.Name = "XtraTabPage8"
-        Me.XtraTabbed_Panel.Name = "XtraTabbed_Panel"
         Me.barDockControlBottom.Name = "barDockControlBottom"
         Me.barDockControlLeft.Name = "barDockControlLeft"
         Me.barDockControlRight.Name = "barDockControlRight"
@@ -1425,7 +1413,15 @@ Partial Class Standard_Runtime
         Me.Bottom_XtraTabControl.TabPages.Add(Me.Export_Result_XtraTabPage)
         Me.Bottom_XtraTabControl.TabPages.Add(Me.Additional_App_XtraTabPage)
         Me.Pset_Type_Result_View_NavigationFrame.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Pset_Type_Result_View_NavigationFrame.Pages.AddRange(New DevExpress.XtraBars.Navigation.NavigationPageBase() {Me.Pset_Empty_Result_View_NavigationPage, Me.Pset_Type01_Result_View_NavigationPage, Me.Pset_Type02_Result_View_NavigationPage, Me.Pset_Type03_Result_View_NavigationPage, Me.Pset_Type04_Result_View_NavigationPage, Me.Pset_Type05_Result_View_NavigationPage, Me.Pset_Type06_Result_View_NavigationPage, Me.Pset_Type07_Result_View_NavigationPage})
+        ' One frame holds the step pages at the Pset type's index (1 confirm, 2 data input, 3 data output,
+        ' 5 pick-to-light, 6 vision); each step selects it under its own name. The IO step's page is 0, where
+        ' its start ends (Runtime_NavigationFrame, Standard_Runtime.146.vb) after selecting 4.
+        Me.Pset_Type_Result_View_NavigationFrame.Pages.AddRange(New DevExpress.XtraBars.Navigation.NavigationPageBase() {Me.Pset_Type05_Result_View_NavigationPage, Me.Pset_Type02_Result_View_NavigationPage, Me.Pset_Type03_Result_View_NavigationPage, Me.Pset_Type04_Result_View_NavigationPage, Me.Pset_Empty_Result_View_NavigationPage, Me.Pset_Type06_Result_View_NavigationPage, Me.Pset_Type07_Result_View_NavigationPage, Me.Pset_Type01_Result_View_NavigationPage})
+        Me.XtraTabbed_Panel = Me.Pset_Type_Result_View_NavigationFrame
+        Me.Pset_Type_NavigationFrame = Me.Pset_Type_Result_View_NavigationFrame
+        Me.Database_Type01_Button_Panel_NavigationFrame = Me.Pset_Type_Result_View_NavigationFrame
+        Me.Runtime_NavigationFrame = Me.Pset_Type_Result_View_NavigationFrame
+        Me.Display_NavigationFrame = Me.Pset_Type_Result_View_NavigationFrame
         Me.Pset_Type_Result_View_NavigationFrame.SelectedPage = Me.Pset_Empty_Result_View_NavigationPage
         Me.XtraTabPage2.Controls.Add(Me.Pset_Type_Result_View_NavigationFrame)
         ' tightening results
@@ -1535,6 +1531,9 @@ Partial Class Standard_Runtime
         Me.Job_List_FlyoutPanel.Size = New System.Drawing.Size(480, 420)
         ' Job list buttons: select, close, order import (tags as the ButtonClick handler names them), two spare.
         Me.Job_List_FlyoutPanel.OptionsButtonPanel.Buttons.AddRange(New DevExpress.Utils.PeekFormButton() {New DevExpress.Utils.PeekFormButton("", "<select_tag>"), New DevExpress.Utils.PeekFormButton("", "<close_tag>"), New DevExpress.Utils.PeekFormButton("", "<order_tag>"), New DevExpress.Utils.PeekFormButton("", ""), New DevExpress.Utils.PeekFormButton("", "")})
+        ' The help choice the confirm button reads by index: 0 the step's PDF, 1 its video.
+        Me.Help_Type_Check_Edit_Group = Me.Help_Type_Select_ComboBoxEdit
+        Me.Help_Type_Check_Edit_Group.Properties.Items.AddRange(New Object() {"0", "1"})
         Me.Help_Type_Select_ComboBoxEdit.Location = New System.Drawing.Point(12, 12)
         Me.Help_Type_Select_ComboBoxEdit.Width = 220
         Me.Help_Type_Confirm_SimpleButton.Location = New System.Drawing.Point(12, 48)
