@@ -128,7 +128,7 @@ Partial Public Class Standard_Runtime
                 Current_Step_Status = Read_Step_Status(Current_Job_ID, Current_Step_ID)
 
                 ' Only a step not yet in process gets armed. IO type 0 starts the timer to wait
-                ' for the start signal. IO type 1 sends the bit pattern to the serial port and
+                ' for the start signal. IO type 1 hands the output settings to the output worker and
                 ' keeps the timer off.
                 Select Case Current_Step_Status
                     Case 0 'Not in Process
@@ -140,7 +140,7 @@ Partial Public Class Standard_Runtime
 
                             Case 1
                                 Try
-                                    IO_Box_SerialPort.Write(Current_Pset_IO_Properties)
+                                    IO_Work_Out_Work_BackgroundWorker.RunWorkerAsync(Current_Pset_IO_Properties)
                                 Catch ex As Exception
                                 End Try
 

@@ -54,9 +54,9 @@ Partial Public Class Standard_Runtime
         Dim IO_Enable As Boolean
 
 
-        ' This only builds a result and restarts when the worker has finished, because
+        ' This only builds a result and finishes the step when the finish worker is free, because
         ' RunWorkerAsync on a busy worker throws.
-        If IO_Work_Out_Work_BackgroundWorker.IsBusy <> True Then
+        If Pset_Finish_BackgroundWorker.IsBusy <> True Then
 
             ReDim Input_Data_Array(7)
 
@@ -119,7 +119,7 @@ Partial Public Class Standard_Runtime
             Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 1)
 
             Try
-                IO_Work_Out_Work_BackgroundWorker.RunWorkerAsync("") ' Or pass some data to BackgroundWorker to process
+                Pset_Finish_BackgroundWorker.RunWorkerAsync("Pset_Type05")
             Catch ex As Exception
             End Try
 

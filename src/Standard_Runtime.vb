@@ -211,8 +211,8 @@ Partial Public Class Standard_Runtime
     Private Current_Pset_Data_In_Manual As Integer
     '-- IO Output Parameter Statement --'
     Private Current_Pset_IO_Properties As String
-    Private Current_Pset_IO_Bit_Enable() As Integer
-    Private Current_Pset_IO_Bit_Select() As Integer
+    Private Current_Pset_IO_Bit_Enable(15) As Integer
+    Private Current_Pset_IO_Bit_Select(15) As Integer
     '-- Pick Light Parameter Statement --'
     Private Current_Pset_Pick_Light_Properties As String
     Private Current_Pset_Pick_Light_Size As Integer
