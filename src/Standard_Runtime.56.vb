@@ -113,6 +113,12 @@ Partial Public Class Standard_Runtime
                     ' The all-finish flag is written before the detail rows are stored.
                     Store_Job_Process_Detail_Data_To_Database(Temp_DataTable)
 
+                    ' A job with its Excel output set adds its rows to the report named at its start
+                    ' (Current_Job_Excel_FileName), from the template of its output setting.
+                    If Current_Job_Excel_Output_Signal > 0 Then
+                        Save_Excel(Temp_DataTable, CShort(Current_Job_Excel_Output_Signal))
+                    End If
+
                 End If
 
                 Current_Barcode = ""
