@@ -109,9 +109,9 @@ Public Class Dialogs_Tests
 
     <Fact>
     Public Sub Job_Multi_Barcode_Enter_Collects_The_Job_Barcodes()
-        ' Field 1 checked by Barcode_Rule 1 (the full code against a template, x any character)
-        Dim Full As String = New Resources.ResourceManager("TELVIRIX.Job_Multi_Barcode_Enter", GetType(Manual_Barcode).Assembly).GetString("Barcode_Rule_Full")
-        Dim Rules As DataTable = Table_Of("ID:Int32,Type,Usage:Int32,Name,Length,Character,Start_Index:Int32,End_Index:Int32,Fixed_Text,Enabled:Int32", {1, Full, 0, "Motor", "5", "", 1, 1, "MOTxx", 1})
+        ' Field 1 checked by Barcode_Rule 1 (the full code against a template, x any character), its
+        ' type blank as the settings window stores it
+        Dim Rules As DataTable = Table_Of("ID:Int32,Type,Usage:Int32,Name,Length,Character,Start_Index:Int32,End_Index:Int32,Fixed_Text,Enabled:Int32", {1, "", 0, "Motor", "5", "", 1, 1, "MOTxx", 1})
         Using Dialog As New Job_Multi_Barcode_Enter(3, {1, 0, 0, 0, 0, 0, 0, 0, 0, 0}, "Motor,Cover,,,,,,,,".Split(","c), 1, Rules)
             Dialog.Show()
             Application.DoEvents()
