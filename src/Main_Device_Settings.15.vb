@@ -40,6 +40,7 @@ Partial Public Class Main_Device_Settings
                 Position_Module_StopBits_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 Position_Module_Error_Display_Mode_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 Position_Module_IP_TextEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
+                Position_Module_Port_SpinEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Position_Module_Work_Mode_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 ' Network mode reuses slots 0 and 1 for IP and port, the same slots serial mode
                 ' uses for port name and baud rate. Whichever field was left last owns the slot.

@@ -25,7 +25,7 @@ Partial Class Position_Module_Test
         Me.Position_Module_Test_Zero_Mode_ComboBoxEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Confirm_Zero_Data_SimpleButton_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Clear_Zero_Data_SimpleButton_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Position_Module_Test_Timer = New System.Timers.Timer()
+        Me.Exit_Timer = New System.Timers.Timer()
         CType(Me.Position_Module_Test_LayoutControl, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Position_Module_Test_LayoutControl.SuspendLayout()
         CType(Me.Position_Module_Test_Zero_Mode_ComboBoxEdit.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -43,7 +43,7 @@ Partial Class Position_Module_Test
         CType(Me.Position_Module_Test_Zero_Mode_ComboBoxEdit_LayoutControlItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.Confirm_Zero_Data_SimpleButton_LayoutControlItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.Clear_Zero_Data_SimpleButton_LayoutControlItem, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.Position_Module_Test_Timer, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Exit_Timer, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Position_Module_Test_LayoutControl
@@ -398,10 +398,10 @@ Partial Class Position_Module_Test
         Me.Clear_Zero_Data_SimpleButton_LayoutControlItem.TextVisible = False
         Me.Clear_Zero_Data_SimpleButton_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
         '
-        'Position_Module_Test_Timer
+        'Exit_Timer
         '
-        Me.Position_Module_Test_Timer.Interval = 2000.0R
-        Me.Position_Module_Test_Timer.SynchronizingObject = Me
+        Me.Exit_Timer.Interval = 2000.0R
+        Me.Exit_Timer.SynchronizingObject = Me
         '
         'Position_Module_Test
         '
@@ -429,7 +429,7 @@ Partial Class Position_Module_Test
         CType(Me.Position_Module_Test_Zero_Mode_ComboBoxEdit_LayoutControlItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Confirm_Zero_Data_SimpleButton_LayoutControlItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Clear_Zero_Data_SimpleButton_LayoutControlItem, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.Position_Module_Test_Timer, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Exit_Timer, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub

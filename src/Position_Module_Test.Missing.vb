@@ -3,8 +3,6 @@ Imports TELVIRIX_Logger
 Partial Public Class Position_Module_Test
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Friend WithEvents Position_Module_Test_Timer As System.Timers.Timer
-
 #Region "文字資源鍵與資料常數"
     Private Const DisconnectedString As String = "Disconnected"
     Private Const ReadyString As String = "Ready"

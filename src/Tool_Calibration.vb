@@ -192,7 +192,7 @@ Public Class Tool_Calibration
 
         Dim Has_Data As Boolean = read > 0
         If Has_Data Then
-            Data = System.Text.Encoding.UTF8.GetString(Me.BteAccept).TrimEnd().Replace(vbNullChar, "")
+            Data = System.Text.Encoding.UTF8.GetString(Me.BteAccept).Replace(vbNullChar, "").TrimEnd()
             logger.Info(Data)
             Sub_Data = Data.Split(" "c)
             Try

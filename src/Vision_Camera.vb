@@ -23,7 +23,7 @@ Public Class Vision_Camera
     Private m_nBufSizeForDriver As UInt32 = 3000000
     Private m_pBufForDriver As Byte() = New Byte(m_nBufSizeForDriver) {}
     Private m_stDeviceInfoList As New CCamera.MV_CC_DEVICE_INFO_LIST
-    Public m_nDeviceIndex As UInt32
+    Public m_nDeviceIndex As Integer = -1
     Private m_bIsException As Boolean
     Public m_bIsGrabbing As Boolean = False
     Private m_hGrabHandle As Thread
