@@ -181,6 +181,8 @@ Namespace DevExpress.XtraEditors
             MaxLength = If(_Properties.MaxLength > 0, _Properties.MaxLength, 32767)
             CharacterCasing = _Properties.CharacterCasing
             _Properties.Appearance.ApplyTo(Me)
+            ' A read-only editor shows its read-only colours and font over the normal ones.
+            If _Properties.ReadOnly Then _Properties.AppearanceReadOnly.ApplyTo(Me)
             Select Case _Properties.Appearance.TextOptions.HAlignment
                 Case HorzAlignment.Center : TextAlign = HorizontalAlignment.Center
                 Case HorzAlignment.Far : TextAlign = HorizontalAlignment.Right

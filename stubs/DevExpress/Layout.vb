@@ -746,10 +746,16 @@ Namespace DevExpress.XtraLayout
                     End Select
                     If Not ci.Enabled Then fore = SystemColors.GrayText
                     TextRenderer.DrawText(e.Graphics, ci.Text, Caption_Font(ci), text_Rect, fore, Text_Flags(ci))
-                ElseIf item.TextVisible AndAlso item.Text <> "" Then
+                ElseIf item.TextVisible Then
                     Dim pad = Item_Padding(item)
                     Dim area = Rectangle.FromLTRB(r.Left + pad.Left, r.Top + pad.Top, r.Right - pad.Right, r.Bottom - pad.Bottom)
-                    TextRenderer.DrawText(e.Graphics, item.Text, Caption_Font(item), area, fore, Text_Flags(item))
+                    ' An empty space or label item with a caption back colour shows it behind its text.
+                    If Not item.AppearanceItemCaption.BackColor.IsEmpty Then
+                        Using brush As New SolidBrush(item.AppearanceItemCaption.BackColor)
+                            e.Graphics.FillRectangle(brush, area)
+                        End Using
+                    End If
+                    If item.Text <> "" Then TextRenderer.DrawText(e.Graphics, item.Text, Caption_Font(item), area, fore, Text_Flags(item))
                 End If
             Next
         End Sub

@@ -17,6 +17,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Sub New()
             AddHandler Appearance.Changed, AddressOf Appearance_Changed
+            AddHandler AppearanceReadOnly.Changed, AddressOf Appearance_Changed
         End Sub
 
         Public ReadOnly Property Appearance As New AppearanceObject
