@@ -69,7 +69,7 @@ Partial Public Class ASD
         End Select
     End Sub
 
-    Private Sub Stop_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub Stop_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Stop_Connect_BackgroundWorker.DoWork
         ' Result 0 means nothing was closed. Device type 2 keeps this value.
         e.Result = 0
         ' Types 0 and 1 both use the PLC; type 3 uses the 485 link.
@@ -131,7 +131,7 @@ Partial Public Class ASD
         End Select
     End Sub
 
-    Private Sub Stop_Connect_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
+    Private Sub Stop_Connect_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Stop_Connect_BackgroundWorker.RunWorkerCompleted
         Dim value As Integer = CInt(e.Result)
         ' Both a clean close (1) and a failed close (2) set code 3. Result 0 leaves code
         ' unchanged.
