@@ -29,11 +29,12 @@ Partial Public Class Tool_Calibration_Data
         ' columns and no rows.
         If Connect.State = ConnectionState.Open Then
 
-            ' Test_Date is read as "YYYY-MM-DD?HH:MM:SS". Characters 1-10 and 12-19 are joined
+            ' Datetime, where Tool_Calibration stores each reading's time, is read as
+            ' "YYYY-MM-DD?HH:MM:SS". Characters 1-10 and 12-19 are joined
             ' with a space, so "yyyy-MM-ddThh:mm:ss" becomes "yyyy-MM-dd hh:mm:ss". If
             ' Datetime or date cannot parse its text, it gives NULL and the row never matches.
             ' BETWEEN then compares these as text.
-            Dim Sql As String = "SELECT * FROM Calibration_Data AS A WHERE Datetime(SUBSTR(""A"".""Test_Date"", 1, 10) || ' ' || SUBSTR(""A"".""Test_Date"", 12, 8)) BETWEEN date(@Start_Date) AND date(@End_Date)"
+            Dim Sql As String = "SELECT * FROM Calibration_Data AS A WHERE Datetime(SUBSTR(""A"".""Datetime"", 1, 10) || ' ' || SUBSTR(""A"".""Datetime"", 12, 8)) BETWEEN date(@Start_Date) AND date(@End_Date)"
 
             Dim Ds As New DataSet
             Dim Adapter As New SQLiteDataAdapter
