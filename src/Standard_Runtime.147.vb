@@ -320,7 +320,11 @@ Partial Public Class Standard_Runtime
 
             Case 0
 
-                Vision_Start_Play(Current_Pset_Vision_Act_Type)
+                ' A camera that already grabs keeps its stream, as Vision_Redisplay does: a second
+                ' start is refused and its failure path stops the stream the save needs.
+                If Vision(Current_Pset_Device_Index).m_bIsGrabbing = False Then
+                    Vision_Start_Play(Current_Pset_Vision_Act_Type)
+                End If
 
         End Select
 

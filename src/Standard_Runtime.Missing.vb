@@ -110,9 +110,10 @@ Partial Public Class Standard_Runtime
         Redo = 3
     End Enum
 
-    Private Enum ErrCode
-        ERR_OK = 0
-    End Enum
+    ''' <summary>Save_Pic_Vision_Camera's answer: no error text means the picture was saved.</summary>
+    Private NotInheritable Class ErrCode
+        Public Const ERR_OK As String = ""
+    End Class
 
 #End Region
 
@@ -367,8 +368,10 @@ Partial Public Class Standard_Runtime
         If Camera IsNot Nothing Then Camera.Start_Work()
     End Sub
 
+    ''' <summary>Vision_Stop_Play's stop after a saved picture: the stream stops (Vision_Camera's
+    ''' Stop_Vision_Camera through Stop_Play) and the camera stays open for the next vision step.</summary>
     Private Sub Stop_Vision_Camera(ByVal Camera As Vision_Camera)
-        If Camera IsNot Nothing Then Camera.Stop_Work()
+        If Camera IsNot Nothing Then Camera.Stop_Play()
     End Sub
 
     ''' <summary>The daily refresh of a screw feeder: a new log file for the new day.</summary>

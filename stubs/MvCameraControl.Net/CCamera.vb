@@ -522,16 +522,20 @@ Public Class CCamera
         Using Image As Bitmap = To_Bitmap(pstSaveFileParam.pData, pstSaveFileParam.nDataLen, pstSaveFileParam.nWidth, pstSaveFileParam.nHeight, pstSaveFileParam.enPixelType)
             If Image Is Nothing Then Return MV_E_PARAMETER
             Try
-                If Format Is ImageFormat.Jpeg Then
-                    Dim Codec As ImageCodecInfo = ImageCodecInfo.GetImageEncoders().FirstOrDefault(Function(c) c.FormatID = ImageFormat.Jpeg.Guid)
-                    Dim Quality As Long = Math.Min(100L, Math.Max(1L, CLng(pstSaveFileParam.nQuality)))
-                    Using Parameters As New EncoderParameters(1)
-                        Parameters.Param(0) = New EncoderParameter(Encoder.Quality, Quality)
-                        Image.Save(pstSaveFileParam.pImagePath, Codec, Parameters)
-                    End Using
-                Else
-                    Image.Save(pstSaveFileParam.pImagePath, Format)
-                End If
+                ' The file is written through System.IO, so a Windows path (D:\Pics\a.png) maps as the
+                ' program's other files do (MONO_IOMAP).
+                Using Output As New FileStream(pstSaveFileParam.pImagePath, FileMode.Create, FileAccess.Write)
+                    If Format Is ImageFormat.Jpeg Then
+                        Dim Codec As ImageCodecInfo = ImageCodecInfo.GetImageEncoders().FirstOrDefault(Function(c) c.FormatID = ImageFormat.Jpeg.Guid)
+                        Dim Quality As Long = Math.Min(100L, Math.Max(1L, CLng(pstSaveFileParam.nQuality)))
+                        Using Parameters As New EncoderParameters(1)
+                            Parameters.Param(0) = New EncoderParameter(Encoder.Quality, Quality)
+                            Image.Save(Output, Codec, Parameters)
+                        End Using
+                    Else
+                        Image.Save(Output, Format)
+                    End If
+                End Using
             Catch
                 Return MV_E_ACCESS_DENIED
             End Try
