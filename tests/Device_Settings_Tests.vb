@@ -157,6 +157,76 @@ Public Class Device_Settings_Tests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' J16 position module: type 1 chosen in the window shows its Port box; the test screen reads the
+    ''' peer's two sensors (1000 + 0..99, 2000 + 0..99) and closes after its closing question.
+    ''' </summary>
+    <Fact>
+    Public Sub Position_Module_Type_1_Test_Screen_Reads_The_Peer_And_Closes()
+        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
+        Listener.Stop()
+        Dim Peer As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Output, "Device_Peers.exe") & """ position " & Port & " 2") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Test_Screen As Form = Nothing
+        Try
+            Peer.BeginOutputReadLine()
+            Pump_Until(Function()
+                           Try
+                               Using Probe As New TcpClient("127.0.0.1", Port + 1)
+                                   Return True
+                               End Using
+                           Catch ex As SocketException
+                               Return False
+                           End Try
+                       End Function, "the peer")
+            Dim Table As DataTable = Layout_Table("Position_Module")
+            Table.Rows.Add("Pos1", 0, "COM1,9600,None,8,One", 2, 0, "", "0,0,0,0")
+            Dim Form As New Main_Device_Settings(1, "Pos1", 5, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
+            Dim Readings As Integer() = Nothing
+            Dim Asked As Stopwatch = Nothing
+            With_Form(Form, Sub()
+                                Dim Type_Box As ComboBox = CType(Member(Form, "Position_Module_Type_ComboBoxEdit"), ComboBox)
+                                Type_Box.SelectedIndex = 1
+                                Raise(Type_Box, "OnLeave")
+                                Assert.Equal(DevExpress.XtraLayout.Utils.LayoutVisibility.Always, Member(Form, "Position_Module_Port_SpinEdit_LayoutControlItem").Visibility)
+                                Member(Form, "Position_Module_IP_TextEdit").Text = "127.0.0.1"
+                                Raise(Member(Form, "Position_Module_IP_TextEdit"), "OnLeave")
+                                Member(Form, "Position_Module_Port_SpinEdit").Value = Port
+                                Raise(Member(Form, "Position_Module_Port_SpinEdit"), "OnLeave")
+                                Raise(Member(Form, "Position_Module_Test_SimpleButton"), "OnClick")
+                            End Sub,
+                      Sub(Open_Form)
+                          If TypeOf Open_Form Is Position_Module_Test Then
+                              Test_Screen = Open_Form
+                              Dim E1, E2 As Integer
+                              If Asked Is Nothing AndAlso Integer.TryParse(Member(Open_Form, "Position_Module_Test_E1_Value_TextEdit").Text, E1) AndAlso E1 > 0 AndAlso
+                                 Integer.TryParse(Member(Open_Form, "Position_Module_Test_E2_Value_TextEdit").Text, E2) AndAlso E2 > 0 Then
+                                  Readings = {E1, E2}
+                                  Asked = Stopwatch.StartNew()
+                                  Close_Later(Open_Form)
+                              ElseIf Asked IsNot Nothing AndAlso Asked.ElapsedMilliseconds > 8000 Then
+                                  Open_Form.Dispose() ' still open: ends the test's wait
+                              End If
+                          ElseIf Open_Form.Modal Then
+                              Open_Form.DialogResult = DialogResult.OK ' the test screen's closing question
+                          End If
+                      End Sub)
+            Assert.InRange(Readings(0), 1000, 1099)
+            Assert.InRange(Readings(1), 2000, 2099)
+            Assert.True(Asked.ElapsedMilliseconds < 8000, "the test screen stayed open after its closing question")
+        Finally
+            ' The module's Stop_Work leaves its sensor sockets open (Position_Module.3.vb): closed here before the peer ends.
+            If Test_Screen IsNot Nothing Then
+                For Each Sensor_Socket As Socket In CType(GetType(Position_Module).GetField("Position_Module_Sensor_Socket", Flags).GetValue(Member(Test_Screen, "Position_Module")), Socket())
+                    If Sensor_Socket IsNot Nothing Then Sensor_Socket.Close()
+                Next
+            End If
+            Peer.Kill()
+            Peer.WaitForExit(3000)
+        End Try
+    End Sub
+
     ''' <summary>Runs the tool page's connection test with a tool of Tool_Type; returns the message shown and the driver loaded.</summary>
     Private Shared Function Tool_Test(Tool_Type As String) As Object()
         Dim Table As DataTable = Layout_Table("Tool")

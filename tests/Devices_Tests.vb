@@ -314,15 +314,45 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
+#Region "J16 ASD (IO_Box_8)"
+    ''' <summary>
+    ''' J16, type 4: the feeder's IO box (fixed port 1030) connects (1); stopping the feeder resets
+    ''' the box (all outputs off, a W frame) and closes it (3).
+    ''' </summary>
+    <Fact>
+    Public Sub ASD_Ethernet_Connects_And_Resets_Its_Box_When_Stopped()
+        Without_Sync_Context(
+            Sub()
+                Using Box_Peer As New Peer("iobox8", 1030)
+                    Wait_Tcp_Ready(1030, Box_Peer)
+                    Dim Log As New Code_Log
+                    Dim Feeder As New ASD("Feeder1", 4, "127.0.0.1", 0, True)
+                    AddHandler Feeder.CodeChanged, Sub(c, Name, Index) Log.Add(c, Nothing)
+                    Feeder.Start_Work()
+                    Assert.True(Log.Wait_For(Function(c, v) c = 1, 3000), "not connected: " & Log.ToString() & " " & Box_Peer.ToString())
+                    Feeder.Stop_Work()
+                    Assert.True(Log.Wait_For(Function(c, v) c = 3, 3000), "not closed: " & Log.ToString() & " " & Box_Peer.ToString())
+                    Dim Watch As Stopwatch = Stopwatch.StartNew()
+                    Do Until Box_Peer.ToString().Contains("<- 48 3A 01 57 00 00 00 00 00 00 00 00") OrElse Watch.ElapsedMilliseconds > 3000
+                        Thread.Sleep(50)
+                    Loop
+                    Assert.Contains("<- 48 3A 01 57 00 00 00 00 00 00 00 00", Box_Peer.ToString())
+                End Using
+            End Sub)
+    End Sub
+#End Region
+
 #Region "Absent device"
     ''' <summary>
-    ''' Nothing listens on the port: each TCP device reports its own link error code (IO_Box_8 1,
-    ''' Barcode_Scanner 2, Position_Module 1) and never its connected code.
+    ''' Nothing listens on the port (or, for the camera, the stand-in's one camera is at another
+    ''' address): each device reports its own link error code (IO_Box_8 1, Barcode_Scanner 2,
+    ''' Position_Module 1, Vision_Camera 0) and never its connected code.
     ''' </summary>
     <Theory>
     <InlineData("IO_Box_8", 1, 2)>
     <InlineData("Barcode_Scanner", 2, 1)>
     <InlineData("Position_Module", 1, 2)>
+    <InlineData("Vision_Camera", 0, 1)>
     Public Sub Absent_Device_Reports_Its_Link_Error(ByVal Device As String, ByVal Error_Code As Integer, ByVal Connected_Code As Integer)
         Without_Sync_Context(
             Sub()
@@ -355,6 +385,12 @@ Public Class Devices_Tests
                                           Module_.Stop_Work()
                                           Close_Position_Sockets(Module_)
                                       End Sub
+                    Case "Vision_Camera"
+                        Environment.SetEnvironmentVariable("TELVIRIX_CAMERA_IP", "127.0.0.1")
+                        Dim Camera As New Vision_Camera("Absent", 0, "10.9.9.9", 0)
+                        AddHandler Camera.CodeChanged, Sub(c, Name, Index) Log.Add(c, Nothing)
+                        Camera.Start_Work()
+                        Stop_Device = AddressOf Camera.Stop_Work
                 End Select
                 Try
                     Assert.True(Log.Wait_For(Function(c, v) c = Error_Code, 3000), Device & " gave no code " & Error_Code & ": " & Log.ToString())

@@ -1,0 +1,91 @@
+Imports System.Data.SQLite
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' J16 torque sensor and J18 calibration list: Tool_Calibration stores the readings of the torque
+''' peer (Device_Peers torque, TCP 10000) in Data_Path\tb_Calibration.db3, and Tool_Calibration_Data
+''' lists those of the dates chosen, as the program opens both (the data folder set on the form).
+''' </summary>
+<Collection("Dialogs")>
+Public Class Calibration_Tests
+    Inherits Station_Folder
+
+    Public Sub New()
+        MyBase.New("Calibration_Tests", "tb_Calibration.db3")
+    End Sub
+
+    Private Shared Function Member(Target As Object, Name As String) As Object
+        Dim Field As FieldInfo = Target.GetType().GetField(Name, Flags)
+        Return If(Field IsNot Nothing, Field.GetValue(Target), Target.GetType().GetProperty(Name, Flags).GetValue(Target))
+    End Function
+
+    Private Shared Sub Pump_Until(Done As Func(Of Boolean), What As String)
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Do Until Done()
+            Application.DoEvents()
+            Thread.Sleep(20)
+            If Watch.ElapsedMilliseconds > 15000 Then Assert.Fail("timed out waiting for " & What)
+        Loop
+    End Sub
+
+    Private Function Stored_Count() As Integer
+        Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "tb_Calibration.db3"))
+            Connection.Open()
+            Using Command As New SQLiteCommand("SELECT COUNT(*) FROM Calibration_Data", Connection)
+                Return CInt(Command.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Sensor_Torques_Are_Stored_As_Numbers_And_Listed_For_Their_Dates()
+        Dim Saved As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim Peer As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device_Peers.exe") & """ torque 10000") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Peer.BeginOutputReadLine()
+            Using Sensor As New Tool_Calibration(0)
+                Sensor.GetType().GetField("Data_Path", Flags).SetValue(Sensor, Path.Combine(Work_Folder, "Data"))
+                Pump_Until(Function()
+                               Try
+                                   Using Probe As New TcpClient("127.0.0.1", 10000)
+                                       Return True
+                                   End Using
+                               Catch ex As SocketException
+                                   Return False
+                               End Try
+                           End Function, "the torque peer")
+                Sensor.Show()
+                Pump_Until(Function() Stored_Count() >= 2, "two stored readings")
+                Sensor.Close()
+            End Using
+            ' A reading of ten days ago, as Tool_Calibration stores them, stays out of today's list.
+            Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "tb_Calibration.db3"))
+                Connection.Open()
+                Using Command As New SQLiteCommand("INSERT INTO Calibration_Data (Datetime, Torque) VALUES (@Time, '9.999')", Connection)
+                    Command.Parameters.AddWithValue("@Time", Date.Now.AddDays(-10).ToString("yyyy-MM-dd HH:mm:ss fff"))
+                    Command.ExecuteNonQuery()
+                End Using
+            End Using
+            Using List As New Tool_Calibration_Data
+                List.GetType().GetField("Data_Path", Flags).SetValue(List, Path.Combine(Work_Folder, "Data"))
+                List.Show()
+                Member(List, "DateEdit1").EditValue = Date.Today.AddDays(-1)
+                Member(List, "DateEdit2").EditValue = Date.Today.AddDays(1)
+                GetType(Control).GetMethod("OnClick", Flags).Invoke(Member(List, "Search_SimpleButton"), {EventArgs.Empty})
+                Pump_Until(Function() TypeOf Member(List, "GridControl").DataSource Is DataTable, "the list")
+                Dim Torques As String() = CType(Member(List, "GridControl").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(Row) CStr(Row("Torque"))).ToArray()
+                Assert.True(Torques.Length >= 2, String.Join("|", Torques))
+                Assert.All(Torques, Sub(Torque) Assert.Matches("\A[0-9]+\.[0-9]+\z", Torque))
+                Assert.DoesNotContain("9.999", Torques)
+            End Using
+        Finally
+            Peer.Kill()
+            Peer.WaitForExit(3000)
+            SynchronizationContext.SetSynchronizationContext(Saved)
+        End Try
+    End Sub
+
+End Class
