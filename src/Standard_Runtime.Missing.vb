@@ -60,7 +60,8 @@ Partial Public Class Standard_Runtime
 
     Private Current_Barcode_Start_Status As Integer
     Private connect_status As Integer
-    Private ReadOnly PoolingTask As New List(Of Object)
+    ' The devices the screen runs: a scanner added to it (Barcode_Scanner_Start_BackgroundWorker) starts its work.
+    Private ReadOnly PoolingTask As New Device_Pool
     Private ReadOnly Job_Logger As New Runtime_Log_Writer("Job")
     Private ReadOnly Runtime_Logger As New Runtime_Log_Writer("Runtime")
 
@@ -920,6 +921,15 @@ Partial Public Class Standard_Runtime
         Friend Const IS_CONNECTING As Integer = 4
         Friend Const IS_CONNECT_OTHER_ERROR As Integer = 5
         Friend Const IS_CONNECT_TIMEOUT As Integer = 6
+    End Class
+
+    ''' <summary>The pool PoolingTask names: a device added to it is kept and its work started (Start_Work).</summary>
+    Private NotInheritable Class Device_Pool
+        Inherits List(Of Barcode_Scanner)
+        Public Shadows Sub Add(ByVal Device As Barcode_Scanner)
+            MyBase.Add(Device)
+            Device.Start_Work()
+        End Sub
     End Class
 
     Private Const HDevAuto As String = "HDevAuto"
