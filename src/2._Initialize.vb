@@ -62,7 +62,7 @@ Partial Public Class Standard_Runtime
         ' the array returned by Read_Card_Reader_Data_From_DT.
         Card_Reader_DataTable.Columns.Add("Name", GetType(String))
         Card_Reader_DataTable.Columns.Add("ID", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Company_Name", GetType(Integer))
+        Card_Reader_DataTable.Columns.Add("Company_Name", GetType(String))
         Card_Reader_DataTable.Columns.Add("Type_Value", GetType(String))
         Card_Reader_DataTable.Columns.Add("Port_Name", GetType(String))
         Card_Reader_DataTable.Columns.Add("Barcode_Format", GetType(String))

@@ -76,6 +76,13 @@ Partial Public Class Main_Settings
 
 
     Private Sub Add_Audio_Data_Transfer(Name As String, Type As Integer, Properties As String)
+        ' The window's read of the Audio table is hidden (Read_Audio_Data_From_DB: blank connection
+        ' and query) and gives a table without columns; the new row then takes the table's own
+        ' three columns (Create_Audio_DataTable, docs/DATA_LAYOUT.md 2.4).
+        If Settings_Audio_DataTable.Columns.Count = 0 Then
+            Create_Audio_DataTable()
+            Settings_Audio_DataTable = Audio_DataTable.Copy
+        End If
         Settings_Audio_DataTable.Rows.Add(New Object() {Name, Type, Properties})
     End Sub
     Private Sub Delete_Audio_Data(table As DataTable, Name As String)   '利用DataTable对象进行数据操作，比使用SQL语句寻找数据更加简便

@@ -182,7 +182,8 @@ Partial Public Class Main_Settings
 
                 Device_Name = Add_Hardware_Name_TextEdit.Text.Trim
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
-                Add_Card_Reader_Data_Transfer(Device_Name, 2, "", "", "", "", "", "", "", 1030, "")
+                ' The runtime reads the baud rate as a number, so it starts at the device page's first rate.
+                Add_Card_Reader_Data_Transfer(Device_Name, 2, "", "9600", "", "", "", "", "", 1030, "")
 
                 '------------------------显示已经添加的设备--------------------
                 Card_Reader_Select_ComboBoxEdit.Properties.Items.Clear()

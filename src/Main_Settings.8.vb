@@ -196,7 +196,9 @@ Partial Public Class Main_Settings
         End If
         Card_Reader_DataTable.Columns.Add("Name", GetType(String))
         Card_Reader_DataTable.Columns.Add("ID", GetType(String))
-        Card_Reader_DataTable.Columns.Add("Company_Name", GetType(Integer))
+        ' The third field holds the port name, as every writer and reader of the row takes it
+        ' (docs/DATA_LAYOUT.md 2.4).
+        Card_Reader_DataTable.Columns.Add("Company_Name", GetType(String))
         Card_Reader_DataTable.Columns.Add("Type_Value", GetType(String))
         Card_Reader_DataTable.Columns.Add("Port_Name", GetType(String))
         Card_Reader_DataTable.Columns.Add("Barcode_Format", GetType(String))
