@@ -132,8 +132,9 @@ Public Class Runtime_Open_Tests
     End Sub
 
     ''' <summary>
-    ''' J12: a tool, a scanner, an IO box, a position module and a socket tray added on the settings
-    ''' window's Hardware page and saved start with the runtime's reload after Save (New_Start again).
+    ''' J12: a tool, a scanner, a card reader, an IO box, a position module, a socket tray and an audio
+    ''' device added on the settings window's Hardware page and saved start with the runtime's reload after
+    ''' Save (New_Start again).
     ''' </summary>
     <Fact>
     Public Sub Devices_Added_In_The_Settings_Window_Start_With_The_Reloaded_Runtime()
@@ -142,7 +143,7 @@ Public Class Runtime_Open_Tests
                 GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Settings, Path.GetDirectoryName(Settings_DB) & "/")
                 Settings.GetType().GetMethod("Initial_DataTable", Flags).Invoke(Settings, Nothing)
                 Settings.Show()
-                For Each Device As String In {"0:T1", "1:SC1", "3:IO1", "5:PM1", "8:ST1"}
+                For Each Device As String In {"0:T1", "1:SC1", "2:CR1", "3:IO1", "5:PM1", "8:ST1", "11:AU1"}
                     CType(Member(Settings, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = CInt(Device.Split(":"c)(0))
                     CType(Member(Settings, "Add_Hardware_Name_TextEdit"), Control).Text = Device.Split(":"c)(1)
                     Settings.GetType().GetMethod("Add_Hardware_Confirm_SimpleButton_Click", Flags).Invoke(Settings, {Nothing, EventArgs.Empty})
@@ -156,7 +157,40 @@ Public Class Runtime_Open_Tests
             Assert.Equal({9128}, CType(Member(Form, "IO_Box_Port"), Integer()))
             Assert.Equal({1}, CType(Member(Form, "Position_Module_Error_Display_Mode"), Integer()))
             Assert.Equal({1}, CType(Member(Form, "Socket_Tray_Number"), Integer()))
+            Assert.Equal("9600", CType(Member(Form, "Card_Reader_DataTable"), DataTable).Rows(0)(3))
+            Assert.Equal({"AU1"}, CType(Member(Form, "Audio_Name"), String()))
         End Using
+    End Sub
+
+    ''' <summary>J04: the station's start scanner (TCP, type 4) starts with the screen: it asks for a scan and hands the code to the runtime.</summary>
+    <Fact>
+    Public Sub The_Start_Scanner_Starts_And_Hands_Its_Code_To_The_Runtime()
+        Dim Scanner As New TcpListener(Net.IPAddress.Loopback, 0)
+        Scanner.Start()
+        Try
+            Execute("INSERT INTO Device VALUES (2, 1, 'SC1');" &
+                    "INSERT INTO Barcode_Scanner VALUES ('SC1', 4, '', '9600', '', '', '', '', '127.0.0.1', '" & CType(Scanner.LocalEndpoint, Net.IPEndPoint).Port & "', '');" &
+                    "UPDATE Station SET Station_Start_Select_Device = 'SC1'")
+            Dim Connection As Task(Of TcpClient) = Scanner.AcceptTcpClientAsync()
+            Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+                Form.Show()
+                Assert.True(Connection.Wait(10000))
+                Using Client As TcpClient = Connection.Result
+                    Dim Stream As NetworkStream = Client.GetStream()
+                    Assert.Equal(AscW("T"c), Stream.ReadByte())
+                    Dim Code() As Byte = Text.Encoding.ASCII.GetBytes("ABCD1234" & vbCrLf)
+                    Stream.Write(Code, 0, Code.Length)
+                    Dim Deadline As Date = Date.Now.AddSeconds(10)
+                    While Member(Form, "Current_Receive_Barcode") Is Nothing AndAlso Date.Now < Deadline
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(50)
+                    End While
+                    Assert.Equal("ABCD1234", Member(Form, "Current_Receive_Barcode"))
+                End Using
+            End Using
+        Finally
+            Scanner.Stop()
+        End Try
     End Sub
 
     ''' <summary>J08: the device status panel shows each device's status (image bytes) as a picture.</summary>
