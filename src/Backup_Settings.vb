@@ -41,16 +41,16 @@ Public Class Backup_Settings
 
         ' A first element of "False" marks no usable row: the database could not be opened, no row
         ' matched, or the row's first column reads "False". The array then has one element, so the
-        ' early exit keeps indexes 1 and 3 below from being read and leaves the designer defaults.
+        ' early exit keeps indexes 1 and 2 below from being read and leaves the designer defaults.
         IsRecurring = (Settings(0) <> "False")
         If (IsRecurring = False) Then
             Exit Sub
         End If
 
-        ' The indexes follow the table's column order, because the query uses SELECT *. CInt
-        ' throws on an empty or non-numeric value.
+        ' The indexes follow the table's column order (Name, Recurrency_Interval, Backup_Path),
+        ' because the query uses SELECT *. CInt throws on an empty or non-numeric value.
         Me.Backup_Interval_SpinEdit.Value = CInt(Settings(1))
-        Me.Backup_Path_ButtonEdit.Text = Settings(3)
+        Me.Backup_Path_ButtonEdit.Text = Settings(2)
     End Sub
 
     Private Sub Background_Settings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
