@@ -204,7 +204,7 @@ Partial Public Class Main_Settings
         Dim Value As DevExpress.XtraEditors.TimeSpanEdit
         Value = CType(sender, TimeSpanEdit)
         ' TimeSpan.ToString gives the constant format, e.g. five minutes is stored as "00:05:00".
-        Station_Single_Data_Change("Screen_Protect_Option", "ReminderSleepPeriod", Value.TimeSpan.ToString, Read_Settings_Flag)
+        Station_Single_Data_Change("Setting", "Screen_Protect_Time", Value.TimeSpan.ToString, Read_Settings_Flag)
     End Sub
 
 

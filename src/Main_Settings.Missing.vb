@@ -594,14 +594,10 @@ Partial Public Class Main_Settings
         Return Value.Replace("'", "").Replace(",", "").Replace(";", "").Replace("#", "").Trim
     End Function
 
-    ''' <summary>Changes one field of the station row (section names the group, key the column when it exists).</summary>
+    ''' <summary>Changes one station option kept outside the station row, in StartupPath\Parameters.ini [Section] Key,
+    ''' where the station page and the runtime read it (the screen saver time).</summary>
     Private Sub Station_Single_Data_Change(Section As String, Key As String, Value As String, Flag As Boolean)
-        If Settings_Station_DataTable Is Nothing OrElse Settings_Station_DataTable.Rows.Count = 0 Then Return
-        If Settings_Station_DataTable.Columns.Contains(Key) Then
-            Settings_Station_DataTable.Rows(0)(Key) = Value
-        ElseIf Settings_Station_DataTable.Columns.Contains(Section) Then
-            Settings_Station_DataTable.Rows(0)(Section) = Value
-        End If
+        INI.WriteStrINI(Section, Key, Value, Application.StartupPath & "\Parameters.ini")
         If Flag Then Save_BarButtonItem.Enabled = True
     End Sub
 #End Region

@@ -462,6 +462,9 @@ Namespace DevExpress.XtraEditors
             Get
                 Dim v = EditValue
                 If TypeOf v Is TimeSpan Then Return DirectCast(v, TimeSpan)
+                ' A text value (e.g. "0:01:00" read from an INI file) is taken as the span it spells.
+                Dim t As TimeSpan
+                If v IsNot Nothing AndAlso TimeSpan.TryParse(v.ToString, t) Then Return t
                 Return TimeSpan.Zero
             End Get
             Set(value As TimeSpan)
