@@ -1040,6 +1040,9 @@ Partial Class Main_Settings
         Me.Hardware_Name_GridColumn.Visible = True
         Me.Hardware_Name_GridColumn.VisibleIndex = 2
         Me.Hardware_Data_GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.ID_GridColumn, Me.Hardware_Type_GridColumn, Me.Hardware_Name_GridColumn})
+        ' Only the name is edited in the grid; a double-click on the ID or type opens the device window (Hardware_Data_GridView_DoubleClick).
+        Me.ID_GridColumn.OptionsColumn.AllowEdit = False
+        Me.Hardware_Type_GridColumn.OptionsColumn.AllowEdit = False
         Me.Hardware_Name_GridColumn.ColumnEdit = Me.Hardware_Name_RepositoryItemTextEdit
         Me.Pset_Settings_GroupControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Pset_Settings_GroupControl.Name = "Pset_Settings_GroupControl"
@@ -2187,6 +2190,13 @@ Partial Class Main_Settings
         Me.Station_Login_Mode_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Station_Login_Mode_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Station_Login_Mode_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})
+        ' The station name's button opens the logo dialog (Station_Name_ButtonEdit_ButtonPressed).
+        Me.Station_Name_ButtonEdit.Properties.Buttons.Clear()
+        Me.Station_Name_ButtonEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis))
+        ' Start with Windows by the index Auto_StartUp and Read_Startup take (1 on, 0 off).
+        Me.Station_Startup_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1"})
+        ' The station languages by the index the station row stores (0 zh-CN, 1 en-US).
+        Me.Station_Language_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1"})
         Me.Job_Type_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Job_Type_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Job_Type_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})

@@ -106,7 +106,7 @@ Partial Public Class Main_Settings
             Station_Tower_Light_Device_ComboBoxEdit.Text = Station_Data(9)
             Station_Logo_Mode_ComboBoxEdit.SelectedIndex = CInt(Station_Data(10))
             Settings_Station_Logo = Station_Data(11)
-            Station_Language_ComboBoxEdit.SelectedIndex = CInt(Station_Data(12))
+            Station_Language_ComboBoxEdit.SelectedIndex = CInt(Station_Data(8))
 
             '畫面設定
             Station_Main_View_ComboBoxEdit.SelectedIndex = CInt(Station_Data(13))
