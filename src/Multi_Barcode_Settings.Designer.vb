@@ -140,7 +140,7 @@ Partial Class Multi_Barcode_Settings
         Me.Barcode_Name_GridColumn.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.Barcode_Name_GridColumn.AppearanceHeader.TextOptions.VAlignment = DevExpress.Utils.VertAlignment.Center
         resources.ApplyResources(Me.Barcode_Name_GridColumn, "Barcode_Name_GridColumn")
-        Me.Barcode_Name_GridColumn.FieldName = "Class_Name"
+        Me.Barcode_Name_GridColumn.FieldName = "Name"
         Me.Barcode_Name_GridColumn.Name = "Barcode_Name_GridColumn"
         Me.Barcode_Name_GridColumn.OptionsColumn.AllowMove = False
         Me.Barcode_Name_GridColumn.OptionsColumn.AllowSize = False
