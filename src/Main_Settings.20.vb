@@ -34,7 +34,7 @@ Partial Public Class Main_Settings
             If str.StartsWith("'") Then
                 str = str.Replace("'", vbNullChar)
             End If
-            FD_Rows = table.Select(String.Format("General_Pset_Name='{0}'", str.Trim, "'"))
+            FD_Rows = table.Select(String.Format("Pset_Name='{0}'", str.Trim, "'"))
             If FD_Rows.Length > 0 Then
                 Check_Pset_Name = True
             Else
