@@ -91,6 +91,20 @@ Public Class Dialogs_Tests
         End Using
     End Sub
 
+    ''' <summary>J12: the station's multi barcode list (table Multi_Barcode) shows its names, and Confirm lies on the window.</summary>
+    <Fact>
+    Public Sub Multi_Barcode_Settings_Shows_Its_Names_With_Confirm_On_The_Window()
+        Using Dialog As New Multi_Barcode_Settings()
+            GetType(Multi_Barcode_Settings).GetField("Multi_Barcode_DataTable", F).SetValue(Dialog, Table_Of("ID:Int32,Name,Initial_Value", {1, "SN_Part", ""}))
+            Dialog.Show()
+            Application.DoEvents()
+            Dim View As DevExpress.XtraGrid.Views.Grid.GridView = [Get](Dialog, "Multi_Barcode_Data_GridView")
+            Assert.Equal("SN_Part", View.GetRowCellValue(0, CType([Get](Dialog, "Barcode_Name_GridColumn"), DevExpress.XtraGrid.Columns.GridColumn).FieldName))
+            Dim Confirm As Control = [Get](Dialog, "Confirm_SimpleButton")
+            Assert.True(Dialog.ClientRectangle.Contains(Dialog.RectangleToClient(Confirm.RectangleToScreen(Confirm.ClientRectangle))))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Multi_Barcode_Enter_Hands_Back_The_Barcodes_And_The_Job()
         Dim Rows As DataTable = Table_Of("ID:Int32,Name,Initial_Value", {1, "Part ID", ""}, {2, "Colour", "Red;Blue"})

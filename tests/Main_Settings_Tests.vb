@@ -209,6 +209,19 @@ Public Class Main_Settings_Tests
     End Function
 
     <Fact>
+    Public Sub The_Station_Page_Shows_And_Stores_The_Station_Language()
+        Using Form = Open_Settings()
+            ' The template's station row holds language 1 (en-US); 0 (zh-CN) is picked and left.
+            Dim Language = CType(Member(Form, "Station_Language_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit)
+            Assert.Equal(1, Language.SelectedIndex)
+            Language.SelectedIndex = 0
+            Call_Member(Form, "Station_Language_ComboBoxEdit_Leave", Language, EventArgs.Empty)
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"0"}, Rows("SELECT Station_Language_Type FROM Station"))
+    End Sub
+
+    <Fact>
     Public Sub Add_Job_Offers_The_Next_Free_Number_Each_Time()
         Using Form = Open_Settings()
             Add_Job(Form, 0)

@@ -302,6 +302,24 @@ Public Class Pset_User_Settings_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Pset_Name_In_Use_Gets_The_Warning_And_Is_Not_Added()
+        Dim Texts As New List(Of String)
+        Using F As Main_Settings = Open_Settings()
+            Using Clock As Timer = Answer_Dialogs(Texts)
+                For Each Name As String In {"Bolt_A", "Bolt_A"}
+                    Item_Click(F, "Add_Pset_BarButtonItem_ItemClick")
+                    CType(Member_Of(F, "Add_Pset_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 1
+                    CType(Member_Of(F, "Add_Pset_Name_TextEdit"), Control).Text = Name
+                    Raise(F, "Add_Pset_Confirm_SimpleButton_Click")
+                Next
+            End Using
+            Assert.Equal(1, CType(Member_Of(F, "Settings_Pset_DataTable"), DataTable).Rows.Count)
+        End Using
+        Assert.Equal(1, Texts.Count)
+        Assert.Contains("Bolt_A", Texts(0))
+    End Sub
+
+    <Fact>
     Public Sub Pset_Warning_Shows_Its_Box_Instead_Of_Throwing()
         Dim Texts As New List(Of String)
         Using F As Main_Pset_Settings = Open_Pset(3, "11146")

@@ -86,6 +86,28 @@ Public Class Runtime_Open_Tests
         End Using
     End Sub
 
+    ''' <summary>J08: the screen saver time typed on the settings window's station page times the runtime's re-login.</summary>
+    <Fact>
+    Public Sub A_Screen_Saver_Time_Typed_On_The_Station_Page_Times_The_Runtimes_Re_Login()
+        Try
+            Using Settings As New TELVIRIX.Main_Settings("boss", "Administrator", 2)
+                GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Settings, Path.Combine(Work_Folder, "Settings") & "/")
+                GetType(TELVIRIX.Main_Settings).GetMethod("Initial_DataTable", Flags).Invoke(Settings, Nothing)
+                Settings.Show()
+                Application.DoEvents()
+                Dim Time As Control = GetType(TELVIRIX.Main_Settings).GetProperty("Station_Screen_Protect_TimeSpanEdit", Flags).GetValue(Settings)
+                Time.Text = "0:08:00"
+                GetType(TELVIRIX.Main_Settings).GetMethod("Station_Screen_Protect_TimeSpanEdit_Leave", Flags).Invoke(Settings, {Time, EventArgs.Empty})
+            End Using
+            Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+                Assert.Equal(480000.0, CType(Member(Form, "Screen_Protect_Timer"), Timers.Timer).Interval)
+            End Using
+        Finally
+            ' Parameters.ini beside the exe, where the page wrote the time.
+            File.Delete(Path.Combine(Application.StartupPath, "Parameters.ini"))
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Remote_Mode_Starts_The_Open_Protocol_Server()
         Execute("UPDATE Remote_DataBase SET Database_Type = '1' WHERE ID = 0")
