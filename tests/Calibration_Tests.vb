@@ -21,15 +21,6 @@ Public Class Calibration_Tests
         Return If(Field IsNot Nothing, Field.GetValue(Target), Target.GetType().GetProperty(Name, Flags).GetValue(Target))
     End Function
 
-    Private Shared Sub Pump_Until(Done As Func(Of Boolean), What As String)
-        Dim Watch As Stopwatch = Stopwatch.StartNew()
-        Do Until Done()
-            Application.DoEvents()
-            Thread.Sleep(20)
-            If Watch.ElapsedMilliseconds > 15000 Then Assert.Fail("timed out waiting for " & What)
-        Loop
-    End Sub
-
     Private Function Stored_Count() As Integer
         Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "tb_Calibration.db3"))
             Connection.Open()

@@ -73,15 +73,6 @@ Public Class Device_Settings_Tests
         Open_Form.BeginInvoke(New MethodInvoker(AddressOf Open_Form.Close))
     End Sub
 
-    Private Shared Sub Pump_Until(Done As Func(Of Boolean), What As String)
-        Dim Watch As Stopwatch = Stopwatch.StartNew()
-        Do Until Done()
-            Application.DoEvents()
-            Thread.Sleep(20)
-            If Watch.ElapsedMilliseconds > 15000 Then Assert.Fail("timed out waiting for " & What)
-        Loop
-    End Sub
-
     ''' <summary>The text of Mono's message box (MessageBox.Show), Nothing for other forms.</summary>
     Private Shared Function Message_Of(Box As Form) As String
         If Box.GetType().Name <> "MessageBoxForm" Then Return Nothing
