@@ -155,8 +155,9 @@ Partial Public Class Login
 
     End Function
 
-    Private Sub Login_User_Name_ComboBoxEdit_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim UserNameBoxEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
+    Private Sub Login_User_Name_ComboBoxEdit_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Login_User_Name_ComboBoxEdit.Enter
+        ' The handler serves the name box, a ComboBoxEdit (a TextEdit in the library, not in the stand-in).
+        Dim UserNameBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Dim Stamp As Boolean = (UserNameBoxEdit.Text = rm.GetString(gblENTER_ACC_AUTHENTICATION))
         If (Stamp) Then
             UserNameBoxEdit.Text = ""
@@ -165,8 +166,9 @@ Partial Public Class Login
         UserNameBoxEdit.BackColor = Color.White
     End Sub
 
-    Private Sub Login_User_Name_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim UserNameBoxEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
+    Private Sub Login_User_Name_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Login_User_Name_ComboBoxEdit.Leave
+        ' The handler serves the name box, a ComboBoxEdit (a TextEdit in the library, not in the stand-in).
+        Dim UserNameBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Dim Stamp As Boolean = (UserNameBoxEdit.Text = "")
         If (Stamp) Then
             UserNameBoxEdit.Text = rm.GetString(gblENTER_ACC_AUTHENTICATION)

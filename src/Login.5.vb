@@ -159,13 +159,13 @@ Partial Public Class Login
 
     End Sub
 #End Region
-    Private Sub Login_User_Name_ComboBoxEdit_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub Login_User_Name_ComboBoxEdit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Login_User_Name_ComboBoxEdit.KeyPress
         ' Only Enter (Chr(13)) starts a login. Other keys are left to the editor.
         Dim Enter_Flag As Boolean = (e.KeyChar = Chr(13))
         If Enter_Flag = True Then
-            ' The name is read from the focused control, so that control must be a TextEdit or
-            ' derived editor when Enter is pressed, or the cast throws.
-            Dim ML As Boolean = (CType(Me.ActiveControl, DevExpress.XtraEditors.TextEdit).Text = MySettingVal.Lan_Setting_Login_Monitor) And (Login_User_Password_TextEdit.Text = MySettingVal.Lan_Setting_Login_MonitorPSD)
+            ' The name is read from the focused control, the name box, a ComboBoxEdit (a TextEdit in
+            ' the library, not in the stand-in).
+            Dim ML As Boolean = (CType(Me.ActiveControl, DevExpress.XtraEditors.ComboBoxEdit).Text = MySettingVal.Lan_Setting_Login_Monitor) And (Login_User_Password_TextEdit.Text = MySettingVal.Lan_Setting_Login_MonitorPSD)
             If (MySettingVal.User_User_Controller_Enable = True) Then
                 If ML Then
                     Login_Signal = True

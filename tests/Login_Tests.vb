@@ -112,6 +112,26 @@ Public Class Login_Tests
     End Sub
 
     <Fact>
+    Public Sub Login_Name_Box_Shows_Its_Prompt_And_Checks_The_Name_On_Enter()
+        Using Form As New Login("", 0)
+            Create_Users_Database(Form)
+            Dim Name_Box As Control = Control_Of(Form, "Login_User_Name_ComboBoxEdit")
+            ' Leaving the empty box puts its prompt in; entering it takes the prompt out.
+            GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Name_Box, {EventArgs.Empty})
+            Assert.Equal("Lan User Name", Name_Box.Text)
+            GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Name_Box, {EventArgs.Empty})
+            Assert.Equal("", Name_Box.Text)
+            ' Enter typed in the name box checks the name and password.
+            Name_Box.Text = "Operator_A"
+            Control_Of(Form, "Login_User_Password_TextEdit").Text = "wrong"
+            Form.ActiveControl = Name_Box
+            Press_Enter(Name_Box)
+            Assert.False(Form.Login_Signal)
+            Assert.Equal("", Form.User_Name)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Login_Enter_Takes_The_Built_In_Administrator_Without_A_Users_Table()
         Using Form As New Login("", 0)
             Log_In(Form, "Administrator", "1234")
