@@ -102,11 +102,11 @@ Partial Public Class Main_Settings
         ' all eight fields, up to index 7.
         Remote_Database_Type_ComboBoxEdit.SelectedIndex = Remote_Data_Array(1)
 
-        Remote_Database_Name_TextEdit.Text = Remote_Data_Array(2)
+        Remote_Database_Server_TextEdit.Text = Remote_Data_Array(2)
 
-        Remote_Database_Login_TextEdit.Text = Remote_Data_Array(3)
+        Remote_Database_Name_TextEdit.Text = Remote_Data_Array(3)
 
-        Remote_Database_Server_TextEdit.Text = Remote_Data_Array(4)
+        Remote_Database_Login_TextEdit.Text = Remote_Data_Array(4)
 
         Remote_Database_Password_TextEdit.Text = Remote_Data_Array(5)
 

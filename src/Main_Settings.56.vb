@@ -24,14 +24,14 @@ Partial Public Class Main_Settings
         Dim Selecte_index As Integer
         Selecte_index = senders.SelectedIndex
         ' Saves the index as text. It is -1 when nothing is selected.
-        Local_Database_Single_Data_Transfer(0, "Local_Database_Type", Selecte_index.ToString)
+        Local_Database_Single_Data_Transfer(0, Column_Type, Selecte_index.ToString)
     End Sub
     Private Sub Local_Database_Server_Address_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_Server_Address_ButtonEdit.Leave
         ' ButtonEdit derives from TextEdit, so the cast to TextEdit succeeds.
         Dim senders As TextEdit
         If sender IsNot Nothing Then
             senders = sender
-            Local_Database_Single_Data_Transfer(0, "Local_Database_Server_Address", senders.Text)
+            Local_Database_Single_Data_Transfer(0, Column_Location, senders.Text)
         End If
     End Sub
     Private Sub Local_Database_Server_Address_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Local_Database_Server_Address_ButtonEdit.ButtonClick
@@ -147,14 +147,14 @@ Partial Public Class Main_Settings
         Dim senders As TextEdit
         If sender IsNot Nothing Then
             senders = sender
-            Local_Database_Single_Data_Transfer(0, "Local_Database_Name", senders.Text)
+            Local_Database_Single_Data_Transfer(0, Column_InitialCatalog, senders.Text)
         End If
     End Sub
     Private Sub Local_Database_Table_Name_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_TableName_ComboBoxEdit.Leave
-        ' ComboBoxEdit derives from TextEdit, so this cast gives access to Text.
-        Dim senders As TextEdit
+        ' The handler serves the table name box, a ComboBoxEdit (a TextEdit in the library, not in the stand-in).
+        Dim senders As ComboBoxEdit
         senders = sender
-        Local_Database_Single_Data_Transfer(0, "Local_Database_Table_Name", senders.Text)
+        Local_Database_Single_Data_Transfer(0, Column_Table_Name, senders.Text)
     End Sub
 
     Private Sub Local_Database_Table_Name_ComboBoxEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Local_Database_TableName_ComboBoxEdit.ButtonClick

@@ -116,13 +116,13 @@ Partial Public Class Main_Settings
         Dim TextEdit1 As DevExpress.XtraEditors.TextEdit
         TextEdit1 = sender
         ' Saved when focus leaves the box, so a value typed but never left is not stored.
-        Local_Database_Single_Data_Transfer(0, "LocalDatabase_UserName", (TextEdit1).Text)
+        Local_Database_Single_Data_Transfer(0, Column_UserID, (TextEdit1).Text)
     End Sub
 
     Private Sub Local_Database_Password_TextEdit_Leave(sender As Object, e As EventArgs) Handles Local_Database_Password_TextEdit.Leave
         Dim TextEdit1 As DevExpress.XtraEditors.TextEdit
         TextEdit1 = sender
-        Local_Database_Single_Data_Transfer(0, "LocalDatabase_Password", (TextEdit1).Text)
+        Local_Database_Single_Data_Transfer(0, Column_Password, (TextEdit1).Text)
     End Sub
 
 #End Region
@@ -134,7 +134,7 @@ Partial Public Class Main_Settings
         ComboBoxEdit1 = sender
         SelectIndex = ComboBoxEdit1.SelectedIndex
         ' The index is stored as text. With nothing selected it is saved as -1.
-        Remote_Database_Single_Data_Transfer(0, "DatabaseType", SelectIndex.ToString)
+        Remote_Database_Single_Data_Transfer(0, "Database_Type", SelectIndex.ToString)
 
     End Sub
 

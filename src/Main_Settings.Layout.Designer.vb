@@ -45,7 +45,6 @@ Partial Class Main_Settings
     Friend WithEvents New_Job_Timer As System.Timers.Timer
     Friend WithEvents Remote_Addition_Data_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents Remote_DataBase_Info_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents Remote_Database_Table_TextEdit As DevExpress.XtraEditors.TextEdit
     Friend WithEvents Remote_Vision_Inspection_Label_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents Settings_Timer As System.Timers.Timer
     Friend WithEvents Station_Alarm_ComboBoxEdit_LayoutControlItem As DevExpress.XtraLayout.LayoutControlItem
@@ -410,7 +409,6 @@ Partial Class Main_Settings
         Me.Remote_Database_Settings_LayoutControl = New DevExpress.XtraLayout.LayoutControl()
         Me.Remote_Database_Settings_LayoutControlGroup = New DevExpress.XtraLayout.LayoutControlGroup()
         Me.Remote_Database_Settings_NavigationPage = New DevExpress.XtraBars.Navigation.NavigationPage()
-        Me.Remote_Database_Table_TextEdit = New DevExpress.XtraEditors.TextEdit()
         Me.Remote_Database_Type_ComboBoxEdit = New DevExpress.XtraEditors.ComboBoxEdit()
         Me.Remote_Database_Type_ComboBoxEdit_LayoutControlItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.Remote_Database_User_Name_TextEdit = New DevExpress.XtraEditors.TextEdit()
@@ -1522,15 +1520,6 @@ Partial Class Main_Settings
         Me.Remote_Web_Address_TextEdit_LayoutControlItem.Location = New System.Drawing.Point(0, 300)
         Me.Remote_Web_Address_TextEdit_LayoutControlItem.Size = New System.Drawing.Size(600, 30)
         Me.Remote_Database_Settings_LayoutControlGroup.Items.Add(Me.Remote_Web_Address_TextEdit_LayoutControlItem)
-        Dim Item_27 As New DevExpress.XtraLayout.LayoutControlItem()
-        Me.Remote_Database_Settings_LayoutControl.Controls.Add(Me.Remote_Database_Table_TextEdit)
-        Item_27.Control = Me.Remote_Database_Table_TextEdit
-        Item_27.Name = "Item_27"
-        Item_27.Text = "Remote Database Table"
-        Item_27.TextSize = New System.Drawing.Size(130, 20)
-        Item_27.Location = New System.Drawing.Point(0, 330)
-        Item_27.Size = New System.Drawing.Size(600, 30)
-        Me.Remote_Database_Settings_LayoutControlGroup.Items.Add(Item_27)
         Me.Remote_Database_Settings_LayoutControl.Controls.Add(Me.Remote_Vision_Inspection_ComboBoxEdit)
         Me.Remote_Vision_Inspection_ComboBoxEdit_LayoutControlItem.Control = Me.Remote_Vision_Inspection_ComboBoxEdit
         Me.Remote_Vision_Inspection_ComboBoxEdit_LayoutControlItem.Name = "Remote_Vision_Inspection_ComboBoxEdit_LayoutControlItem"
@@ -2207,6 +2196,10 @@ Partial Class Main_Settings
         Me.Remote_Database_Type_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Remote_Database_Type_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Remote_Database_Type_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})
+        ' The remote types by the index Remote_DataBase.Database_Type stores (1 remote mode: the Open Protocol server on 4545).
+        Me.Remote_Database_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "15"})
+        ' The local types by the index Local_DataBase.Type stores (1 SQL Server: the runtime's upload).
+        Me.Local_Database_Type_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1"})
         Me.Step_Choose_ButtonEdit.Properties.Buttons.Clear()
         Me.Step_Choose_ButtonEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 0})
         Me.Step_Choose_ButtonEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Glyph) With {.Tag = 1})

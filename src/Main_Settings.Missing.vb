@@ -371,6 +371,12 @@ Partial Public Class Main_Settings
             Return Remote_Database_Server_Address_TextEdit
         End Get
     End Property
+    ''' <summary>The box the remote web address (Remote_DataBase.Web_Address) is typed in and shown again.</summary>
+    Private ReadOnly Property Remote_Database_Table_TextEdit As TextEdit
+        Get
+            Return Remote_Web_Address_TextEdit
+        End Get
+    End Property
     Private ReadOnly Property Remote_Barcode_Location_ComboBoxEdit As ComboBoxEdit
         Get
             Return Remote_Barcode_Substring_ComboBoxEdit
@@ -440,11 +446,19 @@ Partial Public Class Main_Settings
     Private Const Read_Settings_Flag As Boolean = True
     Private Const C_Vision_Inspection_System_Software_Title As String = "Vision_Inspection"
     Private Const C_Remote_Vision_Inspection_Verification_Enabled As String = "Remote_Verification_Enabled"
-    ' Remote DB columns as Remote_Database_Single_Data_Transfer takes them: the column names of the working table.
+    ' Remote DB columns as Remote_Database_Single_Data_Transfer takes them: the index each box of the remote page passes
+    ' (0 server, 1 database name, 2 user, 3 password, 202 addition data, 204 web address) names the Remote_DataBase column
+    ' the runtime reads (docs/DATA_LAYOUT.md 2.11); the vision index 841 names no column of that table.
     Private ReadOnly Property db_Settings_Table_Data_Col(Index As Integer) As String
         Get
-            Dim Table = Settings_Remote_DataBase_DataTable
-            If Table IsNot Nothing AndAlso Index >= 0 AndAlso Index < Table.Columns.Count Then Return Table.Columns(Index).ColumnName
+            Select Case Index
+                Case 0 : Return "Data_Source"
+                Case 1 : Return "Initial_Catalog"
+                Case 2 : Return "User_ID"
+                Case 3 : Return "Password"
+                Case 202 : Return "Addition_Data"
+                Case 204 : Return "Web_Address"
+            End Select
             Return "Col" & Index.ToString
         End Get
     End Property

@@ -252,4 +252,29 @@ Public Class Main_Settings_Tests
         Assert.Equal({"1|1", "2|1", "3|2"}, Rows("SELECT Step_ID, Step_Name FROM Step ORDER BY Step_ID"))
     End Sub
 
+    ''' <summary>Types a value into an editor of the window and leaves it, as the operator does.</summary>
+    Private Shared Sub Type_And_Leave(Form As Object, Name As String, Value As String)
+        CType(Member(Form, Name), Control).Text = Value
+        GetType(Control).GetMethod("OnLeave", Flags).Invoke(Member(Form, Name), {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub The_Database_Pages_Store_What_Is_Typed_Where_The_Runtime_Reads_It()
+        Using Form = Open_Settings()
+            ' Local type 1 starts the runtime's upload; remote type 1 its Open Protocol server.
+            Type_And_Leave(Form, "Local_Database_Type_ComboBoxEdit", "1")
+            Type_And_Leave(Form, "Local_Database_Server_Address_ButtonEdit", "sql-host")
+            Type_And_Leave(Form, "Local_Database_TableName_ComboBoxEdit", "VALTAB")
+            Type_And_Leave(Form, "Remote_Database_Type_ComboBoxEdit", "1")
+            Type_And_Leave(Form, "Remote_Database_Server_Address_TextEdit", "op-host")
+            Type_And_Leave(Form, "Remote_Database_Name_TextEdit", "OpDB")
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"0|1|sql-host|VALTAB"}, Rows("SELECT UniqueIdentifier, Type, Location, Table_Name FROM Local_DataBase"))
+        Assert.Equal({"0|1|op-host|OpDB"}, Rows("SELECT ID, Database_Type, Data_Source, Initial_Catalog FROM Remote_DataBase"))
+        Using Again = Open_Settings()
+            Assert.Equal({"1", "sql-host", "op-host", "OpDB"}, {"Local_Database_Type_ComboBoxEdit", "Local_Database_Server_Address_ButtonEdit", "Remote_Database_Server_Address_TextEdit", "Remote_Database_Name_TextEdit"}.Select(Function(Name) CType(Member(Again, Name), Control).Text))
+        End Using
+    End Sub
+
 End Class
