@@ -2190,6 +2190,8 @@ Partial Class Main_Settings
         Me.Job_External_Abort_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Job_External_Abort_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Job_External_Abort_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})
+        ' The abort types by the index the job row stores (2 serial message, 3 txt folder, 4 and 5 timer open the abort dialog).
+        Me.Job_External_Abort_ComboBoxEdit.Properties.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5"})
         Me.Local_Database_TableName_ComboBoxEdit.Properties.Buttons.Clear()
         Me.Local_Database_TableName_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Combo) With {.Tag = 1})
         Me.Local_Database_TableName_ComboBoxEdit.Properties.Buttons.Add(New EditorButton(ButtonPredefines.Ellipsis) With {.Tag = 2})

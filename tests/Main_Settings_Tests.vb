@@ -277,4 +277,36 @@ Public Class Main_Settings_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub The_Job_Abort_List_Opens_The_Abort_Dialog_And_Its_Choice_Is_Saved()
+        Using Form = Open_Settings()
+            Dim Tree = Add_Job(Form, 0)
+            Tree.FocusedNode = Tree.Nodes(0)
+            Dim Abort = CType(Member(Form, "Job_External_Abort_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit)
+            Abort.SelectedIndex = 4
+            ' The dialog's time page gets 30 s and is closed (after the tick); its confirm box is answered OK.
+            Dim Closed As New HashSet(Of Form)
+            Using Clock As New Timer With {.Interval = 100}
+                AddHandler Clock.Tick, Sub()
+                                           For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                               If TypeOf Open Is TELVIRIX.Job_External_Abort_Settings Then
+                                                   If Closed.Add(Open) Then
+                                                       CType(Member(Open, "Time_Abort_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 30
+                                                       Open.BeginInvoke(New MethodInvoker(AddressOf Open.Close))
+                                                   End If
+                                               ElseIf Open.Modal Then
+                                                   Open.DialogResult = DialogResult.OK
+                                               End If
+                                           Next
+                                       End Sub
+                Clock.Start()
+                Call_Member(Form, "Job_External_Abort_ComboBoxEdit_ButtonClick", Abort, New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(Abort.Properties.Buttons(1)))
+            End Using
+            Assert.Single(Closed)
+            Call_Member(Form, "Job_External_Abort_ComboBoxEdit_Leave", Abort, EventArgs.Empty)
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"4,30,秒,-1"}, Rows("SELECT Job_External_Abort_Properties FROM Job"))
+    End Sub
+
 End Class

@@ -282,8 +282,12 @@ Namespace DevExpress.XtraEditors
                 b.Text = ""
                 AddHandler b.Paint, Sub(s, a) TextRenderer.DrawText(a.Graphics, glyph, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText),
                                                                     TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding Or TextFormatFlags.SingleLine)
+                ' As in the library, pressing an editor button puts the focus in the editor (leaving it later raises Leave).
                 AddHandler b.Click, Sub(s, a)
-                                        If Enabled AndAlso Not _Properties.ReadOnly Then Raise_Button(editor_Button)
+                                        If Enabled AndAlso Not _Properties.ReadOnly Then
+                                            Focus()
+                                            Raise_Button(editor_Button)
+                                        End If
                                     End Sub
                 _Button_Controls.Add(b)
             Next
