@@ -469,8 +469,10 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>The value; a number typed and not yet taken is taken first, as DevExpress parses typed text.</summary>
         Public Property EditValue As Object Implements BaseEdit.EditValue
             Get
+                If UserEdit Then ValidateEditText()
                 Return _Edit_Value
             End Get
             Set(value As Object)
@@ -491,6 +493,16 @@ Namespace DevExpress.XtraEditors
             IsModified = True
             MyBase.OnValueChanged(e)
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>
+        ''' Mono's UpDownBase leaves ChangingText set when the text written is the one already shown (no
+        ''' TextChanged clears it), so the next typed key would not count as the user's edit and the typed
+        ''' number would never be taken: clear it once the text is written.
+        ''' </summary>
+        Protected Overrides Sub UpdateEditText()
+            MyBase.UpdateEditText()
+            ChangingText = False
         End Sub
 
         Public Overrides Sub UpButton()
