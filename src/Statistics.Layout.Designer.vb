@@ -977,6 +977,7 @@ Partial Class Statistics
         Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.FieldName = "Condition_Value"
         Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.ColumnEdit = Me.Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit
         Me.Statistics_View_DataTable_Job_Barcode_Code_GridColumn.Visible = True
+        Me.Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Plus) With {.Tag = 1}, New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Minus) With {.Tag = 2}})
         Me.Statistics_View_DataTable_Job_Barcode_GridControl.RepositoryItems.Add(Me.Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit)
         Me.Statistics_View_DataTable_Job_Barcode_AccordionContentContainer.Controls.Add(Me.Statistics_View_DataTable_Job_Barcode_GridControl)
         Me.Statistics_View_DataTable_AccordionControl.Controls.Add(Me.Statistics_View_DataTable_Job_Barcode_AccordionContentContainer)

@@ -385,7 +385,7 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Private Shared Function Button_Glyph(eb As EditorButton) As String
+        Friend Shared Function Button_Glyph(eb As EditorButton) As String
             If Not String.IsNullOrEmpty(eb.Caption) Then Return eb.Caption
             Select Case eb.Kind
                 Case ButtonPredefines.Combo, ButtonPredefines.DropDown, ButtonPredefines.Down : Return "▼"

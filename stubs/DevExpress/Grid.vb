@@ -41,6 +41,8 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.CellFormatting, AddressOf Grid_CellFormatting
             AddHandler Grid.RowPostPaint, AddressOf Grid_RowPostPaint
             AddHandler Grid.DataBindingComplete, AddressOf Grid_DataBindingComplete
+            AddHandler Grid.EditingControlShowing, AddressOf Grid_EditingControlShowing
+            AddHandler Grid.CellEndEdit, Sub(s, e) Remove_Cell_Buttons()
             AddHandler Grid.DataError, Sub(s, e) e.ThrowException = False
         End Sub
 
@@ -207,7 +209,64 @@ Namespace DevExpress.XtraGrid
             If gv Is Nothing OrElse e.RowIndex < 0 Then Return
             Dim p = Grid.PointToClient(Cursor.Position)
             gv.RaiseRowClick(New RowClickEventArgs(New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0), e.RowIndex))
+            ' A click on a button editor's cell opens its editor, buttons and all.
+            If Button_Edit_Of(e.ColumnIndex) IsNot Nothing AndAlso Not Grid.IsCurrentCellInEditMode Then Grid.BeginEdit(False)
         End Sub
+
+        ''' <summary>The column's editor when it is a plain button editor (ButtonEdit), else Nothing.</summary>
+        Private Function Button_Edit_Of(dgvColumnIndex As Integer) As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+            Dim c = GridColumnOf(dgvColumnIndex)
+            If c Is Nothing OrElse c.ColumnEdit Is Nothing OrElse c.ColumnEdit.GetType() IsNot GetType(DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit) Then Return Nothing
+            Return DirectCast(c.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+        End Function
+
+        ''' <summary>
+        ''' While a button editor's cell is edited its buttons sit over the cell's right end. A press
+        ''' ends the edit (the typed text goes to the row) and raises the editor's ButtonClick.
+        ''' </summary>
+        Private Sub Grid_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+            Remove_Cell_Buttons()
+            Dim edit = Button_Edit_Of(Grid.CurrentCell.ColumnIndex)
+            If edit Is Nothing Then Return
+            Dim editor As Control = e.Control
+            Dim cell = Grid.GetCellDisplayRectangle(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex, False)
+            Dim x = cell.Right - 1
+            For Each eb In edit.Buttons.Where(Function(b) b.Visible).Reverse()
+                Dim editor_Button = eb
+                Dim glyph = DevExpress.XtraEditors.ButtonEdit.Button_Glyph(eb)
+                Dim b As New Cell_Button With {.Width = If(eb.Width > 0, eb.Width, 22), .Height = cell.Height - 2, .Tag = eb, .Enabled = eb.Enabled, .Cursor = Cursors.Default}
+                x -= b.Width
+                b.Location = New Point(x, cell.Top + 1)
+                AddHandler b.Paint, Sub(s, a) TextRenderer.DrawText(a.Graphics, glyph, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                ' Posted, so the button has finished its click before the edit's end removes it.
+                AddHandler b.Click, Sub(s, a) Grid.BeginInvoke(New Action(Sub()
+                                                                               Grid.EndEdit()
+                                                                               edit.RaiseButtonClick(editor, editor_Button)
+                                                                           End Sub))
+                Grid.Controls.Add(b)
+                b.BringToFront()
+                _Cell_Buttons.Add(b)
+            Next
+        End Sub
+
+        Private ReadOnly _Cell_Buttons As New List(Of Button)
+
+        Private Sub Remove_Cell_Buttons()
+            For Each b In _Cell_Buttons
+                Grid.Controls.Remove(b)
+                b.Dispose()
+            Next
+            _Cell_Buttons.Clear()
+        End Sub
+
+        ''' <summary>A button that takes no focus, so pressing it leaves the cell's editor open.</summary>
+        Private Class Cell_Button
+            Inherits Button
+
+            Public Sub New()
+                SetStyle(ControlStyles.Selectable, False)
+            End Sub
+        End Class
 
         Private Sub Grid_DoubleClick(sender As Object, e As EventArgs)
             If _mainView IsNot Nothing Then _mainView.RaiseDoubleClick(e)
