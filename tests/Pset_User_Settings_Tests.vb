@@ -124,6 +124,19 @@ Public Class Pset_User_Settings_Tests
         End Using
     End Sub
 
+    ''' <summary>A count typed into the Count box (not spun) makes its hotspots when the box is left.</summary>
+    <Fact>
+    Public Sub Type01_Count_Typed_Into_Its_Box_Makes_Its_Hotspots()
+        Using F As Main_Pset_Settings = Open_Pset(0, "0,0,,0,,0,0")
+            Dim Count As DevExpress.XtraEditors.SpinEdit = Member_Of(F, "Pset_Type01_Hotspot_Count_SpinEdit")
+            ' The user's key: a 2 after the 0 the box shows.
+            Count.Controls.OfType(Of TextBox)().Single().Text = "02"
+            Raise(F, "Pset_Type01_Hotspot_Count_SpinEdit_Leave", Count)
+
+            Assert.Equal({1, 2}, F.Hotspot_DataTable.Select("Pset_ID = 1").Select(Function(r) CInt(r("Hotspot_ID"))).ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Type01_Settings_Button_Opens_Hotspot_Settings_For_The_Pset()
         Dim Stopped As Exception = Nothing

@@ -100,6 +100,24 @@ Public Class Statistics_Tests
         Assert.Equal({"W-2"}, CType(Grid.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("JOB_CODE").ToString()).ToArray())
     End Sub
 
+    ''' <summary>The barcode filter editor's buttons: the first adds a row, the second deletes the focused one.</summary>
+    <Fact>
+    Public Sub Barcode_Filter_Rows_Are_Added_And_Deleted_By_Its_Editor_Buttons()
+        Dim Edit = Field(Of DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)("Statistics_View_DataTable_Job_Barcode_RepositoryItemButtonEdit")
+        Dim Grid = Field(Of DevExpress.XtraGrid.GridControl)("Statistics_View_DataTable_Job_Barcode_GridControl")
+        Dim Rows = CType(Grid.DataSource, DataTable).Rows
+        Edit.RaiseButtonClick(Nothing, Edit.Buttons(0))
+        Edit.RaiseButtonClick(Nothing, Edit.Buttons(0))
+        For i = 0 To 2
+            Rows(i)("Condition_Value") = "B-" & i
+        Next
+
+        CType(Grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 1
+        Edit.RaiseButtonClick(Nothing, Edit.Buttons(1))
+
+        Assert.Equal({"B-0", "B-2"}, Rows.Cast(Of DataRow).Select(Function(r) r("Condition_Value").ToString()).ToArray())
+    End Sub
+
     ''' <summary>
     ''' Export: the format picked in the export panel stays picked when a navigation group refills the
     ''' view list beside it; CSV writes the rows the result table shows (the save dialog answered).
