@@ -226,17 +226,7 @@ Public Class Dialogs_Tests
         Using Dialog As New Check_Table_Settings("")
             Dim Handle As IntPtr = Dialog.Handle
             Dim Source As DevExpress.XtraEditors.ButtonEdit = [Get](Dialog, "Check_Table_Source_File_ButtonEdit")
-            ' Mono's file dialog is a modal form; its owner field is the dialog.
-            Dim Clock As New Timer With {.Interval = 100}
-            AddHandler Clock.Tick, Sub()
-                                       Dim Box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(Open) Open.Modal)
-                                       If Box Is Nothing Then Return
-                                       Clock.Dispose()
-                                       Dim File_Dialog As Object = Box.GetType().GetField("owner", F).GetValue(Box)
-                                       CType(GetType(FileDialog).GetField("fileNameComboBox", F).GetValue(File_Dialog), ComboBox).Text = Sheet
-                                       CType(GetType(FileDialog).GetField("openSaveButton", F).GetValue(File_Dialog), Button).PerformClick()
-                                   End Sub
-            Clock.Start()
+            Answer_File_Dialog(Sheet)
             Source.PerformClick(Source.Properties.Buttons(0))
             Assert.Equal(Sheet, Source.Text)
         End Using

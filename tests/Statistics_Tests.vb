@@ -132,27 +132,12 @@ Public Class Statistics_Tests
         Groups.ActiveGroup = Groups.Groups(0)
         Dim Csv_File As String = Path.Combine(Folder, "Export.csv")
 
-        Answer_Save_Dialog(Csv_File)
+        Answer_File_Dialog(Csv_File)
         Call_Private("Export_Data_Format_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
 
         Dim Lines = File.ReadAllLines(Csv_File)
         Dim Code As Integer = Array.IndexOf(Lines(0).Split(","c), "JOB_CODE")
         Assert.Equal({"W-1", "W-2", "D-1"}, Lines.Skip(1).Select(Function(l) l.Split(","c)(Code)).ToArray())
-    End Sub
-
-    ''' <summary>Answers the next save dialog (Mono's file dialog form) with File_Name.</summary>
-    Private Shared Sub Answer_Save_Dialog(File_Name As String)
-        Dim Clock As New Timer With {.Interval = 100}
-        AddHandler Clock.Tick, Sub()
-                                   Dim Box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(Open) Open.Modal)
-                                   If Box Is Nothing Then Return
-                                   Clock.Dispose()
-                                   Dim Dialog As Object = Box.GetType().GetField("owner", Flags).GetValue(Box)
-                                   Dim Dialog_Field = Function(Name As String) GetType(FileDialog).GetField(Name, Flags).GetValue(Dialog)
-                                   CType(Dialog_Field("fileNameComboBox"), ComboBox).Text = File_Name
-                                   CType(Dialog_Field("openSaveButton"), Button).PerformClick()
-                               End Sub
-        Clock.Start()
     End Sub
 
     ''' <summary>A search with no match lists nothing (an empty table, no error).</summary>
