@@ -26,7 +26,7 @@ Public Class Background_Settings
 
         If Screen_Background_Image IsNot Nothing And Screen_Background_Image IsNot "" Then
 
-            Dim Screen_Image_Path As String = Pic_Path + "\" + Screen_Background_Image
+            Dim Screen_Image_Path As String = Path.Combine(Pic_Path, Screen_Background_Image)
             Dim Default_Image_Path As String = Path.Combine(Application.StartupPath, "Background.jpg")
             Dim Screen_Image_IO_isExist As Boolean = File.Exists(Screen_Image_Path)
             Dim bg_img As Image
@@ -94,7 +94,7 @@ Public Class Background_Settings
             Dim file_ex As String = Path.GetExtension(filepath)
             ' The name depends only on Pset_ID and the extension, so each screen keeps one picture
             ' per extension. For example, ID 7 with "photo.png" becomes "Screen07.png".
-            Dim filename As String = Pic_Path + "\Screen" + Pset_ID.ToString("00") + file_ex
+            Dim filename As String = Path.Combine(Pic_Path, "Screen" + Pset_ID.ToString("00") + file_ex)
             FileCopy(filepath, filename)
 
             ' Only the bare file name is reported. The constructor joins it with Pic_Path again
