@@ -193,6 +193,29 @@ Public Class Pset_User_Settings_Tests
         End Using
     End Sub
 
+    ''' <summary>The Data Name button pressed straight after type 4 is chosen: the press takes the focus from the list (its
+    ''' Leave makes the name read-only), then clicks, and Check_Table_Settings opens.</summary>
+    <Fact>
+    Public Sub Data_Name_Button_Pressed_Straight_After_Type_4_Opens_Check_Table_Settings()
+        Dim Opened As New List(Of String)
+        Using F As Main_Pset_Settings = Open_Pset(2, "0,,0,0")
+            Dim Data_Type As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type03_Data_Type_ComboBoxEdit")
+            Data_Type.Select()
+            Data_Type.SelectedIndex = 4
+            Dim Data_Name As DevExpress.XtraEditors.ButtonEdit = Member_Of(F, "Pset_Type03_Data_Name_ButtonEdit")
+            Dim Small As Button = Data_Name.Parent.Controls.OfType(Of Button)().First(Function(B) B.Tag Is Data_Name.Properties.Buttons(0))
+            Using Clock As Timer = Answer_Dialogs(New List(Of String), Sub(D)
+                                                                          Opened.Add(D.GetType().Name)
+                                                                          D.Close()
+                                                                      End Sub)
+                Small.Select()
+                Small.PerformClick()
+            End Using
+            Assert.True(Data_Name.ReadOnly)
+        End Using
+        Assert.Equal({"Check_Table_Settings"}, Opened)
+    End Sub
+
     <Fact>
     Public Sub Type05_Pset_Hands_Back_Its_Outputs_And_Shows_Them_Again()
         Dim Texts As New List(Of String)

@@ -266,40 +266,20 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Makes one small button per visible editor button other than the list button. They sit over the
         ''' combo, left of its arrow, as controls of the combo's parent (as ButtonEdit places its buttons).</summary>
         Private Sub Build_Buttons()
-            Remove_Buttons()
             Dim drop = Drop_Button()
-            For Each eb In _Properties.Buttons
-                If eb Is drop OrElse Not eb.Visible Then Continue For
-                Dim editor_Button = eb
-                Dim b As New Button With {.Text = Button_Glyph(eb), .Width = If(eb.Width > 0, eb.Width, 22), .TabStop = False, .Cursor = Cursors.Default,
-                                          .FlatStyle = FlatStyle.Flat, .Tag = eb, .Padding = Padding.Empty, .Margin = Padding.Empty}
-                If eb.ImageOptions.Image IsNot Nothing Then
-                    b.Image = eb.ImageOptions.Image
-                    b.Text = ""
-                End If
-                ' The caption is drawn here: this runtime leaves a short flat button's text out.
-                Dim glyph = b.Text
-                b.Text = ""
-                AddHandler b.Paint, Sub(s, a) TextRenderer.DrawText(a.Graphics, glyph, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText),
-                                                                    TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding Or TextFormatFlags.SingleLine)
-                ' As in the library, pressing an editor button puts the focus in the editor (leaving it later raises Leave).
-                AddHandler b.Click, Sub(s, a)
-                                        If Enabled AndAlso Not _Properties.ReadOnly Then
-                                            Focus()
-                                            Raise_Button(editor_Button)
-                                        End If
-                                    End Sub
-                _Button_Controls.Add(b)
-            Next
+            ' As in the library, pressing an editor button puts the focus in the editor (leaving it later raises Leave).
+            Editor_Buttons.Rebuild(_Button_Controls, _Properties.Buttons.Where(Function(eb) eb IsNot drop AndAlso eb.Visible), AddressOf Button_Glyph,
+                                   Sub(eb)
+                                       If Enabled AndAlso Not _Properties.ReadOnly Then
+                                           Focus()
+                                           Raise_Button(eb)
+                                       End If
+                                   End Sub)
             Place_Buttons()
         End Sub
 
         Private Sub Remove_Buttons()
-            For Each b In _Button_Controls
-                If b.Parent IsNot Nothing Then b.Parent.Controls.Remove(b)
-                b.Dispose()
-            Next
-            _Button_Controls.Clear()
+            Editor_Buttons.Remove_All(_Button_Controls)
         End Sub
 
         Private Shared Function Button_Glyph(eb As EditorButton) As String

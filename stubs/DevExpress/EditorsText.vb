@@ -224,6 +224,8 @@ Namespace DevExpress.XtraEditors
         Inherits TextEdit
 
         Private ReadOnly _Button_Controls As New List(Of Button)
+        ''' <summary>The button shown when none was added (kept, so its small button is kept too).</summary>
+        Private _Default_Button As EditorButton
 
         Public Event ButtonClick As ButtonPressedEventHandler
         Public Event ButtonPressed As ButtonPressedEventHandler
@@ -261,37 +263,20 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Makes one small button per visible EditorButton. They sit over the right (or left) end of the box as
         ''' controls of the box's parent, since a text box does not show child controls on every runtime.</summary>
         Private Sub Build_Buttons()
-            Remove_Buttons()
             Dim list = Properties.Buttons.ToList()
-            If list.Count = 0 AndAlso Show_Default_Button Then list.Add(New EditorButton(Properties.DefaultButtonKind))
-            For Each eb In list
-                If Not eb.Visible Then Continue For
-                Dim editor_Button = eb
-                Dim b As New Button With {.Text = Button_Glyph(eb), .Width = If(eb.Width > 0, eb.Width, 22), .TabStop = False, .Cursor = Cursors.Default,
-                                          .FlatStyle = FlatStyle.Flat, .Tag = eb, .Padding = Padding.Empty, .Margin = Padding.Empty}
-                If eb.ImageOptions.Image IsNot Nothing Then
-                    b.Image = eb.ImageOptions.Image
-                    b.Text = ""
-                End If
-                ' The caption is drawn here: this runtime leaves a short flat button's text out.
-                Dim glyph = b.Text
-                b.Text = ""
-                AddHandler b.Paint, Sub(s, a) TextRenderer.DrawText(a.Graphics, glyph, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText),
-                                                                    TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding Or TextFormatFlags.SingleLine)
-                AddHandler b.Click, Sub(s, a)
-                                        If Enabled Then PerformClick(editor_Button)
-                                    End Sub
-                _Button_Controls.Add(b)
-            Next
+            If list.Count = 0 AndAlso Show_Default_Button Then
+                If _Default_Button Is Nothing Then _Default_Button = New EditorButton(Properties.DefaultButtonKind)
+                list.Add(_Default_Button)
+            End If
+            Editor_Buttons.Rebuild(_Button_Controls, list.Where(Function(eb) eb.Visible), AddressOf Button_Glyph,
+                                   Sub(eb)
+                                       If Enabled Then PerformClick(eb)
+                                   End Sub)
             Place_Buttons()
         End Sub
 
         Private Sub Remove_Buttons()
-            For Each b In _Button_Controls
-                If b.Parent IsNot Nothing Then b.Parent.Controls.Remove(b)
-                b.Dispose()
-            Next
-            _Button_Controls.Clear()
+            Editor_Buttons.Remove_All(_Button_Controls)
         End Sub
 
         ''' <summary>True where the parent arranges its controls itself (flow or table); there the buttons are not shown and a double click presses the first button.</summary>
@@ -414,6 +399,51 @@ Namespace DevExpress.XtraEditors
             Next
         End Sub
     End Class
+
+    ''' <summary>The small buttons of the editors with buttons (ButtonEdit, ComboBoxEdit).</summary>
+    Friend Module Editor_Buttons
+
+        ''' <summary>Makes buttons hold one small button per wanted EditorButton, in order. The button already made for an
+        ''' EditorButton is kept (a property change in the library does not destroy the button being pressed, e.g. when
+        ''' the press moves the focus and a Leave handler sets ReadOnly); only those no longer wanted are disposed.</summary>
+        Friend Sub Rebuild(buttons As List(Of Button), wanted As IEnumerable(Of EditorButton), glyph As Func(Of EditorButton, String), press As Action(Of EditorButton))
+            Dim kept As New List(Of Button)
+            For Each eb In wanted
+                Dim editor_Button = eb
+                Dim b = buttons.FirstOrDefault(Function(x) x.Tag Is editor_Button)
+                If b Is Nothing Then
+                    b = New Button With {.TabStop = False, .Cursor = Cursors.Default, .FlatStyle = FlatStyle.Flat, .Tag = eb, .Padding = Padding.Empty, .Margin = Padding.Empty}
+                    Dim shown = b
+                    ' The caption is drawn here, at paint time: this runtime leaves a short flat button's text out.
+                    AddHandler b.Paint, Sub(s, a) TextRenderer.DrawText(a.Graphics, If(shown.Image IsNot Nothing, "", glyph(editor_Button)), shown.Font, shown.ClientRectangle,
+                                                                        If(shown.Enabled, shown.ForeColor, SystemColors.GrayText),
+                                                                        TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding Or TextFormatFlags.SingleLine)
+                    AddHandler b.Click, Sub(s, a) press(editor_Button)
+                End If
+                b.Width = If(eb.Width > 0, eb.Width, 22)
+                b.Image = eb.ImageOptions.Image
+                b.Invalidate()
+                kept.Add(b)
+            Next
+            For Each b In buttons.Except(kept).ToList()
+                Remove(b)
+            Next
+            buttons.Clear()
+            buttons.AddRange(kept)
+        End Sub
+
+        Friend Sub Remove_All(buttons As List(Of Button))
+            For Each b In buttons
+                Remove(b)
+            Next
+            buttons.Clear()
+        End Sub
+
+        Private Sub Remove(b As Button)
+            If b.Parent IsNot Nothing Then b.Parent.Controls.Remove(b)
+            b.Dispose()
+        End Sub
+    End Module
 
     ''' <summary>A multi-line text box.</summary>
     Public Class MemoEdit
