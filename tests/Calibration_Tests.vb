@@ -1,5 +1,4 @@
 Imports System.Data.SQLite
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
 
@@ -34,20 +33,11 @@ Public Class Calibration_Tests
     Public Sub Sensor_Torques_Are_Stored_As_Numbers_And_Listed_For_Their_Dates()
         Dim Saved As SynchronizationContext = SynchronizationContext.Current
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-        Dim Peer As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device_Peers.exe") & """ torque 10000") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Torque_Peer As New Peer("torque", 10000)
         Try
-            Peer.BeginOutputReadLine()
             Using Sensor As New Tool_Calibration(0)
                 Sensor.GetType().GetField("Data_Path", Flags).SetValue(Sensor, Path.Combine(Work_Folder, "Data"))
-                Pump_Until(Function()
-                               Try
-                                   Using Probe As New TcpClient("127.0.0.1", 10000)
-                                       Return True
-                                   End Using
-                               Catch ex As SocketException
-                                   Return False
-                               End Try
-                           End Function, "the torque peer")
+                Wait_Tcp_Ready(10000, Torque_Peer)
                 Sensor.Show()
                 Pump_Until(Function() Stored_Count() >= 2, "two stored readings")
                 Sensor.Close()
@@ -73,8 +63,7 @@ Public Class Calibration_Tests
                 Assert.DoesNotContain("9.999", Torques)
             End Using
         Finally
-            Peer.Kill()
-            Peer.WaitForExit(3000)
+            Torque_Peer.Dispose()
             SynchronizationContext.SetSynchronizationContext(Saved)
         End Try
     End Sub

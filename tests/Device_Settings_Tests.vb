@@ -112,22 +112,10 @@ Public Class Device_Settings_Tests
 
     <Fact>
     Public Sub Scanner_Test_Button_Shows_The_Code_The_Peer_Sent()
-        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
-        Listener.Start()
-        Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
-        Listener.Stop()
-        Dim Peer As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Output, "Device_Peers.exe") & """ barcode-tcp " & Port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Port As Integer = Free_Tcp_Port()
+        Dim Scanner_Peer As New Peer("barcode-tcp", Port)
         Try
-            Peer.BeginOutputReadLine()
-            Pump_Until(Function()
-                           Try
-                               Using Probe As New TcpClient("127.0.0.1", Port)
-                                   Return True
-                               End Using
-                           Catch ex As SocketException
-                               Return False
-                           End Try
-                       End Function, "the peer")
+            Wait_Tcp_Ready(Port, Scanner_Peer)
             Dim Table As DataTable = Layout_Table("Barcode_Scanner")
             Table.Rows.Add("Scanner1", 4, "", "", "", "", "", "0,0", "127.0.0.1", Port.ToString(), "0,0")
             Dim Form As New Main_Device_Settings(1, "Scanner1", 1, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
@@ -143,8 +131,7 @@ Public Class Device_Settings_Tests
                       End Sub)
             Assert.StartsWith("CODE0001", Shown)
         Finally
-            Peer.Kill()
-            Peer.WaitForExit(3000)
+            Scanner_Peer.Dispose()
         End Try
     End Sub
 
@@ -154,23 +141,11 @@ Public Class Device_Settings_Tests
     ''' </summary>
     <Fact>
     Public Sub Position_Module_Type_1_Test_Screen_Reads_The_Peer_And_Closes()
-        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
-        Listener.Start()
-        Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
-        Listener.Stop()
-        Dim Peer As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Output, "Device_Peers.exe") & """ position " & Port & " 2") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Port As Integer = Free_Tcp_Port()
+        Dim Sensor_Peer As New Peer("position", Port, 2)
         Dim Test_Screen As Form = Nothing
         Try
-            Peer.BeginOutputReadLine()
-            Pump_Until(Function()
-                           Try
-                               Using Probe As New TcpClient("127.0.0.1", Port + 1)
-                                   Return True
-                               End Using
-                           Catch ex As SocketException
-                               Return False
-                           End Try
-                       End Function, "the peer")
+            Wait_Tcp_Ready(Port + 1, Sensor_Peer)
             Dim Table As DataTable = Layout_Table("Position_Module")
             Table.Rows.Add("Pos1", 0, "COM1,9600,None,8,One", 2, 0, "", "0,0,0,0")
             Dim Form As New Main_Device_Settings(1, "Pos1", 5, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
@@ -213,8 +188,7 @@ Public Class Device_Settings_Tests
                     If Sensor_Socket IsNot Nothing Then Sensor_Socket.Close()
                 Next
             End If
-            Peer.Kill()
-            Peer.WaitForExit(3000)
+            Sensor_Peer.Dispose()
         End Try
     End Sub
 

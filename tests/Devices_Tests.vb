@@ -12,42 +12,6 @@ Imports System.Threading
 Public Class Devices_Tests
 
 #Region "Peers, ports and codes"
-    ''' <summary>A device peer running in its own mono process; Dispose ends it.</summary>
-    Private NotInheritable Class Peer
-        Implements IDisposable
-
-        Private ReadOnly Runner As Process
-        Private ReadOnly Lines As New List(Of String)
-
-        Public Sub New(ByVal Mode As String, ByVal Port As Integer, Optional ByVal Count As Integer = 0)
-            Dim Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device_Peers.exe")
-            Dim Arguments As String = """" & Exe & """ " & Mode & " " & Port & If(Count > 0, " " & Count, "")
-            Dim Info As New ProcessStartInfo("mono", Arguments) With {
-                .UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
-            Runner = Process.Start(Info)
-            AddHandler Runner.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add(e.Data) : End SyncLock
-            AddHandler Runner.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add("stderr " & e.Data) : End SyncLock
-            Runner.BeginOutputReadLine()
-            Runner.BeginErrorReadLine()
-        End Sub
-
-        ''' <summary>What the peer printed (the frames it saw and sent), for failure messages.</summary>
-        Public Overrides Function ToString() As String
-            SyncLock Lines
-                Return "peer: " & String.Join(" | ", Lines)
-            End SyncLock
-        End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Try
-                If Not Runner.HasExited Then Runner.Kill()
-                Runner.WaitForExit(3000)
-            Catch ex As Exception
-            End Try
-            Runner.Dispose()
-        End Sub
-    End Class
-
     ''' <summary>The codes a device raised, each with a copy of the values it passed along.</summary>
     Private NotInheritable Class Code_Log
         Private ReadOnly Items As New List(Of KeyValuePair(Of Integer, Integer()))
@@ -84,35 +48,11 @@ Public Class Devices_Tests
         End Function
     End Class
 
-    Private Shared Function Free_Tcp_Port() As Integer
-        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
-        Listener.Start()
-        Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
-        Listener.Stop()
-        Return Port
-    End Function
-
     Private Shared Function Free_Udp_Port() As Integer
         Using Probe As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0))
             Return CType(Probe.Client.LocalEndPoint, IPEndPoint).Port
         End Using
     End Function
-
-    ''' <summary>Waits until the peer accepts TCP connections on Port.</summary>
-    Private Shared Sub Wait_Tcp_Ready(ByVal Port As Integer, ByVal Box_Peer As Peer)
-        Dim Watch As Stopwatch = Stopwatch.StartNew()
-        Do
-            Try
-                Using Probe As New TcpClient()
-                    Probe.Connect(IPAddress.Loopback, Port)
-                    Return
-                End Using
-            Catch ex As SocketException
-            End Try
-            If Watch.ElapsedMilliseconds > 8000 Then Assert.Fail("the peer did not listen on " & Port & ": " & Box_Peer.ToString())
-            Thread.Sleep(100)
-        Loop
-    End Sub
 
     ''' <summary>Waits until the UDP IO box peer answers a read request (DUMP) on Port.</summary>
     Private Shared Sub Wait_Udp_Ready(ByVal Port As Integer, ByVal Box_Peer As Peer)
