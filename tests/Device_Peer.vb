@@ -41,12 +41,25 @@ End Class
 ''' <summary>A free port for a peer, and the wait until a peer listens.</summary>
 Friend Module Peer_Links
 
-    Friend Function Free_Tcp_Port() As Integer
-        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
-        Listener.Start()
-        Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
-        Listener.Stop()
-        Return Port
+    ''' <summary>A free port of 127.0.0.1 whose next Count - 1 ports are free too (a position peer listens on one port a sensor).</summary>
+    Friend Function Free_Tcp_Port(Optional ByVal Count As Integer = 1) As Integer
+        Do
+            Dim Listeners As New List(Of TcpListener) From {New TcpListener(IPAddress.Loopback, 0)}
+            Listeners(0).Start()
+            Dim Port As Integer = CType(Listeners(0).LocalEndpoint, IPEndPoint).Port
+            Try
+                For Next_Port As Integer = Port + 1 To Port + Count - 1
+                    Listeners.Add(New TcpListener(IPAddress.Loopback, Next_Port))
+                    Listeners.Last().Start()
+                Next
+                Return Port
+            Catch ex As SocketException
+            Finally
+                For Each Listener As TcpListener In Listeners
+                    Listener.Stop()
+                Next
+            End Try
+        Loop
     End Function
 
     ''' <summary>Waits until the peer accepts TCP connections on Port.</summary>

@@ -141,7 +141,7 @@ Public Class Device_Settings_Tests
     ''' </summary>
     <Fact>
     Public Sub Position_Module_Type_1_Test_Screen_Reads_The_Peer_And_Closes()
-        Dim Port As Integer = Free_Tcp_Port()
+        Dim Port As Integer = Free_Tcp_Port(2)
         Dim Sensor_Peer As New Peer("position", Port, 2)
         Dim Test_Screen As Form = Nothing
         Try

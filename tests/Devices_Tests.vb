@@ -216,7 +216,7 @@ Public Class Devices_Tests
     Public Sub Position_Module_Tcp_Reads_The_Sensors_Less_The_Zero_Data()
         Without_Sync_Context(
             Sub()
-                Dim Port As Integer = Free_Tcp_Port()
+                Dim Port As Integer = Free_Tcp_Port(2)
                 Using Sensor_Peer As New Peer("position", Port, 2)
                     Wait_Tcp_Ready(Port, Sensor_Peer)
                     Wait_Tcp_Ready(Port + 1, Sensor_Peer)
