@@ -53,8 +53,8 @@ Public Class Multi_Runtime_Tests
         Return False
     End Function
 
-    Private Shared Function Open_Runtime() As TELVIRIX.Multi_Runtime
-        Return New TELVIRIX.Multi_Runtime("administrator", "Administrator", "", 9, "1234", "", "", "")
+    Private Function Open_Runtime() As TELVIRIX.Multi_Runtime
+        Return Opened(New TELVIRIX.Multi_Runtime("administrator", "Administrator", "", 9, "1234", "", "", ""))
     End Function
 
     Private Shared Function Member(Form As Object, Name As String) As Object

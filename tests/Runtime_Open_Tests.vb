@@ -29,8 +29,8 @@ Public Class Runtime_Open_Tests
     End Sub
 
     ''' <summary>The runtime as Program.Main creates it with the login of a user row.</summary>
-    Private Shared Function Open_Runtime() As TELVIRIX.Standard_Runtime
-        Return New TELVIRIX.Standard_Runtime("boss", "Administrator", "", 9, "pw1", "", "1,1,1,1,1,1,1,1,1,1,1,1,1,1,1,1", "1,1,1,1,1,1", "")
+    Private Function Open_Runtime() As TELVIRIX.Standard_Runtime
+        Return Opened(New TELVIRIX.Standard_Runtime("boss", "Administrator", "", 9, "pw1", "", "1,1,1,1,1,1,1,1,1,1,1,1,1,1,1,1", "1,1,1,1,1,1", ""))
     End Function
 
     Private Shared Function Member(Form As Object, Name As String) As Object
@@ -90,7 +90,7 @@ Public Class Runtime_Open_Tests
     <Fact>
     Public Sub A_Screen_Saver_Time_Typed_On_The_Station_Page_Times_The_Runtimes_Re_Login()
         Try
-            Using Settings As New TELVIRIX.Main_Settings("boss", "Administrator", 2)
+            Using Settings As TELVIRIX.Main_Settings = Opened(New TELVIRIX.Main_Settings("boss", "Administrator", 2))
                 GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Settings, Path.Combine(Work_Folder, "Settings") & "/")
                 GetType(TELVIRIX.Main_Settings).GetMethod("Initial_DataTable", Flags).Invoke(Settings, Nothing)
                 Settings.Show()
@@ -161,7 +161,7 @@ Public Class Runtime_Open_Tests
     <Fact>
     Public Sub Devices_Added_In_The_Settings_Window_Start_With_The_Reloaded_Runtime()
         Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
-            Using Settings As New TELVIRIX.Main_Settings("boss", "Administrator", 2)
+            Using Settings As TELVIRIX.Main_Settings = Opened(New TELVIRIX.Main_Settings("boss", "Administrator", 2))
                 GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Settings, Path.GetDirectoryName(Settings_DB) & "/")
                 Settings.GetType().GetMethod("Initial_DataTable", Flags).Invoke(Settings, Nothing)
                 Settings.Show()
