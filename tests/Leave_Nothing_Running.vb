@@ -113,8 +113,9 @@ End Class
 
 ''' <summary>
 ''' Stops what a screen (a runtime, a settings or test window) started and the program leaves to the end
-''' of its process: its timers, its workers' loops, its devices (Stop_Work) and server (StopServer), and
-''' those of the panels it holds; then waits for its workers to end.
+''' of its process: its timers, its workers' loops, its devices (Stop_Work) and server (StopServer) with
+''' their own timers and sockets, and those of the panels it holds (in fields or in a view's documents);
+''' then waits for its workers to end.
 ''' </summary>
 Friend Module Screens
 
@@ -153,8 +154,13 @@ Friend Module Screens
             CType(Item, Threading.Timer).Dispose()
         ElseIf TypeOf Item Is BackgroundWorker Then
             Workers.Add(CType(Item, BackgroundWorker))
-        ElseIf TypeOf Item Is Form Then
-            Stop_Members(Item, Workers, Seen) ' a panel or test window the screen holds
+        ElseIf TypeOf Item Is Net.Sockets.UdpClient OrElse TypeOf Item Is Net.Sockets.TcpClient Then
+            ' The socket itself: the device's own callbacks still read its Client after the stop.
+            If Item.Client IsNot Nothing Then Item.Client.Close()
+        ElseIf TypeOf Item Is DevExpress.XtraBars.Docking2010.Views.BaseView Then
+            For Each Document In CType(Item, DevExpress.XtraBars.Docking2010.Views.BaseView).Documents.ToArray() ' the panels a view hosts (Multi_Runtime's tasks)
+                Stop_Item(Document.Control, Workers, Seen)
+            Next
         Else
             For Each Name As String In {"Stop_Work", "StopServer"}
                 Dim Method As MethodInfo = Item.GetType().GetMethod(Name, BindingFlags.Instance Or BindingFlags.Public, Nothing, Type.EmptyTypes, Nothing)
@@ -163,6 +169,7 @@ Friend Module Screens
                 Catch ex As TargetInvocationException ' a device that never started
                 End Try
             Next
+            Stop_Members(Item, Workers, Seen) ' a panel, window or device of the program: what it holds in turn
         End If
     End Sub
 

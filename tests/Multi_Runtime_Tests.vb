@@ -196,8 +196,8 @@ Public Class Multi_Runtime_Tests
     Public Sub A_Users_Row_Switches_In_And_A_Wrong_Password_Is_Refused()
         Execute("INSERT INTO Users VALUES (1, 'worker', '5678', 'C001', 'Operator', 1, 'Worker One', '1,1', '1,1');")
         Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
-            ' The re-login as Change_User opens it, on the screen's user table.
-            Using Login As New TELVIRIX.Task_Login(Nothing, CType(Member(Form, "User_DataTable"), DataTable), "", CType(Member(Form, "Card_Reader_DataTable"), DataTable), -1, Nothing)
+            ' The re-login as Change_User opens it, on the screen's user table (its close timer runs after the right login).
+            Using Login As TELVIRIX.Task_Login = Opened(New TELVIRIX.Task_Login(Nothing, CType(Member(Form, "User_DataTable"), DataTable), "", CType(Member(Form, "Card_Reader_DataTable"), DataTable), -1, Nothing))
                 Dim OK As MethodInfo = GetType(TELVIRIX.Task_Login).GetMethod("OK_SimpleButton_Click", Flags)
                 Member(Login, "User_ID_TextEdit").Text = "worker"
                 Member(Login, "User_Pwd_TextEdit").Text = "1111"

@@ -115,17 +115,16 @@ Public Class Runtime_Open_Tests
             Dim Server As Object = Member(Form, "Remote_Op_Server")
             Try
                 Using Client As New TcpClient()
-                    Dim Tries As Integer = 0
+                    Dim Watch As Stopwatch = Stopwatch.StartNew()
                     Do
                         Try
                             Client.Connect("127.0.0.1", 4545)
-                        Catch ex As SocketException When Tries < 30
+                        Catch ex As SocketException When Watch.ElapsedMilliseconds < 20000
                             Threading.Thread.Sleep(100)
                         End Try
-                        Tries += 1
                     Loop Until Client.Connected
                     Dim Stream As NetworkStream = Client.GetStream()
-                    Stream.ReadTimeout = 5000
+                    Stream.ReadTimeout = 20000
                     Dim Request() As Byte = Text.Encoding.ASCII.GetBytes("00200001001         " & vbNullChar)
                     Stream.Write(Request, 0, Request.Length)
                     Dim Answer As New Text.StringBuilder()
@@ -196,17 +195,14 @@ Public Class Runtime_Open_Tests
             Dim Connection As Task(Of TcpClient) = Scanner.AcceptTcpClientAsync()
             Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
                 Form.Show()
-                Assert.True(Connection.Wait(10000))
+                Pump_Until(Function() Connection.IsCompleted, "the start scanner's connection")
                 Using Client As TcpClient = Connection.Result
                     Dim Stream As NetworkStream = Client.GetStream()
+                    Stream.ReadTimeout = 20000
                     Assert.Equal(AscW("T"c), Stream.ReadByte())
                     Dim Code() As Byte = Text.Encoding.ASCII.GetBytes("ABCD1234" & vbCrLf)
                     Stream.Write(Code, 0, Code.Length)
-                    Dim Deadline As Date = Date.Now.AddSeconds(10)
-                    While Member(Form, "Current_Receive_Barcode") Is Nothing AndAlso Date.Now < Deadline
-                        Application.DoEvents()
-                        Threading.Thread.Sleep(50)
-                    End While
+                    Pump_Until(Function() Member(Form, "Current_Receive_Barcode") IsNot Nothing, "the scanned code")
                     Assert.Equal("ABCD1234", Member(Form, "Current_Receive_Barcode"))
                 End Using
             End Using

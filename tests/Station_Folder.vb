@@ -33,14 +33,15 @@ Public MustInherit Class Station_Folder
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_DB)
     End Sub
 
-    ''' <summary>A screen the test opens: its timers, workers and devices are stopped after the test.</summary>
+    ''' <summary>A screen the test opens: its timers, workers and devices are stopped when it is disposed, or after the test.</summary>
     Protected Function Opened(Of Screen As Form)(Form As Screen) As Screen
+        AddHandler Form.Disposed, Sub() Stop_Screen(Form)
         Opened_Screens.Add(Form)
         Return Form
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Form As Form In Opened_Screens
+        For Each Form As Form In Opened_Screens.Where(Function(Open) Not Open.IsDisposed)
             Stop_Screen(Form)
         Next
         Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
