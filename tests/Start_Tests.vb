@@ -7,26 +7,56 @@
 ''' </summary>
 Public Class Start_Tests
 
-    ''' <summary>Runs the start, closing the named forms as they open; returns the harness's lines.</summary>
+    ''' <summary>
+    ''' Runs the start, closing the named forms as they open; returns the harness's lines. Fails when the
+    ''' start opens a form that the test did not name or does not end within 120 s. The harness's process
+    ''' group (the harness and what the start started, e.g. the program that the wizard starts again) is
+    ''' ended before it returns.
+    ''' </summary>
     Public Shared Function Run_Start(Close_Forms As String, Folder As String, Optional Stop_Forms As String = "-") As List(Of String)
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Folder, "Start_Harness.exe") & """ " & Close_Forms & " " & Stop_Forms) With {
             .WorkingDirectory = Folder, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim Lines As New List(Of String)
+        Dim Errors As New List(Of String)
+        Dim Streams_Ended As New Threading.CountdownEvent(2)
+        Dim Ended, Read As Boolean
         Using Harness As Process = Process.Start(Info)
-            AddHandler Harness.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add(e.Data) : End SyncLock
-            Dim Errors As New List(Of String)
-            AddHandler Harness.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Errors : Errors.Add(e.Data) : End SyncLock
+            AddHandler Harness.OutputDataReceived, Sub(s, e) Take_Line(e.Data, Lines, Streams_Ended)
+            AddHandler Harness.ErrorDataReceived, Sub(s, e) Take_Line(e.Data, Errors, Streams_Ended)
             Harness.BeginOutputReadLine()
             Harness.BeginErrorReadLine()
-            If Not Harness.WaitForExit(120000) Then
-                Harness.Kill()
-                Assert.Fail("the start did not end: " & String.Join(" | ", Lines.Concat(Errors)))
-            End If
-            Harness.WaitForExit()
+            Try
+                Ended = Harness.WaitForExit(120000)
+            Finally
+                Using Kill As Process = Process.Start(New ProcessStartInfo("kill", "-KILL -- -" & Harness.Id) With {.UseShellExecute = False, .RedirectStandardError = True})
+                    Kill.WaitForExit(10000)
+                End Using
+                Try
+                    If Not Ended Then Harness.Kill() ' one that never headed its group
+                Catch ex As Exception ' ended meanwhile
+                End Try
+                ' Its output ends when no process of the group holds it any more.
+                Read = Streams_Ended.Wait(20000)
+            End Try
         End Using
+        Dim Report As String = String.Join(" | ", Lines.Concat(Errors))
+        If Not Ended Then Assert.Fail("the start did not end within 120 s: " & Report)
+        If Not Read Then Assert.Fail("the start's output did not end: " & Report)
+        If Lines.Any(Function(Line) Line.StartsWith("unexpected ")) Then Assert.Fail("the start opened a form the test did not name: " & Report)
         Return Lines
     End Function
+
+    ''' <summary>Keeps a line that the harness wrote; the end of a stream (Nothing) is counted.</summary>
+    Private Shared Sub Take_Line(Line As String, Lines As List(Of String), Streams_Ended As Threading.CountdownEvent)
+        If Line Is Nothing Then
+            Streams_Ended.Signal()
+        Else
+            SyncLock Lines
+                Lines.Add(Line)
+            End SyncLock
+        End If
+    End Sub
 
     ''' <summary>
     ''' A copy of the program's folder in Folder; With_Station puts the station row in place
@@ -53,7 +83,7 @@ Public Class Start_Tests
             Return Run_Start(Close_Forms, Folder, Stop_Forms)
         Finally
             Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Folder & """") With {.UseShellExecute = False})
-                Remove.WaitForExit()
+                Remove.WaitForExit(60000)
             End Using
         End Try
     End Function
