@@ -38,9 +38,8 @@ Public NotInheritable Class Leave_Nothing_Running
         End While
         Dim Left() As Form = New_Forms()
         Dim Names As String = String.Join(", ", Left.Select(Function(Open) Open.GetType().Name & " '" & Open.Text & "'"))
-        For Each Open As Form In Left
-            Dismiss(Open)
-            If Not Open.InvokeRequired Then Open.Dispose()
+        For Each Open As Form In Left ' disposed, not closed: a closing question would wait for an answer
+            If Open.InvokeRequired Then Open.BeginInvoke(New MethodInvoker(AddressOf Open.Dispose)) Else Open.Dispose()
         Next
         If Timed_Out Then Throw New Xunit.Sdk.XunitException("the test was still running after " & Limit_Seconds & " s; dismissed: " & Names)
         If Left.Length > 0 Then Throw New Xunit.Sdk.XunitException("the test left open: " & Names)
@@ -54,16 +53,21 @@ Public NotInheritable Class Leave_Nothing_Running
         End Try
     End Function
 
-    ''' <summary>Ends a dialog's modal loop (Cancel) or closes a form, on the thread that made it.</summary>
+    Private Shared ReadOnly Dismissed As New HashSet(Of Form)
+
+    ''' <summary>
+    ''' Ends a dialog's modal loop (Cancel) or closes a form, posted to the thread that made it (so that a
+    ''' closing question it asks is answered by that thread's own answerers); one that a closing question
+    ''' kept open is disposed the next time, which ends its ShowDialog.
+    ''' </summary>
     Friend Shared Sub Dismiss(Open As Form)
         Try
-            If Open.InvokeRequired Then
-                Open.BeginInvoke(New Action(Of Form)(AddressOf Dismiss), Open)
-            ElseIf Open.Modal Then
-                Open.DialogResult = DialogResult.Cancel
-            Else
-                Open.Close()
-            End If
+            Open.BeginInvoke(New MethodInvoker(Sub()
+                                                   SyncLock Dismissed
+                                                       If Not Dismissed.Add(Open) Then Open.Dispose() : Return
+                                                   End SyncLock
+                                                   If Open.Modal Then Open.DialogResult = DialogResult.Cancel Else Open.Close()
+                                               End Sub))
         Catch ex As Exception ' gone meanwhile
         End Try
     End Sub

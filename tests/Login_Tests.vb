@@ -23,7 +23,6 @@ Public Class Login_Tests
     Private ReadOnly Opened_Windows As New List(Of Form)
 
     Public Sub New()
-        Start_Tests.Hold_Display()
         Directory.CreateDirectory(Work_Folder)
         Environment.CurrentDirectory = Work_Folder
     End Sub

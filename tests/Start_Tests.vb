@@ -7,27 +7,6 @@
 ''' </summary>
 Public Class Start_Tests
 
-    Private Declare Function XOpenDisplay Lib "libX11.so.6" (Display_Name As IntPtr) As IntPtr
-    Private Shared Held_Display As IntPtr
-
-    ''' <summary>
-    ''' Opens a connection of the test host's own to the X server, again while the server refuses it (up to
-    ''' 60 s), and holds it for the run. Xvfb resets when its last client leaves (a harness, the test host
-    ''' of an earlier run) and cuts off a client that connects meanwhile: the test host's first form then
-    ''' fails, and every form after it ("Could not open display"), or a harness ends before its first line.
-    ''' </summary>
-    Friend Shared Sub Hold_Display()
-        Dim Watch As Stopwatch = Stopwatch.StartNew()
-        Do While Held_Display = IntPtr.Zero AndAlso Watch.ElapsedMilliseconds < 60000
-            Held_Display = XOpenDisplay(IntPtr.Zero)
-            If Held_Display = IntPtr.Zero Then Threading.Thread.Sleep(100)
-        Loop
-    End Sub
-
-    Public Sub New()
-        Hold_Display()
-    End Sub
-
     ''' <summary>
     ''' Runs the start, closing the named forms as they open; returns the harness's lines. Fails when the
     ''' start opens a form that the test did not name or does not end within 120 s. The harness's process
