@@ -12,13 +12,18 @@ Public Class Main_Settings_Tests
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
     Private ReadOnly Settings_Folder As String = Path.Combine(Path.GetTempPath(), "Main_Settings_Tests_" & Guid.NewGuid().ToString("N")) & "/"
+    Private ReadOnly Opened_Screens As New List(Of Form)
 
     Public Sub New()
         Directory.CreateDirectory(Settings_Folder)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_Folder & "Settings.db")
     End Sub
 
+    ''' <summary>The windows the test opened are stopped (their delay timers and workers), then its folder is removed.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Form As Form In Opened_Screens
+            Stop_Screen(Form)
+        Next
         Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Settings_Folder & """") With {.UseShellExecute = False})
             Remove.WaitForExit()
         End Using
@@ -38,6 +43,7 @@ Public Class Main_Settings_Tests
     ''' <summary>The window as the runtime screen opens it, reading the test's settings folder, shown (Load ran).</summary>
     Private Function Open_Settings() As TELVIRIX.Main_Settings
         Dim Form As New TELVIRIX.Main_Settings("administrator", "Administrator", 2)
+        Opened_Screens.Add(Form)
         GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Form, Settings_Folder)
         Call_Member(Form, "Initial_DataTable")
         Form.Show()
@@ -196,16 +202,11 @@ Public Class Main_Settings_Tests
         Assert.Equal({"1|QR"}, Rows("SELECT ID, Name FROM Barcode_Rule"))
     End Sub
 
-    ''' <summary>Answers each box the window shows modally with Yes while the returned clock runs.</summary>
-    Private Shared Function Answer_Yes() As Timer
-        Dim Clock As New Timer With {.Interval = 100}
-        AddHandler Clock.Tick, Sub()
-                                   For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If Box.Modal Then Box.DialogResult = DialogResult.Yes
-                                   Next
-                               End Sub
-        Clock.Start()
-        Return Clock
+    ''' <summary>Answers the message boxes that one step of the window shows with Yes.</summary>
+    Private Shared Function Answer_Yes() As Dialog_Answerer
+        Return New Dialog_Answerer(Sub(Box)
+                                       If Box.Modal AndAlso {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name) Then Box.DialogResult = DialogResult.Yes
+                                   End Sub, Every_Turn:=True)
     End Function
 
     <Fact>
@@ -299,20 +300,19 @@ Public Class Main_Settings_Tests
             Abort.SelectedIndex = 4
             ' The dialog's time page gets 30 s and is closed (after the tick); its confirm box is answered OK.
             Dim Closed As New HashSet(Of Form)
-            Using Clock As New Timer With {.Interval = 100}
-                AddHandler Clock.Tick, Sub()
-                                           For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                               If TypeOf Open Is TELVIRIX.Job_External_Abort_Settings Then
-                                                   If Closed.Add(Open) Then
-                                                       CType(Member(Open, "Time_Abort_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 30
-                                                       Open.BeginInvoke(New MethodInvoker(AddressOf Open.Close))
-                                                   End If
-                                               ElseIf Open.Modal Then
-                                                   Open.DialogResult = DialogResult.OK
-                                               End If
-                                           Next
-                                       End Sub
-                Clock.Start()
+            Using New Dialog_Answerer(Sub(Open)
+                                          If TypeOf Open Is TELVIRIX.Job_External_Abort_Settings Then
+                                              If Closed.Add(Open) Then Open.BeginInvoke(Sub()
+                                                                                            Try
+                                                                                                CType(Member(Open, "Time_Abort_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 30
+                                                                                            Finally
+                                                                                                Open.Close()
+                                                                                            End Try
+                                                                                        End Sub)
+                                          ElseIf Open.Modal AndAlso {"MessageBoxForm", "Message_Box_Form"}.Contains(Open.GetType().Name) Then
+                                              Open.DialogResult = DialogResult.OK
+                                          End If
+                                      End Sub, Every_Turn:=True)
                 Call_Member(Form, "Job_External_Abort_ComboBoxEdit_ButtonClick", Abort, New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(Abort.Properties.Buttons(1)))
             End Using
             Assert.Single(Closed)

@@ -38,27 +38,35 @@ Public Class Pset_User_Settings_Tests
         Return C.Text & "|" & String.Join("|", Fields) & "|" & String.Join("|", C.Controls.Cast(Of Control).Select(Function(Child) All_Text(Child)))
     End Function
 
+    ''' <summary>What went wrong answering a dialog of the program; it fails the test.</summary>
+    Private Answer_Failure As Exception
+
     ''' <summary>
-    ''' While the code shows a dialog modally: Act runs once on each dialog of the program (to set its
-    ''' controls and close it; posted, so the clock keeps answering the boxes its closing shows), and
-    ''' each message box is answered with OK and its text kept.
+    ''' Answers the dialogs that one step shows modally (Dialog_Answerer): Act runs once on each dialog of the program
+    ''' (to set its controls and close it; posted, so the boxes its closing shows are answered too; it takes its dialog
+    ''' by its type), and each other box is answered with Answer and its text kept. A dialog of the program that Act
+    ''' does not take, or that Act fails on, is dismissed and fails the test.
     ''' </summary>
-    Private Shared Function Answer_Dialogs(Texts As List(Of String), Optional Act As Action(Of Form) = Nothing, Optional Answer As DialogResult = DialogResult.OK) As Timer
-        Dim Clock As New Timer With {.Interval = 100}
-        Dim Done As New List(Of Form)
-        AddHandler Clock.Tick, Sub()
-                                   For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If Not Box.Modal Then Continue For
+    Private Function Answer_Dialogs(Texts As List(Of String), Optional Act As Action(Of Form) = Nothing, Optional Answer As DialogResult = DialogResult.OK) As Dialog_Answerer
+        Dim Done As New HashSet(Of Form)
+        Return New Dialog_Answerer(Sub(Box)
+                                       If Not Box.Modal Then Return
+                                       Dim First As Boolean = Done.Add(Box)
                                        If Box.GetType().Assembly Is GetType(Main_Pset_Settings).Assembly Then
-                                           If Act IsNot Nothing AndAlso Not Done.Contains(Box) Then Done.Add(Box) : Dim Target As Form = Box : Box.BeginInvoke(Sub() Act(Target))
+                                           If First Then Box.BeginInvoke(Sub()
+                                                                            Try
+                                                                                If Act Is Nothing Then Throw New InvalidOperationException("no answer for " & Box.GetType().Name)
+                                                                                Act(Box)
+                                                                            Catch ex As Exception
+                                                                                If Answer_Failure Is Nothing Then Answer_Failure = ex
+                                                                                Leave_Nothing_Running.Dismiss(Box)
+                                                                            End Try
+                                                                        End Sub)
                                        Else
-                                           Texts.Add(All_Text(Box))
+                                           If First Then Texts.Add(All_Text(Box))
                                            Box.DialogResult = Answer
                                        End If
-                                   Next
-                               End Sub
-        Clock.Start()
-        Return Clock
+                                   End Sub, Every_Turn:=True)
     End Function
 
     ''' <summary>The working tables Main_Settings hands the Pset dialog (Create_Pset/Hotspot_DataTable), one Pset row.</summary>
@@ -100,11 +108,19 @@ Public Class Pset_User_Settings_Tests
         Return S
     End Function
 
-    Private Shared Function Open_Pset(Pset_Type As Integer, Properties As String, Optional Table As DataTable = Nothing) As Main_Pset_Settings
+    Private ReadOnly Opened_Screens As New List(Of Form)
+
+    ''' <summary>A window the test opens (or the program opens for it): its timers and workers are stopped after the test.</summary>
+    Private Function Opened(Of Screen As Form)(Form As Screen) As Screen
+        Opened_Screens.Add(Form)
+        Return Form
+    End Function
+
+    Private Function Open_Pset(Pset_Type As Integer, Properties As String, Optional Table As DataTable = Nothing) As Main_Pset_Settings
         Dim Simple As New DataTable
         Simple.Columns.Add("Name", GetType(String))
         Simple.Columns.Add("Value", GetType(String))
-        Dim F As New Main_Pset_Settings(1, "Pset_1", Pset_Type, If(Table, Pset_Table(1, Pset_Type, Properties)), Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple.Clone())
+        Dim F As Main_Pset_Settings = Opened(New Main_Pset_Settings(1, "Pset_1", Pset_Type, If(Table, Pset_Table(1, Pset_Type, Properties)), Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple.Clone()))
         F.Show()
         Application.DoEvents()
         Return F
@@ -163,18 +179,19 @@ Public Class Pset_User_Settings_Tests
         Barcodes.Rows.Add(1, "A")
         Barcodes.Rows.Add(2, "B")
         Dim Returned As DataTable
-        Using F As New Main_Pset_Settings(1, "Pset_1", 2, Pset_Table(1, 2, "0,,0,0"), Barcodes, Hotspot_Table(), Device_Tables(), 0, 0, Barcodes.Clone())
+        Using F As Main_Pset_Settings = Opened(New Main_Pset_Settings(1, "Pset_1", 2, Pset_Table(1, 2, "0,,0,0"), Barcodes, Hotspot_Table(), Device_Tables(), 0, 0, Barcodes.Clone()))
             F.Show()
             Application.DoEvents()
             Dim Data_Type As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type03_Data_Type_ComboBoxEdit")
             Data_Type.SelectedIndex = 4
             Raise(F, "Pset_Type03_Data_Type_ComboBoxEdit_Leave", Data_Type)
             Dim Data_Name As DevExpress.XtraEditors.ButtonEdit = Member_Of(F, "Pset_Type03_Data_Name_ButtonEdit")
-            Using Clock As Timer = Answer_Dialogs(New List(Of String), Sub(D)
-                                                                          CType(Member_Of(D, "Check_Table_Source_File_ButtonEdit"), Control).Text = "/check/table.xlsx"
-                                                                          CType(Member_Of(D, "Check_Table_Destination_File_ButtonEdit"), Control).Text = "/check/out"
-                                                                          D.Close()
-                                                                      End Sub)
+            Using Answer_Dialogs(New List(Of String), Sub(D)
+                                                          Dim Table As Check_Table_Settings = D
+                                                          CType(Member_Of(Table, "Check_Table_Source_File_ButtonEdit"), Control).Text = "/check/table.xlsx"
+                                                          CType(Member_Of(Table, "Check_Table_Destination_File_ButtonEdit"), Control).Text = "/check/out"
+                                                          Table.Close()
+                                                      End Sub)
                 Data_Name.PerformClick(Data_Name.Properties.Buttons(0))
             End Using
             Dim Barcode As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type03_Barcode_Select_ComboBoxEdit")
@@ -185,7 +202,7 @@ Public Class Pset_User_Settings_Tests
         End Using
         Assert.StartsWith("4,/check/table.xlsx#/check/out,", Returned.Rows(0)(Main_Pset_Settings.Pset_Columns(6)).ToString)
 
-        Using Again As New Main_Pset_Settings(1, "Pset_1", 2, Returned, Barcodes, Hotspot_Table(), Device_Tables(), 0, 0, Barcodes.Clone())
+        Using Again As Main_Pset_Settings = Opened(New Main_Pset_Settings(1, "Pset_1", 2, Returned, Barcodes, Hotspot_Table(), Device_Tables(), 0, 0, Barcodes.Clone()))
             Again.Show()
             Application.DoEvents()
             Assert.Equal(4, CType(Member_Of(Again, "Pset_Type03_Data_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex)
@@ -197,23 +214,23 @@ Public Class Pset_User_Settings_Tests
     ''' Leave makes the name read-only), then clicks, and Check_Table_Settings opens.</summary>
     <Fact>
     Public Sub Data_Name_Button_Pressed_Straight_After_Type_4_Opens_Check_Table_Settings()
-        Dim Opened As New List(Of String)
+        Dim Dialogs_Opened As New List(Of String)
         Using F As Main_Pset_Settings = Open_Pset(2, "0,,0,0")
             Dim Data_Type As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type03_Data_Type_ComboBoxEdit")
             Data_Type.Select()
             Data_Type.SelectedIndex = 4
             Dim Data_Name As DevExpress.XtraEditors.ButtonEdit = Member_Of(F, "Pset_Type03_Data_Name_ButtonEdit")
             Dim Small As Button = Data_Name.Parent.Controls.OfType(Of Button)().First(Function(B) B.Tag Is Data_Name.Properties.Buttons(0))
-            Using Clock As Timer = Answer_Dialogs(New List(Of String), Sub(D)
-                                                                          Opened.Add(D.GetType().Name)
-                                                                          D.Close()
-                                                                      End Sub)
+            Using Answer_Dialogs(New List(Of String), Sub(D)
+                                                          Dialogs_Opened.Add(D.GetType().Name)
+                                                          D.Close()
+                                                      End Sub)
                 Small.Select()
                 Small.PerformClick()
             End Using
             Assert.True(Data_Name.ReadOnly)
         End Using
-        Assert.Equal({"Check_Table_Settings"}, Opened)
+        Assert.Equal({"Check_Table_Settings"}, Dialogs_Opened)
     End Sub
 
     <Fact>
@@ -228,11 +245,12 @@ Public Class Pset_User_Settings_Tests
             Dim Device As DevExpress.XtraEditors.ComboBoxEdit = Member_Of(F, "Pset_Type05_Device_Type_ComboBoxEdit")
             Device.Text = "IO_Box_1"
             Raise(F, "Pset_Type05_Device_Type_ComboBoxEdit_Leave", Device)
-            Using Clock As Timer = Answer_Dialogs(Texts, Sub(D)
-                                                             CType(Member_Of(D, "Output1_Select_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 2
-                                                             CType(Member_Of(D, "Output1_Delay_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 500
-                                                             D.Close()
-                                                         End Sub)
+            Using Answer_Dialogs(Texts, Sub(D)
+                                            Dim Outputs As DIO_Pset_Settings = D
+                                            CType(Member_Of(Outputs, "Output1_Select_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 2
+                                            CType(Member_Of(Outputs, "Output1_Delay_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 500
+                                            Outputs.Close()
+                                        End Sub)
                 Raise(F, "Pset_Type05_IO_Settings_SimpleButton_Click")
             End Using
             Raise(F, "Confirm_SimpleButton_Click")
@@ -247,7 +265,7 @@ Public Class Pset_User_Settings_Tests
 
         Dim Simple As New DataTable
         Simple.Columns.Add("Name", GetType(String))
-        Using Again As New Main_Pset_Settings(1, "Pset_1", 4, Returned, Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple)
+        Using Again As Main_Pset_Settings = Opened(New Main_Pset_Settings(1, "Pset_1", 4, Returned, Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple))
             Again.Show()
             Application.DoEvents()
             Assert.Equal(1, CType(Member_Of(Again, "Pset_Type05_IO_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex)
@@ -255,7 +273,7 @@ Public Class Pset_User_Settings_Tests
         End Using
     End Sub
 
-    Private Shared Function Open_User() As Main_User_Settings
+    Private Function Open_User() As Main_User_Settings
         Dim Users As New DataTable
         For Each Name As String In {"User_ID", "User_Name", "User_Password", "User_Card_No", "User_Role", "User_Level", "User_CN_Name", "User_Module_Enable", "User_Module_Display"}
             Users.Columns.Add(Name, If(Name = "User_ID" OrElse Name = "User_Level", GetType(Short), GetType(String)))
@@ -264,7 +282,7 @@ Public Class Pset_User_Settings_Tests
         Users.Rows.Add(1, "Operator_B", "一般", "", "一般使用者", 0, "", "user", "")
         Dim Readers As New DataTable
         Readers.Columns.Add("Name", GetType(String))
-        Dim F As New Main_User_Settings(0, 1, Users, Readers)
+        Dim F As Main_User_Settings = Opened(New Main_User_Settings(0, 1, Users, Readers))
         F.Show()
         Application.DoEvents()
         Return F
@@ -283,22 +301,20 @@ Public Class Pset_User_Settings_Tests
     Public Sub User_With_Two_Modules_Disabled_Is_Handed_Back()
         Dim Texts As New List(Of String)
         Using F As Main_User_Settings = Open_User()
-            Using Clock As Timer = Answer_Dialogs(Texts, Sub(D)
-                                                             Dim List As DevExpress.XtraEditors.CheckedListBoxControl = Member_Of(D, "User_Module_Enable_CheckedListBoxControl")
-                                                             ' The stand-in list (a CheckedListBox) takes no check while its SelectionMode is None.
-                                                             List.SelectionMode = SelectionMode.One
-                                                             For i As Integer = 0 To 15
-                                                                 List.Items(i).CheckState = If(i = 2 OrElse i = 5, CheckState.Unchecked, CheckState.Checked)
-                                                             Next
-                                                             D.Close()
-                                                         End Sub)
+            Using Answer_Dialogs(Texts, Sub(D)
+                                            Dim Modules As User_Module_Enable = D
+                                            Dim List As DevExpress.XtraEditors.CheckedListBoxControl = Member_Of(Modules, "User_Module_Enable_CheckedListBoxControl")
+                                            ' The stand-in list (a CheckedListBox) takes no check while its SelectionMode is None.
+                                            List.SelectionMode = SelectionMode.One
+                                            For i As Integer = 0 To 15
+                                                List.Items(i).CheckState = If(i = 2 OrElse i = 5, CheckState.Unchecked, CheckState.Checked)
+                                            Next
+                                            Modules.Close()
+                                        End Sub)
                 Raise(F, "User_Settings_Module_Enable_SimpleButton_Click")
                 Type_Password(F, "pw-B", "pw-B")
                 Raise(F, "Confirm_SimpleButton_Click")
-                Dim Until As Date = Now.AddSeconds(10)
-                While F.User_Result = 0 AndAlso Now < Until
-                    Application.DoEvents()
-                End While
+                Pump_Until(Function() F.User_Result <> 0, "the user's save")
             End Using
             Assert.Equal(1, F.User_Result)
             Dim Row As DataRow = F.User_DataTable.Rows(0)
@@ -312,7 +328,7 @@ Public Class Pset_User_Settings_Tests
         Dim Texts As New List(Of String)
         Using F As Main_User_Settings = Open_User()
             Type_Password(F, "pw-B", "pw-C")
-            Using Clock As Timer = Answer_Dialogs(Texts)
+            Using Answer_Dialogs(Texts)
                 Raise(F, "Confirm_SimpleButton_Click")
             End Using
             Assert.Equal(0, F.User_Result)
@@ -324,15 +340,20 @@ Public Class Pset_User_Settings_Tests
 #Region "Through the settings window and the login window"
     Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "Pset_User_Tests_" & Guid.NewGuid().ToString("N"))
 
+    ''' <summary>The windows the test opened are stopped and its folder is removed; a dialog it failed to answer fails it.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Form As Form In Opened_Screens
+            Stop_Screen(Form)
+        Next
         If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+        If Answer_Failure IsNot Nothing Then Throw New Xunit.Sdk.XunitException("answering a dialog: " & Answer_Failure.ToString())
     End Sub
 
     ''' <summary>Main_Settings as the runtime opens it, on a copy of the template Settings.db.</summary>
     Private Function Open_Settings() As Main_Settings
         Directory.CreateDirectory(Folder)
         If Not File.Exists(Path.Combine(Folder, "Settings.db")) Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Path.Combine(Folder, "Settings.db"))
-        Dim F As New Main_Settings("administrator", "Administrator", 2)
+        Dim F As Main_Settings = Opened(New Main_Settings("administrator", "Administrator", 2))
         GetType(Main_Settings).GetField("Settings_Path", Flags).SetValue(F, Folder & "/")
         GetType(Main_Settings).GetMethod("Initial_DataTable", Flags).Invoke(F, Nothing)
         F.Show()
@@ -354,15 +375,17 @@ Public Class Pset_User_Settings_Tests
             CType(Member_Of(F, "Add_User_FlyoutPanel_User_Role_ComboBoxEdit"), Control).Text = "一般使用者"
             Raise(F, "Add_User_FlyoutPanel_Confirm_SimpleButton_Click")
             ' Edit User opens Main_User_Settings modally; the password is typed twice and confirmed there.
-            Using Clock As Timer = Answer_Dialogs(New List(Of String), Sub(D)
-                                                                          Type_Password(D, "pw-C", "pw-C")
-                                                                          Raise(D, "Confirm_SimpleButton_Click")
-                                                                      End Sub)
+            Using Answer_Dialogs(New List(Of String), Sub(D)
+                                                          Dim User As Main_User_Settings = Opened(CType(D, Main_User_Settings))
+                                                          Type_Password(User, "pw-C", "pw-C")
+                                                          Raise(User, "Confirm_SimpleButton_Click")
+                                                      End Sub)
                 Item_Click(F, "Edit_User_BarButtonItem_ItemClick")
             End Using
             Assert.Equal(1, Save(F))
         End Using
-        Using L As New Login("", 0)
+        ' The login's close timer, started by the login, is stopped with the window.
+        Using L As Login = Opened(New Login("", 0))
             GetType(Login).GetField("Settings_Path", Flags).SetValue(L, Folder)
             CType(Member_Of(L, "Login_User_Name_ComboBoxEdit"), Control).Text = "Operator_C"
             CType(Member_Of(L, "Login_User_Password_TextEdit"), Control).Text = "pw-C"
@@ -383,7 +406,7 @@ Public Class Pset_User_Settings_Tests
             Next
             CType(Member_Of(F, "Pset_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
             Dim Texts As New List(Of String)
-            Using Clock As Timer = Answer_Dialogs(Texts, Answer:=DialogResult.Yes)
+            Using Answer_Dialogs(Texts, Answer:=DialogResult.Yes)
                 Item_Click(F, "Delete_Pset_BarButtonItem_ItemClick")
             End Using
             Assert.Contains("Check_A", String.Join(" ", Texts))
@@ -398,7 +421,7 @@ Public Class Pset_User_Settings_Tests
     Public Sub A_Pset_Name_In_Use_Gets_The_Warning_And_Is_Not_Added()
         Dim Texts As New List(Of String)
         Using F As Main_Settings = Open_Settings()
-            Using Clock As Timer = Answer_Dialogs(Texts)
+            Using Answer_Dialogs(Texts)
                 For Each Name As String In {"Bolt_A", "Bolt_A"}
                     Item_Click(F, "Add_Pset_BarButtonItem_ItemClick")
                     CType(Member_Of(F, "Add_Pset_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 1
@@ -418,7 +441,7 @@ Public Class Pset_User_Settings_Tests
         Using F As Main_Pset_Settings = Open_Pset(3, "11146")
             Dim Video As DevExpress.XtraEditors.ButtonEdit = Member_Of(F, "Pset_Type04_Help_Video_ButtonEdit")
             Video.Text = ""
-            Using Clock As Timer = Answer_Dialogs(Texts)
+            Using Answer_Dialogs(Texts)
                 Video.PerformClick(Video.Properties.Buttons(1))
             End Using
         End Using
