@@ -1,4 +1,3 @@
-Imports System.Data.SQLite
 Imports System.Reflection
 Imports TELVIRIX
 
@@ -8,25 +7,17 @@ End Class
 
 ''' <summary>
 ''' The runtime screens' dialogs (J04, J06, J08), created as their callers create them, checked for
-''' what the caller reads back. The start's folders point at the test's; message boxes get answers.
+''' what the caller reads back. The start's folders point at the test's; message boxes get answers;
+''' the timers and links of the dialogs a test opened (Opened) are stopped after it.
 ''' </summary>
 <Collection("Dialogs")>
 Public Class Dialogs_Tests
-    Implements IDisposable
+    Inherits Station_Folder
 
     Private Const F As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
-    Private ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "Dialogs_Tests_" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
-        Dim Program_Type As Type = GetType(Manual_Barcode).Assembly.GetType("TELVIRIX.Program")
-        For Each Folder As String In {"Settings", "Data", "Log"}
-            Directory.CreateDirectory(Path.Combine(Work, Folder))
-            Program_Type.GetField(Folder & "_Path", F).SetValue(Nothing, Path.Combine(Work, Folder))
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(Work, True)
+        MyBase.New("Dialogs_Tests")
     End Sub
 
     Private Shared Function [Get](Owner As Object, Name As String) As Object
@@ -37,17 +28,13 @@ Public Class Dialogs_Tests
         GetType(Control).GetMethod("OnClick", F).Invoke(If(Name Is Nothing, Owner, [Get](Owner, Name)), {EventArgs.Empty})
     End Sub
 
-    ' Answers the next message box (a modal form).
-    Private Shared Sub Answer(Result As DialogResult)
-        Dim Clock As New Timer With {.Interval = 100}
-        AddHandler Clock.Tick, Sub()
-                                   Dim Box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(Open) Open.Modal)
-                                   If Box Is Nothing Then Return
-                                   Clock.Dispose()
-                                   Box.DialogResult = Result
-                               End Sub
-        Clock.Start()
-    End Sub
+    ''' <summary>Answers with Result the message boxes that the step inside its Using opens; another form fails the test.</summary>
+    Private Shared Function Answer(Result As DialogResult) As Dialog_Answerer
+        Return New Dialog_Answerer(Sub(Box)
+                                       If Not {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name) Then Throw New InvalidOperationException("not a message box")
+                                       Box.DialogResult = Result
+                                   End Sub)
+    End Function
 
     ' A table of text columns ("Name:Type" for others) holding Rows.
     Private Shared Function Table_Of(Columns As String, ParamArray Rows()() As Object) As DataTable
@@ -68,10 +55,11 @@ Public Class Dialogs_Tests
 #Region "Barcode dialogs"
     <Fact>
     Public Sub Manual_Barcode_Refuses_A_Blank_Entry_And_Hands_Back_The_Barcode()
-        Using Dialog As New Manual_Barcode("", 0)
+        Using Dialog As Manual_Barcode = Opened(New Manual_Barcode("", 0))
             Dim Handle As IntPtr = Dialog.Handle
-            Answer(DialogResult.OK)
-            Click(Dialog, "Confirm_Barcode_SimpleButton")
+            Using Answer(DialogResult.OK)
+                Click(Dialog, "Confirm_Barcode_SimpleButton")
+            End Using
             Assert.False(Dialog.Finish_Signal)
             [Get](Dialog, "Barcoder_MemoEdit").Text = "  SN-0001 "
             Click(Dialog, "Confirm_Barcode_SimpleButton")
@@ -110,8 +98,9 @@ Public Class Dialogs_Tests
         Dim Rows As DataTable = Table_Of("ID:Int32,Name,Initial_Value", {1, "Part ID", ""}, {2, "Colour", "Red;Blue"})
         Using Dialog As New Multi_Barcode_Enter(1, Rows, Job_Table())
             Assert.Equal(2, [Get](Dialog, "Barcode_2_ComboBoxEdit").Items.Count)
-            Answer(DialogResult.OK)
-            Click(Dialog, "OK_SimpleButton")
+            Using Answer(DialogResult.OK)
+                Click(Dialog, "OK_SimpleButton")
+            End Using
             Assert.False(Dialog.Finish_Signal)
             Dialog.Input_Barcode("PID-778")
             Click(Dialog, "OK_SimpleButton")
@@ -129,13 +118,15 @@ Public Class Dialogs_Tests
         Using Dialog As New Job_Multi_Barcode_Enter(3, {1, 0, 0, 0, 0, 0, 0, 0, 0, 0}, "Motor,Cover,,,,,,,,".Split(","c), 1, Rules)
             Dialog.Show()
             Application.DoEvents()
-            Answer(DialogResult.OK)
-            Dialog.Input_Barcode("COV-9")
+            Using Answer(DialogResult.OK)
+                Dialog.Input_Barcode("COV-9")
+            End Using
             Assert.Equal("", Dialog.Barcode(0))
             Dialog.Input_Barcode("MOT-1")
             Application.DoEvents()
-            Answer(DialogResult.OK)
-            Dialog.Input_Barcode("COV-2")
+            Using Answer(DialogResult.OK)
+                Dialog.Input_Barcode("COV-2")
+            End Using
             Assert.True(Dialog.Finish_Signal)
             Assert.Equal({"MOT-1", "COV-2", ""}, Dialog.Barcode.Take(3).ToArray())
         End Using
@@ -143,32 +134,28 @@ Public Class Dialogs_Tests
 
     <Fact>
     Public Sub Job_End_Barcode_Enter_Waits_For_The_Vision_Verdict()
-        ' The vision peer on Vision_Inspection's default link, 127.0.0.1:8500
-        Dim Peer As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device_Peers.exe") & """ vision") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Try
-            Threading.Thread.Sleep(1500)
-            Using Dialog As New Job_End_Barcode_Enter("SN-0001", 3, 1, 7)
+        ' The vision peer on Vision_Inspection's default link, 127.0.0.1:8500; the dialog's link
+        ' (its Vision_Inspection) is stopped after the test (Opened)
+        Using Vision_Peer As New Peer("vision", 8500)
+            Wait_Tcp_Ready(8500, Vision_Peer)
+            Using Dialog As Job_End_Barcode_Enter = Opened(New Job_End_Barcode_Enter("SN-0001", 3, 1, 7))
                 Dim Layout As Control = [Get](Dialog, "LayoutControl")
                 Assert.False(Layout.Enabled)
                 Dialog.Show()
-                Dim Watch As Stopwatch = Stopwatch.StartNew()
-                While Not Layout.Enabled AndAlso Watch.ElapsedMilliseconds < 15000
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(50)
-                End While
-                Assert.True(Layout.Enabled)
+                ' Any box (the link's NG or timeout questions) fails the test
+                Using New Dialog_Answerer(Sub(Box) Throw New InvalidOperationException("the vision link asked: " & Box.Text & "; " & Vision_Peer.ToString()))
+                    Pump_Until(Function() Layout.Enabled, "the vision verdict")
+                End Using
                 Dialog.Input_Barcode("SN-0001")
                 Assert.True(Dialog.Signal)
             End Using
-        Finally
-            Peer.Kill()
-        End Try
+        End Using
     End Sub
 
     <Fact>
     Public Sub Order_List_Hands_Back_An_Order_File_Of_The_Data_Folder()
-        Directory.CreateDirectory(Path.Combine(Work, "Data", "Order"))
-        File.WriteAllText(Path.Combine(Work, "Data", "Order", "ORD-1001.Order"), "")
+        Directory.CreateDirectory(Path.Combine(Work_Folder, "Data", "Order"))
+        File.WriteAllText(Path.Combine(Work_Folder, "Data", "Order", "ORD-1001.Order"), "")
         Using Dialog As New Order_List()
             Assert.Equal(1, [Get](Dialog, "Order_List_GridView").RowCount)
             Click([Get](Dialog, "windowsUIButtonPanel").Controls(0))
@@ -183,16 +170,19 @@ Public Class Dialogs_Tests
     Public Sub Enter_Data_Judges_The_Runtime_Table_With_A_Gauge_Reading()
         ' As Standard_Runtime.179 builds it: X upper, Y lower limit, Z value, Value result
         Dim Table As DataTable = Table_Of("Step:Int16,ID,X,Y,Z,Variable,Value,Qty", {1, "Gap", "0.6", "0.4", "0", "mm", "", ""}, {2, "Height", "12.5", "12.1", "0", "mm", "", ""})
-        Dim Dialog As New Enter_Data(Table, "Gauge", Table_Of("Name,Type,Properties", {"Gauge", "1", "/dev/ttyS99"}))
-        Dialog.Show()
-        Dim View As Object = [Get](Dialog, "Enter_Data_GridView")
-        View.FocusedRowHandle = 0
-        View.SetFocusedRowCellValue("Enter_Data_Value_Transfer", "0.72")
-        ' h's CodeChanged(1, name, reading) of a gauge line
-        GetType(Enter_Data).GetMethod("ReceiveMeasure_CodeChangeCatched", F).Invoke(Dialog, {1, "Gauge", "+12.30"})
-        Answer(DialogResult.OK)
-        Dialog.Close()
-        Dim Back As DataTable = Dialog.Enter_Data_DataTable
+        Dim Back As DataTable
+        Using Dialog As New Enter_Data(Table, "Gauge", Table_Of("Name,Type,Properties", {"Gauge", "1", "/dev/ttyS99"}))
+            Dialog.Show()
+            Dim View As Object = [Get](Dialog, "Enter_Data_GridView")
+            View.FocusedRowHandle = 0
+            View.SetFocusedRowCellValue("Enter_Data_Value_Transfer", "0.72")
+            ' h's CodeChanged(1, name, reading) of a gauge line
+            GetType(Enter_Data).GetMethod("ReceiveMeasure_CodeChangeCatched", F).Invoke(Dialog, {1, "Gauge", "+12.30"})
+            Using Answer(DialogResult.OK)
+                Dialog.Close()
+            End Using
+            Back = Dialog.Enter_Data_DataTable
+        End Using
         Assert.Equal("Step,ID,X,Y,Z,Variable,Value,Qty", String.Join(",", Back.Columns.Cast(Of DataColumn).Select(Function(C) C.ColumnName)))
         Assert.Equal({"0.72", "12.3"}, Back.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("Z"))).ToArray())
         Assert.Equal({"Fail", "Pass"}, Back.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("Value"))).ToArray())
@@ -200,14 +190,16 @@ Public Class Dialogs_Tests
 
     <Fact>
     Public Sub Check_Table_Exports_A_Signed_PDF_That_The_Viewers_Show()
-        Dim Sheet As String = Path.Combine(Work, "Sheet.rtf")
+        Dim Sheet As String = Path.Combine(Work_Folder, "Sheet.rtf")
         File.WriteAllText(Sheet, "{\rtf1\ansi Torque checked\par}")
-        Dim Dialog As New Check_Table(Sheet, Work, "administrator", "JOB-01")
-        Dialog.Show()
-        [Get](Dialog, "BarButtonItem1").GetType().GetMethod("PerformClick", F).Invoke([Get](Dialog, "BarButtonItem1"), {Nothing})
-        Answer(DialogResult.OK)
-        Dialog.Close()
-        Dim Pdf As String = Path.Combine(Work, "Sheet_JOB-01.pdf")
+        Using Dialog As New Check_Table(Sheet, Work_Folder, "administrator", "JOB-01")
+            Dialog.Show()
+            [Get](Dialog, "BarButtonItem1").GetType().GetMethod("PerformClick", F).Invoke([Get](Dialog, "BarButtonItem1"), {Nothing})
+            Using Answer(DialogResult.OK)
+                Dialog.Close()
+            End Using
+        End Using
+        Dim Pdf As String = Path.Combine(Work_Folder, "Sheet_JOB-01.pdf")
         Assert.Contains("(administrator " & Now.ToString("yyyy/MM/dd"), File.ReadAllText(Pdf))
         ' The help and check sheet viewers show such files
         Using Viewer As New Pdf_Viewer(Pdf)
@@ -221,25 +213,22 @@ Public Class Dialogs_Tests
     ''' <summary>Check_Table_Settings' source file button (its first) opens the file choice and shows the chosen file.</summary>
     <Fact>
     Public Sub Check_Table_Settings_Source_Button_Shows_The_Chosen_File()
-        Dim Sheet As String = Path.Combine(Work, "Sheet.rtf")
+        Dim Sheet As String = Path.Combine(Work_Folder, "Sheet.rtf")
         File.WriteAllText(Sheet, "sheet")
         Using Dialog As New Check_Table_Settings("")
             Dim Handle As IntPtr = Dialog.Handle
             Dim Source As DevExpress.XtraEditors.ButtonEdit = [Get](Dialog, "Check_Table_Source_File_ButtonEdit")
-            Answer_File_Dialog(Sheet)
-            Source.PerformClick(Source.Properties.Buttons(0))
+            Using Answer_File_Dialog(Sheet)
+                Source.PerformClick(Source.Properties.Buttons(0))
+            End Using
             Assert.Equal(Sheet, Source.Text)
         End Using
     End Sub
 
     <Fact>
     Public Sub Count_Confirm_Confirms_A_User_Of_The_Users_Table()
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Path.Combine(Work, "Settings", "Settings.db"))
-        Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work, "Settings", "Settings.db"))
-            Connection.Open()
-            Call New SQLiteCommand("INSERT INTO Users (User_ID, User_Name, User_Password) VALUES (1, 'Lead', 'pw-1')", Connection).ExecuteNonQuery()
-        End Using
-        Using Dialog As New Count_Confirm("None", 0)
+        Execute("INSERT INTO Users (User_ID, User_Name, User_Password) VALUES (1, 'Lead', 'pw-1')")
+        Using Dialog As Count_Confirm = Opened(New Count_Confirm("None", 0))
             [Get](Dialog, "Permission_User_Name_TextEdit").Text = "Lead"
             [Get](Dialog, "Permission_Password_TextEdit").Text = "wrong"
             Click(Dialog, "Permission_Confrim_SimpleButton")
@@ -248,18 +237,19 @@ Public Class Dialogs_Tests
             Click(Dialog, "Permission_Confrim_SimpleButton")
             Assert.True(Dialog.Login_Signal)
         End Using
-        Assert.Contains("确认状态=1", File.ReadAllText(Path.Combine(Work, "Settings", "Settings.ini")))
+        Assert.Contains("确认状态=1", File.ReadAllText(Path.Combine(Work_Folder, "Settings", "Settings.ini")))
     End Sub
 
     <Fact>
     Public Sub Continue_Work_Resumes_Only_With_The_Job_Code()
-        Using Dialog As New Continue_Work(Table_Of("UPDATE_TIME,USER_NAME,JOB_ID,JOB_NAME,JOB_CODE", {"", "Lead", "1", "Front cover", "SN-0001"}))
+        Using Dialog As Continue_Work = Opened(New Continue_Work(Table_Of("UPDATE_TIME,USER_NAME,JOB_ID,JOB_NAME,JOB_CODE", {"", "Lead", "1", "Front cover", "SN-0001"})))
             Dim Handle As IntPtr = Dialog.Handle
             Click(Dialog, "Continue_Work_Ask_Yes_SimpleButton")
             Dim Memo As Control = [Get](Dialog, "Continue_Work_Barcode_MemoEdit")
             Memo.Text = "SN-0002"
-            Answer(DialogResult.OK)
-            Click(Dialog, "Continue_Work_Barcode_Confirm_SimpleButton")
+            Using Answer(DialogResult.OK)
+                Click(Dialog, "Continue_Work_Barcode_Confirm_SimpleButton")
+            End Using
             Assert.Equal(0, Dialog.Result)
             Memo.Text = "SN-0001"
             Click(Dialog, "Continue_Work_Barcode_Confirm_SimpleButton")
@@ -272,15 +262,25 @@ Public Class Dialogs_Tests
     <Fact>
     Public Sub Video_Viewer_Plays_And_Pauses_The_Help_Video()
         ' 2 s of 16x16 YUV4MPEG2 video at 10 frames a second
-        Dim Video As String = Path.Combine(Work, "Help.y4m")
+        Dim Video As String = Path.Combine(Work_Folder, "Help.y4m")
         Dim Frame As Byte() = Text.Encoding.ASCII.GetBytes("FRAME" & vbLf).Concat(New Byte(383) {}).ToArray()
         File.WriteAllBytes(Video, Text.Encoding.ASCII.GetBytes("YUV4MPEG2 W16 H16 F10:1 Ip C420jpeg" & vbLf).Concat(Enumerable.Repeat(Frame, 20).SelectMany(Function(B) B)).ToArray())
         Using Dialog As New Video_Viewer(Video)
-            Dialog.Show()
-            Assert.Equal(2, [Get](Dialog, "trackBar1").Maximum)
-            Click(Dialog, "VideoViewer_Control_Pause_Button")
-            Assert.False(CBool(GetType(Video_Viewer).GetField("is_playinig", F).GetValue(Dialog)))
-            Dialog.Close()
+            Dim Player As VlcPlayer = GetType(Video_Viewer).GetField("vlc_player", F).GetValue(Dialog)
+            Try
+                Dialog.Show()
+                Assert.Equal(2, [Get](Dialog, "trackBar1").Maximum)
+                Click(Dialog, "VideoViewer_Control_Pause_Button")
+                Assert.False(CBool(GetType(Video_Viewer).GetField("is_playinig", F).GetValue(Dialog)))
+            Finally
+                ' The viewer never releases its player, whose threads draw into the viewer's window: its
+                ' clock stops, then the player (Stop returns when libvlc's input and video output have
+                ' ended), before the window goes; the player is released after.
+                Stop_Screen(Dialog)
+                Player.Stop()
+                Dialog.Close()
+                Player.Dispose()
+            End Try
         End Using
     End Sub
 #End Region

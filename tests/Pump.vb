@@ -11,23 +11,20 @@ Friend Module Pump
     End Sub
 
     ''' <summary>
-    ''' Answers the next file dialog (Mono's file dialog form, whose owner field is the dialog) with File_Name. The
-    ''' desktop folder is made first: Mono's dialog starts there when the folder it remembers is gone, and stops at a
-    ''' message box when that is missing too.
+    ''' Answers with File_Name the file dialog (Mono's file dialog form, whose owner field is the dialog) that the step
+    ''' inside its Using opens; another form fails the test. The desktop folder is made first: Mono's dialog starts
+    ''' there when the folder it remembers is gone, and stops at a message box when that is missing too.
     ''' </summary>
-    Friend Sub Answer_File_Dialog(File_Name As String)
+    Friend Function Answer_File_Dialog(File_Name As String) As Dialog_Answerer
         Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         IO.Directory.CreateDirectory(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Desktop"))
-        Dim Clock As New Timer With {.Interval = 100}
-        AddHandler Clock.Tick, Sub()
-                                   Dim Box As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(Open) Open.Modal)
-                                   If Box Is Nothing Then Return
-                                   Clock.Dispose()
-                                   Dim Dialog As Object = Box.GetType().GetField("owner", Flags).GetValue(Box)
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = File_Name
-                                   CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
-                               End Sub
-        Clock.Start()
-    End Sub
+        Return New Dialog_Answerer(Sub(Box)
+                                       Dim Owner As Reflection.FieldInfo = Box.GetType().GetField("owner", Flags)
+                                       Dim Dialog As FileDialog = TryCast(Owner?.GetValue(Box), FileDialog)
+                                       If Dialog Is Nothing Then Throw New InvalidOperationException("not a file dialog")
+                                       CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = File_Name
+                                       CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
+                                   End Sub)
+    End Function
 
 End Module

@@ -33,6 +33,7 @@ Public Class Statistics_Tests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Stop_Screen(Form)
         Form.Dispose()
         SQLiteConnection.ClearAllPools()
         Directory.Delete(Folder, True)
@@ -132,8 +133,9 @@ Public Class Statistics_Tests
         Groups.ActiveGroup = Groups.Groups(0)
         Dim Csv_File As String = Path.Combine(Folder, "Export.csv")
 
-        Answer_File_Dialog(Csv_File)
-        Call_Private("Export_Data_Format_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+        Using Answer_File_Dialog(Csv_File)
+            Call_Private("Export_Data_Format_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+        End Using
 
         Dim Lines = File.ReadAllLines(Csv_File)
         Dim Code As Integer = Array.IndexOf(Lines(0).Split(","c), "JOB_CODE")
@@ -239,17 +241,18 @@ Public Class Statistics_Tests
     <Fact>
     Public Sub Tightening_Search_Lists_The_Tightenings_Of_The_Date_Range()
         Using Search As New TELVIRIX.Tightening_Data_Search()
-            Dim Handle As IntPtr = Search.Handle
-            Dim Member = Function(Name As String) GetType(TELVIRIX.Tightening_Data_Search).GetProperty(Name, Flags).GetValue(Search)
-            Member("DateEdit1").EditValue = Now.Date
-            Member("DateEdit2").EditValue = Now.Date
-            GetType(TELVIRIX.Tightening_Data_Search).GetMethod("Search_Button_Click", Flags).Invoke(Search, {Nothing, EventArgs.Empty})
-            Dim Grid = CType(Member("GridControl"), DevExpress.XtraGrid.GridControl)
-            Dim Until As Date = Now.AddSeconds(10)
-            Do While Grid.DataSource Is Nothing AndAlso Now < Until
-                Application.DoEvents()
-            Loop
-            Assert.Equal(4, CType(Grid.DataSource, DataTable).Rows.Count)
+            Try
+                Dim Handle As IntPtr = Search.Handle
+                Dim Member = Function(Name As String) GetType(TELVIRIX.Tightening_Data_Search).GetProperty(Name, Flags).GetValue(Search)
+                Member("DateEdit1").EditValue = Now.Date
+                Member("DateEdit2").EditValue = Now.Date
+                GetType(TELVIRIX.Tightening_Data_Search).GetMethod("Search_Button_Click", Flags).Invoke(Search, {Nothing, EventArgs.Empty})
+                Dim Grid = CType(Member("GridControl"), DevExpress.XtraGrid.GridControl)
+                Pump_Until(Function() Grid.DataSource IsNot Nothing, "the search's rows")
+                Assert.Equal(4, CType(Grid.DataSource, DataTable).Rows.Count)
+            Finally
+                Stop_Screen(Search) ' its search worker
+            End Try
         End Using
     End Sub
 End Class
