@@ -28,10 +28,10 @@ Public Class Dialogs_Tests
         GetType(Control).GetMethod("OnClick", F).Invoke(If(Name Is Nothing, Owner, [Get](Owner, Name)), {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Answers with Result the message boxes that the step inside its Using opens; another form fails the test.</summary>
+    ''' <summary>Answers with Result the message boxes that the step inside its Using opens on the test's thread; another form fails the test.</summary>
     Private Shared Function Answer(Result As DialogResult) As Dialog_Answerer
         Return New Dialog_Answerer(Sub(Box)
-                                       If Not {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name) Then Throw New InvalidOperationException("not a message box")
+                                       If Box.InvokeRequired OrElse Not {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name) Then Throw New InvalidOperationException("not a message box of the step")
                                        Box.DialogResult = Result
                                    End Sub)
     End Function

@@ -12,8 +12,8 @@ Friend Module Pump
 
     ''' <summary>
     ''' Answers with File_Name the file dialog (Mono's file dialog form, whose owner field is the dialog) that the step
-    ''' inside its Using opens; another form fails the test. The desktop folder is made first: Mono's dialog starts
-    ''' there when the folder it remembers is gone, and stops at a message box when that is missing too.
+    ''' inside its Using opens on the test's thread; another form fails the test. The desktop folder is made first:
+    ''' Mono's dialog starts there when the folder it remembers is gone, and stops at a message box when that is missing too.
     ''' </summary>
     Friend Function Answer_File_Dialog(File_Name As String) As Dialog_Answerer
         Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -21,7 +21,7 @@ Friend Module Pump
         Return New Dialog_Answerer(Sub(Box)
                                        Dim Owner As Reflection.FieldInfo = Box.GetType().GetField("owner", Flags)
                                        Dim Dialog As FileDialog = TryCast(Owner?.GetValue(Box), FileDialog)
-                                       If Dialog Is Nothing Then Throw New InvalidOperationException("not a file dialog")
+                                       If Dialog Is Nothing OrElse Box.InvokeRequired Then Throw New InvalidOperationException("not a file dialog of the step")
                                        CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = File_Name
                                        CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
                                    End Sub)
