@@ -38,9 +38,13 @@ Public Class Calibration_Tests
             Using Sensor As New Tool_Calibration(0)
                 Sensor.GetType().GetField("Data_Path", Flags).SetValue(Sensor, Path.Combine(Work_Folder, "Data"))
                 Wait_Tcp_Ready(10000, Torque_Peer)
-                Sensor.Show()
-                Pump_Until(Function() Stored_Count() >= 2, "two stored readings")
-                Sensor.Close()
+                Try
+                    Sensor.Show()
+                    Pump_Until(Function() Stored_Count() >= 2, "two stored readings")
+                Finally
+                    Sensor.Close() ' shuts its socket
+                    Stop_Screen(Sensor)
+                End Try
             End Using
             ' A reading of ten days ago, as Tool_Calibration stores them, stays out of today's list.
             Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "tb_Calibration.db3"))
@@ -52,12 +56,18 @@ Public Class Calibration_Tests
             End Using
             Using List As New Tool_Calibration_Data
                 List.GetType().GetField("Data_Path", Flags).SetValue(List, Path.Combine(Work_Folder, "Data"))
-                List.Show()
-                Member(List, "DateEdit1").EditValue = Date.Today.AddDays(-1)
-                Member(List, "DateEdit2").EditValue = Date.Today.AddDays(1)
-                GetType(Control).GetMethod("OnClick", Flags).Invoke(Member(List, "Search_SimpleButton"), {EventArgs.Empty})
-                Pump_Until(Function() TypeOf Member(List, "GridControl").DataSource Is DataTable, "the list")
-                Dim Torques As String() = CType(Member(List, "GridControl").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(Row) CStr(Row("Torque"))).ToArray()
+                Dim Torques As String()
+                Try
+                    List.Show()
+                    Member(List, "DateEdit1").EditValue = Date.Today.AddDays(-1)
+                    Member(List, "DateEdit2").EditValue = Date.Today.AddDays(1)
+                    GetType(Control).GetMethod("OnClick", Flags).Invoke(Member(List, "Search_SimpleButton"), {EventArgs.Empty})
+                    Pump_Until(Function() TypeOf Member(List, "GridControl").DataSource Is DataTable, "the list")
+                    Torques = CType(Member(List, "GridControl").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(Row) CStr(Row("Torque"))).ToArray()
+                Finally
+                    List.Close()
+                    Stop_Screen(List)
+                End Try
                 Assert.True(Torques.Length >= 2, String.Join("|", Torques))
                 Assert.All(Torques, Sub(Torque) Assert.Matches("\A[0-9]+\.[0-9]+\z", Torque))
                 Assert.DoesNotContain("9.999", Torques)

@@ -31,7 +31,7 @@ Friend NotInheritable Class Peer
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             If Not Runner.HasExited Then Runner.Kill()
-            Runner.WaitForExit(3000)
+            Runner.WaitForExit(20000)
         Catch ex As Exception
         End Try
         Runner.Dispose()
@@ -62,18 +62,27 @@ Friend Module Peer_Links
         Loop
     End Function
 
-    ''' <summary>Waits until the peer accepts TCP connections on Port.</summary>
+    ''' <summary>
+    ''' Waits until the peer accepts TCP connections on Port: its log shows the probe's connection, so a
+    ''' fixed port that another process holds (a peer left by a killed run) fails here, with the peer's
+    ''' own output, instead of the test talking to that process.
+    ''' </summary>
     Friend Sub Wait_Tcp_Ready(ByVal Port As Integer, ByVal Box_Peer As Peer)
         Dim Watch As Stopwatch = Stopwatch.StartNew()
         Do
             Try
                 Using Probe As New TcpClient()
                     Probe.Connect(IPAddress.Loopback, Port)
+                    Dim Accepted As String = "client " & Probe.Client.LocalEndPoint.ToString() & " on " & Port
+                    Do Until Box_Peer.ToString().Contains(Accepted)
+                        If Watch.ElapsedMilliseconds > 20000 Then Assert.Fail("another process listens on " & Port & ": " & Box_Peer.ToString())
+                        Thread.Sleep(20)
+                    Loop
                     Return
                 End Using
             Catch ex As SocketException
             End Try
-            If Watch.ElapsedMilliseconds > 8000 Then Assert.Fail("the peer did not listen on " & Port & ": " & Box_Peer.ToString())
+            If Watch.ElapsedMilliseconds > 20000 Then Assert.Fail("the peer did not listen on " & Port & ": " & Box_Peer.ToString())
             Thread.Sleep(100)
         Loop
     End Sub

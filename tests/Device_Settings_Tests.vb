@@ -40,38 +40,35 @@ Public Class Device_Settings_Tests
 
     ''' <summary>
     ''' Opens Form (non-modal, as ShowDialog would, with a UI synchronization context so the workers'
-    ''' completions come back to this thread) and runs Body while a timer passes every open dialog to
-    ''' Answer; after 15 s the modal dialogs are answered OK.
+    ''' completions come back to this thread) and runs Body while the dialogs Body opens are handed to
+    ''' Answer at every turn (Dialog_Answerer); then closes the window and stops what it started.
     ''' </summary>
     Private Shared Sub With_Form(Form As Main_Device_Settings, Body As Action, Optional Answer As Action(Of Form) = Nothing)
         Dim Saved As SynchronizationContext = SynchronizationContext.Current
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-        Dim Watch As Stopwatch = Stopwatch.StartNew()
-        Dim Timed_Out As New HashSet(Of Form)
-        Using Ticker As New System.Windows.Forms.Timer With {.Interval = 100}
-            AddHandler Ticker.Tick, Sub()
-                                        For Each Open_Form As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                            If Open_Form IsNot Form AndAlso Answer IsNot Nothing Then Answer(Open_Form)
-                                            If Watch.ElapsedMilliseconds > 15000 AndAlso Open_Form.Modal AndAlso Timed_Out.Add(Open_Form) Then Open_Form.BeginInvoke(Sub() Open_Form.DialogResult = DialogResult.OK)
-                                        Next
-                                    End Sub
-            Try
-                Form.Show()
-                Ticker.Start()
+        Try
+            Form.Show()
+            Using New Dialog_Answerer(Sub(Box) If Answer IsNot Nothing Then Answer(Box), Every_Turn:=True)
                 Body()
-            Finally
-                Ticker.Stop()
-                Form.Device_Result = 1
-                If Not Form.IsDisposed Then Form.Close()
-                SynchronizationContext.SetSynchronizationContext(Saved)
-            End Try
-        End Using
+            End Using
+        Finally
+            Form.Device_Result = 1 ' closes without its question; FormClosed stops the tool driver
+            If Not Form.IsDisposed Then Form.Close()
+            Stop_Screen(Form)
+            Form.Dispose()
+            SynchronizationContext.SetSynchronizationContext(Saved)
+        End Try
     End Sub
 
     ''' <summary>Closes a form after the timer's turn (its closing question opens a dialog of its own).</summary>
     Private Shared Sub Close_Later(Open_Form As Form)
         Open_Form.BeginInvoke(New MethodInvoker(AddressOf Open_Form.Close))
     End Sub
+
+    ''' <summary>Whether Box is a message box: Mono's (MessageBox.Show) or the XtraMessageBox stand-in's.</summary>
+    Private Shared Function Is_Message_Box(Box As Form) As Boolean
+        Return {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name)
+    End Function
 
     ''' <summary>The text of Mono's message box (MessageBox.Show), Nothing for other forms.</summary>
     Private Shared Function Message_Of(Box As Form) As String
@@ -114,6 +111,7 @@ Public Class Device_Settings_Tests
     Public Sub Scanner_Test_Button_Shows_The_Code_The_Peer_Sent()
         Dim Port As Integer = Free_Tcp_Port()
         Dim Scanner_Peer As New Peer("barcode-tcp", Port)
+        Dim Test_Screen As Form = Nothing
         Try
             Wait_Tcp_Ready(Port, Scanner_Peer)
             Dim Table As DataTable = Layout_Table("Barcode_Scanner")
@@ -123,14 +121,17 @@ Public Class Device_Settings_Tests
             With_Form(Form, Sub() Raise(Member(Form, "Barcode_Scanner_Test_SimpleButton"), "OnClick"),
                       Sub(Open_Form)
                           If TypeOf Open_Form Is Barcode_Sanner_Test Then
+                              Test_Screen = Open_Form
                               Dim Text As String = CType(Member(Open_Form, "Barcoder_Test_MemoEdit"), Control).Text
                               If Shown Is Nothing AndAlso Text.Contains("CODE") Then Shown = Text : Close_Later(Open_Form)
-                          ElseIf Open_Form.Modal Then
+                          ElseIf Is_Message_Box(Open_Form) Then
                               Open_Form.DialogResult = DialogResult.OK ' the test screen's closing question
                           End If
                       End Sub)
             Assert.StartsWith("CODE0001", Shown)
         Finally
+            ' The screen's closing stopped its scanner; its socket is shut by the stop's worker.
+            If Test_Screen IsNot Nothing Then Pump_Until(Function() Not Member(Member(Test_Screen, "Barcode_Scanner"), "Barcode_Scanner_Stop_BackgroundWorker").IsBusy, "the scanner's stop")
             Scanner_Peer.Dispose()
         End Try
     End Sub
@@ -171,23 +172,19 @@ Public Class Device_Settings_Tests
                                   Readings = {E1, E2}
                                   Asked = Stopwatch.StartNew()
                                   Close_Later(Open_Form)
-                              ElseIf Asked IsNot Nothing AndAlso Asked.ElapsedMilliseconds > 8000 Then
+                              ElseIf Asked IsNot Nothing AndAlso Asked.ElapsedMilliseconds > 15000 Then
                                   Open_Form.Dispose() ' still open: ends the test's wait
                               End If
-                          ElseIf Open_Form.Modal Then
+                          ElseIf Is_Message_Box(Open_Form) Then
                               Open_Form.DialogResult = DialogResult.OK ' the test screen's closing question
                           End If
                       End Sub)
             Assert.InRange(Readings(0), 1000, 1099)
             Assert.InRange(Readings(1), 2000, 2099)
-            Assert.True(Asked.ElapsedMilliseconds < 8000, "the test screen stayed open after its closing question")
+            Assert.True(Asked.ElapsedMilliseconds < 15000, "the test screen stayed open after its closing question")
         Finally
-            ' The module's Stop_Work leaves its sensor sockets open (Position_Module.3.vb): closed here before the peer ends.
-            If Test_Screen IsNot Nothing Then
-                For Each Sensor_Socket As Socket In CType(GetType(Position_Module).GetField("Position_Module_Sensor_Socket", Flags).GetValue(Member(Test_Screen, "Position_Module")), Socket())
-                    If Sensor_Socket IsNot Nothing Then Sensor_Socket.Close()
-                Next
-            End If
+            ' The closing stopped the screen's module but leaves its timers and sensor sockets (Devices_Tests): stopped before the peer ends.
+            If Test_Screen IsNot Nothing AndAlso Member(Test_Screen, "Position_Module") IsNot Nothing Then Devices_Tests.Stop_Position_Module(Member(Test_Screen, "Position_Module"))
             Sensor_Peer.Dispose()
         End Try
     End Sub
@@ -202,6 +199,7 @@ Public Class Device_Settings_Tests
         With_Form(Form, Sub()
                             Raise(Member(Form, "Tool_Test_Connect_SimpleButton"), "OnClick")
                             Pump_Until(Function() Message IsNot Nothing, "the test's message")
+                            Pump_Until(Function() Not Member(Form, "Tool_Connect_BackgroundWorker").IsBusy, "the connection test's worker")
                             Driver = Member(Form, "Tool_Object")
                         End Sub,
                   Sub(Box)
@@ -246,23 +244,34 @@ Public Class Device_Settings_Tests
                         End Sub)
     End Sub
 
-    ''' <summary>Body on the settings window as the runtime opens it, over a template Settings.db holding Rows.</summary>
+    ''' <summary>
+    ''' Body on the settings window as the runtime opens it, over a template Settings.db holding Rows (with a
+    ''' UI synchronization context, so the device window's save comes back to this thread); then the window's
+    ''' timers and workers are stopped and it is closed.
+    ''' </summary>
     Private Shared Sub With_Settings(Body As Action(Of Main_Settings, String), ParamArray Rows() As String)
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "Device_Settings_Tests_" & Guid.NewGuid().ToString("N")) & "/"
         Directory.CreateDirectory(Folder)
         File.Copy(Path.Combine(Output, "Template", "Settings.db"), Folder & "Settings.db")
+        Dim Saved As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Try
             For Each Sql As String In Rows
                 Query(Folder, Sql)
             Next
             Using Form As New Main_Settings("administrator", "Administrator", 2)
-                GetType(Main_Settings).GetField("Settings_Path", Flags).SetValue(Form, Folder)
-                Form.GetType().GetMethod("Initial_DataTable", Flags).Invoke(Form, Nothing)
-                Form.Show()
-                Application.DoEvents()
-                Body(Form, Folder)
+                Try
+                    GetType(Main_Settings).GetField("Settings_Path", Flags).SetValue(Form, Folder)
+                    Form.GetType().GetMethod("Initial_DataTable", Flags).Invoke(Form, Nothing)
+                    Form.Show()
+                    Application.DoEvents()
+                    Body(Form, Folder)
+                Finally
+                    Stop_Screen(Form)
+                End Try
             End Using
         Finally
+            SynchronizationContext.SetSynchronizationContext(Saved)
             Directory.Delete(Folder, True)
         End Try
     End Sub
@@ -280,19 +289,12 @@ Public Class Device_Settings_Tests
         Return Result
     End Function
 
-    ''' <summary>Runs a handler while a timer hands each new dialog to Answer; Save runs the save's work.</summary>
+    ''' <summary>Runs a handler (and with Save the save's work) while the dialogs it opens are handed to Answer at every turn (Dialog_Answerer).</summary>
     Private Shared Sub Handle(Form As Main_Settings, Handler As String, Optional Answer As Action(Of Form) = Nothing, Optional Save As Boolean = False)
-        Dim Answered As New HashSet(Of Form)
-        Using Ticker As New System.Windows.Forms.Timer With {.Interval = 100}
-            AddHandler Ticker.Tick, Sub()
-                                        For Each Open_Form As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                            If Open_Form IsNot Form AndAlso Answer IsNot Nothing AndAlso Answered.Add(Open_Form) Then Answer(Open_Form)
-                                        Next
-                                    End Sub
-            Ticker.Start()
+        Using New Dialog_Answerer(Sub(Box) If Answer IsNot Nothing Then Answer(Box), Every_Turn:=True)
             Form.GetType().GetMethod(Handler, Flags).Invoke(Form, {Nothing, Nothing})
+            If Save Then Form.GetType().GetMethod("Store_Database_BackgroundWorker_DoWork", Flags).Invoke(Form, {Nothing, New System.ComponentModel.DoWorkEventArgs(0)})
         End Using
-        If Save Then Form.GetType().GetMethod("Store_Database_BackgroundWorker_DoWork", Flags).Invoke(Form, {Nothing, New System.ComponentModel.DoWorkEventArgs(0)})
     End Sub
 
     Private Shared Sub Add_Device(Form As Main_Settings, Type As Integer, Name As String, Optional Answer As Action(Of Form) = Nothing)
@@ -305,7 +307,10 @@ Public Class Device_Settings_Tests
     Public Sub A_Tool_Added_And_Edited_Through_The_Settings_Window_Is_Saved_With_Its_Driver()
         With_Settings(Sub(Form, Folder)
                           Add_Device(Form, 0, "Tool1")
+                          Dim Edited As Boolean = False
                           Handle(Form, "Edit_Hardware_BarButtonItem_ItemClick", Sub(Dialog)
+                                                                                    If Edited OrElse Not TypeOf Dialog Is Main_Device_Settings Then Return
+                                                                                    Edited = True
                                                                                     Member(Dialog, "Tool_Type_ComboBoxEdit").Text = "Default"
                                                                                     Raise(Member(Dialog, "Tool_Type_ComboBoxEdit"), "OnLeave")
                                                                                     Raise(Member(Dialog, "Confirm_SimpleButton"), "OnClick")
@@ -320,6 +325,7 @@ Public Class Device_Settings_Tests
         With_Settings(Sub(Form, Folder)
                           Dim Shown As String = Nothing
                           Add_Device(Form, 1, " Tool1 ", Sub(Box)
+                                                             If Box.GetType().Name <> "Message_Box_Form" Then Return
                                                              Shown = Box.Controls(0).Controls.OfType(Of Label)().First().Text
                                                              Box.DialogResult = DialogResult.OK
                                                          End Sub)
@@ -332,7 +338,7 @@ Public Class Device_Settings_Tests
     <Fact>
     Public Sub Deleting_A_Tool_Points_Its_Psets_And_Hotspots_At_No_Tool()
         With_Settings(Sub(Form, Folder)
-                          Handle(Form, "Delete_Hardware_BarButtonItem_ItemClick", Sub(Box) Box.DialogResult = DialogResult.Yes, Save:=True)
+                          Handle(Form, "Delete_Hardware_BarButtonItem_ItemClick", Sub(Box) If Box.GetType().Name = "Message_Box_Form" Then Box.DialogResult = DialogResult.Yes, Save:=True)
                           Assert.Empty(Query(Folder, "SELECT * FROM Device"))
                           Assert.Empty(Query(Folder, "SELECT * FROM Tool"))
                           Assert.Equal({"Modbus_PLC_and_PC|Modbus_PLC_and_PC"}, Query(Folder, "SELECT Handling_Device, Hotspot_Tool_Name FROM Pset, Hotspot"))

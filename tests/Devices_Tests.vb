@@ -12,6 +12,9 @@ Imports System.Threading
 Public Class Devices_Tests
 
 #Region "Peers, ports and codes"
+    ''' <summary>How long a wait for a peer, a device or its worker may take on a busy machine (each wait returns as soon as its thing comes).</summary>
+    Private Const Ceiling_ms As Integer = 20000
+
     ''' <summary>The codes a device raised, each with a copy of the values it passed along.</summary>
     Private NotInheritable Class Code_Log
         Private ReadOnly Items As New List(Of KeyValuePair(Of Integer, Integer()))
@@ -67,7 +70,7 @@ Public Class Devices_Tests
                     If Probe.Receive(Remote).Length > 0 Then Return
                 Catch ex As SocketException
                 End Try
-                If Watch.ElapsedMilliseconds > 8000 Then Assert.Fail("the peer did not answer on " & Port & ": " & Box_Peer.ToString())
+                If Watch.ElapsedMilliseconds > Ceiling_ms Then Assert.Fail("the peer did not answer on " & Port & ": " & Box_Peer.ToString())
                 Thread.Sleep(100)
             Loop
         End Using
@@ -86,6 +89,22 @@ Public Class Devices_Tests
         Finally
             SynchronizationContext.SetSynchronizationContext(Saved)
         End Try
+    End Sub
+
+    ''' <summary>Waits until the peer printed Text (what it received).</summary>
+    Private Shared Sub Wait_Peer(ByVal Box_Peer As Peer, ByVal Text As String)
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Do Until Box_Peer.ToString().Contains(Text)
+            If Watch.ElapsedMilliseconds > Ceiling_ms Then Assert.Fail("the peer did not get " & Text & ": " & Box_Peer.ToString())
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>Waits until an IO box's stop thread (Stop_Work returns before it) has shut the box's socket.</summary>
+    Private Shared Sub Wait_Socket_Shut(ByVal Box As Object)
+        If Box Is Nothing Then Return ' a feeder that never made its box
+        Dim Closer As Thread = CType(Box.GetType().GetField("IO_Box_Communication_Stop", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box), Thread)
+        Assert.True(Closer.Join(Ceiling_ms), "the box's stop thread did not end")
     End Sub
 #End Region
 
@@ -107,19 +126,20 @@ Public Class Devices_Tests
                     Try
                         Box.Start_Work("127.0.0.1", Port, 1)
                         ' First answer: all outputs off, exactly one of the 8 inputs on.
-                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).Sum() = 0 AndAlso v.Skip(8).Sum() = 1, 3000),
+                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).Sum() = 0 AndAlso v.Skip(8).Sum() = 1, Ceiling_ms),
                                     "no status from the box: " & Log.ToString() & " " & Box_Peer.ToString())
 
+                        ' Each goes out on a thread of its own: the toggle after the peer took the setting.
                         Box.IO_Box_Set_Output(New Byte() {1, 0, 0, 0, 0, 0, 0, 1})
-                        Thread.Sleep(200)
+                        Wait_Peer(Box_Peer, " setr10000001")
                         Box.Set_IO_Box_Output(2, 1)
 
                         Dim Expected As Integer() = {1, 1, 0, 0, 0, 0, 0, 1}
-                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).SequenceEqual(Expected), 6000),
+                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).SequenceEqual(Expected), Ceiling_ms),
                                     "outputs not read back as 1,1,0,0,0,0,0,1: " & Log.ToString() & " " & Box_Peer.ToString())
                     Finally
                         Box.Stop_Work()
-                        Thread.Sleep(300)
+                        Wait_Socket_Shut(Box)
                     End Try
                 End Using
             End Sub)
@@ -143,18 +163,18 @@ Public Class Devices_Tests
                     AddHandler Box.CodeChanged, Sub(c, Inputs, Outputs, Id) Log.Add(c, Outputs.Take(8).Concat(Inputs.Take(8)))
                     Try
                         Box.Start_Work("127.0.0.1", Port, 1)
-                        Assert.True(Log.Wait_For(Function(c, v) c = 2, 3000), "not connected: " & Log.ToString() & " " & Box_Peer.ToString())
-                        Assert.True(Log.Wait_For(Function(c, v) c = 61 AndAlso v.Skip(8).Sum() = 1, 3000),
+                        Assert.True(Log.Wait_For(Function(c, v) c = 2, Ceiling_ms), "not connected: " & Log.ToString() & " " & Box_Peer.ToString())
+                        Assert.True(Log.Wait_For(Function(c, v) c = 61 AndAlso v.Skip(8).Sum() = 1, Ceiling_ms),
                                     "inputs not reported: " & Log.ToString() & " " & Box_Peer.ToString())
 
                         Box.IO_Box_Set_Single_Output(3, 1)
 
                         Dim Expected As Integer() = {0, 0, 1, 0, 0, 0, 0, 0}
-                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).SequenceEqual(Expected), 3000),
+                        Assert.True(Log.Wait_For(Function(c, v) c = 62 AndAlso v.Take(8).SequenceEqual(Expected), Ceiling_ms),
                                     "output 3 not read back: " & Log.ToString() & " " & Box_Peer.ToString())
                     Finally
                         Box.Stop_Work()
-                        Thread.Sleep(300)
+                        Wait_Socket_Shut(Box)
                     End Try
                 End Using
             End Sub)
@@ -188,14 +208,14 @@ Public Class Devices_Tests
                                                         End Sub
                         Try
                             Scanner.Start_Work()
-                            Assert.True(Log.Wait_For(Function(c, v) c = 10, 5000), "no code read: " & Log.ToString() & " " & Scanner_Peer.ToString())
+                            Assert.True(Log.Wait_For(Function(c, v) c = 10, Ceiling_ms), "no code read: " & Log.ToString() & " " & Scanner_Peer.ToString())
                             Assert.Equal(1, Log.Codes().First())
                             SyncLock Codes
                                 Assert.Equal("CODE0001", Codes(0))
                             End SyncLock
                         Finally
                             Scanner.Stop_Work()
-                            Thread.Sleep(300)
+                            Assert.True(Log.Wait_For(Function(c, v) c = 3, Ceiling_ms), "not stopped: " & Log.ToString())
                         End Try
                         Dim Logged As String = String.Join("", Directory.GetFiles(Folder, "*.log").Select(Function(f) File.ReadAllText(f)))
                         Assert.Contains("CODE0001", Logged)
@@ -226,25 +246,30 @@ Public Class Devices_Tests
                     AddHandler Module_.CodeChanged, Sub(c, Values, Index) Log.Add(c, Values)
                     Try
                         Module_.Start_Work()
-                        Assert.True(Log.Wait_For(Function(c, v) c = 2, 3000), "not connected: " & Log.ToString() & " " & Sensor_Peer.ToString())
+                        Assert.True(Log.Wait_For(Function(c, v) c = 2, Ceiling_ms), "not connected: " & Log.ToString() & " " & Sensor_Peer.ToString())
                         ' The peer's sensor i reads 1000*(i+1) + 0..99, so less the zero data both
                         ' readings are 100..199; sensor 2 is read once its first frame arrived.
-                        Assert.True(Log.Wait_For(Function(c, v) c = 61 AndAlso v(0) >= 100 AndAlso v(0) <= 199 AndAlso v(1) >= 100 AndAlso v(1) <= 199, 3000),
+                        Assert.True(Log.Wait_For(Function(c, v) c = 61 AndAlso v(0) >= 100 AndAlso v(0) <= 199 AndAlso v(1) >= 100 AndAlso v(1) <= 199, Ceiling_ms),
                                     "no readings: " & Log.ToString() & " " & Sensor_Peer.ToString())
                     Finally
-                        Module_.Stop_Work()
-                        Close_Position_Sockets(Module_)
+                        Stop_Position_Module(Module_)
                     End Try
                 End Using
             End Sub)
     End Sub
 
     ''' <summary>
-    ''' Stop_Work of the TCP link leaves the sensor sockets open (reported); closed here so their
-    ''' receive loops end with the test.
+    ''' Stops a TCP position module: Stop_Work of the TCP link leaves its reconnect and keep-alive
+    ''' timers running and its sensor sockets open (reported), so they are stopped and closed here
+    ''' and the module's timers and receive loops end with the test.
     ''' </summary>
-    Private Shared Sub Close_Position_Sockets(ByVal Module_ As Position_Module)
-        Dim Sockets As Socket() = CType(GetType(Position_Module).GetField("Position_Module_Sensor_Socket", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Module_), Socket())
+    Friend Shared Sub Stop_Position_Module(ByVal Module_ As Position_Module)
+        Const Fields As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Module_.Stop_Work()
+        For Each Name As String In {"ReconnectTimer", "Keep_Alive_Timer"}
+            CType(GetType(Position_Module).GetProperty(Name, Fields).GetValue(Module_), Timers.Timer).Enabled = False
+        Next
+        Dim Sockets As Socket() = CType(GetType(Position_Module).GetField("Position_Module_Sensor_Socket", Fields).GetValue(Module_), Socket())
         For Each Sensor_Socket As Socket In Sockets
             Try
                 If Sensor_Socket IsNot Nothing Then Sensor_Socket.Close()
@@ -257,7 +282,8 @@ Public Class Devices_Tests
 #Region "J16 ASD (IO_Box_8)"
     ''' <summary>
     ''' J16, type 4: the feeder's IO box (fixed port 1030) connects (1); stopping the feeder resets
-    ''' the box (all outputs off, a W frame) and closes it (3).
+    ''' the box (all outputs off, a W frame) and closes it (3). The peer prints what one read brought,
+    ''' so the W frame may follow the box's first read request (R) on the same line.
     ''' </summary>
     <Fact>
     Public Sub ASD_Ethernet_Connects_And_Resets_Its_Box_When_Stopped()
@@ -269,14 +295,14 @@ Public Class Devices_Tests
                     Dim Feeder As New ASD("Feeder1", 4, "127.0.0.1", 0, True)
                     AddHandler Feeder.CodeChanged, Sub(c, Name, Index) Log.Add(c, Nothing)
                     Feeder.Start_Work()
-                    Assert.True(Log.Wait_For(Function(c, v) c = 1, 3000), "not connected: " & Log.ToString() & " " & Box_Peer.ToString())
-                    Feeder.Stop_Work()
-                    Assert.True(Log.Wait_For(Function(c, v) c = 3, 3000), "not closed: " & Log.ToString() & " " & Box_Peer.ToString())
-                    Dim Watch As Stopwatch = Stopwatch.StartNew()
-                    Do Until Box_Peer.ToString().Contains("<- 48 3A 01 57 00 00 00 00 00 00 00 00") OrElse Watch.ElapsedMilliseconds > 3000
-                        Thread.Sleep(50)
-                    Loop
-                    Assert.Contains("<- 48 3A 01 57 00 00 00 00 00 00 00 00", Box_Peer.ToString())
+                    Try
+                        Assert.True(Log.Wait_For(Function(c, v) c = 1, Ceiling_ms), "not connected: " & Log.ToString() & " " & Box_Peer.ToString())
+                    Finally
+                        Feeder.Stop_Work()
+                        Assert.True(Log.Wait_For(Function(c, v) c = 3, Ceiling_ms), "not closed: " & Log.ToString() & " " & Box_Peer.ToString())
+                        Wait_Socket_Shut(GetType(ASD).GetField("ASD_Ethernet", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Feeder))
+                    End Try
+                    Wait_Peer(Box_Peer, "48 3A 01 57 00 00 00 00 00 00 00 00")
                 End Using
             End Sub)
     End Sub
@@ -304,7 +330,10 @@ Public Class Devices_Tests
                         Dim Box As New IO_Box_8("100", 0)
                         AddHandler Box.CodeChanged, Sub(c, Inputs, Outputs, Id) Log.Add(c, Nothing)
                         Box.Start_Work("127.0.0.1", Port, 1)
-                        Stop_Device = AddressOf Box.Stop_Work
+                        Stop_Device = Sub()
+                                          Box.Stop_Work()
+                                          Wait_Socket_Shut(Box)
+                                      End Sub
                     Case "Barcode_Scanner"
                         Dim Folder As String = Path.Combine(Path.GetTempPath(), "telvirix-absent-" & Guid.NewGuid().ToString("N"))
                         Dim Scanner As New Barcode_Scanner("Absent", 4, "", 9600, "0", "8", "1", "0", "127.0.0.1", Port, "", True)
@@ -314,26 +343,26 @@ Public Class Devices_Tests
                         Scanner.Start_Work()
                         Stop_Device = Sub()
                                           Scanner.Stop_Work()
-                                          Thread.Sleep(300)
+                                          Assert.True(Log.Wait_For(Function(c, v) c = 3, Ceiling_ms), "not stopped: " & Log.ToString())
                                           If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
                                       End Sub
                     Case "Position_Module"
                         Dim Module_ As New Position_Module(1, "127.0.0.1," & Port, 1, 0, 0, "")
                         AddHandler Module_.CodeChanged, Sub(c, Values, Index) Log.Add(c, Nothing)
                         Module_.Start_Work()
-                        Stop_Device = Sub()
-                                          Module_.Stop_Work()
-                                          Close_Position_Sockets(Module_)
-                                      End Sub
+                        Stop_Device = Sub() Stop_Position_Module(Module_)
                     Case "Vision_Camera"
                         Environment.SetEnvironmentVariable("TELVIRIX_CAMERA_IP", "127.0.0.1")
                         Dim Camera As New Vision_Camera("Absent", 0, "10.9.9.9", 0)
                         AddHandler Camera.CodeChanged, Sub(c, Name, Index) Log.Add(c, Nothing)
                         Camera.Start_Work()
-                        Stop_Device = AddressOf Camera.Stop_Work
+                        Stop_Device = Sub()
+                                          Camera.Stop_Work()
+                                          Assert.True(Log.Wait_For(Function(c, v) c = 3, Ceiling_ms), "not stopped: " & Log.ToString())
+                                      End Sub
                 End Select
                 Try
-                    Assert.True(Log.Wait_For(Function(c, v) c = Error_Code, 3000), Device & " gave no code " & Error_Code & ": " & Log.ToString())
+                    Assert.True(Log.Wait_For(Function(c, v) c = Error_Code, Ceiling_ms), Device & " gave no code " & Error_Code & ": " & Log.ToString())
                     Assert.DoesNotContain(Connected_Code, Log.Codes())
                 Finally
                     Stop_Device()
