@@ -39,16 +39,24 @@ Public Class Device_Settings_Tests
     End Sub
 
     ''' <summary>
+    ''' Hands Answer, at every turn until they close, the dialogs that open from now on on this thread: the
+    ''' step's own, not those a leftover timer of another test opens on a pool thread (Dialog_Answerer).
+    ''' </summary>
+    Private Shared Function Step_Answerer(Answer As Action(Of Form)) As Dialog_Answerer
+        Return New Dialog_Answerer(Sub(Box) If Answer IsNot Nothing AndAlso Not Box.InvokeRequired Then Answer(Box), Every_Turn:=True)
+    End Function
+
+    ''' <summary>
     ''' Opens Form (non-modal, as ShowDialog would, with a UI synchronization context so the workers'
     ''' completions come back to this thread) and runs Body while the dialogs Body opens are handed to
-    ''' Answer at every turn (Dialog_Answerer); then closes the window and stops what it started.
+    ''' Answer (Step_Answerer); then closes the window and stops what it started.
     ''' </summary>
     Private Shared Sub With_Form(Form As Main_Device_Settings, Body As Action, Optional Answer As Action(Of Form) = Nothing)
         Dim Saved As SynchronizationContext = SynchronizationContext.Current
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Try
             Form.Show()
-            Using New Dialog_Answerer(Sub(Box) If Answer IsNot Nothing Then Answer(Box), Every_Turn:=True)
+            Using Step_Answerer(Answer)
                 Body()
             End Using
         Finally
@@ -289,9 +297,9 @@ Public Class Device_Settings_Tests
         Return Result
     End Function
 
-    ''' <summary>Runs a handler (and with Save the save's work) while the dialogs it opens are handed to Answer at every turn (Dialog_Answerer).</summary>
+    ''' <summary>Runs a handler (and with Save the save's work) while the dialogs it opens are handed to Answer (Step_Answerer).</summary>
     Private Shared Sub Handle(Form As Main_Settings, Handler As String, Optional Answer As Action(Of Form) = Nothing, Optional Save As Boolean = False)
-        Using New Dialog_Answerer(Sub(Box) If Answer IsNot Nothing Then Answer(Box), Every_Turn:=True)
+        Using Step_Answerer(Answer)
             Form.GetType().GetMethod(Handler, Flags).Invoke(Form, {Nothing, Nothing})
             If Save Then Form.GetType().GetMethod("Store_Database_BackgroundWorker_DoWork", Flags).Invoke(Form, {Nothing, New System.ComponentModel.DoWorkEventArgs(0)})
         End Using
