@@ -1,6 +1,4 @@
 Imports System.Data.SQLite
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
 
