@@ -6,14 +6,33 @@ Imports System.Threading
 Friend NotInheritable Class Peer
     Implements IDisposable
 
-    Private ReadOnly Runner As Process
+    Private Runner As Process
+    Private ReadOnly Info As ProcessStartInfo
     Private ReadOnly Lines As New List(Of String)
 
     Public Sub New(ByVal Mode As String, ByVal Port As Integer, Optional ByVal Count As Integer = 0)
         Dim Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Device_Peers.exe")
         Dim Arguments As String = """" & Exe & """ " & Mode & " " & Port & If(Count > 0, " " & Count, "")
-        Dim Info As New ProcessStartInfo("mono", Arguments) With {
+        Info = New ProcessStartInfo("mono", Arguments) With {
             .UseShellExecute = False, .CreateNoWindow = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Start()
+    End Sub
+
+    ''' <summary>Starts the peer again when it ended: its port was still held (a fixed port that another run's peer holds for a while).</summary>
+    Friend Sub Start_Again_If_Ended()
+        If Not Runner.HasExited Then Return
+        Runner.Dispose()
+        Start()
+    End Sub
+
+    ''' <summary>Whether the peer's process has ended.</summary>
+    Friend ReadOnly Property Ended As Boolean
+        Get
+            Return Runner.HasExited
+        End Get
+    End Property
+
+    Private Sub Start()
         Runner = Process.Start(Info)
         AddHandler Runner.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add(e.Data) : End SyncLock
         AddHandler Runner.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock Lines : Lines.Add("stderr " & e.Data) : End SyncLock
@@ -63,26 +82,26 @@ Friend Module Peer_Links
     End Function
 
     ''' <summary>
-    ''' Waits until the peer accepts TCP connections on Port: its log shows the probe's connection, so a
-    ''' fixed port that another process holds (a peer left by a killed run) fails here, with the peer's
-    ''' own output, instead of the test talking to that process.
+    ''' Waits until the peer accepts TCP connections on Port: its log shows the probe's connection, so the
+    ''' test does not talk to another process on a fixed port (another run's peer, or one a killed run left);
+    ''' a peer that ended because that process held the port is started again meanwhile.
     ''' </summary>
     Friend Sub Wait_Tcp_Ready(ByVal Port As Integer, ByVal Box_Peer As Peer)
         Dim Watch As Stopwatch = Stopwatch.StartNew()
         Do
+            Box_Peer.Start_Again_If_Ended()
             Try
                 Using Probe As New TcpClient()
                     Probe.Connect(IPAddress.Loopback, Port)
                     Dim Accepted As String = "client " & Probe.Client.LocalEndPoint.ToString() & " on " & Port
-                    Do Until Box_Peer.ToString().Contains(Accepted)
-                        If Watch.ElapsedMilliseconds > 20000 Then Assert.Fail("another process listens on " & Port & ": " & Box_Peer.ToString())
+                    Do Until Box_Peer.ToString().Contains(Accepted) OrElse Box_Peer.Ended OrElse Watch.ElapsedMilliseconds > 20000
                         Thread.Sleep(20)
                     Loop
-                    Return
+                    If Box_Peer.ToString().Contains(Accepted) Then Return
                 End Using
             Catch ex As SocketException
             End Try
-            If Watch.ElapsedMilliseconds > 20000 Then Assert.Fail("the peer did not listen on " & Port & ": " & Box_Peer.ToString())
+            If Watch.ElapsedMilliseconds > 20000 Then Assert.Fail("the peer did not take connections on " & Port & ": " & Box_Peer.ToString())
             Thread.Sleep(100)
         Loop
     End Sub
