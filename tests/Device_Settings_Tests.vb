@@ -37,11 +37,10 @@ Public Class Device_Settings_Tests
     End Sub
 
     ''' <summary>
-    ''' Hands Answer, at every turn until they close, the dialogs that open from now on on this thread: the
-    ''' step's own, not those a leftover timer of another test opens on a pool thread (Dialog_Answerer).
+    ''' Hands Answer, at every turn until they close, the dialogs that the step opens from now on (Dialog_Answerer).
     ''' </summary>
     Private Shared Function Step_Answerer(Answer As Action(Of Form)) As Dialog_Answerer
-        Return New Dialog_Answerer(Sub(Box) If Answer IsNot Nothing AndAlso Not Box.InvokeRequired Then Answer(Box), Every_Turn:=True)
+        Return New Dialog_Answerer(Sub(Box) If Answer IsNot Nothing Then Answer(Box), Every_Turn:=True)
     End Function
 
     ''' <summary>

@@ -74,8 +74,8 @@ Public NotInheritable Class Leave_Nothing_Running
 End Class
 
 ''' <summary>
-''' Answers the dialogs that one step of a test opens: only forms that open after it is made (none that
-''' were open before) are handed to Answer, on the test's thread, each once or, with Every_Turn, at every
+''' Answers the dialogs that one step of a test opens: only forms that open on the test's thread after it
+''' is made (none that were open before, none of a pool thread) are handed to Answer, each once or, with Every_Turn, at every
 ''' turn of its 100 ms timer. An Answer that throws has its dialog dismissed, and a modal dialog still open
 ''' after Limit_Seconds is dismissed, so the step returns; Dispose stops the timer and fails the test with
 ''' what went wrong.
@@ -92,7 +92,7 @@ Friend NotInheritable Class Dialog_Answerer
     Public Sub New(Answer As Action(Of Form), Optional Every_Turn As Boolean = False, Optional Limit_Seconds As Integer = 60)
         AddHandler Clock.Tick, Sub()
                                    For Each Box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                       If Before_Forms.Contains(Box) OrElse Box.IsDisposed Then Continue For
+                                       If Before_Forms.Contains(Box) OrElse Box.IsDisposed OrElse Box.InvokeRequired Then Continue For ' another thread's form is not the step's
                                        If Watch.Elapsed.TotalSeconds > Limit_Seconds AndAlso Box.Modal Then
                                            If Failure Is Nothing Then Failure = Box.GetType().Name & " '" & Box.Text & "' still open after " & Limit_Seconds & " s"
                                            Leave_Nothing_Running.Dismiss(Box)
@@ -151,7 +151,10 @@ Friend Module Screens
     Private Sub Stop_Item(Item As Object, Workers As List(Of BackgroundWorker), Seen As HashSet(Of Object))
         If Item Is Nothing Then Return
         If TypeOf Item Is Timers.Timer Then
-            CType(Item, Timers.Timer).Dispose()
+            ' Stopped and left without handlers: the program may start it again (a device's reconnect), and a
+            ' disposed one would throw there, on a pool thread that the test host does not survive.
+            CType(Item, Timers.Timer).Stop()
+            GetType(Timers.Timer).GetField("onIntervalElapsed", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Item, Nothing)
         ElseIf TypeOf Item Is Timer Then
             CType(Item, Timer).Stop()
         ElseIf TypeOf Item Is Threading.Timer Then

@@ -21,7 +21,7 @@ Friend Module Pump
         Return New Dialog_Answerer(Sub(Box)
                                        Dim Owner As Reflection.FieldInfo = Box.GetType().GetField("owner", Flags)
                                        Dim Dialog As FileDialog = TryCast(Owner?.GetValue(Box), FileDialog)
-                                       If Dialog Is Nothing OrElse Box.InvokeRequired Then Throw New InvalidOperationException("not a file dialog of the step")
+                                       If Dialog Is Nothing Then Throw New InvalidOperationException("not a file dialog of the step")
                                        CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = File_Name
                                        CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
                                    End Sub)
