@@ -70,11 +70,6 @@ Public Class Device_Settings_Tests
         Open_Form.BeginInvoke(New MethodInvoker(AddressOf Open_Form.Close))
     End Sub
 
-    ''' <summary>Whether Box is a message box: Mono's (MessageBox.Show) or the XtraMessageBox stand-in's.</summary>
-    Private Shared Function Is_Message_Box(Box As Form) As Boolean
-        Return {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name)
-    End Function
-
     ''' <summary>The text of Mono's message box (MessageBox.Show), Nothing for other forms.</summary>
     Private Shared Function Message_Of(Box As Form) As String
         If Box.GetType().Name <> "MessageBoxForm" Then Return Nothing

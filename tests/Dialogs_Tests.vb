@@ -31,7 +31,7 @@ Public Class Dialogs_Tests
     ''' <summary>Answers with Result the message boxes that the step inside its Using opens on the test's thread; another form fails the test.</summary>
     Private Shared Function Answer(Result As DialogResult) As Dialog_Answerer
         Return New Dialog_Answerer(Sub(Box)
-                                       If Not {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name) Then Throw New InvalidOperationException("not a message box of the step")
+                                       If Not Is_Message_Box(Box) Then Throw New InvalidOperationException("not a message box of the step")
                                        Box.DialogResult = Result
                                    End Sub)
     End Function

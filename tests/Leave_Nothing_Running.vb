@@ -5,8 +5,9 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Every test's guard (the test classes run in a different order each time, so what one test leaves
-''' meets another at random): a form the test opened and left open is closed after it and fails it;
-''' a test still held by a dialog after Limit_Seconds has its dialogs dismissed and fails, so no run hangs.
+''' meets another at random): the screens the test opened (Opened) are disposed and stopped after it; any
+''' other form the test left open is closed and fails it; a test still held by a dialog after
+''' Limit_Seconds has its dialogs dismissed and fails, so no run hangs.
 ''' </summary>
 <AttributeUsage(AttributeTargets.Assembly)>
 Public NotInheritable Class Leave_Nothing_Running
@@ -30,6 +31,7 @@ Public NotInheritable Class Leave_Nothing_Running
 
     Public Overrides Sub After(Method As MethodInfo)
         Watchdog.Dispose()
+        Dispose_Opened()
         ' A form closed by BeginInvoke in the test's last step closes on the next turns of the loop.
         Dim Watch As Stopwatch = Stopwatch.StartNew()
         While New_Forms().Length > 0 AndAlso Watch.ElapsedMilliseconds < 1000
@@ -74,20 +76,23 @@ Public NotInheritable Class Leave_Nothing_Running
 End Class
 
 ''' <summary>
-''' Answers the dialogs that one step of a test opens: only forms that open on the test's thread after it
-''' is made (none that were open before, none of a pool thread) are handed to Answer, each once or, with Every_Turn, at every
-''' turn of its 100 ms timer. An Answer that throws has its dialog dismissed, and a modal dialog still open
-''' after Limit_Seconds is dismissed, so the step returns; Dispose stops the timer and fails the test with
-''' what went wrong.
+''' Answers the dialogs that one step of a test opens: only forms that open on the test's thread after it is
+''' made (none that were open before, none of a pool thread) are handed to Answer, each once or, with
+''' Every_Turn, at every turn of its 100 ms timer until they close. Answer runs posted to the form, so that a
+''' box that it opens in turn (a closing question) is answered too. An Answer that throws has its dialog
+''' dismissed, and a modal dialog still open after Limit_Seconds is dismissed, so the step returns; Dispose
+''' stops the timer and fails the test with what went wrong.
 ''' </summary>
 Friend NotInheritable Class Dialog_Answerer
     Implements IDisposable
 
     Private ReadOnly Before_Forms As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
     Private ReadOnly Answered As New HashSet(Of Form)
+    Private ReadOnly Answering As New HashSet(Of Form)
     Private ReadOnly Clock As New Timer With {.Interval = 100}
     Private ReadOnly Watch As Stopwatch = Stopwatch.StartNew()
     Private Failure As String
+    Private Ended As Boolean
 
     Public Sub New(Answer As Action(Of Form), Optional Every_Turn As Boolean = False, Optional Limit_Seconds As Integer = 60)
         AddHandler Clock.Tick, Sub()
@@ -96,13 +101,17 @@ Friend NotInheritable Class Dialog_Answerer
                                        If Watch.Elapsed.TotalSeconds > Limit_Seconds AndAlso Box.Modal Then
                                            If Failure Is Nothing Then Failure = Box.GetType().Name & " '" & Box.Text & "' still open after " & Limit_Seconds & " s"
                                            Leave_Nothing_Running.Dismiss(Box)
-                                       ElseIf Answered.Add(Box) OrElse Every_Turn Then
-                                           Try
-                                               Answer(Box)
-                                           Catch ex As Exception
-                                               If Failure Is Nothing Then Failure = "answering " & Box.GetType().Name & ": " & ex.ToString()
-                                               Leave_Nothing_Running.Dismiss(Box)
-                                           End Try
+                                       ElseIf (Answered.Add(Box) OrElse Every_Turn) AndAlso Answering.Add(Box) Then
+                                           Box.BeginInvoke(New MethodInvoker(Sub()
+                                                                                 Try
+                                                                                     If Not Ended AndAlso Not Box.IsDisposed Then Answer(Box)
+                                                                                 Catch ex As Exception
+                                                                                     If Failure Is Nothing Then Failure = "answering " & Box.GetType().Name & ": " & ex.ToString()
+                                                                                     Leave_Nothing_Running.Dismiss(Box)
+                                                                                 Finally
+                                                                                     Answering.Remove(Box)
+                                                                                 End Try
+                                                                             End Sub))
                                        End If
                                    Next
                                End Sub
@@ -110,6 +119,7 @@ Friend NotInheritable Class Dialog_Answerer
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Ended = True
         Clock.Dispose()
         If Failure IsNot Nothing Then Assert.Fail(Failure)
     End Sub
@@ -125,6 +135,24 @@ Friend Module Screens
 
     ''' <summary>The flags the screens' worker loops run on.</summary>
     Private ReadOnly Loop_Flags As String() = {"App_Run_Signal", "IO_Box_Cycle_Output_Signal", "Time_Signal", "Store_Sqlite_Signal"}
+
+    Private ReadOnly Opened_Screens As New List(Of Form)
+
+    ''' <summary>A screen the test opens (or the program opens for it): stopped when it is disposed, and disposed after the test (the guard).</summary>
+    Friend Function Opened(Of Screen As Form)(Form As Screen) As Screen
+        AddHandler Form.Disposed, Sub() Stop_Screen(Form)
+        Opened_Screens.Add(Form)
+        Return Form
+    End Function
+
+    ''' <summary>Disposes, and so stops, the screens the test opened that it did not dispose itself.</summary>
+    Friend Sub Dispose_Opened()
+        Dim Screens() As Form = Opened_Screens.ToArray()
+        Opened_Screens.Clear()
+        For Each Form As Form In Screens.Where(Function(Open) Not Open.IsDisposed)
+            Form.Dispose()
+        Next
+    End Sub
 
     Friend Sub Stop_Screen(Screen As Object)
         Dim Workers As New List(Of BackgroundWorker)

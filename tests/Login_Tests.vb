@@ -20,35 +20,18 @@ Public Class Login_Tests
 
     Private ReadOnly Old_Folder As String = Environment.CurrentDirectory
     Private ReadOnly Work_Folder As String = Path.Combine(Path.GetTempPath(), "Login_Tests_" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly Opened_Windows As New List(Of Form)
 
     Public Sub New()
         Directory.CreateDirectory(Work_Folder)
         Environment.CurrentDirectory = Work_Folder
     End Sub
 
-    ''' <summary>
-    ''' A window the test opens: after the test, what it started (the Close_Timer a login starts, a card
-    ''' reader) is stopped and the window closed.
-    ''' </summary>
-    Private Function Opened(Of Window As Form)(Form As Window) As Window
-        Opened_Windows.Add(Form)
-        Return Form
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
-        Try
-            For Each Form As Form In Opened_Windows
-                Stop_Screen(Form)
-                Form.Dispose()
-            Next
-        Finally
-            Environment.CurrentDirectory = Old_Folder
-            ' SQLite names files with the code's backslashes as they are; rm takes such names as given.
-            Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
-                Remove.WaitForExit(60000)
-            End Using
-        End Try
+        Environment.CurrentDirectory = Old_Folder
+        ' SQLite names files with the code's backslashes as they are; rm takes such names as given.
+        Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
+            Remove.WaitForExit(60000)
+        End Using
     End Sub
 
     ''' <summary>A control the designer declared (Friend WithEvents): the form's own instance.</summary>
@@ -88,81 +71,87 @@ Public Class Login_Tests
 
     <Fact>
     Public Sub Login_Enter_Logs_In_A_User_Of_The_Users_Table()
-        Dim Form As Login = Opened(New Login("", 0))
-        Create_Users_Database(Form)
-        Log_In(Form, "Operator_A", "pw-A")
+        Using Form As Login = Opened(New Login("", 0))
+            Create_Users_Database(Form)
+            Log_In(Form, "Operator_A", "pw-A")
 
-        Assert.True(Form.Login_Signal)
-        Assert.Equal({"Operator_A", "pw-A", "Operator", "A CN", "C-77", "1,0,1", "0,1,0"},
-                     {Form.User_Name, Form.User_Password, Form.User_Role, Form.User_CN_Name, Form.User_Card_No, Form.User_Module_Enable, Form.User_Module_Display})
-        Assert.Equal(3, Form.User_Leavel)
+            Assert.True(Form.Login_Signal)
+            Assert.Equal({"Operator_A", "pw-A", "Operator", "A CN", "C-77", "1,0,1", "0,1,0"},
+                         {Form.User_Name, Form.User_Password, Form.User_Role, Form.User_CN_Name, Form.User_Card_No, Form.User_Module_Enable, Form.User_Module_Display})
+            Assert.Equal(3, Form.User_Leavel)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Login_Button_Hands_On_The_Users_Row_And_Ends_The_Window()
-        Dim Form As Login = Opened(New Login("", 0))
-        Create_Users_Database(Form)
-        Control_Of(Form, "Login_User_Name_ComboBoxEdit").Text = "Operator_A"
-        Control_Of(Form, "Login_User_Password_TextEdit").Text = "pw-A"
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control_Of(Form, "Login_In_SimpleButton"), {EventArgs.Empty})
+        Using Form As Login = Opened(New Login("", 0))
+            Create_Users_Database(Form)
+            Control_Of(Form, "Login_User_Name_ComboBoxEdit").Text = "Operator_A"
+            Control_Of(Form, "Login_User_Password_TextEdit").Text = "pw-A"
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control_Of(Form, "Login_In_SimpleButton"), {EventArgs.Empty})
 
-        Assert.True(Form.Login_Signal)
-        Assert.Equal({"Operator_A", "Operator", "C-77", "1,0,1", "0,1,0"}, {Form.User_Name, Form.User_Role, Form.User_Card_No, Form.User_Module_Enable, Form.User_Module_Display})
-        Assert.True(CType(Form.GetType().GetProperty("Close_Timer", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(Form), Timers.Timer).Enabled)
+            Assert.True(Form.Login_Signal)
+            Assert.Equal({"Operator_A", "Operator", "C-77", "1,0,1", "0,1,0"}, {Form.User_Name, Form.User_Role, Form.User_Card_No, Form.User_Module_Enable, Form.User_Module_Display})
+            Assert.True(CType(Form.GetType().GetProperty("Close_Timer", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(Form), Timers.Timer).Enabled)
+        End Using
     End Sub
 
     <Theory>
     <InlineData("wrong")>
     <InlineData("")>
     Public Sub Login_Enter_Refuses_A_Wrong_Or_Empty_Password(Password As String)
-        Dim Form As Login = Opened(New Login("", 0))
-        Create_Users_Database(Form)
-        Log_In(Form, "Operator_A", Password)
+        Using Form As Login = Opened(New Login("", 0))
+            Create_Users_Database(Form)
+            Log_In(Form, "Operator_A", Password)
 
-        Assert.False(Form.Login_Signal)
-        Assert.Equal("", Form.User_Name)
-        Assert.Equal(0, Form.User_Leavel)
-        Assert.Equal(Color.Red, CType(Control_Of(Form, "Login_User_Password_TextEdit"), DevExpress.XtraEditors.ButtonEdit).Properties.Appearance.BackColor)
+            Assert.False(Form.Login_Signal)
+            Assert.Equal("", Form.User_Name)
+            Assert.Equal(0, Form.User_Leavel)
+            Assert.Equal(Color.Red, CType(Control_Of(Form, "Login_User_Password_TextEdit"), DevExpress.XtraEditors.ButtonEdit).Properties.Appearance.BackColor)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Login_Name_Box_Shows_Its_Prompt_And_Checks_The_Name_On_Enter()
-        Dim Form As Login = Opened(New Login("", 0))
-        Create_Users_Database(Form)
-        Dim Name_Box As Control = Control_Of(Form, "Login_User_Name_ComboBoxEdit")
-        ' Leaving the empty box puts its prompt in; entering it takes the prompt out.
-        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Name_Box, {EventArgs.Empty})
-        Assert.Equal("Lan User Name", Name_Box.Text)
-        GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Name_Box, {EventArgs.Empty})
-        Assert.Equal("", Name_Box.Text)
-        ' Enter typed in the name box checks the name and password.
-        Name_Box.Text = "Operator_A"
-        Control_Of(Form, "Login_User_Password_TextEdit").Text = "wrong"
-        Form.ActiveControl = Name_Box
-        Press_Enter(Name_Box)
-        Assert.False(Form.Login_Signal)
-        Assert.Equal("", Form.User_Name)
+        Using Form As Login = Opened(New Login("", 0))
+            Create_Users_Database(Form)
+            Dim Name_Box As Control = Control_Of(Form, "Login_User_Name_ComboBoxEdit")
+            ' Leaving the empty box puts its prompt in; entering it takes the prompt out.
+            GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Name_Box, {EventArgs.Empty})
+            Assert.Equal("Lan User Name", Name_Box.Text)
+            GetType(Control).GetMethod("OnEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Name_Box, {EventArgs.Empty})
+            Assert.Equal("", Name_Box.Text)
+            ' Enter typed in the name box checks the name and password.
+            Name_Box.Text = "Operator_A"
+            Control_Of(Form, "Login_User_Password_TextEdit").Text = "wrong"
+            Form.ActiveControl = Name_Box
+            Press_Enter(Name_Box)
+            Assert.False(Form.Login_Signal)
+            Assert.Equal("", Form.User_Name)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Login_Enter_Takes_The_Built_In_Administrator_Without_A_Users_Table()
-        Dim Form As Login = Opened(New Login("", 0))
-        Log_In(Form, "Administrator", "1234")
+        Using Form As Login = Opened(New Login("", 0))
+            Log_In(Form, "Administrator", "1234")
 
-        Assert.True(Form.Login_Signal)
-        Assert.Equal(9, Form.User_Leavel)
+            Assert.True(Form.Login_Signal)
+            Assert.Equal(9, Form.User_Leavel)
+        End Using
     End Sub
 
     <Fact>
     Public Sub Task_Login_OK_Grants_The_Admin_Account()
-        Dim Form As Task_Login = Opened(New Task_Login(Nothing, New DataTable, "", New DataTable, -1, Nothing))
-        Control_Of(Form, "User_ID_TextEdit").Text = "admin"
-        Control_Of(Form, "User_Pwd_TextEdit").Text = "admin"
-        ' The button's Click path (PerformClick needs a shown window).
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control_Of(Form, "OK_SimpleButton"), {EventArgs.Empty})
+        Using Form As Task_Login = Opened(New Task_Login(Nothing, New DataTable, "", New DataTable, -1, Nothing))
+            Control_Of(Form, "User_ID_TextEdit").Text = "admin"
+            Control_Of(Form, "User_Pwd_TextEdit").Text = "admin"
+            ' The button's Click path (PerformClick needs a shown window).
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Control_Of(Form, "OK_SimpleButton"), {EventArgs.Empty})
 
-        Assert.True(Form.Login_Signal)
-        Assert.Equal({"admin", "admin", "Module_Setup"}, {Form.User_Name, Form.User_Password, Form.User_Module_Enable})
+            Assert.True(Form.Login_Signal)
+            Assert.Equal({"admin", "admin", "Module_Setup"}, {Form.User_Name, Form.User_Password, Form.User_Module_Enable})
+        End Using
     End Sub
 
     <Fact>
@@ -175,13 +164,14 @@ Public Class Login_Tests
         Dim Signed_In As New DataTable
         Signed_In.Columns.Add("User_Name", GetType(String))
 
-        Dim Form As User_Seletion = Opened(New User_Seletion(Nothing, Users, "", New DataTable, Signed_In))
-        Dim Form_Handle As IntPtr = Form.Handle
-        ' The card reader's CodeChanged event, code 10 with the card number, as Change_Login_Load joins it.
-        GetType(User_Seletion).GetMethod("Card_Reader_CodeChangeCatched", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, {10, "C-88"})
+        Using Form As User_Seletion = Opened(New User_Seletion(Nothing, Users, "", New DataTable, Signed_In))
+            Dim Form_Handle As IntPtr = Form.Handle
+            ' The card reader's CodeChanged event, code 10 with the card number, as Change_Login_Load joins it.
+            GetType(User_Seletion).GetMethod("Card_Reader_CodeChangeCatched", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, {10, "C-88"})
 
-        Assert.Equal(1, Form.Login_Status)
-        Assert.Equal({"Operator_B", "2", "1,1"}, {Form.User_Name, Form.User_Level, Form.User_Module_Enable})
+            Assert.Equal(1, Form.Login_Status)
+            Assert.Equal({"Operator_B", "2", "1,1"}, {Form.User_Name, Form.User_Level, Form.User_Module_Enable})
+        End Using
     End Sub
 
     ''' <summary>

@@ -12,18 +12,13 @@ Public Class Main_Settings_Tests
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
     Private ReadOnly Settings_Folder As String = Path.Combine(Path.GetTempPath(), "Main_Settings_Tests_" & Guid.NewGuid().ToString("N")) & "/"
-    Private ReadOnly Opened_Screens As New List(Of Form)
 
     Public Sub New()
         Directory.CreateDirectory(Settings_Folder)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_Folder & "Settings.db")
     End Sub
 
-    ''' <summary>The windows the test opened are stopped (their delay timers and workers), then its folder is removed.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Form As Form In Opened_Screens
-            Stop_Screen(Form)
-        Next
         Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Settings_Folder & """") With {.UseShellExecute = False})
             Remove.WaitForExit()
         End Using
@@ -42,8 +37,7 @@ Public Class Main_Settings_Tests
 
     ''' <summary>The window as the runtime screen opens it, reading the test's settings folder, shown (Load ran).</summary>
     Private Function Open_Settings() As TELVIRIX.Main_Settings
-        Dim Form As New TELVIRIX.Main_Settings("administrator", "Administrator", 2)
-        Opened_Screens.Add(Form)
+        Dim Form As TELVIRIX.Main_Settings = Opened(New TELVIRIX.Main_Settings("administrator", "Administrator", 2))
         GetType(TELVIRIX.Main_Settings).GetField("Settings_Path", Flags).SetValue(Form, Settings_Folder)
         Call_Member(Form, "Initial_DataTable")
         Form.Show()
@@ -205,7 +199,7 @@ Public Class Main_Settings_Tests
     ''' <summary>Answers the message boxes that one step of the window shows with Yes.</summary>
     Private Shared Function Answer_Yes() As Dialog_Answerer
         Return New Dialog_Answerer(Sub(Box)
-                                       If Box.Modal AndAlso {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name) Then Box.DialogResult = DialogResult.Yes
+                                       If Box.Modal AndAlso Is_Message_Box(Box) Then Box.DialogResult = DialogResult.Yes
                                    End Sub, Every_Turn:=True)
     End Function
 
@@ -298,18 +292,15 @@ Public Class Main_Settings_Tests
             Tree.FocusedNode = Tree.Nodes(0)
             Dim Abort = CType(Member(Form, "Job_External_Abort_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit)
             Abort.SelectedIndex = 4
-            ' The dialog's time page gets 30 s and is closed (after the tick); its confirm box is answered OK.
+            ' The dialog's time page gets 30 s and is closed; its confirm box is answered OK.
             Dim Closed As New HashSet(Of Form)
             Using New Dialog_Answerer(Sub(Open)
                                           If TypeOf Open Is TELVIRIX.Job_External_Abort_Settings Then
-                                              If Closed.Add(Open) Then Open.BeginInvoke(Sub()
-                                                                                            Try
-                                                                                                CType(Member(Open, "Time_Abort_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 30
-                                                                                            Finally
-                                                                                                Open.Close()
-                                                                                            End Try
-                                                                                        End Sub)
-                                          ElseIf Open.Modal AndAlso {"MessageBoxForm", "Message_Box_Form"}.Contains(Open.GetType().Name) Then
+                                              If Closed.Add(Open) Then
+                                                  CType(Member(Open, "Time_Abort_SpinEdit"), DevExpress.XtraEditors.SpinEdit).Value = 30
+                                                  Open.Close()
+                                              End If
+                                          ElseIf Open.Modal AndAlso Is_Message_Box(Open) Then
                                               Open.DialogResult = DialogResult.OK
                                           End If
                                       End Sub, Every_Turn:=True)

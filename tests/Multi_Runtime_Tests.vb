@@ -53,7 +53,7 @@ Public Class Multi_Runtime_Tests
         Return False
     End Function
 
-    Private Function Open_Runtime() As TELVIRIX.Multi_Runtime
+    Private Shared Function Open_Runtime() As TELVIRIX.Multi_Runtime
         Return Opened(New TELVIRIX.Multi_Runtime("administrator", "Administrator", "", 9, "1234", "", "", ""))
     End Function
 

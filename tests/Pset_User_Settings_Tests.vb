@@ -38,30 +38,20 @@ Public Class Pset_User_Settings_Tests
         Return C.Text & "|" & String.Join("|", Fields) & "|" & String.Join("|", C.Controls.Cast(Of Control).Select(Function(Child) All_Text(Child)))
     End Function
 
-    ''' <summary>What went wrong answering a dialog of the program; it fails the test.</summary>
-    Private Answer_Failure As Exception
-
     ''' <summary>
     ''' Answers the dialogs that one step shows modally (Dialog_Answerer): Act runs once on each dialog of the program
-    ''' (to set its controls and close it; posted, so the boxes its closing shows are answered too; it takes its dialog
-    ''' by its type), and each other box is answered with Answer and its text kept. A dialog of the program that Act
-    ''' does not take, or that Act fails on, is dismissed and fails the test.
+    ''' (to set its controls and close it; it takes its dialog by its type), and each other box is answered with Answer
+    ''' and its text kept. A dialog of the program that Act does not take, or that Act fails on, fails the test.
     ''' </summary>
-    Private Function Answer_Dialogs(Texts As List(Of String), Optional Act As Action(Of Form) = Nothing, Optional Answer As DialogResult = DialogResult.OK) As Dialog_Answerer
+    Private Shared Function Answer_Dialogs(Texts As List(Of String), Optional Act As Action(Of Form) = Nothing, Optional Answer As DialogResult = DialogResult.OK) As Dialog_Answerer
         Dim Done As New HashSet(Of Form)
         Return New Dialog_Answerer(Sub(Box)
                                        If Not Box.Modal Then Return
                                        Dim First As Boolean = Done.Add(Box)
                                        If Box.GetType().Assembly Is GetType(Main_Pset_Settings).Assembly Then
-                                           If First Then Box.BeginInvoke(Sub()
-                                                                            Try
-                                                                                If Act Is Nothing Then Throw New InvalidOperationException("no answer for " & Box.GetType().Name)
-                                                                                Act(Box)
-                                                                            Catch ex As Exception
-                                                                                If Answer_Failure Is Nothing Then Answer_Failure = ex
-                                                                                Leave_Nothing_Running.Dismiss(Box)
-                                                                            End Try
-                                                                        End Sub)
+                                           If Not First Then Return
+                                           If Act Is Nothing Then Throw New InvalidOperationException("no answer for " & Box.GetType().Name)
+                                           Act(Box)
                                        Else
                                            If First Then Texts.Add(All_Text(Box))
                                            Box.DialogResult = Answer
@@ -108,15 +98,7 @@ Public Class Pset_User_Settings_Tests
         Return S
     End Function
 
-    Private ReadOnly Opened_Screens As New List(Of Form)
-
-    ''' <summary>A window the test opens (or the program opens for it): its timers and workers are stopped after the test.</summary>
-    Private Function Opened(Of Screen As Form)(Form As Screen) As Screen
-        Opened_Screens.Add(Form)
-        Return Form
-    End Function
-
-    Private Function Open_Pset(Pset_Type As Integer, Properties As String, Optional Table As DataTable = Nothing) As Main_Pset_Settings
+    Private Shared Function Open_Pset(Pset_Type As Integer, Properties As String, Optional Table As DataTable = Nothing) As Main_Pset_Settings
         Dim Simple As New DataTable
         Simple.Columns.Add("Name", GetType(String))
         Simple.Columns.Add("Value", GetType(String))
@@ -273,7 +255,7 @@ Public Class Pset_User_Settings_Tests
         End Using
     End Sub
 
-    Private Function Open_User() As Main_User_Settings
+    Private Shared Function Open_User() As Main_User_Settings
         Dim Users As New DataTable
         For Each Name As String In {"User_ID", "User_Name", "User_Password", "User_Card_No", "User_Role", "User_Level", "User_CN_Name", "User_Module_Enable", "User_Module_Display"}
             Users.Columns.Add(Name, If(Name = "User_ID" OrElse Name = "User_Level", GetType(Short), GetType(String)))
@@ -340,13 +322,8 @@ Public Class Pset_User_Settings_Tests
 #Region "Through the settings window and the login window"
     Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "Pset_User_Tests_" & Guid.NewGuid().ToString("N"))
 
-    ''' <summary>The windows the test opened are stopped and its folder is removed; a dialog it failed to answer fails it.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Form As Form In Opened_Screens
-            Stop_Screen(Form)
-        Next
         If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
-        If Answer_Failure IsNot Nothing Then Throw New Xunit.Sdk.XunitException("answering a dialog: " & Answer_Failure.ToString())
     End Sub
 
     ''' <summary>Main_Settings as the runtime opens it, on a copy of the template Settings.db.</summary>

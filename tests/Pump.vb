@@ -27,4 +27,9 @@ Friend Module Pump
                                    End Sub)
     End Function
 
+    ''' <summary>Whether Box is a message box: Mono's (MessageBox.Show) or the XtraMessageBox stand-in's.</summary>
+    Friend Function Is_Message_Box(Box As Form) As Boolean
+        Return {"MessageBoxForm", "Message_Box_Form"}.Contains(Box.GetType().Name)
+    End Function
+
 End Module

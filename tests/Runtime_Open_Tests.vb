@@ -29,7 +29,7 @@ Public Class Runtime_Open_Tests
     End Sub
 
     ''' <summary>The runtime as Program.Main creates it with the login of a user row.</summary>
-    Private Function Open_Runtime() As TELVIRIX.Standard_Runtime
+    Private Shared Function Open_Runtime() As TELVIRIX.Standard_Runtime
         Return Opened(New TELVIRIX.Standard_Runtime("boss", "Administrator", "", 9, "pw1", "", "1,1,1,1,1,1,1,1,1,1,1,1,1,1,1,1", "1,1,1,1,1,1", ""))
     End Function
 

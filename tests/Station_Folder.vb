@@ -4,7 +4,7 @@ Imports System.Reflection
 ''' <summary>
 ''' A station folder of the test's own: Program's Friend folders (Settings, Data, Pic, Log, as the start
 ''' sets them from Data.ini) point into it, with the template Settings.db and result databases copied in;
-''' the folder is removed after the test, when the screens the test opened (Opened) are stopped.
+''' the folder is removed after the test.
 ''' </summary>
 Public MustInherit Class Station_Folder
     Implements IDisposable
@@ -12,7 +12,6 @@ Public MustInherit Class Station_Folder
     Protected Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
     Protected ReadOnly Work_Folder As String
     Protected ReadOnly Settings_DB As String
-    Private ReadOnly Opened_Screens As New List(Of Form)
 
     ''' <param name="Beside_Exe">Databases the runtime otherwise copies from beside the exe (folder\file), copied into Data.</param>
     Protected Sub New(Name As String, ParamArray Beside_Exe() As String)
@@ -33,17 +32,7 @@ Public MustInherit Class Station_Folder
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Template", "Settings.db"), Settings_DB)
     End Sub
 
-    ''' <summary>A screen the test opens: its timers, workers and devices are stopped when it is disposed, or after the test.</summary>
-    Protected Function Opened(Of Screen As Form)(Form As Screen) As Screen
-        AddHandler Form.Disposed, Sub() Stop_Screen(Form)
-        Opened_Screens.Add(Form)
-        Return Form
-    End Function
-
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Form As Form In Opened_Screens.Where(Function(Open) Not Open.IsDisposed)
-            Stop_Screen(Form)
-        Next
         Using Remove As Process = Process.Start(New ProcessStartInfo("rm", "-rf """ & Work_Folder & """") With {.UseShellExecute = False})
             Remove.WaitForExit()
         End Using
