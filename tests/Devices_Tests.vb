@@ -100,6 +100,19 @@ Public Class Devices_Tests
         Loop
     End Sub
 
+    ''' <summary>
+    ''' Removes a scanner's log folder once the scanner logged its close, which its stop worker writes after
+    ''' it raised code 3 (a folder removed before that line was being written: "Directory not empty").
+    ''' </summary>
+    Private Shared Sub Remove_Scanner_Log(ByVal Folder As String)
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        Do Until Watch.ElapsedMilliseconds > Ceiling_ms OrElse Directory.Exists(Folder) AndAlso
+                 Directory.GetFiles(Folder, "*.log").Any(Function(Log_File) File.ReadAllText(Log_File).Contains("檢查條碼機狀態關閉"))
+            Thread.Sleep(20)
+        Loop
+        If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+    End Sub
+
     ''' <summary>Waits until an IO box's stop thread (Stop_Work returns before it) has shut the box's socket.</summary>
     Private Shared Sub Wait_Socket_Shut(ByVal Box As Object)
         If Box Is Nothing Then Return ' a feeder that never made its box
@@ -221,7 +234,7 @@ Public Class Devices_Tests
                         Assert.Contains("CODE0001", Logged)
                     End Using
                 Finally
-                    If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+                    Remove_Scanner_Log(Folder)
                 End Try
             End Sub)
     End Sub
@@ -344,7 +357,7 @@ Public Class Devices_Tests
                         Stop_Device = Sub()
                                           Scanner.Stop_Work()
                                           Assert.True(Log.Wait_For(Function(c, v) c = 3, Ceiling_ms), "not stopped: " & Log.ToString())
-                                          If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+                                          Remove_Scanner_Log(Folder)
                                       End Sub
                     Case "Position_Module"
                         Dim Module_ As New Position_Module(1, "127.0.0.1," & Port, 1, 0, 0, "")
