@@ -338,7 +338,7 @@ Public Class Device_Settings_Tests
     <Fact>
     Public Sub Deleting_A_Tool_Points_Its_Psets_And_Hotspots_At_No_Tool()
         With_Settings(Sub(Form, Folder)
-                          Handle(Form, "Delete_Hardware_BarButtonItem_ItemClick", Sub(Box) If Box.GetType().Name = "Message_Box_Form" Then Box.DialogResult = DialogResult.Yes, Save:=True)
+                          Handle(Form, "Delete_Hardware_BarButtonItem_ItemClick", Sub(Box) If Is_Message_Box(Box) Then Box.DialogResult = DialogResult.Yes, Save:=True)
                           Assert.Empty(Query(Folder, "SELECT * FROM Device"))
                           Assert.Empty(Query(Folder, "SELECT * FROM Tool"))
                           Assert.Equal({"Modbus_PLC_and_PC|Modbus_PLC_and_PC"}, Query(Folder, "SELECT Handling_Device, Hotspot_Tool_Name FROM Pset, Hotspot"))
