@@ -6,8 +6,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Every test's guard (the test classes run in a different order each time, so what one test leaves
 ''' meets another at random): the screens the test opened (Opened) are disposed and stopped after it; any
-''' other form the test left open is closed and fails it; a test still held by a dialog after
-''' Limit_Seconds has its dialogs dismissed and fails, so no run hangs.
+''' other form the test left open is closed and fails it, and their garbage is finalized then; a test still
+''' held by a dialog after Limit_Seconds has its dialogs dismissed and fails, so no run hangs.
 ''' </summary>
 <AttributeUsage(AttributeTargets.Assembly)>
 Public NotInheritable Class Leave_Nothing_Running
@@ -43,6 +43,9 @@ Public NotInheritable Class Leave_Nothing_Running
         For Each Open As Form In Left ' disposed, not closed: a closing question would wait for an answer
             If Open.InvokeRequired Then Open.BeginInvoke(New MethodInvoker(AddressOf Open.Dispose)) Else Open.Dispose()
         Next
+        ' The finalizer frees the GDI+ objects (fonts) of the forms the test made now, while no test makes or draws forms.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If Timed_Out Then Throw New Xunit.Sdk.XunitException("the test was still running after " & Limit_Seconds & " s; dismissed: " & Names)
         If Left.Length > 0 Then Throw New Xunit.Sdk.XunitException("the test left open: " & Names)
     End Sub

@@ -46,6 +46,9 @@ Public Class Runtime_Open_Tests
     <Fact>
     Public Sub Runtime_Opens_With_The_Settings_Rows_It_Read()
         Execute(Trial_Rows)
+        ' Beside the exe is the test host's folder in the SDK, which every test run on this machine shares: a
+        ' run ended between the screen saver test's write and its delete leaves its file there.
+        File.Delete(Path.Combine(Application.StartupPath, "Parameters.ini"))
         Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
             ' The header shows the station row and the user; the screen saver takes Parameters.ini's default.
             Assert.Equal("Station", CType(Member(Form, "LabelControl8"), Control).Text)
