@@ -6,8 +6,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Every test's guard (the test classes run in a different order each time, so what one test leaves
 ''' meets another at random): the screens the test opened (Opened) are disposed and stopped after it; any
-''' other form the test left open is closed and fails it, and their garbage is finalized then; a test still
-''' held by a dialog after Limit_Seconds has its dialogs dismissed and fails, so no run hangs.
+''' other form the test left open is closed and fails it; then the garbage of the test's forms is finalized; a
+''' test still held by a dialog after Limit_Seconds has its dialogs dismissed and fails, so no run hangs.
 ''' </summary>
 <AttributeUsage(AttributeTargets.Assembly)>
 Public NotInheritable Class Leave_Nothing_Running
