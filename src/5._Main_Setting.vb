@@ -51,7 +51,7 @@ Partial Public Class Main_Settings
 
                 Dim Pset_All_Item As New DevExpress.XtraEditors.Controls.CheckedListBoxItem("ALL", "ALL", 0)
                 Pset_All_Item.Tag = 0
-                Pset_List_Select_CheckedListBoxControl.Items.Add(Pset_All_Item)
+                CheckedListBoxControl1.Items.Add(Pset_All_Item)
 
                 Dim Audio_Filter_Start As Integer = 0
                 Dim Audio_Filter_End As Integer = Settings_Pset_DataTable.Rows.Count - 1
@@ -61,7 +61,7 @@ Partial Public Class Main_Settings
                     Dim Audio_Filter_str As String = Settings_Pset_DataTable.Rows(Audio_Filter).Item("PSET_Name").ToString()
                     Dim Audio_Filter_Name As String = Settings_Pset_DataTable.Rows(Audio_Filter).Item("PSET_No").ToString()
 
-                    Dim CheckedListBoxItem As DevExpress.XtraEditors.Controls.CheckedListBoxItem = New DevExpress.XtraEditors.Controls.CheckedListBoxItem(Audio_Filter_Name, Audio_Filter_str + "(" + Audio_Filter_Name, Audio_Filter_str)
+                    Dim CheckedListBoxItem As DevExpress.XtraEditors.Controls.CheckedListBoxItem = New DevExpress.XtraEditors.Controls.CheckedListBoxItem(Audio_Filter_Name, Audio_Filter_str + "(" + Audio_Filter_Name + ")", Audio_Filter_str)
                     CheckedListBoxItem.Tag = Audio_Filter_str
 
                     CheckedListBoxControl1.Items.Add(CheckedListBoxItem)
