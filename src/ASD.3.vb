@@ -216,6 +216,8 @@ Partial Public Class ASD
                     End Try
 
                 Catch ex As Exception
+                    e.Result = 2
+                    logger.Error("ASD 485 setting Error!  error text = " & ex.Message)
                 End Try
 
             Case 4
