@@ -66,6 +66,9 @@ Partial Public Class ASD
                 Else
                     logger.Info("Device " & Device_Type.ToString & " " & Properties & " 斷線！重連中...")
                 End If
+                If Not Close_Signal Then
+                    ReconnectTimer.Enabled = True
+                End If
         End Select
     End Sub
 
