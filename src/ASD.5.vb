@@ -104,7 +104,7 @@ Partial Public Class ASD
                                             End Select
 
                                             If comm_class = CommClass.PLC Then
-                                                Dim re = ASD_PLC.Write(inter, 1)
+                                                Dim re = ASD_PLC.Write("M" & inter.ToString, True)
                                                 logger.Info("Switch " & slave_cell.ToString() & " Plan_Control :" & inter.ToString() & " Data" & " 1" & " " & re.Message)
                                                 If Not re.IsSuccess Then
                                                     e.Result = 2 : Exit Sub
@@ -115,7 +115,7 @@ Partial Public Class ASD
                                                 ' written and the step continues without an error
                                                 ' result.
                                                 If Read_Ethernet_Input(ASD_Ethernet, slave_cell, 1) Then
-                                                    If Not ASD_PLC.Write(inter + 1, True).IsSuccess Then
+                                                    If Not ASD_PLC.Write("M" & (inter + 1).ToString, True).IsSuccess Then
                                                         e.Result = 2 : Exit Sub
                                                     End If
                                                 End If
@@ -170,7 +170,7 @@ Partial Public Class ASD
                                                 '判断内圈位置
                                                 Do
                                                     Thread.Sleep(1000)
-                                                    Dim re_data = ASD_PLC.ReadCoil(inter_Status, 4)
+                                                    Dim re_data = CoilString(ASD_PLC.ReadCoil(inter_Status, 4))
                                                     logger.Info(slave_cell.ToString & " Switch " & inter_Status.ToString & " " & ASD_PLC.ReadCoil(inter_Status, 4).Message)
                                                     If "0101".Equals(re_data) OrElse "0100".Equals(re_data) OrElse "1001".Equals(re_data) OrElse
                                                "0110".Equals(re_data) OrElse "1010".Equals(re_data) Then
@@ -207,7 +207,7 @@ Partial Public Class ASD
                                                 '判断外圈位置
                                                 Do
                                                     Thread.Sleep(1000)
-                                                    Dim re_data_third = ASD_PLC.ReadCoil(outer_status, 4)
+                                                    Dim re_data_third = CoilString(ASD_PLC.ReadCoil(outer_status, 4))
                                                     logger.Info(slave_cell.ToString & " Switch " & outer_status.ToString & "  " & ASD_PLC.ReadCoil(outer_status, 4).Message)
                                                     If "0001".Equals(re_data_third) OrElse "0101".Equals(re_data_third) OrElse "0100".Equals(re_data_third) OrElse "1001".Equals(re_data_third) OrElse
                                                "0110".Equals(re_data_third) OrElse "1010".Equals(re_data_third) Then
@@ -229,7 +229,7 @@ Partial Public Class ASD
                                             ' Center ends the step here. It skips the reset stage
                                             ' and the 500 ms pause below.
                                             If pos = Bolt_PositionType.Center Then
-                                                Exit Sub
+                                                e.Result = 1 : Exit Sub
                                             Else
                                                 If comm_class = CommClass.PLC Then
                                                     ' These Modbus RTU coil reads go only to Debug
@@ -273,6 +273,7 @@ Partial Public Class ASD
                                             Dim ading1 = "M" & ((slave_cell - 1) * 10 + 23).ToString
                                             Dim ading2 = "M" & ((slave_cell - 1) * 10 + 24).ToString
                                             Dim reading = ASD_PLC.ReadCoil(ading1, 2)
+                                            If Not reading.IsSuccess Then Continue Do
                                             Dim ab As Boolean() = reading.Content
                                             If ab(0) = False AndAlso ab(1) = False Then
                                                 Dim reading2 = ASD_PLC.ReadUInt16(ading2)
@@ -309,7 +310,7 @@ Partial Public Class ASD
                                             ' of the cell still reads true. Otherwise the bit is
                                             ' left as it is.
                                             If on_temp = False AndAlso Read_Ethernet_Input(ASD_Ethernet, slave_cell, 1) = True Then
-                                                Dim re_status = ASD_PLC.Write(slave_cell - 1, False)
+                                                Dim re_status = ASD_PLC.Write(comm_check_done, False)
                                                 logger.Info(slave_cell.ToString & " write MEL_Meg Status : " & comm_check_done & "  False  " & re_status.IsSuccess)
                                             End If
                                     End Select
@@ -334,5 +335,10 @@ Partial Public Class ASD
             ErrorHandling(logger, GetExceptionMessages(ex)) : Exit Sub
         End Try
     End Sub
+
+    Private Shared Function CoilString(result As OperateResult(Of Boolean())) As String
+        If result Is Nothing OrElse Not result.IsSuccess OrElse result.Content Is Nothing Then Return ""
+        Return String.Concat(Array.ConvertAll(result.Content, Function(b) If(b, "1", "0")))
+    End Function
 
 End Class
