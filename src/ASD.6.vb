@@ -12,11 +12,13 @@ Partial Public Class ASD
 #End Region
 
 #Region "Define Local Variables"
+    Private ReadOnly Timeout_Lock As New Object
 #End Region
 
     Private Sub Send_Bolt_BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Send_Bolt_BackgroundWorker.RunWorkerCompleted
         ' Stop the timeout first so that code 13 does not replace the result of a send that has
         ' already finished.
+        SyncLock Timeout_Lock
         Timeout_Timer.Enabled = False
         ' A result of 0 leaves code unchanged; 1 and 2 become 11 and 12.
         Select Case CInt(e.Result)
@@ -27,12 +29,15 @@ Partial Public Class ASD
             Case 2
                 code = 12
         End Select
+        End SyncLock
     End Sub
 
     Private Sub Timeout_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles Timeout_Timer.Elapsed
         ' Disable the timer so the timeout is reported once.
-        Timeout_Timer.Enabled = False
-        code = 13
+        SyncLock Timeout_Lock
+            Timeout_Timer.Enabled = False
+            If Send_Bolt_BackgroundWorker.IsBusy Then code = 13
+        End SyncLock
     End Sub
 
 #Region "Define Methods"
@@ -119,7 +124,7 @@ Partial Public Class ASD
                                 Bolt_Data(3) = Read_Data(3)
 
                                 Dim Time_ As DateTime = Date.Now
-                                Dim Time_String As String = Time_.ToString("yyyy-MM-dd:HH.mm.ss") & ":fff"
+                                Dim Time_String As String = Time_.ToString("yyyy-MM-dd:HH.mm.ss:fff")
                                 ' Bolt_Data is filled before the database write, so it keeps the
                                 ' new values even if that write throws.
                                 Update_Bolt_Data_To_Database(Time_String, Me.Device_Name, Channel_ID, Read_Data(0), Read_Data(1), Read_Data(2), Read_Data(3))
@@ -167,7 +172,7 @@ Partial Public Class ASD
                                 Bolt_Data(3) = Read_Data(3)
 
                                 Dim Time_ As DateTime = Date.Now
-                                Dim Time_String As String = Time_.ToString("yyyy-MM-dd:HH.mm.ss") & ":fff"
+                                Dim Time_String As String = Time_.ToString("yyyy-MM-dd:HH.mm.ss:fff")
                                 Update_Bolt_Data_To_Database(Time_String, Me.Device_Name, Channel_ID, Read_Data(0), Read_Data(1), Read_Data(2), Read_Data(3))
                             Else
                                 For i = 0 To Bolt_Data.Length - 1
