@@ -39,11 +39,12 @@ Partial Public Class ASD_Statistics
         Try
             SQL_Connection.Open()
         Catch ex As Exception
-
+            SQL_Connection.Dispose()
+            Throw
         End Try
 
-        ' Open errors are swallowed, so this state check decides whether to query. On failure an
-        ' empty table with no columns is returned.
+        ' Open errors are passed on to the caller; this state check still decides whether to query.
+        ' If the connection is not open, an empty table with no columns is returned.
         conn_was_open_before_SQL_comm = (SQL_Connection.State = ConnectionState.Open)
 
         If conn_was_open_before_SQL_comm Then
@@ -54,7 +55,15 @@ Partial Public Class ASD_Statistics
             sqlDataAdapter = New SQLiteDataAdapter()
 
             sqlDataAdapter.SelectCommand = New SQLiteCommand(SQL_comm, SQL_Connection)
-            sqlDataAdapter.Fill(DataSet)
+            Try
+                sqlDataAdapter.Fill(DataSet)
+            Catch
+                sqlDataAdapter.SelectCommand.Dispose()
+                sqlDataAdapter.Dispose()
+                DataSet.Dispose()
+                SQL_Connection.Dispose()
+                Throw
+            End Try
 
             DataTable = DataSet.Tables(0)
 
@@ -180,6 +189,9 @@ Partial Public Class ASD_Statistics
 
     Private Sub Search_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Search_BackgroundWorker.RunWorkerCompleted
         Control_Update(True)
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+        End If
     End Sub
 
     Private Sub DataTable_Display(sender As Object, e As EventArgs)
