@@ -164,6 +164,7 @@ Public Class ASD_Test
                 ' SelectedIndex -1 sends 0. Bolt size is a whole number from 1 to 9999.
                 ASD.Send_To_ASD(ASD_Channel_ComboBoxEdit.SelectedIndex + 1, System.Convert.ToInt32(Bolt_Size_SpinEdit.Value), 0)       '发给选定通道1s一次脉冲
             Catch ex As Exception
+                ASD_Start_Error(Me, EventArgs.Empty)
             End Try
         End If
     End Sub
