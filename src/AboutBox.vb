@@ -24,8 +24,8 @@ Partial Public NotInheritable Class AboutBox
 
         Dim sPath As String = Application.StartupPath
         Dim str As String = INI.GetStrFromINI("Version", "cat", "", sPath & "\version.ini")
-        If str.ToLower <> "" Then
-            Exit Sub
+        If str = "" Then
+            str = My.Application.Info.CompanyName
         End If
         ' Initialize all of the text displayed on the About Box.
         Me.LogoPictureBox.Image = My.Resources.BMS_Logo
