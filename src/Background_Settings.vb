@@ -15,7 +15,7 @@ Public Class Background_Settings
         InitializeComponent()
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
-        Me.Screen_Background_Image = Screen_Background_Image.Clone
+        Me.Screen_Background_Image = Screen_Background_Image
 
         Me.Pset_ID = Pset_ID
         Pic_Path = INI.GetStrFromINI("Screen", "Background_Picture", "Screen.ini", Application.StartupPath + "\Config\")
