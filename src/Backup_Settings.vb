@@ -97,6 +97,8 @@ Public Class Backup_Settings
             sadpt.SelectCommand = New System.Data.SQLite.SQLiteCommand(sql, cnx_sqlite)
             sadpt.SelectCommand.Parameters.AddWithValue("@Name", Name)
             sadpt.Fill(ds)
+            sadpt.SelectCommand.Dispose()
+            sadpt.Dispose()
 
             DT_Count = ds.Tables(0).Rows.Count
             Col_Count = ds.Tables(0).Columns.Count
@@ -117,6 +119,14 @@ Public Class Backup_Settings
             ReDim Results(0)
             Results(0) = "False"
         End If
+
+        With cnx_sqlite
+            Try
+                .Close()
+                .Dispose()
+            Catch ex As Exception
+            End Try
+        End With
 
         Return Results
     End Function
@@ -164,7 +174,6 @@ Public Class Backup_Settings
                     Results = False
                 End Try
             End With
-            Results = True
             cmd.Dispose()
         Else
             Results = False
