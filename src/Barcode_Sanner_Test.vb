@@ -9,6 +9,7 @@ Public Class Barcode_Sanner_Test
     Private ASCII_Signal As Boolean = False
     Private logger As TELVIRIX_Logger.IEasyLogger
     Private Log_Path As String
+    Private Base_Title As String
 
     Dim rm As System.Resources.ResourceManager = New System.Resources.ResourceManager(Me.GetType().FullName, System.Reflection.Assembly.GetExecutingAssembly())
     Public Sub New(Device_Name As String, Barcode_Communication_Parameter() As String, Barcode_Type As Integer, Properties As String)
@@ -30,6 +31,7 @@ Public Class Barcode_Sanner_Test
         logger = TELVIRIX_Logger.EasyLoggerManager.GetLogger("_条码测试", Date.Now.ToString("yyyy-MM-dd"), Log_Path)
     End Sub
     Private Sub Barcode_Test_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Base_Title = Me.Text
         ' Types 0 and 1 create no Barcode_Scanner, so it stays Nothing for them.
         Select Case Barcode_Type
             Case 0
@@ -83,9 +85,9 @@ Public Class Barcode_Sanner_Test
         Dim status As Integer = CInt(sender)
         Select Case status
             Case 1
-                Me.Text = Me.Text & rm.GetString("在线")
+                Me.Text = Base_Title & rm.GetString("在线")
             Case 2
-                Me.Text = Me.Text & rm.GetString("离线")
+                Me.Text = Base_Title & rm.GetString("离线")
         End Select
     End Sub
     Private Sub Receive_Barcode_Done(sender As Object, e As EventArgs)
