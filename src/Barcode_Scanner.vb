@@ -388,6 +388,11 @@ Public Class Barcode_Scanner
 					Barcode_Scanner_Connect = New System.Net.IPEndPoint(Barcode_Scanner_IP_Connect, Barcode_Scanner_Port_Connect)
 					' The UdpClient(IPEndPoint) constructor binds locally, so
 					' Barcode_Scanner_IP_Address must be an address of this machine.
+					If Me.Barcode_Scanner_Udp IsNot Nothing Then
+						Dim Old_Udp As UdpClient = Me.Barcode_Scanner_Udp
+						Me.Barcode_Scanner_Udp = Nothing
+						Old_Udp.Close()
+					End If
 					Me.Barcode_Scanner_Udp = New UdpClient(Barcode_Scanner_Connect)
 					e.Result = 1
 					Me.Barcode_Scanner_Receive_Thread = New Thread(New ThreadStart(AddressOf Barcode_Scanner_Udp_receiveData))
@@ -417,11 +422,13 @@ Public Class Barcode_Scanner
 					' Success leaves e.Result unset, so the completion handler reads 0 and does
 					' nothing. For TCP, this line is the only place the connected state (code 1)
 					' is raised, and it is raised from the worker thread.
+					Me.Barcode_Scanner_QQ = 0
 					Me.code = 1
 				Catch ex As Exception
 					'設備通訊狀態為異常
 					e.Result = 2
 					logger.Error(ex.ToString)
+					Me.Barcode_Scanner_Tcp.Close()
 					Exit Sub
 				End Try
 				Try
@@ -457,6 +464,19 @@ Public Class Barcode_Scanner
 				Else
 					Me.Barcode_Scanner_Properties_Array(0) = CStr(6)
 					Me.Barcode_Scanner_Properties_Array(1) = CStr(18)
+				End If
+				If Me.Barcode_Scanner_HF IsNot Nothing Then
+					RemoveHandler Me.Barcode_Scanner_HF.AutoReadHandler, AddressOf Me.HF_AutoReadHandler
+					Try
+						Me.Barcode_Scanner_HF.DisConnect()
+					Catch ex As Exception
+						Me.logger.Error(ex.ToString)
+					End Try
+					Try
+						Me.Barcode_Scanner_HF.Dispose()
+					Catch ex As Exception
+						Me.logger.Error(ex.ToString)
+					End Try
 				End If
 				Me.Barcode_Scanner_HF = New HFReader
 				AddHandler Me.Barcode_Scanner_HF.AutoReadHandler, AddressOf Me.HF_AutoReadHandler
@@ -762,6 +782,9 @@ Public Class Barcode_Scanner
 		Dim Serial_123 As String()
 		Dim Read_Type As Integer
 		Open_Serial_Port = False
+		If Me.Barcode_Scanner_Serial IsNot Nothing Then
+			Me.Close_Serial_Port()
+		End If
 		Me.Barcode_Scanner_Serial = New SerialPort
 		Me.Barcode_Scanner_Serial.PortName = Me.Barcode_Scanner_PortName
 		Me.Barcode_Scanner_Serial.BaudRate = Me.Barcode_Scanner_BaudRate
@@ -917,16 +940,20 @@ Public Class Barcode_Scanner
 		Try
 			Me.Barcode_Scanner_BteAccept = Me.Barcode_Scanner_Udp.EndReceive(ar, Me.Barcode_Scanner_Connect)
 		Catch ex As Exception
+			If ar.AsyncState IsNot Me.Barcode_Scanner_Udp Then
+				Exit Sub
+			End If
 			Me.code = 2
 			If Me.Close_Signal = False Then
 				Me.ReconnectTimer.Enabled = True
 			End If
+			Exit Sub
 		End Try
 		iRead = Me.Barcode_Scanner_BteAccept.Length
 
 		If iRead = 0 Then
-			' Same rule as the TCP path: only the first empty datagram raises code 2, because the
-			' counter is never reset.
+			' Only the first empty datagram raises code 2, because the counter is not reset on
+			' the UDP path.
 			Me.Barcode_Scanner_QQ += 1
 			If Me.Barcode_Scanner_QQ = 1 Then
 				'條碼機狀態異常
@@ -947,7 +974,7 @@ Public Class Barcode_Scanner
 		End If
 
 		Try
-			' Re-arms even after a failed receive. Errors here are ignored.
+			' Errors here are ignored.
 			Me.Barcode_Scanner_Udp.BeginReceive(New AsyncCallback(AddressOf Barcode_Scanner_Udp_receiveEnd), Me.Barcode_Scanner_Udp)
 		Catch ex As Exception
 		End Try
@@ -1008,7 +1035,7 @@ Public Class Barcode_Scanner
 			' ObjectDisposedException arises when Stop_Work has closed the socket before the send
 			' completes.
 			sent = Me.Barcode_Scanner_Tcp.EndSend(pIAsyncResult)
-		Catch ex As ObjectDisposedException
+		Catch ex As Exception
 		End Try
 	End Sub
 
@@ -1053,9 +1080,9 @@ Public Class Barcode_Scanner
 		End Try
 
 		If iRead = 0 Then
-			' Barcode_Scanner_QQ is never reset in this class, so code 2 is raised only for the
-			' first zero-length read in the object's lifetime. When EndReceive throws, iRead stays
-			' 0 and this branch runs too.
+			' Barcode_Scanner_QQ is reset on each TCP connect, so code 2 is raised only for the
+			' first zero-length read of a connection. When EndReceive throws, iRead stays
+			' 0 and this branch runs too. The receive loop is not re-armed after this.
 			Me.Barcode_Scanner_QQ += 1
 			If Me.Barcode_Scanner_QQ = 1 Then
 				'條碼機狀態異常
@@ -1064,6 +1091,7 @@ Public Class Barcode_Scanner
 					Me.ReconnectTimer.Enabled = True
 				End If
 			End If
+			Exit Sub
 		End If
 
 		Receive_Data_Read_Sucess = (iRead > 0)
@@ -1089,8 +1117,8 @@ Public Class Barcode_Scanner
 		End If
 
 		Try
-			' A fresh buffer for each receive. The loop stops only when BeginReceive throws or the
-			' socket reports not connected.
+			' A fresh buffer for each receive. The loop stops when BeginReceive throws, a read
+			' returns nothing, or the socket reports not connected.
 			Me.Barcode_Scanner_BteAccept = New Byte(500) {}
 			Me.Barcode_Scanner_Tcp.BeginReceive(Me.Barcode_Scanner_BteAccept, 0, Me.Barcode_Scanner_BteAccept.Length, SocketFlags.None, New AsyncCallback(AddressOf Barcode_Scanner_Tcp_receiveEnd), Me.Barcode_Scanner_Tcp)
 		Catch ex As Exception
@@ -1109,7 +1137,12 @@ Public Class Barcode_Scanner
 		Try
 			' The reader text is trimmed before the byte swap, so the padding depends on the
 			' trimmed length.
-			OutputBytes = Encoding.UTF8.GetBytes(Me.Read_Data(ReaderID).Trim())
+			Dim Read_Text As String = Me.Read_Data(ReaderID)
+			If Read_Text = "Read_Data_Error" Then
+				logger.Error(Read_Text)
+				Exit Sub
+			End If
+			OutputBytes = Encoding.UTF8.GetBytes(Read_Text.Trim())
 			len = OutputBytes.Length
 
 			' An odd byte count is padded with one zero byte so every pair can be swapped. ReDim
@@ -1158,8 +1191,8 @@ Public Class Barcode_Scanner
 		If Read_Data_Sucess Then
 			Return Encoding.UTF8.GetString(Data)
 		Else
-			' A failed read still returns text. The handler swaps it and reports it as code 10
-			' like a scan.
+			' A failed read still returns text. The handler logs it and does not report it
+			' as a scan.
 			Return "Read_Data_Error"
 		End If
 	End Function
