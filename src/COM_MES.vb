@@ -80,6 +80,9 @@ Public Class COM_MES
         End If
         ' Because the field is WithEvents, assigning a new port moves the DataReceived handler
         ' to it.
+        If COM_MES_SerialPort IsNot Nothing AndAlso COM_MES_SerialPort.IsOpen Then
+            COM_MES_SerialPort.Close()
+        End If
         COM_MES_SerialPort = New SerialPort
         COM_MES_SerialPort.PortName = Me.PortName
         COM_MES_SerialPort.BaudRate = Me.BaudRate
@@ -174,8 +177,8 @@ Public Class COM_MES
         ' too, not on the UI thread. The 50 ms pause lets more of a message arrive before the
         ' byte count is taken.
         Thread.Sleep(50)
-        n = COM_MES_SerialPort.BytesToRead
         Try
+            n = COM_MES_SerialPort.BytesToRead
             l_bolLoaded = (COM_MES_SerialPort.BytesToRead > 0)
             If l_bolLoaded = True Then
                 ' The array is sized to exactly n bytes so the event carries only what this
