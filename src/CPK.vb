@@ -50,18 +50,21 @@ Public Class CPK
         Next
         If mCount > 0 Then
             mMean = x / mCount
-            ' With one row, the deviation and the indices are not set and keep their earlier
-            ' values.
+            ' With one row, the deviation and the indices are set to zero.
+            mStd = 0
+            mCPl = 0
+            mCPu = 0
+            mCPk = 0
             If mCount > 1 Then
                 ' Sample variance as (Σx² − n·mean²)/(n−1); values 1, 2, 3 give (14 − 12)/2 = 1.
                 mStd = x2 - (mCount * (mMean ^ 2))
                 mStd = mStd / (mCount - 1)
                 mStd = Math.Sqrt(mStd)
 
-                ' Mean is the rounded property, not mMean. When all values are equal, mStd is
+                ' The exact mean mMean is used here. When all values are equal, mStd is
                 ' zero, so the indices become infinite or NaN.
-                mCPl = (Mean - mLSL) / (3 * mStd)
-                mCPu = (mUSL - Mean) / (3 * mStd)
+                mCPl = (mMean - mLSL) / (3 * mStd)
+                mCPu = (mUSL - mMean) / (3 * mStd)
                 ' Cpk is the smaller of Cpl and Cpu.
                 If mCPu < mCPl Then
                     mCPk = mCPu
