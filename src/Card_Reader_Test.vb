@@ -6,11 +6,13 @@ Public Class Card_Reader_Test
     Private Enter_Signal As Boolean
     Private Current_Barcode As String
     Private User_Card_No As String
+    Private Base_Title As String
 
     ' Resource Manager
     Dim rm As Resources.ResourceManager
 
     Private Sub Card_Reader_Test_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Base_Title = Me.Text
         ' Only type 2 creates a reader; any other type leaves Card_Reader Nothing, so no codes or
         ' status ever appear.
         Select Case Card_Reader_Type
@@ -22,7 +24,7 @@ Public Class Card_Reader_Test
         End Select
         Try
             ' The array needs at least 11 entries, and entries 1, 3 and 9 must convert to Integer;
-            ' any failure is swallowed and the reader never starts.
+            ' any failure is reported and the reader never starts.
             Card_Reader = New Card_Reader(Card_Reader_Data_Array(0),
                                           CInt(Card_Reader_Data_Array(1)),
                                           Card_Reader_Data_Array(2),
@@ -40,6 +42,7 @@ Public Class Card_Reader_Test
             AddHandler Card_Reader.CodeChanged, AddressOf Card_Reader_CodeChangeCatched
             Card_Reader.Start_Work()
         Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -52,24 +55,25 @@ Public Class Card_Reader_Test
             Case 2
                 Me.BeginInvoke(New System.EventHandler(AddressOf Card_Reader_Status_Done), New Object() {c})
             Case 10
-                ' Card_Reader_Done reads this field when the queued call runs, not when it is
-                ' queued.
+                ' The card number is passed with the queued call, so each scan is shown as it
+                ' was read.
                 User_Card_No = card_no
-                Me.BeginInvoke(New System.EventHandler(AddressOf Card_Reader_Done))
+                Me.BeginInvoke(New System.EventHandler(AddressOf Card_Reader_Done), New Object() {card_no})
         End Select
     End Sub
 
     Private Sub Card_Reader_Status_Done(ByVal sender As Object, ByVal e As System.EventArgs)
         Select Case CInt(sender)
             Case 1
-                ' Each status is appended to the existing title.
-                Text = Me.Text & rm.GetString("cs_Card_Reader_Stopped")
+                ' Each status replaces the previous one after the original title.
+                Text = Base_Title & rm.GetString("cs_Card_Reader_Stopped")
             Case 2
-                Text = Me.Text & rm.GetString("cs_Card_Reader_Testing")
+                Text = Base_Title & rm.GetString("cs_Card_Reader_Testing")
         End Select
     End Sub
 
     Private Sub Card_Reader_Done(ByVal sender As Object, ByVal e As System.EventArgs)
+        User_Card_No = CStr(sender)
         Barcoder_Test_MemoEdit.Text = String.Concat(Barcoder_Test_MemoEdit.Text, User_Card_No, vbCrLf)
     End Sub
 
