@@ -41,6 +41,8 @@ Public Class Continue_Work
 
                 Current_Job_Code = table.Rows(i).ItemArray(4).ToString
 
+                If (Current_Job_Code = Barcode) Then Exit For
+
             Next
 
             Tmp = Current_Job_Code = Barcode
