@@ -50,9 +50,9 @@ Partial Public Class Count_Confirm
         If Card_Reader_DataTable.Rows.Count > 0 And Not Card_Reader_Name = "X" Then
 
             Card_Reader_Data_Array = Read_Card_Reader_Data_From_DT(Card_Reader_DataTable, Card_Reader_Name)
-            ' A first element of "X" means the named reader was not found in the table, so it is
-            ' treated as absent.
-            If Not Card_Reader_Data_Array(0) = "X" Then
+            ' A first element of "X" or an empty one means the named reader was not found in the
+            ' table, so it is treated as absent.
+            If Not Card_Reader_Data_Array(0) = "X" AndAlso Not Card_Reader_Data_Array(0) = "" Then
                 '確認有沒有該無線讀卡機
 
                 Card_Reader_Used = True
