@@ -18,6 +18,7 @@ Partial Public Class Count_Confirm
         ' A failed Open is swallowed, and the function then returns an empty DataTable with no
         ' columns.
         Dim con_bool As Boolean = connection.State = ConnectionState.Open
+        Try
         If con_bool = True Then
             Dim query As String = "SELECT * FROM Card_Reader"
             Dim ds As New DataSet
@@ -26,10 +27,12 @@ Partial Public Class Count_Confirm
             dataAdapter.Fill(ds)
             dt = ds.Tables(0)
         End If
-        Try
-            connection.Close()
-            connection.Dispose()
-        Catch ex As Exception
+        Finally
+            Try
+                connection.Close()
+                connection.Dispose()
+            Catch ex As Exception
+            End Try
         End Try
         Return dt
     End Function
@@ -68,12 +71,13 @@ Partial Public Class Count_Confirm
         If Card_Reader_Status = True Then
             Try
                 ' Card_Reader_Data_Array needs at least 11 entries, and entries 1, 3 and 9 must
-                ' convert to Integer or Boolean. Any failure is swallowed, so the reader never
-                ' starts and no card is ever accepted.
+                ' convert to Integer or Boolean. Any failure is logged, and the reader does not
+                ' start, so no card is accepted.
                 Card_Reader = New Card_Reader(Card_Reader_Data_Array(0), CInt(Card_Reader_Data_Array(1)), Card_Reader_Data_Array(2), CType(Card_Reader_Data_Array(3), Boolean), Card_Reader_Data_Array(4), Card_Reader_Data_Array(5), Card_Reader_Data_Array(6), Card_Reader_Data_Array(7), Card_Reader_Data_Array(8), CType(Card_Reader_Data_Array(9), Boolean), Card_Reader_Data_Array(10), False)
                 AddHandler Card_Reader.CodeChanged, AddressOf Card_Reader_CodeChangeCatched
                 Card_Reader.Start()
             Catch ex As Exception
+                logger.Info("Card Reader Start Failed:" + vbTab + ex.Message)
             End Try
         End If
     End Sub
@@ -137,6 +141,7 @@ Partial Public Class Count_Confirm
         Catch ex As Exception
         End Try
         Dim con_bool As Boolean = connection.State = ConnectionState.Open
+        Try
         If con_bool = True Then
             ' The card number is bound as a parameter and never concatenated into the SQL text.
             Dim query As String = "SELECT * FROM Users WHERE User_Card_No=@Card_Id"
@@ -164,10 +169,16 @@ Partial Public Class Count_Confirm
             result = 0
             logger.Info("Database Not Connected, User Account:" + Me.User_Name + vbTab + vbTab + "Card NO.:" + User_Card_No)
         End If
-        Try
-            connection.Close()
-            connection.Dispose()
         Catch ex As Exception
+            Me.User_Name = ""
+            result = 0
+            logger.Info("Card Query Failed, Card NO.:" + User_Card_No + vbTab + ex.Message)
+        Finally
+            Try
+                connection.Close()
+                connection.Dispose()
+            Catch ex As Exception
+            End Try
         End Try
         Return result
     End Function
