@@ -158,7 +158,8 @@ Partial Public Class Count_Confirm
         Try
             Connection.Open()
         Catch ex As Exception
-            Result = False
+            Connection.Dispose()
+            Return False
         End Try
         ' A file that can't be opened (its folder missing) stores nothing.
         If Connection.State <> ConnectionState.Open Then Return False
