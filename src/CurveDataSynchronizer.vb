@@ -55,11 +55,12 @@ Public Class CurveDataSynchronizer
             conn.Open()
             ' A row is pending if it was never uploaded or if it changed after its last upload.
             Dim sql As String = String.Format(
-                "SELECT SequenceId, VisionId, CommandType, Content, Remark, " &
+                "SELECT SequenceId, VisionId, CommandType, Content, Remark, ErrorId, " &
                 "       TestTime, TestDate, field1, field2, " &
                 "       RowCreatedAt, RowUpdatedAt, SqlRowUpdatedAt " &
                 "FROM CurveData " &
-                "WHERE SqlRowUpdatedAt IS NULL OR SqlRowUpdatedAt < RowUpdatedAt",
+                "WHERE SqlRowUpdatedAt IS NULL OR SqlRowUpdatedAt < RowUpdatedAt " &
+                "LIMIT {0}",
                 maxCount)
 
             Using cmd As New SQLiteCommand(sql, conn)
@@ -110,7 +111,9 @@ Public Class CurveDataSynchronizer
             If rowSqlite.IsNull("RowUpdatedAt") Then
                 rowOut("RowUpdatedAt") = DBNull.Value
             Else
-                rowOut("RowUpdatedAt") = DirectCast(rowSqlite("RowUpdatedAt"), Byte())
+                Dim versionBytes As Byte() = BitConverter.GetBytes(CLng(rowSqlite("RowUpdatedAt")))
+                If BitConverter.IsLittleEndian Then Array.Reverse(versionBytes)
+                rowOut("RowUpdatedAt") = versionBytes
             End If
 
             '时间处理
@@ -203,7 +206,7 @@ Public Class CurveDataSynchronizer
     Private Function ConvertToIntOrNull(row As DataRow, colName As String) As Object
         Dim val As Object = Nothing
 
-        ' ErrorId is not among the columns read from SQLite: a column the row lacks is sent as NULL.
+        ' A column the row lacks is sent as NULL.
         If Not row.Table.Columns.Contains(colName) OrElse row.IsNull(colName) Then
             val = DBNull.Value
         Else
