@@ -28,6 +28,7 @@ Public Class Distance_Measurement
     Private First_Start As Boolean
     '声明是否关闭
     Private Close_Signal As Boolean
+    Private Connect_Lock As New Object
     '声明序列号
     Private SN As String
     '声明螺丝数量
@@ -64,49 +65,52 @@ Public Class Distance_Measurement
     Private Sub Distance_Measurement_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Distance_Measurement_Connect_BackgroundWorker.DoWork
         ' Once Stop_Work has set Close_Signal, a queued reconnect does nothing, so the port stays
         ' closed.
-        If Close_Signal = False Then
-            '实例化通迅模块
-            Distance_Measurement_Modbus = New ModbusRtu()
-            '设置串口名称
-            '设置波特率
-            '设置数据位宽
-            '设置停止位
-            '设置无校验
-            Distance_Measurement_Modbus.SerialPortInni(Comm_Port, 9600, 8, IO.Ports.StopBits.One, IO.Ports.Parity.None)
-            '声明是否打开相应串口
-            Dim Is_Port_Open As Boolean
-            Try
-                Is_Port_Open = Distance_Measurement_Modbus.IsOpen()
-                If Is_Port_Open = True Then
-                    '关闭串口
-                    Distance_Measurement_Modbus.Close()
-                End If
-                '打开相应站号设置的串口
-                Distance_Measurement_Modbus.Open()
-
-                ' Only the first successful open resets the device and reports code 1. Later
-                ' reconnects open the port but leave code as it was.
-                If First_Start = False Then
-                    First_Start = True
-                    If Reset() = True Then
-                        System.Threading.Thread.Sleep(2000)
-                        '设置状态码为已连接
-                        code = 1
-                    Else
-                        System.Threading.Thread.Sleep(2000)
-                        '设置状态码为未连接
-                        code = 2
-                        ' The reconnect timer closes the port, drops the instance and runs this
-                        ' worker again.
-                        ReconnectTimer.Enabled = True
+        SyncLock Connect_Lock
+            If Close_Signal = False Then
+                '实例化通迅模块
+                Distance_Measurement_Modbus = New ModbusRtu()
+                '设置串口名称
+                '设置波特率
+                '设置数据位宽
+                '设置停止位
+                '设置无校验
+                Distance_Measurement_Modbus.SerialPortInni(Comm_Port, 9600, 8, IO.Ports.StopBits.One, IO.Ports.Parity.None)
+                '声明是否打开相应串口
+                Dim Is_Port_Open As Boolean
+                Try
+                    Is_Port_Open = Distance_Measurement_Modbus.IsOpen()
+                    If Is_Port_Open = True Then
+                        '关闭串口
+                        Distance_Measurement_Modbus.Close()
                     End If
-                End If
-            Catch ex As Exception
-                '设置状态码为连接超时
-                code = 2
-                ReconnectTimer.Enabled = True
-            End Try
-        End If
+                    '打开相应站号设置的串口
+                    Distance_Measurement_Modbus.Open()
+
+                    ' A successful reset reports code 1. After a failed reset or a connection error
+                    ' the next reconnect resets the device again.
+                    If First_Start = False Then
+                        If Reset() = True Then
+                            First_Start = True
+                            System.Threading.Thread.Sleep(2000)
+                            '设置状态码为已连接
+                            code = 1
+                        Else
+                            System.Threading.Thread.Sleep(2000)
+                            '设置状态码为未连接
+                            code = 2
+                            ' The reconnect timer closes the port, drops the instance and runs this
+                            ' worker again.
+                            ReconnectTimer.Enabled = True
+                        End If
+                    End If
+                Catch ex As Exception
+                    '设置状态码为连接超时
+                    First_Start = False
+                    code = 2
+                    ReconnectTimer.Enabled = True
+                End Try
+            End If
+        End SyncLock
     End Sub
 
     '连接后台运行完成事件
@@ -115,21 +119,23 @@ Public Class Distance_Measurement
 
     '停止连接放到后台运行事件
     Private Sub Distance_Measurement_Stop_Connect_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Distance_Measurement_Stop_Connect_BackgroundWorker.DoWork
-        '关闭重连定时器
-        ReconnectTimer.Enabled = False
+        SyncLock Connect_Lock
+            '关闭重连定时器
+            ReconnectTimer.Enabled = False
 
-        Try
-            '关闭连接
-            Distance_Measurement_Modbus.Close()
-        Catch ex As Exception
-            '不显示异常信息
-        End Try
+            Try
+                '关闭连接
+                Distance_Measurement_Modbus.Close()
+            Catch ex As Exception
+                '不显示异常信息
+            End Try
 
-        Try
-            '设置调度器所有实例为空
-            Distance_Measurement_Modbus = Nothing
-        Catch ex As Exception
-        End Try
+            Try
+                '设置调度器所有实例为空
+                Distance_Measurement_Modbus = Nothing
+            Catch ex As Exception
+            End Try
+        End SyncLock
 
     End Sub
 
@@ -269,7 +275,7 @@ Public Class Distance_Measurement
             If ReturnStatus Then
                 Data = ReturnData.Content
                 ' The cycle counts as finished when the "Set" register reads 1. A failed read or
-                ' an exception stops polling for good, with no status code raised.
+                ' an exception stops polling and sets code 2.
                 Cycle_Read = (Data(0) = 1)
                 If Cycle_Read Then
                     Cycle_Read_Timer.Enabled = False
@@ -278,9 +284,11 @@ Public Class Distance_Measurement
                 End If
             Else
                 Cycle_Read_Timer.Enabled = False
+                code = 2
             End If
         Catch ex As Exception
             Cycle_Read_Timer.Enabled = False
+            code = 2
         End Try
     End Sub
 
