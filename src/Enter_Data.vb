@@ -92,7 +92,8 @@ Public Class Enter_Data
         If Not value_exists Then
             Exit Sub
         End If
-        Output_Value = Me.Enter_Data_GridView.GetFocusedRowCellValue("Enter_Data_Format_Value_Transfer").ToString.Trim
+        Dim Measured_Row_Handle As Integer = Me.Enter_Data_GridView.FocusedRowHandle
+        Output_Value = Convert.ToString(Me.Enter_Data_GridView.GetFocusedRowCellValue("Enter_Data_Format_Value_Transfer")).Trim
         Me.Enter_Data_GridView.SetFocusedRowCellValue("Enter_Data_Value_Transfer", Current_Measure_Value)
 
         Dim has_format As Boolean = Output_Value <> ""
@@ -123,7 +124,7 @@ Public Class Enter_Data
             Dim db_TestScores As New MSScriptControl.ScriptControlClass
             db_TestScores.Language = "VBScript"
             Calculated_Value = CStr(db_TestScores.Eval(Output_Value))
-            Me.Enter_Data_GridView.SetFocusedRowCellValue("Enter_Data_Value_Transfer", Calculated_Value)
+            Me.Enter_Data_GridView.SetRowCellValue(Measured_Row_Handle, "Enter_Data_Value_Transfer", Calculated_Value)
         Catch ex As Exception
         End Try
     End Sub
@@ -174,6 +175,7 @@ Public Class Enter_Data
         Try
             value = CDbl(Enter_Data_GridView.GetRowCellValue(Focused_Row_Handle, "Enter_Data_Value_Transfer").ToString)
         Catch ex As Exception
+            value = Double.NaN
         End Try
         Try
             Upper_Value = CDbl(Enter_Data_GridView.GetRowCellValue(Focused_Row_Handle, "Enter_Data_Upper_Value_Transfer").ToString)

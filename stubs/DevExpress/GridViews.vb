@@ -123,7 +123,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellValue(_focused, fieldName)
         End Function
 
-        Private Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
+        Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
             If Not IsValidRow(rowHandle) Then Return
             Dim item = DataList()(rowHandle)
             Dim drv = TryCast(item, DataRowView)
