@@ -4,11 +4,12 @@ Public Class Extra_Applicaition_Settings
         InitializeComponent()
 
 
-        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\TELVIRIX_Settings", True)
+        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\TELVIRIX_Settings", False)
         Dim file_path_value As Object
         If (key IsNot Nothing) Then
             file_path_value = key.GetValue("SP_FILE_path")
-            Path_MemoEdit.Text = file_path_value.ToString
+            Path_MemoEdit.Text = Convert.ToString(file_path_value)
+            key.Close()
         Else
             ' With no settings key, the editor starts empty.
             Path_MemoEdit.Text = ""
