@@ -188,8 +188,8 @@ Partial Public Class Hotspot_Settings
             ' The array length is the highest used ID, not the number of drawn ovals. With slots 1
             ' and 3 used, the length is 3 and element 1 stays Nothing.
             Hotspot_Count_Used = Hotspot_Data_Oval.Length
-            Hotspot_Oval_Size_Temp(0) = Hotspot_Data_Oval(0).Width
-            Hotspot_Oval_Size_Temp(1) = Hotspot_Data_Oval(0).Height
+            Hotspot_Oval_Size_Temp(0) = Array.Find(Hotspot_Data_Oval, Function(o) o IsNot Nothing).Width
+            Hotspot_Oval_Size_Temp(1) = Array.Find(Hotspot_Data_Oval, Function(o) o IsNot Nothing).Height
         End If
 
         New_Hotspot_Button_Enabled()

@@ -66,9 +66,9 @@ Partial Class Hotspot_Settings
                     End If
                 End If
                 ' The first oval becomes current even when its data row turns out to be invalid
-                ' below.
-                Current_Hotspot_Oval = Hotspot_Data_Oval(0)
-                Dim Oval As PowerPacks.OvalShape = Hotspot_Data_Oval(0)
+                ' below. Slots skipped when loading stay Nothing, so the first drawn one is taken.
+                Current_Hotspot_Oval = Array.Find(Hotspot_Data_Oval, Function(o) o IsNot Nothing)
+                Dim Oval As PowerPacks.OvalShape = Current_Hotspot_Oval
                 ' The hotspot number is characters 15 to 17 of the shape name. For example, "007"
                 ' in that place gives 7. CInt throws if these characters are not numeric.
                 Dim Hotspot_Num As Integer = CInt(Mid(Oval.Name, 15, 3))

@@ -26,6 +26,8 @@ Partial Public Class Hotspot_Settings
                 Oval_Index = CInt(se.Value) - 1
             End If
         End If
+        ' A slot skipped when loading stays Nothing and cannot be selected.
+        If Hotspot_Data_Oval(Oval_Index - 1) Is Nothing Then Exit Sub
 
         If Not Current_Hotspot_Oval Is Nothing Then
             If Current_Hotspot_Status = True Then
