@@ -75,7 +75,7 @@ Partial Public Class Hotspot_Settings
                 End If
             Case 4
                 Try
-                    Hotspot_Settings_Picture_SidePanel.ContextMenuStrip = Nothing
+                    Hotspot_Settings_Picture_SidePanel.BackgroundImage = Nothing
                 Catch ex As Exception
 
                 End Try
