@@ -59,15 +59,17 @@ Partial Public Class Hotspot_Settings
 
                 Change_Hotspot_Color(Hotspot_DataTable, Pset_ID)
                 Change_Hotspot_Oval_Type(Hotspot_DataTable, Pset_ID)
-            End If
 
-            Exit Sub
+                Exit Sub
+            End If
         End If
 
         ' 1 means the spots were saved, and 2 means they were discarded.
         Hotspot_Settings_Result = 1
 
         For H_Index = 0 To Hotspot_Count_Used - 1
+            ' A slot skipped when the spots were loaded stays Nothing and has nothing to store.
+            If Hotspot_Data_Oval(H_Index) Is Nothing Then Continue For
             ' Shape bounds are stored as "Left,Top,Width,Height", for example "120,80,30,30", in
             ' field 3.
             Output_Data = Hotspot_Data_Oval(H_Index).Left.ToString & "," & Hotspot_Data_Oval(H_Index).Top.ToString & "," & Hotspot_Data_Oval(H_Index).Width.ToString & "," & Hotspot_Data_Oval(H_Index).Height.ToString
