@@ -26,8 +26,8 @@ Partial Public Class Hotspot_Settings
     Private Sub Hotspot_Settings_Save_Offset_Value_SimpleButton_Click(sender As Object, e As EventArgs) Handles Hotspot_Settings_Save_Offset_Value_SimpleButton.Click
         Dim Parameter_Setting As String
         ' Slot 7 is rewritten whole, so all four fields are sent even though only the offset
-        ' changed. Here the first field comes from Hotspot_Settings_Value_TextEdit.
-        Parameter_Setting = Hotspot_Settings_Value_TextEdit.Text + "," + Hotspot_Settings_E2_Offset_Value_TextEdit.Text + "," + Hotspot_Settings_Type_ComboBoxEdit.Text + "," + Hotspot_Settings_Status_ToggleSwitch.IsOn.ToString
+        ' changed. Here the first field comes from Hotspot_Settings_E3_Value_TextEdit.
+        Parameter_Setting = Hotspot_Settings_E3_Value_TextEdit.Text + "," + Hotspot_Settings_E2_Offset_Value_TextEdit.Text + "," + Hotspot_Settings_Type_ComboBoxEdit.Text + "," + Hotspot_Settings_Status_ToggleSwitch.IsOn.ToString
         Hotspot_Single_Data_Transfer(Pset_ID, Current_Select_Hotspot, 7, Parameter_Setting)
         Hotspot_Settings_Save_Status_LabelControl.Text = rm.GetString("Hotspot_Save_Offset_Status")
         Me.Hotspot_Settings_Save_Status_FlyoutPanel.Show()
@@ -53,6 +53,7 @@ Partial Public Class Hotspot_Settings
             Current_Hotspot_Status = True
             If Not IsNothing(Hotspot_Data_Oval) Then
                 For i As Integer = 0 To Hotspot_Data_Oval.Length - 1
+                    If Hotspot_Data_Oval(i) Is Nothing Then Continue For
                     Hotspot_Data_Oval(i).BackColor = System.Drawing.ColorTranslator.FromHtml(Hotspot_NG_Color)
                     Hotspot_Data_Oval(i).Refresh()
                 Next
@@ -68,6 +69,7 @@ Partial Public Class Hotspot_Settings
             Current_Hotspot_Status = False
             If Not IsNothing(Hotspot_Data_Oval) Then
                 For i As Integer = 0 To Hotspot_Data_Oval.Length - 1
+                    If Hotspot_Data_Oval(i) Is Nothing Then Continue For
                     Hotspot_Data_Oval(i).BackColor = System.Drawing.ColorTranslator.FromHtml(Hotspot_OK_Color)
                     Hotspot_Data_Oval(i).Refresh()
                 Next
@@ -112,6 +114,7 @@ Partial Public Class Hotspot_Settings
         If Current_Hotspot_Status Then
             If Not IsNothing(Hotspot_Data_Oval) Then
                 For i As Integer = 0 To Hotspot_Data_Oval.Length - 1
+                    If Hotspot_Data_Oval(i) Is Nothing Then Continue For
                     Hotspot_Data_Oval(i).BackColor = System.Drawing.ColorTranslator.FromHtml(Hotspot_NG_Color)
                     Hotspot_Data_Oval(i).Refresh()
                 Next
@@ -125,6 +128,7 @@ Partial Public Class Hotspot_Settings
         Else
             If Not IsNothing(Hotspot_Data_Oval) Then
                 For i As Integer = 0 To Hotspot_Data_Oval.Length - 1
+                    If Hotspot_Data_Oval(i) Is Nothing Then Continue For
                     Hotspot_Data_Oval(i).BackColor = System.Drawing.ColorTranslator.FromHtml(Hotspot_OK_Color)
                     Hotspot_Data_Oval(i).Refresh()
                 Next
@@ -146,6 +150,7 @@ Partial Public Class Hotspot_Settings
         If Current_Hotspot_Status Then
             If Not IsNothing(Hotspot_Data_Oval) Then
                 For i As Integer = 0 To Hotspot_Data_Oval.Length - 1
+                    If Hotspot_Data_Oval(i) Is Nothing Then Continue For
                     Hotspot_Data_Oval(i).BackColor = System.Drawing.ColorTranslator.FromHtml(Hotspot_NG_Color)
                     Hotspot_Data_Oval(i).Refresh()
                 Next
@@ -158,6 +163,7 @@ Partial Public Class Hotspot_Settings
         Else
             If Not IsNothing(Hotspot_Data_Oval) Then
                 For i As Integer = 0 To Hotspot_Data_Oval.Length - 1
+                    If Hotspot_Data_Oval(i) Is Nothing Then Continue For
                     Hotspot_Data_Oval(i).BackColor = System.Drawing.ColorTranslator.FromHtml(Hotspot_OK_Color)
                     Hotspot_Data_Oval(i).Refresh()
                 Next
@@ -194,7 +200,10 @@ Partial Public Class Hotspot_Settings
             ' anyway.
             Try
                 If Pr IsNot Nothing Then
-                    Pr.Kill()
+                    Try
+                        Pr.Kill()
+                    Catch ex As Exception
+                    End Try
                     Pr.Close()
                 End If
             Catch ex As Exception
