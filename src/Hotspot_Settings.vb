@@ -70,9 +70,8 @@ Partial Public Class Hotspot_Settings
     ''' </summary>
     Public Declare Function Wow64DisableWow64FsRedirection Lib "kernel32" (ByRef oldvalue As Long) As Boolean
     ''' <summary>
-    ''' Pass the exact value the disable call wrote into oldvalue, since it is what restores the
-    ''' earlier redirection state.
+    ''' Takes a flag by value, not the value the disable call wrote: True turns redirection back on.
     ''' </summary>
-    Public Declare Function Wow64EnableWow64FsRedirection Lib "kernel32" (ByRef oldvalue As Long) As Boolean
+    Public Declare Function Wow64EnableWow64FsRedirection Lib "kernel32" (ByVal enable As Boolean) As Boolean
 
 End Class
