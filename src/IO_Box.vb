@@ -87,6 +87,24 @@ Public Class IO_Box
         End Set
     End Property
     Public Sub Dispose() Implements IDisposable.Dispose
+        Dim Connect_Worker As System.ComponentModel.BackgroundWorker = IO_Box_Connect_BackgroundWorker
+        Close_Signal = True
+        ReconnectTimer.Dispose()
+        Keep_Alive_Timer.Dispose()
+        Input_Delay_Timer.Dispose()
+        Try
+            If IO_Box_Udp IsNot Nothing Then IO_Box_Udp.Close()
+        Catch ex As Exception
+
+        End Try
+        ' Detach the connect worker first so its Disposed handler does not start new threads.
+        IO_Box_Connect_BackgroundWorker = Nothing
+        Connect_Worker.Dispose()
+        IO_Box_Stop_Connect_BackgroundWorker.Dispose()
+        IO_Box_Result_Receive_BackgroundWorker.Dispose()
+        IO_Box_Read_Data_BackgroundWorker.Dispose()
+        IO_Box_Reconnect_BackgroundWorker.Dispose()
+        mut.Close()
         GC.SuppressFinalize(Me)
     End Sub
     Public Sub New(ByVal Input_Delay As String, ByVal Reversal As Integer)
@@ -148,12 +166,12 @@ Public Class IO_Box
 
         End Try
 
+        Close_Signal = False
         Try
             IO_Box_Connect_BackgroundWorker.RunWorkerAsync()
         Catch ex As Exception
 
         End Try
-        Close_Signal = False
 
     End Sub
     Private Sub IO_Box_Connect_BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles IO_Box_Connect_BackgroundWorker.DoWork
@@ -243,9 +261,15 @@ Public Class IO_Box
         ' first overwrites the output number and the delay that the echo handling uses.
         Me.Output_Delay = Output_Delay.ToString
         Me.Output_No = Output_No
+        Dim Delay_Value As String = Me.Output_Delay
         Try
-            IO_Box_Communication_Set_Output_Delay = New Threading.Thread(AddressOf IO_Box_set_output_delay_sendData)
-            IO_Box_Communication_Set_Output_Delay.Start(Output_No)
+            IO_Box_Communication_Set_Output_Delay = New Threading.Thread(Sub()
+                                                                             mut.WaitOne()
+                                                                             Me.Output_Delay = Delay_Value
+                                                                             IO_Box_set_output_delay_sendData(Output_No)
+                                                                             mut.ReleaseMutex()
+                                                                         End Sub)
+            IO_Box_Communication_Set_Output_Delay.Start()
             IO_Box_Set_Output_Delay = True
         Catch ex As Exception
             IO_Box_Set_Output_Delay = False
@@ -272,7 +296,7 @@ Public Class IO_Box
 
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
 
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
 
@@ -296,7 +320,7 @@ Public Class IO_Box
         Dim Send_Check As Integer
         Try
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
     End Sub
@@ -349,7 +373,7 @@ Public Class IO_Box
 
         Try
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
 
@@ -396,7 +420,7 @@ Public Class IO_Box
 
         Try
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
     End Sub
@@ -434,7 +458,7 @@ Public Class IO_Box
 
         Try
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
 
@@ -463,7 +487,7 @@ Public Class IO_Box
         Try
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
 
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
 
@@ -513,7 +537,7 @@ Public Class IO_Box
 
         Try
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
     End Sub
@@ -537,7 +561,7 @@ Public Class IO_Box
 
         Try
             Send_Check = IO_Box_Udp.EndSend(pIAsyncResult)
-        Catch ex As System.ObjectDisposedException
+        Catch ex As Exception
 
         End Try
 
@@ -591,7 +615,7 @@ Public Class IO_Box
         ' When the socket is no longer connected, the receive loop ends without re-arming and
         ' signals IO_Box_receiveDone.
         If IO_Box_Udp.Client.Connected Then
-            ReDim IO_Box_BteAccept(500)
+            ReDim IO_Box_BteAccept(-1)
 
             Try
                 IO_Box_BteAccept = IO_Box_Udp.EndReceive(ar, IO_Box_Connect)
@@ -875,12 +899,13 @@ Public Class IO_Box
             IO_Box_IP_Connect = System.Net.IPAddress.Parse(IO_Box_IP_Address)
             IO_Box_Port_Connect = IO_Box_Port
             IO_Box_Connect = New System.Net.IPEndPoint(IO_Box_IP_Connect, IO_Box_Port_Connect)
+            If IO_Box_Udp IsNot Nothing Then IO_Box_Udp.Close()
             IO_Box_Udp = New System.Net.Sockets.UdpClient(9128)
             IO_Box_Connect_BackgroundWorker.RunWorkerAsync()
             IO_Box_QQ = 0
 
         Catch ex As Exception
-
+            If Not Close_Signal Then ReconnectTimer.Enabled = True
         End Try
 
     End Sub
