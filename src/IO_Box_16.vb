@@ -88,6 +88,14 @@ Public Class IO_Box_16
 
     Public Overloads Sub Dispose() _
     Implements IDisposable.Dispose
+        Close_Signal = True
+        For Each Timer_Item As Timers.Timer In New Timers.Timer() {ReconnectTimer, Keep_Alive_Timer, OverTimer, Input_Delay_Timer}
+            If Timer_Item IsNot Nothing Then Timer_Item.Enabled = False
+        Next
+        For Each Worker_Item As BackgroundWorker In New BackgroundWorker() {IO_Box_Stop_Connect_BackgroundWorker, IO_Box_Result_Receive_BackgroundWorker, IO_Box_Read_Data_BackgroundWorker, IO_Box_Reconnect_BackgroundWorker}
+            If Worker_Item IsNot Nothing Then Worker_Item.Dispose()
+        Next
+        If IO_Box_Socket IsNot Nothing Then IO_Box_Socket.Close()
         GC.SuppressFinalize(Me)
     End Sub
 
@@ -162,12 +170,12 @@ Public Class IO_Box_16
             IO_Box_Socket = New Socket(IO_Box_Connect.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
         Catch ex As FormatException
         End Try
+        Close_Signal = False
         Try
             IO_Box_Connect_BackgroundWorker.RunWorkerAsync()
         Catch ex As Exception
         End Try
 
-        Close_Signal = False
     End Sub
     Private Sub IO_Box_Connect_BackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles IO_Box_Connect_BackgroundWorker.DoWork
         ' When Stop_Work has already set Close_Signal, no connect is attempted and the reconnect
@@ -371,7 +379,7 @@ Public Class IO_Box_16
     Private Sub IO_Box_set_output_sendEnd(ByVal pIAsyncResult As IAsyncResult)
         Try
             Dim Send As Integer = IO_Box_Socket.EndSend(pIAsyncResult)
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
 
         End Try
     End Sub
@@ -403,7 +411,7 @@ Public Class IO_Box_16
     Private Sub IO_Box_set_ascii_output_sendEnd(ByVal pIAsyncResult As IAsyncResult)
         Try
             Dim Send As Integer = IO_Box_Socket.EndSend(pIAsyncResult)
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
 
         End Try
     End Sub
@@ -420,10 +428,16 @@ Public Class IO_Box_16
         ' goes as the thread argument.
         Me.Output_Delay = CInt(Output_Delay.ToString)
         Me.Output_No = Output_No
+        Dim Delay_Value As Integer = Me.Output_Delay
 
         Try
-            IO_Box_Communication_Set_Output_Delay = New Thread(AddressOf IO_Box_set_output_delay_sendData)
-            IO_Box_Communication_Set_Output_Delay.Start(Output_No)
+            IO_Box_Communication_Set_Output_Delay = New Thread(Sub()
+                                                                   mut.WaitOne()
+                                                                   Me.Output_Delay = Delay_Value
+                                                                   IO_Box_set_output_delay_sendData(Output_No)
+                                                                   mut.ReleaseMutex()
+                                                               End Sub)
+            IO_Box_Communication_Set_Output_Delay.Start()
             IO_Box_Set_Output_Delay = True
         Catch ex As Exception
             IO_Box_Set_Output_Delay = False
@@ -465,7 +479,7 @@ Public Class IO_Box_16
         Dim Send As Integer
         Try
             Send = IO_Box_Socket.EndSend(pIAsyncResult)
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
 
         End Try
     End Sub
@@ -513,7 +527,7 @@ Public Class IO_Box_16
     Private Sub IO_Box_start_sendEnd(ByVal pIAsyncResult As IAsyncResult)
         Try
             Dim SendInt As Integer = IO_Box_Socket.EndSend(pIAsyncResult)
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
         End Try
         IO_Box_receiveDone.WaitOne()
 
@@ -554,7 +568,7 @@ Public Class IO_Box_16
 
             SendInt = IO_Box_Socket.EndSend(pIAsyncResult)
 
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
 
         End Try
 
@@ -753,8 +767,8 @@ GO1:
             IO_Box_IP_Connect = IPAddress.Parse(IO_Box_IP_Address)
             IO_Box_Port_Connect = IO_Box_Port
             IO_Box_Connect = New IPEndPoint(IO_Box_IP_Connect, IO_Box_Port_Connect)
-            ' A new socket is created for every attempt because the previous one was shut down and
-            ' disposed by the reconnect worker.
+            ' A new socket is created for every attempt; the previous one is closed first.
+            If IO_Box_Socket IsNot Nothing Then IO_Box_Socket.Close()
             IO_Box_Socket = New Socket(IO_Box_Connect.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
             Me.IO_Box_Connect_BackgroundWorker.RunWorkerAsync()
 

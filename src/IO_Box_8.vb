@@ -93,7 +93,16 @@ Public Class IO_Box_8
     End Property
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ' Only finalization is suppressed here. The socket and timers are shut by Stop_Work.
+        ' The timers are stopped and the socket and workers released here. Stop_Work is still the
+        ' way to switch the outputs off before closing.
+        Close_Signal = True
+        For Each Timer_Item As System.Timers.Timer In New System.Timers.Timer() {ReconnectTimer, Keep_Alive_Timer, OverTimer, Input_Delay_Timer}
+            If Timer_Item IsNot Nothing Then Timer_Item.Enabled = False
+        Next
+        For Each Worker_Item As BackgroundWorker In New BackgroundWorker() {IO_Box_Stop_Connect_BackgroundWorker, IO_Box_Result_Receive_BackgroundWorker, IO_Box_Read_Data_BackgroundWorker, IO_Box_Reconnect_BackgroundWorker}
+            If Worker_Item IsNot Nothing Then Worker_Item.Dispose()
+        Next
+        If IO_Box_Socket IsNot Nothing Then IO_Box_Socket.Close()
         GC.SuppressFinalize(Me)                  ' prevent the finalize from being called
     End Sub
 
@@ -123,11 +132,11 @@ Public Class IO_Box_8
         Catch ex As FormatException
         End Try
 
+        Close_Signal = False
         Try
             IO_Box_Connect_BackgroundWorker.RunWorkerAsync()
         Catch ex As Exception
         End Try
-        Close_Signal = False
 
     End Sub
 
@@ -308,7 +317,7 @@ Public Class IO_Box_8
         Try
             Dim rt_Int As Integer = IO_Box_Socket.EndSend(pIAsyncResult)
 
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -343,7 +352,7 @@ Public Class IO_Box_8
         Dim rt_Int As Integer
         Try
             rt_Int = IO_Box_Socket.EndSend(pIAsyncResult)
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -363,10 +372,16 @@ Public Class IO_Box_8
 
         Me.Output_Delay = CInt(Output_Delay.ToString)
         Me.Output_No = Output_No
+        Dim Delay_Value As Integer = Me.Output_Delay
 
         Try
-            IO_Box_Communication_Set_Output_Delay = New Thread(AddressOf IO_Box_set_output_delay_sendData)
-            IO_Box_Communication_Set_Output_Delay.Start(Output_No)
+            IO_Box_Communication_Set_Output_Delay = New Thread(Sub()
+                                                                   mut.WaitOne()
+                                                                   Me.Output_Delay = Delay_Value
+                                                                   IO_Box_set_output_delay_sendData(Output_No)
+                                                                   mut.ReleaseMutex()
+                                                               End Sub)
+            IO_Box_Communication_Set_Output_Delay.Start()
             Send_Result = True
         Catch ex As Exception
             Send_Result = False
@@ -379,8 +394,8 @@ Public Class IO_Box_8
 
     ''' <summary>
     ''' The channel arrives as the thread argument, but the delay is read from the Output_Delay
-    ''' field. The delay sent is whatever the latest IO_Box_Set_Output_Delay call stored by the time
-    ''' this thread gets the mutex.
+    ''' field. The starting thread stores its own call's delay there while holding the mutex, so each
+    ''' call sends its own value.
     ''' </summary>
     Private Sub IO_Box_set_output_delay_sendData(ByVal Output_No As Integer)
         Dim Output_Content() As Byte
@@ -417,7 +432,7 @@ Public Class IO_Box_8
     Private Sub IO_Box_set_output_delay_sendEnd(ByVal pIAsyncResult As IAsyncResult)
         Try
             Dim Rt_Int As Integer = IO_Box_Socket.EndSend(pIAsyncResult)
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -466,7 +481,7 @@ Public Class IO_Box_8
 
         Try
             Rt_Int = IO_Box_Socket.EndSend(pIAsyncResult)
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
         End Try
 
         ' This blocks the send-completion callback thread until the receive side sets receiveDone.
@@ -509,7 +524,7 @@ Public Class IO_Box_8
         Try
             Dim rt_Int As Integer = IO_Box_Socket.EndSend(pIAsyncResult)
 
-        Catch ex As ObjectDisposedException
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -709,14 +724,15 @@ Public Class IO_Box_8
     Private Sub ReconnectTimer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles ReconnectTimer.Elapsed
 
         ' The timer is disabled first so one failure yields one attempt. It is re-armed from the
-        ' connect failure path or after the reconnect worker closes the socket. A new Socket is
-        ' built each time because the old one was closed.
+        ' connect failure path or after the reconnect worker closes the socket. The old Socket is
+        ' closed and a new one built each time.
         ReconnectTimer.Enabled = False
 
         Try
             IO_Box_IP_Connect = IPAddress.Parse(IO_Box_IP_Address)
             IO_Box_Port_Connect = IO_Box_Port
             IO_Box_Connect = New IPEndPoint(IO_Box_IP_Connect, IO_Box_Port_Connect)
+            If IO_Box_Socket IsNot Nothing Then IO_Box_Socket.Close()
             IO_Box_Socket = New Socket(IO_Box_Connect.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
             IO_Box_Connect_BackgroundWorker.RunWorkerAsync()
             IO_Box_QQ = 0
