@@ -42,6 +42,18 @@ Public Class IO_Box_Com
     Private Output_No As Integer
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Close_Signal = True
+        ReconnectTimer.Dispose()
+        Input_Delay_Timer.Dispose()
+        Try
+            If IO_Box_ModbusRtu IsNot Nothing Then IO_Box_ModbusRtu.Close()
+        Catch ex As Exception
+
+        End Try
+        IO_Box_Connect_BackgroundWorker.Dispose()
+        IO_Box_Stop_Connect_BackgroundWorker.Dispose()
+        IO_Box_Result_Receive_BackgroundWorker.Dispose()
+        IO_Box_Read_Data_BackgroundWorker.Dispose()
         GC.SuppressFinalize(Me)
     End Sub
 
@@ -102,13 +114,13 @@ Public Class IO_Box_Com
 
         IO_Box_Device_ID = Device_ID
 
+        Close_Signal = False
+
         Try
             IO_Box_Connect_BackgroundWorker.RunWorkerAsync()
         Catch ex As Exception
 
         End Try
-
-        Close_Signal = False
 
     End Sub
 
@@ -123,6 +135,7 @@ Public Class IO_Box_Com
 
                 ' A fresh client is built for every attempt, so each retry starts from the serial
                 ' settings below.
+                If IO_Box_ModbusRtu IsNot Nothing AndAlso IO_Box_ModbusRtu.IsOpen Then IO_Box_ModbusRtu.Close()
                 IO_Box_ModbusRtu = New ModbusRtu
                 ' With zero-based addressing, "000000" is the first output and output No maps to
                 ' address No - 1.
@@ -286,7 +299,7 @@ Public Class IO_Box_Com
         If (Error_Status) Then
             ' No is 1-based. For example, No = 3 writes address "000002". The write result is
             ' ignored.
-            IO_Box_ModbusRtu.Write("00000" & (No - 1).ToString(), On_Signal)
+            IO_Box_ModbusRtu.Write("00000" & (No - 1).ToString(), New Boolean() {On_Signal <> 0})
         End If
 
     End Sub
