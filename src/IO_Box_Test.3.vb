@@ -67,10 +67,10 @@ Partial Public Class IO_Box_Test
             IO_Box_Test_Input8_TextEdit.BackColor = Color.LimeGreen
         End If
 
-        ' Elements 8 to 15 are read only when Module_Type is 2, so the array needs sixteen
-        ' elements for that type. For any other type, indicators 9 to 16 are never touched and
+        ' Elements 8 to 15 are read only when Module_Type is 2 or 3, so the array needs sixteen
+        ' elements for those types. For any other type, indicators 9 to 16 are never touched and
         ' keep whatever colour they last had.
-        If Module_Type = 2 Then
+        If Module_Type = 2 OrElse Module_Type = 3 Then
 
             Dim Painting_Machine_Reach_Glue_Plastic_Turntable As Integer = IO_Box_Input_Value(8)
             If Painting_Machine_Reach_Glue_Plastic_Turntable = 0 Then
