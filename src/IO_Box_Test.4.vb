@@ -118,29 +118,33 @@ Partial Public Class IO_Box_Test
         ' nothing.
         Select Case Module_Type
             Case 0
-                ' Driver errors are swallowed, including a NullReferenceException when the
-                ' driver for this type was never assigned. The caller gets no signal that the
+                ' Driver errors are passed on to the caller, including a NullReferenceException
+                ' when the driver for this type was never assigned, so the caller knows the
                 ' output did not change.
                 Try
                     IO_Box_V1.Set_IO_Box_Output(No, On_Signal)
                 Catch ex As Exception
+                    Throw
                 End Try
             Case 1
                 Try
                     IO_Box_V2.Set_IO_Box_Output(No, On_Signal)
                 Catch ex As Exception
+                    Throw
                 End Try
             Case 2
                 Try
                     Me.IO_Box_16.Set_IO_Box_Output(No, On_Signal)
                 Catch ex As Exception
+                    Throw
                 End Try
             Case 3
                 Try
                     ' CShort raises OverflowException for values outside -32768 to 32767. The
-                    ' empty Catch below absorbs that, so the command is silently not sent.
+                    ' Catch below passes that on, so the caller knows the command was not sent.
                     Me.IO_Box_Com.IO_Box_Set_Single_Output(CShort(No), CShort(On_Signal))
                 Catch ex As Exception
+                    Throw
                 End Try
         End Select
     End Sub
@@ -155,21 +159,25 @@ Partial Public Class IO_Box_Test
                 Try
                     IO_Box_V1.Set_IO_Box_All_Output(On_Signal)
                 Catch ex As Exception
+                    Throw
                 End Try
             Case 1
                 Try
                     IO_Box_V2.Set_IO_Box_All_Output(On_Signal)
                 Catch ex As Exception
+                    Throw
                 End Try
             Case 2
                 Try
                     Me.IO_Box_16.Set_IO_Box_All_Output(On_Signal)
                 Catch ex As Exception
+                    Throw
                 End Try
             Case 3
                 Try
                     Me.IO_Box_Com.IO_Box_Set_All_Output(CShort(On_Signal))
                 Catch ex As Exception
+                    Throw
                 End Try
         End Select
     End Sub

@@ -41,30 +41,30 @@ Partial Public Class IO_Box_Test
         If Not Close_Signal Then
             ' OK goes on with the shutdown. Cancel only keeps the form open.
             If DevExpress.XtraEditors.XtraMessageBox.Show(rm.GetString("Closing_Confirm"), CStr(rm.GetString("Delete_Confirm")), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
+                ' Outputs are switched off before Stop_Work, while communication is still running
+                ' to carry the command; a failed switch-off still stops the module.
+                Try
+                    Set_IO_Box_All_Output(0)
+                Catch ex As Exception
+                End Try
                 Select Case Module_Type
                     Case 0
                         Try
-                            ' Outputs are switched off before Stop_Work, while communication is
-                            ' still running to carry the command.
-                            Set_IO_Box_All_Output(0)
                             IO_Box_V1.Stop_Work()
                         Catch ex As Exception
                         End Try
                     Case 1
                         Try
-                            Set_IO_Box_All_Output(0)
                             IO_Box_V2.Stop_Work()
                         Catch ex As Exception
                         End Try
                     Case 2
                         Try
-                            Set_IO_Box_All_Output(0)
                             Me.IO_Box_16.Stop_Work()
                         Catch ex As Exception
                         End Try
                     Case 3
                         Try
-                            Set_IO_Box_All_Output(0)
                             Me.IO_Box_Com.Stop_Work()
                         Catch ex As Exception
                         End Try
