@@ -213,6 +213,9 @@ Public Class Job_End_Barcode_Enter
             Dim customResult As DialogResult = XtraMessageBox.Show(display)
 
             If customResult = DialogResult.Yes Then
+                e.Handled = True
+                Me.Custom_Barcode_MemoEdit.Text = ""
+                Me.Custom_Barcode_MemoEdit.Select()
                 Exit Sub
             End If
 
