@@ -44,9 +44,9 @@ Public Class Job_End_Barcode_Settings
 
     Private Sub Job_End_Barcode_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        ' This is stored before the prompt, so the field holds the trimmed text even when closing
-        ' is cancelled.
-        Job_End_Barcode = Me.Custom_Barcode_MemoEdit.Text.Trim
+        ' This is stored before the prompt, so the field holds the trimmed text (or empty for the
+        ' default type) even when closing is cancelled.
+        Job_End_Barcode = If(Me.Barcode_Type_ComboBoxEdit.SelectedIndex = 0, "", Me.Custom_Barcode_MemoEdit.Text.Trim)
 
         If XtraMessageBox.Show(rm.GetString("Save_Settings"), rm.GetString("Question"), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
 
