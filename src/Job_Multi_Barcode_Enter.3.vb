@@ -93,6 +93,9 @@ Partial Public Class Job_Multi_Barcode_Enter
                     If DB_Rule_Use = 0 Then
                         Return_Result_Array(0) = "1"
                         Return_Result_Array(1) = Input_Barcode
+                    ElseIf Len(Input_Barcode) < DB_Rule_Start - 1 + DB_Rule_Length Then
+                        Return_Result_Array(0) = "0"
+                        Return_Result_Array(1) = Input_Barcode
                     Else
                         ' Rule_Start is 1-based. With Start 3 and Length 4, "AB1234CD" gives
                         ' "1234".
