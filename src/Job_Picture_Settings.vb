@@ -78,7 +78,7 @@ Public Class Job_Picture_Settings
                 Dim New_Viewer As New Job_Picture_Viewer(Setting_btn.Text)
                 New_Viewer.ShowDialog()
             Else
-                XtraMessageBox.Show(rm.GetString("MessageBox.Text68"), rm.GetString("MessageBox.Text67"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                XtraMessageBox.Show(rm.GetString("MessageBox.Text67"), rm.GetString("MessageBox.Text68"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         End If
     End Sub
@@ -99,7 +99,7 @@ Public Class Job_Picture_Settings
                 Dim New_Viewer As New Job_Picture_Viewer(Setting_btn.Text)
                 New_Viewer.ShowDialog()
             Else
-                XtraMessageBox.Show(rm.GetString("MessageBox.Text68"), rm.GetString("MessageBox.Text67"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                XtraMessageBox.Show(rm.GetString("MessageBox.Text67"), rm.GetString("MessageBox.Text68"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         End If
     End Sub
