@@ -107,7 +107,7 @@ Partial Public Class Job_Signal_Settings
         Dim User_Choose_Channel As Boolean = (Eco.SelectedIndex = 2)
 
         If Not User_Choose_Channel Then
-            GridControlItemVisible(Unfinished_Output_Delay_SpinEdit_LayoutControlItem, False)
+            GridControlItemVisible(Unfinished_Output_Bits_ComboBoxEdit_LayoutControlItem, False)
         Else
             GridControlItemVisible(Unfinished_Output_Bits_ComboBoxEdit_LayoutControlItem, True)
         End If
@@ -120,9 +120,9 @@ Partial Public Class Job_Signal_Settings
         Dim User_Choose_Channel As Boolean = (Eco.SelectedIndex = 2)
 
         If User_Choose_Channel Then
-            Run_Output_Delay_SpinEdit_LayoutControlItem.Enabled = True
+            GridControlItemVisible(Run_Output_Bits_ComboBoxEdit_LayoutControlItem, True)
         Else
-            GridControlItemVisible(Run_Output_Delay_SpinEdit_LayoutControlItem, False)
+            GridControlItemVisible(Run_Output_Bits_ComboBoxEdit_LayoutControlItem, False)
         End If
 
     End Sub
