@@ -91,15 +91,22 @@ Partial Public Class Login
             Try
                 conDB.Open()
             Catch ex As Exception
-
+                logger.Error(ex.ToString())
             End Try
 
-            If (conDB.State <> ConnectionState.Open) Then Return Reval
+            If (conDB.State <> ConnectionState.Open) Then
+                conDB.Dispose()
+                Return Reval
+            End If
 
             Dim myAdapter = New SQLiteDataAdapter()
             Dim ds = New DataSet()
             myAdapter.SelectCommand = New SQLiteCommand(bySQL, conDB)
-            myAdapter.Fill(ds)
+            Try
+                myAdapter.Fill(ds)
+            Finally
+                conDB.Dispose()
+            End Try
 
             Reval = ds.Tables(0)
 
