@@ -83,12 +83,13 @@ Partial Public Class Login
 
             Dim RegistrySubKey As String = "SOFTWARE\PRINOLOR"
             Dim key As RegistryKey
-            key = Registry.LocalMachine.OpenSubKey(RegistrySubKey, True)
+            key = Registry.LocalMachine.OpenSubKey(RegistrySubKey, False)
             Dim isNull As Boolean = (key IsNot Nothing)
 
             If isNull Then
-                Login_User_Name_ComboBoxEdit.Text = key.GetValue("Account").ToString()
-                Login_User_Password_TextEdit.Text = key.GetValue("Password").ToString()
+                Login_User_Name_ComboBoxEdit.Text = key.GetValue("Account", "").ToString()
+                Login_User_Password_TextEdit.Text = key.GetValue("Password", "").ToString()
+                key.Close()
             Else
                 Login_User_Name_ComboBoxEdit.Text = ""
                 Login_User_Password_TextEdit.Text = ""
