@@ -20,6 +20,7 @@ Partial Public Class Login
         Catch ex As Exception
         End Try
         Dim Cnt As Boolean = (cn.State = ConnectionState.Open)
+        Try
         If Cnt Then
             Dim Sql_Select As String = gblLOGIN_CARD_SELECT_SQL(User_Card_No)
             Dim ds As New DataSet
@@ -55,6 +56,8 @@ Partial Public Class Login
                 User_Name = ""
                 User_Role = ""
                 User_Leavel = 0
+                User_Password = ""
+                User_CN_Name = ""
                 User_Module_Enable = gblMODULE_FALSE
                 User_Module_Display = gblMODULE_FALSE
                 Me.User_Card_No = ""
@@ -64,16 +67,19 @@ Partial Public Class Login
             User_Name = ""
             User_Role = ""
             User_Leavel = 0
+            User_Password = ""
+            User_CN_Name = ""
             User_Module_Enable = gblMODULE_FALSE
             User_Module_Display = gblMODULE_FALSE
             Me.User_Card_No = ""
             Ret = False
         End If
-
+        Finally
         Try
             cn.Close()
             cn.Dispose()
         Catch ex As Exception
+        End Try
         End Try
 
         Return Ret
@@ -90,6 +96,7 @@ Partial Public Class Login
         Catch ex As Exception
         End Try
         Dim Cnt As Boolean = (cn.State = ConnectionState.Open)
+        Try
         If Cnt Then
             Dim Sql_Select As String = gblLOGIN_NAME_SELECT_SQL(User_Name, User_Password)
             Dim ds As New DataSet
@@ -144,11 +151,12 @@ Partial Public Class Login
             User_Card_No = ""
             Ret = False
         End If
-
+        Finally
         Try
             cn.Close()
             cn.Dispose()
         Catch ex As Exception
+        End Try
         End Try
 
         Return Ret
