@@ -29,6 +29,7 @@ Partial Public Class Login
         Dim Empty As Boolean = (_Sender.EditValue = "")
         If Empty = True Then
             _Sender.Text = rm.GetString("Lan_User_Password")
+            _Sender.Properties.UseSystemPasswordChar = False
         End If
         _Sender.Properties.Appearance.ForeColor = ClrInNot
         CType(_Sender.Properties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).PasswordChar = ""
@@ -93,6 +94,7 @@ Partial Public Class Login
                                 Login_Signal = False
                                 Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
                                 AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                                Exit Sub
                             End If
                             Me.Hide()
                             Me.Show()
@@ -101,6 +103,7 @@ Partial Public Class Login
                     Select Case Remote_DataBase_Type
                         Case Is = 0
                             AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                            Exit Sub
                         Case Else
                     End Select
                 End If
@@ -151,6 +154,7 @@ Partial Public Class Login
         If isWoW = True Then
             isDisabledWoW = SP_OnScreen_Keyboard_Select()
             ' Pr is kept so Cancel can release this process handle.
+            If Pr IsNot Nothing Then Pr.Dispose()
             Pr = Process.Start(osk)
         End If
         ' Redirection is switched back after the launch on both paths, so only the start of osk
@@ -173,6 +177,7 @@ Partial Public Class Login
                     Login_Signal = False
                     Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
                     AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                    Exit Sub
                 End If
             Else
 
@@ -199,7 +204,12 @@ Partial Public Class Login
                             Exit Sub
                         End If
                     Case Else
-
+                        If Remote_DB_Query(Login_User_Name_ComboBoxEdit.EditValue, Login_User_Password_TextEdit.EditValue) = False Then
+                            Login_Signal = False
+                            Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
+                            AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                            Exit Sub
+                        End If
                 End Select
             End If
             AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
