@@ -91,16 +91,16 @@ Public Class Logo_Settings
 
             If IO.File.Exists(Path) Then
 
-                Dim fs As New FileStream(Path, FileMode.Open, FileAccess.Read)
+                Using fs As New FileStream(Path, FileMode.Open, FileAccess.Read)
 
-                Dim im As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                    Using im As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
 
-                ' The clone is taken before the stream closes, so the file is not left locked and
-                ' can be overwritten later.
-                Logo_PictureEdit.Image = im.Clone
+                        ' The clone is taken before the stream closes, so the file is not left locked and
+                        ' can be overwritten later.
+                        Logo_PictureEdit.Image = im.Clone
 
-                fs.Close()
-                fs.Dispose()
+                    End Using
+                End Using
 
             Else
                 ' Only the "torsatra" type, in any letter case, shows the built-in logo. Other
@@ -146,19 +146,20 @@ Public Class Logo_Settings
             Dim FullPath = Pic_Path & "\" & "Logo" & Img_Ext
 
             ''Copio fisicamente l'immagine all'interno del path stabilito
-            System.IO.File.Copy(File, FullPath, True)
+            If Not String.Equals(Path.GetFullPath(File), Path.GetFullPath(FullPath), StringComparison.OrdinalIgnoreCase) Then
+                System.IO.File.Copy(File, FullPath, True)
+            End If
 
             If System.IO.File.Exists(FullPath) Then
 
-                Dim fi As FileStream = New FileStream(FullPath, FileMode.Open, FileAccess.Read)
+                Using fi As FileStream = New FileStream(FullPath, FileMode.Open, FileAccess.Read)
 
-                Dim im As System.Drawing.Image = System.Drawing.Image.FromStream(fi)
+                    Using im As System.Drawing.Image = System.Drawing.Image.FromStream(fi)
 
-                Logo_PictureEdit.Image = im.Clone
+                        Logo_PictureEdit.Image = im.Clone
 
-
-                fi.Close()
-                fi.Dispose()
+                    End Using
+                End Using
 
                 ' Updated only once the copied file has been read back.
                 Station_Logo = "Logo" & Img_Ext
