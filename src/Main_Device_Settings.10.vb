@@ -90,7 +90,11 @@ Partial Public Class Main_Device_Settings
             Exit Sub
         End If
         If Button_Tag = 2 Then
+            Barcode_Scanner_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
             Dim Temp_Barcode_Reader_Mode As Integer = Barcode_Scanner_Type
+            If Temp_Barcode_Reader_Mode = 0 Then
+                Exit Sub
+            End If
             If Temp_Barcode_Reader_Mode = 1 Then
                 Dim Temp_Properties(5) As String
                 For i As Integer = 0 To 5
@@ -124,15 +128,16 @@ Partial Public Class Main_Device_Settings
         Dim TempDT As DataTable = Barcode_Scanner_DataTable
         Dim DR As DataRow() = Nothing
 
-        ' Apostrophes are removed so the name can sit inside the quoted filter below. A new row is
-        ' stored under the stripped name, so "Line'2" is saved as "Line2".
+        ' Apostrophes are doubled so the name can sit inside the quoted filter below. A new row is
+        ' stored under the name as given.
+        Dim Filter_Name As String = Name
         If Name.Contains("'") Then
-            Name = Name.Replace("'", "")
+            Filter_Name = Name.Replace("'", "''")
         End If
 
         ' Exactly one match is updated and no match adds a row; two or more matches leave the
         ' table untouched.
-        DR = TempDT.Select(Name_Column(TempDT) & " = '" & Name & "'")
+        DR = TempDT.Select(Name_Column(TempDT) & " = '" & Filter_Name & "'")
         If DR.Length = 1 Then
             ' Item indexes follow the column order Name, Type, Port, BaudRate, Parity, DataBits,
             ' StopBits, NewLine, Ethernet_IP, Ethernet_Port, Properties. The new-row array below
