@@ -36,8 +36,8 @@ Partial Public Class Main_Device_Settings
                     Card_Reader_StopBits_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                     Card_Reader_Port_Type_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                     Card_Reader_EmptySpaceItem.Visibility = Utils.LayoutVisibility.Never
-                    Card_Reader_IP_TextEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
-                    Card_Reader_Port_SpinEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
+                    Card_Reader_IP_TextEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
+                    Card_Reader_Port_SpinEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
                     Card_Reader_ReadLine_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
                     Card_Reader_Mode_ComboBoxEdit.Properties.Buttons.Item(1).Enabled = True
                 Case "Serial Port"
@@ -171,6 +171,7 @@ Partial Public Class Main_Device_Settings
         ' Only the button at index 2 opens the test dialog. Clicks on the other buttons are
         ' ignored here.
         If Selection = 2 Then
+            Card_Reader_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
             Dim Parameter(10) As String
             Parameter(0) = Device_Name
             Parameter(1) = Card_Reader_Type.ToString
@@ -202,6 +203,7 @@ Partial Public Class Main_Device_Settings
         Dim Temp_Data() As DataRow
         With Card_Reader_DataTable
 
+            Dim Stored_Name As String = Name
             If Name.Contains("'") Then
                 Name = Name.Replace("'", "''")
             End If
@@ -228,7 +230,7 @@ Partial Public Class Main_Device_Settings
                 Temp_Data(0).Item(10) = Properties
             ElseIf Temp_Data.Length = 0 Then
                 ' The values are added in column order, starting with Name in column 0.
-                .Rows.Add(Name, Type, Port, BaudRate, Parity, DataBits, StopBits, NewLine, Ethernet_IP, Ethernet_Port, Properties)
+                .Rows.Add(Stored_Name, Type, Port, BaudRate, Parity, DataBits, StopBits, NewLine, Ethernet_IP, Ethernet_Port, Properties)
             End If
         End With
     End Sub
