@@ -144,6 +144,7 @@ Partial Public Class Main_Device_Settings
             Case 1
 
             Case 2 'Test button clicked
+                IO_Box_Module_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
                 ' CInt throws if the stored port text is not numeric.
                 Dim Current_IO_Box_Test As New IO_Box_Test(IO_Box_IP, CInt(IO_Box_Port), IO_Box_PortName, IO_Box_Input_Delay.ToString, IO_Box_Module_Type, IO_Box_Input_Type)
                 Current_IO_Box_Test.Show()
@@ -259,7 +260,7 @@ Partial Public Class Main_Device_Settings
             End Select
 
             Protocol_Module_IP_TextEdit.Text = Protocol_Module_IP
-            Protocol_Module_Port_SpinEdit.Value = CInt(Protocol_Module_Port)
+            If Protocol_Module_Port <> "" Then Protocol_Module_Port_SpinEdit.Value = CInt(Protocol_Module_Port)
             Protocol_Module_PortName_TextEdit.Text = Protocol_Module_PortName
             Protocol_Module_BaudRate_ComboBoxEdit.Text = Protocol_Module_BaudRate
             Protocol_Module_Parity_ComboBoxEdit.Text = Protocol_Module_Parity
