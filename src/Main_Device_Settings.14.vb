@@ -93,12 +93,12 @@ Partial Public Class Main_Device_Settings
                         ' Fallback values are written both to the editors and to the cached array
                         ' so the two stay identical.
                         Position_Module_PortName_ComboBoxEdit.Text = ""
-                        Position_Module_BaudRate_ComboBoxEdit.Text = "1,030"
+                        Position_Module_BaudRate_ComboBoxEdit.Text = ""
                         Position_Module_Com_Type_ComboBoxEdit.Text = ""
                         Position_Module_DataBits_ComboBoxEdit.Text = "NULL"
                         Position_Module_StopBits_ComboBoxEdit.Text = ""
                         Position_Module_Communication_Parameter(0) = ""
-                        Position_Module_Communication_Parameter(1) = "1,030"
+                        Position_Module_Communication_Parameter(1) = ""
                         Position_Module_Communication_Parameter(2) = ""
                         Position_Module_Communication_Parameter(3) = "NULL"
                         Position_Module_Communication_Parameter(4) = ""
@@ -160,12 +160,12 @@ Partial Public Class Main_Device_Settings
                         Position_Module_Communication_Parameter(4) = splitparams(4)
                     Else
                         Position_Module_PortName_ComboBoxEdit.Text = ""
-                        Position_Module_BaudRate_ComboBoxEdit.Text = "1,030"
+                        Position_Module_BaudRate_ComboBoxEdit.Text = ""
                         Position_Module_Com_Type_ComboBoxEdit.Text = ""
                         Position_Module_DataBits_ComboBoxEdit.Text = "NULL"
                         Position_Module_StopBits_ComboBoxEdit.Text = ""
                         Position_Module_Communication_Parameter(0) = ""
-                        Position_Module_Communication_Parameter(1) = "1,030"
+                        Position_Module_Communication_Parameter(1) = ""
                         Position_Module_Communication_Parameter(2) = ""
                         Position_Module_Communication_Parameter(3) = "NULL"
                         Position_Module_Communication_Parameter(4) = ""
