@@ -15,6 +15,7 @@ Partial Public Class Main_Device_Settings
         Select Case Select_ComboBoxEdit.SelectedIndex
             Case 0
                 Position_Module_Test_SimpleButton_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
+                Position_Module_BaudRate_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Position_Module_PortName_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Position_Module_Display_Mode_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Position_Module_Parity_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
@@ -51,6 +52,7 @@ Partial Public Class Main_Device_Settings
             ' parity, data bits, stop bits.
             Case 2, 3, 4
                 Position_Module_Sensor_Count_SpinEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
+                Position_Module_BaudRate_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Position_Module_PortName_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Position_Module_Display_Mode_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Position_Module_Parity_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
@@ -70,8 +72,9 @@ Partial Public Class Main_Device_Settings
 
     Private Sub Position_Module_Type_ComboBoxEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles Position_Module_Type_ComboBoxEdit.Leave
         Dim Select_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
-        ' The type passed to the test dialogs is this saved index, updated only when the box loses
-        ' focus, not on every selection change.
+        ' The type passed to the test dialogs is this saved index, updated when the box loses
+        ' focus, not on every selection change. The combo's own test buttons also read the
+        ' current selection.
         Position_Module_Type = Select_ComboBoxEdit.SelectedIndex
     End Sub
 
