@@ -19,6 +19,7 @@ Partial Public Class Main_Device_Settings
             Case 2
                 Dim Sensor_Data As String
                 Dim Test_Form As Position_Module_Test
+                Position_Module_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
                 Sensor_Data = Position_Module_Communication_Parameter(0)
                 For i As Integer = 1 To Position_Module_Communication_Parameter.Length - 1 Step 1
                     If Position_Module_Communication_Parameter(i) <> "" Then
@@ -36,6 +37,7 @@ Partial Public Class Main_Device_Settings
             Case 3
                 Dim Sensor_Data As String
                 Dim Test_Form As Position_Module_Test
+                Position_Module_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
                 Sensor_Data = Position_Module_Communication_Parameter(0)
                 For i As Integer = 1 To Position_Module_Communication_Parameter.Length - 1 Step 1
                     If Position_Module_Communication_Parameter(i) <> "" Then
@@ -70,6 +72,7 @@ Partial Public Class Main_Device_Settings
         Dim rows_Temp() As DataRow
         Dim Table_Temp_Has_Data As Boolean
         Dim Table_Temp_No_Data As Boolean
+        Dim Stored_Name As String = Name
 
         ' The text replaced here is the same text that closes the filter expression below, so a
         ' name containing it cannot end the filter early.
@@ -91,8 +94,8 @@ Partial Public Class Main_Device_Settings
         Else
             Table_Temp_No_Data = rows_Temp.Length = 0
             If Table_Temp_No_Data Then
-                ' The stored name is the replaced form, not the name as passed in.
-                Position_Module_DataTable.Rows.Add(New Object() {Name, Type, Communication_Parameter, Sensor_Count, Display_Sensor_Data, Properties, Zero_Data})
+                ' The stored name is the name as passed in, not the replaced form.
+                Position_Module_DataTable.Rows.Add(New Object() {Stored_Name, Type, Communication_Parameter, Sensor_Count, Display_Sensor_Data, Properties, Zero_Data})
             Else
                 Exit Sub
             End If
@@ -213,8 +216,8 @@ Partial Public Class Main_Device_Settings
     Private Sub Tower_Light_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Tower_Light_Type_ComboBoxEdit.Leave
         Dim cbo As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
         Dim index As Integer = cbo.SelectedIndex
-        ' The type is stored only on Leave, not on TextChanged, so the test dialogs use the last
-        ' type the user left the field with.
+        ' The type is stored on Leave, not on TextChanged. The combo's own test button also
+        ' reads the current selection.
         Tower_Light_Type = index
     End Sub
 
@@ -245,6 +248,7 @@ Partial Public Class Main_Device_Settings
                 Tower_Light_Properties = Setting_Form.Tower_Light_Properties
             Case 3 'Test
                 Dim Test_Form As Tower_Light_Test
+                Tower_Light_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
 
                 ' Get data from Array for coding
                 Tower_Light_Properties = Tower_Light_Properties_Array(0) + ClsLNG.L3hoFlcqP6(110276) + Tower_Light_Properties_Array(1)
@@ -275,6 +279,7 @@ Partial Public Class Main_Device_Settings
         Dim rows_Temp() As DataRow
         Dim Table_Temp_Has_Data As Boolean
         Dim Table_Temp_No_Data As Boolean
+        Dim Stored_Name As String = Name
 
         If Name.Contains(ClsLNG.L3hoFlcqP6(19306)) = True Then
             Name = Name.Replace(ClsLNG.L3hoFlcqP6(19306), ClsLNG.L3hoFlcqP6(19312))
@@ -292,7 +297,7 @@ Partial Public Class Main_Device_Settings
         Else
             Table_Temp_No_Data = rows_Temp.Length = 0
             If Table_Temp_No_Data Then
-                Tower_Light_DataTable.Rows.Add(New Object() {Name, Type, Properties})
+                Tower_Light_DataTable.Rows.Add(New Object() {Stored_Name, Type, Properties})
             Else
                 Exit Sub
             End If
