@@ -100,6 +100,7 @@ Partial Public Class Main_Device_Settings
 
             ' Button index 2 opens the same test form as the test button.
             Case 2
+                Measure_Module_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
                 Dim device_test_form As Measure_Module_Test = New Measure_Module_Test(Measure_Module_Type, Measure_Module_Properties)
                 device_test_form.ShowDialog()
         End Select
@@ -108,10 +109,11 @@ Partial Public Class Main_Device_Settings
     Private Sub Measure_Module_Data_Transfer(Measure_Module_DataTable As DataTable, ByVal Name As String, Type As Integer, Properties As String)
         ' DataTable.Select takes a filter expression in which a single quote ends the string
         ' literal, so each quote is doubled first. For example, A'B becomes 'A''B' in the filter.
+        Dim Filter_Name As String = Name
         If Name.Contains("'") Then
-            Name = Name.Replace("'", "''")
+            Filter_Name = Name.Replace("'", "''")
         End If
-        Dim rows() As DataRow = Measure_Module_DataTable.Select(String.Format("{0} = '{1}'", String_Manager.Name, Name))
+        Dim rows() As DataRow = Measure_Module_DataTable.Select(String.Format("{0} = '{1}'", String_Manager.Name, Filter_Name))
         ' Check data existence
         Dim Data_Exist As Boolean = rows.Length = 1
         ' An existing row is updated only when exactly one row matches the name.
