@@ -8,6 +8,7 @@ Partial Public Class Main_Device_Settings
         Button_Index = e.Button.Tag
         Select Case Button_Index
             Case 3
+                Socket_Tray_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
                 Dim frm_Socket_Tray_Test As Socket_Tray_Test = New Socket_Tray_Test(Device_Name, Socket_Tray_Type, Socket_Tray_Properties, IO_Box_DataTable)
                 frm_Socket_Tray_Test.ShowDialog()
             Case 2
@@ -32,10 +33,11 @@ Partial Public Class Main_Device_Settings
         Dim Extracted_Row() As DataRow
 
         ' Quotes are doubled so a name such as A'B stays inside the quoted literal of the Select
-        ' filter below. The doubled form is also what Rows.Add stores.
-        If Name.Contains("'") Then Name = Name.Replace("'", "''")
+        ' filter below. Rows.Add stores the name as given.
+        Dim Filter_Name As String = Name
+        If Name.Contains("'") Then Filter_Name = Name.Replace("'", "''")
 
-        Extracted_Row = This_Table.Select("Name = '" & Name & "'")
+        Extracted_Row = This_Table.Select("Name = '" & Filter_Name & "'")
         ' Only an exact single match is updated. No match adds a row, and two or more matches
         ' leave the table unchanged.
         If Extracted_Row.Length = 1 Then
@@ -100,8 +102,8 @@ Partial Public Class Main_Device_Settings
     Private Sub ASD_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles ASD_Type_ComboBoxEdit.Leave
         Dim This_Control As DevExpress.XtraEditors.ComboBoxEdit
         This_Control = sender
-        ' ASD_Type changes only when the combo loses focus. TextChanged updates only the layout
-        ' and properties.
+        ' ASD_Type changes when the combo loses focus or its test button is pressed. TextChanged
+        ' updates only the layout and properties.
         ASD_Type = This_Control.SelectedIndex
     End Sub
     Private Sub ASD_PortName_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles ASD_PortName_ComboBoxEdit.Leave
@@ -121,6 +123,7 @@ Partial Public Class Main_Device_Settings
             Case 1
 
             Case 2
+                ASD_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
                 Dim frm_Socket_Tray_Test As ASD_Test = New ASD_Test(Device_Name, ASD_Type, ASD_Properties)
                 frm_Socket_Tray_Test.ShowDialog()
         End Select
@@ -137,9 +140,10 @@ Partial Public Class Main_Device_Settings
 
         ' Quotes are doubled so a name with an apostrophe stays inside the quoted literal of the
         ' filter below.
-        If Name.Contains("'") Then Name = Name.Replace("'", "''")
+        Dim Filter_Name As String = Name
+        If Name.Contains("'") Then Filter_Name = Name.Replace("'", "''")
 
-        Extracted_Row = This_Table.Select("Name = '" & Name & "'")
+        Extracted_Row = This_Table.Select("Name = '" & Filter_Name & "'")
         ' Only a single match is updated. Zero matches add a row, and duplicates leave the table
         ' unchanged.
         If Extracted_Row.Length = 1 Then
@@ -180,7 +184,7 @@ Partial Public Class Main_Device_Settings
     Private Sub Vision_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Vision_Type_ComboBoxEdit.Leave
         Dim This As DevExpress.XtraEditors.ComboBoxEdit
         This = sender
-        ' Vision_Type changes only when the combo loses focus.
+        ' Vision_Type changes when the combo loses focus or its test button is pressed.
         Vision_Type = This.SelectedIndex
     End Sub
     Private Sub Vision_IP_TextEdit_Leave(sender As Object, e As EventArgs) Handles Vision_IP_TextEdit.Leave
@@ -195,6 +199,7 @@ Partial Public Class Main_Device_Settings
             Case 1
 
             Case 2
+                Vision_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
                 Dim frm_Socket_Tray_Test As Vision_Test = New Vision_Test(Device_Name, Vision_Type, Vision_Properties)
                 frm_Socket_Tray_Test.ShowDialog()
         End Select
@@ -211,9 +216,10 @@ Partial Public Class Main_Device_Settings
 
         ' Quotes are doubled so a name with an apostrophe stays inside the quoted literal of the
         ' filter below.
-        If Name.Contains("'") Then Name = Name.Replace("'", "''")
+        Dim Filter_Name As String = Name
+        If Name.Contains("'") Then Filter_Name = Name.Replace("'", "''")
 
-        Extracted_Row = This_Table.Select("Name = '" & Name & "'")
+        Extracted_Row = This_Table.Select("Name = '" & Filter_Name & "'")
         ' Only a single match is updated. Zero matches add a row, and duplicates leave the table
         ' unchanged.
         If Extracted_Row.Length = 1 Then
