@@ -39,8 +39,8 @@ Partial Public Class Main_Device_Settings
     End Sub
 
     ''' <summary>
-    ''' The type and port fields update only when their editors lose focus. The test dialog and
-    ''' saves read these fields.
+    ''' The type and port fields update when their editors lose focus (the type also when the
+    ''' combo's test buttons are pressed). The test dialog and saves read these fields.
     ''' </summary>
     Private Sub Audio_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Audio_Type_ComboBoxEdit.Leave
         Dim Tmp_ComboBoxEdit As ComboBoxEdit
@@ -58,6 +58,7 @@ Partial Public Class Main_Device_Settings
         Dim Audio_Test_Form As Audio_Test
         ' The button Tag must convert to an integer. Tags 1 and 2 both open the same test dialog.
         ButtonClick_Value = CInt(CType(e.Button, EditorButton).Tag)
+        Audio_Type = CType(sender, DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex
         If ButtonClick_Value = 1 Then
             Audio_Test_SimpleButton_Click(sender, e)
         End If
@@ -94,10 +95,17 @@ Partial Public Class Main_Device_Settings
             If Blank_DT Then
                 ' Values are added in column order: name, type, properties. This matches the
                 ' column indexes 1 and 2 used for updates.
-                Audio_DataTable.Rows.Add(Name, [Type], Properties)
+                Audio_DataTable.Rows.Add(Name.Replace("''", "'"), [Type], Properties)
             End If
         End If
     End Sub
+    Private Shared Warning_Icon_Cache As System.Drawing.Icon
+    Private Shared Function Warning_Icon() As System.Drawing.Icon
+        If Warning_Icon_Cache Is Nothing Then
+            Warning_Icon_Cache = System.Drawing.Icon.FromHandle(My.Resources.warning.GetHicon())
+        End If
+        Return Warning_Icon_Cache
+    End Function
     Private Sub Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Confirm_SimpleButton.Click
         Dim M_Result As XtraMessageBoxArgs
         Dim Initial_Value As Integer
@@ -123,7 +131,7 @@ Partial Public Class Main_Device_Settings
             M_Result.Caption = rm.GetString("DataLost")
             M_Result.Text = rm.GetString("SaveTable")
             M_Result.Buttons = {DialogResult.OK}
-            M_Result.Icon = System.Drawing.Icon.FromHandle(My.Resources.warning.GetHicon())
+            M_Result.Icon = Warning_Icon()
             DevExpress.XtraEditors.XtraMessageBox.Show(M_Result)
             Exit Sub
         End If
@@ -143,7 +151,7 @@ Partial Public Class Main_Device_Settings
                             M_Result.Caption = rm.GetString("DataLost")
                             M_Result.Text = rm.GetString("Invalid_IP")
                             M_Result.Buttons = {DialogResult.OK}
-                            M_Result.Icon = System.Drawing.Icon.FromHandle(My.Resources.warning.GetHicon())
+                            M_Result.Icon = Warning_Icon()
                             DevExpress.XtraEditors.XtraMessageBox.Show(M_Result)
                             Exit Sub
                         End If
@@ -153,7 +161,7 @@ Partial Public Class Main_Device_Settings
                     M_Result.Caption = rm.GetString("DataLost")
                     M_Result.Text = rm.GetString("Invalid_IP")
                     M_Result.Buttons = {DialogResult.OK}
-                    M_Result.Icon = System.Drawing.Icon.FromHandle(My.Resources.warning.GetHicon())
+                    M_Result.Icon = Warning_Icon()
                     DevExpress.XtraEditors.XtraMessageBox.Show(M_Result)
                     Exit Sub
                 End If
@@ -162,7 +170,7 @@ Partial Public Class Main_Device_Settings
                 M_Result.Caption = rm.GetString("DataLost")
                 M_Result.Text = rm.GetString("Invalid_IP")
                 M_Result.Buttons = {DialogResult.OK}
-                M_Result.Icon = System.Drawing.Icon.FromHandle(My.Resources.warning.GetHicon())
+                M_Result.Icon = Warning_Icon()
                 DevExpress.XtraEditors.XtraMessageBox.Show(M_Result)
                 Exit Sub
             End Try

@@ -105,7 +105,7 @@ Partial Public Class Main_Device_Settings
             Tool_Row(0).Item(10) = Tool_Inpos_Properties
         ElseIf Tool_Row.Length = 0 Then
             ' Values must follow the table's column order, with the name first.
-            Tool_DataTable.Rows.Add(Name, Tool_ID, Tool_Type, Tool_Serial, Tool_Communication_Parameter, Tool_Tightening_Mode, Tool_Torque_Curve_Mode, Tool_Enable_Mode, Tool_Starting_Conditions, Tool_Last_Tightening_ID, Tool_Inpos_Properties)
+            Tool_DataTable.Rows.Add(Name.Replace("''", "'"), Tool_ID, Tool_Type, Tool_Serial, Tool_Communication_Parameter, Tool_Tightening_Mode, Tool_Torque_Curve_Mode, Tool_Enable_Mode, Tool_Starting_Conditions, Tool_Last_Tightening_ID, Tool_Inpos_Properties)
         End If
     End Sub
 
