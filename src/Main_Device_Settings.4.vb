@@ -35,8 +35,8 @@ Partial Class Main_Device_Settings
                         Tool_Port_SpinEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
                         Tool_Socket_Settings_SimpleButton_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                         Tool_DataBits_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
-                        ' Add appends to the existing items without clearing them first.
-                        Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
+                        ' Add appends to the existing items, so 6 is added only when it is missing.
+                        If Not Tool_DataBits_ComboBoxEdit.Properties.Items.Contains(6) Then Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
                         ' ReDim without Preserve drops earlier values. An upper bound of 7 gives 8
                         ' empty slots, indices 0 to 7.
                         ReDim Tool_Communication_Parameter(7)
@@ -49,7 +49,7 @@ Partial Class Main_Device_Settings
                         Tool_Calibration_Settings_SimpleButton_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                         Tool_Socket_Settings_SimpleButton_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                         Tool_DataBits_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
-                        Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
+                        If Not Tool_DataBits_ComboBoxEdit.Properties.Items.Contains(6) Then Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
 
                     Case "U"  '串口--------------------------------
 
@@ -86,7 +86,7 @@ Partial Class Main_Device_Settings
                         Tool_Calibration_Settings_SimpleButton_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                         Tool_Socket_Settings_SimpleButton_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
                         Tool_DataBits_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
-                        Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
+                        If Not Tool_DataBits_ComboBoxEdit.Properties.Items.Contains(6) Then Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
                         ' Gives 5 slots, indices 0 to 4. Slot 0 is filled only after the resize,
                         ' because ReDim blanks every slot.
                         ReDim Tool_Communication_Parameter(4)
@@ -99,7 +99,7 @@ Partial Class Main_Device_Settings
                         Tool_DataBits_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
                         Tool_Parity_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
                         Tool_BaudRate_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Always
-                        Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
+                        If Not Tool_DataBits_ComboBoxEdit.Properties.Items.Contains(6) Then Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
                         ' Gives 2 slots, indices 0 and 1, both left empty.
                         ReDim Tool_Communication_Parameter(1)
                     Case "I"  'iWrench
@@ -114,7 +114,7 @@ Partial Class Main_Device_Settings
                         ' Gives 4 slots, indices 0 to 3, with the address in slot 0.
                         ReDim Tool_Communication_Parameter(3)
                         Tool_Communication_Parameter(0) = TCP_IP_ComboBoxEdit.Text
-                    Case "NB"  'NB
+                    Case "D"  'NB
 
                         Tool_DataBits_ComboBoxEdit.Properties.Items.Clear()
                         Tool_DataBits_ComboBoxEdit.Properties.Items.Add(7) '添加自定义项
@@ -147,7 +147,7 @@ Partial Class Main_Device_Settings
                         Tool_Calibration_Settings_SimpleButton_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                         ND_Send_TextEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
                         ND_Receive_TextEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
-                        Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
+                        If Not Tool_DataBits_ComboBoxEdit.Properties.Items.Contains(6) Then Tool_DataBits_ComboBoxEdit.Properties.Items.Add(6) '添加自定义项
 
                         'MQTT
                         Tool_DataBits_ComboBoxEdit_LayoutControlItem.Visibility = Utils.LayoutVisibility.Never
