@@ -123,12 +123,12 @@ Partial Public Class Main_Device_Settings
                     Dim check1 As Boolean = str = rm.GetString("Star_X")
 
                     If check1 Then
-                        Tool_Starting_Conditions += ","
+                        Tool_Starting_Conditions += "1,"
                     Else
                         Dim check2 As Boolean = str = rm.GetString("Q_X")
 
                         If check2 Then
-                            Tool_Starting_Conditions += ","
+                            Tool_Starting_Conditions += "2,"
                         End If
                     End If
                 End If
