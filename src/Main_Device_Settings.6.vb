@@ -108,8 +108,9 @@ Partial Public Class Main_Device_Settings
         End Try
     End Sub
     Private Sub Tool_Calibration_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tool_Calibration_Settings_SimpleButton.Click
-        Dim Tool_Calibration_Settings_Form As New Tool_Calibration_Settings()
-        Tool_Calibration_Settings_Form.ShowDialog()
+        Using Tool_Calibration_Settings_Form As New Tool_Calibration_Settings()
+            Tool_Calibration_Settings_Form.ShowDialog()
+        End Using
     End Sub
     Private Sub Tool_Socket_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Tool_Socket_Settings_SimpleButton.Click
         Dim Socket_Form As Socket_Management
