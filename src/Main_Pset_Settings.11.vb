@@ -24,6 +24,7 @@ Partial Public Class Main_Pset_Settings
                 Dim PDF_Viewer_Form As New Pdf_Viewer(GET_sender.Text)
 
                 PDF_Viewer_Form.ShowDialog()
+                PDF_Viewer_Form.Dispose()
             Else
                 Dim msgBoxArgs As New DevExpress.XtraEditors.XtraMessageBoxArgs
                 msgBoxArgs.Icon = Icon.FromHandle(SystemIcons.Warning.Handle)
@@ -147,6 +148,7 @@ Partial Public Class Main_Pset_Settings
                 ' Tool_Settings is read back however the dialog was closed, and is then stored in
                 ' slot 11 and transferred.
                 Hotspot_Additional_Pset_Tool_Settings = Settings_Form.Tool_Settings
+                Settings_Form.Dispose()
 
                 Hotspot_Properties(11) = Hotspot_Additional_Pset_Tool_Settings
 
