@@ -50,9 +50,9 @@ Partial Public Class Main_Pset_Settings
 
         Dim Work_Cell() As String = Read_Pset_Data(table, Pset_ID)
 
-        ' When the first cell holds this literal name, nothing is loaded and every field keeps its
-        ' current value.
-        If Work_Cell(0) = "Pset_Type02_Name" Then Exit Sub
+        ' When the first cell holds this literal name, or the record has fewer than 13 entries
+        ' (indices 3 to 12), nothing is loaded and every field keeps its current value.
+        If Work_Cell.Length < 13 OrElse Work_Cell(0) = "Pset_Type02_Name" Then Exit Sub
 
         ' 调阅 Pset 的时候,自动调阅 Pset 的类型
         Pset_Barcode_Select = CInt(Work_Cell(3))
@@ -125,7 +125,7 @@ Partial Public Class Main_Pset_Settings
     End Sub
     Private Sub Pset_Type02_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type02_Background_Settings_SimpleButton.Click
         '------------------------------------------------------------------------------------------------
-        Dim Background_Settings As New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
+        Using Background_Settings As New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
         Background_Settings.ShowDialog()
 
         ' Only result 1 takes over the new image and size. Every other result leaves the stored
@@ -143,6 +143,7 @@ Partial Public Class Main_Pset_Settings
             Case Else
 
         End Select
+        End Using
 
     End Sub
 
@@ -247,6 +248,7 @@ Partial Public Class Main_Pset_Settings
 
                     Dim Pdf_Document As New Pdf_Viewer(This_ButtonEdit.Text)
                     Pdf_Document.ShowDialog()
+                    Pdf_Document.Dispose()
 
                 Else
                     Dim Message_DoghnuXtraMessage As New DevExpress.XtraEditors.XtraMessageBoxArgs
