@@ -45,8 +45,9 @@ Partial Public Class Main_Pset_Settings
                 If temp_Boolean Then
 
                     ' ShowDialog blocks until the viewer closes.
-                    Dim temp_PDF_Review As New Pdf_Viewer(MyBase_ButtonEdit.Text)
-                    temp_PDF_Review.ShowDialog()
+                    Using temp_PDF_Review As New Pdf_Viewer(MyBase_ButtonEdit.Text)
+                        temp_PDF_Review.ShowDialog()
+                    End Using
 
                 Else
 
@@ -134,9 +135,10 @@ Partial Public Class Main_Pset_Settings
         '读取数据库中的数据
         temp_Array_Pset_Properties = Read_Pset_Data(table, Pset_ID)
 
-        ' A first field of "0" means the set has no stored data, so nothing below runs and every
-        ' field and control keeps its current value.
-        temp_Hotspot_Boolean = temp_Array_Pset_Properties(0) <> "0"
+        ' A first field of "0", or a record with fewer than 13 entries (indices 3 to 12), means
+        ' the set has no stored data, so nothing below runs and every field and control keeps its
+        ' current value.
+        temp_Hotspot_Boolean = temp_Array_Pset_Properties.Length > 12 AndAlso temp_Array_Pset_Properties(0) <> "0"
 
         If temp_Hotspot_Boolean Then
 
@@ -238,7 +240,7 @@ Partial Public Class Main_Pset_Settings
 
         ' The dialog gets the current image name and Pset_ID. Its result is read only after it
         ' closes.
-        Dim Background_Settings_Form As Background_Settings = New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
+        Using Background_Settings_Form As Background_Settings = New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
         Background_Settings_Form.ShowDialog()
 
         Dim Hotspot_Settings_Result As Integer = Background_Settings_Form.Hotspot_Settings_Result
@@ -263,6 +265,8 @@ Partial Public Class Main_Pset_Settings
                 Exit Sub
 
         End Select
+
+        End Using
 
     End Sub
 
@@ -320,8 +324,9 @@ Partial Public Class Main_Pset_Settings
 
                 If temp_Boolean Then
 
-                    Dim temp_PDF_Review As New Pdf_Viewer(MyBase_ButtonEdit.Text)
-                    temp_PDF_Review.ShowDialog()
+                    Using temp_PDF_Review As New Pdf_Viewer(MyBase_ButtonEdit.Text)
+                        temp_PDF_Review.ShowDialog()
+                    End Using
 
                 Else
 
