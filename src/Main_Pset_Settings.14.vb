@@ -5,9 +5,10 @@ Partial Public Class Main_Pset_Settings
     Private Sub Display_Pset_Type03_Data(Table As DataTable)
         Dim Pset_Data() As String = Read_Pset_Data(Table, Pset_ID)
 
-        ' When the first field is "自定义", nothing is loaded. The fields and editors keep their
-        ' current values, but the flag below is still set.
-        Dim Show_Flag As Boolean = Pset_Data(0) <> "自定义"
+        ' When the first field is "自定义", or the record has fewer than 13 entries (indices 3 to
+        ' 12), nothing is loaded. The fields and editors keep their current values, but the flag
+        ' below is still set.
+        Dim Show_Flag As Boolean = Pset_Data.Length > 12 AndAlso Pset_Data(0) <> "自定义"
 
         If Show_Flag = True Then
             ' Each value is converted implicitly from text, so non-numeric text in fields 3, 5, 8
@@ -131,6 +132,7 @@ Partial Public Class Main_Pset_Settings
         ' Only result 1 takes over the image, width and height. Results 0 and 2 keep the previous
         ' values, and the hotspot count is never changed here.
         Dim Result As Integer = Pset_Type03_Background_Settings_Frm.Hotspot_Settings_Result
+        Pset_Type03_Background_Settings_Frm.Dispose()
 
         Select Case Result
             Case 0

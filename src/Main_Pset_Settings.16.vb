@@ -161,6 +161,7 @@ Partial Public Class Main_Pset_Settings
         BackGround_CNF = New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
         BackGround_CNF.ShowDialog()
         Dim Result As Integer = BackGround_CNF.Hotspot_Settings_Result
+        BackGround_CNF.Dispose()
         ' Only result 1 copies the chosen image and its size. Results 0 and 2 leave the stored
         ' background unchanged.
         Select Case Result
@@ -242,6 +243,7 @@ Partial Public Class Main_Pset_Settings
                 If Not String.IsNullOrEmpty(CType(ButtonEdit, DevExpress.XtraEditors.TextEdit).Text) = True Then
                     Dim View_Help As New Pdf_Viewer(CType(ButtonEdit, DevExpress.XtraEditors.TextEdit).Text)
                     View_Help.ShowDialog()
+                    View_Help.Dispose()
                 Else
                     Dim arg As XtraMessageBoxArgs = New XtraMessageBoxArgs()
                     arg.Caption = rm.GetString(rm_cls.Warning)

@@ -67,9 +67,9 @@ Partial Public Class Main_Pset_Settings
         data_array = Me.Read_Pset_Data(table, Pset_ID)
 
         ' Fields and editors are filled only when the record's first entry is not "Manual"; a
-        ' "Manual" record leaves every field and editor as it was. Otherwise data_array must hold
-        ' at least 13 entries, indices 3 to 12.
-        If data_array(0) <> "Manual" Then
+        ' "Manual" record leaves every field and editor as it was. A record with fewer than 13
+        ' entries (indices 3 to 12) also leaves them as they were.
+        If data_array.Length > 12 AndAlso data_array(0) <> "Manual" Then
             ' The text converts to Integer implicitly, so non-numeric text throws
             ' InvalidCastException here and at the hotspot count, width and height below.
             Pset_Barcode_Select = data_array(3)
@@ -128,6 +128,7 @@ Partial Public Class Main_Pset_Settings
         Dim Background_Settings As New Background_Settings(Pset_Screen_Background_Image, Pset_ID)
         Background_Settings.ShowDialog()
         Dim Hotspot_Count_Result As Integer = Background_Settings.Hotspot_Settings_Result
+        Background_Settings.Dispose()
         ' Only result 1 copies the image, width and height back. Results 0, 2 and any other value
         ' leave the stored background unchanged.
         Select Case Hotspot_Count_Result
@@ -226,6 +227,7 @@ Partial Public Class Main_Pset_Settings
             If Start_Program_Valid = True Then
                 Dim TELVIRIX_View As New Pdf_Viewer(Sender_TextEdit.Text)
                 TELVIRIX_View.ShowDialog()
+                TELVIRIX_View.Dispose()
             Else
                 Dim message_Box_Args As XtraMessageBoxArgs = New XtraMessageBoxArgs
                 message_Box_Args.Caption = rm.GetString("Caption")
