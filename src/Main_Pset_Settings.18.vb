@@ -213,6 +213,7 @@ Partial Public Class Main_Pset_Settings
             If IO.File.Exists(ButtonEdit.Text) Then
                 Dim oPdf_View As New Pdf_Viewer(ButtonEdit.Text)
                 oPdf_View.ShowDialog()
+                oPdf_View.Dispose()
             Else
                 Dim xtra As New XtraMessageBoxArgs
                 xtra.Caption = rm.GetString("rmNotification")
