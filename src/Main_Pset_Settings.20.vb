@@ -96,8 +96,7 @@ Partial Public Class Main_Pset_Settings
                             ' arguments of Hotspot_Data_Transfer.
                             Dim Hotspot_Data(18) As String
                             ' If the stored row's first value equals "Unreadable_01", no slot gets
-                            ' filled. The transfer below still runs, and CInt turns each empty
-                            ' numeric slot into 0.
+                            ' filled and nothing is transferred; the form still closes below.
                             If Hotspot_Data_Read(0) <> "Unreadable_01" Then
                                 ' The key of the hotspot is Pset_ID together with Hotspot_No.
                                 Hotspot_Data(0) = Pset_ID.ToString
@@ -129,7 +128,7 @@ Partial Public Class Main_Pset_Settings
                             ' Slots 0, 1, 4, 11, 13, 14 and 16 go through CInt. A non-numeric
                             ' value copied from the stored row, such as slot 11, raises
                             ' InvalidCastException here before the form closes.
-                            Call Hotspot_Data_Transfer(CInt(Hotspot_Data(0)),
+                            If Hotspot_Data(0) IsNot Nothing Then Call Hotspot_Data_Transfer(CInt(Hotspot_Data(0)),
                                                CInt(Hotspot_Data(1)),
                                                Hotspot_Data(2),
                                                Hotspot_Data(3),
@@ -199,8 +198,8 @@ Partial Public Class Main_Pset_Settings
                         ' row.
                         Dim Hotspot_Data_Read() As String = Read_Hotspot_Data(Hotspot_DataTable, Pset_ID, Hotspot_No)
                         Dim Hotspot_Data(18) As String
-                        ' When this check fails, the slots stay empty and CInt sends 0 for the
-                        ' numeric ones.
+                        ' When this check fails, the slots stay empty and nothing is
+                        ' transferred.
                         If Hotspot_Data_Read(0) <> "Unreadable_01" Then
                             Hotspot_Data(0) = Pset_ID.ToString
                             Hotspot_Data(1) = Hotspot_No.ToString
@@ -226,7 +225,7 @@ Partial Public Class Main_Pset_Settings
                         End If
                         ' This call needs the same numeric slots to hold integers as the prompted
                         ' path does.
-                        Call Hotspot_Data_Transfer(CInt(Hotspot_Data(0)),
+                        If Hotspot_Data(0) IsNot Nothing Then Call Hotspot_Data_Transfer(CInt(Hotspot_Data(0)),
                                            CInt(Hotspot_Data(1)),
                                            Hotspot_Data(2),
                                            Hotspot_Data(3),
