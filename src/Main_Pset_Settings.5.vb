@@ -21,8 +21,8 @@ Partial Public Class Main_Pset_Settings
         Data_Array = Read_Pset_Data(table, Pset_ID)
 
         ' A first field of "XXXX" marks a set with no stored data; the editors and tree are then
-        ' left as they are.
-        Pset_Data_Flag = Data_Array(0) <> "XXXX"
+        ' left as they are. A record with fewer than 14 entries (indices 3 to 13) also leaves them.
+        Pset_Data_Flag = Data_Array.Length > 13 AndAlso Data_Array(0) <> "XXXX"
 
         ' The jump skips every editor update and node creation, but the delay timer is still
         ' enabled at Finish_Load.
@@ -57,7 +57,7 @@ Partial Public Class Main_Pset_Settings
 
         ' Load Comma Separated Device Names
         Pset_Device_Name_Array = Pset_Device_Name.Split(","c) ' Data Array Contains Device Names
-        ASD_Device_Flag = Pset_Device_Name_Array.Length > 0
+        ASD_Device_Flag = Pset_Device_Name_Array(0) <> ""
 
         ' Process Device Name
         If ASD_Device_Flag = True Then
@@ -96,6 +96,11 @@ Partial Public Class Main_Pset_Settings
                 Pset_Properties_Array(5) = "-1"
                 Pset_Properties_Array(6) = "-1"
             Case 5, 6
+                For n As Integer = 0 To Pset_Properties_Data_Array.Length - 1
+                    Pset_Properties_Array(n) = Pset_Properties_Data_Array(n)
+                Next
+                If Pset_Properties_Data_Array.Length = 5 Then Pset_Properties_Array(5) = "-1"
+                Pset_Properties_Array(6) = "-1"
             Case 7
                 For n As Integer = 0 To Pset_Properties_Data_Array.Length - 1
                     Pset_Properties_Array(n) = Pset_Properties_Data_Array(n)
@@ -204,19 +209,19 @@ Finish_Load:
         Focussed_Node_Flag = Not (Focussed_Node Is Nothing)
 
         If Focussed_Node_Flag Then
-            ' The first character of the tag selects the view: "1" shows set values and "2" shows
+            ' The first character of the tag selects the view: "P" shows set values and "H" shows
             ' hotspot values.
             NodeID = Mid(CStr(Focussed_Node.Tag), 1, 1)
 
-            If NodeID = "1" Then ' Pset Values
-                Selected_Pset_ID = CInt(Focussed_Node.Tag.ToString().Substring(0, 4))
+            If NodeID = "P" Then ' Pset Values
+                Selected_Pset_ID = CInt(Focussed_Node.Tag.ToString().Substring(8))
 
                 Display_Pset_Settings(1, Selected_Pset_ID, 0)
-            ElseIf NodeID = "2" Then ' Hotspot i Values
-                Selected_Pset_ID = CInt(Focussed_Node.Tag.ToString().Substring(0, 10))
+            ElseIf NodeID = "H" Then ' Hotspot i Values
+                Selected_Pset_ID = CInt(Focussed_Node.Tag.ToString().Substring(14))
 
-                ' Characters 8 to 10 of the tag hold the hotspot number.
-                Hotspot_ID = CInt(Focussed_Node.Tag.ToString().Substring(7, 3))
+                ' Characters 12 to 14 of the tag hold the hotspot number.
+                Hotspot_ID = CInt(Focussed_Node.Tag.ToString().Substring(11, 3))
 
                 Display_Pset_Settings(2, Selected_Pset_ID, Hotspot_ID)
             End If
