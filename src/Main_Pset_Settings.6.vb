@@ -17,6 +17,7 @@ Partial Public Class Main_Pset_Settings
             TreeFocus = DirectCast(sender, TreeList)
             Dim TreeFocusNode As TreeListNode
             TreeFocusNode = TreeFocus.FocusedNode
+            If IsNothing(TreeFocusNode) Then Exit Sub
 
             Dim TreeType As String
             TreeType = Mid(CStr(TreeFocusNode.Tag), 1, 1)
