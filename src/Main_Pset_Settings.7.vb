@@ -140,6 +140,6 @@ Partial Public Class Main_Pset_Settings
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode = TreeList.FocusedNode
         Pset_Name = Name_TextEdit.Text
-        TreeList.Text = Name_TextEdit.Text
+        If Node IsNot Nothing Then Node.SetValue(0, Name_TextEdit.Text)
     End Sub
 End Class
