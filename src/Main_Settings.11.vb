@@ -21,10 +21,9 @@ Partial Public Class Main_Settings
         Dim Contains, One As Boolean
 
         ' The filter below wraps the name in single quotes, so a raw apostrophe would end the
-        ' literal. It is swapped for "##", and a match happens only if the stored name holds "##"
-        ' at that spot.
+        ' literal. It is doubled, as the filter syntax escapes it.
         Contains = Name.Contains("'")
-        If Contains Then Name = Name.Replace("'", "##")
+        If Contains Then Name = Name.Replace("'", "''")
 
         rows = table.Select("Name = '" & Name & "'")
 
@@ -128,7 +127,7 @@ Partial Public Class Main_Settings
 
         Contains = Name.Contains("'")
 
-        If Contains Then Name = Name.Replace("'", "##")
+        If Contains Then Name = Name.Replace("'", "''")
 
         rows = table.Select("Name = '" & Name & "'")
 
@@ -149,14 +148,14 @@ Partial Public Class Main_Settings
 
         Contains = Old_Name.Contains("'")
 
-        If Contains Then Old_Name = Old_Name.Replace("'", "##")
+        If Contains Then Old_Name = Old_Name.Replace("'", "''")
 
         rows = Settings_DataTable.Select("Name = '" & Old_Name & "'")
 
         One = rows.Length = 1
         If Not One Then Exit Sub
 
-        ' The new name is written as given. It is not escaped to "##", unlike the lookup key.
+        ' The new name is written as given. Only the lookup key is escaped.
         rows(0)(0) = Name
     End Sub
     Private Sub Pset_Protocol_Module_Name_Change(Old_Name As String, Name As String)
@@ -166,7 +165,7 @@ Partial Public Class Main_Settings
         Dim Have_Data As Boolean
 
         Settings_DataTable = Settings_Pset_DataTable
-        rows = Settings_DataTable.Select("Module = Old_Name")
+        rows = Settings_DataTable.Select("Module = '" & Old_Name.Replace("'", "''") & "'")
         Have_Data = rows.Length > 0
         If Not Have_Data Then Exit Sub
 
@@ -191,7 +190,7 @@ Partial Public Class Main_Settings
 
         Contains = Name.Contains("'")
 
-        If Contains Then Name = Name.Replace("'", "##")
+        If Contains Then Name = Name.Replace("'", "''")
 
         rows = Settings_DataTable.Select("Name = '" & Name & "'")
         ' When several rows share the name, only the first one is updated.
@@ -216,7 +215,7 @@ Partial Public Class Main_Settings
 
         Contains = Change_Name.Contains("'")
 
-        If Contains Then Change_Name = Change_Name.Replace("'", "##")
+        If Contains Then Change_Name = Change_Name.Replace("'", "''")
 
         rows = Settings_DataTable.Select("Name = '" & Change_Name & "'")
 
@@ -263,15 +262,21 @@ Partial Public Class Main_Settings
             DataAdapter = New SQLiteDataAdapter()
             DataAdapter.SelectCommand = New SQLiteCommand(SQL, conn)
 
-            DataAdapter.Fill(DataSet)
+            Try
+                DataAdapter.Fill(DataSet)
 
-            ' The table is taken before the DataSet is disposed. Tables(0) is the table that Fill
-            ' created from the query.
-            DT = DataSet.Tables(0)
-            DataAdapter.SelectCommand.Dispose()
-            DataAdapter.Dispose()
+                ' The table is taken before the DataSet is disposed. Tables(0) is the table that Fill
+                ' created from the query.
+                DT = DataSet.Tables(0)
+            Catch
+                conn.Dispose()
+                Throw
+            Finally
+                DataAdapter.SelectCommand.Dispose()
+                DataAdapter.Dispose()
 
-            DataSet.Dispose()
+                DataSet.Dispose()
+            End Try
         End If
 
         Try
