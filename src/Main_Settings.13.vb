@@ -227,12 +227,17 @@ Partial Public Class Main_Settings
             da = New SQLiteDataAdapter()
             da.SelectCommand = New SQLiteCommand(sql, conn)
 
-            da.Fill(ds)
-            dTable = ds.Tables(0)
-
-            da.SelectCommand.Dispose()
-            da.Dispose()
-            ds.Dispose()
+            Try
+                da.Fill(ds)
+                dTable = ds.Tables(0)
+            Catch
+                conn.Dispose()
+                Throw
+            Finally
+                da.SelectCommand.Dispose()
+                da.Dispose()
+                ds.Dispose()
+            End Try
         End If
 
         ' Close and dispose errors are ignored so the result is still returned.
