@@ -107,6 +107,7 @@ Partial Public Class Main_Settings
         Dim SQLieConnection As New SQLite.SQLiteConnection(SQLieFile)
         Dim Result As Boolean
         Dim Data As DataSet
+        Try
         Result = SQLieConnection.State = ConnectionState.Open
         If Result = True Then
             Console.WriteLine("Is open SQLite connection.")
@@ -116,6 +117,7 @@ Partial Public Class Main_Settings
                 SQLieConnection.Open()
             Catch ex As Exception
                 Console.WriteLine("Database connection fail, Please check setting")
+                Throw
             End Try
             Console.WriteLine("Database connection success.")
         End If
@@ -127,6 +129,7 @@ Partial Public Class Main_Settings
         ' The filled table stays usable after the connection is closed and disposed, because a
         ' DataSet holds its rows without a connection.
         ASD_Data_Table = Data.Tables(0)
+        Finally
         Try
             SQLieConnection.Close()
             Try
@@ -138,6 +141,7 @@ Partial Public Class Main_Settings
             End Try
         Catch ex As Exception
             Console.WriteLine(ex.ToString)
+        End Try
         End Try
         Return ASD_Data_Table
     End Function
