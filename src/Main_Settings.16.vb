@@ -62,11 +62,11 @@ Partial Class Main_Settings
         End If
     End Sub
     ''' <summary>
-    ''' Both the lookup and the write go to the barcode scanner table. Column 0 gets the name with
-    ''' its apostrophes kept, while the lookup used the "down" form.
+    ''' Both the lookup and the write go to the ASD table. Column 0 gets the name with its
+    ''' apostrophes kept, while the lookup used the "down" form.
     ''' </summary>
     Private Sub ASD_Data_Transfer(ByVal Name As String, ByVal Type As Integer, ByVal Properties As String)
-        Dim table1 As DataTable = Settings_Barcode_Scanner_DataTable
+        Dim table1 As DataTable = Settings_ASD_DataTable
         Dim Filter_Name As String = Name
         If Filter_Name.Contains("'") Then
             Filter_Name = Filter_Name.Replace("'", "down")
@@ -103,7 +103,12 @@ Partial Class Main_Settings
             sqlDA.SelectCommand = New SQLiteCommand(SQLString, DBConn)
             ' Fill puts the Vision rows into the first table of the dataset, which Tables(0) then
             ' returns.
-            sqlDA.Fill(dataset)
+            Try
+                sqlDA.Fill(dataset)
+            Catch
+                DBConn.Dispose()
+                Throw
+            End Try
             Intermediate_Datatable = dataset.Tables(0)
             sqlDA.SelectCommand.Dispose()
             sqlDA.Dispose()
@@ -247,10 +252,10 @@ Partial Class Main_Settings
         End If
     End Sub
     ''' <summary>
-    ''' This writes the barcode scanner table, the same as ASD_Data_Transfer.
+    ''' This writes the vision table, the same way as ASD_Data_Transfer writes the ASD table.
     ''' </summary>
     Private Sub Vision_Data_Transfer(ByVal Name As String, ByVal Type As Integer, ByVal Properties As String)
-        Dim table1 As DataTable = Settings_Barcode_Scanner_DataTable
+        Dim table1 As DataTable = Settings_Vision_DataTable
         Dim Filter_Name As String = Name
         If Filter_Name.Contains("'") Then
             Filter_Name = Filter_Name.Replace("'", "down")

@@ -20,7 +20,12 @@ Partial Public Class Main_Settings
             Dim dataSet As New DataSet
             Dim adapter As New SQLiteDataAdapter
             adapter.SelectCommand = New SQLiteCommand(sql, connection)
-            adapter.Fill(dataSet)
+            Try
+                adapter.Fill(dataSet)
+            Catch
+                connection.Dispose()
+                Throw
+            End Try
             ' Only the first result set of the query is kept.
             table = dataSet.Tables(0)
             adapter.SelectCommand.Dispose()
@@ -145,7 +150,7 @@ Partial Public Class Main_Settings
         End If
     End Sub
     Private Sub Audio_Data_Transfer(Name As String, Type As Integer, Properties As String) '音频函数
-        Dim table As DataTable = Settings_Barcode_Scanner_DataTable
+        Dim table As DataTable = Settings_Audio_DataTable
         Dim selectedRows() As DataRow
         Dim NameValue As String = Name
         Dim i As Boolean = NameValue.Contains("'")
