@@ -131,7 +131,16 @@ Partial Public Class Main_Settings
             SqlDapter_DB = New SQLiteDataAdapter
 
             SqlDapter_DB.SelectCommand = New SQLiteCommand(Select_All_Data, SqlConnection_DB)
-            SqlDapter_DB.Fill(SqlDataSet_DB)
+            Try
+                SqlDapter_DB.Fill(SqlDataSet_DB)
+            Catch
+                SqlDapter_DB.SelectCommand.Dispose()
+                SqlDapter_DB.Dispose()
+                SqlDataSet_DB.Dispose()
+                SqlConnection_DB.Close()
+                SqlConnection_DB.Dispose()
+                Throw
+            End Try
             Pset_Data_From_DB = SqlDataSet_DB.Tables(0)
 
             SqlDapter_DB.SelectCommand.Dispose()
