@@ -29,10 +29,10 @@ Partial Public Class Main_Settings
         Check_Pset_Name = False
         Try
             str = Pset_Name
-            ' Quote handling runs only when the name starts with a quote. Then every quote in the
+            ' Quote handling runs whenever the name contains a quote. Then every quote in the
             ' name is replaced, not just the first.
-            If str.StartsWith("'") Then
-                str = str.Replace("'", vbNullChar)
+            If str.Contains("'") Then
+                str = str.Replace("'", "''")
             End If
             FD_Rows = table.Select(String.Format("Pset_Name='{0}'", str.Trim, "'"))
             If FD_Rows.Length > 0 Then
@@ -233,7 +233,12 @@ Partial Public Class Main_Settings
             Barcode_DB_DataSet = New DataSet
             Barcode_Data_Adapter = New SQLiteDataAdapter
             Barcode_Data_Adapter.SelectCommand = New SQLiteCommand(cmd, Barcode_Data_Database)
-            Barcode_Data_Adapter.Fill(Barcode_DB_DataSet)
+            Try
+                Barcode_Data_Adapter.Fill(Barcode_DB_DataSet)
+            Catch
+                Barcode_Data_Database.Dispose()
+                Throw
+            End Try
 
             Barcode_Data_Table = Barcode_DB_DataSet.Tables(0)
             Barcode_Data_Adapter.SelectCommand.Dispose()
