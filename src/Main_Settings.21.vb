@@ -114,6 +114,7 @@ Partial Public Class Main_Settings
         End Try
 
         oledb_state = cn.State = ConnectionState.Open
+        Try
         If oledb_state Then
             sql_cmd = "Select * from Hotspot"
             ds = New DataSet
@@ -126,11 +127,13 @@ Partial Public Class Main_Settings
             ds.Dispose()
         End If
 
+        Finally
         Try
             cn.Close()
             cn.Dispose()
         Catch ex1 As Exception
 
+        End Try
         End Try
 
         Cvs = hotspot
