@@ -189,6 +189,7 @@ Partial Public Class Main_Settings
         ' querying.
         connected = sqlConnection1.State = ConnectionState.Open
 
+        Try
         If connected Then
 
             QueryString = "SELECT * FROM Job"
@@ -211,11 +212,13 @@ Partial Public Class Main_Settings
 
         End If
 
+        Finally
         Try
             sqlConnection1.Close()
 
             sqlConnection1.Dispose()
         Catch ex As Exception
+        End Try
         End Try
 
         Return temp_table
