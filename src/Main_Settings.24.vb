@@ -97,7 +97,7 @@ CreateStepDataTable:
         End If
         ' The arguments must follow the table's column order. Nothing checks for an existing
         ' Job_ID and Step_ID pair, and a duplicate makes Read_Step_Data_From_DT return "Hatalı".
-        Settings_Step_DataTable.Rows.Add(Job_ID, Step_ID, DES_Encryption(Step_Name), DES_Encryption(Step_Description), Step_Screen_Message.Trim, Step_Properties, DES_Encryption(Step_Work_Time), Step_Finish_Delay.Trim, Step_Data_Export_Signal, Step_Start_Signal, Step_Audio)
+        Settings_Step_DataTable.Rows.Add(Job_ID, Step_ID, Step_Name.Trim, Step_Description.Trim, DES_Encryption(Step_Screen_Message), Step_Properties, Step_Work_Time.Trim, DES_Encryption(Step_Finish_Delay), Step_Data_Export_Signal, Step_Start_Signal, Step_Audio)
         GoTo EndOfTransfer
 EndOfTransfer:
     End Sub
