@@ -43,7 +43,14 @@ Partial Public Class Main_Settings
 
             SQLite_DataAdapter.SelectCommand = New SQLiteCommand(SQL, SQLite_Connection)
 
-            SQLite_DataAdapter.Fill(ds)
+            Try
+                SQLite_DataAdapter.Fill(ds)
+            Catch
+                SQLite_DataAdapter.Dispose()
+                SQLite_Connection.Close()
+                SQLite_Connection.Dispose()
+                Throw
+            End Try
 
             ' The filled table is kept in result and returned after the adapter and DataSet are
             ' released.
