@@ -345,7 +345,7 @@ Partial Public Class Main_Settings
                 ' converted.
                 If Data_Valid_Flag Then
                     Try
-                        If CInt(D_T_Value(6)) = 1 Then
+                        If CInt(D_T_Value(6).Split(","c)(0)) = 1 Then
                             Step_Type_LayoutControlItem.Visibility = LayoutVisibility.Always
                         Else
                             Step_Type_LayoutControlItem.Visibility = LayoutVisibility.Never
