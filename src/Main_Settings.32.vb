@@ -102,7 +102,7 @@ Partial Public Class Main_Settings
                 Thickness_Data_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 Job_Cycle_Mode_ComboBoxEdit_LayoutControlItem.Enabled = True
             Case 1, 3, 4
-                Station_Start_Select_Mode_ComboBoxEdit.Properties.Buttons(1).Enabled = False
+                Station_Start_Select_Device_ComboBoxEdit.Properties.Buttons(1).Enabled = False
                 Data_Matrix_Select_CheckEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Thickness_Data_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 Job_Cycle_Mode_ComboBoxEdit_LayoutControlItem.Enabled = False
