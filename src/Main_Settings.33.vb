@@ -131,6 +131,7 @@ Partial Public Class Main_Settings
         ' for writing without administrator rights throws.
         key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
 
+        Try
         ' Only the string "1" turns auto-start on. Index 0, or -1 when nothing is selected,
         ' removes the entry instead.
         If flag.Equals("1") Then
@@ -154,6 +155,9 @@ Partial Public Class Main_Settings
             End If
 
         End If
+        Finally
+            If key IsNot Nothing Then key.Close()
+        End Try
 
     End Sub
 
@@ -178,6 +182,7 @@ Partial Public Class Main_Settings
         End If
 
         startApp = skey.GetValue(appName)
+        skey.Close()
 
 
         Registry_Result = startApp Is Nothing
