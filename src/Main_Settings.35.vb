@@ -14,6 +14,15 @@ Imports DevExpress.Utils
 Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
+    ' One warning icon for the delete prompts, made once, so no prompt leaves an icon handle behind.
+    Private Shared Hardware_Warning_Icon_Cache As System.Drawing.Icon
+    Private Shared Function Hardware_Warning_Icon() As System.Drawing.Icon
+        If Hardware_Warning_Icon_Cache Is Nothing Then
+            Hardware_Warning_Icon_Cache = System.Drawing.Icon.FromHandle(My.Resources.Warning.GetHicon())
+        End If
+        Return Hardware_Warning_Icon_Cache
+    End Function
+
     ''' <summary>
     ''' Deletes the focused device after confirmation. Per device type, it clears the device's
     ''' name from the configurations that use it, removes its type-specific and master rows, and
@@ -41,7 +50,7 @@ Partial Public Class Main_Settings
             ' translations must allow the name in between.
             Result.Text = rm.GetString("Are_You_Sure_to_Delete") + Settings_Current_Device_Name + rm.GetString("Question_Mark")
             Result.Buttons = New DialogResult() {DialogResult.Yes, DialogResult.No}
-            Result.Icon = System.Drawing.Icon.FromHandle(My.Resources.Warning.GetHicon())
+            Result.Icon = Hardware_Warning_Icon()
             ' Only an explicit Yes counts. No or closing the dialog leaves every table
             ' untouched.
             Della_Result = XtraMessageBox.Show(Result) = DialogResult.Yes
@@ -166,7 +175,7 @@ Partial Public Class Main_Settings
             Info_Result.Caption = rm.GetString("Message_Warning")
             Info_Result.Text = rm.GetString("No_Device_To_Delete")
             Info_Result.Buttons = New DialogResult() {DialogResult.OK}
-            Info_Result.Icon = System.Drawing.Icon.FromHandle(My.Resources.Warning.GetHicon())
+            Info_Result.Icon = Hardware_Warning_Icon()
             XtraMessageBox.Show(Info_Result)
         End If
     End Sub
