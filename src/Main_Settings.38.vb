@@ -481,7 +481,7 @@ Partial Public Class Main_Settings
                     Exit Sub
                 End If
 
-                Device_Name = Add_Hardware_Name_TextEdit.Text
+                Device_Name = Add_Hardware_Name_TextEdit.Text.Trim
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
                 Add_ASD_Data_Transfer(Device_Name, 0, "")
 
@@ -519,7 +519,7 @@ Partial Public Class Main_Settings
                     Exit Sub
                 End If
 
-                Device_Name = Add_Hardware_Name_TextEdit.Text
+                Device_Name = Add_Hardware_Name_TextEdit.Text.Trim
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
                 Add_Vision_Data_Transfer(Device_Name, 0, "")
 
@@ -557,7 +557,7 @@ Partial Public Class Main_Settings
                     Exit Sub
                 End If
 
-                Device_Name = Add_Hardware_Name_TextEdit.Text
+                Device_Name = Add_Hardware_Name_TextEdit.Text.Trim
                 Add_Device_Data_Transfer(Device_Number, Device_Sequence, Device_Name)
                 Add_Audio_Data_Transfer(Device_Name, 0, "")
 
