@@ -40,9 +40,9 @@ Partial Class Main_Settings
             ' A device type with no case below opens no dialog and leaves all tables unchanged.
             Select Case Settings_Current_Device_Type
                 Case Device_Type.Tool
-                    ' The tool dialog is the only one given Socket_DataTable. Every other type
+                    ' The tool dialog is the only one given Settings_Socket_DataTable. Every other type
                     ' passes Nothing in that place.
-                    Tool_LoadForm = New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Tool_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Socket_DataTable)
+                    Tool_LoadForm = New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Tool_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Settings_Socket_DataTable)
                     Tool_LoadForm.ShowDialog()
                     ' Only result 1 stores the edited tables back. Results 0 and 2 leave every
                     ' settings table as it was. ShowDialog blocks, so this runs only after the
