@@ -29,9 +29,11 @@ Partial Public Class Main_Settings
             Exit Sub
         End If
 
-        ' CInt throws on empty or non-numeric text, so the ID combo must hold a number before
-        ' confirming.
-        Dim Temp_Pset_ID As Integer = CInt(Add_Pset_ID_ComboBoxEdit.Text)
+        ' The ID combo must hold a whole number before confirming; otherwise nothing is added.
+        Dim Temp_Pset_ID As Integer
+        If Not Integer.TryParse(Add_Pset_ID_ComboBoxEdit.Text, Temp_Pset_ID) Then
+            Exit Sub
+        End If
         Dim Temp_Pset_Name As String = Add_Pset_Name_TextEdit.Text
         ' The type is the combo's position, so its item order must match cases 0 to 6 here and in
         ' the delete handler. With nothing selected the index is -1, no case matches and the image
