@@ -75,10 +75,9 @@ Partial Public Class Main_Settings
                             Settings_Barcode_DataTable = f.Barcode_DataTable
                             Settings_Socket_DataTable = f.Socket_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
-                            ' Row handles count from 0 and IDs from 1, so ID 5 refocuses handle 4.
-                            ' This lands on the edited set only while row i of the new table holds
-                            ' ID i+1.
-                            view.FocusedRowHandle = Selected_Pset_ID - 1
+                            ' The edited set is refocused by its ID value, whatever its row handle
+                            ' in the current sort order.
+                            view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
                     ' A form shown with ShowDialog is not disposed when it closes. Device_Result
@@ -94,7 +93,7 @@ Partial Public Class Main_Settings
                             Settings_Pset_DataTable = f.Pset_DataTable
                             Settings_Barcode_DataTable = f.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
-                            view.FocusedRowHandle = Selected_Pset_ID - 1
+                            view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
                     f.Dispose()
@@ -108,7 +107,7 @@ Partial Public Class Main_Settings
                             Settings_Pset_DataTable = f.Pset_DataTable
                             Settings_Barcode_DataTable = f.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
-                            view.FocusedRowHandle = Selected_Pset_ID - 1
+                            view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
                     f.Dispose()
@@ -122,7 +121,7 @@ Partial Public Class Main_Settings
                             Settings_Pset_DataTable = f.Pset_DataTable
                             Settings_Barcode_DataTable = f.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
-                            view.FocusedRowHandle = Selected_Pset_ID - 1
+                            view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
                     f.Dispose()
@@ -136,7 +135,7 @@ Partial Public Class Main_Settings
                             Settings_Pset_DataTable = f.Pset_DataTable
                             Settings_Barcode_DataTable = f.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
-                            view.FocusedRowHandle = Selected_Pset_ID - 1
+                            view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
                     f.Dispose()
@@ -149,7 +148,7 @@ Partial Public Class Main_Settings
                         Case 1
                             Settings_Pset_DataTable = f.Pset_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
-                            view.FocusedRowHandle = Selected_Pset_ID - 1
+                            view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
                     f.Dispose()
@@ -162,7 +161,7 @@ Partial Public Class Main_Settings
                         Case 1
                             Settings_Pset_DataTable = f.Pset_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
-                            view.FocusedRowHandle = Selected_Pset_ID - 1
+                            view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
                     f.Dispose()

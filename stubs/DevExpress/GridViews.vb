@@ -123,6 +123,14 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellValue(_focused, fieldName)
         End Function
 
+        ''' <summary>Handle of the first row whose field holds the value; InvalidRowHandle when none does.</summary>
+        Public Function LocateByValue(fieldName As String, value As Object) As Integer
+            For i = 0 To RowCount - 1
+                If Object.Equals(GetRowCellValue(i, fieldName), value) Then Return i
+            Next
+            Return InvalidRowHandle
+        End Function
+
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
             If Not IsValidRow(rowHandle) Then Return
             Dim item = DataList()(rowHandle)
