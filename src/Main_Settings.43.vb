@@ -133,9 +133,9 @@ Partial Public Class Main_Settings
         Dim Main_Pset_Settings6 As Main_Pset_Settings
         Dim Main_Pset_Settings7 As Main_Pset_Settings
 
-        ' Only checks that the table has rows. The focused handle itself is not checked before its
+        ' Checks that the table has rows and that the focused handle is a data row before its
         ' cells are read.
-        Focused_Row_Flag = Settings_Pset_DataTable.Rows.Count > 0
+        Focused_Row_Flag = Settings_Pset_DataTable.Rows.Count > 0 AndAlso CType(sender, DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle >= 0
 
         If Focused_Row_Flag = True Then
             '讀取表單資料
@@ -145,10 +145,10 @@ Partial Public Class Main_Settings
             Settings_Current_Pset_ID = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_ID")
             Settings_Current_Pset_Name = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_Name").ToString
             Settings_Current_Pset_Type = Pset_Data_GridView.GetRowCellValue(Pset_Data_GridView.FocusedRowHandle, "Pset_Type")
-            ' The Pset ID is kept for restoring focus after the grid is rebound. It becomes row
-            ' handle ID - 1, so Pset 3 goes back to handle 2. This lands on the same set only
-            ' while IDs run 1, 2, 3 and so on in grid row order.
-            Focused_Row_Index = Settings_Current_Pset_ID
+            ' The focused row handle plus 1 is kept for restoring focus after the grid is rebound.
+            ' It becomes row handle index - 1, so the same grid row is focused again whatever
+            ' the Pset IDs are.
+            Focused_Row_Index = Pset_Data_GridView.FocusedRowHandle + 1
 
             'pset_ID, pset_Name設定到各setting表單
             '更新下列表單
