@@ -7,6 +7,17 @@ Partial Public Class Main_Settings
     Private Sub Add_Job_Confirm_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_Job_Confirm_SimpleButton.Click
         Dim Job_Selection_TreeList As TreeList = Me.Job_Selection_TreeList
 
+        ' The number field must hold a number, or nothing is stored and the panel
+        ' stays open.
+        Dim Job_Node As Integer
+        Try
+            Job_Node = CInt(Add_Job_Number_TextEdit.Text)
+        Catch ex As InvalidCastException
+            Exit Sub
+        Catch ex As OverflowException
+            Exit Sub
+        End Try
+
         If Job_Selection_TreeList.Nodes.Count > 0 Then
             Dim Current_Row As TreeListNode = Job_Selection_TreeList.FocusedNode
             ' Only the "Part Details" and "Job Details" tags are handled. Any other tag stores
@@ -15,9 +26,6 @@ Partial Public Class Main_Settings
 
             Select Case Column_Text
                 Case "Step"
-                    ' The number field must hold a number, or CInt throws before anything is
-                    ' stored or the panel closes.
-                    Dim Job_Node As Integer = CInt(Add_Job_Number_TextEdit.Text)
                     Dim Job_Code_Text As String = Add_Job_Name_TextEdit.Text.Trim
 
                     ' The numbers are stored as the strings "1" and "0", so Job_Code_3 is always
@@ -117,7 +125,6 @@ Partial Public Class Main_Settings
             End Select
         Else
             ' An empty tree has no focused node to read, so a top-level entry is added directly.
-            Dim Job_Node As Integer = CInt(Add_Job_Number_TextEdit.Text)
             Dim Job_Code_Text As String = Add_Job_Name_TextEdit.Text.Trim
 
             Settings_Job_Barcode_Scan_Count = 1
