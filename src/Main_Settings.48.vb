@@ -17,6 +17,15 @@ Imports FluentFTP
 Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
+    ' One icon for every step prompt, made once, so no prompt leaves an icon handle behind.
+    Private Shared Step_Warning_Icon_Cache As System.Drawing.Icon
+    Private Shared Function Step_Warning_Icon() As System.Drawing.Icon
+        If Step_Warning_Icon_Cache Is Nothing Then
+            Step_Warning_Icon_Cache = System.Drawing.Icon.FromHandle(My.Resources.Warning_Icon.GetHicon())
+        End If
+        Return Step_Warning_Icon_Cache
+    End Function
+
     'DataTables for Loading All Jobs regardless of Selection Filter Criteria
 
 #Region "Step Section Nodes"
@@ -194,7 +203,7 @@ Partial Public Class Main_Settings
                 confirmdMsg.Caption = rm.GetString("deleteStep")
                 confirmdMsg.Text = rm.GetString("")
                 confirmdMsg.Buttons = New DialogResult() {DialogResult.Yes, DialogResult.No}
-                confirmdMsg.Icon = System.Drawing.Icon.FromHandle(My.Resources.Warning_Icon.GetHicon())
+                confirmdMsg.Icon = Step_Warning_Icon()
                 ' Any result other than Yes cancels the delete.
                 response = XtraMessageBox.Show(confirmdMsg) = DialogResult.Yes
 
@@ -307,7 +316,7 @@ Partial Public Class Main_Settings
                 confirmdMsg.Caption = rm.GetString("deleteStep")
                 confirmdMsg.Text = rm.GetString("")
                 confirmdMsg.Buttons = New DialogResult() {DialogResult.Yes, DialogResult.No}
-                confirmdMsg.Icon = System.Drawing.Icon.FromHandle(My.Resources.Warning_Icon.GetHicon())
+                confirmdMsg.Icon = Step_Warning_Icon()
                 response = XtraMessageBox.Show(confirmdMsg) = DialogResult.Yes
 
                 If response Then
