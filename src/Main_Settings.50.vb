@@ -171,7 +171,7 @@ Partial Public Class Main_Settings
             If RowIndexName = "" Then
                 TextBoxValue = Settings_SelectNodeDevice.GetValue("Node_Data_RowIndex").ToString()
 
-                Job_Single_Data_Transfer(TextBoxValue, NameOf(Job_Signal_Device), SettingsCheckEdit.ToString)
+                Job_Single_Data_Transfer(TextBoxValue, NameOf(Job_Signal_Device), Settings_Job_Signal_Settings_Properties)
             Else
 
             End If
