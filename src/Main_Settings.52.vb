@@ -51,9 +51,8 @@ Partial Public Class Main_Settings
                     ' A blank chooser shows the warning below, even when steps exist.
                     If Not Sender_ButtonEdit.Text.Equals("") Then
                         Dim Step_List() As String = Step_Choose_ButtonEdit.Text.Split(".")
-                        If Step_List.Length >= 2 Then
-                            ' The prefix must be numeric here, because this branch has no Catch.
-                            Settings_Current_Pset_ID = CInt(Step_List(0))
+                        If Step_List.Length >= 2 AndAlso Integer.TryParse(Step_List(0), Settings_Current_Pset_ID) Then
+                            ' A prefix that is not numeric goes to the Else branch below.
                             Dim Pset_Data() As String = Read_Pset_Data_From_DT(Settings_Pset_DataTable, Settings_Current_Pset_ID)
                             ' An empty first field means the ID was not found. Type 999 then
                             ' matches no Case below, so no editor opens.
