@@ -33,6 +33,7 @@ Partial Public Class Main_Settings
             Step_Socket_Tray_Setting.ShowDialog()
             ' The signal is read back however the dialog was closed.
             Settings_Step_Start_Signal = Step_Socket_Tray_Setting.Step_Start_Signal
+            Step_Socket_Tray_Setting.Dispose()
 
             Step_Single_Data_Transfer(Work_Index, Step_Type_Index, "Step_Start_Signal", Settings_Step_Start_Signal)
 
