@@ -112,6 +112,8 @@ Partial Public Class Main_Settings
 
         Dim Settings_User_GridView = CType(sender, GridView)
 
+        If e.Row Is Nothing Then Return
+
         ' Keeps the current user fields in step with the focused row; rename, copy and the dialog
         ' read them.
         Settings_Current_User_ID = CInt(Settings_User_GridView.GetRowCellValue(e.FocusedRowHandle, "User_ID"))
@@ -214,7 +216,7 @@ Partial Public Class Main_Settings
 
                 If (is_name_changed) Then
 
-                    Dim is_name_exist As Boolean = Read_User_Name_Exist(Settings_User_DataTable, e.Value.ToString)
+                    Dim is_name_exist As Boolean = Settings_User_DataTable.Select("User_Name = '" & e.Value.ToString.Replace("'", "''") & "'").Length > 1
 
                     If (is_name_exist) Then
 
