@@ -74,12 +74,12 @@ Partial Public Class Main_Settings
         End If
 
         SQL_conn = New SqlConnection
-        SQL_conn.ConnectionString = "Server =" + Local_Database_Server_Address_ButtonEdit.Text + ";" +
+
+        Try
+            SQL_conn.ConnectionString = "Server =" + Local_Database_Server_Address_ButtonEdit.Text + ";" +
                                                 "Database = " + Local_Database_Name_TextEdit.Text + ";" +
                                                 "Uid =" + Local_Database_User_Name_TextEdit.Text + ";" +
                                                 "Pwd = " + Local_Database_Password_TextEdit.Text + ";"
-
-        Try
             SQL_conn.Open()
             e.Result = 1
             System.Threading.Thread.Sleep(50)
@@ -102,7 +102,7 @@ Partial Public Class Main_Settings
         Dim Temp_Suc_Arg As XtraMessageBoxArgs
         ' A Result left as Nothing converts to 0, so an unhandled type index also takes the Case 0
         ' path.
-        Dim Temp_Index As Integer = e.Result
+        Dim Temp_Index As Integer = If(e.Error Is Nothing, e.Result, 2)
         ' Result codes from DoWork: 0 means no test was run, 1 means the connection opened and 2
         ' means opening it failed. Cases 0 and 2 show the same failure text and differ only in the
         ' icon.
