@@ -47,6 +47,10 @@ Partial Public Class Main_Settings
     End Sub
 
     Private Sub Read_TableName_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Read_TableName_BackgroundWorker.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            Me.Enabled = True
+            Exit Sub
+        End If
         Select Case CInt(e.Result)
             Case 0
                 XtraMessageBox.Show(rm.GetString("未找到相关信息"), rm.GetString("提示"), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -86,20 +90,24 @@ Partial Public Class Main_Settings
 
         If Sql_Con.State = ConnectionState.Open Then
             '执行选择语句
-            SqlStr = "SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_SCHEMA LIKE @TableSchema AND TABLE_NAME  NOT LIKE '%VIEW%'"
+            SqlStr = "SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_CATALOG LIKE @TableSchema AND TABLE_NAME  NOT LIKE '%VIEW%'"
 
             DataSet1 = New DataSet
             SqlAdapter = New SqlClient.SqlDataAdapter
             SqlAdapter.SelectCommand = New SqlClient.SqlCommand(SqlStr, Sql_Con)
-            ' The entered database name is wrapped in % on both sides, so any schema containing it
+            ' The entered database name is wrapped in % on both sides, so any catalog containing it
             ' as a substring matches.
             SqlAdapter.SelectCommand.Parameters.AddWithValue("@TableSchema", "%" & Local_Database_Name_TextEdit.Text & "%")
-            SqlAdapter.Fill(DataSet1)
+            Try
+                SqlAdapter.Fill(DataSet1)
 
-            DataTable1 = DataSet1.Tables(0)
-            SqlAdapter.SelectCommand.Dispose()
-            SqlAdapter.Dispose()
-            DataSet1.Dispose()
+                DataTable1 = DataSet1.Tables(0)
+            Finally
+                SqlAdapter.SelectCommand.Dispose()
+                SqlAdapter.Dispose()
+                DataSet1.Dispose()
+                Sql_Con.Close()
+            End Try
         End If
 
         '     将所有数据库都断开
