@@ -56,22 +56,32 @@ Partial Public Class Main_Settings
             ' unlike the DataTable.Select filters below.
             descr.SelectCommand.Parameters.AddWithValue("@Tool_ID", Name)
 
-            descr.Fill(ds)
+            Try
 
-            ' prüfen ob Daten vorhanden sind
-            tableaffected = ds.Tables(0).Rows.Count
+                descr.Fill(ds)
 
-            ds_exists = tableaffected > 0
+                ' prüfen ob Daten vorhanden sind
+                tableaffected = ds.Tables(0).Rows.Count
 
-            If ds_exists = True Then
-                Read_Successful = True
-            Else
+                ds_exists = tableaffected > 0
+
+                If ds_exists = True Then
+                    Read_Successful = True
+                Else
+                    Read_Successful = False
+                End If
+
+            Catch ex As Exception
+
                 Read_Successful = False
-            End If
 
-            descr.SelectCommand.Dispose()
-            descr.Dispose()
-            ds.Dispose()
+            Finally
+
+                descr.SelectCommand.Dispose()
+                descr.Dispose()
+                ds.Dispose()
+
+            End Try
 
         Else
 

@@ -36,17 +36,23 @@ Partial Public Class Multi_Runtime
             dataAdapter = New SQLite.SQLiteDataAdapter()
             dataAdapter.SelectCommand = New SQLite.SQLiteCommand(SQLite_Com, Barcode_Connection)
             dataAdapter.SelectCommand.Parameters.AddWithValue("@Name", Name)
-            dataAdapter.Fill(dataSet)
-            rowCount = dataSet.Tables(0).Rows.Count()
-            resultExists = (rowCount > 0)
-            If (resultExists) Then
-                ret = True
-            Else
+            Try
+                dataAdapter.Fill(dataSet)
+                rowCount = dataSet.Tables(0).Rows.Count()
+                resultExists = (rowCount > 0)
+                If (resultExists) Then
+                    ret = True
+                Else
+                    ret = False
+                End If
+            Catch ex As Exception
+                ' A query that fails, e.g. without the Hotspot table, reads as no record.
                 ret = False
-            End If
-            dataAdapter.SelectCommand.Dispose()
-            dataAdapter.Dispose()
-            dataSet.Dispose()
+            Finally
+                dataAdapter.SelectCommand.Dispose()
+                dataAdapter.Dispose()
+                dataSet.Dispose()
+            End Try
         Else
             ret = False
         End If

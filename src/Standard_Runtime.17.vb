@@ -32,22 +32,28 @@ Partial Public Class Standard_Runtime
             SqlCommand = New SQLiteCommand(SqlCommandString, sql_Connection)
             SqlCommand.Parameters.AddWithValue("@Name", Name)
             DB_DataAdapter.SelectCommand = SqlCommand
-            DB_DataAdapter.Fill(DB_DataSet)
+            Try
+                DB_DataAdapter.Fill(DB_DataSet)
 
-            ' After Fill, table 0 holds the query result, so a name with no record gives a row
-            ' count of 0 and a result of False.
-            Dim rowCount As Integer = DB_DataSet.Tables(0).Rows.Count
+                ' After Fill, table 0 holds the query result, so a name with no record gives a row
+                ' count of 0 and a result of False.
+                Dim rowCount As Integer = DB_DataSet.Tables(0).Rows.Count
 
-            Dim BOB As Boolean = (rowCount > 0)
+                Dim BOB As Boolean = (rowCount > 0)
 
-            If BOB Then
-                Result = True
-            Else
+                If BOB Then
+                    Result = True
+                Else
+                    Result = False
+                End If
+            Catch ex As Exception
+                ' A query that fails, e.g. without the Hotspot table, reads as no record.
                 Result = False
-            End If
-            DB_DataAdapter.SelectCommand.Dispose()
-            DB_DataAdapter.Dispose()
-            DB_DataSet.Dispose()
+            Finally
+                DB_DataAdapter.SelectCommand.Dispose()
+                DB_DataAdapter.Dispose()
+                DB_DataSet.Dispose()
+            End Try
         Else
             Result = False
         End If
