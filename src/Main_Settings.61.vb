@@ -48,13 +48,15 @@ Partial Public Class Main_Settings
             SQL_Conn.Open()
         Catch ex As Exception
             status = False
+            SQL_Conn.Dispose()
+            Return status
         End Try
         Dim Sql_cmd As DbCommand = SQL_Conn.CreateCommand
         ' All rows go through one transaction, so a failure on any row rolls back every row
         ' inserted before it.
         Dim SQL_Tx As SQLiteTransaction = SQL_Conn.BeginTransaction
         Try
-            Sql_cmd.CommandText = "SET[Users] (UserName, Status, Language, PermissionLevel, Password) VALUES (?, ?, ?, ?, ?) ;"
+            Sql_cmd.CommandText = "INSERT INTO [Users] (UserName, Status, Language, PermissionLevel, Password) VALUES (?, ?, ?, ?, ?) ;"
             ' Parameters are created once and reused for every row, with only their values
             ' changing.
             For Column_Count = 0 To 8
