@@ -28,7 +28,8 @@ Partial Public Class Main_Settings
         Try
             sqlite_conn.Open()
         Catch ex As Exception
-            flag = False
+            sqlite_conn.Dispose()
+            Return False
         End Try
 
         com = sqlite_conn.CreateCommand
@@ -123,7 +124,8 @@ Partial Public Class Main_Settings
         Try
             sqlite_conn.Open()
         Catch ex As Exception
-            flag = False
+            sqlite_conn.Dispose()
+            Return False
         End Try
 
         com = sqlite_conn.CreateCommand
@@ -200,7 +202,8 @@ Partial Public Class Main_Settings
         Try
             sqlite_conn.Open()
         Catch ex As Exception
-            flag = False
+            sqlite_conn.Dispose()
+            Return False
         End Try
 
         com = sqlite_conn.CreateCommand
