@@ -26,6 +26,8 @@ Partial Public Class Main_Settings
             conn.Open()
         Catch ex As Exception
             completedWOErrors = False
+            conn.Dispose()
+            Return False
         End Try
 
         Dim cmd As DbCommand = conn.CreateCommand
@@ -112,6 +114,8 @@ Partial Public Class Main_Settings
             conn.Open()
         Catch ex As Exception
             completedWOErrors = False
+            conn.Dispose()
+            Return False
         End Try
 
         Dim cmd As DbCommand = conn.CreateCommand
@@ -197,6 +201,8 @@ Partial Public Class Main_Settings
             conn.Open()
         Catch ex As Exception
             completedWOErrors = False
+            conn.Dispose()
+            Return False
         End Try
 
         Dim cmd As DbCommand = conn.CreateCommand
