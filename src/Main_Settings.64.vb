@@ -32,6 +32,8 @@ Partial Public Class Main_Settings
             Sqlite_connection.Open()
         Catch ex As Exception
             Store_Result = False
+            Sqlite_connection.Dispose()
+            Return Store_Result
         End Try
         Sqlite_command = Sqlite_connection.CreateCommand()
         Transaction = Sqlite_connection.BeginTransaction()
@@ -105,6 +107,8 @@ Partial Public Class Main_Settings
             Sqlite_connection.Open()
         Catch ex As Exception
             Store_Result = False
+            Sqlite_connection.Dispose()
+            Return Store_Result
         End Try
         Sqlite_command = Sqlite_connection.CreateCommand()
         Transaction = Sqlite_connection.BeginTransaction()
@@ -169,6 +173,8 @@ Partial Public Class Main_Settings
             Sqlite_connection.Open()
         Catch ex As Exception
             Store_Result = False
+            Sqlite_connection.Dispose()
+            Return Store_Result
         End Try
         Sqlite_command = Sqlite_connection.CreateCommand()
         Transaction = Sqlite_connection.BeginTransaction()
