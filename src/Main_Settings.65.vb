@@ -24,7 +24,8 @@ Partial Public Class Main_Settings
         Try
             SQLite_Connection.Open()
         Catch ex As Exception
-            Success = False
+            SQLite_Connection.Dispose()
+            Return False
         End Try
 
         ' Creates an SQLite command which can be executed
@@ -130,7 +131,8 @@ Partial Public Class Main_Settings
         Try
             SQLite_Connection.Open()
         Catch ex As Exception
-            Success = False
+            SQLite_Connection.Dispose()
+            Return False
         End Try
 
         Dim SQLite_Command As DbCommand = SQLite_Connection.CreateCommand()
@@ -224,7 +226,8 @@ Partial Public Class Main_Settings
         Try
             SQLite_Connection.Open()
         Catch ex As Exception
-            Success = False
+            SQLite_Connection.Dispose()
+            Return False
         End Try
 
         ' Creates an SQLite command which can be executed
