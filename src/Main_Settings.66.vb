@@ -21,6 +21,8 @@ Partial Public Class Main_Settings
             cnn.Open()
         Catch ex As Exception
             Completed = False
+            cnn.Dispose()
+            Return Completed
         End Try
         dbcmd = cnn.CreateCommand
         dbTrans = cnn.BeginTransaction
@@ -76,6 +78,8 @@ Partial Public Class Main_Settings
             cnn.Open()
         Catch ex As Exception
             Completed = False
+            cnn.Dispose()
+            Return Completed
         End Try
         dbcmd = cnn.CreateCommand
         dbTrans = cnn.BeginTransaction
