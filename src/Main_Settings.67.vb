@@ -25,12 +25,13 @@ Partial Public Class Main_Settings
         Try
             a_s_Local_Connection.Open()
         Catch ex As Exception
-            Store_Local_DataBase_Data_To_Database = False
+            a_s_Local_Connection.Dispose()
+            Exit Function
         End Try
         a_s_Local_Command = a_s_Local_Connection.CreateCommand
         a_s_Local_Transaction = a_s_Local_Connection.BeginTransaction
         Try
-            a_s_Local_Command.CommandText = "INSERT INTO History_Data ([ID],[User_Name],[Supply_Name],[Modify_Time],[Modify_Mode],[Description],[Modify_Bar_Code])VALUES(@ID,@User_Name,@Supply_Name,@Modify_Time,@Modify_Mode,@Description,@Modify_Bar_Code)"
+            a_s_Local_Command.CommandText = "INSERT INTO History_Data ([ID],[User_Name],[Supply_Name],[Modify_Time],[Modify_Mode],[Description],[Modify_Bar_Code])VALUES(?,?,?,?,?,?,?)"
             ' The seven parameters are created once and reused for every row. Only their values
             ' change, so table columns 0 to 6 must follow the column order of the INSERT.
             For Acount = 0 To 6
@@ -87,12 +88,13 @@ Partial Public Class Main_Settings
         Try
             a_s_Remote_Connection.Open()
         Catch ex As Exception
-            Store_Remote_DataBase_Data_To_Database = False
+            a_s_Remote_Connection.Dispose()
+            Exit Function
         End Try
         a_s_Remote_Command = a_s_Remote_Connection.CreateCommand
         a_s_Remote_Transaction = a_s_Remote_Connection.BeginTransaction
         Try
-            a_s_Remote_Command.CommandText = "INSERT INTO History_Data ([ID],[User_Name],[Supply_Name],[Modify_Time],[Modify_Mode],[Description],[Modify_Bar_Code],[historyID])VALUES(@ID,@User_Name,@Supply_Name,@Modify_Time,@Modify_Mode,@Description,@Modify_Bar_Code,@historyID)"
+            a_s_Remote_Command.CommandText = "INSERT INTO History_Data ([ID],[User_Name],[Supply_Name],[Modify_Time],[Modify_Mode],[Description],[Modify_Bar_Code],[historyID])VALUES(?,?,?,?,?,?,?,?)"
             ' Eight parameters, matching the eight columns listed in the INSERT.
             For Acount = 0 To 7
                 Remote_Parameter = a_s_Remote_Command.CreateParameter
@@ -143,7 +145,8 @@ Partial Public Class Main_Settings
         Try
             a_s_TL_Connection.Open()
         Catch ex As Exception
-            Store_Tower_Light_Data_To_Database = False
+            a_s_TL_Connection.Dispose()
+            Exit Function
         End Try
         a_s_TL_Command = a_s_TL_Connection.CreateCommand
         a_s_TL_Transaction = a_s_TL_Connection.BeginTransaction
