@@ -26,6 +26,8 @@ Partial Class Main_Settings
             Connection.Open()
         Catch ex As Exception
             Is_CSV_Data_Write_To_Database = False
+            Connection.Dispose()
+            Return Is_CSV_Data_Write_To_Database
         End Try
         Command = Connection.CreateCommand
         ' The transaction starts before the first insert, so the rows are saved all together or
@@ -87,6 +89,8 @@ Partial Class Main_Settings
             Connection.Open()
         Catch ex As Exception
             Is_CSV_Data_Write_To_Database = False
+            Connection.Dispose()
+            Return Is_CSV_Data_Write_To_Database
         End Try
         Command = Connection.CreateCommand
         Transaction = Connection.BeginTransaction
@@ -143,6 +147,8 @@ Partial Class Main_Settings
             Connection.Open()
         Catch ex As Exception '捕捉錯誤訊息
             Is_CSV_Data_Write_To_Database = False
+            Connection.Dispose()
+            Return Is_CSV_Data_Write_To_Database
         End Try
         Command = Connection.CreateCommand '建立sql語法指令
         Transaction = Connection.BeginTransaction
