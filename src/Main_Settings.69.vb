@@ -22,6 +22,8 @@ Partial Public Class Main_Settings
             Connection.Open()
         Catch ex As Exception
             Is_Stored = False
+            Connection.Dispose()
+            Return False
         End Try
 
         Dim Command As DbCommand = Connection.CreateCommand()
@@ -79,6 +81,8 @@ Partial Public Class Main_Settings
             Connection.Open()
         Catch ex As Exception
             Is_Stored = False
+            Connection.Dispose()
+            Return False
         End Try
 
         Dim Command As DbCommand = Connection.CreateCommand()
