@@ -301,7 +301,12 @@ Partial Public Class Main_Settings
             Data_Adapter = New SQLiteDataAdapter
 
             Data_Adapter.SelectCommand = New SQLiteCommand(SQL_command, Connection)
-            Data_Adapter.Fill(Dataset)
+            Try
+                Data_Adapter.Fill(Dataset)
+            Catch
+                Connection.Dispose()
+                Throw
+            End Try
             ' The single SELECT fills only one table, so index 0 is its result.
             Data_Table = Dataset.Tables(0)
 

@@ -209,7 +209,12 @@ Partial Public Class Main_Settings
 
             Dim Sa_Params As New SQLiteDataAdapter()
             Sa_Params.SelectCommand = New SQLiteCommand(Command_String, conn)
-            Sa_Params.Fill(ds)
+            Try
+                Sa_Params.Fill(ds)
+            Catch
+                conn.Dispose()
+                Throw
+            End Try
 
             Read_table = ds.Tables(0)
 

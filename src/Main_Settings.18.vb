@@ -42,7 +42,12 @@ Partial Public Class Main_Settings
             Table1Ds = New DataSet
             Table1Da = New SQLiteDataAdapter
             Table1Da.SelectCommand = New SQLiteCommand(sCmd, cn)
-            Table1Da.Fill(Table1Ds)
+            Try
+                Table1Da.Fill(Table1Ds)
+            Catch
+                cn.Dispose()
+                Throw
+            End Try
 
             ' Only exactly one active device row is accepted; zero or several rows fall back to
             ' the localized default texts.
@@ -110,7 +115,12 @@ Partial Public Class Main_Settings
             Table1Da = New SQLiteDataAdapter
 
             Table1Da.SelectCommand = New SQLiteCommand(sCmd, cn)
-            Table1Da.Fill(Table1Ds)
+            Try
+                Table1Da.Fill(Table1Ds)
+            Catch
+                cn.Dispose()
+                Throw
+            End Try
             DT = Table1Ds.Tables(0)
 
             Table1Da.SelectCommand.Dispose()

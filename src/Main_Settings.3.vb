@@ -97,7 +97,12 @@ Partial Public Class Main_Settings
 
             adapter.SelectCommand = New SQLiteCommand(sql, conn)
             ' Execute the query and fill the DataSet
-            adapter.Fill(Data_Set)
+            Try
+                adapter.Fill(Data_Set)
+            Catch
+                conn.Dispose()
+                Throw
+            End Try
 
             ' Output the DataTable from the DataSet
             Result_Table = Data_Set.Tables(0)

@@ -127,7 +127,12 @@ Partial Public Class Main_Settings
             fillData = New DataSet
             SQLite_DataAdapter = New SQLiteDataAdapter
             SQLite_DataAdapter.SelectCommand = New SQLiteCommand(SQLite_Command, SQLite_DB_Connection)
-            SQLite_DataAdapter.Fill(fillData)
+            Try
+                SQLite_DataAdapter.Fill(fillData)
+            Catch
+                SQLite_DB_Connection.Dispose()
+                Throw
+            End Try
             IO_DataTable = fillData.Tables(0)
 
             SQLite_DataAdapter.SelectCommand.Dispose()

@@ -44,7 +44,13 @@ Partial Public Class Main_Settings
             Dim ds As New DataSet
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(sql, TELVIRIX_DB)
-            TELVIRIX_DB_Adapter.Fill(ds)
+            Try
+                TELVIRIX_DB_Adapter.Fill(ds)
+            Catch ex As System.Exception
+                TELVIRIX_DB.Close()
+                TELVIRIX_DB.Dispose()
+                Throw
+            End Try
 
             Dim Settings_Count As Integer = ds.Tables(0).Rows.Count
             Dim Has_Record As Boolean = Settings_Count > 0
@@ -128,7 +134,13 @@ Partial Public Class Main_Settings
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(Sql, TELVIRIX_DB)
 
-            TELVIRIX_DB_Adapter.Fill(ds)
+            Try
+                TELVIRIX_DB_Adapter.Fill(ds)
+            Catch ex As System.Exception
+                TELVIRIX_DB.Close()
+                TELVIRIX_DB.Dispose()
+                Throw
+            End Try
 
             ' The returned table's columns follow the database schema from SELECT *, not the
             ' layout built in Create_Socket_DataTable.
@@ -172,7 +184,13 @@ Partial Public Class Main_Settings
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(Sql, TELVIRIX_DB)
 
-            TELVIRIX_DB_Adapter.Fill(ds)
+            Try
+                TELVIRIX_DB_Adapter.Fill(ds)
+            Catch ex As System.Exception
+                TELVIRIX_DB.Close()
+                TELVIRIX_DB.Dispose()
+                Throw
+            End Try
             ret = ds.Tables(0)
 
             TELVIRIX_DB_Adapter.SelectCommand.Dispose()
