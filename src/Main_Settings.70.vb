@@ -113,17 +113,19 @@ Partial Public Class Main_Settings
 
     Private Sub TELVIRIX_Settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If Not Finish_Signal Then
+            ' The exit prompts share one icon, made once, so no close attempt leaves an icon handle behind.
+            If Exit_Icon_Cache Is Nothing Then Exit_Icon_Cache = Icon.FromHandle(My.Resources.TELVIRIX_Logo_H.GetHicon)
             Dim msgDlg As New XtraMessageBoxArgs
             msgDlg.Caption = rm.GetString("Exit_Caption")
             msgDlg.Text = rm.GetString("Exit_Text_1")
             msgDlg.Buttons = {DialogResult.Yes, DialogResult.No}
-            msgDlg.Icon = Icon.FromHandle(My.Resources.TELVIRIX_Logo_H.GetHicon)
+            msgDlg.Icon = Exit_Icon_Cache
             If XtraMessageBox.Show(msgDlg) = DialogResult.Yes Then
                 Dim saveDlg As New XtraMessageBoxArgs
                 saveDlg.Caption = rm.GetString("Exit_Caption")
                 saveDlg.Text = rm.GetString("Exit_Text_2")
                 saveDlg.Buttons = {DialogResult.Yes, DialogResult.No}
-                saveDlg.Icon = Icon.FromHandle(My.Resources.TELVIRIX_Logo_H.GetHicon)
+                saveDlg.Icon = Exit_Icon_Cache
                 ' Saving cancels the close so the form stays open while the worker stores the
                 ' data. Answering No here lets the form close without saving.
                 If XtraMessageBox.Show(saveDlg) = DialogResult.Yes Then
@@ -144,6 +146,8 @@ Partial Public Class Main_Settings
             End If
         End If
     End Sub
+
+    Private Shared Exit_Icon_Cache As Icon
 
     Private Sub About_System_BarButtonItem_ItemClick(sender As Object, e As ItemClickEventArgs) Handles About_System_BarButtonItem.ItemClick
         Dim TELVIRIX_About As New AboutBox
