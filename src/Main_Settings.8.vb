@@ -144,8 +144,9 @@ Partial Public Class Main_Settings
             dp = New SQLiteDataAdapter(SQL, SQLConnect)
             dp.Fill(ds)
             result = ds.Tables(0)
-            dp.Dispose()
         Catch ex As Exception
+        Finally
+            If dp IsNot Nothing Then dp.Dispose()
         End Try
 
         ' Close runs in its own Try, so it still happens when the read fails.
