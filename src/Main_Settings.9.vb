@@ -204,10 +204,11 @@ Partial Public Class Main_Settings
         Try
             DBcon.Open()
         Catch ex As Exception
-
+            DBcon.Dispose()
+            Throw
         End Try
-        ' An open failure is swallowed above, so in that case the caller gets an empty DataTable
-        ' with no columns rather than an exception.
+        ' An open failure is passed on above, so in that case the caller gets the exception rather
+        ' than an empty DataTable with no columns.
         Is_Open = DBcon.State = ConnectionState.Open
         If Is_Open = True Then
             Dim sql As String = "SELECT * FROM " & TABLE_NAME_IO_BOX
