@@ -119,11 +119,11 @@ Partial Public Class Main_User_Settings
 
         If User_Name_Empty = True Then
             'Passwords don't match
-            Dim User_Password_Same As Boolean = User_Password.Trim = User_Password_Again.Trim
+            Dim User_Password_Same As Boolean = User_Password = User_Password_Again
 
             If User_Password_Same = True Then
-                ' True when the password is not an empty string.
-                Dim User_Password_Empty As Boolean = User_Password <> ""
+                ' True when the password is not blank.
+                Dim User_Password_Empty As Boolean = User_Password.Trim <> ""
 
                 If User_Password_Empty = True Then
                     Dim User_Name_Exist As Boolean = Read_User_Name_Exist(User_DataTable, UID, User_Name.Trim)
