@@ -74,6 +74,9 @@ Public Class Manual_Barcode
     End Sub
     Private Sub OK_Timer_Elapsed(sender As Object, e As Timers.ElapsedEventArgs) Handles OK_Timer.Elapsed
         OK_Timer.Enabled = False
+        If Barcoder_MemoEdit.Text.Trim = "" Then
+            Exit Sub
+        End If
         New_Barcode = Barcoder_MemoEdit.Text.Trim
         Finish_Signal = True
         Me.Hide()
