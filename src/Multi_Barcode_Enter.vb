@@ -75,7 +75,7 @@ Public Class Multi_Barcode_Enter
                         ' Each separator check below clears the items and splits again, so when a
                         ' list mixes separators the last match wins. For "A;B,C" the comma split
                         ' replaces the semicolon split and gives "A;B" and "C". A list with none
-                        ' of the four separators adds no items.
+                        ' of the four separators gives that one value as the only item.
                         If Barcode_Content.Contains(";") Then
                             Dim Values As String() = Barcode_Content.Split(New Char() {";"c})
                             Temp_Edit(i).Properties.Items.Clear()
@@ -114,6 +114,13 @@ Public Class Multi_Barcode_Enter
                             For j As Integer = 0 To Values.Length - 1
                                 Temp_Edit(i).Properties.Items.Add(Values(j).Trim)
                             Next
+                            Temp_Edit(i).Properties.Buttons(0).Visible = True
+                            Temp_Edit(i).Properties.TextEditStyle = TextEditStyles.HideTextEditor
+                            Temp_Edit(i).SelectedIndex = 0
+                        End If
+                        If Not (Barcode_Content.Contains(";") OrElse Barcode_Content.Contains("；") OrElse Barcode_Content.Contains(",") OrElse Barcode_Content.Contains("，")) Then
+                            Temp_Edit(i).Properties.Items.Clear()
+                            Temp_Edit(i).Properties.Items.Add(Barcode_Content.Trim)
                             Temp_Edit(i).Properties.Buttons(0).Visible = True
                             Temp_Edit(i).Properties.TextEditStyle = TextEditStyles.HideTextEditor
                             Temp_Edit(i).SelectedIndex = 0
