@@ -70,7 +70,7 @@ Public Class Multi_Job_Selection
     End Sub
 
     Private Sub Multi_Job_Selection_List_GridView_RowClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles Multi_Job_Selection_List_GridView.RowClick
-        Me.Confirmed_ID = CInt(Me.Multi_Job_Selection_List_GridView.GetRowCellValue(CInt(e.Handled), "Job_ID"))
+        Me.Confirmed_ID = CInt(Me.Multi_Job_Selection_List_GridView.GetRowCellValue(e.RowHandle, "Job_ID"))
     End Sub
 
     Private Sub Multi_Job_Selection_List_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Multi_Job_Selection_List_GridView.DoubleClick
