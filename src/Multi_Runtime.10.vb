@@ -41,6 +41,7 @@ Partial Public Class Multi_Runtime
         Catch ex As Exception
         End Try
         SQL_ConnectionState = SQL_lite.State = ConnectionState.Open
+        Try
         If SQL_ConnectionState Then
             SQL_CmdStr = "Select * From Socket_Tray"
             Dim DataSet As New DataSet
@@ -53,10 +54,12 @@ Partial Public Class Multi_Runtime
             SQL_DataAdapter.Dispose()
             DataSet.Dispose()
         End If
+        Finally
         Try
             SQL_lite.Close()
             SQL_lite.Dispose()
         Catch ex As Exception
+        End Try
         End Try
 
         Return DB_Table
@@ -131,6 +134,7 @@ Partial Public Class Multi_Runtime
         End Try
         SQL_ConnectionState = SQL_lite.State = ConnectionState.Open
 
+        Try
         If SQL_ConnectionState Then
             SQL_CmdStr = "Select * From Audio"
             Dim DataSet As New DataSet
@@ -142,10 +146,12 @@ Partial Public Class Multi_Runtime
             SQL_DataAdapter.Dispose()
             DataSet.Dispose()
         End If
+        Finally
         Try
             SQL_lite.Close()
             SQL_lite.Dispose()
         Catch ex As Exception
+        End Try
         End Try
 
         Return DB_Table
