@@ -66,7 +66,12 @@ Partial Public Class Multi_Runtime
 
             End Try
 
-            RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
+            Try
+                RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
+            Catch
+                RT_Sql_Connect.Dispose()
+                Throw
+            End Try
 
             ' Zero or several plant rows are both treated as no data. The values come from columns
             ' 0 and 1 (Factory_Name, Plant_Name) by position, so the table's column order must not change.
@@ -152,7 +157,12 @@ Partial Public Class Multi_Runtime
 
             End Try
 
-            RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
+            Try
+                RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
+            Catch
+                RT_Sql_Connect.Dispose()
+                Throw
+            End Try
 
             STATION_TABLE = RT_Sql_DataSet.Tables(0)
 
@@ -281,7 +291,12 @@ Partial Public Class Multi_Runtime
 
             End Try
 
-            RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
+            Try
+                RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
+            Catch
+                RT_Sql_Connect.Dispose()
+                Throw
+            End Try
 
             PSETS_DATATABLE = RT_Sql_DataSet.Tables(0)
 
