@@ -40,24 +40,28 @@ Partial Class Multi_Runtime
 
 		' A failed Open is swallowed above, so this then returns a new DataTable with no rows and
 		' no columns.
-		If Hotspot_Conn.State = ConnectionState.Open Then
-			Dim SQL As String
-			SQL = My.Resources.SELECT_All_From_Hotspot_Table
-			Dim DataSet_1 As New DataSet
-			Dim DataAdapter_1 As New SQLite.SQLiteDataAdapter
-			DataAdapter_1.SelectCommand = New SQLite.SQLiteCommand(SQL, Hotspot_Conn)
-			DataAdapter_1.Fill(DataSet_1)
-			Hotspot_Data_DT = DataSet_1.Tables(0)
-
-			DataAdapter_1.SelectCommand.Dispose()
-			DataAdapter_1.Dispose()
-			DataSet_1.Dispose()
-		End If
-
 		Try
-			Hotspot_Conn.Close()
-			Hotspot_Conn.Dispose()
-		Catch ex As Exception
+			If Hotspot_Conn.State = ConnectionState.Open Then
+				Dim SQL As String
+				SQL = My.Resources.SELECT_All_From_Hotspot_Table
+				Dim DataSet_1 As New DataSet
+				Dim DataAdapter_1 As New SQLite.SQLiteDataAdapter
+				DataAdapter_1.SelectCommand = New SQLite.SQLiteCommand(SQL, Hotspot_Conn)
+				Try
+					DataAdapter_1.Fill(DataSet_1)
+					Hotspot_Data_DT = DataSet_1.Tables(0)
+				Finally
+					DataAdapter_1.SelectCommand.Dispose()
+					DataAdapter_1.Dispose()
+					DataSet_1.Dispose()
+				End Try
+			End If
+		Finally
+			Try
+				Hotspot_Conn.Close()
+				Hotspot_Conn.Dispose()
+			Catch ex As Exception
+			End Try
 		End Try
 
 		Return Hotspot_Data_DT
