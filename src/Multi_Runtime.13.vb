@@ -70,7 +70,16 @@ Partial Public Class Multi_Runtime
 
             _dAdapter.SelectCommand = New SQLiteCommand(SelectSQL, m_dbConnection)
 
-            _dAdapter.Fill(_dSet)
+            Try
+                _dAdapter.Fill(_dSet)
+            Catch
+                _dAdapter.SelectCommand.Dispose()
+                _dAdapter.Dispose()
+                _dSet.Dispose()
+                m_dbConnection.Close()
+                m_dbConnection.Dispose()
+                Throw
+            End Try
             ' Fill on a single SELECT creates exactly one table in the set.
             dtTable = _dSet.Tables(0)
 
@@ -191,7 +200,16 @@ Partial Public Class Multi_Runtime
 
             _dAdapter.SelectCommand = New SQLiteCommand(SelectSQL, m_dbConnection)
 
-            _dAdapter.Fill(_dSet)
+            Try
+                _dAdapter.Fill(_dSet)
+            Catch
+                _dAdapter.SelectCommand.Dispose()
+                _dAdapter.Dispose()
+                _dSet.Dispose()
+                m_dbConnection.Close()
+                m_dbConnection.Dispose()
+                Throw
+            End Try
             dtTable = _dSet.Tables(0)
 
             _dAdapter.SelectCommand.Dispose()
