@@ -79,6 +79,17 @@ Public Class Dialogs_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Multi_Job_Selection_Hands_Back_The_Clicked_Job()
+        Using Dialog As New Multi_Job_Selection({2, 3, 9}, Job_Table())
+            Dim Handle As IntPtr = Dialog.Handle
+            ' A click on the second row's cell, as the list's grid reports it
+            Dim Grid As DataGridView = GetType(DevExpress.XtraGrid.GridControl).GetField("Grid", F).GetValue([Get](Dialog, "Multi_Job_Selection_List_GridControl"))
+            GetType(DataGridView).GetMethod("OnCellClick", F).Invoke(Grid, {New DataGridViewCellEventArgs(0, 1)})
+            Assert.Equal(3, Dialog.Confirmed_ID)
+        End Using
+    End Sub
+
     ''' <summary>J12: the station's multi barcode list (table Multi_Barcode) shows its names, and Confirm lies on the window.</summary>
     <Fact>
     Public Sub Multi_Barcode_Settings_Shows_Its_Names_With_Confirm_On_The_Window()
@@ -186,6 +197,27 @@ Public Class Dialogs_Tests
         Assert.Equal("Step,ID,X,Y,Z,Variable,Value,Qty", String.Join(",", Back.Columns.Cast(Of DataColumn).Select(Function(C) C.ColumnName)))
         Assert.Equal({"0.72", "12.3"}, Back.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("Z"))).ToArray())
         Assert.Equal({"Fail", "Pass"}, Back.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("Value"))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Enter_Data_Keeps_The_Gauge_Formula_In_Its_Row_And_Fails_A_Cleared_Value()
+        ' Row 2 doubles its own gauge reading (Qty the formula); row 3 holds a value already entered
+        Dim Table As DataTable = Table_Of("Step:Int16,ID,X,Y,Z,Variable,Value,Qty", {1, "Offset", "0.2", "-0.2", "0.1", "mm", "", ""}, {2, "Depth", "30", "20", "", "mm", "", ":2;*2"}, {3, "Height", "12.5", "12.1", "12.3", "mm", "", ""})
+        Dim Back As DataTable
+        Using Dialog As New Enter_Data(Table, "Gauge", Table_Of("Name,Type,Properties", {"Gauge", "1", "/dev/ttyS99"}))
+            Dialog.Show()
+            Dim View As Object = [Get](Dialog, "Enter_Data_GridView")
+            ' The operator clears the first value, and the focus moves on to the gauge row
+            View.FocusedRowHandle = 0
+            View.SetFocusedRowCellValue("Enter_Data_Value_Transfer", "")
+            GetType(Enter_Data).GetMethod("ReceiveMeasure_CodeChangeCatched", F).Invoke(Dialog, {1, "Gauge", "+12.30"})
+            Using Answer(DialogResult.OK)
+                Dialog.Close()
+            End Using
+            Back = Dialog.Enter_Data_DataTable
+        End Using
+        Assert.Equal({"", "24.6", "12.3"}, Back.Rows.Cast(Of DataRow).Select(Function(R) CStr(R("Z"))).ToArray())
+        Assert.Equal({"Fail", "Pass"}, Back.Rows.Cast(Of DataRow).Take(2).Select(Function(R) CStr(R("Value"))).ToArray())
     End Sub
 
     <Fact>
