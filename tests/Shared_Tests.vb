@@ -108,6 +108,33 @@ Public Class Shared_Tests
         Assert.Equal(1.429, V2_Cpk.Pp)
         Assert.Equal(1.225, V2_Cpk.Ppk)
     End Sub
+
+    ''' <summary>
+    ''' Calculate gives the figures of the table it was given last: Cpl and Cpu from the exact mean
+    ''' (torques 9.97 and 10.0308: mean 10.0004, Cpl 11.633, not 11.630 from the rounded 10.0), and a
+    ''' following one-row table has no deviation or indices left from the table before.
+    ''' </summary>
+    <Fact>
+    Public Sub CPK_Figures_Are_Those_Of_The_Last_Table_From_The_Exact_Mean()
+        Dim Table_Of = Function(Torques As Double()) As DataTable
+                           Dim Table As DataTable = Torque_Table().Clone()
+                           For Each Torque As Double In Torques
+                               Table.Rows.Add(12, 8.5, 10, Torque)
+                           Next
+                           Return Table
+                       End Function
+        Dim Statistics_Cpk As New CPK
+        Statistics_Cpk.Calculate(Table_Of({9.97, 10.0308}))
+        Assert.Equal(0.043, Statistics_Cpk.Stdev)
+        Assert.Equal(11.633, Statistics_Cpk.CPl)
+        Assert.Equal(15.504, Statistics_Cpk.CPu)
+        Assert.Equal(11.633, Statistics_Cpk.CPk)
+
+        Statistics_Cpk.Calculate(Table_Of({10.2}))
+        Assert.Equal(10.2, Statistics_Cpk.Mean)
+        Assert.Equal(0.0, Statistics_Cpk.Stdev)
+        Assert.Equal(0.0, Statistics_Cpk.CPk)
+    End Sub
 #End Region
 
 #Region "Enter_Data formula"

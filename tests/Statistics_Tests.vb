@@ -201,6 +201,35 @@ Public Class Statistics_Tests
         Assert.Equal("1,1,1", Synced())
     End Sub
     ''' <summary>
+    ''' J10 curve upload: a round picks at most its batch of the pending curve rows, with their ErrorId,
+    ''' turns their integer version into the server's 8-byte row version, and marks exactly the picked
+    ''' rows uploaded (SqlRowUpdatedAt = RowUpdatedAt).
+    ''' </summary>
+    <Fact>
+    Public Sub Curve_Synchronizer_Uploads_A_Batch_Of_Pending_Rows_And_Marks_Only_Those()
+        Dim DB As String = Path.Combine(Folder, "Curve.db")
+        Using Connection As New SQLiteConnection("Data Source=" & DB)
+            Connection.Open()
+            Using Command As New SQLiteCommand("CREATE TABLE CurveData (SequenceId TEXT, VisionId INTEGER, CommandType TEXT, Content TEXT, Remark TEXT, ErrorId INTEGER, TestTime TEXT, TestDate TEXT, field1 TEXT, field2 INTEGER, RowCreatedAt INTEGER, RowUpdatedAt INTEGER, SqlRowUpdatedAt INTEGER); " &
+                                              "INSERT INTO CurveData (SequenceId, ErrorId, TestDate, RowUpdatedAt, SqlRowUpdatedAt) VALUES ('S1', 7, '2024-05-01 08:00:00', 5, NULL), ('S2', 8, '2024-05-01 08:00:01', 6, 6), ('S3', 9, '2024-05-01 08:00:02', 9, 4), ('S4', 3, '2024-05-01 08:00:03', 2, NULL);", Connection)
+                Command.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim Sync As New TELVIRIX.CurveDataSynchronizer(DB, "Data Source=127.0.0.1,1;Connect Timeout=1;User ID=x;Password=y")
+        Dim Pending As DataTable = CType(GetType(TELVIRIX.CurveDataSynchronizer).GetMethod("LoadPendingFromSqlite", Flags).Invoke(Sync, {2}), DataTable)
+        Assert.Equal({"S1:7", "S3:9"}, Pending.Rows.Cast(Of DataRow).Select(Function(r) r("SequenceId").ToString() & ":" & r("ErrorId").ToString()).ToArray())
+
+        ' The copy for the server is built before the bulk copy needs its connection (none here).
+        Dim Thrown As Exception = Record.Exception(Sub() GetType(TELVIRIX.CurveDataSynchronizer).GetMethod("InsertRowsToSqlServer_ByBulkCopy", Flags).Invoke(Sync, {Pending, Nothing, Nothing}))
+        Assert.IsNotType(Of InvalidCastException)(Thrown.InnerException)
+
+        GetType(TELVIRIX.CurveDataSynchronizer).GetMethod("MarkRowsUploadedInSqlite", Flags).Invoke(Sync, {Pending})
+        Using Connection As New SQLiteConnection("Data Source=" & DB)
+            Connection.Open()
+            Assert.Equal("S1=5,S2=6,S3=9,S4=", CStr(New SQLiteCommand("SELECT group_concat(SequenceId || '=' || IFNULL(SqlRowUpdatedAt, ''), ',') FROM (SELECT * FROM CurveData ORDER BY SequenceId)", Connection).ExecuteScalar()))
+        End Using
+    End Sub
+    ''' <summary>
     ''' The curves of a result as the result table's double-click opens them: the step's PROCESS_ID
     ''' picks its Curve_Data rows, whose angle and torque values become the curve's points.
     ''' </summary>
