@@ -288,6 +288,13 @@ Public Class Dialogs_Tests
             Assert.Equal(1, Dialog.Result)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Continue_Work_Resumes_With_The_Job_Code_Of_Any_Row()
+        Using Dialog As Continue_Work = Opened(New Continue_Work(Table_Of("UPDATE_TIME,USER_NAME,JOB_ID,JOB_NAME,JOB_CODE", {"", "Lead", "1", "Front cover", "SN-0001"}, {"", "Lead", "2", "Back cover", "SN-0002"})))
+            Assert.True(Dialog.Check_Continue_Job_Code("SN-0001"))
+        End Using
+    End Sub
 #End Region
 
 #Region "Viewers"
