@@ -192,6 +192,37 @@ Public Class Devices_Tests
                 End Using
             End Sub)
     End Sub
+
+    ''' <summary>
+    ''' J6: two output delays set one right after the other each go out with their own time (p frames:
+    ''' channel 1 for 300 ms = 01 2C, channel 2 for 500 ms = 01 F4).
+    ''' </summary>
+    <Fact>
+    Public Sub IO_Box_8_Tcp_Sends_Each_Output_Delay_With_Its_Own_Time()
+        Without_Sync_Context(
+            Sub()
+                Dim Port As Integer = Free_Tcp_Port()
+                Using Box_Peer As New Peer("iobox8", Port)
+                    Wait_Tcp_Ready(Port, Box_Peer)
+                    Dim Log As New Code_Log
+                    Dim Box As New IO_Box_8("100", 0)
+                    AddHandler Box.CodeChanged, Sub(c, Inputs, Outputs, Id) Log.Add(c, Nothing)
+                    Try
+                        Box.Start_Work("127.0.0.1", Port, 1)
+                        Assert.True(Log.Wait_For(Function(c, v) c = 2, Ceiling_ms), "not connected: " & Log.ToString() & " " & Box_Peer.ToString())
+                        Box.IO_Box_Set_Output_Delay(1, 300)
+                        Box.IO_Box_Set_Output_Delay(2, 500)
+                        Wait_Peer(Box_Peer, "48 3A 01 70 02 01")
+                        Wait_Peer(Box_Peer, "48 3A 01 70 01 01")
+                        Assert.Contains("48 3A 01 70 01 01 01 2C 45 44", Box_Peer.ToString())
+                        Assert.Contains("48 3A 01 70 02 01 01 F4 45 44", Box_Peer.ToString())
+                    Finally
+                        Box.Stop_Work()
+                        Wait_Socket_Shut(Box)
+                    End Try
+                End Using
+            End Sub)
+    End Sub
 #End Region
 
 #Region "J1 Barcode_Scanner (TCP client)"
@@ -236,6 +267,81 @@ Public Class Devices_Tests
                 Finally
                     Remove_Scanner_Log(Folder)
                 End Try
+            End Sub)
+    End Sub
+    ''' <summary>
+    ''' J1, type 4: a scanner that closes its connection is reconnected (1) each time it does, not only the
+    ''' first time (the receive loop ends on the closed link instead of re-arming on it).
+    ''' </summary>
+    <Fact>
+    Public Sub Barcode_Scanner_Tcp_Reconnects_Each_Time_The_Scanner_Closes()
+        Without_Sync_Context(
+            Sub()
+                Dim Folder As String = Path.Combine(Path.GetTempPath(), "telvirix-barcode-" & Guid.NewGuid().ToString("N"))
+                Dim Listener As New TcpListener(IPAddress.Loopback, 0)
+                Listener.Start()
+                Dim Port As Integer = CType(Listener.LocalEndpoint, IPEndPoint).Port
+                Dim Log As New Code_Log
+                Dim Scanner As New Barcode_Scanner("Scanner", 4, "", 9600, "0", "8", "1", "0", "127.0.0.1", Port, "", True)
+                GetType(Barcode_Scanner).GetField("Log_Path", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Scanner, Folder)
+                Scanner.Change_Logger_Name()
+                AddHandler Scanner.CodeChanged, Sub(c, Name, Data) Log.Add(c, Nothing)
+                Try
+                    Scanner.Start_Work()
+                    ' The scanner side: take the connection and close it, twice; the third stays open.
+                    For Connection As Integer = 1 To 3
+                        Dim Accepting As Tasks.Task(Of TcpClient) = Listener.AcceptTcpClientAsync()
+                        Assert.True(Accepting.Wait(Ceiling_ms), "connection " & Connection & " not made: " & Log.ToString())
+                        Using Client As TcpClient = Accepting.Result
+                            If Connection = 3 Then Exit For
+                        End Using
+                    Next
+                    Assert.True(Log.Codes().Where(Function(Code) Code = 2).Count() >= 2, "the closes were not reported: " & Log.ToString())
+                Finally
+                    Scanner.Stop_Work()
+                    Assert.True(Log.Wait_For(Function(c, v) c = 3, Ceiling_ms), "not stopped: " & Log.ToString())
+                    Listener.Stop()
+                    Remove_Scanner_Log(Folder)
+                End Try
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' J1, type 3: a datagram is reported as its code (10); stopping the scanner reports no further code
+    ''' (the ended receive gives no empty buffer as a scan).
+    ''' </summary>
+    <Fact>
+    Public Sub Barcode_Scanner_Udp_Reports_The_Datagram_And_Nothing_When_Stopped()
+        Without_Sync_Context(
+            Sub()
+                Dim Folder As String = Path.Combine(Path.GetTempPath(), "telvirix-barcode-" & Guid.NewGuid().ToString("N"))
+                Dim Port As Integer = Free_Udp_Port()
+                Dim Codes As New List(Of String)
+                Dim Log As New Code_Log
+                Dim Scanner As New Barcode_Scanner("Scanner", 3, "", 9600, "0", "8", "1", "0", "127.0.0.1", Port, "", True)
+                GetType(Barcode_Scanner).GetField("Log_Path", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Scanner, Folder)
+                Scanner.Change_Logger_Name()
+                AddHandler Scanner.CodeChanged, Sub(c, Name, Data)
+                                                    Log.Add(c, Nothing)
+                                                    If c = 10 Then SyncLock Codes : Codes.Add(Text.Encoding.UTF8.GetString(Data)) : End SyncLock
+                                                End Sub
+                Try
+                    Scanner.Start_Work()
+                    Assert.True(Log.Wait_For(Function(c, v) c = 1, Ceiling_ms), "not started: " & Log.ToString())
+                    Using Sender As New UdpClient()
+                        Dim Data As Byte() = Text.Encoding.ASCII.GetBytes("CODE0001" & vbCr)
+                        Sender.Send(Data, Data.Length, New IPEndPoint(IPAddress.Loopback, Port))
+                    End Using
+                    Assert.True(Log.Wait_For(Function(c, v) c = 10, Ceiling_ms), "no code read: " & Log.ToString())
+                Finally
+                    Scanner.Stop_Work()
+                    Assert.True(Log.Wait_For(Function(c, v) c = 3, Ceiling_ms), "not stopped: " & Log.ToString())
+                    Remove_Scanner_Log(Folder)
+                End Try
+                Thread.Sleep(500) ' a late report of the ended receive would come meanwhile
+                SyncLock Codes
+                    Assert.Equal({"CODE0001"}, Codes.ToArray())
+                End SyncLock
             End Sub)
     End Sub
 #End Region
