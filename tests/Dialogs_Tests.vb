@@ -69,6 +69,20 @@ Public Class Dialogs_Tests
     End Sub
 
     <Fact>
+    Public Sub Manual_Barcode_Confirms_A_Pushed_Barcode_Only_When_It_Is_Not_Blank()
+        Using Dialog As Manual_Barcode = Opened(New Manual_Barcode("", 0))
+            Dim Handle As IntPtr = Dialog.Handle
+            Dialog.Input_Barcode("  ", True)
+            Dim Watch As Stopwatch = Stopwatch.StartNew()
+            Pump_Until(Function() Watch.ElapsedMilliseconds > 1000, "the confirm timer")
+            Assert.False(Dialog.Finish_Signal)
+            Dialog.Input_Barcode("SN-0002", True)
+            Pump_Until(Function() Dialog.Finish_Signal, "the confirmation")
+            Assert.Equal("SN-0002", Dialog.New_Barcode)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Multi_Job_Selection_Hands_Back_The_Focused_Job()
         Using Dialog As New Multi_Job_Selection({2, 3, 9}, Job_Table())
             Dim View As Object = [Get](Dialog, "Multi_Job_Selection_List_GridView")
