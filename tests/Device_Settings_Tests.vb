@@ -136,6 +136,31 @@ Public Class Device_Settings_Tests
         End Try
     End Sub
 
+    ''' <summary>A protocol module whose stored settings lack their seven fields is shown with the serial defaults.</summary>
+    <Fact>
+    Public Sub Protocol_Module_With_Incomplete_Settings_Shows_The_Defaults()
+        Dim Table As DataTable = Layout_Table("Protocol")
+        Table.Rows.Add("Proto1", "TCP", "", "")
+        Using Form As New Main_Device_Settings(1, "Proto1", 4, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
+            Form.GetType().GetMethod("Display_Protocol_Module_Data", Flags).Invoke(Form, {Table, "Proto1"})
+            Assert.Equal("Proto1_Undefined", CType(Member(Form, "Protocol_Module_PortName_TextEdit"), Control).Text)
+        End Using
+    End Sub
+
+    ''' <summary>A device named with an apostrophe, saved twice, stays one row under its own name.</summary>
+    <Fact>
+    Public Sub A_Name_With_An_Apostrophe_Is_Saved_Once_Under_Its_Own_Name()
+        Dim Table As DataTable = Layout_Table("Measure_Module")
+        For Each Round As Integer In {1, 2}
+            Dim Form As New Main_Device_Settings(1, "Gauge'1", 7, Table, Layout_Table("IO_Box"), {"Default"}, Nothing)
+            With_Form(Form, Sub()
+                                Raise(Member(Form, "Confirm_SimpleButton"), "OnClick")
+                                Pump_Until(Function() Form.Device_Result = 1, "the save")
+                            End Sub)
+        Next
+        Assert.Equal({"Gauge'1"}, Table.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray())
+    End Sub
+
     ''' <summary>
     ''' J16 position module: type 1 chosen in the window shows its Port box; the test screen reads the
     ''' peer's two sensors (1000 + 0..99, 2000 + 0..99) and closes after its closing question.

@@ -215,6 +215,19 @@ Public Class Pset_User_Settings_Tests
         Assert.Equal({"Check_Table_Settings"}, Dialogs_Opened)
     End Sub
 
+    ''' <summary>A Pset whose row is not in the table it is handed is shown without reading the row's fields (types 02, 03, 04, 06).</summary>
+    <Fact>
+    Public Sub Pset_Without_Its_Row_Is_Shown_As_It_Is()
+        For Each Pset_Type As Integer In {1, 2, 3, 5}
+            Dim Table As DataTable = Pset_Table(2, Pset_Type, "0,")
+            Dim Simple As New DataTable
+            Simple.Columns.Add("Name", GetType(String))
+            Using F As Main_Pset_Settings = Opened(New Main_Pset_Settings(1, "Pset_1", Pset_Type, Table, Simple, Hotspot_Table(), Device_Tables(), 0, 0, Simple.Clone()))
+                F.GetType().GetMethod("Display_Pset_Type0" & (Pset_Type + 1) & "_Data", Flags).Invoke(F, {Table})
+            End Using
+        Next
+    End Sub
+
     <Fact>
     Public Sub Type05_Pset_Hands_Back_Its_Outputs_And_Shows_Them_Again()
         Dim Texts As New List(Of String)
