@@ -313,4 +313,51 @@ Public Class Main_Settings_Tests
         Assert.Equal({"4,30,秒,-1"}, Rows("SELECT Job_External_Abort_Properties FROM Job"))
     End Sub
 
+    <Fact>
+    Public Sub A_Protocol_Module_Named_With_An_Apostrophe_Is_Deleted_With_Its_Device()
+        Using Form = Open_Settings()
+            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 4
+            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "Line's PLC"
+            Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            CType(Member(Form, "Hardware_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+            Using Answer_Yes()
+                Call_Member(Form, "Delete_Hardware_BarButtonItem_ItemClick", Nothing, Nothing)
+            End Using
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Empty(Rows("SELECT * FROM Device"))
+        Assert.Empty(Rows("SELECT Name FROM Protocol"))
+    End Sub
+
+    <Fact>
+    Public Sub Add_Pset_Refuses_A_Taken_Name_With_An_Apostrophe_And_Adds_Nothing_Without_An_ID()
+        Using Form = Open_Settings()
+            Dim Pset_ID = CType(Member(Form, "Add_Pset_ID_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit)
+            Dim Pset_Name = CType(Member(Form, "Add_Pset_Name_TextEdit"), Control)
+            CType(Member(Form, "Add_Pset_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 1
+            For Each ID In {"1", "2", ""}
+                Pset_ID.Text = ID
+                Pset_Name.Text = If(ID = "", "Other set", "Operator's set")
+                ' The taken name is refused with a warning.
+                Using New Dialog_Answerer(Sub(Box)
+                                              If Box.Modal AndAlso Is_Message_Box(Box) Then Box.DialogResult = DialogResult.OK
+                                          End Sub, Every_Turn:=True)
+                    Call_Member(Form, "Add_Pset_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+                End Using
+            Next
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Equal({"1|Operator's set"}, Rows("SELECT Pset_ID, Pset_Name FROM Pset"))
+    End Sub
+
+    <Fact>
+    Public Sub An_Add_Job_Without_A_Number_Stores_Nothing()
+        Using Form = Open_Settings()
+            CType(Member(Form, "Add_Job_Number_TextEdit"), Control).Text = ""
+            CType(Member(Form, "Add_Job_Name_TextEdit"), Control).Text = "Job_A"
+            Call_Member(Form, "Add_Job_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(0, CType(Member(Form, "Settings_Job_DataTable"), DataTable).Rows.Count)
+        End Using
+    End Sub
+
 End Class
