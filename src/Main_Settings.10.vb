@@ -301,12 +301,7 @@ Partial Public Class Main_Settings
             Data_Adapter = New SQLiteDataAdapter
 
             Data_Adapter.SelectCommand = New SQLiteCommand(SQL_command, Connection)
-            Try
-                Data_Adapter.Fill(Dataset)
-            Catch
-                Connection.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(Data_Adapter, Dataset, Connection)
             ' The single SELECT fills only one table, so index 0 is its result.
             Data_Table = Dataset.Tables(0)
 

@@ -209,12 +209,7 @@ Partial Public Class Main_Settings
 
             Dim Sa_Params As New SQLiteDataAdapter()
             Sa_Params.SelectCommand = New SQLiteCommand(Command_String, conn)
-            Try
-                Sa_Params.Fill(ds)
-            Catch
-                conn.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(Sa_Params, ds, conn)
 
             Read_table = ds.Tables(0)
 

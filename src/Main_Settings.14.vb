@@ -208,12 +208,7 @@ Partial Public Class Main_Settings
             Dim DB_Dataset As New DataSet
             Dim sql_adapter As New SQLiteDataAdapter
             sql_adapter.SelectCommand = New SQLiteCommand(Command, db_connect)
-            Try
-                sql_adapter.Fill(DB_Dataset)
-            Catch
-                db_connect.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(sql_adapter, DB_Dataset, db_connect)
             ' Fill puts the query result in the first table of the DataSet.
             table = DB_Dataset.Tables(0)
             sql_adapter.SelectCommand.Dispose()

@@ -103,12 +103,7 @@ Partial Class Main_Settings
             sqlDA.SelectCommand = New SQLiteCommand(SQLString, DBConn)
             ' Fill puts the Vision rows into the first table of the dataset, which Tables(0) then
             ' returns.
-            Try
-                sqlDA.Fill(dataset)
-            Catch
-                DBConn.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(sqlDA, dataset, DBConn)
             Intermediate_Datatable = dataset.Tables(0)
             sqlDA.SelectCommand.Dispose()
             sqlDA.Dispose()

@@ -20,12 +20,7 @@ Partial Public Class Main_Settings
             Dim dataSet As New DataSet
             Dim adapter As New SQLiteDataAdapter
             adapter.SelectCommand = New SQLiteCommand(sql, connection)
-            Try
-                adapter.Fill(dataSet)
-            Catch
-                connection.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(adapter, dataSet, connection)
             ' Only the first result set of the query is kept.
             table = dataSet.Tables(0)
             adapter.SelectCommand.Dispose()

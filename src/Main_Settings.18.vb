@@ -42,12 +42,7 @@ Partial Public Class Main_Settings
             Table1Ds = New DataSet
             Table1Da = New SQLiteDataAdapter
             Table1Da.SelectCommand = New SQLiteCommand(sCmd, cn)
-            Try
-                Table1Da.Fill(Table1Ds)
-            Catch
-                cn.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(Table1Da, Table1Ds, cn)
 
             ' Only exactly one active device row is accepted; zero or several rows fall back to
             ' the localized default texts.
@@ -115,12 +110,7 @@ Partial Public Class Main_Settings
             Table1Da = New SQLiteDataAdapter
 
             Table1Da.SelectCommand = New SQLiteCommand(sCmd, cn)
-            Try
-                Table1Da.Fill(Table1Ds)
-            Catch
-                cn.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(Table1Da, Table1Ds, cn)
             DT = Table1Ds.Tables(0)
 
             Table1Da.SelectCommand.Dispose()

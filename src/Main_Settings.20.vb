@@ -233,12 +233,7 @@ Partial Public Class Main_Settings
             Barcode_DB_DataSet = New DataSet
             Barcode_Data_Adapter = New SQLiteDataAdapter
             Barcode_Data_Adapter.SelectCommand = New SQLiteCommand(cmd, Barcode_Data_Database)
-            Try
-                Barcode_Data_Adapter.Fill(Barcode_DB_DataSet)
-            Catch
-                Barcode_Data_Database.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(Barcode_Data_Adapter, Barcode_DB_DataSet, Barcode_Data_Database)
 
             Barcode_Data_Table = Barcode_DB_DataSet.Tables(0)
             Barcode_Data_Adapter.SelectCommand.Dispose()

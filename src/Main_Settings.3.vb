@@ -97,12 +97,7 @@ Partial Public Class Main_Settings
 
             adapter.SelectCommand = New SQLiteCommand(sql, conn)
             ' Execute the query and fill the DataSet
-            Try
-                adapter.Fill(Data_Set)
-            Catch
-                conn.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(adapter, Data_Set, conn)
 
             ' Output the DataTable from the DataSet
             Result_Table = Data_Set.Tables(0)

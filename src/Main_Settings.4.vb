@@ -127,12 +127,7 @@ Partial Public Class Main_Settings
             fillData = New DataSet
             SQLite_DataAdapter = New SQLiteDataAdapter
             SQLite_DataAdapter.SelectCommand = New SQLiteCommand(SQLite_Command, SQLite_DB_Connection)
-            Try
-                SQLite_DataAdapter.Fill(fillData)
-            Catch
-                SQLite_DB_Connection.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(SQLite_DataAdapter, fillData, SQLite_DB_Connection)
             IO_DataTable = fillData.Tables(0)
 
             SQLite_DataAdapter.SelectCommand.Dispose()

@@ -44,13 +44,7 @@ Partial Public Class Main_Settings
             Dim ds As New DataSet
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(sql, TELVIRIX_DB)
-            Try
-                TELVIRIX_DB_Adapter.Fill(ds)
-            Catch ex As System.Exception
-                TELVIRIX_DB.Close()
-                TELVIRIX_DB.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(TELVIRIX_DB_Adapter, ds, TELVIRIX_DB)
 
             Dim Settings_Count As Integer = ds.Tables(0).Rows.Count
             Dim Has_Record As Boolean = Settings_Count > 0
@@ -134,13 +128,7 @@ Partial Public Class Main_Settings
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(Sql, TELVIRIX_DB)
 
-            Try
-                TELVIRIX_DB_Adapter.Fill(ds)
-            Catch ex As System.Exception
-                TELVIRIX_DB.Close()
-                TELVIRIX_DB.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(TELVIRIX_DB_Adapter, ds, TELVIRIX_DB)
 
             ' The returned table's columns follow the database schema from SELECT *, not the
             ' layout built in Create_Socket_DataTable.
@@ -184,13 +172,7 @@ Partial Public Class Main_Settings
             Dim TELVIRIX_DB_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             TELVIRIX_DB_Adapter.SelectCommand = New SQLiteCommand(Sql, TELVIRIX_DB)
 
-            Try
-                TELVIRIX_DB_Adapter.Fill(ds)
-            Catch ex As System.Exception
-                TELVIRIX_DB.Close()
-                TELVIRIX_DB.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(TELVIRIX_DB_Adapter, ds, TELVIRIX_DB)
             ret = ds.Tables(0)
 
             TELVIRIX_DB_Adapter.SelectCommand.Dispose()

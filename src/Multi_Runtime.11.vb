@@ -66,12 +66,7 @@ Partial Public Class Multi_Runtime
 
             End Try
 
-            Try
-                RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
-            Catch
-                RT_Sql_Connect.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(RT_Sql_DataAdap, RT_Sql_DataSet, RT_Sql_Connect)
 
             ' Zero or several plant rows are both treated as no data. The values come from columns
             ' 0 and 1 (Factory_Name, Plant_Name) by position, so the table's column order must not change.
@@ -157,12 +152,7 @@ Partial Public Class Multi_Runtime
 
             End Try
 
-            Try
-                RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
-            Catch
-                RT_Sql_Connect.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(RT_Sql_DataAdap, RT_Sql_DataSet, RT_Sql_Connect)
 
             STATION_TABLE = RT_Sql_DataSet.Tables(0)
 
@@ -291,12 +281,7 @@ Partial Public Class Multi_Runtime
 
             End Try
 
-            Try
-                RT_Sql_DataAdap.Fill(RT_Sql_DataSet)
-            Catch
-                RT_Sql_Connect.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(RT_Sql_DataAdap, RT_Sql_DataSet, RT_Sql_Connect)
 
             PSETS_DATATABLE = RT_Sql_DataSet.Tables(0)
 
