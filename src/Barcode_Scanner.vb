@@ -467,16 +467,7 @@ Public Class Barcode_Scanner
 				End If
 				If Me.Barcode_Scanner_HF IsNot Nothing Then
 					RemoveHandler Me.Barcode_Scanner_HF.AutoReadHandler, AddressOf Me.HF_AutoReadHandler
-					Try
-						Me.Barcode_Scanner_HF.DisConnect()
-					Catch ex As Exception
-						Me.logger.Error(ex.ToString)
-					End Try
-					Try
-						Me.Barcode_Scanner_HF.Dispose()
-					Catch ex As Exception
-						Me.logger.Error(ex.ToString)
-					End Try
+					Me.Close_HF_Reader()
 				End If
 				Me.Barcode_Scanner_HF = New HFReader
 				AddHandler Me.Barcode_Scanner_HF.AutoReadHandler, AddressOf Me.HF_AutoReadHandler
@@ -663,16 +654,7 @@ Public Class Barcode_Scanner
 			Case 5 'HF
 				Device_Communication_Parameter = "IpAddress:" & Me.Barcode_Scanner_IP_Address.ToString & "," & "Port:" & Me.Barcode_Scanner_Port.ToString
 				Try
-					Try
-						Me.Barcode_Scanner_HF.DisConnect()
-					Catch ex As Exception
-						Me.logger.Error(ex.ToString)
-					End Try
-					Try
-						Me.Barcode_Scanner_HF.Dispose()
-					Catch ex As Exception
-						Me.logger.Error(ex.ToString)
-					End Try
+					Me.Close_HF_Reader()
 				Catch ex As Exception
 					Me.logger.Error(ex.ToString)
 				End Try
@@ -1122,6 +1104,20 @@ Public Class Barcode_Scanner
 			Me.Barcode_Scanner_BteAccept = New Byte(500) {}
 			Me.Barcode_Scanner_Tcp.BeginReceive(Me.Barcode_Scanner_BteAccept, 0, Me.Barcode_Scanner_BteAccept.Length, SocketFlags.None, New AsyncCallback(AddressOf Barcode_Scanner_Tcp_receiveEnd), Me.Barcode_Scanner_Tcp)
 		Catch ex As Exception
+		End Try
+	End Sub
+
+	' Disconnects and disposes the HF reader; each step that fails is logged and the next one still runs.
+	Private Sub Close_HF_Reader()
+		Try
+			Me.Barcode_Scanner_HF.DisConnect()
+		Catch ex As Exception
+			Me.logger.Error(ex.ToString)
+		End Try
+		Try
+			Me.Barcode_Scanner_HF.Dispose()
+		Catch ex As Exception
+			Me.logger.Error(ex.ToString)
 		End Try
 	End Sub
 
