@@ -71,7 +71,7 @@ Partial Public Class Multi_Runtime
             tempDataSet = New DataSet
             SQLiteDataAdapter1 = New SQLiteDataAdapter
             SQLiteDataAdapter1.SelectCommand = New SQLiteCommand(Sqlite_command, SqliteConnection1)
-            SQLiteDataAdapter1.Fill(tempDataSet)
+            Fill_Or_Dispose(SQLiteDataAdapter1, tempDataSet, SqliteConnection1)
             ' Fill builds the columns from the query result, so they follow the database, not
             ' Create_Barcode_Rule_DataTable.
             tempDataTable = tempDataSet.Tables(0)

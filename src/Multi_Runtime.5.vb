@@ -36,7 +36,7 @@ Partial Public Class Multi_Runtime
             DS = New DataSet
             Adapter = New SQLiteDataAdapter
             Adapter.SelectCommand = New SQLiteCommand(Query, Connection)
-            Adapter.Fill(DS)
+            Fill_Or_Dispose(Adapter, DS, Connection)
             ' The table stays referenced after the DataSet is disposed and is returned to the
             ' caller.
             Table = DS.Tables(0)
@@ -91,7 +91,7 @@ Partial Public Class Multi_Runtime
             DS = New DataSet
             Adapter = New SQLiteDataAdapter
             Adapter.SelectCommand = New SQLiteCommand(Query, Connection)
-            Adapter.Fill(DS)
+            Fill_Or_Dispose(Adapter, DS, Connection)
             Table = DS.Tables(0)
             Adapter.SelectCommand.Dispose()
             Adapter.Dispose()
@@ -181,7 +181,7 @@ Partial Public Class Multi_Runtime
             ' Parameterized, so quotes in the name need no stripping here. The name is trimmed to
             ' match trimmed stored values.
             Adapter.SelectCommand.Parameters.AddWithValue("@Tool", Name.Trim)
-            Adapter.Fill(DS)
+            Fill_Or_Dispose(Adapter, DS, Connection)
             Count = DS.Tables(0).Rows.Count
             Work = Count > 0
             If Work Then

@@ -75,7 +75,7 @@ Partial Public Class Multi_Runtime
             ds = New DataSet()
             dataadapter = New SQLiteDataAdapter()
             dataadapter.SelectCommand = New SQLiteCommand(sql, cnn)
-            dataadapter.Fill(ds)
+            Fill_Or_Dispose(dataadapter, ds, cnn)
 
             Result = ds.Tables(0)
 
@@ -164,7 +164,7 @@ Partial Public Class Multi_Runtime
             ds = New DataSet()
             dataadapter = New SQLiteDataAdapter()
             dataadapter.SelectCommand = New SQLiteCommand(sql, cnn)
-            dataadapter.Fill(ds)
+            Fill_Or_Dispose(dataadapter, ds, cnn)
 
             Result = ds.Tables(0)
 
