@@ -40,7 +40,7 @@ Partial Public Class Multi_Runtime
             Data_Set = New DataSet
             Data_Adapter = New SQLite.SQLiteDataAdapter
             Data_Adapter.SelectCommand = New SQLite.SQLiteCommand(Query, SqLite_Con)
-            Data_Adapter.Fill(Data_Set)
+            Fill_Or_Dispose(Data_Adapter, Data_Set, SqLite_Con)
             ' Only the first result table is returned. The adapter, command and set are disposed
             ' after it is taken.
             res = Data_Set.Tables(0)
@@ -140,7 +140,7 @@ Partial Public Class Multi_Runtime
             Data_Set = New DataSet
             Data_Adapter = New SQLite.SQLiteDataAdapter
             Data_Adapter.SelectCommand = New SQLite.SQLiteCommand(Query, SqLite_Con)
-            Data_Adapter.Fill(Data_Set)
+            Fill_Or_Dispose(Data_Adapter, Data_Set, SqLite_Con)
             res = Data_Set.Tables(0)
             Dim Columns_Count As Integer = Data_Set.Tables(0).Columns.Count
 
@@ -229,7 +229,7 @@ Partial Public Class Multi_Runtime
             Data_Set = New DataSet
             Data_Adapter = New SQLite.SQLiteDataAdapter
             Data_Adapter.SelectCommand = New SQLite.SQLiteCommand(Query, SqLite_Con)
-            Data_Adapter.Fill(Data_Set)
+            Fill_Or_Dispose(Data_Adapter, Data_Set, SqLite_Con)
             res = Data_Set.Tables(0)
             Columns_Count = Data_Set.Tables(0).Columns.Count
 
