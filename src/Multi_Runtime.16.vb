@@ -41,10 +41,11 @@ Partial Public Class Multi_Runtime
             ' cannot be opened reads as "not recorded".
             DB_OPEN = DB_Con.State = ConnectionState.Open
             If DB_OPEN = False Then
+                DB_Con.Dispose()
                 Return (False)
             End If
+            Dim DB_Adapter As New SQLiteDataAdapter
             Try
-                Dim DB_Adapter As New SQLiteDataAdapter
                 Dim DS As New DataSet
                 Dim dr As Integer
                 Dim Find_Result As Boolean
@@ -68,6 +69,11 @@ Partial Public Class Multi_Runtime
 
             Catch ex As Exception
 
+            Finally
+                If DB_Adapter.SelectCommand IsNot Nothing Then DB_Adapter.SelectCommand.Dispose()
+                DB_Adapter.Dispose()
+                DB_Con.Close()
+                DB_Con.Dispose()
             End Try
 
         Catch ex As Exception
