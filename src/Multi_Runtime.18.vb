@@ -184,6 +184,7 @@ Partial Public Class Multi_Runtime
             End If
 
         Catch ex As Exception
+            log.add_log(ex)
             receive_array = Nothing
         End Try
 

@@ -56,6 +56,7 @@ Partial Public Class Multi_Runtime
                 End If
             Next
         Catch ex As Exception
+            log.add_log(ex)
             Tool_data = Nothing
         End Try
     End Sub

@@ -134,6 +134,7 @@ Partial Public Class Multi_Runtime
                 Next
             End If
         Catch ex As Exception
+            log.add_log(ex)
             Tool_Data_List = Nothing
         End Try
     End Sub

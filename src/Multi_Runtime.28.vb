@@ -148,6 +148,7 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
             Data_Array = Nothing
         End Try
     End Sub

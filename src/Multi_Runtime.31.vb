@@ -72,7 +72,8 @@ Partial Public Class Multi_Runtime
 
 
         Catch ex As Exception
-            ' On any failure the cycle data is dropped without notice.
+            ' On any failure the cycle data is dropped; the error is logged.
+            log.add_log(ex)
             objs_data_ary = Nothing
         End Try
 

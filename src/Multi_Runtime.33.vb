@@ -136,6 +136,7 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
             data = Nothing
         End Try
     End Sub

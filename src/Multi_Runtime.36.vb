@@ -66,6 +66,7 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
             str = Nothing
         End Try
     End Sub
