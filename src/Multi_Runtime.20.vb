@@ -59,7 +59,7 @@ Partial Public Class Multi_Runtime
                     each_authority_form = Me.WidgetView.Documents(i)
                     Dim Is_Current As Boolean
                     ' CInt throws on a non-numeric Tag, and the outer Try then ends the search
-                    ' silently.
+                    ' and logs it.
                     Is_Current = Tool_In_Used(Count) = CInt(each_authority_form.Tag.ToString)
                     If Is_Current Then
                         Dim OO() As String = Nothing
@@ -74,6 +74,7 @@ Partial Public Class Multi_Runtime
                 Next
             End If
         Catch ex As Exception
+            log.add_log(ex)
 
         End Try
     End Sub

@@ -178,6 +178,7 @@ Partial Public Class Multi_Runtime
                         Next
                     End If
                 Catch ex As Exception
+                    log.add_log(ex)
                 End Try
                 ' DoEvents runs pending window messages, so other queued handlers may run before
                 ' this returns.

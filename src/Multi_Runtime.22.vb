@@ -120,7 +120,7 @@ Partial Public Class Multi_Runtime
                     For max_num = 0 To WidgetView.Documents.Count - 1
                         Order_Document = WidgetView.Documents(max_num)
                         ' Each tab's Tag must parse as an integer order number. A non-numeric Tag
-                        ' throws, which ends the loop silently through the outer Catch.
+                        ' throws, which ends the loop through the outer Catch, which logs it.
                         Order_Matched = Tool_In_Used(Tool_index_packing) = CInt(Order_Document.Tag.ToString)
                         If Order_Matched = True Then
                             Disable_Reason = Nothing
@@ -134,6 +134,7 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
         End Try
 
     End Sub

@@ -104,6 +104,7 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
         End Try
     End Sub
 

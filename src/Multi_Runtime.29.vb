@@ -94,6 +94,7 @@ Partial Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
         End Try
     End Sub
 

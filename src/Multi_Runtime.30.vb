@@ -59,6 +59,7 @@ Partial Public Class Multi_Runtime
             Next
 
         Catch ex As Exception
+            log.add_log(ex)
         End Try
     End Sub
     Private Sub Tool_5_Supplier_Code_Error_Event(sender As Object, e As EventArgs)

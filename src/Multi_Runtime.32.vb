@@ -93,6 +93,7 @@ Partial Public Class Multi_Runtime
             End If
 
         Catch ex As Exception
+            log.add_log(ex)
         End Try
     End Sub
 

@@ -139,6 +139,7 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
         End Try
     End Sub
     Private Sub Tool_7_Starting_Conditions_Unfinished_Event(sender As Object, e As EventArgs)

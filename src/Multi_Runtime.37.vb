@@ -123,7 +123,7 @@ Partial Public Class Multi_Runtime
                         Dim Widget_Document = WidgetView.Documents.Item(i)
                         ' Every widget Tag checked must hold integer text. A Tag that fails to
                         ' parse, or a control that is not an Order_Overview, ends the search
-                        ' silently through the Catch.
+                        ' through the Catch, which logs it.
                         Dim Check_Match As Boolean = Tool_In_Used(7) = Integer.Parse(Widget_Document.Tag.ToString)
                         If Check_Match Then
                             Skip_to_Roll = Nothing
@@ -136,6 +136,7 @@ Partial Public Class Multi_Runtime
                 End If
             End If
         Catch ex As Exception
+            log.add_log(ex)
         End Try
 
     End Sub
