@@ -164,11 +164,11 @@ Partial Public Class Multi_Runtime
 
         User_Settings_PopupControlContainer.Height = Function_Height * 4
 
-        Mode_Surcharge_SimpleButton.Size = New Size(Function_Width, Function_Height)
+        Change_User_SimpleButton_Panel.Size = New Size(Function_Width, Function_Height)
 
         Histroy_SimpleButton_Panel.Size = New Size(Function_Width, Function_Height)
 
-        System_Exit_SimpleButton.Size = New Size(Function_Width, Function_Height)
+        User_List_SimpleButton_Panel.Size = New Size(Function_Width, Function_Height)
 
         Send_Mail_SimpleButton_Panel.Size = New Size(Function_Width, Function_Height)
 
