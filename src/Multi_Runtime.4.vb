@@ -134,7 +134,7 @@ Partial Public Class Multi_Runtime
                 Dim Barcode_Info() As Object = New Object(1) {}
                 Dim IO_Info() As Object = New Object(2) {}
 
-                If Tool_Name(0) <> "無" Then
+                If Tool_Name IsNot Nothing AndAlso Tool_Name.Length > 0 AndAlso Tool_Name(0) <> "無" Then
                     Workstation_Info(0) = Tool_Name
                     Workstation_Info(1) = Tool_Connect_Status
                     Workstation_Info(2) = Tool_Enable_Status
@@ -145,7 +145,7 @@ Partial Public Class Multi_Runtime
                     Workstation_Info = Nothing
                 End If
 
-                If IO_Box_Name(0) <> "無" Then
+                If IO_Box_Name IsNot Nothing AndAlso IO_Box_Name.Length > 0 AndAlso IO_Box_Name(0) <> "無" Then
                     IO_Info(0) = IO_Box_Name
                     IO_Info(1) = IO_Box_Connected_Status
                     IO_Info(2) = IO_Box_Input_Value
@@ -180,15 +180,15 @@ Partial Public Class Multi_Runtime
 
                 ' Exceptions from the late-bound Update_Logger calls are swallowed so the clock
                 ' keeps running.
-                Try
-                    If Tool_Object IsNot Nothing Then
-                        For i As Integer = 0 To Tool_Object.Length - 1
+                If Tool_Object IsNot Nothing Then
+                    For i As Integer = 0 To Tool_Object.Length - 1
+                        Try
                             Tool_Object(i).Update_Logger()
-                        Next
-                    End If
-                Catch ex As Exception
+                        Catch ex As Exception
 
-                End Try
+                        End Try
+                    Next
+                End If
             End If
 
             Try
