@@ -250,6 +250,7 @@ Partial Public Class Multi_Runtime
                                     ' A failed registration ends the handler here, so later free
                                     ' slots are not tried and the scan is neither counted nor
                                     ' logged.
+                                    Barcode_Default_Signal = False
                                     Exit Sub
                                 End If
                             End If
