@@ -59,9 +59,9 @@ Partial Public Class Multi_Runtime
                         rtn(1) = Input_Barcode
                     Else
                         ' The start index is 1-based. Start 3, length 4 on "AB123456" gives
-                        ' "1234". A slice past the end of the trimmed code throws, and nothing
-                        ' here catches it.
-                        Dim SN_Part As String = Input_Barcode.Trim().Substring(SNCheck_Start_Index - 1, SNCheck_Length)
+                        ' "1234". A slice past the end of the trimmed code gives an empty part,
+                        ' which fails the length check below.
+                        Dim SN_Part As String = If(Input_Barcode.Trim().Length >= SNCheck_Start_Index - 1 + SNCheck_Length, Input_Barcode.Trim().Substring(SNCheck_Start_Index - 1, SNCheck_Length), "")
                         If Len(Barcode_Rule) = SN_Part.Length Then
                             Dim Rule_Chars() As Char = Barcode_Rule.ToCharArray()
                             Dim SNNumber_Chart() As Char = SN_Part.ToCharArray()
