@@ -32,19 +32,26 @@ Partial Public Class Multi_Runtime
             Dim Query_String As String = "Select * From Position_Settings Where Position_Name = @Position_Name"
             Temp_DataSet = New DataSet()
             Temp_SQLiteDataAdapter = New SQLiteDataAdapter()
-            Temp_SQLiteDataAdapter.SelectCommand = New SQLiteCommand(Query_String, SQLite_Connection)
-            Temp_SQLiteDataAdapter.SelectCommand.Parameters.AddWithValue("@Position_Name", Name)
-            Temp_SQLiteDataAdapter.Fill(Temp_DataSet)
-            Temp_Data_List_Count = Temp_DataSet.Tables(0).Rows.Count
-            Temp_Data_List_Exist = (Temp_Data_List_Count > 0)
-            If (Temp_Data_List_Exist) Then
-                _Result = True
-            Else
+            Try
+                Temp_SQLiteDataAdapter.SelectCommand = New SQLiteCommand(Query_String, SQLite_Connection)
+                Temp_SQLiteDataAdapter.SelectCommand.Parameters.AddWithValue("@Position_Name", Name)
+                Temp_SQLiteDataAdapter.Fill(Temp_DataSet)
+                Temp_Data_List_Count = Temp_DataSet.Tables(0).Rows.Count
+                Temp_Data_List_Exist = (Temp_Data_List_Count > 0)
+                If (Temp_Data_List_Exist) Then
+                    _Result = True
+                Else
+                    _Result = False
+                End If
+            Catch ex As Exception
                 _Result = False
-            End If
-            Temp_SQLiteDataAdapter.SelectCommand.Dispose()
-            Temp_SQLiteDataAdapter.Dispose()
-            Temp_DataSet.Dispose()
+            Finally
+                If (Temp_SQLiteDataAdapter.SelectCommand IsNot Nothing) Then
+                    Temp_SQLiteDataAdapter.SelectCommand.Dispose()
+                End If
+                Temp_SQLiteDataAdapter.Dispose()
+                Temp_DataSet.Dispose()
+            End Try
         Else
             _Result = False
         End If
