@@ -83,6 +83,7 @@ Partial Public Class Multi_Runtime
                             AddHandler Tower_Light.CodeChanged, AddressOf Tower_Light_CodeChangeCatched
                             Tower_Light.ConnectTo()
                         Catch ex As Exception
+                            Tower_Light_Device_Name = "Na"
                         End Try
                 End Select
             Else
@@ -94,6 +95,9 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Tower_Light_Start_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Tower_Light_Start_BackgroundWorker.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            Tower_Light_Device_Name = "Na"
+        End If
 
     End Sub
 
