@@ -41,7 +41,9 @@ Partial Public Class Multi_Runtime
                             ' count is not stored and the rows are not marked as uploaded.
                             If TB_Name = "dt_Job_Process_Data_N_HSK" Then
                                 Job_Data_Row_Count = obj_Array(Data_Index).Rows.Count
-                                Update_Job_Process_Data_N_HSK_From_DB()
+                                If Not Update_Job_Process_Data_N_HSK_From_DB() Then
+                                    Throw New Exception("dt_Job_Process_Data _Upload_State 更新失敗")
+                                End If
                             ElseIf TB_Name = "dt_Pset_Data_N_HSK" Then
                                 Pset01_Data_Row_Count = obj_Array(Data_Index).Rows.Count
                                 Update_Pset_Data_N_HSK_From_DB("")
@@ -116,11 +118,11 @@ Partial Public Class Multi_Runtime
         ' If the open failed, an empty table is returned and the Rowid is left unchanged.
         Is_SQLiteConnection_Open = sqlite_conn.State = ConnectionState.Open
         If Is_SQLiteConnection_Open = True Then
-            sql_Command = "SELECT * FROM dt_Job_Process_Data;"
+            sql_Command = "SELECT * FROM dt_Job_Process_Data WHERE _Upload_State IS NOT 1;"
             dataset = New DataSet
             adapter = New SQLite.SQLiteDataAdapter
             adapter.SelectCommand = New SQLite.SQLiteCommand(sql_Command, sqlite_conn)
-            adapter.Fill(dataset)
+            Fill_Or_Dispose(adapter, dataset, sqlite_conn)
             dt = dataset.Tables(0)
             adapter.SelectCommand.Dispose()
             adapter.Dispose()
@@ -166,9 +168,9 @@ Partial Public Class Multi_Runtime
         sql_Command = ""
         Is_SQLiteConnection_Open = sqlite_conn.State = ConnectionState.Open
         If Is_SQLiteConnection_Open = True Then
-            ' Only the row whose Rowid equals Job_Data_Rowid is set to 1. That Rowid is the last
+            ' Every row whose Rowid is up to Job_Data_Rowid is set to 1. That Rowid is the last
             ' row of the latest read, and an update that matches zero rows still returns True.
-            sql_Command = "UPDATE dt_Job_Process_Data SET _Upload_State = 1 WHERE Rowid =" & Job_Data_Rowid.ToString
+            sql_Command = "UPDATE dt_Job_Process_Data SET _Upload_State = 1 WHERE Rowid <=" & Job_Data_Rowid.ToString
             Dim update_cmd As New SQLite.SQLiteCommand(sql_Command, sqlite_conn)
             Try
                 update_cmd.ExecuteNonQuery()
