@@ -55,7 +55,7 @@ Partial Public Class Multi_Runtime
             ' holding '' and never NULL rows.
             dapt.SelectCommand.Parameters.AddWithValue("@Station_Name", If(Me.Station_Name, ""))
             dapt.SelectCommand.Parameters.AddWithValue("@Pset_Type", If(Pset_Type, ""))
-            dapt.Fill(ds)
+            Fill_Or_Dispose(dapt, ds, conn)
 
             ' A SELECT fill creates this table even when no rows match, so Tables(0) exists.
             dtt = ds.Tables(0)
@@ -172,7 +172,7 @@ Partial Public Class Multi_Runtime
             ds = New DataSet
             dapt = New SQLite.SQLiteDataAdapter
             dapt.SelectCommand = New SQLite.SQLiteCommand(strSelectQuery, connection)
-            dapt.Fill(ds)
+            Fill_Or_Dispose(dapt, ds, connection)
 
             dtt = ds.Tables(0)
             dapt.SelectCommand.Dispose()
