@@ -198,6 +198,7 @@ Partial Public Class Multi_Runtime
                                                     ' Same early return as the Operator branch: a failed
                                                     ' add skips the remaining slots, the warning and the
                                                     ' store.
+                                                    Login.Dispose()
                                                     Exit Sub
                                                 End If
 
