@@ -50,6 +50,7 @@ Partial Public Class Multi_Runtime
             ' Finish_Signal and New_Barcode are read before disposal, so this must stay after
             ' them.
             Me.Manual_Barcode.Dispose()
+            If New_Barcode_Selected = False Then Exit Sub
         Else
             ' The counter is only raised after a slot is taken, so a run that places nothing
             ' reuses the same number next time.
@@ -140,6 +141,7 @@ Partial Public Class Multi_Runtime
                 Barcode_Receive_Status = Temp_Status
             End If
             Me.Manual_Barcode.Dispose()
+            If New_Barcode_Selected = False Then Exit Sub
         Else
             New_Barcode_Temp = Format(Now, "") & (Current_Barcode_Count + 1).ToString("")
         End If
