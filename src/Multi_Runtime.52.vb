@@ -26,11 +26,11 @@ Partial Public Class Multi_Runtime
                     Device_Information_Tool_Type_TextEdit.Text = rows(0)("Tool_Type").ToString
                     Device_Information_Tool_Serial_TextEdit.Text = rows(0)("Serial").ToString
                     Device_Information_Tool_Model_TextEdit.Text = rows(0)("Model").ToString
-                    ' Only the first tool in Tool_Name equal to selected sets Device_Status_Index
-                    ' and binds its standby data. If none matches, both keep their previous
-                    ' values.
+                    ' Only the first tool in Tool_Name equal to the unescaped selected name sets
+                    ' Device_Status_Index and binds its standby data. If none matches, both keep their
+                    ' previous values.
                     For i As Integer = 0 To Tool_Name.Length - 1
-                        If Tool_Name(i) = selected Then
+                        If Tool_Name(i) = selected.Replace("''", "'") Then
                             Device_Status_Index = i
                             bindsource.DataSource = Tool_Standby(i)
                             Exit For
