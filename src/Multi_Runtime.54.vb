@@ -8,7 +8,7 @@ Partial Public Class Multi_Runtime
         Dim Tag_Value = e.Button.Tag
 
         If Tag_Value = 1 Then
-            Dim User_Name = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("姓名"))
+            Dim User_Name = If(CStr(Me.Change_User_GridView.GetFocusedRowCellValue("姓名")), String.Empty)
             If User_Name.Contains("'") Then
                 User_Name = User_Name.Replace("'", "''")
             End If
