@@ -113,7 +113,7 @@ Partial Public Class Multi_Runtime
                         'delay 2 sec with alert
                         Message_AlertControl.AutoFormDelay = 2000
 
-                        Message_AlertControl.Show(Form.ActiveForm, rm.GetString("Login_Success_Message_Text"), Format(Now, "HH:mm:ss") & " " & User_Name & rm.GetString("Logout_Success_Message_Text2"), My.Resources.ok_60px)
+                        Message_AlertControl.Show(Form.ActiveForm, rm.GetString("Login_Success_Message_Text"), Format(Now, "HH:mm:ss") & " " & User_Name.Replace("''", "'") & rm.GetString("Logout_Success_Message_Text2"), My.Resources.ok_60px)
 
                     End If
 
