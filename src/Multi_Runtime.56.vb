@@ -80,6 +80,7 @@ Partial Public Class Multi_Runtime
                 ' This dialog is not in a Using block. It is disposed explicitly once the
                 ' whole nested flow has finished.
                 Dim Thread_Tasks_Schedule As New Task_Login(Logo_PictureEdit.Image, User_DataTable, Station_Login_Device, Card_Reader_DataTable, 11, Nothing)
+                Try
                 Thread_Tasks_Schedule.ShowDialog()
                 Dim Allow_LoginDisplay As Boolean = Thread_Tasks_Schedule.Login_Signal
                 If Allow_LoginDisplay Then
@@ -111,8 +112,10 @@ Partial Public Class Multi_Runtime
                         End If
                     End Using
                 End If
+                Finally
                 ' This is reached whether or not the extra login succeeded.
                 Thread_Tasks_Schedule.Dispose()
+                End Try
             ElseIf Setting_Module_Enable = 1 Then
                 Using Main_Menu_Setting As New Main_Settings(User_Name, User_Role, 1)
                     Main_Menu_Setting.ShowDialog()
