@@ -27,7 +27,7 @@ Partial Public Class Multi_Runtime
         System_Settings_PopupControlContainer.HidePopup()
 
         ' Answering No, or closing the dialog, leaves everything running and changes no state.
-        If MessageBox.Show(rm.GetString("Attention"), rm.GetString("Exit Multi-Runtime ?"), MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show(rm.GetString("Exit Multi-Runtime ?"), rm.GetString("Attention"), MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Yes Then
 
             ' The "User" role closes without a login prompt. Every other role goes through the
             ' module setting below.
