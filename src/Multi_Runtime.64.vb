@@ -128,11 +128,11 @@ Partial Public Class Multi_Runtime
                 Dim Output_Value As Integer = WinXY(3)
                 Dim OK_To_Proceed As Boolean = X_Index > -1
                 If OK_To_Proceed = True Then
-                    ' Exceptions here are discarded and never reach Application_Error_Handler,
-                    ' unlike the tool events.
+                    ' Exceptions here reach Application_Error_Handler, like the tool events.
                     Try
                         IO_Box_Output_Send(IO_Box_Output_Value, X_Index, Y_Index, Output_Value)
                     Catch ex As Exception
+                        Application_Error_Handler("Multi Runtime", ex.ToString)
                     End Try
                 End If
             Else
