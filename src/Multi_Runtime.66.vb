@@ -76,7 +76,7 @@ Partial Public Class Multi_Runtime
             For Tool = 0 To argument3.Length - 1
 
                 If argument3(Tool) > -1 Then
-                    If Tool_Standby(argument3(Tool)).BinarySearch(argument) < 0 Then
+                    If Not Tool_Standby(argument3(Tool)).Contains(argument) Then
                         Tool_Standby(argument3(Tool)).Add(argument)
                     End If
                 End If
