@@ -99,12 +99,11 @@ Partial Public Class Multi_Runtime
 
         If Not tool_in Then Return
 
-        ' Any exception from the tool is discarded, so the caller gets no sign that the abort
-        ' failed.
+        ' Any exception from the tool goes to Application_Error_Handler, like the task 1 events.
         Try
             Tool_Object(i).Abort(Tool_ID(i), i)
         Catch ex As Exception
-
+            Application_Error_Handler("Multi_Runtime", ex.ToString)
         End Try
     End Sub
 
@@ -132,7 +131,7 @@ Partial Public Class Multi_Runtime
         Try
             Tool_Object(i).Finish(Tool_ID(i), i)
         Catch ex As Exception
-
+            Application_Error_Handler("Multi_Runtime", ex.ToString)
         End Try
     End Sub
 
@@ -160,10 +159,10 @@ Partial Public Class Multi_Runtime
         If Not index_valid Then Return
 
         Try
-            ' Send failures are discarded here, so a failed output leaves no trace for the caller.
+            ' Send failures go to Application_Error_Handler, like the task 1 events.
             IO_Box_Output(IO_Box_Output_Value, index, trigger, reset)
         Catch ex As Exception
-
+            Application_Error_Handler("Multi_Runtime", ex.ToString)
         End Try
     End Sub
 

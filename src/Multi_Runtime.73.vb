@@ -146,6 +146,7 @@ Partial Public Class Multi_Runtime
             Dim objReturned As Object = Tool_Object(Tool_Index)
             objReturned.Abort_Job(Tool_ID(Tool_Index), Tool_Index)
         Catch ex As Exception
+            Application_Error_Handler("Multi_Runtime", ex.ToString)
         End Try
     End Sub
     Private Sub Task_4_Tool_Finish_Job_Event(sender As Object, e As EventArgs)
@@ -172,6 +173,7 @@ Partial Public Class Multi_Runtime
             Dim objReturned As Object = Tool_Object(Tool_Index)
             objReturned.Finish_Job(Tool_ID(Tool_Index), Tool_Index)
         Catch ex As Exception
+            Application_Error_Handler("Multi_Runtime", ex.ToString)
         End Try
     End Sub
     ''' <summary>
