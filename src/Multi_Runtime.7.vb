@@ -89,7 +89,7 @@ Partial Public Class Multi_Runtime
             oSQLAdapter.SelectCommand = New SQLiteCommand(sSQLCmd, ConDB)
 
             ' Fill the DataTable.
-            oSQLAdapter.Fill(ds)
+            Fill_Or_Dispose(oSQLAdapter, ds, ConDB)
             ' Only the first result set of the query is kept.
             table = ds.Tables(0)
 
@@ -183,7 +183,7 @@ Partial Public Class Multi_Runtime
             oSQLAdapter.SelectCommand = New SQLiteCommand(sSQLCmd, ConDB)
 
             ' Fill the DataTable.
-            oSQLAdapter.Fill(ds)
+            Fill_Or_Dispose(oSQLAdapter, ds, ConDB)
             table = ds.Tables(0)
 
             oSQLAdapter.SelectCommand.Dispose()
