@@ -68,7 +68,7 @@ Partial Public Class Multi_Runtime
             Dim DataSet As New DataSet
             Dim adapter As New SQLiteDataAdapter
             adapter.SelectCommand = New SQLiteCommand(query, conn)
-            adapter.Fill(DataSet)
+            Fill_Or_Dispose(adapter, DataSet, conn)
             ' Only the first result table is kept. It is returned after its DataSet is disposed.
             DataTable = DataSet.Tables(0)
             adapter.SelectCommand.Dispose()
@@ -165,7 +165,7 @@ Partial Public Class Multi_Runtime
             Dim DataSet As New DataSet
             Dim adapter As New SQLiteDataAdapter
             adapter.SelectCommand = New SQLiteCommand(query, conn)
-            adapter.Fill(DataSet)
+            Fill_Or_Dispose(adapter, DataSet, conn)
             dt1 = DataSet.Tables(0)
             adapter.SelectCommand.Dispose()
             adapter.Dispose()
