@@ -186,6 +186,7 @@ Partial Public Class Order_Overview
 
                 Pset_Type01_Tool_Name_LayoutControlItem.Text = "" + rm.GetString("Tool_Name_Header")
                 Pset_Type01_Tool_Enable_Status_LayoutControlItem.Text = "" + rm.GetString("Tool_Disable_Header")
+                Pset_Type01_Tool1_Enable_Status_EmptySpaceItem.Text = "" + rm.GetString("Tool_Disable_Header")
                 ' The tool captions go back to their disabled text and colours until status is
                 ' shown again.
                 Pset_Type01_Tool_Name_LayoutControlItem.AppearanceItemCaption.BackColor = Color.Red
