@@ -81,8 +81,8 @@ Partial Public Class Order_Overview
                     Dim CanRunAllStep As Boolean = File.Exists(Data_Path & "Config\CanRunAllStep.ini")
                     If CanRunAllStep Then
                         ' Unlike the all-finish path, no file named after the order is deleted
-                        ' first, so this copy needs that name to be free.
-                        File.Copy(Data_Path & "" & Temp_Result_Data_File_Name, Data_Path & "" & Current_Order_Name)
+                        ' first, so this copy overwrites any file with that name.
+                        File.Copy(Data_Path & "" & Temp_Result_Data_File_Name, Data_Path & "" & Current_Order_Name, True)
                     End If
             End Select
             Delete_Job_Process_Detail_Temp_Database()
