@@ -97,6 +97,7 @@ Partial Public Class Order_Overview
             ' change.
             Standby_PButtonEdit.Enabled = CBool(e.Result)
         Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(If(e.Error, ex).Message)
         End Try
     End Sub
 
