@@ -144,7 +144,7 @@ Partial Public Class Order_Overview
         Current_Hotspot_Starting_Condition_Display_Message = Pset_Data(12)
         '----------------------------過站檢查-------------------------
         '將Production_Check()拆成Production_Check_Preparation()檢查與Production_Check()動作 
-        If SFC_Offline_Check AndAlso Current_Pset_Type = 2 Then
+        If SFC_Offline_Check Then
             '檢查現在工單能不能隨便選或是要一定要按下一個按鈕
             Current_Hotspot_Pset_Check = 0
             ' With no starting device configured, HTTP is assumed. The HTTP case makes no PLC
@@ -293,7 +293,7 @@ Partial Public Class Order_Overview
                 Red_Button_Set = False
             End If
             '---------------------------------------------
-            Current_Tool_Index = Tool_DataTable.Rows.IndexOf(Select_Tool_PN(0))
+            Current_Tool_Index = If(Select_Tool_PN.Length > 0, Tool_DataTable.Rows.IndexOf(Select_Tool_PN(0)), -1)
             ' IndexOf returns -1 when the row is not in Tool_DataTable; the order then stops with
             ' return 10.
             If Not Current_Tool_Index > -1 Then
@@ -347,7 +347,7 @@ Partial Public Class Order_Overview
                 Red_Button_Set = False
             End If
             '---------------------------------------------
-            Current_Tool_Index = Tool_DataTable.Rows.IndexOf(Select_Tool_PN(0))
+            Current_Tool_Index = If(Select_Tool_PN.Length > 0, Tool_DataTable.Rows.IndexOf(Select_Tool_PN(0)), -1)
             If Not Current_Tool_Index > -1 Then
                 Invoke(Sub() Change_task_Form(1))
                 Telvirix_Messagebox(Get_Attribute_By_Name(Language_paragraph, "08-120-0160") & vbCrLf & Current_Use_Tool_Name, 7, 1)
@@ -452,6 +452,7 @@ Partial Public Class Order_Overview
             Real_Time_Torque = 0
             Real_Time_Seat = 0
         Next
+        Current_Pset_NG_Count = 0
         Erase Reject_Array
 
         ' The task takes its tool (the runtime's Tool_In_Used) and loads its first hotspot, which
