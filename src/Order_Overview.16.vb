@@ -104,9 +104,9 @@ Partial Public Class Order_Overview
                 Hotspot_Left_Final(i) = CInt(CDbl(Hotspot_Size_Array(0)) * w_Now_Change_Ratio)
                 Hotspot_Top_Final(i) = CInt(CDbl(Hotspot_Size_Array(1)) * h_Now_Change_Ratio)
                 Hotspot_Width_Final(i) = CInt(CDbl(Hotspot_Size_Array(2)) * w_Now_Change_Ratio)
-                ' Height is scaled by the width ratio, here and in Hotspot_Move, so a spot's
-                ' height follows horizontal scaling only.
-                Hotspot_Height_Final(i) = CInt(CDbl(Hotspot_Size_Array(3)) * w_Now_Change_Ratio)
+                ' Height is scaled by the height ratio, here and in Hotspot_Move, so a spot's
+                ' height follows vertical scaling.
+                Hotspot_Height_Final(i) = CInt(CDbl(Hotspot_Size_Array(3)) * h_Now_Change_Ratio)
 
                 ' The Origin arrays keep the values as placed at creation. Hotspot_Move rescales
                 ' from these, not from the raw entries.
@@ -295,7 +295,7 @@ Partial Public Class Order_Overview
                     Current_Hotspot_Left_Final = CInt(Hotspot_Left_Origin(i) * w_Now_Change_Ratio)
                     Current_Hotspot_Top_Final = CInt(Hotspot_Top_Origin(i) * h_Now_Change_Ratio)
                     Current_Hotspot_Width_Final = CInt(Hotspot_Width_Origin(i) * w_Now_Change_Ratio)
-                    Current_Hotspot_Height_Final = CInt(Hotspot_Height_Origin(i) * w_Now_Change_Ratio)
+                    Current_Hotspot_Height_Final = CInt(Hotspot_Height_Origin(i) * h_Now_Change_Ratio)
 
                     Hotspot(i).Location = New Point(Current_Hotspot_Left_Final, Current_Hotspot_Top_Final)
                     Hotspot(i).Size = New Size(Current_Hotspot_Width_Final, Current_Hotspot_Height_Final)
