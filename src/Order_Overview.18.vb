@@ -69,7 +69,9 @@ Partial Public Class Order_Overview
         Catch ex As Exception
             Current_Hotspot_Starting_Condition_Output_Properties = ""
         End Try
-        Current_Hotspot_Starting_Condition_All_Signal = CInt(Hotspot_Data_Array(16))
+        If Hotspot_Data_Array.Length > 16 Then
+            Current_Hotspot_Starting_Condition_All_Signal = CInt(Hotspot_Data_Array(16))
+        End If
 
         Dim Starting_Condition1_Array() As String
         Starting_Condition1_Array = Current_Hotspot_Starting_Condition_Properties.Split(",")
