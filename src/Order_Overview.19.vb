@@ -58,7 +58,7 @@ Partial Public Class Order_Overview
             ' With a batch size of 10, counts 0 to 9 are accepted and a count of 10 is rejected.
             within_batch = Current_Pset_Batch_Count < Current_Pset_Batch_Size
             If within_batch Then
-                valid_length = Current_Tightening_Result.Length > 1
+                valid_length = Current_Tightening_Result.Length > 18
                 If valid_length Then
                     Tightening_ID_Output = Current_Tightening_Result(18).ToString
                     ' A result is shown only when its ID differs from Tightening_ID_Before.
