@@ -146,8 +146,9 @@ Partial Public Class Order_Overview
         End Try
         ' Passes only when all 16 digits match. Unselected bits read as 0, so Input_Value must
         ' hold 0 there too. For example, selecting only bit 0 with that input on gives
-        ' "1000000000000000", and Input_Value must be 1 followed by fifteen 0s.
-        If starting_condition_name = starting_condition_value Then
+        ' "1000000000000000", and Input_Value must be 1 followed by fifteen 0s. A hotspot without a
+        ' device name has no condition and passes; a named box that is not found fails.
+        If (Match_Index >= 0 OrElse Device_Name = "") AndAlso starting_condition_name = starting_condition_value Then
             Detect_Flag = True
         Else
             Detect_Flag = False
