@@ -99,6 +99,7 @@ Partial Public Class Order_Overview
 
             Current_VIN = Barcode
             Current_Pset_Help_Document = Pset_Data(10)
+            Current_Pset_Help_Video = Pset_Data(11)
             If Not VIN_Mode Then
                 '依據barcode字串長度判斷條碼為什麼種類,10代表非鈑金,20代表為鈑金
                 If Current_Pset_Position_Control = 1 Then
@@ -229,6 +230,7 @@ Partial Public Class Order_Overview
         Current_Pset_Position_Control = CInt(Val(Pset_Properties(2)))
         Current_VIN = Barcode
         Current_Pset_Help_Document = Pset_Data(10)
+        Current_Pset_Help_Video = Pset_Data(11)
         If Not VIN_Mode Then
             '依據barcode字串長度判斷條碼為什麼種類,10代表非鈑金,20代表為鈑金
             If Current_Pset_Position_Control = 1 Then

@@ -63,10 +63,15 @@ Partial Public Class Order_Overview
         Footer_mode = DevExpress.XtraEditors.XtraMessageBox.Show(rm.GetString("Frm8000_Order_Overview_ResXtraTab_Message2"), rm.GetString("Caption_Warning"), System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.Yes
 
         If Footer_mode = True Then
-            ' The viewer always gets Current_Pset_Help_Document, whichever tab raised the click.
-            ' ShowDialog blocks until the viewer window is closed.
-            Dim Viewer_Form As New Pdf_Viewer(Current_Pset_Help_Document)
-            Viewer_Form.ShowDialog()
+            ' On the video page the video viewer gets Current_Pset_Help_Video; otherwise the PDF
+            ' viewer gets Current_Pset_Help_Document. ShowDialog blocks until the viewer is closed.
+            If CInt(Pset_Type01_Guide_XtraTabControl.SelectedTabPage.Tag) = 3 Then
+                Dim Video_Form As New Video_Viewer(Current_Pset_Help_Video)
+                Video_Form.ShowDialog()
+            Else
+                Dim Viewer_Form As New Pdf_Viewer(Current_Pset_Help_Document)
+                Viewer_Form.ShowDialog()
+            End If
         End If
 
     End Sub
