@@ -212,6 +212,8 @@ Partial Public Class Order_Overview
             sqlconn.Open()
         Catch ex As Exception
             Store_Job_Process_Detail_Temp_Data_To_Database = False
+            sqlconn.Dispose()
+            Exit Function
         End Try
         Dim parameter As DbParameter
         cmd = sqlconn.CreateCommand

@@ -40,7 +40,8 @@ Partial Public Class Order_Overview
         Try
             TempDBConnection.Open()
         Catch ex As Exception
-            Temp_Return = False
+            TempDBConnection.Dispose()
+            Return False
         End Try
 
         Cmd = TempDBConnection.CreateCommand
