@@ -166,7 +166,7 @@ Partial Public Class Order_Overview
                 Dim Cmd As New SQLiteCommand(Update_SQL, SQLite_Connection)
                 Try
                     Cmd.ExecuteNonQuery()
-                    Flag = True
+                    Flag = (i = 0) OrElse Flag
                 Catch ex As Exception
                     Flag = False
                 End Try
