@@ -49,30 +49,35 @@ Partial Public Class Order_Overview
             dsData = New DataSet()
             Dim daOrderMain As New SQLite.SQLiteDataAdapter()
             daOrderMain.SelectCommand = New SQLite.SQLiteCommand(sQuery, cnData)
-            daOrderMain.Fill(dsData)
-            iRowCount = dsData.Tables(0).Rows.Count
-            iColumnCount = dsData.Tables(0).Columns.Count
+            Try
+                daOrderMain.Fill(dsData)
+                iRowCount = dsData.Tables(0).Rows.Count
+                iColumnCount = dsData.Tables(0).Columns.Count
 
-            ' Only exactly one matching row counts. No row or duplicate rows for the same job and
-            ' step both give 0.
-            bRecordExist = (iRowCount = 1)
-            If bRecordExist = True Then
-                ' Check ST_Result (column 13)
-                sST_Result = dsData.Tables(0).Rows(0).ItemArray(13).ToString()
+                ' Only exactly one matching row counts. No row or duplicate rows for the same job and
+                ' step both give 0.
+                bRecordExist = (iRowCount = 1)
+                If bRecordExist = True Then
+                    ' Check ST_Result (column 13)
+                    sST_Result = dsData.Tables(0).Rows(0).ItemArray(13).ToString()
 
-                ' ST_Result is read by position, as the fourteenth column, so the column order of
-                ' Result_Data must not change. Measurement gives 0, OK gives 1 and NG gives 2. Any
-                ' other text leaves the default of 0.
-                If sST_Result = "Measurement" Then
+                    ' ST_Result is read by position, as the fourteenth column, so the column order of
+                    ' Result_Data must not change. Measurement gives 0, OK gives 1 and NG gives 2. Any
+                    ' other text leaves the default of 0.
+                    If sST_Result = "Measurement" Then
+                        _return = 0
+                    ElseIf sST_Result = "OK" Then
+                        _return = 1
+                    ElseIf sST_Result = "NG" Then
+                        _return = 2
+                    End If
+                Else
                     _return = 0
-                ElseIf sST_Result = "OK" Then
-                    _return = 1
-                ElseIf sST_Result = "NG" Then
-                    _return = 2
                 End If
-            Else
+
+            Catch ex As Exception
                 _return = 0
-            End If
+            End Try
 
             daOrderMain.SelectCommand.Dispose()
             daOrderMain.Dispose()
