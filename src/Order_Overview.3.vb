@@ -119,9 +119,10 @@ Partial Public Class Order_Overview
 
         ' Scale factors are relative to a 400 x 300 base, so 800 x 600 gives X = 2 and Y = 2. Only
         ' Y feeds the fonts and icon sizes, so they follow the height alone. A height of 0 gives Y
-        ' = 0, and a zero-point Font throws ArgumentException.
+        ' = 0, so the rescale is skipped until the control has a height again.
         X = Me.Width / 400
         Y = Me.Height / 300
+        If Y = 0 Then Exit Sub
         Size_Change(X, Y)
         Font_Change(X, Y)
         AccordionControl.OptionsMinimizing.State = DevExpress.XtraBars.Navigation.AccordionControlState.Minimized
