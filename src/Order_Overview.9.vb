@@ -249,7 +249,7 @@ Partial Public Class Order_Overview
             Case 7
 
                 Hotspot_Completed_BarButtonItem.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
-                Next_Bolt_BarButtonItem.Enabled = False
+                Hotspot_Completed_BarButtonItem.Enabled = False
 
                 Reset_Display(Current_Pset_Type)
 
