@@ -90,7 +90,7 @@ Partial Public Class Permission
             Case 1
                 Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.Red
                 Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.Red
-                Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("User_Card_No_Not_Found_Error_Str", CultureInfo)
+                Permission_Login_Status_SimpleLabelItem.Text = rm.GetString("Login_Status_1_str", CultureInfo)
                 Login_Signal = False
             Case 2
                 Permission_User_Name_ComboBoxEdit.Properties.Appearance.BackColor = Color.White
