@@ -33,7 +33,7 @@ Partial Public Class Permission
             DB_Data_DS = New DataSet
             Adapter = New SQLiteDataAdapter
             Adapter.SelectCommand = New SQLiteCommand(Query, DB_conn)
-            Adapter.Fill(DB_Data_DS)
+            Fill_Or_Dispose(Adapter, DB_Data_DS, DB_conn)
             Users_DT = DB_Data_DS.Tables(0)
         End If
         Try

@@ -35,6 +35,7 @@ Partial Public Class Permission
         Dim sqliteDA As SQLiteDataAdapter
         Dim Check_Num As Integer
         Dim Row_Num As Integer
+        Try
         If bFlag Then
             sqlCommand = "SELECT * FROM Users WHERE User_Card_No = @User_Card_No"
 
@@ -116,11 +117,15 @@ Partial Public Class Permission
             User_Level = 0
             logger.Info("刷卡登录失败，权限数据库未连接。用户：" & User_Name & "，用户卡号：" & User_Card_No)
         End If
-
-        Try
-            sqliteConn.Close()
-            sqliteConn.Dispose()
         Catch ex As Exception
+            ' A failed read counts as a failed login instead of reaching the reader's thread.
+            Flag = 0
+        Finally
+            Try
+                sqliteConn.Close()
+                sqliteConn.Dispose()
+            Catch ex As Exception
+            End Try
         End Try
         Return Flag
     End Function

@@ -35,7 +35,7 @@ Partial Public Class Permission
             SQL_Dataadapter.SelectCommand = New SQLiteCommand(Query_String, Sqlite_conn)
             SQL_Dataadapter.SelectCommand.Parameters.AddWithValue("@User_Name", User_Name)
             SQL_Dataadapter.SelectCommand.Parameters.AddWithValue("@User_Password", User_Password)
-            SQL_Dataadapter.Fill(df)
+            Fill_Or_Dispose(SQL_Dataadapter, df, Sqlite_conn)
             Row_Count = df.Tables(0).Rows.Count
             User_Found = Row_Count = 1
             If User_Found Then
