@@ -221,7 +221,7 @@ Partial Public Class Position_Module
                                         Data_Compare(3) = False
                                     End If
 
-                                    If Data_Compare(0) And Data_Compare(1) And Data_Compare(2) Then
+                                    If Data_Compare(0) And Data_Compare(1) And Data_Compare(2) And Data_Compare(3) Then
                                         In_Position = True
                                     Else
                                         In_Position = False
