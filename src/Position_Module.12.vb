@@ -83,9 +83,9 @@ Partial Public Class Position_Module
                     If checked_result_OK Then
                         Sensor1_Current_Value = (CInt(Position_Module_Sensor1_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor1_BteAccept(first_index + 4))
                     Else
-                        ' The * 4000 binds to byte 4 alone before the Or. Bytes 3-6 of 00 02 01 2C
-                        ' give (0 Or 8000) + 300 = 8300.
-                        Dim checked_result_count_value As Integer = (CInt(Position_Module_Sensor1_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor1_BteAccept(first_index + 4) * 4000)
+                        ' The count from bytes 3-4 is scaled by 4000. Bytes 3-6 of 00 02 01 2C
+                        ' give 2 * 4000 + 300 = 8300.
+                        Dim checked_result_count_value As Integer = ((CInt(Position_Module_Sensor1_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor1_BteAccept(first_index + 4))) * 4000
                         Sensor1_Current_Value = (CInt(Position_Module_Sensor1_BteAccept(first_index + 5)) << 8) Or (Position_Module_Sensor1_BteAccept(first_index + 6))
                         Sensor1_Current_Value = Sensor1_Current_Value + checked_result_count_value
                     End If
@@ -151,7 +151,7 @@ Partial Public Class Position_Module
                     If result Then
                         Sensor2_Current_Value = (CInt(Position_Module_Sensor2_BteAccept(first_index1 + 3)) << 8) Or (Position_Module_Sensor2_BteAccept(first_index1 + 4))
                     Else
-                        Dim checked_result_count_value As Integer = (CInt(Position_Module_Sensor2_BteAccept(first_index1 + 3)) << 8) Or (Position_Module_Sensor2_BteAccept(first_index1 + 4) * 4000)
+                        Dim checked_result_count_value As Integer = ((CInt(Position_Module_Sensor2_BteAccept(first_index1 + 3)) << 8) Or (Position_Module_Sensor2_BteAccept(first_index1 + 4))) * 4000
                         Sensor2_Current_Value = (CInt(Position_Module_Sensor2_BteAccept(first_index1 + 5)) << 8) Or (Position_Module_Sensor2_BteAccept(first_index1 + 6))
                         Sensor2_Current_Value = Sensor2_Current_Value + checked_result_count_value
                     End If
@@ -211,7 +211,7 @@ Partial Public Class Position_Module
                     If result_2 Then
                         Sensor3_Current_Value = (CInt(Position_Module_Sensor3_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor3_BteAccept(first_index + 4))
                     Else
-                        Dim checked_result_count_value_2 As Integer = (CInt(Position_Module_Sensor3_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor3_BteAccept(first_index + 4) * 4000)
+                        Dim checked_result_count_value_2 As Integer = ((CInt(Position_Module_Sensor3_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor3_BteAccept(first_index + 4))) * 4000
                         Sensor3_Current_Value = (CInt(Position_Module_Sensor3_BteAccept(first_index + 5)) << 8) Or (Position_Module_Sensor3_BteAccept(first_index + 6))
                         Sensor3_Current_Value = Sensor3_Current_Value + checked_result_count_value_2
                     End If

@@ -255,7 +255,7 @@ Partial Public Class Position_Module
                     If result_2 Then
                         Sensor4_Current_Value = (CInt(Position_Module_Sensor4_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor4_BteAccept(first_index + 4))
                     Else
-                        Dim checked_result_count_value_2 As Integer = (CInt(Position_Module_Sensor4_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor4_BteAccept(first_index + 4) * 4000)
+                        Dim checked_result_count_value_2 As Integer = ((CInt(Position_Module_Sensor4_BteAccept(first_index + 3)) << 8) Or (Position_Module_Sensor4_BteAccept(first_index + 4))) * 4000
                         Sensor4_Current_Value = (CInt(Position_Module_Sensor4_BteAccept(first_index + 5)) << 8) Or (Position_Module_Sensor4_BteAccept(first_index + 6))
                         Sensor4_Current_Value = Sensor4_Current_Value + checked_result_count_value_2
                     End If
