@@ -4,6 +4,17 @@ Partial Public Class Position_Module
 
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        If Keep_Alive_Timer IsNot Nothing Then Keep_Alive_Timer.Dispose()
+        If ReconnectTimer IsNot Nothing Then ReconnectTimer.Dispose()
+        If Position_Module_Serial_Port_Communication IsNot Nothing Then
+            Position_Module_Serial_Port_Communication.Close()
+            Position_Module_Serial_Port_Communication.Dispose()
+        End If
+        If Position_Module_Sensor_Socket IsNot Nothing Then
+            For Each s As Net.Sockets.Socket In Position_Module_Sensor_Socket
+                If s IsNot Nothing Then s.Close()
+            Next
+        End If
         GC.SuppressFinalize(Me)
     End Sub
 
@@ -49,8 +60,8 @@ Partial Public Class Position_Module
 
             Case 1
                 Try
-                    ' An unparsable address raises FormatException, which is swallowed, so no
-                    ' endpoints or sockets are built.
+                    ' An unparsable address raises FormatException, which sets code 1 and ends
+                    ' the start, so no endpoints, sockets or keep-alive are started.
                     Position_Module_IP_Connect = Net.IPAddress.Parse(Position_Module_IP_Address)
 
                     For i = 0 To Sensor_Count - 1
@@ -63,10 +74,12 @@ Partial Public Class Position_Module
                         Position_Module_Sensor_Socket(i) = New Net.Sockets.Socket(Position_Module_Sensor_Connect(i).AddressFamily, Net.Sockets.SocketType.Stream, Net.Sockets.ProtocolType.Tcp)
                     Next
                 Catch ex As FormatException
+                    code = 1
+                    Exit Sub
                 End Try
 
                 Try
-                    ' Started whether or not the endpoints above were built.
+                    ' Started only when the endpoints above were built.
                     Keep_Alive_Timer.Start()
                 Catch ex As Exception
                 End Try
