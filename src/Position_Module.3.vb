@@ -18,7 +18,8 @@ Partial Public Class Position_Module
 #End Region
 #Region "Private Method"
     ''' <summary>
-    ''' Runs when Exit_Timer fires, which Stop_Work enables only for Error_Code_95. Each branch
+    ''' Runs when Exit_Timer fires, which Stop_Work enables only for Error_Code_95 and which is
+    ''' enabled again below while the port stays open. Each branch
     ''' disables Exit_Timer first, so the handler acts once per enable.
     ''' </summary>
     Private Sub Exit_Timer_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles Exit_Timer.Elapsed
@@ -42,11 +43,12 @@ Partial Public Class Position_Module
                         End Try
                     Else
                         ' The port is still open, so one more Close is tried. Exit_Timer is
-                        ' already off, so it is not checked again.
+                        ' enabled again so the port is checked and released on a later run.
                         Try
                             Position_Module_Serial_Port_Communication.Close()
                         Catch ex As Exception
                         End Try
+                        Exit_Timer.Enabled = True
                     End If
                 Catch ex As Exception
                 End Try
