@@ -75,6 +75,8 @@ Partial Public Class Position_Module
                                     Position_Module_Serial_Port_Communication_V3_2.Open()
                                     AddHandler Position_Module_Serial_Port_Communication_V3_2.DataReceived, AddressOf Position_Module_Serial_Port_Communication_V3_2_DataReceived
                                 Catch ex As Exception
+                                    code = 1
+                                    ReconnectTimer.Enabled = True
                                 End Try
                             Case 2
                                 Position_Module_Serial_Port_Communication_V3_3 = New SerialPort
@@ -90,6 +92,8 @@ Partial Public Class Position_Module
                                     Position_Module_Serial_Port_Communication_V3_3.Open()
                                     AddHandler Position_Module_Serial_Port_Communication_V3_3.DataReceived, AddressOf Position_Module_Serial_Port_Communication_V3_3_DataReceived
                                 Catch ex As Exception
+                                    code = 1
+                                    ReconnectTimer.Enabled = True
                                 End Try
                             Case 3
                                 Position_Module_Serial_Port_Communication_V3_4 = New SerialPort
@@ -105,6 +109,8 @@ Partial Public Class Position_Module
                                     Position_Module_Serial_Port_Communication_V3_4.Open()
                                     AddHandler Position_Module_Serial_Port_Communication_V3_4.DataReceived, AddressOf Position_Module_Serial_Port_Communication_V3_4_DataReceived
                                 Catch ex As Exception
+                                    code = 1
+                                    ReconnectTimer.Enabled = True
                                 End Try
                         End Select
                     Next
@@ -169,6 +175,8 @@ Partial Public Class Position_Module
                                         .Open()
                                         Cycle_Read_2.Enabled = True
                                     Catch ex As Exception
+                                        code = 1
+                                        Position_Module_Modbus_Timer.Enabled = True
                                     End Try
                                 End With
                             Case 2
@@ -182,6 +190,8 @@ Partial Public Class Position_Module
                                         .Open()
                                         Cycle_Read_3.Enabled = True
                                     Catch ex As Exception
+                                        code = 1
+                                        Position_Module_Modbus_Timer.Enabled = True
                                     End Try
                                 End With
                             Case 3
@@ -195,6 +205,8 @@ Partial Public Class Position_Module
                                         .Open()
                                         Cycle_Read_4.Enabled = True
                                     Catch ex As Exception
+                                        code = 1
+                                        Position_Module_Modbus_Timer.Enabled = True
                                     End Try
                                 End With
                         End Select
