@@ -115,6 +115,10 @@ Partial Public Class Position_Module
                 ' If EndReceive throws, Last_Length stays 0, so no frame is decoded but the next
                 ' receive is still posted.
                 Last_Length = Position_Module_Sensor_Socket(0).EndReceive(ar)
+                If Last_Length = 0 Then
+                    Position_Module_Sensor1_receiveDone.Set()
+                    Exit Sub
+                End If
             Catch ex As Exception
             End Try
             If Last_Length >= 9 Then
@@ -123,7 +127,7 @@ Partial Public Class Position_Module
                 j = 0
                 ' Searches for the AB CD header. If it is not found, j stays 0 and the frame is
                 ' read from the start of the buffer.
-                For i = 0 To 49
+                For i = 0 To Position_Module_Sensor1_BteAccept.Length - 7
                     If Position_Module_Sensor1_BteAccept(i) = &HAB And Position_Module_Sensor1_BteAccept(i + 1) = &HCD Then
                         j = i
                         Exit For
@@ -135,7 +139,7 @@ Partial Public Class Position_Module
                     Sensor1_Current_Value = CInt(Position_Module_Sensor1_BteAccept(j + 3)) << 8 Or Position_Module_Sensor1_BteAccept(j + 4)
                 Else
                     Dim valueZ As Integer
-                    valueZ = CInt(Position_Module_Sensor1_BteAccept(j + 3)) << 8 Or Position_Module_Sensor1_BteAccept(j + 4) * 4000
+                    valueZ = (CInt(Position_Module_Sensor1_BteAccept(j + 3)) << 8 Or Position_Module_Sensor1_BteAccept(j + 4)) * 4000
                     ' Otherwise the value from j+5 and j+6 is taken, and valueZ, built from j+3
                     ' and j+4, is added to it.
                     Sensor1_Current_Value = CInt(Position_Module_Sensor1_BteAccept(j + 5)) << 8 Or Position_Module_Sensor1_BteAccept(j + 6)
@@ -176,13 +180,17 @@ Partial Public Class Position_Module
             Dim Last_Length As Integer '返回接收数据长度
             Try
                 Last_Length = Position_Module_Sensor_Socket(1).EndReceive(ar)
+                If Last_Length = 0 Then
+                    Position_Module_Sensor2_receiveDone.Set()
+                    Exit Sub
+                End If
             Catch ex As Exception
             End Try
             If Last_Length >= 9 Then
                 Position_Module_Sensor2_Timer.Enabled = False
                 Dim i, j As Integer
                 j = 0
-                For i = 0 To 49
+                For i = 0 To Position_Module_Sensor2_BteAccept.Length - 7
                     If Position_Module_Sensor2_BteAccept(i) = &HAB And Position_Module_Sensor2_BteAccept(i + 1) = &HCD Then
                         j = i
                         Exit For
@@ -192,7 +200,7 @@ Partial Public Class Position_Module
                     Sensor2_Current_Value = CInt(Position_Module_Sensor2_BteAccept(j + 3)) << 8 Or Position_Module_Sensor2_BteAccept(j + 4)
                 Else
                     Dim valueZ As Integer
-                    valueZ = CInt(Position_Module_Sensor2_BteAccept(j + 3)) << 8 Or Position_Module_Sensor2_BteAccept(j + 4) * 4000
+                    valueZ = (CInt(Position_Module_Sensor2_BteAccept(j + 3)) << 8 Or Position_Module_Sensor2_BteAccept(j + 4)) * 4000
                     Sensor2_Current_Value = CInt(Position_Module_Sensor2_BteAccept(j + 5)) << 8 Or Position_Module_Sensor2_BteAccept(j + 6)
                     Sensor2_Current_Value += valueZ
                 End If
