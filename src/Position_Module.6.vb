@@ -24,8 +24,8 @@ Partial Public Class Position_Module
     ''' following read.
     ''' </summary>
     Private Sub Position_Module_Sensor3_receiveData()
-        ' New Byte(50) holds 51 bytes (indexes 0 to 50), so the header scan reaching i + 1 = 50
-        ' stays in bounds.
+        ' New Byte(50) holds 51 bytes (indexes 0 to 50); the header scan stops where offset 6
+        ' after the header still stays in bounds.
         Position_Module_Sensor3_BteAccept = New Byte(50) {}
         Try
             Position_Module_Sensor_Socket(2).BeginReceive(Position_Module_Sensor3_BteAccept, 0, Position_Module_Sensor3_BteAccept.Length, SocketFlags.None, AddressOf Position_Module_Sensor3_receiveEnd, Position_Module_Sensor_Socket(2))
@@ -39,7 +39,7 @@ Partial Public Class Position_Module
         Try
             Dim posEncoder As Integer
             Dim ValueEncoder As Integer
-            Dim NbrByteOfReading As Integer
+            Dim NbrByteOfReading As Integer = -1
 
             ' On a closed socket, signal receiveDone and stop without issuing another read;
             ' EndReceive is not called.
@@ -49,20 +49,24 @@ Partial Public Class Position_Module
                 Exit Sub
             End If
             Try
-                ' If EndReceive throws, NbrByteOfReading stays 0 and the reply is skipped, but the
+                ' If EndReceive throws, NbrByteOfReading stays -1 and the reply is skipped, but the
                 ' next read is still issued below.
                 NbrByteOfReading = Position_Module_Sensor_Socket(2).EndReceive(ar)
             Catch ex As Exception
             End Try
+            If NbrByteOfReading = 0 Then
+                Position_Module_Sensor3_receiveDone.Set()
+                Exit Sub
+            End If
             Dim nCheck As Boolean = NbrByteOfReading >= 9
             If nCheck Then
                 ' Any reply of at least 9 bytes stops the over-time timer, even when no header is
                 ' found.
                 Over3_Timer.Enabled = False
                 posEncoder = 0
-                ' Scan for the AB CD header; if it is absent, posEncoder stays 0 and decoding
-                ' starts at the buffer start.
-                For i = 0 To 49
+                ' Scan for the AB CD header; if it is absent or too near the buffer end, posEncoder
+                ' stays 0 and decoding starts at the buffer start.
+                For i = 0 To Position_Module_Sensor3_BteAccept.Length - 7
                     Dim Is_CheckMessage As Boolean = Position_Module_Sensor3_BteAccept(i) = &HAB And Position_Module_Sensor3_BteAccept(i + 1) = &HCD
                     If Is_CheckMessage Then
                         posEncoder = i
@@ -75,7 +79,7 @@ Partial Public Class Position_Module
                 If check2 Then
                     Sensor3_Current_Value = CInt(Position_Module_Sensor3_BteAccept(posEncoder + 3)) << 8 Or Position_Module_Sensor3_BteAccept(posEncoder + 4)
                 Else
-                    ValueEncoder = CInt(Position_Module_Sensor3_BteAccept(posEncoder + 3)) << 8 Or Position_Module_Sensor3_BteAccept(posEncoder + 4) * 4000
+                    ValueEncoder = (CInt(Position_Module_Sensor3_BteAccept(posEncoder + 3)) << 8 Or Position_Module_Sensor3_BteAccept(posEncoder + 4)) * 4000
                     Sensor3_Current_Value = CInt(Position_Module_Sensor3_BteAccept(posEncoder + 5)) << 8 Or Position_Module_Sensor3_BteAccept(posEncoder + 6)
                     Sensor3_Current_Value = Sensor3_Current_Value + ValueEncoder
                 End If
@@ -88,6 +92,7 @@ Partial Public Class Position_Module
             Catch ex As Exception
             End Try
         Catch ex As Exception
+            Position_Module_Sensor3_receiveDone.Set()
         End Try
     End Sub
     ''' <summary>
@@ -107,7 +112,7 @@ Partial Public Class Position_Module
         Try
             Dim posEncoder As Integer
             Dim ValueEncoder As Integer
-            Dim NbrByteOfReading As Integer
+            Dim NbrByteOfReading As Integer = -1
 
             Dim IsConnected As Boolean = Position_Module_Sensor_Socket(3).Connected
             If Not IsConnected Then
@@ -118,11 +123,15 @@ Partial Public Class Position_Module
                 NbrByteOfReading = Position_Module_Sensor_Socket(3).EndReceive(ar)
             Catch ex As Exception
             End Try
+            If NbrByteOfReading = 0 Then
+                Position_Module_Sensor4_receiveDone.Set()
+                Exit Sub
+            End If
             Dim nCheck As Boolean = NbrByteOfReading >= 9
             If nCheck Then
                 Over4_Timer.Enabled = False
                 posEncoder = 0
-                For j = 0 To 49
+                For j = 0 To Position_Module_Sensor4_BteAccept.Length - 7
                     Dim Is_CheckMessage As Boolean = Position_Module_Sensor4_BteAccept(j) = &HAB And Position_Module_Sensor4_BteAccept(j + 1) = &HCD
                     If Is_CheckMessage Then
                         posEncoder = j
@@ -133,7 +142,7 @@ Partial Public Class Position_Module
                 If check4 Then
                     Sensor4_Current_Value = CInt(Position_Module_Sensor4_BteAccept(posEncoder + 3)) << 8 Or Position_Module_Sensor4_BteAccept(posEncoder + 4)
                 Else
-                    ValueEncoder = CInt(Position_Module_Sensor4_BteAccept(posEncoder + 3)) << 8 Or Position_Module_Sensor4_BteAccept(posEncoder + 4) * 4000
+                    ValueEncoder = (CInt(Position_Module_Sensor4_BteAccept(posEncoder + 3)) << 8 Or Position_Module_Sensor4_BteAccept(posEncoder + 4)) * 4000
                     Sensor4_Current_Value = CInt(Position_Module_Sensor4_BteAccept(posEncoder + 5)) << 8 Or Position_Module_Sensor4_BteAccept(posEncoder + 6)
                     Sensor4_Current_Value = Sensor4_Current_Value + ValueEncoder
                 End If
@@ -144,6 +153,7 @@ Partial Public Class Position_Module
             Catch ex As Exception
             End Try
         Catch ex As Exception
+            Position_Module_Sensor4_receiveDone.Set()
         End Try
     End Sub
 #End Region
