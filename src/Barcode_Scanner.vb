@@ -635,6 +635,9 @@ Public Class Barcode_Scanner
 				Device_Communication_Parameter = "IpAddress:" & Me.Barcode_Scanner_IP_Address.ToString & "," & "Port:" & Me.Barcode_Scanner_Port.ToString
 				Try
 					Me.Barcode_Scanner_Udp.Client.Shutdown(SocketShutdown.Both)
+				Catch ex As Exception
+				End Try
+				Try
 					Me.Barcode_Scanner_Udp.Client.Close()
 					Me.Barcode_Scanner_Udp.Client.Dispose()
 				Catch ex As Exception
@@ -645,6 +648,9 @@ Public Class Barcode_Scanner
 				Device_Communication_Parameter = "IpAddress:" & Me.Barcode_Scanner_IP_Address.ToString() & "," & "Port:" & Me.Barcode_Scanner_Port.ToString
 				Try
 					Me.Barcode_Scanner_Tcp.Shutdown(SocketShutdown.Both)
+				Catch ex As Exception
+				End Try
+				Try
 					Me.Barcode_Scanner_Tcp.Close()
 					Me.Barcode_Scanner_Tcp.Dispose()
 				Catch ex As Exception

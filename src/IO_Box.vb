@@ -236,6 +236,9 @@ Public Class IO_Box
         Thread.Sleep(100)
         Try
             IO_Box_Udp.Client.Shutdown(System.Net.Sockets.SocketShutdown.Both)
+        Catch ex As Exception
+        End Try
+        Try
             IO_Box_Udp.Client.Close()
             IO_Box_Udp.Client.Dispose()
         Catch ex As Exception

@@ -228,6 +228,9 @@ Public Class IO_Box_16
         System.Threading.Thread.Sleep(100)
         Try
             IO_Box_Socket.Shutdown(SocketShutdown.Both)
+        Catch ex As Exception
+        End Try
+        Try
             Me.IO_Box_Socket.Close()
             IO_Box_Socket.Dispose()
         Catch ex As Exception
@@ -740,6 +743,9 @@ GO1:
         Try
             ' Shutdown and end connection
             IO_Box_Socket.Shutdown(SocketShutdown.Both)
+        Catch ex As Exception
+        End Try
+        Try
             Me.IO_Box_Socket.Close()
             IO_Box_Socket.Dispose()
         Catch ex As Exception

@@ -190,6 +190,9 @@ Public Class IO_Box_8
 
         Try
             IO_Box_Socket.Shutdown(SocketShutdown.Both)
+        Catch ex As Exception
+        End Try
+        Try
 
 
             IO_Box_Socket.Close()
@@ -708,6 +711,9 @@ Public Class IO_Box_8
     Private Sub IO_Box_Reconnect_BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles IO_Box_Reconnect_BackgroundWorker.DoWork
         Try
             IO_Box_Socket.Shutdown(SocketShutdown.Both)
+        Catch ex As Exception
+        End Try
+        Try
             IO_Box_Socket.Close()
             IO_Box_Socket.Dispose()
 

@@ -26,9 +26,12 @@ Partial Public Class Position_Module
             Select Case Position_Module_Type
                 Case 1
                     Try
-                        ' Shutdown and Close share one Try, so an exception from Shutdown skips
-                        ' Close. The reference is still cleared in the next Try.
+                        ' Shutdown and Close have separate Trys, so an exception from Shutdown
+                        ' does not skip Close. The reference is still cleared in the next Try.
                         Position_Module_Sensor_Socket(i).Shutdown(SocketShutdown.Both)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         Position_Module_Sensor_Socket(i).Close()
                     Catch ex As Exception
                     End Try

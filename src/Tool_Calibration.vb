@@ -251,6 +251,9 @@ Public Class Tool_Calibration
     Private Sub Reconnect_BackgroundWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Reconnect_BackgroundWorker.DoWork
         Try
             Me.Sensor_TCP.Shutdown(System.Net.Sockets.SocketShutdown.Both)
+        Catch ex As Exception
+        End Try
+        Try
             '關閉通訊，用s.close亦可
             Me.Sensor_TCP.Close()
             Me.Sensor_TCP.Dispose() '釋放Socket所占有的通訊資源！
@@ -294,6 +297,9 @@ Public Class Tool_Calibration
         Me.Close_Signal = True
         Try
             Me.Sensor_TCP.Shutdown(SocketShutdown.Both)
+        Catch ex As Exception
+        End Try
+        Try
             '關閉通訊，用s.close亦可
             Me.Sensor_TCP.Close()
             Me.Sensor_TCP.Dispose() '釋放Socket所占有的通訊資源！
