@@ -36,6 +36,9 @@ Partial Public Class Position_Module : Implements IDisposable
                         ' Any exception here, including from a Nothing entry, is swallowed so
                         ' every sensor index is still visited.
                         Position_Module_Sensor_Socket(i).Shutdown(SocketShutdown.Both)
+                    Catch ex As Exception
+                    End Try
+                    Try
                         Position_Module_Sensor_Socket(i).Close()
                     Catch ex As Exception
                     End Try
