@@ -38,7 +38,10 @@ Partial Public Class Position_Module_Test
 
             Case 61
                 ' The readings array is passed as the handler's sender argument.
-                Me.BeginInvoke(New EventHandler(AddressOf Position_Module_Receive_Done), New Object() {output_data})
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Position_Module_Receive_Done), New Object() {output_data})
+                Catch ex As Exception
+                End Try
         End Select
     End Sub
 
@@ -120,11 +123,11 @@ Partial Public Class Position_Module_Test
                     ' The module's closed event (code 10) or Exit_Timer disposes the form,
                     ' whichever comes first. If Close throws, the form is disposed at once.
                     Me.Position_Module.Close()
+
+                    Exit_Timer.Enabled = True
                 Catch ex As Exception
                     Me.Dispose()
                 End Try
-
-                Exit_Timer.Enabled = True
             Else
                 e.Cancel = True
             End If

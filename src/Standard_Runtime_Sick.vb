@@ -30,7 +30,10 @@ Partial Public Class Standard_Runtime
                                 ' For an EventHandler, Control.BeginInvoke passes the only
                                 ' argument as sender with EventArgs.Empty, so the array arrives as
                                 ' sender.
-                                Me.BeginInvoke(New EventHandler(AddressOf Position_Module_Receive_Display), New Object() {output_data})
+                                Try
+                                    Me.BeginInvoke(New EventHandler(AddressOf Position_Module_Receive_Display), New Object() {output_data})
+                                Catch ex As Exception
+                                End Try
                             End If
                         End If
                 End Select
@@ -46,7 +49,10 @@ Partial Public Class Standard_Runtime
                     Case 10 '設備清除
                         ' This is only posted, so the UI-thread handler runs later, usually after
                         ' the disposal below.
-                        Me.BeginInvoke(New EventHandler(AddressOf Position_Module_Closed))
+                        Try
+                            Me.BeginInvoke(New EventHandler(AddressOf Position_Module_Closed))
+                        Catch ex As Exception
+                        End Try
                         Dim Module_Type As Integer = Position_Module_Type(Device_Index)
                         If Module_Type = 0 Then
                             Dim Real_Connectd As Boolean = Me.Position_Module(Device_Index) IsNot Nothing
