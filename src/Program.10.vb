@@ -135,7 +135,7 @@ Partial Module Program
             Dim Temp_Job_Process_DataSet As DataSet = New DataSet()
             Dim SQLite_DataAdapter As SQLiteDataAdapter = New SQLiteDataAdapter()
             SQLite_DataAdapter.SelectCommand = New SQLiteCommand(sql, Data_DB_Connection)
-            SQLite_DataAdapter.Fill(Temp_Job_Process_DataSet)
+            Fill_Or_Dispose(SQLite_DataAdapter, Temp_Job_Process_DataSet, Data_DB_Connection)
             ' Only the first result set of the settings query is returned.
             All_Data_Table = Temp_Job_Process_DataSet.Tables(0)
         End If

@@ -52,7 +52,7 @@ Partial Public Module Program
             da = New SQLiteDataAdapter
 
             da.SelectCommand = New SQLiteCommand(SQLQuery, SQLiteConn)
-            da.Fill(ds)
+            Fill_Or_Dispose(da, ds, SQLiteConn)
 
             row_count = ds.Tables(0).Rows.Count
             col_count = ds.Tables(0).Columns.Count
@@ -170,7 +170,7 @@ Partial Public Module Program
             SqliteDr = New SQLiteDataAdapter
 
             SqliteDr.SelectCommand = New SQLiteCommand(SQL_Query, Sqlitecon)
-            SqliteDr.Fill(ds)
+            Fill_Or_Dispose(SqliteDr, ds, Sqlitecon)
 
             row_count = ds.Tables(0).Rows.Count
             col_count = ds.Tables(0).Columns.Count
@@ -240,7 +240,7 @@ Partial Public Module Program
             da = New SQLiteDataAdapter
 
             da.SelectCommand = New SQLiteCommand(SQLQuery, Sqlitecon)
-            da.Fill(ds)
+            Fill_Or_Dispose(da, ds, Sqlitecon)
 
             rows_count = ds.Tables(0).Rows.Count
 

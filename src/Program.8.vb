@@ -58,7 +58,7 @@ Partial Module Program
                 ds = New DataSet()
                 Data_Adapter = New SQLiteDataAdapter()
                 Data_Adapter.SelectCommand = New SQLiteCommand(Sql_Search, File_Reset)
-                Data_Adapter.Fill(ds)
+                Fill_Or_Dispose(Data_Adapter, ds, File_Reset)
                 Get_Settings_Database_Structure = ds.Tables(0)
             End If
         End Try
