@@ -133,7 +133,7 @@ Partial Module Program
                          '',
                          -1,
                          -1,
-                         ?,
+                         '',
                         ''
                          )"
 
@@ -272,7 +272,15 @@ Partial Module Program
         Cmd.Parameters.AddWithValue("@Name", Convert.ToString(Name))
         SDa.SelectCommand = Cmd
 
-        SDa.Fill(SDa_DS)
+        Try
+            SDa.Fill(SDa_DS)
+        Finally
+            Try
+                Cn.Close()
+            Catch ex As Exception
+
+            End Try
+        End Try
 
         If SDa_DS.Tables.Count = 1 Then
             SDa_DT = SDa_DS.Tables(0)
