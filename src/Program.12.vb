@@ -36,7 +36,7 @@ Partial Module Program
             If UBound(Process.GetProcessesByName(Current_Process.ProcessName)) > 0 Then
                 Dim Ser As ManagementObjectSearcher =
                 New ManagementObjectSearcher("Select * FROM Win32_Process WHERE ExecutablePath='" _
-                & Current_Process.MainModule.ModuleName.Replace("\", "\\").Replace("'", "\'") & "'")
+                & Current_Process.MainModule.FileName.Replace("\", "\\").Replace("'", "\'") & "'")
                 Dim queryCollection As ManagementObjectCollection = Ser.Get()
                 Dim mObject As ManagementObject
                 Dim Messsage() As String
