@@ -77,6 +77,13 @@ Partial Public Module Program
             ret(0) = ""
         End If
 
+        Try
+            SQLiteConn.Close()
+            SQLiteConn.Dispose()
+        Catch ex As Exception
+
+        End Try
+
         Return ret
 
     End Function
@@ -192,6 +199,13 @@ Partial Public Module Program
             ReDim ret(0)
             ret(0) = ""
         End If
+
+        Try
+            Sqlitecon.Close()
+            Sqlitecon.Dispose()
+        Catch ex As Exception
+
+        End Try
 
         Return ret
     End Function

@@ -385,7 +385,7 @@ Public Class Tool_Calibration
             Dim dataAdapter As New SQLite.SQLiteDataAdapter()
             dataAdapter.SelectCommand = New SQLite.SQLiteCommand(strSql, SqliteConnection)
             ' Only the first row is used, and every column is converted with ToString.
-            dataAdapter.Fill(dataSet)
+            Fill_Or_Dispose(dataAdapter, dataSet, SqliteConnection)
 
             Dim Row_Count As Integer = dataSet.Tables(0).Rows.Count
             Dim Column_Count As Integer = dataSet.Tables(0).Columns.Count
@@ -405,6 +405,11 @@ Public Class Tool_Calibration
             str_Result(0) = String.Empty
         End If
 
+        Try
+            SqliteConnection.Close()
+            SqliteConnection.Dispose()
+        Catch ex As Exception
+        End Try
         Return str_Result
     End Function
 End Class

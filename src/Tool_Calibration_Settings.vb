@@ -39,7 +39,7 @@ Public Class Tool_Calibration_Settings
             Settings_LOT_Table_DataSet = New DataSet
             Settings_Table_Data_Adapter = New SQLiteDataAdapter
             Settings_Table_Data_Adapter.SelectCommand = New SQLiteCommand(Search_Command_String, Settings_Table_Connection)
-            Settings_Table_Data_Adapter.Fill(Settings_LOT_Table_DataSet)
+            Fill_Or_Dispose(Settings_Table_Data_Adapter, Settings_LOT_Table_DataSet, Settings_Table_Connection)
             ' Only the first row is read, with one string per column.
             Settings_Data_Count = Settings_LOT_Table_DataSet.Tables(0).Rows.Count
             LOTs_Count = Settings_LOT_Table_DataSet.Tables(0).Columns.Count
@@ -62,6 +62,11 @@ Public Class Tool_Calibration_Settings
             ReDim Data_String(0)
             Data_String(0) = ""
         End If
+        Try
+            Settings_Table_Connection.Close()
+            Settings_Table_Connection.Dispose()
+        Catch ex As Exception
+        End Try
         Return Data_String
     End Function
     Private Function Save_Calibration_Settings() As Boolean
