@@ -93,7 +93,11 @@ Partial Public Module Program
             ' out of the SQL text.
             Dta.SelectCommand.Parameters.AddWithValue("@User_Name", If(CStr(User_Name), ""))
 
-            Dta.Fill(Dts)
+            Try
+                Dta.Fill(Dts)
+            Finally
+                Conn.Dispose()
+            End Try
 
             Fields_No = Dts.Tables(0).Rows.Count
             Count_Field_Result = Dts.Tables(0).Columns.Count
