@@ -40,6 +40,11 @@ Partial Module Program
                 Get_Settings_Database_Structure = ds.Tables(0)
             End If
         Catch ex As Exception
+            Try
+                File_Reset.Close()
+                File_Reset.Dispose()
+            Catch ex1 As Exception
+            End Try
             'önce kopya oluştur
             FileCopy(MyProductPath & "\" & Settings_DB_Name & ".db", Settings_Path & "\" & Settings_DB_Name & ".db")
             'db oluştur
