@@ -267,11 +267,11 @@ Public Class Pset01DetailSynchronizer
     ''' Phương thức hỗ trợ: lấy giá trị chuỗi từ DataRow, xử lý NULL và cắt ngắn
     ''' </summary>
     Private Function GetStr(row As DataRow, colName As String, maxLen As Integer) As String
-        ' A null column becomes an empty string, so NOT NULL target columns always get a value.
+        ' A null or missing column becomes an empty string, so NOT NULL target columns always get a value.
         ' Values longer than maxLen are cut, for example a 60-character LOT_NO keeps its first 50
         ' characters.
         Dim s As String = ""
-        If Not row.IsNull(colName) Then
+        If row.Table.Columns.Contains(colName) AndAlso Not row.IsNull(colName) Then
             s = CStr(row(colName))
         End If
         If s.Length > maxLen Then s = s.Substring(0, maxLen)
@@ -281,9 +281,9 @@ Public Class Pset01DetailSynchronizer
     ''' Phương thức hỗ trợ: lấy giá trị chuỗi từ DataRow, trả về DBNull nếu NULL và cắt ngắn
     ''' </summary>
     Private Function GetStrOrNull(row As DataRow, colName As String, maxLen As Integer) As Object
-        ' Unlike GetStr, this keeps NULL as DBNull so the target column stays NULL. Only non-null
+        ' Unlike GetStr, this keeps NULL (or a missing column) as DBNull so the target column stays NULL. Only non-null
         ' values are cut to maxLen.
-        If row.IsNull(colName) Then
+        If Not row.Table.Columns.Contains(colName) OrElse row.IsNull(colName) Then
             Return DBNull.Value
         Else
             Dim s As String = CStr(row(colName))
