@@ -57,6 +57,7 @@ SELECT *
 FROM WarehouseOccupied
 WHERE UploadedAt IS NULL
 ORDER BY UploadedAt
+LIMIT {0}
 ", maxCount)
             Using cmd As New SQLiteCommand(sql, sqliteConn)
                 Using da As New SQLiteDataAdapter(cmd)
@@ -151,8 +152,9 @@ SET UploadedAt = @upTime
 WHERE SetBoxBarcode = @SetBoxBarcode
 "
             Using cmd As New SQLiteCommand(upd, sqliteConn)
-                ' The parameter is added once and reused; only its value changes per row.
+                ' The parameters are added once and reused; only the key value changes per row.
                 cmd.Parameters.Add(GetText(1162276), DbType.Int64)
+                cmd.Parameters.Add("@upTime", DbType.DateTime).Value = DateTime.Now
 
                 For Each row As DataRow In dt.Rows
                     cmd.Parameters(GetText(1162276)).Value = CLng(row(GetText(1162292)))
