@@ -57,6 +57,9 @@ Public Class Pset05DetailSynchronizer
              LOTNO,
              TRAYNO,
              MEMO,
+             INSPECDATE,
+             DELETEYN,
+             rowid AS SYNC_ROWID,
              ASSYFLAG,
              INPUTDATE 
            FROM tbmst_psetdetail_set05
@@ -143,14 +146,14 @@ Public Class Pset05DetailSynchronizer
 
             Dim sql As String = "UPDATE tbmst_psetdetail_set05 
                         SET UPLOADYN=1 
-                        WHERE INPUTDATE=@uptime"
+                        WHERE rowid=@uptime"
             Using cmd As New SQLiteCommand(sql, sqliteConn)
                 cmd.Parameters.Add("@uptime", DbType.Int64)
 
                 For Each row As DataRow In dt.Rows
-                    ' INPUTDATE is the match key here, read as Int64; every local row holding that
-                    ' value is set to uploaded.
-                    cmd.Parameters("@uptime").Value = CLng(row("INPUTDATE"))
+                    ' The local rowid fetched with the batch is the match key here, read as Int64;
+                    ' only that row is set to uploaded.
+                    cmd.Parameters("@uptime").Value = CLng(row("SYNC_ROWID"))
                     cmd.ExecuteNonQuery()
                 Next
             End Using
