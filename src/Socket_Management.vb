@@ -93,9 +93,12 @@ Public Class Socket_Management
     End Sub
 
     Private Sub Add_Socket_SimpleButton_Click(sender As Object, e As EventArgs) Handles Add_Socket_SimpleButton.Click
-        ' The default name is the key text plus the row count + 1. For example, with 3 rows the
-        ' suffix is 4. This name is not passed through Check_Name.
+        ' The default name is the key text plus the row count + 1, raised until no row has that
+        ' name. For example, with 3 rows the suffix starts at 4. This name is not passed through Check_Name.
         Dim New_Number As Integer = Me.Socket_DataTable.Rows.Count + 1
+        Do While Me.Socket_DataTable.Select("Name = '" & Replace(rm.GetString("Socket_Default_Name_Key") & New_Number.ToString(), "'", "''") & "'").Length > 0
+            New_Number += 1
+        Loop
         Dim New_Socket_Name As String = rm.GetString("Socket_Default_Name_Key") & New_Number.ToString()
         Dim New_Max_Use_Count As Integer = 5000
         Dim New_Curremt_Use_Count As Integer = 0
@@ -110,6 +113,7 @@ Public Class Socket_Management
         Dim View As DevExpress.XtraGrid.Views.Grid.GridView = Me.Socket_Management_GridView
         Dim del_Name As String
 
+        If View.GetRowCellValue(View.FocusedRowHandle, "Name") Is Nothing Then Return
         del_Name = View.GetRowCellValue(View.FocusedRowHandle, "Name").ToString()
 
         Socket_Name = del_Name
@@ -125,7 +129,7 @@ Public Class Socket_Management
         If ok1 Then
             '彈出對話窗是否要刪除此筆資料
             '使用資料表DataTable中的Select方法查詢一個陣列
-            Dim Rows As DataRow() = Me.Socket_DataTable.Select("Name = N'" & Replace(del_Name, "'", "''") & "'")
+            Dim Rows As DataRow() = Me.Socket_DataTable.Select("Name = '" & Replace(del_Name, "'", "''") & "'")
             ' The code acts only when exactly one row matches. Zero or several matches leave the
             ' table as it was.
             Dim columns As Boolean = Rows.Length = 1 '資料表資料只有一筆，就會屬實
@@ -141,6 +145,7 @@ Public Class Socket_Management
         Dim View As DevExpress.XtraGrid.Views.Grid.GridView = Me.Socket_Management_GridView
         Dim del_Name As String
 
+        If View.GetRowCellValue(View.FocusedRowHandle, "Name") Is Nothing Then Return
         del_Name = View.GetRowCellValue(View.FocusedRowHandle, "Name").ToString()
 
         Socket_Name = del_Name
@@ -155,7 +160,7 @@ Public Class Socket_Management
 
         If ok1 Then
             '使用資料表DataTable中的Select方法查詢一個陣列
-            Dim Rows As DataRow() = Me.Socket_DataTable.Select("Name = N'" & Replace(del_Name, "'", "''") & "'")
+            Dim Rows As DataRow() = Me.Socket_DataTable.Select("Name = '" & Replace(del_Name, "'", "''") & "'")
             Dim columns As Boolean = Rows.Length = 1 '資料表資料只有一筆，就會屬實
             If columns Then
                 ' Only the current count is reset; the maximum is kept.
@@ -173,8 +178,8 @@ Public Class Socket_Management
         If isName Then
             isChange = If(e.Value.ToString <> Old_Name, True, False)
             If isChange Then
-                ' True means the name is already in the table. In that case the row found under
-                ' Socket_Name is renamed back to Old_Name.
+                ' True means another row already holds the name. In that case the edited row is
+                ' renamed back to Old_Name.
                 Dim New_Name_Ok As Boolean = Check_Name(Me.Socket_DataTable, e.Value.ToString())
                 If New_Name_Ok Then
                     Dim AdWindow As New XtraMessageBoxArgs()
@@ -185,7 +190,7 @@ Public Class Socket_Management
                     Dim ok3 As Boolean = (XtraMessageBox.Show(AdWindow) = DialogResult.OK)
 
                     If ok3 Then
-                        Change_Name(Socket_DataTable, Socket_Name, Old_Name)
+                        Socket_Management_GridView.SetRowCellValue(e.RowHandle, "Name", Old_Name)
                     End If
                 Else
                     ' Socket_Name follows the accepted name so that later lookups find this row.
@@ -217,8 +222,8 @@ Public Class Socket_Management
             End If
             ' The comparison uses the trimmed name, so " A" counts as "A". Case matching follows
             ' the table's CaseSensitive setting.
-            Rows = table.Select("Name = N'" & n_Name.Trim() & "'")
-            columns = Rows.Length > 0
+            Rows = table.Select("Name = '" & n_Name.Trim() & "'")
+            columns = Rows.Length > 1
             If columns Then
                 Socket_Name_Tag = True
             Else
@@ -236,7 +241,7 @@ Public Class Socket_Management
         Dim Rows As DataRow()
         Try
 
-            Rows = table.Select("Name = N'" & Replace(Old_Name, "'", "''") & "'")
+            Rows = table.Select("Name = '" & Replace(Old_Name, "'", "''") & "'")
 
 
             '使用資料表DataTable中的Select方法查詢一個陣列
@@ -276,15 +281,17 @@ Public Class Socket_Management
         Try
             Connection.Open()
         Catch ex As Exception
+            Connection.Dispose()
+            Throw
         End Try
 
-        ' If the open failed, an empty DataTable with no columns is returned.
+        ' A failed open has already thrown above.
         If Connection.State = ConnectionState.Open Then
             Dim SelectString = cc.ByteToString(New Byte() {48, 30, 31, 5, 6, 103, 72, 86, 2})
             Dim Read_DataSet = New DataSet
             Dim dataadapter = New SQLiteDataAdapter
             dataadapter.SelectCommand = New SQLiteCommand(SelectString, Connection)
-            dataadapter.Fill(Read_DataSet)
+            Fill_Or_Dispose(dataadapter, Read_DataSet, Connection)
             ' Only the first result set is used.
             Output_Sensor_Table = Read_DataSet.Tables(0)
             dataadapter.SelectCommand.Dispose()
