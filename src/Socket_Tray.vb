@@ -43,6 +43,12 @@ Public Class Socket_Tray
     Public Event CodeChanged As CodeChangedHandler
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Close_Signal = True
+        ReconnectTimer?.Dispose()
+        Exit_Timer?.Dispose()
+        AskTimer?.Dispose()
+        Socket_Tray_Serial_Port?.Dispose()
+        Socket_Tray_Connect_BackgroundWorker?.Dispose()
         GC.SuppressFinalize(Me)
     End Sub
 
@@ -74,7 +80,7 @@ Public Class Socket_Tray
         AskTimer.Enabled = False
         Select Case Device_Type
             Case 1
-                If Socket_Tray_Serial_Port.IsOpen() Then
+                If Socket_Tray_Serial_Port IsNot Nothing AndAlso Socket_Tray_Serial_Port.IsOpen() Then
                     Dim Set_Output As Boolean = Socket_Tray_Set_Output(0)
                     If Set_Output = True Then
                         Socket_Tray_Reset()
@@ -106,7 +112,7 @@ Public Class Socket_Tray
         Exit_Timer.Enabled = False
         Try
             ' Disposal and code 10 happen only if the port is already closed when the timer fires.
-            ' An open port is only closed, and the timer is not rearmed.
+            ' An open port is closed, and the timer is rearmed so the next tick disposes it.
             Dim Test_Var As Boolean = Not Socket_Tray_Serial_Port.IsOpen()
             If Test_Var = True Then
                 Try
@@ -131,6 +137,7 @@ Public Class Socket_Tray
             Else
                 Try
                     Socket_Tray_Serial_Port.Close()
+                    Exit_Timer.Enabled = True
                 Catch ex As Exception
                     logger.Error(ex.ToString())
                 End Try
@@ -311,7 +318,7 @@ Public Class Socket_Tray
                     If Port_Open = False Then
                         Return False
                     End If
-                    SendCommandSafe(cmd) ' 写入带输入信息的 cmd 命令
+                    SendCommandSafe(cmd & vbCr & vbLf) ' 写入带输入信息的 cmd 命令
                     logger.Info("Send Command:" & cmd)
                 End SyncLock
 
