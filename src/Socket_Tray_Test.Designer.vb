@@ -410,7 +410,7 @@ Partial Class Socket_Tray_Test
         Socket_Tray_Input_No_SpintEdit.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
         Socket_Tray_Input_No_SpintEdit.Properties.EditValueChangedFiringMode = DevExpress.XtraEditors.Controls.EditValueChangedFiringMode.Buffered
         Socket_Tray_Input_No_SpintEdit.Properties.IsFloatValue = False
-        Socket_Tray_Input_No_SpintEdit.Properties.Mask.EditMask = "[0-9][^0-9]*"
+        Socket_Tray_Input_No_SpintEdit.Properties.Mask.EditMask = "[0-8]"
         Socket_Tray_Input_No_SpintEdit.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.RegEx
         Socket_Tray_Input_No_SpintEdit.Properties.MaxValue = New Decimal(New Integer() {8, 0, 0, 0})
         Socket_Tray_Input_No_SpintEdit.StyleController = Socket_Tray_Test_LayoutControl
