@@ -58,7 +58,7 @@ Partial Public Class Standard_Runtime
             SqlDataAdapter_Work = New SQLiteDataAdapter()
             SqlDataAdapter_Work.SelectCommand = New SQLiteCommand(sCmd, SqlDb_Work)
 
-            SqlDataAdapter_Work.Fill(Ds_Work)
+            Fill_Or_Dispose(SqlDataAdapter_Work, Ds_Work, SqlDb_Work)
 
             Row_Amount = Ds_Work.Tables(0).Rows.Count
 
@@ -158,7 +158,7 @@ Partial Public Class Standard_Runtime
             SqlDataAdapter_Recipe = New SQLiteDataAdapter()
             SqlDataAdapter_Recipe.SelectCommand = New SQLiteCommand(sCmd, SqlDb_Recipe)
 
-            SqlDataAdapter_Recipe.Fill(Ds_Recipe)
+            Fill_Or_Dispose(SqlDataAdapter_Recipe, Ds_Recipe, SqlDb_Recipe)
             Dt_Recipe = Ds_Recipe.Tables(0)
 
             SqlDataAdapter_Recipe.SelectCommand.Dispose()
@@ -290,7 +290,7 @@ Partial Public Class Standard_Runtime
             SqlDataAdapter_Work = New SQLiteDataAdapter()
             SqlDataAdapter_Work.SelectCommand = New SQLiteCommand(sCmd, SqlDb_Work)
 
-            SqlDataAdapter_Work.Fill(Ds_Work)
+            Fill_Or_Dispose(SqlDataAdapter_Work, Ds_Work, SqlDb_Work)
 
             Row_Amount = Ds_Work.Tables(0).Rows.Count
 
