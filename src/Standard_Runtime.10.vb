@@ -18,10 +18,10 @@ Partial Public Class Standard_Runtime
         Torque_Data = Read_Torque_Data_From_Db(Pset_ID)
 
         ' FIND MAXIMUM VALUE AND +5%
-        Max_Value = CSng(Torque_Data.Rows(0).ItemArray(1).ToString) * 1.05
+        Max_Value = CSng(Torque_Data.Rows(0).ItemArray(0).ToString) * 1.05
 
         ' FIND MINIMUM VALUE AND -5%
-        Min_Value = CSng(Torque_Data.Rows(0).ItemArray(1).ToString) * 0.95
+        Min_Value = CSng(Torque_Data.Rows(0).ItemArray(0).ToString) * 0.95
 
         ' COMPUTE STANDARD DEVIATION VALUE
         StDev_Value = Compute_StDev(Torque_Data, "Torque_Data")
@@ -72,7 +72,7 @@ Partial Public Class Standard_Runtime
             sqlAdapter = New SQLiteDataAdapter
 
             sqlAdapter.SelectCommand = New SQLiteCommand(Sql_Statement, sqlCnn)
-            sqlAdapter.Fill(myDs)
+            Fill_Or_Dispose(sqlAdapter, myDs, sqlCnn)
             Cycle_Data = CType(myDs.Tables(0), DataTable)
             CountDB_Records = myDs.Tables(0).Rows.Count
         End If
