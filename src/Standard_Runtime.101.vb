@@ -70,10 +70,10 @@ Partial Public Class Standard_Runtime
     Private Sub Tool_5_Enable_Display(sender As Object, e As EventArgs)
         Dim Data() As Object = CType(sender, Object())
         Dim Tool_Index As Integer = CInt(Data(0))
-        Dim Hotspot_Index As Integer = 0
+        Dim Hotspot_Index As Integer = -1
         Try
             ' The last hotspot matching the tool name wins. With no match, or a failure inside
-            ' this block, hotspot 0 is used.
+            ' this block, no hotspot or status is updated.
             For i As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(Tool_Index) Then
                     Hotspot_Index = i
@@ -87,14 +87,14 @@ Partial Public Class Standard_Runtime
             If Tool_Tightening_Guide_In_Use(Tool_Index) Then
                 Select Case Current_Pset_Position_Control
                     Case 1
-                        Change_Hotspot_Oval_Color_Yellow_5(Current_Hotspot_ID(Hotspot_Index))
+                        If Hotspot_Index >= 0 Then Change_Hotspot_Oval_Color_Yellow_5(Current_Hotspot_ID(Hotspot_Index))
                 End Select
             End If
         End If
         Tool_Enable_Status(Tool_Index) = 1
         ' Example: hotspot 0 gives device 1, and hotspot 2 gives device 5.
         Dim Device_Index As Integer = Hotspot_Index * 2 + 1
-        If Remote_DatabaseType = 0 Then
+        If Remote_DatabaseType = 0 AndAlso Hotspot_Index >= 0 Then
             Change_Device_Status(Device_Index, Tool_Enable_Status(Tool_Index))
         End If
     End Sub

@@ -94,9 +94,9 @@ Partial Public Class Standard_Runtime
         Dim Current_Device_Index As Integer
         Dim Database_Type As Integer
 
-        ' Position 0 is kept when no hotspot name matches, or when the name array is Nothing and
-        ' the loop throws.
-        Current_Hotspot_Tool_Position = 0
+        ' Position -1 (no hotspot or status update) is kept when no hotspot name matches, or when
+        ' the name array is Nothing and the loop throws.
+        Current_Hotspot_Tool_Position = -1
         Try
             ' There is no early exit, so if a name appears twice the last match wins.
             For Current_Tool_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
@@ -118,7 +118,7 @@ Partial Public Class Standard_Runtime
                     Select Case Current_Pset_Tool_Position_Control
                         Case 0
                         Case 1
-                            Change_Hotspot_Oval_Color_Yellow_6(Current_Hotspot_ID(Current_Hotspot_Tool_Position))
+                            If Current_Hotspot_Tool_Position >= 0 Then Change_Hotspot_Oval_Color_Yellow_6(Current_Hotspot_ID(Current_Hotspot_Tool_Position))
                         Case 2
                     End Select
                 End If
@@ -135,7 +135,7 @@ Partial Public Class Standard_Runtime
         ' The device status is refreshed only when the remote database type is 0.
         Select Case Database_Type
             Case 0
-                Change_Device_Status(Current_Device_Index, Tool_Enable_Status(Controller_Index))
+                If Current_Hotspot_Tool_Position >= 0 Then Change_Device_Status(Current_Device_Index, Tool_Enable_Status(Controller_Index))
         End Select
 
     End Sub

@@ -71,10 +71,10 @@ Partial Public Class Standard_Runtime
         Dim device As String
         Dim rCnt As Integer
         Dim found As Boolean
-        rCnt = 0
+        rCnt = -1
         Try
             ' If several names match, the last match wins. With no match, or if the lookup throws,
-            ' rCnt stays 0 and hotspot 0 is used.
+            ' rCnt stays -1 and no hotspot is used.
             For i As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 found = Current_Hotspot_Tool_Name_Array(i) = Tool_Name(rCvInt)
                 If found Then
@@ -91,7 +91,9 @@ Partial Public Class Standard_Runtime
                     Case 1
                         ' The hotspot turns yellow only when no multi-device is set, the guide is
                         ' in use and position control is 1.
-                        Change_Hotspot_Oval_Color_Yellow_7(Current_Hotspot_ID(rCnt))
+                        If rCnt >= 0 Then
+                            Change_Hotspot_Oval_Color_Yellow_7(Current_Hotspot_ID(rCnt))
+                        End If
                     Case 2
                 End Select
             End If
@@ -101,8 +103,8 @@ Partial Public Class Standard_Runtime
         Tool_Enable_Status(rCvInt) = 1
         ' Hotspot position maps to odd device indices, for example rCnt 2 gives 5.
         Dim Device_Index As Integer = (rCnt * 2) + 1
-        ' Device status is sent only when Remote_DatabaseType is 0.
-        If Remote_DatabaseType = 0 Then
+        ' Device status is sent only when Remote_DatabaseType is 0 and a hotspot matched.
+        If Remote_DatabaseType = 0 AndAlso rCnt >= 0 Then
             Change_Device_Status(Device_Index, Tool_Enable_Status(rCvInt))
         End If
     End Sub

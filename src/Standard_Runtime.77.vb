@@ -148,11 +148,11 @@ Partial Public Class Standard_Runtime
 
         p = sender
         Array_Position = p(0)
-        Current_Device = 0
+        Current_Device = -1
 
         Try
             ' If several hotspots match, the last one wins. If none match or the array is Nothing,
-            ' Current_Device stays 0, so hotspot 0 and address 1 are used.
+            ' Current_Device stays -1, and no hotspot or address is updated.
             For I = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(I) = Tool_Name(Array_Position) Then
                     Current_Device = I
@@ -170,7 +170,7 @@ Partial Public Class Standard_Runtime
                     Select Case Current_Pset_Position_Control
                         Case Is = 0
                         Case Is = 1
-                            Change_Hotspot_Oval_Color_Yellow_1(Current_Hotspot_ID(Current_Device))
+                            If Current_Device >= 0 Then Change_Hotspot_Oval_Color_Yellow_1(Current_Hotspot_ID(Current_Device))
                         Case Is = 2
                     End Select
                 End If
@@ -188,7 +188,7 @@ Partial Public Class Standard_Runtime
         ' The device output is switched only for database type 0.
         Select Case Remote_DatabaseType
             Case Is = 0
-                Change_Device_Status(Device_Address, Tool_Enable_Status(Array_Position))
+                If Current_Device >= 0 Then Change_Device_Status(Device_Address, Tool_Enable_Status(Array_Position))
         End Select
 
     End Sub

@@ -85,13 +85,13 @@ Partial Public Class Standard_Runtime
     Private Sub Tool_2_Enable_Display(sender As Object, e As EventArgs)
         Dim Tool_Enable As Object() = CType(sender, Object())
         Dim Driver_Controller_No As Integer = CInt((Tool_Enable(0)))
-        Dim Device_No As Integer = 0
+        Dim Device_No As Integer = -1
         Dim Parent_Form_Device_No As Integer
         Dim Tool_ID_Index As Integer
 
         Try
-            ' The last hotspot whose tool name matches wins. With no match, Device_No stays 0, so
-            ' the first hotspot is recolored and its status is reported.
+            ' The last hotspot whose tool name matches wins. With no match, Device_No stays -1, so
+            ' no hotspot is recolored and no status is reported.
             For Tool_ID_Index = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(Tool_ID_Index) = Tool_Name(Driver_Controller_No) Then
                     Device_No = Tool_ID_Index
@@ -111,7 +111,7 @@ Partial Public Class Standard_Runtime
                         Case 0
 
                         Case 1
-                            Change_Hotspot_Oval_Color_Yellow_2(Current_Hotspot_ID(Device_No))
+                            If Device_No >= 0 Then Change_Hotspot_Oval_Color_Yellow_2(Current_Hotspot_ID(Device_No))
                         Case 2
 
                     End Select
@@ -130,7 +130,7 @@ Partial Public Class Standard_Runtime
         ' Device status is pushed to the parent form only for database type 0.
         Select Case Remote_DatabaseType
             Case 0
-                Change_Device_Status(Parent_Form_Device_No, Tool_Enable_Status(Driver_Controller_No))
+                If Device_No >= 0 Then Change_Device_Status(Parent_Form_Device_No, Tool_Enable_Status(Driver_Controller_No))
         End Select
     End Sub
 

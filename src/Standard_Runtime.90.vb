@@ -117,14 +117,14 @@ Partial Public Class Standard_Runtime
 
         Dim ID As Integer = CInt(arg(0))
 
-        Dim Hotspot_ID As Integer = 0
+        Dim Hotspot_ID As Integer = -1
         Dim Continue_Loop As Boolean
 
         'Find the Hotspot ID of tool ID
         Try
 
             ' The last matching name wins. No match, or an exception such as an unset array,
-            ' leaves Hotspot_ID at 0.
+            ' leaves Hotspot_ID at -1, and no hotspot or status is updated.
             For i = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
 
                 Continue_Loop = (Current_Hotspot_Tool_Name_Array(i) = Tool_Name(ID))
@@ -152,7 +152,7 @@ Partial Public Class Standard_Runtime
 
                         Case 1
 
-                            Change_Hotspot_Oval_Color_Yellow_3(Current_Hotspot_ID(Hotspot_ID))
+                            If Hotspot_ID >= 0 Then Change_Hotspot_Oval_Color_Yellow_3(Current_Hotspot_ID(Hotspot_ID))
 
                         Case 2
 
@@ -167,7 +167,7 @@ Partial Public Class Standard_Runtime
         Tool_Enable_Status(ID) = 1
 
         ' The device status is only reported when Remote_DatabaseType is 0.
-        If Remote_DatabaseType = 0 Then
+        If Remote_DatabaseType = 0 AndAlso Hotspot_ID >= 0 Then
             ' The slot is the odd index of the hotspot's pair, e.g. hotspot 2 gives 2 * 2 + 1 = 5.
             Change_Device_Status(Hotspot_ID * 2 + 1, Tool_Enable_Status(ID))
         End If

@@ -111,11 +111,11 @@ Partial Public Class Standard_Runtime
         Dim Pset_Position_Control As Integer
         Dim Device_Status_ID As Integer
 
-        Dim Current_Pset_Hotspot_ID As Integer = 0
+        Dim Current_Pset_Hotspot_ID As Integer = -1
         Dim Tool_Enabled_Status As Boolean
 
         ' The last hotspot whose tool name matches wins. If none matches, or the name array is
-        ' Nothing, hotspot 0 is used.
+        ' Nothing, no hotspot or status is updated.
         Try
             For i = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(Tool_ID) Then
@@ -136,7 +136,7 @@ Partial Public Class Standard_Runtime
                     Case 0
 
                     Case 1
-                        Change_Hotspot_Oval_Color_Yellow_4(Current_Hotspot_ID(Current_Pset_Hotspot_ID))
+                        If Current_Pset_Hotspot_ID >= 0 Then Change_Hotspot_Oval_Color_Yellow_4(Current_Hotspot_ID(Current_Pset_Hotspot_ID))
                     Case 2
 
                 End Select
@@ -149,7 +149,7 @@ Partial Public Class Standard_Runtime
         ' Odd status IDs are used for hotspots, e.g. hotspot 0 gives 1 and hotspot 3 gives 7.
         Device_Status_ID = Current_Pset_Hotspot_ID * 2 + 1
         ' Device status is only written when Remote_DatabaseType is 0.
-        If Remote_DatabaseType = 0 Then
+        If Remote_DatabaseType = 0 AndAlso Current_Pset_Hotspot_ID >= 0 Then
             Change_Device_Status(Device_Status_ID, Tool_Enable_Status(Tool_ID))
         End If
     End Sub
