@@ -88,9 +88,9 @@ Partial Public Class Standard_Runtime
         arguments = CType(sender, Object())
         tool_ID_base0 = CInt(arguments(0))
 
-        ' If no hotspot names this tool, or the hotspot array is Nothing, row stays 0 and hotspot
-        ' 0 is used.
-        row = 0
+        ' If no hotspot names this tool, or the hotspot array is Nothing, row stays -1 and no
+        ' hotspot is updated.
+        row = -1
 
         ' Find the related Hotspot
         Try
@@ -126,7 +126,7 @@ Partial Public Class Standard_Runtime
                     Select Case Hotspot_Position_Control
                         Case 0
                         Case 1
-                            Change_Hotspot_Oval_Color_Yellow_8(Current_Hotspot_ID(row))
+                            If row >= 0 Then Change_Hotspot_Oval_Color_Yellow_8(Current_Hotspot_ID(row))
                         Case 2
                     End Select
                 End If
@@ -142,7 +142,7 @@ Partial Public Class Standard_Runtime
 
         ' The device status display is refreshed only for database type 0. Tool_Enable_Status is
         ' set either way.
-        If Remote_DatabaseType = 0 Then
+        If Remote_DatabaseType = 0 AndAlso row >= 0 Then
             Change_Device_Status(row_index, Tool_Enable_Status(tool_ID_base0))
         End If
 
