@@ -33,7 +33,7 @@ Partial Public Class Standard_Runtime
         Dim j As Integer
         Dim Tightening_Guide_In_Process As Boolean
 
-        Tool_No = 0
+        Tool_No = -1
 
         'Get current disabled tool name
         'Check if hot spot has shared tool name
@@ -41,7 +41,7 @@ Partial Public Class Standard_Runtime
         Try
             ' The loop does not stop at the first match, so if a name appears more than once, the
             ' last position wins. If there is no match, or the array or name lookup throws,
-            ' Tool_No stays 0.
+            ' Tool_No stays -1 and no device status is changed.
             Hot_Spot_Array_Length = Current_Hotspot_Tool_Name_Array.Length - 1
 
             For j = 0 To Hot_Spot_Array_Length
@@ -87,7 +87,7 @@ Partial Public Class Standard_Runtime
 
             Case Is = 0
 
-                Change_Device_Status(Device_Status_ID, Tool_Enable_Status(iToolIndex))
+                If Tool_No >= 0 Then Change_Device_Status(Device_Status_ID, Tool_Enable_Status(iToolIndex))
 
         End Select
 

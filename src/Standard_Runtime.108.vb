@@ -12,8 +12,8 @@ Partial Public Class Standard_Runtime
         ' the payload.
         Dim Data() As Object = sender
         Dim Tool_Order As Integer = Data(0)
-        Dim Hotspot_Index As Integer = 0
-        ' Any failure here, such as an unset array, is swallowed, and the index stays 0.
+        Dim Hotspot_Index As Integer = -1
+        ' Any failure here, such as an unset array, is swallowed, and the index stays -1.
         Try
             ' There is no early exit, so if a name appears twice, the last matching slot wins.
             For j As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
@@ -28,12 +28,12 @@ Partial Public Class Standard_Runtime
         ' value.
         Tool_Enable_Status(Tool_Order) = 0
         ' Maps the hotspot slot to its position-control device ID as index * 2 + 1, so IDs are
-        ' always odd. For example, slot 2 gives device 5. If no name matched, the index stays 0
-        ' and device 1 is used.
+        ' always odd. For example, slot 2 gives device 5. If no name matched, the index stays -1
+        ' and no device is updated.
         Dim Tightening_Position_Control_Device_ID As Integer = (Hotspot_Index * 2) + 1
         ' The local status is cleared in every case, but the device is told only when
         ' Remote_DatabaseType is 0.
-        If Remote_DatabaseType = 0 Then
+        If Remote_DatabaseType = 0 AndAlso Hotspot_Index >= 0 Then
             Change_Device_Status(Tightening_Position_Control_Device_ID, Tool_Enable_Status(Tool_Order))
         End If
     End Sub

@@ -6,7 +6,7 @@ Partial Public Class Standard_Runtime
         ' against Tool_ID, element 2 the result data.
         Dim Sender_Value() As Object = sender
         Dim Tool_Value As Integer = Sender_Value(0)
-        Dim Tool_Index As Integer = 0
+        Dim Tool_Index As Integer = -1
         Try
             Dim Tool_Index_2 As Integer
             Dim Found_In_Pset_Status As Boolean
@@ -14,7 +14,7 @@ Partial Public Class Standard_Runtime
                 Found_In_Pset_Status = (Current_Hotspot_Tool_Name_Array(Tool_Index_2) = Tool_Name(Tool_Value))
                 If Found_In_Pset_Status Then
                     ' No break, so if a name appears more than once, the last matching position
-                    ' wins. With no match, the position stays 0.
+                    ' wins. With no match, the position stays -1.
                     Tool_Index = Tool_Index_2
                 End If
             Next
@@ -25,7 +25,7 @@ Partial Public Class Standard_Runtime
         ' Device slots are odd-numbered, two per tool position: position 0 gives device 1 and
         ' position 2 gives device 5.
         Dim Device_Index As Integer = (Tool_Index * 2) + 1
-        If Remote_DatabaseType = 0 Then
+        If Remote_DatabaseType = 0 AndAlso Tool_Index >= 0 Then
             ' The status is pushed only when Remote_DatabaseType is 0. The local value is cleared
             ' either way.
             Change_Device_Status(Device_Index, Tool_Enable_Status(Tool_Value))

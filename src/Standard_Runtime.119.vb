@@ -13,9 +13,9 @@ Partial Public Class Standard_Runtime
         Data_Object = sender
         Tool_Index = Data_Object(0)
 
-        ' Stays 0 when no hotspot name matches or the hotspot array is Nothing, because the loop's
+        ' Stays -1 when no hotspot name matches or the hotspot array is Nothing, because the loop's
         ' exception is swallowed.
-        Tool_Device_Result = 0
+        Tool_Device_Result = -1
 
         Try
 
@@ -52,7 +52,7 @@ Partial Public Class Standard_Runtime
         Tool_Enable_Status(Tool_Index) = 0
 
         ' Device numbers are odd and two apart per hotspot position: position 0 gives device 1,
-        ' position 2 gives device 5. With no match the position stays 0, so device 1 is updated.
+        ' position 2 gives device 5. With no match the position stays -1, so no device is updated.
         Device_Number = Tool_Device_Result * 2 + 1
 
         ' Only database type 0 pushes the change to a device. Other types clear the local status
@@ -61,7 +61,7 @@ Partial Public Class Standard_Runtime
 
             Case Is = 0
 
-                Change_Device_Status(Device_Number, Tool_Enable_Status(Tool_Index))
+                If Tool_Device_Result >= 0 Then Change_Device_Status(Device_Number, Tool_Enable_Status(Tool_Index))
 
         End Select
 

@@ -86,9 +86,9 @@ Partial Public Class Standard_Runtime
         Dim data() As Object = sender
         Dim Tool_Location As Integer = data(0)
 
-        ' If the tool name is not found, or the hotspot array is Nothing, location stays 0. If the
-        ' name appears more than once, the last match is used.
-        Dim location As Integer = 0
+        ' If the tool name is not found, or the hotspot array is Nothing, location stays -1 and no
+        ' indicator is updated. If the name appears more than once, the last match is used.
+        Dim location As Integer = -1
         Try
             For i As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(Tool_Location) Then
@@ -112,7 +112,7 @@ Partial Public Class Standard_Runtime
         DT_Type = Remote_DatabaseType
         ' The indicator is updated only for database type 0, but the status is cleared for every
         ' type.
-        If DT_Type = 0 Then
+        If DT_Type = 0 AndAlso location >= 0 Then
             Change_Device_Status(j, Tool_Enable_Status(Tool_Location))
         End If
     End Sub

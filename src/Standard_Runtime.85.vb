@@ -22,9 +22,9 @@ Partial Public Class Standard_Runtime
         M = DirectCast(sender, System.Object())
 
         Tool_No = CType(M(0), Integer)
-        ' Pos_Column stays 0 when the tool name is not in the list or the lookup throws, so column
-        ' 0 is switched in that case.
-        Pos_Column = 0
+        ' Pos_Column stays -1 when the tool name is not in the list or the lookup throws, so no
+        ' column is switched in that case.
+        Pos_Column = -1
         Try
             For Hotspot_Tool_Index = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 ' Every match is taken, so with duplicate names the last column wins.
@@ -55,7 +55,7 @@ Partial Public Class Standard_Runtime
         ' flag.
         Select Case Remote_DatabaseType
             Case 0
-                Change_Device_Status(Enable_Device_ID, Tool_Enable_Status(Tool_No))
+                If Pos_Column >= 0 Then Change_Device_Status(Enable_Device_ID, Tool_Enable_Status(Tool_No))
         End Select
     End Sub
     '*****************************************************************

@@ -33,12 +33,12 @@ Partial Public Class Standard_Runtime
 
         Dim Device_ID = CInt(Parameter(0))
 
-        i = 0
+        i = -1
 
         Try
 
             ' Finds the hotspot slot whose name equals this tool's name. If several match, the
-            ' last one wins. If none match, or the array throws, i stays 0 and slot 0 is
+            ' last one wins. If none match, or the array throws, i stays -1 and no slot is
             ' refreshed.
             For Count = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 Enable_Status = (Current_Hotspot_Tool_Name_Array(Count) = Tool_Name(Device_ID))
@@ -78,7 +78,7 @@ Partial Public Class Standard_Runtime
         Dim Remote_Database_Type_1 = Remote_DatabaseType
 
         ' The light is refreshed only for database type 0.
-        If Remote_Database_Type_1 = 0 Then
+        If Remote_Database_Type_1 = 0 AndAlso i >= 0 Then
             Change_Device_Status(Display_ID, Tool_Enable_Status(Device_ID))
         End If
     End Sub

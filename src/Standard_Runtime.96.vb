@@ -43,9 +43,9 @@ Partial Public Class Standard_Runtime
         ' not used.
         Dim Array_Value() As Object = sender
         Dim Pset_Tool_Index As Integer = CInt(Array_Value(0))
-        Dim Pset_Tool_Factory_No As Integer = 0
+        Dim Pset_Tool_Factory_No As Integer = -1
         ' The factory number is the position of this tool's name in the hotspot list. The last
-        ' match wins. If no name matches or the lookup throws, it stays 0.
+        ' match wins. If no name matches or the lookup throws, it stays -1 and is not reported.
         Try
             Dim Loop_Index As Integer
             For Loop_Index = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
@@ -64,7 +64,7 @@ Partial Public Class Standard_Runtime
         Dim Report_Data_Index As Integer = Pset_Tool_Factory_No * 2 + 1
         Dim Pset_Remote_DataType As Integer = Remote_DatabaseType
         ' The status change is reported only when the remote database type is 0.
-        If Pset_Remote_DataType <> 0 Then Exit Sub
+        If Pset_Remote_DataType <> 0 OrElse Pset_Tool_Factory_No < 0 Then Exit Sub
 
         Change_Device_Status(Report_Data_Index, Tool_Enable_Status(Pset_Tool_Index))
     End Sub
