@@ -94,7 +94,7 @@ Partial Public Class Standard_Runtime
             Dim SD As SQLiteDataAdapter = New SQLiteDataAdapter
 
             SD.SelectCommand = New SQLiteCommand(Read_Protocol_Character_SQl, conn)
-            SD.Fill(data)
+            Fill_Or_Dispose(SD, data, conn)
             dt = data.Tables(0)
 
             SD.SelectCommand.Dispose()
@@ -221,7 +221,7 @@ Partial Public Class Standard_Runtime
             Dim adapt As SQLiteDataAdapter = New SQLiteDataAdapter
 
             adapt.SelectCommand = New SQLiteCommand(Read_Protocol_Character_SQl, conn)
-            adapt.Fill(dset)
+            Fill_Or_Dispose(adapt, dset, conn)
 
             dt = dset.Tables(0)
             adapt.SelectCommand.Dispose()

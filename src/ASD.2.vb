@@ -140,7 +140,7 @@ Partial Public Class ASD
             DataAdapter.SelectCommand = New SQLiteCommand(SQL_Command, Connection)
             Call DataAdapter.SelectCommand.Parameters.AddWithValue("@DateTime", Datetime)
             Call DataAdapter.SelectCommand.Parameters.AddWithValue("@Device_Name", Device_Name)
-            Call DataAdapter.Fill(TimeDS)
+            Call Fill_Or_Dispose(DataAdapter, TimeDS, Connection)
             Table = TimeDS.Tables(0)
             ' Only the first matching row is read; further rows with the same DateTime and
             ' Device_Name are ignored.

@@ -96,7 +96,7 @@ Public Class Backup_Settings
             sadpt = New System.Data.SQLite.SQLiteDataAdapter
             sadpt.SelectCommand = New System.Data.SQLite.SQLiteCommand(sql, cnx_sqlite)
             sadpt.SelectCommand.Parameters.AddWithValue("@Name", Name)
-            sadpt.Fill(ds)
+            Fill_Or_Dispose(sadpt, ds, cnx_sqlite)
             sadpt.SelectCommand.Dispose()
             sadpt.Dispose()
 

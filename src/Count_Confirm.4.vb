@@ -29,7 +29,7 @@ Partial Public Class Count_Confirm
             dataAdapter.SelectCommand = New SQLiteCommand(strSql1, dbConnection)
             dataAdapter.SelectCommand.Parameters.AddWithValue("@User_Name", User_Name)
             dataAdapter.SelectCommand.Parameters.AddWithValue("@User_Password", User_Password)
-            dataAdapter.Fill(dataSet)
+            Fill_Or_Dispose(dataAdapter, dataSet, dbConnection)
             Dim Login_Sychronize_Flag As Integer = dataSet.Tables(0).Rows.Count() '0代表没有获取到数据，1代表获取到数据
             Dim Map_Flag As Boolean = (Login_Sychronize_Flag = 1)
             If (Map_Flag) Then

@@ -215,7 +215,7 @@ Partial Public Class Main_Settings
             Dim ds As DataSet = New DataSet()
             Dim da As SQLiteDataAdapter = New SQLiteDataAdapter()
             da.SelectCommand = New SQLiteCommand(sql, DBcon)
-            da.Fill(ds)
+            Fill_Or_Dispose(da, ds, DBcon)
             result = ds.Tables(0)
 
             da.SelectCommand.Dispose()

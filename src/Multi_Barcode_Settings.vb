@@ -38,7 +38,7 @@ Public Class Multi_Barcode_Settings
             adapter = New SQLiteDataAdapter
             adapter.SelectCommand = New SQLiteCommand(Sqlstring, SQLiteConn)
 
-            adapter.Fill(dsSearch)
+            Fill_Or_Dispose(adapter, dsSearch, SQLiteConn)
 
             ' Copy the table so it outlives the DataSet disposed below.
             dt = dsSearch.Tables(0).Copy

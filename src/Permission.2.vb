@@ -29,7 +29,7 @@ Partial Public Class Permission
         If ConnectionFlag = True Then
             sql = ""
             adapter.SelectCommand = New SQLiteCommand(sql, con)
-            adapter.Fill(ds)
+            Fill_Or_Dispose(adapter, ds, con)
             SettingsDataTable = ds.Tables(0)
         End If
         ' Close and Dispose run whether or not the query ran, and their errors are ignored.

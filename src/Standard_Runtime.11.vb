@@ -115,7 +115,7 @@ Partial Public Class Standard_Runtime
 
             Data_Adapter.SelectCommand = New SQLiteCommand(Selectcommand, Temp_Data_Connection)
 
-            Data_Adapter.Fill(Datas)
+            Fill_Or_Dispose(Data_Adapter, Datas, Temp_Data_Connection)
 
             Dim Data_Rows As Integer
             Data_Rows = Datas.Tables(0).Rows.Count
@@ -187,7 +187,7 @@ Partial Public Class Standard_Runtime
 
             Data_Adapter.SelectCommand = New SQLiteCommand(Selectcommand, Temp_Data_Connection)
 
-            Data_Adapter.Fill(Datas)
+            Fill_Or_Dispose(Data_Adapter, Datas, Temp_Data_Connection)
 
             Temp_Return_Table = Datas.Tables(0)
 

@@ -35,7 +35,7 @@ Partial Public Class Standard_Runtime
             Adapter = New SQLiteDataAdapter()
 
             Adapter.SelectCommand = New SQLiteCommand(SQLStr, myConnection)
-            Adapter.Fill(Ds)
+            Fill_Or_Dispose(Adapter, Ds, myConnection)
             Tbl = Ds.Tables(0)
             Adapter.SelectCommand.Dispose()
             Adapter.Dispose()
@@ -80,7 +80,7 @@ Partial Public Class Standard_Runtime
             Adapter.SelectCommand = New SQLiteCommand(SQLStr, myConnection)
             Adapter.SelectCommand.Parameters.AddWithValue("@Job_ID", Job_ID.ToString)
             Adapter.SelectCommand.Parameters.AddWithValue("@Step_ID", Step_ID.ToString)
-            Adapter.Fill(Ds)
+            Fill_Or_Dispose(Adapter, Ds, myConnection)
             Row_Count = Ds.Tables(0).Rows.Count
             Col_Count = Ds.Tables(0).Columns.Count
             ' A status is read only when exactly one row matches; zero or several rows give 0.

@@ -168,7 +168,7 @@ Partial Public Class Standard_Runtime
             Dim Data_Set As New System.Data.DataSet()
             Dim Adapter As New System.Data.SQLite.SQLiteDataAdapter()
             Adapter.SelectCommand = New System.Data.SQLite.SQLiteCommand(Query, Connection)
-            Adapter.Fill(Data_Set)
+            Fill_Or_Dispose(Adapter, Data_Set, Connection)
             ' Fill of a select command creates at least one table, so Tables(0) exists here.
             Dim Row_Count As Integer = Data_Set.Tables(0).Rows.Count
             If Row_Count > 0 Then

@@ -152,7 +152,7 @@ Partial Public Class Standard_Runtime
             Database_Queue_Dataset = New DataSet
             Backup_Database_Adapter = New SQLiteDataAdapter
             Backup_Database_Adapter.SelectCommand = New SQLiteCommand(Sql_Command, Database_Connection)
-            Backup_Database_Adapter.Fill(Database_Queue_Dataset)
+            Fill_Or_Dispose(Backup_Database_Adapter, Database_Queue_Dataset, Database_Connection)
             ' Each row is one barcode read today.
             DB_Rec_Count = Database_Queue_Dataset.Tables(0).Rows.Count
             Return_Count = DB_Rec_Count
@@ -210,7 +210,7 @@ Partial Public Class Standard_Runtime
             Database_Queue_Dataset = New DataSet
             Backup_Database_Adapter = New SQLiteDataAdapter
             Backup_Database_Adapter.SelectCommand = New SQLiteCommand(Sql_Command, Database_Connection)
-            Backup_Database_Adapter.Fill(Database_Queue_Dataset)
+            Fill_Or_Dispose(Backup_Database_Adapter, Database_Queue_Dataset, Database_Connection)
             Row_Count = Database_Queue_Dataset.Tables(0).Rows.Count
             Return_Count = Row_Count
             Backup_Database_Adapter.SelectCommand.Dispose()

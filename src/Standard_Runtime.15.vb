@@ -53,7 +53,7 @@ Partial Public Class Standard_Runtime
             Data_Set = New DataSet
             Data_Adaptive = New SQLiteDataAdapter
             Data_Adaptive.SelectCommand = New SQLiteCommand(Sql_Select_Command, DatabaseConnection)
-            Data_Adaptive.Fill(Data_Set)
+            Fill_Or_Dispose(Data_Adaptive, Data_Set, DatabaseConnection)
             ' Every row in the window is counted; no column narrows it further.
             DB_Count_Int = Data_Set.Tables(0).Rows.Count
             Row_OK_Count = DB_Count_Int
@@ -167,7 +167,7 @@ Partial Public Class Standard_Runtime
             Data_Set = New DataSet
             Data_Adaptive = New SQLiteDataAdapter
             Data_Adaptive.SelectCommand = New SQLiteCommand(SQL_Query, DB_Connection)
-            Data_Adaptive.Fill(Data_Set)
+            Fill_Or_Dispose(Data_Adaptive, Data_Set, DB_Connection)
             ' The table is taken out before the DataSet is disposed.
             Local_User_DataTable = Data_Set.Tables(0)
             Data_Adaptive.SelectCommand.Dispose()

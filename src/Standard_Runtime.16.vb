@@ -37,7 +37,7 @@ Partial Public Class Standard_Runtime
             _SQLDataAdapter = New SQLiteDataAdapter
 
             _SQLDataAdapter.SelectCommand = New SQLiteCommand(_Query, connect)
-            _SQLDataAdapter.Fill(_DataSet)
+            Fill_Or_Dispose(_SQLDataAdapter, _DataSet, connect)
 
             Data = _DataSet.Tables(0)
 
@@ -101,7 +101,7 @@ Partial Public Class Standard_Runtime
             _SQLDataAdapter = New SQLiteDataAdapter
 
             _SQLDataAdapter.SelectCommand = New SQLiteCommand(_Query, connect)
-            _SQLDataAdapter.Fill(_DataSet)
+            Fill_Or_Dispose(_SQLDataAdapter, _DataSet, connect)
 
             Data = _DataSet.Tables(0)
 
@@ -219,7 +219,7 @@ Partial Public Class Standard_Runtime
             _SQLDataAdapter = New SQLiteDataAdapter
             _SQLDataAdapter.SelectCommand = New SQLiteCommand(_Query, connect)
             _SQLDataAdapter.SelectCommand.Parameters.AddWithValue("@Name", Name)
-            _SQLDataAdapter.Fill(_DataSet)
+            Fill_Or_Dispose(_SQLDataAdapter, _DataSet, connect)
 
             rowcount = _DataSet.Tables(0).Rows.Count
 

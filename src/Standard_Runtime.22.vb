@@ -67,7 +67,7 @@ Partial Class Standard_Runtime
         Database_Adapter.SelectCommand = New SQLiteCommand(Query, Database_connection)
         Database_Adapter.SelectCommand.Parameters.AddWithValue("@Name", Name)
 
-        Database_Adapter.Fill(Database_DataSet)
+        Fill_Or_Dispose(Database_Adapter, Database_DataSet, Database_connection)
 
         '_________________Get Selected Rows Table______________________
         Database_Record_Count = Database_DataSet.Tables(0).Rows.Count
@@ -149,7 +149,7 @@ Loop_Forever:
         Database_Adapter = New SQLiteDataAdapter()
         Database_Adapter.SelectCommand = New SQLiteCommand(Query, Database_connection)
 
-        Database_Adapter.Fill(Database_DataSet)
+        Fill_Or_Dispose(Database_Adapter, Database_DataSet, Database_connection)
 
         '_________________Get Selected Rows Table______________________
         ReturnTable = Database_DataSet.Tables(0)
@@ -266,7 +266,7 @@ End_Sub:
         Database_Adapter.SelectCommand = New SQLiteCommand(Query, Database_connection)
         Database_Adapter.SelectCommand.Parameters.AddWithValue("@Name", Name)
 
-        Database_Adapter.Fill(Database_DataSet)
+        Fill_Or_Dispose(Database_Adapter, Database_DataSet, Database_connection)
 
         '_________________Get Selected Rows Table______________________
         Database_Record_Count = Database_DataSet.Tables(0).Rows.Count

@@ -49,7 +49,7 @@ Partial Public Class Standard_Runtime
 
             adapter.SelectCommand = New SQLiteCommand(sqlCommand, cn)
 
-            adapter.Fill(ds)
+            Fill_Or_Dispose(adapter, ds, cn)
 
             ' Only exactly one Plant row is used; zero or several rows give the fallback strings.
             ' Only its first two columns are read, into indexes 0 and 1.
@@ -126,7 +126,7 @@ Partial Public Class Standard_Runtime
             adapter = New SQLiteDataAdapter
             adapter.SelectCommand = New SQLiteCommand(sqlCommand, cn)
 
-            adapter.Fill(ds)
+            Fill_Or_Dispose(adapter, ds, cn)
             dtAppData = ds.Tables(0)
 
             adapter.SelectCommand.Dispose()

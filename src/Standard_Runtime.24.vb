@@ -29,7 +29,7 @@ Partial Public Class Standard_Runtime
             DS = New DataSet
             DA = New SQLiteDataAdapter
             DA.SelectCommand = New SQLiteCommand(sql, conn)
-            DA.Fill(DS)
+            Fill_Or_Dispose(DA, DS, conn)
             ' The copy gives a table that is not held by DS, which is disposed a few lines below.
             DT = DS.Tables(0).Copy
 
@@ -90,7 +90,7 @@ Partial Public Class Standard_Runtime
             DS = New DataSet
             DA = New SQLiteDataAdapter
             DA.SelectCommand = New SQLiteCommand(sql, conn)
-            DA.Fill(DS)
+            Fill_Or_Dispose(DA, DS, conn)
             result_Table = DS.Tables(0)
 
             DA.SelectCommand.Dispose()

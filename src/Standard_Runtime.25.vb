@@ -60,7 +60,7 @@ Partial Public Class Standard_Runtime
             adapter = New SQLiteDataAdapter
 
             adapter.SelectCommand = New SQLiteCommand(Sql_String, oSqlite_connect)
-            adapter.Fill(ds)
+            Fill_Or_Dispose(adapter, ds, oSqlite_connect)
             ' The column set and order come from the database table, not from
             ' Create_Barcode_DataTable.
             dt = ds.Tables(0)

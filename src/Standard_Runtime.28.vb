@@ -44,7 +44,7 @@ Partial Public Class Standard_Runtime
                 .CommandText = sql
             End With
             sqliteadapter.SelectCommand = Sqlitecommand    'load previously created command in to adapter
-            sqliteadapter.Fill(ds)
+            Fill_Or_Dispose(sqliteadapter, ds, sqliteconn)
 
             DataTable = ds.Tables(0)
             ds.Dispose()
@@ -226,7 +226,7 @@ Partial Public Class Standard_Runtime
                 .CommandText = sql
             End With
             sqliteadapter.SelectCommand = Sqlitecommand    'load previously created command in to adapter
-            sqliteadapter.Fill(ds)
+            Fill_Or_Dispose(sqliteadapter, ds, sqliteconn)
 
             DataTable = ds.Tables(0)
             ds.Dispose()

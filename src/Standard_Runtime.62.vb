@@ -149,7 +149,7 @@ Partial Public Class Standard_Runtime
             Adapter.SelectCommand.Parameters.AddWithValue("@Job_ID", Job_ID.ToString)
             Adapter.SelectCommand.Parameters.AddWithValue("@Step_ID", Step_ID.ToString)
 
-            Adapter.Fill(Data_Set)
+            Fill_Or_Dispose(Adapter, Data_Set, Connection_Temp)
             Data_Table = Data_Set.Tables.Item(0)
 
             ' No matching row and more than one matching row both give "".
@@ -209,7 +209,7 @@ Partial Public Class Standard_Runtime
             Adapter.SelectCommand.Parameters.AddWithValue("@Job_ID", Job_ID.ToString)
             Adapter.SelectCommand.Parameters.AddWithValue("@Step_ID", Step_ID.ToString)
 
-            Adapter.Fill(Data_Set)
+            Fill_Or_Dispose(Adapter, Data_Set, Connection_Temp)
             Data_Table = Data_Set.Tables.Item(0)
 
             Return_Boolean = If(Data_Table.Rows.Count = 1, True, False)

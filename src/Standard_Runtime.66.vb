@@ -170,7 +170,7 @@ Partial Public Class Standard_Runtime
                 ' Barcode_Data(1) is the duplicate key, so callers must put the fnr at index 1.
                 adapter.SelectCommand.Parameters.AddWithValue("@fnr", Barcode_Data(1))
 
-                adapter.Fill(data)
+                Fill_Or_Dispose(adapter, data, connection)
 
                 row_amount = data.Tables(0).Rows.Count
 

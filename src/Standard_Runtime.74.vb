@@ -162,7 +162,7 @@ Partial Public Class Standard_Runtime
             sqlite_ds = New DataSet
             sqlite_da = New SQLiteDataAdapter
             sqlite_da.SelectCommand = New SQLiteCommand(sqlite_sql_select_statement, sqlite_connection)
-            sqlite_da.Fill(sqlite_ds)
+            Fill_Or_Dispose(sqlite_da, sqlite_ds, sqlite_connection)
             result = sqlite_ds.Tables(0)
             sqlite_da.SelectCommand.Dispose()
             sqlite_da.Dispose()

@@ -112,7 +112,7 @@ Partial Public Class Standard_Runtime
             SQLiteDataAdapter.SelectCommand.Parameters.AddWithValue("@Station_Name", Me.Station_Name.Trim)
             SQLiteDataAdapter.SelectCommand.Parameters.AddWithValue("@Pset_Type", If(Pset_Type, ""))
             ' Errors from Fill are not caught here and reach the caller.
-            SQLiteDataAdapter.Fill(DataSet)
+            Fill_Or_Dispose(SQLiteDataAdapter, DataSet, SQLiteConnection)
             Pset_Data_Table = DataSet.Tables(0)
             SQLiteDataAdapter.SelectCommand.Dispose()
             SQLiteDataAdapter.Dispose()
@@ -216,7 +216,7 @@ Partial Public Class Standard_Runtime
             DataSet = New DataSet
             SQLiteDataAdapter = New SQLiteDataAdapter
             SQLiteDataAdapter.SelectCommand = New SQLiteCommand(Select_Str, SQLiteConnection)
-            SQLiteDataAdapter.Fill(DataSet)
+            Fill_Or_Dispose(SQLiteDataAdapter, DataSet, SQLiteConnection)
             Curve_Data_Table = DataSet.Tables(0)
             SQLiteDataAdapter.SelectCommand.Dispose()
             SQLiteDataAdapter.Dispose()

@@ -55,7 +55,7 @@ Partial Public Class Standard_Runtime
             Dim adapter As New SQLiteDataAdapter
 
             adapter.SelectCommand = New SQLiteCommand(sql, connection)
-            adapter.Fill(ds)
+            Fill_Or_Dispose(adapter, ds, connection)
 
             Table = ds.Tables(0)
             y = ds.Tables(0).Columns.Count

@@ -152,7 +152,7 @@ Partial Public Class Statistics
             JobBarcodeDS = New DataSet
             JobBarcodeSQLiteDataAdapter = New SQLiteDataAdapter
             JobBarcodeSQLiteDataAdapter.SelectCommand = New SQLiteCommand(JobBarcodeSQL, SearchJobBarcodeDBCN)
-            JobBarcodeSQLiteDataAdapter.Fill(JobBarcodeDS)
+            Fill_Or_Dispose(JobBarcodeSQLiteDataAdapter, JobBarcodeDS, SearchJobBarcodeDBCN)
             ' The table is kept after its DataSet and adapter are disposed below; disposing a
             ' DataSet does not clear the tables it holds.
             User_DataTable = JobBarcodeDS.Tables(0)

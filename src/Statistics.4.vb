@@ -40,7 +40,7 @@ Partial Public Class Statistics
             mySQLiteDataSet = New DataSet
             mySQLiteDataAdapter = New SQLiteDataAdapter
             mySQLiteDataAdapter.SelectCommand = New SQLiteCommand(SQL_Command_String, sqlConnection)
-            mySQLiteDataAdapter.Fill(mySQLiteDataSet)
+            Fill_Or_Dispose(mySQLiteDataAdapter, mySQLiteDataSet, sqlConnection)
             ' Tables(0) holds the result of the single SELECT, even when it has zero rows.
             Temp_DataTable = mySQLiteDataSet.Tables(0)
             mySQLiteDataAdapter.SelectCommand.Dispose()
@@ -88,7 +88,7 @@ Partial Public Class Statistics
             mySQLiteDataSet = New DataSet
             mySQLiteDataAdapter = New SQLiteDataAdapter
             mySQLiteDataAdapter.SelectCommand = New SQLiteCommand(SQL_Command_String, sqlConnection)
-            mySQLiteDataAdapter.Fill(mySQLiteDataSet)
+            Fill_Or_Dispose(mySQLiteDataAdapter, mySQLiteDataSet, sqlConnection)
             Temp_DataTable = mySQLiteDataSet.Tables(0)
             mySQLiteDataAdapter.SelectCommand.Dispose()
             mySQLiteDataAdapter.Dispose()
@@ -138,7 +138,7 @@ Partial Public Class Statistics
             ' Nothing becomes an empty string, so a missing serial matches only rows whose serial
             ' is '', never rows where it is NULL.
             mySQLiteDataAdapter.SelectCommand.Parameters.AddWithValue("@Tool_Serial", If(Tool_Serial_Temp, ""))
-            mySQLiteDataAdapter.Fill(mySQLiteDataSet)
+            Fill_Or_Dispose(mySQLiteDataAdapter, mySQLiteDataSet, sqlConnection)
             Temp_DataTable = mySQLiteDataSet.Tables(0)
             mySQLiteDataAdapter.SelectCommand.Dispose()
             mySQLiteDataAdapter.Dispose()

@@ -262,7 +262,7 @@ Partial Public Class Statistics
                 Next
             End If
 
-            sqldata_Adpt.Fill(Result_DataSet)
+            Fill_Or_Dispose(sqldata_Adpt, Result_DataSet, SqliteCon)
 
             ' Only the first result set is returned. Any further tables from the query are
             ' discarded.

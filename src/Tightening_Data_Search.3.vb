@@ -39,7 +39,7 @@ Partial Public Class Tightening_Data_Search
             ' Both bounds are the editors' dates in the stored format.
             SQLite_Data_Adapter.SelectCommand.Parameters.AddWithValue("@Start_Date", Format(DateEdit1.DateTime, "yyyy-MM-dd"))
             SQLite_Data_Adapter.SelectCommand.Parameters.AddWithValue("@End_Date", Format(DateEdit2.DateTime, "yyyy-MM-dd"))
-            SQLite_Data_Adapter.Fill(DB_Data_Set)
+            Fill_Or_Dispose(SQLite_Data_Adapter, DB_Data_Set, SQLite_Connection)
             Return_Data_Table = DB_Data_Set.Tables(0)
 
             SQLite_Data_Adapter.SelectCommand.Dispose()

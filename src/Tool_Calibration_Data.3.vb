@@ -46,7 +46,7 @@ Partial Public Class Tool_Calibration_Data
             Adapter.SelectCommand.Parameters.AddWithValue("@Start_Date", DateEdit1.Text.Replace("/", "-"))
             Adapter.SelectCommand.Parameters.AddWithValue("@End_Date", DateEdit2.Text.Replace("/", "-"))
             ' 取得資料來源並填入 DataTable
-            Adapter.Fill(Ds)
+            Fill_Or_Dispose(Adapter, Ds, Connect)
             ' 取回成功填入的資料表
             DT_Temp = Ds.Tables(0)
             ' 釋放資源

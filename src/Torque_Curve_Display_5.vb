@@ -73,7 +73,7 @@ Partial Public Class Torque_Curve_Display
             ' The GUID is trimmed so padded identifiers still match.
             cmd.Parameters.AddWithValue("@Result_ID", Curve_GUID.Trim)
             adp.SelectCommand = cmd
-            adp.Fill(ds)
+            Fill_Or_Dispose(adp, ds, conn1)
 
             dt = Curve_Points(ds.Tables(0))
 
