@@ -143,7 +143,7 @@ Partial Public Class Standard_Runtime
         Job_Status_LabelControl.Text = rm.GetString("runtime_that_i_ket_noi_ASD", CultureInfo)
         Job_Status_LabelControl.Appearance.BackColor = Color.Green
         Job_Status_FlyoutPanel.ShowPopup()
-        CType(sender, System.Timers.Timer).Enabled = True
+        If TypeOf sender Is System.Timers.Timer Then CType(sender, System.Timers.Timer).Enabled = True
     End Sub
     Private Sub ASD_Start_Error(sender As Object, e As EventArgs)
         CType(Me, Standard_Runtime).Job_Status_LabelControl.Text = rm.GetString("runtime_loi_khi_xu_ly_ASD", CultureInfo)
