@@ -35,7 +35,11 @@ Partial Public Class Standard_Runtime
                     ' scanner or aging machine refresh.
                     If Tool_Object IsNot Nothing Then
                         For tool_index As Integer = 0 To Tool_Object.Length - 1
-                            Tool_Object(tool_index).Modbus_Tcp_Refresh()
+                            Try
+                                Tool_Object(tool_index).Modbus_Tcp_Refresh()
+                            Catch ex As Exception
+
+                            End Try
                         Next
                     End If
                 Catch ex As Exception
