@@ -789,6 +789,7 @@ Partial Public Class Standard_Runtime
                                                                 End Try
                                                         End Select
                                                         Current_Pset_Type = Read_Pset_Type(Pset_DataTable, Current_Step_Properties)
+                                                        Job_Start_Work_Time = Format(Now, "")
                                                         ' This is the same page setup as Show_Pset_Pages,
                                                         ' except that the CPK page visibility is not changed
                                                         ' here.
