@@ -133,7 +133,14 @@ Partial Public Class Standard_Runtime
 
                         ' The start position is 1-based and counts on the trimmed code. For
                         ' example, start 3 and length 4 on "AB12345" give "1234".
-                        Dim bc_sub As String = Input_Barcode.Trim.Substring(barcode_Substring_Start - 1, barcode_Substring_Length)
+                        Dim bc_sub As String
+                        Try
+                            bc_sub = Input_Barcode.Trim.Substring(barcode_Substring_Start - 1, barcode_Substring_Length)
+                        Catch ex As ArgumentOutOfRangeException
+                            Result(0) = 0
+                            Result(1) = Input_Barcode
+                            Return Result
+                        End Try
 
                         If Len(barcode_Template) = Len(bc_sub) Then
 
