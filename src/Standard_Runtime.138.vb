@@ -26,42 +26,47 @@ Partial Public Class Standard_Runtime
         database_Path = "Data Source=" & Data_Path & ""
 
         ' Create a SQLite database connection
-        Dim connection = New SQLiteConnection(database_Path)
+        Using connection = New SQLiteConnection(database_Path)
 
-        Try
-            ' Open failures are swallowed. The state check below decides the result.
-            connection.Open()
-        Catch ex As Exception
+            Try
+                ' Open failures are swallowed. The state check below decides the result.
+                connection.Open()
+            Catch ex As Exception
 
-        End Try
+            End Try
 
-        'Checking Databse connected.
-        Database_Connected = (connection.State = ConnectionState.Open)
+            'Checking Databse connected.
+            Database_Connected = (connection.State = ConnectionState.Open)
 
-        If Database_Connected = True Then
+            If Database_Connected = True Then
 
-            Dim strsql_1 As String = "Select * From Barcode_DataBase Where Barcode = @Barcode"
-            Dim Data_Set As New DataSet
-            Dim adapter = New SQLiteDataAdapter()
+                Dim strsql_1 As String = "Select * From Barcode_DataBase Where Barcode = @Barcode"
+                Dim Data_Set As New DataSet
+                Using adapter = New SQLiteDataAdapter()
+                    Using command = New SQLiteCommand(strsql_1, connection)
 
-            adapter.SelectCommand = New SQLiteCommand(strsql_1, connection)
-            adapter.SelectCommand.Parameters.AddWithValue("@Barcode", Barcode)
-            adapter.Fill(Data_Set)
+                        adapter.SelectCommand = command
+                        adapter.SelectCommand.Parameters.AddWithValue("@Barcode", Barcode)
+                        adapter.Fill(Data_Set)
 
-            DT_1 = CType(Data_Set.Tables(0), DataTable)
+                        DT_1 = CType(Data_Set.Tables(0), DataTable)
 
-            RowCount = Data_Set.Tables(0).Rows.Count()
+                        RowCount = Data_Set.Tables(0).Rows.Count()
 
-            If RowCount > 0 Then
+                        If RowCount > 0 Then
+                            Return False
+                        End If
+
+                        Return True
+                    End Using
+                End Using
+            Else
+
                 Return False
+
             End If
 
-            Return True
-        Else
-
-            Return False
-
-        End If
+        End Using
 
     End Function
 
