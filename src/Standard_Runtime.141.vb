@@ -32,8 +32,8 @@ Partial Public Class Standard_Runtime
             Me.Invoke(New MethodInvoker(Sub() Stop_Clock(Work_Time_Display_Timer, False)))
 
             Dim Dirs As String = Job_External_Path
-            ' Top folder only, and every file there is reported, whatever its extension.
-            Dim files As String() = Directory.GetFiles(Dirs)
+            ' Includes subfolders; only .done files are reported, ignoring letter case.
+            Dim files As String() = Directory.GetFiles(Dirs, "*.*", SearchOption.AllDirectories).Where(Function(f) f.ToLower().EndsWith(".done")).ToArray()
 
             Try
 
