@@ -103,7 +103,7 @@ Partial Public Class Standard_Runtime
                         ' holds nine and the Pset07 array eleven, and each Store_ method receives
                         ' the array of its own size.
                         Dim Pset02_Data(7) As String
-                        If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                        If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                             ' This runs before Current_Step_ID is moved to the last step, so the
                             ' lookup uses the step that was active when the abort fired.
                             Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
@@ -148,7 +148,7 @@ Partial Public Class Standard_Runtime
                         Dim Pset03_Data(8) As String
                         ' As in the type 1 branch, the lookup uses the step that was active at the
                         ' abort.
-                        If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                        If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                             Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                         End If
                         Pset03_Data(0) = Current_Pset_Result_ID
@@ -172,7 +172,7 @@ Partial Public Class Standard_Runtime
 
                     Case 3
                         Dim Pset04_Data(7) As String
-                        If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                        If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                             Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                         End If
                         Pset04_Data(0) = Current_Pset_Result_ID
@@ -207,7 +207,7 @@ Partial Public Class Standard_Runtime
 
                     Case 4
                         Dim Pset05_Data(7) As String
-                        If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                        If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                             Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                         End If
                         Pset05_Data(0) = Current_Pset_Result_ID
@@ -236,7 +236,7 @@ Partial Public Class Standard_Runtime
 
                     Case 5
                         Dim Pset06_Data(7) As String
-                        If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                        If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                             Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                         End If
                         Pset06_Data(0) = Current_Pset_Result_ID
@@ -263,7 +263,7 @@ Partial Public Class Standard_Runtime
 
                     Case 6
                         Dim Pset07_Data(10) As String
-                        If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                        If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                             Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                         End If
                         Pset07_Data(0) = Current_Pset_Result_ID
@@ -366,7 +366,7 @@ Partial Public Class Standard_Runtime
                         Case 1
                             Pset_Type02_Timer.Enabled = False
                             Dim Pset02_Data(7) As String
-                            If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                            If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                                 Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                             End If
                             Pset02_Data(0) = Current_Pset_Result_ID
@@ -397,7 +397,7 @@ Partial Public Class Standard_Runtime
 
                         Case 2
                             Dim Pset03_Data(8) As String
-                            If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                            If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                                 Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                             End If
                             Pset03_Data(0) = Current_Pset_Result_ID
@@ -419,7 +419,7 @@ Partial Public Class Standard_Runtime
 
                         Case 3
                             Dim Pset04_Data(7) As String
-                            If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                            If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                                 Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                             End If
                             Pset04_Data(0) = Current_Pset_Result_ID
@@ -452,7 +452,7 @@ Partial Public Class Standard_Runtime
 
                         Case 4
                             Dim Pset05_Data(7) As String
-                            If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                            If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                                 Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                             End If
                             Pset05_Data(0) = Current_Pset_Result_ID
@@ -479,7 +479,7 @@ Partial Public Class Standard_Runtime
 
                         Case 5
                             Dim Pset06_Data(7) As String
-                            If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                            If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                                 Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                             End If
                             Pset06_Data(0) = Current_Pset_Result_ID
@@ -504,7 +504,7 @@ Partial Public Class Standard_Runtime
 
                         Case 6
                             Dim Pset07_Data(10) As String
-                            If Current_Pset_Result_ID.Trim() = "" Or Current_Pset_Result_ID Is Nothing Then
+                            If Current_Pset_Result_ID Is Nothing OrElse Current_Pset_Result_ID.Trim() = "" Then
                                 Current_Pset_Result_ID = Read_Result_ID_From_Database(Current_Job_ID, Current_Step_ID)
                             End If
                             Pset07_Data(0) = Current_Pset_Result_ID
