@@ -112,9 +112,9 @@ Partial Public Class Standard_Runtime
                             Material_List = Material_List & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(0).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(1).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(2).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(3).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(4).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(5).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(6).ToString & "_"
                         Next
 
-                        ' Needs at least one row. With an empty table the length is -1, and
-                        ' Strings.Left throws an ArgumentException for a negative length.
-                        Material_List = Strings.Left(Material_List, Len(Material_List) - 1)
+                        ' Drops the trailing "_". An empty table gives an empty list, since the
+                        ' length passed to Strings.Left is kept at zero or more.
+                        Material_List = Strings.Left(Material_List, Math.Max(Len(Material_List) - 1, 0))
                         ' Written back to the editor so that the stored value and
                         ' Current_Step_Data both get the joined list.
                         Me.Pset_info_TextEdit.Text = Material_List
@@ -236,7 +236,7 @@ Partial Public Class Standard_Runtime
                             Material_List = Material_List & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(0).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(1).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(2).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(3).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(4).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(5).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(6).ToString & "_"
                         Next
 
-                        Material_List = Strings.Left(Material_List, Len(Material_List) - 1)
+                        Material_List = Strings.Left(Material_List, Math.Max(Len(Material_List) - 1, 0))
                         Me.Pset_info_TextEdit.Text = Material_List
 
                     Case 4
