@@ -43,7 +43,7 @@ Partial Public Class Standard_Runtime
                     & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(5).ToString & "," & Pset_Type03_Data_Input_DataTable.Rows(i).ItemArray(6).ToString & "#"
                 Next
                 ' Removes the "#" left after the last row.
-                Data_To_Database = Strings.Left(Data_To_Database, Len(Data_To_Database) - 1)
+                Data_To_Database = Strings.Left(Data_To_Database, Math.Max(Len(Data_To_Database) - 1, 0))
                 Pset_Type03_Data_MemoEdit.Text = Data_To_Database
 
                 ' Empty, blank or Nothing all count as no result id yet. It is read from the
