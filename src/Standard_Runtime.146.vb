@@ -105,32 +105,37 @@ Partial Public Class Standard_Runtime
         state = conn.State = ConnectionState.Open
         If state Then
             comd = "SQL_Select_All_From Database_Table_RunTime_Step_Results Database_WHEREResultID"
+            Try
 
-            Dim ds_User As New DataSet
-            SQLiteDataAdapter1 = New SQLiteDataAdapter
-            SQLiteDataAdapter1.SelectCommand = New SQLiteCommand(comd, conn)
-            SQLiteDataAdapter1.Fill(ds_User)
+                Dim ds_User As New DataSet
+                SQLiteDataAdapter1 = New SQLiteDataAdapter
+                SQLiteDataAdapter1.SelectCommand = New SQLiteCommand(comd, conn)
+                SQLiteDataAdapter1.Fill(ds_User)
 
-            Result_Table = ds_User.Tables(0)
+                Result_Table = ds_User.Tables(0)
 
-            If Result_Table.Rows.Count > 0 Then
-                ' One slot per row, e.g. 3 rows give indices 0 to 2.
-                ReDim Result_Array(Result_Table.Rows.Count - 1)
+                If Result_Table.Rows.Count > 0 Then
+                    ' One slot per row, e.g. 3 rows give indices 0 to 2.
+                    ReDim Result_Array(Result_Table.Rows.Count - 1)
 
-                For i As Integer = 0 To Result_Table.Rows.Count - 1
-                    ' Column 15 is taken by position, so this depends on the table's column
-                    ' order.
-                    Result_Array(i) = Result_Table.Rows(i).ItemArray(15).ToString()
-                Next
-            Else
+                    For i As Integer = 0 To Result_Table.Rows.Count - 1
+                        ' Column 15 is taken by position, so this depends on the table's column
+                        ' order.
+                        Result_Array(i) = Result_Table.Rows(i).ItemArray(15).ToString()
+                    Next
+                Else
+                    ReDim Result_Array(0)
+                    Result_Array(0) = "NO_DATA"
+                End If
+
+                SQLiteDataAdapter1.SelectCommand.Dispose()
+                SQLiteDataAdapter1.Dispose()
+                ds_User.Dispose()
+                Result_Table.Dispose()
+            Catch ex As Exception
                 ReDim Result_Array(0)
                 Result_Array(0) = "NO_DATA"
-            End If
-
-            SQLiteDataAdapter1.SelectCommand.Dispose()
-            SQLiteDataAdapter1.Dispose()
-            ds_User.Dispose()
-            Result_Table.Dispose()
+            End Try
         Else
             ReDim Result_Array(0)
             Result_Array(0) = "NO_DATA"
@@ -183,7 +188,13 @@ Partial Public Class Standard_Runtime
             Dim Display_Bitmap As Bitmap
             ' The bitmap is sized to the panel; a zero width or height makes the Bitmap
             ' constructor throw.
-            Display_Bitmap = New Bitmap(Picture_Display_NavigationPage_SidePanel.Width, Picture_Display_NavigationPage_SidePanel.Height)
+            Try
+                Display_Bitmap = New Bitmap(Picture_Display_NavigationPage_SidePanel.Width, Picture_Display_NavigationPage_SidePanel.Height)
+            Catch ex As ArgumentException
+                ' A minimized form leaves the panel without a size: the picture keeps its own
+                ' size and is stretched to the panel when it is shown again.
+                Display_Bitmap = New Bitmap(img.Width, img.Height)
+            End Try
             Dim g As Graphics = Graphics.FromImage(Display_Bitmap)
 
             ' Drawing into the full bitmap stretches the picture to the panel, ignoring its
