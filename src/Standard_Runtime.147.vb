@@ -161,9 +161,10 @@ Partial Public Class Standard_Runtime
 
                     Case 0
 
-                        ' TimeSpan.Parse throws FormatException on "", which is what the Case Else
+                        ' TimeSpan.TryParse leaves a zero delay for "", which is what the Case Else
                         ' branch stores when the properties field does not have 7 or 8 parts.
-                        Dim Start_Delay_TimeSpan As TimeSpan = TimeSpan.Parse(Current_Pset_Vision_Start_Delay)
+                        Dim Start_Delay_TimeSpan As TimeSpan = TimeSpan.Zero
+                        TimeSpan.TryParse(Current_Pset_Vision_Start_Delay, Start_Delay_TimeSpan)
 
                         If Start_Delay_TimeSpan.TotalMilliseconds > 0 Then
 
@@ -181,7 +182,8 @@ Partial Public Class Standard_Runtime
 
                         End If
 
-                        Dim Finish_Delay_TimeSpan As TimeSpan = TimeSpan.Parse(Current_Pset_Vision_Finish_Delay)
+                        Dim Finish_Delay_TimeSpan As TimeSpan = TimeSpan.Zero
+                        TimeSpan.TryParse(Current_Pset_Vision_Finish_Delay, Finish_Delay_TimeSpan)
 
                         If Finish_Delay_TimeSpan.TotalMilliseconds > 0 Then
 
@@ -191,16 +193,17 @@ Partial Public Class Standard_Runtime
 
                         Else
 
-                            Vision_Act_Delay_Timer.Interval = 500
+                            If Start_Delay_TimeSpan.TotalMilliseconds <= 0 Then Vision_Act_Delay_Timer.Interval = 500
                             Finish_Count_Down = 0
 
                         End If
 
                         Try
 
-                            ' Each call adds another Elapsed handler without removing the earlier
-                            ' ones, so after N loads of status 0, Vision_Display runs N times per
-                            ' tick.
+                            ' The earlier Elapsed handler is removed before it is added again, so
+                            ' Vision_Display runs once per tick however many loads of status 0
+                            ' there are.
+                            RemoveHandler Vision_Act_Delay_Timer.Elapsed, AddressOf Vision_Display
                             AddHandler Vision_Act_Delay_Timer.Elapsed, AddressOf Vision_Display
 
                         Catch ex As Exception
