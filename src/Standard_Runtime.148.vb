@@ -69,7 +69,7 @@ Partial Public Class Standard_Runtime
                         Catch ex As Exception
                         End Try
                         Pset_Type07_Finish_TileItem.Enabled = False
-                        Pset_Type07_Finish_TileItem.Enabled = False
+                        Pset_Type07_Force_Finish_TileItem.Enabled = False
                     End If
                 End If
             End If
@@ -108,7 +108,7 @@ Partial Public Class Standard_Runtime
                     Catch ex As Exception
                     End Try
                     Pset_Type07_Finish_TileItem.Enabled = False
-                    Pset_Type07_Finish_TileItem.Enabled = False
+                    Pset_Type07_Force_Finish_TileItem.Enabled = False
                 End If
             End If
         End If
@@ -194,7 +194,7 @@ Partial Public Class Standard_Runtime
                     Step_Data_Array(4) = Current_Pset_Device_Name
                     Step_Data_Array(5) = Current_Pset_Vision_Act_Type.ToString
                     Step_Data_Array(6) = Current_Pset_Vision_Result_Image_FileName
-                    Step_Data_Array(7) = Current_Pset_Vision_Result_Image_FileName
+                    Step_Data_Array(7) = rm.GetString("Start_Text")
                     Step_Data_Array(8) = "0"
                     Step_Data_Array(9) = Date.Now.ToString(rm.GetString("DateFormat"))
                     Step_Data_Array(10) = Current_Pset_Redo_Count.ToString
