@@ -96,11 +96,10 @@ Partial Public Class Standard_Runtime
                             Current_Step_ID = Current_Job_Step_Count
                             If Current_Job_Status Then
                                 ' Each hotspot tool name is looked up in Tool_Name, and the last
-                                ' matching index wins. Tool_Index stays 0 when nothing matches or
-                                ' when the lookup throws, so Abort_Assembly_1 is called in those
-                                ' cases.
+                                ' matching index wins. Tool_Index stays -1 when nothing matches or
+                                ' when the lookup throws, so nothing is aborted in those cases.
                                 For Hotspot_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                    Dim Tool_Index As Integer = 0
+                                    Dim Tool_Index As Integer = -1
                                     Try
                                         For Tool_Name_Index As Integer = 0 To Tool_Name.Length - 1
                                             If Tool_Name(Tool_Name_Index) = Current_Hotspot_Tool_Name_Array(Hotspot_Index) Then
@@ -352,7 +351,7 @@ Partial Public Class Standard_Runtime
                                     Current_Step_ID = Current_Job_Step_Count
                                     If Current_Job_Status Then
                                         For Hotspot_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                            Dim Tool_Index As Integer = 0
+                                            Dim Tool_Index As Integer = -1
                                             Try
                                                 For Tool_Name_Index As Integer = 0 To Tool_Name.Length - 1
                                                     If Tool_Name(Tool_Name_Index) = Current_Hotspot_Tool_Name_Array(Hotspot_Index) Then

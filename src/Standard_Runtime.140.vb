@@ -47,10 +47,10 @@ Partial Public Class Standard_Runtime
 
                 If Current_Job_Status = True Then
                     For Tool_Array_Index = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                        ' Tool_Index stays 0 when no name matches or the lookup throws, so the
-                        ' first tool is aborted in that case. If a name appears twice, the last
+                        ' Tool_Index stays -1 when no name matches or the lookup throws, so
+                        ' nothing is aborted in that case. If a name appears twice, the last
                         ' match wins.
-                        Tool_Index = 0
+                        Tool_Index = -1
 
                         Try
                             For Tool_Name_Index = 0 To Tool_Name.Length - 1

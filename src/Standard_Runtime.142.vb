@@ -59,7 +59,7 @@ Partial Public Class Standard_Runtime
                         ' steps are marked either way.
                         If Current_Job_Status Then
                             For Hotspot_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                Dim Tool_Index As Integer = 0
+                                Dim Tool_Index As Integer = -1
                                 Try
                                     ' The loop does not stop on a match, so with duplicate names
                                     ' the last index wins. Tool_Name = {"A", "B", "A"} and hotspot
@@ -332,7 +332,7 @@ Partial Public Class Standard_Runtime
                             Current_Step_ID = Current_Job_Step_Count
                             If Current_Job_Status Then
                                 For Hotspot_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                    Dim Tool_Index As Integer = 0
+                                    Dim Tool_Index As Integer = -1
                                     Try
                                         For Tool_Name_Index As Integer = 0 To Tool_Name.Length - 1
                                             If Tool_Name(Tool_Name_Index) = Current_Hotspot_Tool_Name_Array(Hotspot_Index) Then

@@ -190,10 +190,10 @@ Partial Public Class Standard_Runtime
                             ' True. Otherwise the step is only moved to the end.
                             If Current_Job_Status Then
                                 For Hotspot_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                    Dim Tool_Index As Integer = 0
+                                    Dim Tool_Index As Integer = -1
                                     Try
                                         ' If Tool_Name is Nothing, the exception is swallowed and
-                                        ' Tool_Index stays 0.
+                                        ' Tool_Index stays -1.
                                         For Tool_Loop As Integer = 0 To Tool_Name.Length - 1
                                             If Tool_Name(Tool_Loop) = Current_Hotspot_Tool_Name_Array(Hotspot_Index) Then
                                                 Tool_Index = Tool_Loop
@@ -201,8 +201,8 @@ Partial Public Class Standard_Runtime
                                         Next
                                     Catch ex As Exception
                                     End Try
-                                    ' Tool_Index starts at 0 and keeps it when no tool name
-                                    ' matches, so an unmatched hotspot goes to Abort_Assembly_1.
+                                    ' Tool_Index starts at -1 and keeps it when no tool name
+                                    ' matches, so an unmatched hotspot aborts nothing.
                                     ' When a name appears more than once in Tool_Name, the last
                                     ' match wins. An index of 8 or more matches no case, and
                                     ' nothing is aborted for that hotspot.
@@ -626,7 +626,7 @@ Partial Public Class Standard_Runtime
                                         ' True.
                                         If Current_Job_Status Then
                                             For Hotspot_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                                Dim Tool_Index As Integer = 0
+                                                Dim Tool_Index As Integer = -1
                                                 Try
                                                     For Tool_Loop As Integer = 0 To Tool_Name.Length - 1
                                                         If Tool_Name(Tool_Loop) = Current_Hotspot_Tool_Name_Array(Hotspot_Index) Then
@@ -636,8 +636,8 @@ Partial Public Class Standard_Runtime
                                                 Catch ex As Exception
                                                 End Try
                                                 ' An unmatched or failed lookup leaves Tool_Index at
-                                                ' 0, which calls Abort_Assembly_1. Indices above 7
-                                                ' call nothing.
+                                                ' -1, which calls nothing. Indices above 7
+                                                ' call nothing either.
                                                 Select Case Tool_Index
                                                     Case 0
                                                         Abort_Assembly_1()
@@ -1000,7 +1000,7 @@ Partial Public Class Standard_Runtime
                                     ' the end and aborts nothing.
                                     If Current_Job_Status Then
                                         For Hotspot_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                            Dim Tool_Index As Integer = 0
+                                            Dim Tool_Index As Integer = -1
                                             Try
                                                 For Tool_Loop As Integer = 0 To Tool_Name.Length - 1
                                                     If Tool_Name(Tool_Loop) = Current_Hotspot_Tool_Name_Array(Hotspot_Index) Then
@@ -1011,8 +1011,8 @@ Partial Public Class Standard_Runtime
                                             End Try
                                             ' This dispatch covers only tool indices 0 to 7. A
                                             ' hotspot whose tool sits at index 8 or later is
-                                            ' skipped, and one whose name is not found falls back
-                                            ' to index 0.
+                                            ' skipped, and one whose name is not found stays at
+                                            ' index -1 and is skipped too.
                                             Select Case Tool_Index
                                                 Case 0
                                                     Abort_Assembly_1()

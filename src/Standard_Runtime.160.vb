@@ -50,9 +50,9 @@ Partial Public Class Standard_Runtime
             ' Current_Step_ID.
             If Current_Job_Status Then
                 For Tool_Array_Index As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                    ' Reset for each hotspot tool. When no name matches, the index stays 0 and
-                    ' Abort_Assembly_1 runs. When several match, the last match wins.
-                    Assembly_Index = 0
+                    ' Reset for each hotspot tool. When no name matches, the index stays -1 and
+                    ' nothing is aborted. When several match, the last match wins.
+                    Assembly_Index = -1
                     ' Any exception in the search, such as Tool_Name being Nothing, is swallowed
                     ' and leaves Assembly_Index at its value so far.
                     Try
