@@ -117,7 +117,7 @@ Partial Public Class Standard_Runtime
 
             ' Fill runs the UPDATE through the select command and returns no rows. An exception
             ' here is not caught in this method and goes to the caller.
-            SQLite_Data_Adapter.Fill(Data_Set)
+            Fill_Or_Dispose(SQLite_Data_Adapter, Data_Set, SQLite_Connection)
 
             ' True means the statement ran, even if no row had this Job_ID.
             Result = True
