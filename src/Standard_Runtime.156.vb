@@ -20,9 +20,9 @@ Partial Public Class Standard_Runtime
             Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 1)
             For i As Integer = 1 To Current_Job_Step_Count
                 read_pset_result_data_from_database(Current_Job_ID, i, Current_Pset_Result_ID)
-                ' "Is Nothing" matches only Nothing, so here a step whose result is "" keeps its
-                ' status, unlike the Abort_Button handler.
-                If Current_Pset_Result_ID Is Nothing Then
+                ' As in the Abort_Button handler, a step whose result is "" or Nothing is set to
+                ' status 1.
+                If Current_Pset_Result_ID = "" Or Current_Pset_Result_ID Is Nothing Then
                     Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, i, 1)
                 End If
             Next
@@ -79,15 +79,15 @@ Get_Start_Step_Id:
         ' Retest jobs only reveal the retest options chosen by DEFAULT_MODULE_ENABLE. They return
         ' before Main_Start, so no run begins. Values 4 to 7 show only the container.
         If Current_Job_Type = 4 Then
-            Retest_Option_TileContainer.Visible = True
+            Run_On_UI_Thread(Sub() Retest_Option_TileContainer.Visible = True)
             Select Case i_temp1
                 Case 1 '启用FailStep
-                    Else_Text_Button_TileItem.Visible = True
+                    Run_On_UI_Thread(Sub() Else_Text_Button_TileItem.Visible = True)
                 Case 2 '启用Skip
-                    Skip_Button_TileItem.Visible = True
+                    Run_On_UI_Thread(Sub() Skip_Button_TileItem.Visible = True)
                 Case 3 '启用Jump
-                    Jump_Forward_Button_TileItem.Visible = True
-                    Jump_Back_Button_TileItem.Visible = True
+                    Run_On_UI_Thread(Sub() Jump_Forward_Button_TileItem.Visible = True)
+                    Run_On_UI_Thread(Sub() Jump_Back_Button_TileItem.Visible = True)
                 Case 4, 5, 6, 7
                 Case Else
                     GoTo Get_Start_Step_Id
@@ -134,6 +134,13 @@ get_current_start_step_id:
         End If
 
         Main_Start()
+    End Sub
+    Private Sub Run_On_UI_Thread(ui_action As Action)
+        If Me.InvokeRequired Then
+            Me.Invoke(ui_action)
+        Else
+            ui_action()
+        End If
     End Sub
     Private Sub Clear_Step_Data()
         Group_Step_Data = ""
@@ -220,7 +227,7 @@ get_current_pset_io_type:
                             Case 6
                                 Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                             Case Else
-                                GoTo get_current_pset_io_type
+                                Exit Select
                         End Select
                     Case 2 'Pset03 读取
                     Case 3 'Pset04 判断 依次 完成
@@ -307,7 +314,7 @@ get_current_pset_io_type:
                     Case 6
                         Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                     Case Else
-                        GoTo get_current_pset_io_type
+                        Exit Select
                 End Select
             Case 2 'Pset03 读取
             Case 3 'Pset04 判断 依次 完成
@@ -358,7 +365,7 @@ get_current_pset_io_type:
                     Case 6
                         Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                     Case Else
-                        GoTo get_current_pset_io_type
+                        Exit Select
                 End Select
             Case 2 'Pset03 读取
             Case 3 'Pset04 判断 依次 完成
@@ -409,7 +416,7 @@ get_current_pset_io_type:
                     Case 6
                         Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                     Case Else
-                        GoTo get_current_pset_io_type
+                        Exit Select
                 End Select
             Case 2 'Pset03 读取
             Case 3 'Pset04 判断 依次 完成
@@ -460,7 +467,7 @@ get_current_pset_io_type:
                     Case 6
                         Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                     Case Else
-                        GoTo get_current_pset_io_type
+                        Exit Select
                 End Select
             Case 2 'Pset03 读取
             Case 3 'Pset04 判断 依次 完成
@@ -511,7 +518,7 @@ get_current_pset_io_type:
                     Case 6
                         Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                     Case Else
-                        GoTo get_current_pset_io_type
+                        Exit Select
                 End Select
             Case 2 'Pset03 读取
             Case 3 'Pset04 判断 依次 完成
@@ -562,7 +569,7 @@ get_current_pset_io_type:
                     Case 6
                         Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                     Case Else
-                        GoTo get_current_pset_io_type
+                        Exit Select
                 End Select
             Case 2 'Pset03 读取
             Case 3 'Pset04 判断 依次 完成
@@ -612,7 +619,7 @@ get_current_pset_io_type:
                     Case 6
                         Group_Step_Data = Form_PLC_Write.Set_Bit_Text_LabelControl.Text
                     Case Else
-                        GoTo get_current_pset_io_type
+                        Exit Select
                 End Select
             Case 2 'Pset03 读取
             Case 3 'Pset04 判断 依次 完成
