@@ -128,7 +128,7 @@ Partial Public Class Standard_Runtime
                 caption.Caption = rm.GetString("Hardware_Message_Info_2", CultureInfo)
                 caption.Text = rm.GetString("Hardware_Message_Info_1_Path_Doesnt_File", CultureInfo)
                 caption.Buttons = New System.Windows.Forms.DialogResult() {System.Windows.Forms.DialogResult.OK}
-                caption.Icon = System.Drawing.Icon.FromHandle(Me.Icon.ToBitmap().GetHicon())
+                caption.Icon = Me.Icon
                 DevExpress.XtraEditors.XtraMessageBox.Show(caption)
             End If
 
@@ -146,7 +146,7 @@ Partial Public Class Standard_Runtime
                 caption.Caption = rm.GetString("Hardware_Message_Info_2", CultureInfo)
                 caption.Text = rm.GetString("Hardware_Message_Info_1_Path_Doesnt_File", CultureInfo)
                 caption.Buttons = New System.Windows.Forms.DialogResult() {System.Windows.Forms.DialogResult.OK}
-                caption.Icon = System.Drawing.Icon.FromHandle(Me.Icon.ToBitmap().GetHicon())
+                caption.Icon = Me.Icon
                 DevExpress.XtraEditors.XtraMessageBox.Show(caption)
             End If
         End If
@@ -176,7 +176,7 @@ Partial Public Class Standard_Runtime
         caption.Caption = rm.GetString("Hardware_Message_Info_2", CultureInfo)
         caption.Text = rm.GetString("Hardware_Message_Info_1", CultureInfo)
         caption.Buttons = New System.Windows.Forms.DialogResult() {System.Windows.Forms.DialogResult.Yes, System.Windows.Forms.DialogResult.No}
-        caption.Icon = System.Drawing.Icon.FromHandle(Me.Icon.ToBitmap().GetHicon())
+        caption.Icon = Me.Icon
 
         ' Only Yes continues; closing the box counts as No.
         Results = DevExpress.XtraEditors.XtraMessageBox.Show(caption) = System.Windows.Forms.DialogResult.Yes
