@@ -55,7 +55,7 @@ Partial Public Class Standard_Runtime
             SQLiteDataAdapter_Local = New SQLiteDataAdapter
 
             SQLiteDataAdapter_Local.SelectCommand = New SQLiteCommand(SQLiteCommand_String, SQliteConnection)
-            SQLiteDataAdapter_Local.Fill(SQLiteDataSet)
+            Fill_Or_Dispose(SQLiteDataAdapter_Local, SQLiteDataSet, SQliteConnection)
             ' With no finished jobs this is a Job_Name table with zero rows, which callers can
             ' tell apart from the columnless failure result.
             order_Job_Data = SQLiteDataSet.Tables(0)
