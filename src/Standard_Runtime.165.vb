@@ -78,9 +78,9 @@ Partial Public Class Standard_Runtime
 
                                     If Current_Job_Status = True Then
                                         For Check_Inpos_Step_Loop1 As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                            ' Tool_Index is reset to 0 for each hotspot name, so
+                                            ' Tool_Index is reset to -1 for each hotspot name, so
                                             ' one name's match does not carry over to the next.
-                                            Dim Tool_Index As Integer = 0
+                                            Dim Tool_Index As Integer = -1
 
                                             Try
                                                 ' The loop has no Exit For, so if a hotspot name
@@ -387,7 +387,7 @@ Partial Public Class Standard_Runtime
 
                                     If Current_Job_Status = True Then
                                         For Check_Inpos_Step_Loop3 As Integer = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                                            Dim Tool_Index As Integer = 0
+                                            Dim Tool_Index As Integer = -1
 
                                             Try
                                                 ' There is no Exit For here either, so the last
