@@ -42,7 +42,7 @@ Partial Public Class Standard_Runtime
         Catch ex As Exception
         End Try
 
-        If (Str1 = Str2) Then
+        If (Str1 = Str2 And Str1 <> "") Then
             Match = True
         Else
             Match = False
@@ -194,7 +194,7 @@ Partial Public Class Standard_Runtime
         Catch ex As Exception
         End Try
 
-        If (Str1 = Str2) Then
+        If (Str1 = Str2 And Box_Index >= 0) Then
             Match = True
         Else
             Match = False
