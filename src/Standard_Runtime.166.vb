@@ -40,6 +40,7 @@ Partial Public Class Standard_Runtime
                 End If
             Next
         Catch ex As Exception
+            Return False
         End Try
 
         If (Str1 = Str2 And Str1 <> "") Then
@@ -192,6 +193,7 @@ Partial Public Class Standard_Runtime
                 End If
             Next
         Catch ex As Exception
+            Return False
         End Try
 
         If (Str1 = Str2 And Box_Index >= 0) Then

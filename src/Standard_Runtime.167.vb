@@ -72,11 +72,11 @@ Partial Public Class Standard_Runtime
                 End If
             Next
         Catch ex As Exception
-
+            Return False
         End Try
         ' True only if every selected pin matches its live value and every unselected pin expects
         ' 0.
-        If Input_Value_input_str = Input_Value_temp_str Then
+        If Device_Index >= 0 AndAlso Input_Value_input_str = Input_Value_temp_str Then
             start_detect_temp = True
         Else
             start_detect_temp = False
@@ -131,10 +131,10 @@ Partial Public Class Standard_Runtime
                 End If
             Next
         Catch ex As Exception
-
+            Return False
         End Try
         '比较状态字符串是否相同
-        If Input_Value_input_str = Input_Value_temp_str Then
+        If Device_Index >= 0 AndAlso Input_Value_input_str = Input_Value_temp_str Then
             start_detect_temp = True
         Else
             start_detect_temp = False
@@ -191,10 +191,10 @@ Partial Public Class Standard_Runtime
                 End If
             Next
         Catch ex As Exception
-
+            Return False
         End Try
         '比较状态字符串是否相同
-        If Input_Value_input_str = Input_Value_temp_str Then
+        If Device_Index >= 0 AndAlso Input_Value_input_str = Input_Value_temp_str Then
             start_detect_temp = True
         Else
             start_detect_temp = False

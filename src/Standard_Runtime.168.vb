@@ -71,11 +71,12 @@ Partial Public Class Standard_Runtime
                 End If
             Next
         Catch ex As Exception
+            Return False
         End Try
 
         ' Both texts hold one entry per input in the same order, so equal texts mean every input
         ' agreed.
-        If Actual_Input_Text = Excepted_Input_Text Then
+        If Device_Index >= 0 AndAlso Actual_Input_Text = Excepted_Input_Text Then
             Starting_Condition_Detect_5_flag = True
         Else
             Starting_Condition_Detect_5_flag = False
@@ -136,9 +137,10 @@ Partial Public Class Standard_Runtime
                 End If
             Next
         Catch ex As Exception
+            Return False
         End Try
 
-        If Actual_Input_Text = Excepted_Input_Text Then
+        If Device_Index >= 0 AndAlso Actual_Input_Text = Excepted_Input_Text Then
             Starting_Condition_Detect_6_flag = True
         Else
             Starting_Condition_Detect_6_flag = False

@@ -80,12 +80,13 @@ Partial Public Class Standard_Runtime
             Next
 
         Catch ex As Exception
+            Return False
         End Try
 
         ' Unselected inputs contribute 0 while every expected value is appended, so an unselected
         ' input whose expected value is not 0 makes the result False. Example: Input_Value(3) = 1
         ' with Input_Select(3) = 0 gives "...0..." against "...1...".
-        If cmd_String_data1 = cmd_String_data2 Then
+        If row_end_num >= 0 AndAlso cmd_String_data1 = cmd_String_data2 Then
             Return_Data = True
         Else
             Return_Data = False
@@ -145,9 +146,10 @@ Partial Public Class Standard_Runtime
             Next
 
         Catch ex As Exception
+            Return False
         End Try
 
-        If cmd_String_data1 = cmd_String_data2 Then
+        If row_end_num >= 0 AndAlso cmd_String_data1 = cmd_String_data2 Then
             Return_Data = True
         Else
             Return_Data = False
