@@ -88,6 +88,7 @@ Partial Public Class Standard_Runtime
                     Select Case Current_Pset_Confirm_Type
                         Case 0
                             Me.Pset_Type02_Confirm_TileItem.Visible = True
+                            Me.Pset_Type02_Confirm_TileItem.Enabled = True
                             Me.Export_Result_XtraTabPage.PageVisible = False
                         Case 1
                             Me.Pset_Type02_Confirm_TileItem.Visible = False
@@ -95,9 +96,11 @@ Partial Public Class Standard_Runtime
                             Me.Pset_Type02_Timer.Enabled = True
                         Case 2
                             Me.Pset_Type02_Confirm_TileItem.Visible = True
+                            Me.Pset_Type02_Confirm_TileItem.Enabled = True
                             Me.Export_Result_XtraTabPage.PageVisible = False
                             Me.Pset_Type02_Timer.Enabled = True
                         Case 3
+                            Me.Pset_Type02_Confirm_TileItem.Visible = True
                             Me.Pset_Type02_Confirm_TileItem.Enabled = True
                             Me.Export_Result_XtraTabPage.PageVisible = True
                     End Select
