@@ -129,10 +129,12 @@ Partial Public Class Standard_Runtime
                 Case 1
                     Pset_Type04_Print_Label_TileItem.Enabled = False
                     Pset_Type04_Save_TileItem.Enabled = False
+                    Pset_Type04_Confirm_Export_TileItem.Enabled = False
                     Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 5)
                 Case 2
                     Pset_Type04_Print_Label_TileItem.Enabled = False
                     Pset_Type04_Save_TileItem.Enabled = False
+                    Pset_Type04_Confirm_Export_TileItem.Enabled = False
                     Change_Current_Job_Status(Current_Job_DataTable, Current_Job_ID, Current_Step_ID, 6)
             End Select
             Create_Pset04_Detail_DataTable()
