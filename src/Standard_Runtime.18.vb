@@ -77,7 +77,7 @@ Partial Public Class Standard_Runtime
             ds = New DataSet()
             adapter = New SQLiteDataAdapter()
             adapter.SelectCommand = New SQLiteCommand(Query, conn)
-            adapter.Fill(ds)
+            Fill_Or_Dispose(adapter, ds, conn)
             dt = ds.Tables(0)
 
             adapter.SelectCommand.Dispose()
@@ -194,7 +194,7 @@ Partial Public Class Standard_Runtime
             ds = New DataSet()
             adapter = New SQLiteDataAdapter()
             adapter.SelectCommand = New SQLiteCommand(Query, conn)
-            adapter.Fill(ds)
+            Fill_Or_Dispose(adapter, ds, conn)
             dt = ds.Tables(0)
 
             adapter.SelectCommand.Dispose()
