@@ -226,7 +226,7 @@ Partial Public Class Standard_Runtime
                             End If
                         Next
                         ' Drops the trailing comma left by the last entry.
-                        Append_Step_Data = Append_Step_Data.Remove(Append_Step_Data.Length - 1, 1)
+                        Append_Step_Data = Append_Step_Data.TrimEnd(","c)
                         Current_Step_Data = Append_Step_Data
 
                         PSet_Data(5) = Current_Step_Data
