@@ -158,7 +158,7 @@ Partial Public Class Standard_Runtime
         Catch ex As Exception
         End Try
 
-        If Temp_Compare_Str = Valid_Str Then
+        If Temp_Compare_Str.Length = 16 AndAlso Temp_Compare_Str = Valid_Str Then
             Return_Value = True
         Else
             Return_Value = False
