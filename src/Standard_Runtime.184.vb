@@ -133,7 +133,7 @@ Partial Public Class Standard_Runtime
             '接下来是查询语句
             my_DA.SelectCommand = New SQLiteCommand(my_s, my_Connection)
 
-            my_DA.Fill(myDS)
+            Fill_Or_Dispose(my_DA, myDS, my_Connection)
             My_Datatable = myDS.Tables(0)
             my_DA.SelectCommand.Dispose()
             my_DA.Dispose()
@@ -189,7 +189,13 @@ Partial Public Class Standard_Runtime
         Actived_Page_Index = e.Page.TabControl.SelectedTabPageIndex
         ' OpenSubKey returns Nothing when the key does not exist. The key is not created here, so
         ' the tab index is only saved if the key already exists.
-        My_Registry = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("", True)
+        Try
+            My_Registry = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("", True)
+        Catch ex As System.Security.SecurityException
+            My_Registry = Nothing
+        Catch ex As UnauthorizedAccessException
+            My_Registry = Nothing
+        End Try
         My_Registry_Flag = My_Registry IsNot Nothing
         If My_Registry_Flag = True Then
             My_Registry.SetValue("", Actived_Page_Index)
