@@ -74,7 +74,7 @@ Partial Public Class Standard_Runtime
             DtSet = New DataSet
             DtAdap = New SQLite.SQLiteDataAdapter
             DtAdap.SelectCommand = New SQLite.SQLiteCommand(SqlSelect, oSqlite_Conn)
-            DtAdap.Fill(DtSet)
+            Fill_Or_Dispose(DtAdap, DtSet, oSqlite_Conn)
             ' Only the first result table of the query is returned.
             RtnTable = DtSet.Tables(0)
             DtAdap.SelectCommand.Dispose()
@@ -164,7 +164,7 @@ Partial Public Class Standard_Runtime
             DtSet = New DataSet
             DtAdap = New SQLite.SQLiteDataAdapter
             DtAdap.SelectCommand = New SQLite.SQLiteCommand(SqlSelect, oSqlite_Conn)
-            DtAdap.Fill(DtSet)
+            Fill_Or_Dispose(DtAdap, DtSet, oSqlite_Conn)
             RtnTable = DtSet.Tables(0)
             DtAdap.SelectCommand.Dispose()
             DtAdap.Dispose()
