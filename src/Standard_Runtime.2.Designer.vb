@@ -111,7 +111,7 @@ Partial Class Standard_Runtime
 
                 Width_Temp_4 = Width_Temp_4 + 20  '每次增加20个像素
 
-                Left_Temp_4 = Origin_Point_X_4 - Height_Temp_4 / 2
+                Left_Temp_4 = Origin_Point_X_4 - Width_Temp_4 / 2
 
                 Top_Temp_4 = Origin_Point_Y_4 - Height_Temp_4 / 2
 
@@ -131,7 +131,7 @@ Partial Class Standard_Runtime
 
                 Width_Temp_4 = Width_Temp_4 - 20  '每次减少20个像素
 
-                Left_Temp_4 = Origin_Point_X_4 - Height_Temp_4 / 2
+                Left_Temp_4 = Origin_Point_X_4 - Width_Temp_4 / 2
 
                 Top_Temp_4 = Origin_Point_Y_4 - Height_Temp_4 / 2
 
@@ -191,6 +191,8 @@ Partial Class Standard_Runtime
 
             If Hotspot_Oval_Type_Flag = 0 Then
 
+                If Flash_Timer_4.Enabled = False Then Exit Sub
+
                 Hotspot_OvalShape(Current_Hotspot_ID(k) - 1).Left = Left_Output_4
 
                 Hotspot_OvalShape(Current_Hotspot_ID(k) - 1).Top = Top_Output_4
@@ -201,7 +203,7 @@ Partial Class Standard_Runtime
 
             ElseIf Hotspot_Oval_Type_Flag = 1 Then
 
-                If Hotspot_OvalShape(Current_Hotspot_ID(k) - 1).BackColor <> System.Drawing.Color.Transparent Then
+                If Hotspot_OvalShape(Current_Hotspot_ID(k) - 1).FillColor = System.Drawing.Color.Transparent Then
 
                     Current_Hotspot_Color_4 = System.Drawing.Color.FromName(Current_Hotspot_Start_Color(k))
 
