@@ -57,7 +57,7 @@ Partial Public Class Standard_Runtime
         Table_Data = New DataSet()
         MyNewAdapter = New SQLiteDataAdapter()
         MyNewAdapter.SelectCommand = New SQLiteCommand(Command, connSQLite)
-        MyNewAdapter.Fill(Table_Data)
+        Fill_Or_Dispose(MyNewAdapter, Table_Data, connSQLite)
         ' Copy gives a table that belongs to no DataSet, so it does not depend on Table_Data,
         ' which is disposed below.
         MyDataTable = Table_Data.Tables(0).Copy()
@@ -68,6 +68,11 @@ Partial Public Class Standard_Runtime
         Data_Check = MyDataTable.Rows.Count > 0
 
         If Data_Check = False Then
+            Try
+                connSQLite.Close()
+                connSQLite.Dispose()
+            Catch ex As Exception
+            End Try
             Return Nothing
         End If
 
@@ -182,7 +187,7 @@ Partial Public Class Standard_Runtime
             Table_Data = New DataSet()
             MyNewAdapter = New SQLiteDataAdapter()
             MyNewAdapter.SelectCommand = New SQLiteCommand(Command, connSQLite)
-            MyNewAdapter.Fill(Table_Data)
+            Fill_Or_Dispose(MyNewAdapter, Table_Data, connSQLite)
             Return_Data = Table_Data.Tables(0)
             MyNewAdapter.SelectCommand.Dispose()
             MyNewAdapter.Dispose()
