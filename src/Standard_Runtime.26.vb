@@ -21,7 +21,7 @@ Partial Public Class Standard_Runtime
             Dim data_Set As DataSet = New DataSet
             Dim adapter As SQLiteDataAdapter = New SQLiteDataAdapter
             adapter.SelectCommand = New SQLiteCommand(query, connection)
-            adapter.Fill(data_Set)
+            Fill_Or_Dispose(adapter, data_Set, connection)
             ' Only the first result set is used.
             table = data_Set.Tables(0)
             adapter.SelectCommand.Dispose()
