@@ -41,7 +41,7 @@ Partial Public Class Standard_Runtime
             Adapter = New SQLiteDataAdapter
 
             Adapter.SelectCommand = New SQLiteCommand(SQL_Select, Conn)
-            Adapter.Fill(Temp_DS)
+            Fill_Or_Dispose(Adapter, Temp_DS, Conn)
 
             Temp_DT = Temp_DS.Tables(0)
 
