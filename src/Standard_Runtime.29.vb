@@ -106,7 +106,7 @@ Partial Public Class Standard_Runtime
                 Hotspot_Left_Final(Hotspot_ID) = (CDbl(Hotspot_Param(0))) * CURRENT_WIDTH_RATE
                 Hotspot_Top_Final(Hotspot_ID) = CDbl(Hotspot_Param(1)) * CURRENT_HEIGHT_RATE
                 Hotspot_Width_Final(Hotspot_ID) = (CDbl(Hotspot_Param(2))) * CURRENT_WIDTH_RATE
-                Hotspot_Height_Final(Hotspot_ID) = (CDbl(Hotspot_Param(3))) * CURRENT_WIDTH_RATE
+                Hotspot_Height_Final(Hotspot_ID) = (CDbl(Hotspot_Param(3))) * CURRENT_HEIGHT_RATE
 
                 Dim Temp_Shape As Microsoft.VisualBasic.PowerPacks.OvalShape = New Microsoft.VisualBasic.PowerPacks.OvalShape
                 Dim Temp_Left As Integer
