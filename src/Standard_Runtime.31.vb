@@ -52,6 +52,7 @@ Partial Public Class Standard_Runtime
                     If Oval_Type = 0 Then
                         Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.DashDot      '设置热点对象的边框样式为虚线
                         Hotspot_OvalShape(Hotspot_ID - 1).FillColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Index))   '取热点椭圆对象，将其背景色更改为tool_color
+                        Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Index))     '取热点椭圆对象，将其边框色更改为tool_color
                     ElseIf Oval_Type = 1 Then
                         Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.Solid         '设置热点对象的边框样式为实线
                         Hotspot_OvalShape(Hotspot_ID - 1).FillColor = Color.MediumSpringGreen
@@ -125,6 +126,7 @@ Partial Public Class Standard_Runtime
                     If Oval_Type = 0 Then
                         Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.DashDot      '设置热点对象的边框样式为虚线
                         Hotspot_OvalShape(Hotspot_ID - 1).FillColor = Color.Blue
+                        Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = Color.Blue
                     ElseIf Oval_Type = 1 Then
                         Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.Solid         '设置热点对象的边框样式为实线
                         Hotspot_OvalShape(Hotspot_ID - 1).FillColor = Color.Transparent

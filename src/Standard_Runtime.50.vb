@@ -27,6 +27,7 @@ Partial Public Class Standard_Runtime
                 If Hotspot_Oval_Type = 0 Then
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = Drawing2D.DashStyle.DashDot
                     Hotspot_OvalShape(Hotspot_ID - 1).FillColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Tool_Name_Count))
+                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Tool_Name_Count))
                 ElseIf Hotspot_Oval_Type = 1 Then
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = Drawing2D.DashStyle.Solid
                     Hotspot_OvalShape(Hotspot_ID - 1).FillColor = Color.Transparent
@@ -77,6 +78,7 @@ Partial Public Class Standard_Runtime
                 If Hotspot_Oval_Type = 0 Then
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = Drawing2D.DashStyle.DashDot
                     Hotspot_OvalShape(Hotspot_ID - 1).FillColor = Color.Gray
+                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = Color.Gray
                 ElseIf Hotspot_Oval_Type = 1 Then
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = Drawing2D.DashStyle.Solid
                     Hotspot_OvalShape(Hotspot_ID - 1).FillColor = Color.Transparent
