@@ -72,10 +72,10 @@ Partial Public Class Standard_Runtime
                     Height_Temp_1 = Height_Temp_1 + 20
                     Width_Temp_1 = Width_Temp_1 + 20
 
-                    ' Both offsets use the height, which centres a round marker on the origin. "/"
-                    ' gives a Double that is rounded when stored, e.g. origin 300 and height 130
-                    ' give 235.
-                    Left_Temp_1 = Origin_Point_X_1 - Height_Temp_1 / 2
+                    ' Left uses the width and Top the height, so the marker stays centred on the
+                    ' origin. "/" gives a Double that is rounded when stored, e.g. origin 300 and
+                    ' width 130 give 235.
+                    Left_Temp_1 = Origin_Point_X_1 - Width_Temp_1 / 2
                     Top_Temp_1 = Origin_Point_Y_1 - Height_Temp_1 / 2
 
                     Height_Output_1 = Height_Temp_1
@@ -93,7 +93,7 @@ Partial Public Class Standard_Runtime
                     Height_Temp_1 = Height_Temp_1 - 20
                     Width_Temp_1 = Width_Temp_1 - 20
 
-                    Left_Temp_1 = Origin_Point_X_1 - Height_Temp_1 / 2
+                    Left_Temp_1 = Origin_Point_X_1 - Width_Temp_1 / 2
                     Top_Temp_1 = Origin_Point_Y_1 - Height_Temp_1 / 2
 
                     Height_Output_1 = Height_Temp_1
@@ -148,6 +148,8 @@ Partial Public Class Standard_Runtime
             Select Case Oval_Type
 
                 Case 0
+
+                    If Flash_Timer_1.Enabled = False Then Exit Sub
 
                     Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_Current_Array_Count) - 1).Left = Left_Output_1
                     Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_Current_Array_Count) - 1).Top = Top_Output_1
