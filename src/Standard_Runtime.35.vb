@@ -60,9 +60,9 @@ Partial Public Class Standard_Runtime
 
                     Height_Temp_2 = Height_Temp_2 + 20
                     Width_Temp_2 = Width_Temp_2 + 20
-                    ' Left and Top both use Height, so the marker stays centred on the origin only
-                    ' while it is round. For example, origin X 300 and height 140 give Left 230.
-                    Left_Temp_2 = CInt(Origin_Point_X_2 - (Height_Temp_2 / 2))
+                    ' Left uses Width and Top uses Height, so the marker stays centred on the
+                    ' origin. For example, origin X 300 and width 140 give Left 230.
+                    Left_Temp_2 = CInt(Origin_Point_X_2 - (Width_Temp_2 / 2))
                     Top_Temp_2 = CInt(Origin_Point_Y_2 - (Height_Temp_2 / 2))
 
                     Height_Output_2 = Height_Temp_2
@@ -76,7 +76,7 @@ Partial Public Class Standard_Runtime
 
                     Height_Temp_2 = Height_Temp_2 - 20
                     Width_Temp_2 = Width_Temp_2 - 20
-                    Left_Temp_2 = CInt(Origin_Point_X_2 - (Height_Temp_2 / 2))
+                    Left_Temp_2 = CInt(Origin_Point_X_2 - (Width_Temp_2 / 2))
                     Top_Temp_2 = CInt(Origin_Point_Y_2 - (Height_Temp_2 / 2))
 
                     Height_Output_2 = Height_Temp_2
@@ -137,10 +137,12 @@ Partial Public Class Standard_Runtime
 
                 Case Is = 0
 
-                    Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Left = Left_Output_2
-                    Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Top = Top_Output_2
-                    Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Width = Width_Output_2
-                    Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Height = Height_Output_2
+                    If Flash_Timer_2.Enabled Then
+                        Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Left = Left_Output_2
+                        Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Top = Top_Output_2
+                        Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Width = Width_Output_2
+                        Hotspot_OvalShape((Current_Hotspot_ID(Tool_Name_Index) - 1)).Height = Height_Output_2
+                    End If
 
                 Case Is = 1
 
