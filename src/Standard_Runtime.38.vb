@@ -46,8 +46,8 @@ Partial Public Class Standard_Runtime
                     Height_Temp_3 += 20
                     Width_Temp_3 += 20
                     ' Re-centres the oval on the origin. "/" gives a Double that rounds back to
-                    ' Integer: origin 200 with height 70 gives 165.
-                    Left_Temp_3 = Origin_Point_X_3 - Height_Temp_3 / 2
+                    ' Integer: origin 200 with width 70 gives 165.
+                    Left_Temp_3 = Origin_Point_X_3 - Width_Temp_3 / 2
                     Top_Temp_3 = Origin_Point_Y_3 - Height_Temp_3 / 2
                     Height_Output_3 = Height_Temp_3
                     Width_Output_3 = Width_Temp_3
@@ -57,7 +57,7 @@ Partial Public Class Standard_Runtime
                 If Sub_Signal_3 Then
                     Height_Temp_3 -= 20
                     Width_Temp_3 -= 20
-                    Left_Temp_3 = Origin_Point_X_3 - Height_Temp_3 / 2
+                    Left_Temp_3 = Origin_Point_X_3 - Width_Temp_3 / 2
                     Top_Temp_3 = Origin_Point_Y_3 - Height_Temp_3 / 2
                     Height_Output_3 = Height_Temp_3
                     Width_Output_3 = Width_Temp_3
@@ -103,11 +103,13 @@ Partial Public Class Standard_Runtime
                         Hotspot_Oval_Text(Current_Hotspot_ID(Current_Hotspot_Index) - 1).ForeColor = Color.Black
                     End If
                 Case 0
-                    ' Applies the geometry computed by the last timer tick.
-                    Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Left = Left_Output_3
-                    Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Top = Top_Output_3
-                    Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Width = Width_Output_3
-                    Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Height = Height_Output_3
+                    ' Applies the geometry computed by the last timer tick while the timer is running.
+                    If Flash_Timer_3.Enabled Then
+                        Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Left = Left_Output_3
+                        Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Top = Top_Output_3
+                        Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Width = Width_Output_3
+                        Hotspot_OvalShape(Current_Hotspot_ID(Current_Hotspot_Index) - 1).Height = Height_Output_3
+                    End If
             End Select
         End If
     End Sub
