@@ -97,10 +97,10 @@ Partial Public Class Standard_Runtime
                     Height_Temp_5 = Height_Temp_5 + 20
                     Width_Temp_5 = Width_Temp_5 + 20
 
-                    ' Left and Top are both offset by half the height from the origin point, so
-                    ' the oval grows about that centre. For example, origin 300 and height 140
-                    ' give Left 230.
-                    Left_Temp_5 = CInt(Origin_Point_X_5 - (Height_Temp_5 / 2))
+                    ' Left is offset by half the width and Top by half the height from the origin
+                    ' point, so the oval grows about that centre. For example, origin 300 and
+                    ' width 140 give Left 230.
+                    Left_Temp_5 = CInt(Origin_Point_X_5 - (Width_Temp_5 / 2))
                     Top_Temp_5 = CInt(Origin_Point_Y_5 - (Height_Temp_5 / 2))
 
                     'Set Output Value
@@ -118,7 +118,7 @@ Partial Public Class Standard_Runtime
                     Height_Temp_5 = Height_Temp_5 - 20
                     Width_Temp_5 = Width_Temp_5 - 20
 
-                    Left_Temp_5 = CInt(Origin_Point_X_5 - (Height_Temp_5 / 2))
+                    Left_Temp_5 = CInt(Origin_Point_X_5 - (Width_Temp_5 / 2))
                     Top_Temp_5 = CInt(Origin_Point_Y_5 - (Height_Temp_5 / 2))
 
                     'Set Output Value
@@ -196,6 +196,7 @@ Partial Public Class Standard_Runtime
                 Case 0
 
                     'Set Hotspot Size
+                    If Not Flash_Timer_5.Enabled Then Exit Select
                     Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_Search_Index) - 1).Left = Left_Output_5
                     Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_Search_Index) - 1).Top = Top_Output_5
                     Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_Search_Index) - 1).Width = Width_Output_5

@@ -83,10 +83,10 @@ Partial Public Class Standard_Runtime
                 Height_Temp_7 = Height_Temp_7 + 20
                 Width_Temp_7 = Width_Temp_7 + 20
 
-                ' Both offsets use half the height, so the centre stays at the origin point only
-                ' while width and height are equal. For example, origin (300, 200) with height 60
-                ' gives left 270 and top 170.
-                Left_Temp_7 = CInt(Origin_Point_X_7 - Height_Temp_7 / 2)
+                ' Left uses half the width and Top half the height, so the centre stays at the
+                ' origin point. For example, origin (300, 200) with width and height 60 gives
+                ' left 270 and top 170.
+                Left_Temp_7 = CInt(Origin_Point_X_7 - Width_Temp_7 / 2)
                 Top_Temp_7 = CInt(Origin_Point_Y_7 - Height_Temp_7 / 2)
 
                 ' The UI thread applies these output fields. The posted call reads them when it
@@ -103,7 +103,7 @@ Partial Public Class Standard_Runtime
                 Height_Temp_7 = Height_Temp_7 - 20
                 Width_Temp_7 = Width_Temp_7 - 20
 
-                Left_Temp_7 = CInt(Origin_Point_X_7 - Height_Temp_7 / 2)
+                Left_Temp_7 = CInt(Origin_Point_X_7 - Width_Temp_7 / 2)
                 Top_Temp_7 = CInt(Origin_Point_Y_7 - Height_Temp_7 / 2)
 
                 Height_Output_7 = Height_Temp_7
@@ -171,6 +171,7 @@ Partial Public Class Standard_Runtime
 
             If Type_Temp = 0 Then
                 '设置0为固定模式，设置1为浮动模式。
+                If Not Flash_Timer_7.Enabled Then Exit Sub
 
                 With Me.Hotspot_OvalShape(Current_Hotspot_ID(Index_Temp) - 1)
                     .Left = Left_Output_7

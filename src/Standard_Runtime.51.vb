@@ -53,8 +53,8 @@ Partial Public Class Standard_Runtime
                     Width_Temp_8 += 20
 
                     ' The oval stays centred on the origin point. With an origin X of 200 and a
-                    ' height of 100, Left becomes 150.
-                    Left_Temp_8 = CDbl(Origin_Point_X_8 - Height_Temp_8 / 2)
+                    ' width of 100, Left becomes 150.
+                    Left_Temp_8 = CDbl(Origin_Point_X_8 - Width_Temp_8 / 2)
 
                     Top_Temp_8 = CDbl(Origin_Point_Y_8 - Height_Temp_8 / 2)
                     ' Deal_Delegate_8 reads only the Output fields, so these must be set before
@@ -70,7 +70,7 @@ Partial Public Class Standard_Runtime
 
                     Width_Temp_8 -= 20
 
-                    Left_Temp_8 = CDbl(Origin_Point_X_8 - Height_Temp_8 / 2)
+                    Left_Temp_8 = CDbl(Origin_Point_X_8 - Width_Temp_8 / 2)
 
                     Top_Temp_8 = CDbl(Origin_Point_Y_8 - Height_Temp_8 / 2)
                     Height_Output_8 = Height_Temp_8
@@ -132,6 +132,7 @@ Partial Public Class Standard_Runtime
 
                     ''闪烁
                     ''重新定义坐标
+                    If Not Flash_Timer_8.Enabled Then Exit Select
                     Hotspot_OvalShape(Current_Hotspot_ID(ID) - 1).Left = Left_Output_8
 
                     Hotspot_OvalShape(Current_Hotspot_ID(ID) - 1).Top = Top_Output_8
