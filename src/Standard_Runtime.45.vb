@@ -110,7 +110,7 @@ Partial Public Class Standard_Runtime
         ' from an earlier flash.
         Add_Signal_6 = False
         Sub_Signal_6 = False
-        If Hotspot_ID <= Hotspot_OvalShape.Length Then
+        If Hotspot_ID > 0 AndAlso Hotspot_ID <= Hotspot_OvalShape.Length Then
             Height_Temp_6 = Hotspot_Height_Final(Hotspot_ID - 1)
             Width_Temp_6 = Hotspot_Width_Final(Hotspot_ID - 1)
             Left_Temp_6 = Hotspot_Left_Final(Hotspot_ID - 1)

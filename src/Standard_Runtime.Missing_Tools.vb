@@ -492,6 +492,7 @@ Partial Public Class Standard_Runtime
 #End Region
 
     Private Sub Show_Tool_Hotspot(ByVal Place As Integer, ByVal Hotspot As Integer)
+        If Hotspot <= 0 Then Exit Sub
         Select Case Place
             Case 0
                 Display_Hotspot_Oval_1(Hotspot)
