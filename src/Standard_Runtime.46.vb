@@ -67,9 +67,9 @@ Partial Public Class Standard_Runtime
 
                 Height_Temp_6 = Height_Temp_6 + 20
                 Width_Temp_6 = Width_Temp_6 + 20
-                ' Left and Top both subtract half the height, so the oval is centred on the origin
-                ' point only while width and height stay equal.
-                Left_Temp_6 = Origin_Point_X_6 - Height_Temp_6 / 2
+                ' Left subtracts half the width and Top half the height, so the oval stays centred
+                ' on the origin point.
+                Left_Temp_6 = Origin_Point_X_6 - Width_Temp_6 / 2
                 Top_Temp_6 = Origin_Point_Y_6 - Height_Temp_6 / 2
 
 
@@ -85,7 +85,7 @@ Partial Public Class Standard_Runtime
 
                 Height_Temp_6 = Height_Temp_6 - 20
                 Width_Temp_6 = Width_Temp_6 - 20
-                Left_Temp_6 = Origin_Point_X_6 - Height_Temp_6 / 2
+                Left_Temp_6 = Origin_Point_X_6 - Width_Temp_6 / 2
                 Top_Temp_6 = Origin_Point_Y_6 - Height_Temp_6 / 2
 
                 Height_Output_6 = Height_Temp_6
@@ -131,6 +131,7 @@ Partial Public Class Standard_Runtime
         If Current_Hotspot_ID(Hotspot_ID) <= Current_Pset_Batch_Size Then
 
             If Current_Hotspot_Oval_Type(Hotspot_ID) = 0 Then
+                If Flash_Timer_6.Enabled = False Then Exit Sub
                 Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).Left = Left_Output_6
                 Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).Top = Top_Output_6
                 Hotspot_OvalShape(Current_Hotspot_ID(Hotspot_ID) - 1).Width = Width_Output_6
