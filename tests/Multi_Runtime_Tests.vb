@@ -213,6 +213,19 @@ Public Class Multi_Runtime_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Closed_Barcode_Window_Opens_No_Task()
+        Execute("UPDATE Station SET Station_Start_Select_Mode = 4;")
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            ' Start mode 4 asks for the barcode before the picked job starts; the window closed without one (Alt+F4).
+            Using New Dialog_Answerer(Sub(Box) If TypeOf Box Is TELVIRIX.Manual_Barcode Then Box.DialogResult = DialogResult.Cancel)
+                Form.GetType().GetMethod("Confirm_Select_Job_SimpleButton_Click", Flags).Invoke(Form, {Nothing, EventArgs.Empty})
+            End Using
+            Assert.Equal(0, CInt(Member(Form, "WidgetView").Documents.Count))
+            Assert.False(CType(Member(Form, "Task_ID_In_Used"), Boolean())(0))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Tool_3_Starting_Conditions_Reach_The_Panel_Of_Its_Place()
         Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
             Assert.Equal(1, CInt(Scan(Form, "AA1234")))
