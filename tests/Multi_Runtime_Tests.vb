@@ -180,6 +180,20 @@ Public Class Multi_Runtime_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Starting_Condition_Passes_Without_A_Box_And_Fails_On_A_Box_The_Station_Lacks()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+            Dim Panel As Object = Member(Form, "WidgetView").Documents(0).Control
+            Dim Detect As MethodInfo = Panel.GetType().GetMethod("Starting_Condition_Detect", Flags)
+            Dim Bits(15) As Integer
+            ' No device named: the hotspot has no starting condition and the tool may get ready.
+            Assert.True(CBool(Detect.Invoke(Panel, {"", Bits, Bits})))
+            ' A named I/O box the station does not have: its inputs are never read, so no start.
+            Assert.False(CBool(Detect.Invoke(Panel, {"Box_1", Bits, Bits})))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_Jobs_Excel_Output_Reaches_Its_Task_Panel()
         Dim Folder As String = Path.Combine(Work_Folder, "Excel")
         Execute("UPDATE Job SET Job_Excel_Output = '3," & Folder & "' WHERE Job_ID = 1;")
