@@ -112,7 +112,7 @@ Partial Public Class Standard_Runtime
 
             Dim SqlCommand As New SQLiteCommand(SQL_String, sql_Connection)
             DB_DataAdapter.SelectCommand = SqlCommand
-            DB_DataAdapter.Fill(DB_DataSet)
+            Fill_Or_Dispose(DB_DataAdapter, DB_DataSet, sql_Connection)
 
             Result = DB_DataSet.Tables(0)
 
@@ -209,7 +209,7 @@ Partial Public Class Standard_Runtime
             DB_DataAdapter = New SQLiteDataAdapter()
             SqlCommand = New SQLiteCommand(SqlCommandString, sql_Connection)
             DB_DataAdapter.SelectCommand = SqlCommand
-            DB_DataAdapter.Fill(DB_DataSet)
+            Fill_Or_Dispose(DB_DataAdapter, DB_DataSet, sql_Connection)
 
             Result = DB_DataSet.Tables(0)
             DB_DataAdapter.SelectCommand.Dispose()
