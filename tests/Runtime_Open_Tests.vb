@@ -234,4 +234,16 @@ Public Class Runtime_Open_Tests
         End Using
     End Sub
 
+    ''' <summary>A stored hotspot (left,top,width,height in picture pixels) is drawn at the panel's scale, each side by its own rate.</summary>
+    <Fact>
+    Public Sub A_Hotspot_Marker_Takes_The_Height_Rate_For_Its_Height()
+        Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()
+            Dim Panel As Control = CType(Member(Form, "Picture_Display_NavigationPage_SidePanel"), Control)
+            ' A picture as wide as the panel and twice as high: width rate 1, height rate 0.5.
+            Run(Form, "Add_Hotspot_Oval", Panel.Width, Panel.Height * 2, New String() {"10,20,40,60"})
+            Dim Oval As Object = CType(Member(Form, "Hotspot_OvalShape"), Array).GetValue(0)
+            Assert.Equal({10, 10, 40, 30}, {Oval.Left, Oval.Top, Oval.Width, Oval.Height})
+        End Using
+    End Sub
+
 End Class
