@@ -371,4 +371,21 @@ Public Class Device_Settings_Tests
                       "INSERT INTO Pset (Pset_ID, Pset_Name, Pset_Type, Handling_Device) VALUES (1, 'P1', 0, 'Tool1')", "INSERT INTO Hotspot (Pset_ID, Hotspot_ID, Hotspot_Tool_Name) VALUES (1, 1, 'Tool1')")
     End Sub
 
+    <Fact>
+    Public Sub Socket_Add_After_A_Delete_Gives_A_Name_No_Row_Has()
+        Dim Table As New DataTable
+        For Each Column As String In {"Name", "Description", "Max_Use_Count", "Current_Use_Count", "Index", "Remark"}
+            Table.Columns.Add(Column)
+        Next
+        ' Socket 2 of three was deleted: the count + 1 is the name of the last row.
+        Table.Rows.Add("Socket_Default_Name_Key1", "", "5000", "0", "0", "")
+        Table.Rows.Add("Socket_Default_Name_Key3", "", "5000", "0", "0", "")
+        Using Form As New Socket_Management(Table, 1, "")
+            Form.Show()
+            Raise(Member(Form, "Add_Socket_SimpleButton"), "OnClick")
+            Assert.Equal({"Socket_Default_Name_Key1", "Socket_Default_Name_Key3", "Socket_Default_Name_Key4"},
+                         Form.Socket_DataTable.Rows.Cast(Of DataRow)().Select(Function(Row) CStr(Row("Name"))))
+        End Using
+    End Sub
+
 End Class
