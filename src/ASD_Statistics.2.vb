@@ -55,15 +55,7 @@ Partial Public Class ASD_Statistics
             sqlDataAdapter = New SQLiteDataAdapter()
 
             sqlDataAdapter.SelectCommand = New SQLiteCommand(SQL_comm, SQL_Connection)
-            Try
-                sqlDataAdapter.Fill(DataSet)
-            Catch
-                sqlDataAdapter.SelectCommand.Dispose()
-                sqlDataAdapter.Dispose()
-                DataSet.Dispose()
-                SQL_Connection.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(sqlDataAdapter, DataSet, SQL_Connection)
 
             DataTable = DataSet.Tables(0)
 

@@ -262,21 +262,15 @@ Partial Public Class Main_Settings
             DataAdapter = New SQLiteDataAdapter()
             DataAdapter.SelectCommand = New SQLiteCommand(SQL, conn)
 
-            Try
-                DataAdapter.Fill(DataSet)
+            Fill_Or_Dispose(DataAdapter, DataSet, conn)
 
-                ' The table is taken before the DataSet is disposed. Tables(0) is the table that Fill
-                ' created from the query.
-                DT = DataSet.Tables(0)
-            Catch
-                conn.Dispose()
-                Throw
-            Finally
-                DataAdapter.SelectCommand.Dispose()
-                DataAdapter.Dispose()
+            ' The table is taken before the DataSet is disposed. Tables(0) is the table that Fill
+            ' created from the query.
+            DT = DataSet.Tables(0)
+            DataAdapter.SelectCommand.Dispose()
+            DataAdapter.Dispose()
 
-                DataSet.Dispose()
-            End Try
+            DataSet.Dispose()
         End If
 
         Try

@@ -227,17 +227,12 @@ Partial Public Class Main_Settings
             da = New SQLiteDataAdapter()
             da.SelectCommand = New SQLiteCommand(sql, conn)
 
-            Try
-                da.Fill(ds)
-                dTable = ds.Tables(0)
-            Catch
-                conn.Dispose()
-                Throw
-            Finally
-                da.SelectCommand.Dispose()
-                da.Dispose()
-                ds.Dispose()
-            End Try
+            Fill_Or_Dispose(da, ds, conn)
+            dTable = ds.Tables(0)
+
+            da.SelectCommand.Dispose()
+            da.Dispose()
+            ds.Dispose()
         End If
 
         ' Close and dispose errors are ignored so the result is still returned.

@@ -131,16 +131,7 @@ Partial Public Class Main_Settings
             SqlDapter_DB = New SQLiteDataAdapter
 
             SqlDapter_DB.SelectCommand = New SQLiteCommand(Select_All_Data, SqlConnection_DB)
-            Try
-                SqlDapter_DB.Fill(SqlDataSet_DB)
-            Catch
-                SqlDapter_DB.SelectCommand.Dispose()
-                SqlDapter_DB.Dispose()
-                SqlDataSet_DB.Dispose()
-                SqlConnection_DB.Close()
-                SqlConnection_DB.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(SqlDapter_DB, SqlDataSet_DB, SqlConnection_DB)
             Pset_Data_From_DB = SqlDataSet_DB.Tables(0)
 
             SqlDapter_DB.SelectCommand.Dispose()

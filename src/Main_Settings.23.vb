@@ -232,16 +232,7 @@ Partial Public Class Main_Settings
 
             SQLite_DA.SelectCommand = New SQLite.SQLiteCommand(SelectQuery, SQLite_Cnt)
 
-            Try
-                SQLite_DA.Fill(SQLite_DS_Local)
-            Catch
-                SQLite_DA.SelectCommand.Dispose()
-                SQLite_DA.Dispose()
-                SQLite_DS_Local.Dispose()
-                SQLite_Cnt.Close()
-                SQLite_Cnt.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(SQLite_DA, SQLite_DS_Local, SQLite_Cnt)
 
             ' Holds the first table of the query result. Callers get whatever columns SLTINFO_STEP
             ' has.

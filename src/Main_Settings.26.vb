@@ -43,14 +43,7 @@ Partial Public Class Main_Settings
 
             SQLite_DataAdapter.SelectCommand = New SQLiteCommand(SQL, SQLite_Connection)
 
-            Try
-                SQLite_DataAdapter.Fill(ds)
-            Catch
-                SQLite_DataAdapter.Dispose()
-                SQLite_Connection.Close()
-                SQLite_Connection.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(SQLite_DataAdapter, ds, SQLite_Connection)
 
             ' The filled table is kept in result and returned after the adapter and DataSet are
             ' released.

@@ -70,16 +70,7 @@ Partial Public Class Multi_Runtime
 
             _dAdapter.SelectCommand = New SQLiteCommand(SelectSQL, m_dbConnection)
 
-            Try
-                _dAdapter.Fill(_dSet)
-            Catch
-                _dAdapter.SelectCommand.Dispose()
-                _dAdapter.Dispose()
-                _dSet.Dispose()
-                m_dbConnection.Close()
-                m_dbConnection.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(_dAdapter, _dSet, m_dbConnection)
             ' Fill on a single SELECT creates exactly one table in the set.
             dtTable = _dSet.Tables(0)
 
@@ -200,16 +191,7 @@ Partial Public Class Multi_Runtime
 
             _dAdapter.SelectCommand = New SQLiteCommand(SelectSQL, m_dbConnection)
 
-            Try
-                _dAdapter.Fill(_dSet)
-            Catch
-                _dAdapter.SelectCommand.Dispose()
-                _dAdapter.Dispose()
-                _dSet.Dispose()
-                m_dbConnection.Close()
-                m_dbConnection.Dispose()
-                Throw
-            End Try
+            Fill_Or_Dispose(_dAdapter, _dSet, m_dbConnection)
             dtTable = _dSet.Tables(0)
 
             _dAdapter.SelectCommand.Dispose()
