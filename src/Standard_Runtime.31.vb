@@ -63,10 +63,9 @@ Partial Public Class Standard_Runtime
                         ' 30, so the label starts 30 pixels right of the oval's Left.
                         TextX = (Hotspot_OvalShape(Hotspot_ID - 1).Width - HotspotOvalTextBox.Width) / 2  '计算文本在热点控件中的X坐标，使其居中显示
                         TextY = (Hotspot_OvalShape(Hotspot_ID - 1).Height - HotspotOvalTextBox.Height) / 2   '计算文本在热点控件中的Y坐标，使其居中显示
-                        ' Math.Abs keeps the offset positive, so a label wider than its oval is
-                        ' also shifted right instead of overhanging on the left.
-                        Oval_CenterX = Math.Abs(TextX) + Hotspot_OvalShape(Hotspot_ID - 1).Left
-                        Oval_CenterY = Math.Abs(TextY) + Hotspot_OvalShape(Hotspot_ID - 1).Top
+                        ' A label larger than its oval stays centred on it and overhangs left or up.
+                        Oval_CenterX = TextX + Hotspot_OvalShape(Hotspot_ID - 1).Left
+                        Oval_CenterY = TextY + Hotspot_OvalShape(Hotspot_ID - 1).Top
                         ' The Double values are converted to Point's Integer coordinates by
                         ' rounding to nearest, ties to even, so 30.5 becomes 30.
                         HotspotOvalTextBox.Location = New Point(Oval_CenterX, Oval_CenterY)  '设置文本在热点控件中的中心
@@ -135,8 +134,8 @@ Partial Public Class Standard_Runtime
                         Hotspot_Oval_Text_TextBox = Hotspot_Oval_Text(Hotspot_ID - 1)    '取热点对象上的文本控件
                         Oval_Text_X = (Hotspot_OvalShape(Hotspot_ID - 1).Width - Hotspot_Oval_Text_TextBox.Width) / 2    '计算文本在热点控件中的X坐标，使其居中显示
                         Oval_Text_Y = (Hotspot_OvalShape(Hotspot_ID - 1).Height - Hotspot_Oval_Text_TextBox.Height) / 2    '计算文本在热点控件中的Y坐标，使其居中显示
-                        Oval_CenterX = Math.Abs(Oval_Text_X) + Hotspot_OvalShape(Hotspot_ID - 1).Left
-                        Oval_CenterY = Math.Abs(Oval_Text_Y) + Hotspot_OvalShape(Hotspot_ID - 1).Top
+                        Oval_CenterX = Oval_Text_X + Hotspot_OvalShape(Hotspot_ID - 1).Left
+                        Oval_CenterY = Oval_Text_Y + Hotspot_OvalShape(Hotspot_ID - 1).Top
                         Hotspot_Oval_Text_TextBox.Location = New Point(Oval_CenterX, Oval_CenterY)  '设置文本在热点控件中的中心
                         GroupBox1.Controls.Add(Hotspot_Oval_Text_TextBox)
                         Hotspot_Oval_Text_TextBox.BringToFront()

@@ -48,10 +48,9 @@ Partial Public Class Standard_Runtime
                         ' the offset is 10.
                         Dim Left_Offset As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Width - Hotspot_Text.Width) / 2
                         Dim Top_Offset As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Height - Hotspot_Text.Height) / 2
-                        ' Math.Abs keeps the offset positive, so a label wider than the oval is
-                        ' placed that far right of the oval's left edge rather than left of it.
-                        Dim Left As Double = Math.Abs(Left_Offset) + Hotspot_OvalShape(Hotspot_ID - 1).Left
-                        Dim Top As Double = Math.Abs(Top_Offset) + Hotspot_OvalShape(Hotspot_ID - 1).Top
+                        ' A label larger than the oval stays centred on it and overhangs left or up.
+                        Dim Left As Double = Left_Offset + Hotspot_OvalShape(Hotspot_ID - 1).Left
+                        Dim Top As Double = Top_Offset + Hotspot_OvalShape(Hotspot_ID - 1).Top
 
                         ' CInt rounds halves to even, so 10.5 becomes 10.
                         Hotspot_Text.Location = New Point(CInt(Left), CInt(Top))
@@ -110,8 +109,8 @@ Partial Public Class Standard_Runtime
 
                         Dim Left_Offset As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Width - Hotspot_Text.Width) / 2
                         Dim Top_Offset As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Height - Hotspot_Text.Height) / 2
-                        Dim Left As Double = Math.Abs(Left_Offset) + Hotspot_OvalShape(Hotspot_ID - 1).Left
-                        Dim Top As Double = Math.Abs(Top_Offset) + Hotspot_OvalShape(Hotspot_ID - 1).Top
+                        Dim Left As Double = Left_Offset + Hotspot_OvalShape(Hotspot_ID - 1).Left
+                        Dim Top As Double = Top_Offset + Hotspot_OvalShape(Hotspot_ID - 1).Top
 
                         Hotspot_Text.Location = New Point(CInt(Left), CInt(Top))
                         Hotspot_PictureBox.Controls.Add(Hotspot_Text)

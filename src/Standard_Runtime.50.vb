@@ -38,11 +38,10 @@ Partial Public Class Standard_Runtime
                     ' label, the offsets are (30,20), so the label goes to (230,170).
                     Dim Tag_Text_Left As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Width - Hotspot_Tag.Width) / 2
                     Dim Tag_Text_Top As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Height - Hotspot_Tag.Height) / 2
-                    ' Math.Abs means a label larger than the oval is pushed right or down by the
-                    ' overhang instead of left or up. A 120-wide label on a 100-wide oval starts
-                    ' 10 px right of the oval.
-                    Dim Tag_Text_X As Double = Math.Abs(Tag_Text_Left) + Hotspot_OvalShape(Hotspot_ID - 1).Left
-                    Dim Tag_Text_Y As Double = Math.Abs(Tag_Text_Top) + Hotspot_OvalShape(Hotspot_ID - 1).Top
+                    ' A label larger than the oval stays centred on it and overhangs left or up.
+                    ' A 120-wide label on a 100-wide oval starts 10 px left of the oval.
+                    Dim Tag_Text_X As Double = Tag_Text_Left + Hotspot_OvalShape(Hotspot_ID - 1).Left
+                    Dim Tag_Text_Y As Double = Tag_Text_Top + Hotspot_OvalShape(Hotspot_ID - 1).Top
                     Hotspot_Tag.Location = New Point(CInt(Tag_Text_X), CInt(Tag_Text_Y))
                     ' The label is added to the side panel and brought to the front so it draws
                     ' over the oval's shape container.
@@ -87,8 +86,8 @@ Partial Public Class Standard_Runtime
                     Dim Hotspot_Tag As Label = Hotspot_Oval_Text(Hotspot_ID - 1)
                     Dim Tag_Text_Left As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Width - Hotspot_Tag.Width) / 2
                     Dim Tag_Text_Top As Double = (Hotspot_OvalShape(Hotspot_ID - 1).Height - Hotspot_Tag.Height) / 2
-                    Dim Tag_Text_X As Double = Math.Abs(Tag_Text_Left) + Hotspot_OvalShape(Hotspot_ID - 1).Left
-                    Dim Tag_Text_Y As Double = Math.Abs(Tag_Text_Top) + Hotspot_OvalShape(Hotspot_ID - 1).Top
+                    Dim Tag_Text_X As Double = Tag_Text_Left + Hotspot_OvalShape(Hotspot_ID - 1).Left
+                    Dim Tag_Text_Y As Double = Tag_Text_Top + Hotspot_OvalShape(Hotspot_ID - 1).Top
                     Hotspot_Tag.Location = New Point(CInt(Tag_Text_X), CInt(Tag_Text_Y))
                     Picture_Display_NavigationPage_SidePanel.Controls.Add(Hotspot_Tag)
                     Hotspot_Tag.BringToFront()
