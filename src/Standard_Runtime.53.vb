@@ -86,7 +86,7 @@ Partial Class Standard_Runtime
     ''' </summary>
     Private Sub Print_Report(ByVal Printer_Name As String, ByVal Print_Type As Integer, ByVal Print_Table As DataTable, ByVal Print_Title_Data() As String)
 
-        Dim Report_Station As New DevExpress.XtraReports.UI.XtraReport
+        Using Report_Station As New DevExpress.XtraReports.UI.XtraReport
 
         Dim Print_Mode As Integer = Print_Type
         '
@@ -186,5 +186,6 @@ Partial Class Standard_Runtime
             Report_Station.PrinterName = Printer_Name
             Report_Station.Print("")
         End If
+        End Using
     End Sub
 End Class
