@@ -839,7 +839,8 @@ Partial Public Class Standard_Runtime
                                                     Message_Args.Caption = rm.GetString("<message_caption_key>", CultureInfo)
                                                     Message_Args.Text = rm.GetString("<message_text_key>", CultureInfo)
                                                     Message_Args.Buttons = New DialogResult() {DialogResult.OK}
-                                                    Message_Args.Icon = Icon.FromHandle(My.Resources.Message_Icon.GetHicon())
+                                                    Static Message_Icon As Icon = Icon.FromHandle(My.Resources.Message_Icon.GetHicon())
+                                                    Message_Args.Icon = Message_Icon
                                                     XtraMessageBox.Show(Message_Args)
                                                 ElseIf File.Exists(Order_File_Path) Then
                                                     Dim Order_Process_DataTable As DataTable = Read_All_Order_Job_Process_Data_Finish("<order_file_prefix>" & Current_Job_Code & "<file_extension>")

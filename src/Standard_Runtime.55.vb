@@ -299,10 +299,14 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                     End If
                     ' The export folder is created before any export needs it. An existing folder
                     ' is left as it is.
-                    Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    If Current_Job_Excel_Output_Path <> "" Then
+                        Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    End If
                 Catch ex As Exception
                     Current_Job_Excel_Output_Path = ""
-                    Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    If Current_Job_Excel_Output_Path <> "" Then
+                        Directory.CreateDirectory(Current_Job_Excel_Output_Path)
+                    End If
                 End Try
 
                 ' The step start signal is loaded before the position check, so it is already set
@@ -743,9 +747,8 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                         ' which background worker runs. A type outside 0..6
                                         ' changes no tabs and starts no worker.
                                         Current_Pset_Type = Read_Pset_Type(Pset_DataTable, Current_Step_Properties)
-                                        ' Only this new-record path of order mode 0 stamps
-                                        ' Job_Start_Work_Time. The new-record path of mode 1 does
-                                        ' not set it.
+                                        ' The new-record paths of order mode 0 and mode 1 both
+                                        ' stamp Job_Start_Work_Time.
                                         Job_Start_Work_Time = Format(Now, "")
 
                                         Select Case Current_Pset_Type
@@ -871,7 +874,9 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                             Message_Args.Caption = rm.GetString("", CultureInfo)
                                             Message_Args.Text = rm.GetString("", CultureInfo)
                                             Message_Args.Buttons = New System.Windows.Forms.DialogResult() {System.Windows.Forms.DialogResult.OK}
-                                            Message_Args.Icon = System.Drawing.Icon.FromHandle(My.Resources.Warning.GetHicon())
+                                            ' One icon handle for every warning of this screen.
+                                            Static Warning_Icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(My.Resources.Warning.GetHicon())
+                                            Message_Args.Icon = Warning_Icon
                                             XtraMessageBox.Show(Message_Args)
                                         ElseIf File.Exists(Temp_File_Path) Then
                                             Finish_DataTable = Read_All_Order_Job_Process_Data_Finish("" & Current_Job_Code & "")
@@ -908,6 +913,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                             End Select
 
                                             Current_Pset_Type = Read_Pset_Type(Pset_DataTable, Current_Step_Properties)
+                                            Job_Start_Work_Time = Format(Now, "")
 
                                             Select Case Current_Pset_Type
                                                 Case 0
