@@ -243,14 +243,14 @@ Partial Public Class Standard_Runtime
         End If
 
         'Job History
-        Dim Row_Index As Integer = Job_History_DataGridView.Rows.Add()
+        Dim Row_Index As Integer = History_Barcode_DataGridView.Rows.Add()
         ' Rows are numbered from 1, so the row added at index 2 shows 3. The descending sort on
         ' column 0 then puts the newest job at the top.
         History_Barcode_DataGridView.Rows(Row_Index).Cells(0).Value = Row_Index + 1
         History_Barcode_DataGridView.Rows(Row_Index).Cells(1).Value = Current_Job_Code
-        Job_History_DataGridView.Rows(Row_Index).Cells(2).Value = Format(Now, "")
+        History_Barcode_DataGridView.Rows(Row_Index).Cells(2).Value = Format(Now, "")
 
-        Job_History_DataGridView.Sort(Job_History_DataGridView.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+        History_Barcode_DataGridView.Sort(History_Barcode_DataGridView.Columns(0), System.ComponentModel.ListSortDirection.Descending)
         Current_Pset_Type01_Status = False
         Current_Pset_Status = False
 
