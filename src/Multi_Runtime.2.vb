@@ -105,7 +105,7 @@ Partial Public Class Multi_Runtime
                     Card_Reader_Parity = Card_Reader_Data(4)
                     Card_Reader_DataBits = Card_Reader_Data(5)
                     Card_Reader_StopBits = Card_Reader_Data(6)
-                    Card_Reader_NewLine = Card_Reader_Data(6)
+                    Card_Reader_NewLine = Card_Reader_Data(7)
                 Else
                     Card_Reader_Device_Name = NumberDisplayName
                 End If

@@ -121,10 +121,16 @@ Partial Public Class Standard_Runtime
                     Dim MyFileStream As FileStream
                     MyFileStream = New FileStream(Logo_FullName, FileMode.Open, FileAccess.Read)
                     Dim Logo_Image As Image
-                    Logo_Image = Image.FromStream(MyFileStream)
-                    Logo_PictureEdit.Image = Logo_Image
-                    MyFileStream.Close()
-                    MyFileStream.Dispose()
+                    Try
+                        Dim Logo_MemoryStream As New MemoryStream()
+                        MyFileStream.CopyTo(Logo_MemoryStream)
+                        Logo_MemoryStream.Position = 0
+                        Logo_Image = Image.FromStream(Logo_MemoryStream)
+                        Logo_PictureEdit.Image = Logo_Image
+                    Finally
+                        MyFileStream.Close()
+                        MyFileStream.Dispose()
+                    End Try
                 Else
                     Dim strDBType As String
                     strDBType = INI.GetStrFromINI("Station", "Database_Type", "", Settings_Path & "\Database_Setting.ini")
@@ -183,7 +189,7 @@ Partial Public Class Standard_Runtime
                     Card_Reader_Parity = Card_Reader_Data(4)
                     Card_Reader_DataBits = Card_Reader_Data(5)
                     Card_Reader_StopBits = Card_Reader_Data(6)
-                    Card_Reader_NewLine = Card_Reader_Data(6)
+                    Card_Reader_NewLine = Card_Reader_Data(7)
                 End If
             End If
 
@@ -377,7 +383,11 @@ Partial Public Class Standard_Runtime
                     Position_Control_XtraTabPage.PageVisible = True
                     Dim Position_RegistryKey As RegistryKey = Registry.LocalMachine.OpenSubKey("", True)
                     If Position_RegistryKey IsNot Nothing Then
-                        Position_ComboBoxEdit.SelectedIndex = CInt(Position_RegistryKey.GetValue(""))
+                        Try
+                            Position_ComboBoxEdit.SelectedIndex = CInt(Position_RegistryKey.GetValue(""))
+                        Finally
+                            Position_RegistryKey.Close()
+                        End Try
                     Else
                         Position_ComboBoxEdit.SelectedIndex = 0
                     End If
