@@ -24,6 +24,8 @@ Partial Public Class Standard_Runtime
 
         Catch ex As Exception
 
+            SQLite_Connect.Dispose()                                            ' SQLite Connection Dispose
+
             Store_Job_Process_Detail_Data_To_Database = False
 
             Return Store_Job_Process_Detail_Data_To_Database

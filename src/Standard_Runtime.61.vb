@@ -28,6 +28,7 @@ Partial Public Class Standard_Runtime
         Try
             sqlConnection.Open()
         Catch sqlex As Exception
+            sqlConnection.Dispose()
             Store_Job_Process_Detail_Temp_Data_To_Database = False
             Return False
         End Try
