@@ -192,6 +192,7 @@ Partial Public Class Standard_Runtime
         Torque_Curve_Form = New Torque_Curve_Display(Args, 1, Me.Curve_DataTable)
         ' Modal, so the grid waits until the curve window is closed.
         Torque_Curve_Form.ShowDialog()
+        Torque_Curve_Form.Dispose()
     End Sub
 
 End Class
