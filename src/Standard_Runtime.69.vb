@@ -21,7 +21,9 @@ Partial Public Class Standard_Runtime
         Try
             DB_Connection.Open()
         Catch ex As Exception
+            DB_Connection.Dispose()
             Store_Pset02_Detail_Data_To_Database = False
+            Exit Function
         End Try
 
         DB_Command = DB_Connection.CreateCommand()
