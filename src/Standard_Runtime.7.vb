@@ -47,6 +47,7 @@ Partial Public Class Standard_Runtime
 
             ' A missing value converts to 0, so the work-piece ID field stays hidden.
             Work_piece_ID = CInt(Community.GetValue("Work_piece_ID"))
+            Community.Close()
 
         Else
 
@@ -74,6 +75,7 @@ Partial Public Class Standard_Runtime
         If Page_Community IsNot Nothing Then
 
             Dim Value As Object = Page_Community.GetValue("Current_Page")
+            Page_Community.Close()
             Dim Current_Page As Integer
 
             Current_Page = CInt(Value)
