@@ -89,9 +89,9 @@ Partial Public Class Standard_Runtime
 	Private Function Store_Pset04_Data_To_DataTable(ByVal Detail_Data() As String) As Boolean
 		Store_Pset04_Data_To_DataTable = False
 		Try
-			' Indexes 1, 4 and 6 go through CShort, so text that is not numeric or lies outside
+			' Index 4 goes through CShort, so text that is not numeric or lies outside
 			' -32768..32767 throws, and the catch returns False with no row added.
-			Pset04_Detail_DataTable.Rows.Add(New Object() {Detail_Data(0).Replace("""", "").Trim, CShort(Detail_Data(1).Replace("""", "")), Detail_Data(2).Replace("""", "").Trim, Detail_Data(3).Replace("""", "").Trim, CShort(Detail_Data(4).Replace("""", "")), Detail_Data(5).Replace("""", "").Trim, CShort(Detail_Data(6).Replace("""", "")), Detail_Data(7).Replace("""", "").Trim})
+			Pset04_Detail_DataTable.Rows.Add(New Object() {Detail_Data(0).Replace("""", "").Trim, Detail_Data(1).Replace("""", "").Trim, Detail_Data(2).Replace("""", "").Trim, Detail_Data(3).Replace("""", "").Trim, CShort(Detail_Data(4).Replace("""", "")), Detail_Data(5).Replace("""", "").Trim, Detail_Data(6).Replace("""", "").Trim, Detail_Data(7).Replace("""", "").Trim})
 			Store_Pset04_Data_To_DataTable = True
 		Catch exception As Exception
 			Store_Pset04_Data_To_DataTable = False
