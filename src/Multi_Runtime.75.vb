@@ -123,7 +123,8 @@ Partial Public Class Multi_Runtime
             Sqlite_Connection.Open()
 
         Catch ex As Exception
-            Store_Job_Process_Detail_Data_To_Database = False
+            Sqlite_Connection.Dispose()
+            Exit Function
 
         End Try
 

@@ -54,7 +54,8 @@ Partial Public Class Multi_Runtime
         Try
             SQLite_Connection.Open()
         Catch ex As Exception
-            Store_Pset01_Detail_Data_To_Database = False
+            SQLite_Connection.Dispose()
+            Exit Function
         End Try
 
         SQLite_Command = SQLite_Connection.CreateCommand

@@ -26,7 +26,8 @@ Partial Public Class Standard_Runtime
         Try
             connection.Open()
         Catch Ex As Exception
-            Store_Pset01_Detail_Data_To_Database = False
+            connection.Dispose()
+            Exit Function
         End Try
 
         command = connection.CreateCommand
@@ -119,7 +120,8 @@ Partial Public Class Standard_Runtime
         Try
             connection.Open()
         Catch Ex As Exception
-            Store_Barcode_Data_To_Database = False
+            connection.Dispose()
+            Exit Function
         End Try
 
         If Order_Mode = 0 Then

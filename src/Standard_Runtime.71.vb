@@ -22,7 +22,8 @@ Partial Public Class Standard_Runtime
         Try
             conn.Open()
         Catch ex As Exception
-            OK = False
+            conn.Dispose()
+            Return False
         End Try
         cmd = conn.CreateCommand
         Dim myTrans As SQLiteTransaction
