@@ -24,6 +24,8 @@ Partial Public Class Standard_Runtime
             SQL_Conn.Open()
         Catch ex As Exception
             Store_Pset05_Detail_Data_To_Database = False
+            SQL_Conn.Dispose()
+            Exit Function
         End Try
 
         Dim SQL_Cmd As DbCommand
