@@ -55,6 +55,8 @@ Partial Public Class Standard_Runtime
             Conn.Open()
         Catch ex As Exception
             Result = False
+            Conn.Dispose()
+            Return Result
         End Try
 
         Dim Cmd As DbCommand = Conn.CreateCommand()
