@@ -51,7 +51,12 @@ Partial Public Class Standard_Runtime
 
                     End Try
                     SQLiteDB = New SQLiteConnection(Connectionstring)
-                    SQLiteDB.Open()
+                    Try
+                        SQLiteDB.Open()
+                    Catch
+                        SQLiteDB.Dispose()
+                        Throw
+                    End Try
                 End Try
                 SQLiteDBCommand = SQLiteDB.CreateCommand
                 ' One transaction covers all rows. If any row fails, the whole set is rolled back
@@ -133,7 +138,7 @@ Partial Public Class Standard_Runtime
     Private Sub Local_DataBase_Upload_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Local_DataBase_Upload_BackgroundWorker.RunWorkerCompleted
         Dim hasError As Boolean = (e.Error IsNot Nothing)
         If hasError Then
-            logger.Debug("Upload fehlgeschlagen: {0}")
+            logger.Debug(String.Format("Upload fehlgeschlagen: {0}", e.Error))
         Else
             logger.Debug("Upload Ablauf colplete.")
         End If
