@@ -21,8 +21,8 @@ Partial Public Class Statistics
         If Statistics_View_Yield_Analysis_Date_AccordionControlElement.ContextButtons(0).Visible Then
 
             ' The date mode is picked from which editor buttons are enabled, checked in the order
-            ' _Button1, _Button2, _Button3, _Button4. The first true one wins and the rest are
-            ' ignored.
+            ' _Button1, _Button2, _Button3, _Button4. The first true one wins, except that the To
+            ' bound is also applied together with the From bound.
             Dim _Button1 As Boolean = CType(Statistics_View_Yield_Analysis_Interval_Value_DateEdit.Properties.Buttons(0), DevExpress.XtraEditors.Controls.EditorButton).Enabled
             Dim _Button2 As Boolean = CType(Statistics_View_Yield_Analysis_Interval_Value_DateEdit.Properties.Buttons(1), DevExpress.XtraEditors.Controls.EditorButton).Enabled
             ' _Button3 and _Button4 are negated, so the From or To bound applies when that
@@ -66,11 +66,11 @@ Partial Public Class Statistics
 
                             If _Checked Then
                                 If _Condition1 = "" Then
-                                    ' The first value gets no comma and later ones get ", ". Two
-                                    ' jobs J1 and J2 give " '%J1%', '%J2%'".
-                                    _Condition1 = _Condition1 & " '%" & _Value & "%'"
+                                    ' The first value gets no prefix and later ones get " Or". Two
+                                    ' jobs J1 and J2 give " Upper(Recipe) Like '%J1%' Or Upper(Recipe) Like '%J2%'".
+                                    _Condition1 = _Condition1 & " Upper(Recipe) Like '%" & _Value & "%'"
                                 Else
-                                    _Condition1 = _Condition1 & ", '%" & _Value & "%'"
+                                    _Condition1 = _Condition1 & " Or Upper(Recipe) Like '%" & _Value & "%'"
                                 End If
                             End If
 
@@ -91,9 +91,9 @@ Partial Public Class Statistics
 
                             If _Checked Then
                                 If _Temp_Lot_Upper = "" Then
-                                    _Temp_Lot_Upper = _Temp_Lot_Upper & " '%" & _Value & "%'"
+                                    _Temp_Lot_Upper = _Temp_Lot_Upper & " Upper(Lot) Like '%" & _Value & "%'"
                                 Else
-                                    _Temp_Lot_Upper = _Temp_Lot_Upper & ", '%" & _Value & "%'"
+                                    _Temp_Lot_Upper = _Temp_Lot_Upper & " Or Upper(Lot) Like '%" & _Value & "%'"
                                 End If
 
                             End If
@@ -114,17 +114,17 @@ Partial Public Class Statistics
             Dim _Lot_Condition_Group As New List(Of String)
 
             If _Condition1 <> "" Then
-                _Lot_Condition_Group.Add(" Upper(Recipe) Like  ANY (" & _Condition1 & ")")
+                _Lot_Condition_Group.Add(" (" & _Condition1 & ")")
             End If
 
             If Lot_Value <> "" Then
-                _Lot_Condition_Group.Add(" Upper(Lot) Like  ANY (" & Lot_Value & ")")
+                _Lot_Condition_Group.Add(" (" & Lot_Value & ")")
             End If
 
 
-            ' A single condition is used without parentheses. With both job and lot present they
-            ' are joined with Or and wrapped, giving " ( Upper(Recipe) Like  ANY ( '%J1%') Or
-            ' Upper(Lot) Like  ANY ( '%L1%')) ".
+            ' A single condition is used as it stands. With both job and lot present they
+            ' are joined with Or and wrapped, giving " ( ( Upper(Recipe) Like '%J1%') Or
+            ' ( Upper(Lot) Like '%L1%')) ".
             If _Lot_Condition_Group.Count = 1 Then 'Only 1 condition
                 _Condition1 = _Lot_Condition_Group.Item(0)
             ElseIf _Lot_Condition_Group.Count > 1 Then
@@ -172,10 +172,10 @@ Partial Public Class Statistics
                         ' keeps everything from the 8th at 00:00 onward, up to 58 hours back.
                         _Condition2 = " And substr(Time,1,10) >= '" & Format(Now.AddDays(-2), "yyyy-MM-dd") & "'"
                     Case 5 ' 12 hours
-                        ' This matches only rows whose first 13 characters equal the current date
-                        ' and hour in yyyy-MM-dd-HH form, so Time must be stored with a hyphen
-                        ' between day and hour for any row to match.
-                        _Condition2 = " And substr(Time,1,13) = '" & Format(Now, "yyyy-MM-dd-HH") & "'"
+                        ' This matches rows whose first 13 characters are at or after the date
+                        ' and hour twelve hours back in yyyy-MM-dd-HH form, so Time must be stored
+                        ' with a hyphen between day and hour for the comparison to hold.
+                        _Condition2 = " And substr(Time,1,13) >= '" & Format(Now.AddHours(-12), "yyyy-MM-dd-HH") & "'"
                     Case Else
                         'not possible
 
@@ -217,11 +217,13 @@ Partial Public Class Statistics
                 _Condition2 = " And substr(Time,1,13) >= '" & Statistics_View_Yield_Analysis_From_Value_DateEdit.Text.Replace("'", "''") & "'"
 
 
-            ElseIf _Button4 Then ' To
+            End If
 
-                ' The To bound is used only when neither interval mode nor the From bound was
-                ' selected.
-                _Condition2 = " And substr(Time,1,13) <= '" & Statistics_View_Yield_Analysis_To_Value_DateEdit.Text.Replace("'", "''") & "'"
+            If _Button4 AndAlso Not _Button1 AndAlso Not _Button2 Then ' To
+
+                ' The To bound is used when neither interval mode was selected, together with
+                ' the From bound if that is set.
+                _Condition2 = _Condition2 & " And substr(Time,1,13) <= '" & Statistics_View_Yield_Analysis_To_Value_DateEdit.Text.Replace("'", "''") & "'"
 
             End If
 
@@ -431,7 +433,7 @@ Partial Public Class Statistics
 
 
                     If _Condition_Group.Count = 0 Then
-                        _Condition3 = " (Quantity_Logical_Pass" & _Arithmetic_Symbol & _NumberEdit.SelectedTabPage.Text & ") Group BY Group_ID"
+                        _Condition3 = " (Quantity_Logical_Pass" & _Arithmetic_Symbol & _NumberEdit.SelectedTabPage.Text & ")"
                     Else
                         _Condition3 = "OR" & " (Quantity_Logical_Pass" & _Arithmetic_Symbol & _NumberEdit.SelectedTabPage.Text & ")"
                     End If
@@ -536,6 +538,8 @@ Partial Public Class Statistics
 
             ' Combine Condition
             ' _Condition1 + _Condition2 + _Condition3
+            _Condition1 = " 1=1" & If(_Condition1 <> "", " And" & _Condition1, "")
+            _Condition3 = If(_Condition3 <> "", " And" & _Condition3, "") & " Group BY Group_ID"
 
             Dim _Final_Sql_String As String
 
