@@ -23,7 +23,7 @@ Partial Public Class Statistics
         ' the tab page.
         Dim tmpControl() As Control = frm.Controls.Find("Statistics_View_DataTable_GridControl", True)
         Dim GridControl1 As GridControl
-        If tmpControl(0) Is Nothing Then
+        If tmpControl.Length = 0 OrElse tmpControl(0) Is Nothing Then
             Exit Sub
         Else
             GridControl1 = tmpControl(0)
