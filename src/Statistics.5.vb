@@ -157,6 +157,7 @@ Partial Public Class Statistics
         Select Case Index
             Case 0, 1
                 Me.Statistics_View_Yield_Analysis_CheckedComboBoxEdit.Properties.Items.Clear()
+                Me.Statistics_View_Yield_Analysis_Date_Extra_CheckedComboBoxEdit.Properties.Items.Clear()
 
                 ' Every item is added already checked, so the custom display text shows "ALL" at
                 ' first.
@@ -173,6 +174,7 @@ Partial Public Class Statistics
 
             Case 2, 3
                 Me.Statistics_View_Yield_Analysis_CheckedComboBoxEdit.Properties.Items.Clear()
+                Me.Statistics_View_Yield_Analysis_Date_Extra_CheckedComboBoxEdit.Properties.Items.Clear()
 
                 Me.Statistics_View_Yield_Analysis_CheckedComboBoxEdit.Properties.Items.Add(rm.GetString("Statistics_View_Yield_Analysis_CheckedComboBoxEdit_Filter_2_Item_1"), True)
                 Me.Statistics_View_Yield_Analysis_CheckedComboBoxEdit.Properties.Items.Add(rm.GetString("Statistics_View_Yield_Analysis_CheckedComboBoxEdit_Filter_2_Item_2"), True)
