@@ -11,6 +11,9 @@ Imports DevExpress.XtraTab.ViewInfo
 Partial Public Class Statistics
     Inherits DevExpress.XtraEditors.XtraForm
 
+    ' One question icon for the close prompts, made once, so no prompt leaves an icon handle behind.
+    Private Shared Question_Icon_Cache As Icon
+
     Private Sub Statistics_View_Torque_Analysis_XtraTabControl_CloseButtonClick(sender As Object, e As EventArgs) Handles Statistics_View_Torque_Analysis_XtraTabControl.CloseButtonClick
         Dim click_event = CType(e, ClosePageButtonEventArgs)
         Dim closing_page = CType(click_event.Page, XtraTabPage)
@@ -57,7 +60,8 @@ Partial Public Class Statistics
         param.Caption = rm.GetString("Close")
         param.Text = rm.GetString("Close_Confirm") + closing_page.Text + rm.GetString("Page")
         param.Buttons = {System.Windows.Forms.DialogResult.Yes, System.Windows.Forms.DialogResult.No}
-        param.Icon = Icon.FromHandle(My.Resources.QuestionMark_Icon.GetHicon)
+        If Question_Icon_Cache Is Nothing Then Question_Icon_Cache = Icon.FromHandle(My.Resources.QuestionMark_Icon.GetHicon)
+        param.Icon = Question_Icon_Cache
         ' Any result other than Yes leaves the page and all of its controls untouched.
         Dim close_page_result As Boolean = (XtraMessageBox.Show(param) = System.Windows.Forms.DialogResult.Yes)
         If close_page_result = True Then
