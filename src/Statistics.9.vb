@@ -167,7 +167,7 @@ Partial Public Class Statistics
                                 Temp_InitialDirectory = Path.GetDirectoryName(Temp_SaveFileDialog.FileName)
                                 Dim Temp_CsvExportOptionsEx As New DevExpress.XtraPrinting.CsvExportOptionsEx
                                 Temp_CsvExportOptionsEx.ExportType = DevExpress.Export.ExportType.WYSIWYG
-                                Statistics_View_Chart_XtraTabPage_Control.ExportToCsv(Temp_SaveFileDialog.FileName, Nothing)
+                                Statistics_View_Chart_XtraTabPage_Control.ExportToCsv(Temp_SaveFileDialog.FileName, Temp_CsvExportOptionsEx)
                             End If
                         Case 3
                             Temp_SaveFileDialog.Filter = "PDF (*.pdf)|*.pdf|所有檔案 (*.*)|*.*"
