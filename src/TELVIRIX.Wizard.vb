@@ -13,14 +13,15 @@ Partial Public Class Wizard
         Try
             connection.Open()
         Catch ex As Exception
-            returnValue = False
+            connection.Dispose()
+            Return False
         End Try
         Dim command As Common.DbCommand = connection.CreateCommand
         Dim transaction As SQLite.SQLiteTransaction = connection.BeginTransaction
         Try
             ' With INSERT OR REPLACE, a row that matches an existing unique key replaces it
             ' instead of failing.
-            command.CommandText = "INSERT OR REPLACE INTO Tower_Light (Category, Name, Value) VALUES (:parameter1, :parameter2, :parameter3)"
+            command.CommandText = "INSERT OR REPLACE INTO Tower_Light (Category, Name, Value) VALUES (?, ?, ?)"
             Dim parameter As System.Data.Common.DbParameter
             Dim llop1 As Integer
             Dim llop2 As Integer
@@ -68,23 +69,24 @@ Partial Public Class Wizard
         Try
             connection.Open()
         Catch ex As Exception
-            returnValue = False
+            connection.Dispose()
+            Return False
         End Try
         Dim command As Common.DbCommand = connection.CreateCommand
         Dim transaction As SQLite.SQLiteTransaction = connection.BeginTransaction
         Try
-            command.CommandText = "INSERT OR REPLACE INTO Measure_Module (Cavity, Line_DO_Output_Channel, DO_Module_Name, Counter_Path) VALUES (:parameter1, :parameter2, :parameter3, :parameter4)"
+            command.CommandText = "INSERT OR REPLACE INTO Measure_Module (Cavity, Line_DO_Output_Channel, DO_Module_Name, Counter_Path) VALUES (?, ?, ?, ?)"
             Dim parameter As System.Data.Common.DbParameter
             Dim llop1 As Integer
             Dim llop2 As Integer
             Dim llop3 As Integer
-            For llop3 = 0 To 2
+            For llop3 = 0 To 3
                 parameter = command.CreateParameter
                 command.Parameters.Add(parameter)
             Next
             Dim total As Integer = table.Rows.Count - 1
             For llop1 = 0 To total
-                For llop2 = 0 To 2
+                For llop2 = 0 To 3
                     command.Parameters(llop2).Value = table.Rows(llop1).Item(llop2).ToString
                 Next
                 command.ExecuteNonQuery()
