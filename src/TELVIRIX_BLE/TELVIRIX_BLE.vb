@@ -44,13 +44,15 @@ Namespace TELVIRIX_BLE
         ''' <returns></returns>
         Function IsBluetoothOpened() As Boolean
             ' Any failure, including a missing adapter, gives False. True means a default adapter
-            ' exists and supports LE.
+            ' exists, supports LE and its radio is on.
             Try
                 Dim adapterOp = BluetoothAdapter.GetDefaultAsync()
                 Dim adapter = WaitForAsync(adapterOp)
                 If adapter Is Nothing Then Return False
 
-                Return adapter.IsLowEnergySupported
+                If Not adapter.IsLowEnergySupported Then Return False
+                Dim radio = WaitForAsync(adapter.GetRadioAsync())
+                Return radio IsNot Nothing AndAlso radio.State = Windows.Devices.Radios.RadioState.On
             Catch
                 Return False
             End Try
@@ -133,7 +135,12 @@ Namespace TELVIRIX_BLE
 
                 ' 停止事件
                 AddHandler watcher.Stopped,
-                    Sub(sender, args) stopEvent.Set()
+                    Sub(sender, args)
+                        Try
+                            stopEvent.Set()
+                        Catch ex As ObjectDisposedException
+                        End Try
+                    End Sub
 
                 watcher.Start()
                 ' scanTime is in milliseconds and blocks the caller for the whole scan.
@@ -144,6 +151,8 @@ Namespace TELVIRIX_BLE
                 stopEvent.WaitOne(1000)
             Catch
                 ' ignore
+            Finally
+                stopEvent.Dispose()
             End Try
 
             Dim result As New List(Of BLEDeviceInfo)()
@@ -285,6 +294,7 @@ Namespace TELVIRIX_BLE
                 Dim found As UInt16
                 For Each svc As GattDeviceService In servicesResult.Services
                     If TryGetShortUuid(svc.Uuid, found) Then result.Add(found)
+                    svc.Dispose()
                 Next
             Catch
             End Try
@@ -383,17 +393,17 @@ Namespace TELVIRIX_BLE
                 dataBuffer.AddRange(data)
 
                 ' 检查包尾分隔符
-                If ContainsEndDelimiter(dataBuffer) Then
+                While ContainsEndDelimiter(dataBuffer)
 
                     ' 获取完整数据包
                     Dim completeData = GetCompleteData(dataBuffer)
                     If completeData IsNot Nothing AndAlso completeData.Length > 0 Then
 
                         RaiseEvent DataReceived(Me, New ReadEventArgs(completeData, CUInt(completeData.Length)))
-                        ' 清空缓冲区
-                        dataBuffer.Clear()
+                        ' 移除已处理的数据包
+                        dataBuffer.RemoveRange(0, completeData.Length)
                     End If
-                End If
+                End While
             End If
         End Sub
 
@@ -532,6 +542,9 @@ Namespace TELVIRIX_BLE
                     End If
 
                     service = servicesResult.Services.FirstOrDefault(Function(s) s.Uuid = serviceGuid)
+                    For Each other As GattDeviceService In servicesResult.Services
+                        If other IsNot service Then other.Dispose()
+                    Next
                 End If
 
                 If service Is Nothing Then Return result

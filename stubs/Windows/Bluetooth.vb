@@ -10,7 +10,7 @@
 ' the file, no device is in range.
 '
 ' A watcher that is started reports each listed device as an advertisement, once a second until it
-' is stopped. BluetoothAdapter.GetDefaultAsync answers an LE adapter. BluetoothLEDevice.
+' is stopped. BluetoothAdapter.GetDefaultAsync answers an LE adapter whose radio is on. BluetoothLEDevice.
 ' FromBluetoothAddressAsync answers a listed device, or Nothing. The listed devices advertise only:
 ' no GATT link can be made to them, so GATT calls answer Unreachable.
 Imports System.Globalization
@@ -119,6 +119,11 @@ Namespace Windows.Devices.Bluetooth
                 Return True
             End Get
         End Property
+
+        ' The adapter's radio, which is on.
+        Public Function GetRadioAsync() As IAsyncOperation(Of Windows.Devices.Radios.Radio)
+            Return New Async_Operation(Of Windows.Devices.Radios.Radio)(Function() New Windows.Devices.Radios.Radio(Windows.Devices.Radios.RadioState.On))
+        End Function
     End Class
 #End Region
 
@@ -389,6 +394,8 @@ Namespace Windows.Devices.Bluetooth.GenericAttributeProfile
     ''' A service of a connected device. The peer-list devices offer none, so none is ever made.
     ''' </summary>
     Public NotInheritable Class GattDeviceService
+        Implements IDisposable
+
         Private ReadOnly _Uuid As Guid
 
         Friend Sub New(ByVal Uuid As Guid)
@@ -404,6 +411,9 @@ Namespace Windows.Devices.Bluetooth.GenericAttributeProfile
         Public Function GetCharacteristicsAsync(ByVal cacheMode As Windows.Devices.Bluetooth.BluetoothCacheMode) As IAsyncOperation(Of GattCharacteristicsResult)
             Return New Async_Operation(Of GattCharacteristicsResult)(Function() New GattCharacteristicsResult(GattCommunicationStatus.Unreachable))
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     ''' <summary>
@@ -446,4 +456,28 @@ Namespace Windows.Devices.Bluetooth.GenericAttributeProfile
         End Function
     End Class
 
+End Namespace
+
+Namespace Windows.Devices.Radios
+
+    Public Enum RadioState
+        Unknown = 0
+        [On] = 1
+        Off = 2
+        Disabled = 3
+    End Enum
+
+    Public NotInheritable Class Radio
+        Private ReadOnly _State As RadioState
+
+        Friend Sub New(ByVal State As RadioState)
+            _State = State
+        End Sub
+
+        Public ReadOnly Property State As RadioState
+            Get
+                Return _State
+            End Get
+        End Property
+    End Class
 End Namespace
