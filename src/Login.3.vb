@@ -73,7 +73,7 @@ Partial Public Class Login
                 AddHandler Card_Reader.CodeChanged, AddressOf Card_Reader_CodeChangeCatched
                 Card_Reader.Hide()
             Catch ex As Exception
-
+                logger.Error(ex.ToString())
             End Try
         End If
 

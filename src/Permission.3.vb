@@ -50,12 +50,12 @@ Partial Public Class Permission
         If Card_Reader_Used Then
             Try
                 ' The settings array needs at least 11 entries, with entries 1 as an integer and 3
-                ' and 9 as booleans; any failure is swallowed and the form runs without a reader.
+                ' and 9 as booleans; any failure is logged and the form runs without a reader.
                 Card_Reader = New Card_Reader(Card_Reader_Data_Array(0), CInt(Card_Reader_Data_Array(1)), Card_Reader_Data_Array(2), CBool(Card_Reader_Data_Array(3)), Card_Reader_Data_Array(4), Card_Reader_Data_Array(5), Card_Reader_Data_Array(6), Card_Reader_Data_Array(7), Card_Reader_Data_Array(8), CBool(Card_Reader_Data_Array(9)), Card_Reader_Data_Array(10), False)
                 AddHandler Card_Reader.CodeChanged, AddressOf Card_Reader_CodeChangeCatched
                 Card_Reader.Get_Data_from_Reader()
             Catch ex As Exception
-
+                logger.Error(ex.ToString())
             End Try
         End If
     End Sub

@@ -39,6 +39,7 @@ Partial Public Class Task_Login
                 AddHandler Card_Reader.CodeChanged, AddressOf Card_Reader_CodeChangeCatched
                 Card_Reader.Start_Work()
             Catch ex As Exception
+                logger.Error(ex.ToString())
 
             End Try
         End If
