@@ -5,7 +5,7 @@ Partial Public Class Task_Login
 
     ''' <summary>
     ''' Handles a card read. The sender is the read ID as a string, and it is matched against
-    ''' User_Name, not User_Card_No. Exactly one matching row is required, so zero or duplicate
+    ''' User_Card_No. Exactly one matching row is required, so zero or duplicate
     ''' matches end in Denied.
     ''' </summary>
     Private Sub Card_Reader_Done(sender As Object, e As EventArgs)
@@ -13,7 +13,7 @@ Partial Public Class Task_Login
         Dim check As Boolean
         ' Single quotes are doubled so the ID cannot break the filter expression. For example,
         ' O'Neil becomes 'O''Neil'.
-        Dim Row() As DataRow = User_DataTable.Select("User_Name='" & Replace(ID, "'", "''") & "'")
+        Dim Row() As DataRow = User_DataTable.Select("User_Card_No='" & Replace(ID, "'", "''") & "'")
         If Row.Length = 1 Then
             check = True
         Else
