@@ -117,7 +117,7 @@ Partial Public Class Task_Login
                             Else
                                 Dim User_Search() As DataRow
                                 Dim isDataRowsEmpty As Boolean = False
-                                User_Search = User_List.Select("User_Name = '" & User_Name & "'")
+                                User_Search = User_List.Select("User_Name = '" & User_Name.Replace("'", "''") & "'")
                                 isDataRowsEmpty = User_Search.Length = 0
                                 If isDataRowsEmpty Then
                                     Login_Signal = True
