@@ -9,6 +9,9 @@ Imports DevExpress.XtraPrinting.Export.Pdf
 Partial Public Class Tightening_Data_Search
     Inherits DevExpress.XtraEditors.XtraForm
 
+    ' One icon handle for every export; GetHicon makes a new handle each time it is called.
+    Private Shared Export_Icon As System.Drawing.Icon
+
     Private Sub Tightening_Data_Search_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The default range runs from today to tomorrow.
         Me.DateEdit1.EditValue = Format(Now, "yyyy-MM-dd")
@@ -40,6 +43,8 @@ Partial Public Class Tightening_Data_Search
         If Flag_Worker_Filter = True Then
             Search_Command = Search_Command & ",'" & Replace(Me.ButtonEdit1.Text, "'", "''") & "'"
         End If
+
+        Search_Command = Search_Command & ")"
 
 
         ' RunWorkerAsync throws while a search is still running, so a second click during a load
@@ -90,7 +95,8 @@ Partial Public Class Tightening_Data_Search
             X_Message.Caption = rm.GetString("SYSTEM")
             X_Message.Text = rm.GetString("Export_Complete")
             X_Message.Buttons = New System.Windows.Forms.DialogResult() {System.Windows.Forms.DialogResult.OK}
-            X_Message.Icon = System.Drawing.Icon.FromHandle(My.Resources.information_48x48.GetHicon())
+            If Export_Icon Is Nothing Then Export_Icon = System.Drawing.Icon.FromHandle(My.Resources.information_48x48.GetHicon())
+            X_Message.Icon = Export_Icon
 
             XtraMessageBox.Show(X_Message)
         End If
@@ -125,6 +131,9 @@ Partial Public Class Tightening_Data_Search
     End Sub
 
     Private Sub Read_Sqlite_Database_BackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Read_Sqlite_Database_BackgroundWorker.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            XtraMessageBox.Show(e.Error.Message, rm.GetString("SYSTEM"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
 
     End Sub
 
