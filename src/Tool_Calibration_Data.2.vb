@@ -45,10 +45,10 @@ Partial Public Class Tool_Calibration_Data
     Private Sub Tool_Calibration_Data_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' EditValue receives a string, not a DateTime. In a .NET format, "/" becomes the current
         ' culture's date separator, and the two-digit year drops the century.
-        DateEdit2.EditValue = Format(Now, "MM/dd/yy")
+        DateEdit2.EditValue = Format(Now.AddDays(1), "MM/dd/yy")
         ' The time of day is dropped, so the two defaults are date-only values exactly one day
         ' apart.
-        DateEdit1.EditValue = Format(Now.AddDays(1), "MM/dd/yy")
+        DateEdit1.EditValue = Format(Now, "MM/dd/yy")
     End Sub
 
 End Class
