@@ -32,7 +32,7 @@ Partial Public Class Torque_Curve_Display
             Me.Curve_Count = 10
         End If
 
-        Data_Path = My.Application.Info.DirectoryPath & Me.Data_Path
+        Data_Path = System.IO.Path.Combine(My.Application.Info.DirectoryPath, Me.Data_Path)
         If Data_Path.Trim() = "" Then
             Data_Path = "C:\Reader\Test_Data" + "\"
         End If
