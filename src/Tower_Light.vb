@@ -48,15 +48,36 @@ Public Class Tower_Light
         Exit_Timer.Enabled = False
     End Sub
     ''' <summary>
-    ''' Stop_Work, not Dispose, is what switches outputs off and closes the port.
+    ''' Stop_Work, not Dispose, is what switches outputs off. Dispose releases the port, timers and workers.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        Close_Signal = True
+        ReconnectTimer.Dispose()
+        Exit_Timer.Dispose()
+        Try
+            If Tower_Light_Serial_Port_Communication IsNot Nothing Then
+                Tower_Light_Serial_Port_Communication.Dispose()
+            End If
+        Catch ex As Exception
+
+        End Try
+        Tower_Light_Connect_BackgroundWorker.Dispose()
+        Tower_Light_USB_3_Output_BackgroundWorker.Dispose()
+        Tower_Light_USB_3_New_Output_BackgroundWorker.Dispose()
         GC.SuppressFinalize(Me)
     End Sub
 
     Public Sub Start_Work()
         Close_Signal = False
         First_Start = False
+        Exit_Timer.Enabled = False
+        If Tower_Light_Serial_Port_Communication IsNot Nothing Then
+            Try
+                Tower_Light_Serial_Port_Communication.Dispose()
+            Catch ex As Exception
+
+            End Try
+        End If
         ' Assigning through the WithEvents field moves the DataReceived handler to the new
         ' port, so receiving works again after a restart.
         Tower_Light_Serial_Port_Communication = New SerialPort
@@ -289,7 +310,7 @@ Public Class Tower_Light
     End Sub
 
     Public Sub USB_1_Set_Output(Tower_Light_No As Byte, On_Signal As Integer)
-        Dim status As Boolean = Tower_Light_Serial_Port_Communication.IsOpen
+        Dim status As Boolean = Tower_Light_Serial_Port_Communication IsNot Nothing AndAlso Tower_Light_Serial_Port_Communication.IsOpen
         If status = True Then
             Dim Set_Byte(7) As Byte
             Set_Byte(0) = 1
