@@ -132,7 +132,7 @@ Partial Public Class Tower_Light_Test
             End If
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -166,7 +166,7 @@ Partial Public Class Tower_Light_Test
             End Select
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -215,7 +215,7 @@ Partial Public Class Tower_Light_Test
         Tower_Light_Test_All_SimpleButton.Enabled = True
         Tower_Light_Test_Red_SimpleButton.Enabled = True
         Tower_Light_Test_Yellow_SimpleButton.Enabled = True
-        Tower_Light_Test_Blue_SimpleButton.Enabled = False
+        Tower_Light_Test_Blue_SimpleButton.Enabled = True
         Tower_Light_Test_Green_SimpleButton.Enabled = True
         Tower_Light_Test_Buzzer_SimpleButton.Enabled = True
     End Sub
