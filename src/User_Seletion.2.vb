@@ -118,6 +118,8 @@ Partial Public Class User_Seletion
                 AddHandler Card_Reader.CodeChanged, AddressOf Card_Reader_CodeChangeCatched
                 Call Start_Card_Reader(Card_Reader)
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Call DisplayShiftList(User_List)
             End Try
         Else
             Call DisplayShiftList(User_List)
