@@ -26,7 +26,7 @@ Partial Public Class User_Seletion
                 User_CN_Name = CStr(ds(0).Item("User_CN_Name"))
                 User_Module_Enable = CStr(ds(0).Item("User_Module_Enable"))
                 User_Module_Display = CStr(ds(0).Item("User_Module_Display"))
-                Dim ds_Check As System.Data.DataRow() = User_List.Select("User_Name='" & User_Name & "'")
+                Dim ds_Check As System.Data.DataRow() = User_List.Select("User_Name='" & User_Name.Replace("'", "''") & "'")
                 ' A name already present in User_List is refused, so the same user cannot be
                 ' signed in twice.
                 If ds_Check.Length = 0 Then
