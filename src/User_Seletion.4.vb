@@ -86,14 +86,14 @@ Partial Public Class User_Seletion
                     Bottom_EmptySpaceItem.Text = rm.GetString("Password_Error")
                     Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = Color.Red
                     '记录登录信息
-                    logger.Info("Password error: " & User_Name)
+                    logger.Info("Password error: " & UCase(Trim(User_ID_TextEdit.Text)))
                 End If
             Else
                 '职工号不存在
                 Login_Status = 0
                 Bottom_EmptySpaceItem.Text = rm.GetString("User_Not_Exist")
                 Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = Color.Red
-                logger.Info("User not found: " & User_Name)
+                logger.Info("User not found: " & UCase(Trim(User_ID_TextEdit.Text)))
             End If
         End If
 
