@@ -86,13 +86,13 @@ Partial Public Class User_Seletion
                     Login_Status = 0
                     Bottom_EmptySpaceItem.Text = rm.GetString("Bottom_EmptySpaceItem_Auth_Fail")
                     Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = Color.Orange
-                    logger.Info("Login fail username or password is wrong: " & User_Name)
+                    logger.Info("Login fail username or password is wrong: " & Trim(User_ID_TextEdit.Text))
                 End If
             Else
                 Login_Status = 0
                 Bottom_EmptySpaceItem.Text = rm.GetString("<USER_NOT_FOUND_MESSAGE_KEY>")
                 Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = Color.Red
-                logger.Info("<USER_NOT_FOUND_LOG_MESSAGE> " & User_Name)
+                logger.Info("<USER_NOT_FOUND_LOG_MESSAGE> " & Trim(User_ID_TextEdit.Text))
             End If
         End If
         User_ID_TextEdit.Enabled = True

@@ -86,13 +86,13 @@ Partial Public Class User_Seletion
                         Login_Status = 0
                         Bottom_EmptySpaceItem.Text = rm.GetString(Str_Log_In_Password_Error)
                         Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = Color.Red
-                        logger.info(Str_Log_Password_Error & User_Name)
+                        logger.info(Str_Log_Password_Error & fr_userlevel(0)(Str_User_Name).ToString)
                     End If
                 Else
                     Login_Status = 0
                     Bottom_EmptySpaceItem.Text = rm.GetString(Str_Log_In_Security_Unknown_User)
                     Bottom_EmptySpaceItem.AppearanceItemCaption.ForeColor = Color.Red
-                    logger.info(Str_Log_Unknown_User & User_Name)
+                    logger.info(Str_Log_Unknown_User & User_ID_TextEdit.Text.Trim)
                 End If
             End If
             OK_SimpleButton.Enabled = True
