@@ -22,6 +22,7 @@ Partial Public Class User_Seletion
 
         Try
             If Not (Pr Is Nothing) Then
+                If Not Pr.HasExited Then Pr.Kill()
                 Pr.Close()
                 Pr.Dispose()
             End If
@@ -62,6 +63,7 @@ Partial Public Class User_Seletion
 
         Try
             If Not (Pr Is Nothing) Then
+                If Not Pr.HasExited Then Pr.Kill()
                 Pr.Close()
                 Pr.Dispose()
             End If
