@@ -41,9 +41,7 @@ Public Class Video_Viewer
     End Sub
 
     Private Sub VideoViewer_Control_Stop_Button_Click(sender As Object, e As EventArgs) Handles VideoViewer_Control_Stop_Button.Click
-        If is_playinig Then
-            vlc_player.Stop()
-        End If
+        vlc_player.Stop()
 
         trackBar1.Value = 0
         timer1.Stop()
@@ -69,6 +67,7 @@ Public Class Video_Viewer
             If trackBar1.Value = trackBar1.Maximum Then
                 vlc_player.Stop()
                 timer1.Stop()
+                is_playinig = False
             Else
                 trackBar1.Value = trackBar1.Value + 1
 
@@ -78,9 +77,8 @@ Public Class Video_Viewer
     End Sub
 
     Private Sub trackBar1_Scroll_1(sender As Object, e As EventArgs) Handles trackBar1.Scroll
+        vlc_player.SetPlayTime(trackBar1.Value)
         If is_playinig Then
-            vlc_player.SetPlayTime(trackBar1.Value)
-
             ' Snaps the slider to the time the player reports after the seek.
             trackBar1.Value = CInt(vlc_player.GetPlayTime())
         End If
@@ -102,6 +100,7 @@ Public Class Video_Viewer
     End Function
 
     Private Sub VideoViewer_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        timer1.Stop()
         Me.Dispose()
     End Sub
     Private Sub VideoViewer_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
