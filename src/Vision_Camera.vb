@@ -238,13 +238,17 @@ Public Class Vision_Camera
         ' Reconnect attempts are spaced 2500 ms apart. The timer stays off until an open fails.
         Me.ReconnectTimer.Interval = 2500
         Me.ReconnectTimer.Enabled = False
-
-        ' Sets the GigE maximum resend retry count to 0.
-        MyCamera.GIGE_SetResendMaxRetryTimes(0)
     End Sub
 
     ' IDisposable
     Public Sub Dispose() Implements IDisposable.Dispose
+        Close_Signal = True
+        Me.ReconnectTimer.Enabled = False
+        Dispose_Camera()
+        Me.ReconnectTimer.Dispose()
+        Me.Keep_Alive_Timer.Dispose()
+        Me.Start_BackgroundWorker.Dispose()
+        Me.Stop_BackgroundWorker.Dispose()
         GC.SuppressFinalize(Me)
     End Sub
 
@@ -449,6 +453,7 @@ Public Class Vision_Camera
             Return "No Vision Camera."
         End If
 
+        Dim bFound As Boolean = False
         For i As Long = 0 To m_stDeviceInfoList.nDeviceNum - 1
             Dim stDeviceInfo As New CCamera.MV_CC_DEVICE_INFO
             stDeviceInfo = CType(Marshal.PtrToStructure(m_stDeviceInfoList.pDeviceInfo(CInt(i)), GetType(CCamera.MV_CC_DEVICE_INFO)), CCamera.MV_CC_DEVICE_INFO)
@@ -459,6 +464,7 @@ Public Class Vision_Camera
                 Dim pBuffer As IntPtr = Marshal.AllocHGlobal(216)
                 Marshal.Copy(stDeviceInfo.stSpecialInfo.stGigEInfo, 0, pBuffer, 216)
                 Dim stGigEInfo As CCamera.MV_GIGE_DEVICE_INFO = CType(Marshal.PtrToStructure(pBuffer, GetType(CCamera.MV_GIGE_DEVICE_INFO)), CCamera.MV_GIGE_DEVICE_INFO)
+                Marshal.FreeHGlobal(pBuffer)
 
                 ' nCurrentIp holds the most significant octet first: &HC0A80164 gives 192, 168, 1,
                 ' 100.
@@ -473,24 +479,25 @@ Public Class Vision_Camera
                 If (IP_Address.Length = 4) Then
                     If (nIp1 = CInt(IP_Address(0))) And (nIp2 = CInt(IP_Address(1))) And (nIp3 = CInt(IP_Address(2))) And (nIp4 = CInt(IP_Address(3))) Then
                         m_nDeviceIndex = CUInt(i)
+                        bFound = True
                         Exit For
                     End If
                 End If
-
-                If (m_nDeviceIndex = -1) Then
-                    Return "Vision Camera Not Found."
-                End If
             Else
-                ' A non-GigE entry reached before a match ends the search as not found.
-                Return "Vision Camera Not Found."
+                ' A non-GigE entry is skipped.
+                Continue For
             End If
         Next
+
+        If (bFound = False) Then
+            Return "Vision Camera Not Found."
+        End If
 
         Return ""
     End Function
 
     ''' <summary>
-    ''' The order is create, open, GigE packet size, TriggerMode, exception callback, then
+    ''' The order is create, open, GigE resend count and packet size, TriggerMode, exception callback, then
     ''' TriggerSource. Each setting needs an opened device.
     ''' </summary>
     Private Function Open_Vision_Camera(ByVal index As Integer) As String
@@ -517,10 +524,15 @@ Public Class Vision_Camera
         End If
 
         If (DeviceInfo.nTLayerType = CCamera.MV_GIGE_DEVICE) Then
+            ' Sets the GigE maximum resend retry count to 0.
+            MyCamera.GIGE_SetResendMaxRetryTimes(0)
+
             Dim nPacketSize As Integer = MyCamera.GIGE_GetOptimalPacketSize()
             bResult = nPacketSize > 0
 
             If (bResult = False) Then
+                MyCamera.CloseDevice()
+                MyCamera.DestroyDevice()
                 File_Name = "Get Packet Size Fail."
                 Return File_Name
             End If
@@ -530,6 +542,8 @@ Public Class Vision_Camera
             bResult = (nRet = CCamera.MV_OK)
 
             If (bResult = False) Then
+                MyCamera.CloseDevice()
+                MyCamera.DestroyDevice()
                 File_Name = "Get Packet Size Fail."
                 Return File_Name
             End If
@@ -539,6 +553,8 @@ Public Class Vision_Camera
         bResult = (nRet = CCamera.MV_OK)
 
         If (bResult = False) Then
+            MyCamera.CloseDevice()
+            MyCamera.DestroyDevice()
             File_Name = "Set Trigger Mode Fail."
             Return File_Name
         End If
@@ -548,6 +564,8 @@ Public Class Vision_Camera
         bResult = (nRet = CCamera.MV_OK)
 
         If (bResult = False) Then
+            MyCamera.CloseDevice()
+            MyCamera.DestroyDevice()
             File_Name = "Register the exception message CallBack function fail."
             Return File_Name
         End If
@@ -631,7 +649,9 @@ Public Class Vision_Camera
 
         ' Join comes before StopGrabbing, so the thread is out of GetImageBuffer first. This can
         ' take up to 1000 ms.
-        m_hGrabHandle.Join()
+        If (m_hGrabHandle IsNot Nothing) Then
+            m_hGrabHandle.Join()
+        End If
 
         Dim nRet As Integer = MyCamera.StopGrabbing()
         Dim bResult As Boolean = (nRet = CCamera.MV_OK)
