@@ -16,9 +16,7 @@ Public Class Vision_Test
     End Sub
     Private Vision_Camera As Vision_Camera
     Private Sub Vision_Test_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' CodeChanged handlers touch Real_PictureBox directly from the thread that raises the
-        ' event, and this setting stops those calls from throwing.
-        Control.CheckForIllegalCrossThreadCalls = False
+        ' CodeChanged handlers pass themselves to the UI thread before touching Real_PictureBox.
         ' Only type 0 creates a camera. For any other type Vision_Camera stays Nothing, which the
         ' Try around Stop_Work absorbs, and Vision_Connected_Status never becomes True.
         Select Case Vision_Type
@@ -78,6 +76,13 @@ Public Class Vision_Test
     ''' absorb.
     ''' </summary>
     Private Sub Vision_CodeChangeCatched(ByVal c As Integer, ByVal Device_Name As String, ByVal Device_Index As Integer)
+        If Me.InvokeRequired Then
+            Try
+                Me.BeginInvoke(New Action(Of Integer, String, Integer)(AddressOf Vision_CodeChangeCatched), c, Device_Name, Device_Index)
+            Catch ex As Exception
+            End Try
+            Exit Sub
+        End If
         Dim CodeChanged As Integer = c
         Select Case CodeChanged
             Case 0
