@@ -171,7 +171,7 @@ Partial Public Class Wizard
         ' e.g. ("Name", "A1") builds "Name = 'A1'". DataTable comparisons ignore case unless
         ' CaseSensitive is set, so "a1" also matches. An unknown column name makes Select throw
         ' rather than return False.
-        Dim Row_Result As DataRow() = table.Select(Variable_Name & " = " & "'" & Variable_Value & "'")
+        Dim Row_Result As DataRow() = table.Select(Variable_Name & " = " & "'" & Variable_Value.Replace("'", "''") & "'")
         If Row_Result.Length > 0 Then
             Exist = True
         Else
