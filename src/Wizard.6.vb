@@ -24,7 +24,8 @@ Partial Public Class Wizard
         Try
             connection.Open()
         Catch ex As Exception
-            ret = False
+            connection.Dispose()
+            Return False
         End Try
 
         cmd = connection.CreateCommand
@@ -36,9 +37,9 @@ Partial Public Class Wizard
         Try
             ' Device table 
             cmd.CommandText = "INSERT OR IGNORE INTO Device ( Device_Id, Device_Name, IP, Port, Com_Port, Baud_Rate, Data_Bits, Parity, Stop_Bits, Network_Type ) " +
-                                "VALUES ( @Device_Id, @Device_Name, @IP, @Port, @Com_Port, @Baud_Rate, @Data_Bits, @Parity, @Stop_Bits, @Network_Type );"
+                                "VALUES ( ?, ?, ?, ?, ?, ?, ?, ?, ?, ? );"
 
-            For current = 0 To 2
+            For current = 0 To 9
                 param = cmd.CreateParameter
                 cmd.Parameters.Add(param)
             Next
@@ -48,7 +49,7 @@ Partial Public Class Wizard
             end_index = table.Rows.Count - 1
 
             For current = 0 To end_index
-                For counter = 0 To 2
+                For counter = 0 To 9
                     cmd.Parameters(counter).Value = table.Rows(current)(counter).ToString
                 Next
                 cmd.ExecuteNonQuery()
@@ -62,6 +63,8 @@ Partial Public Class Wizard
             ret = False
         End Try
 
+        tran.Dispose()
+        connection.Dispose()
         Return ret
     End Function
 
@@ -84,7 +87,8 @@ Partial Public Class Wizard
         Try
             connection.Open()
         Catch ex As Exception
-            ret = False
+            connection.Dispose()
+            Return False
         End Try
 
         cmd = connection.CreateCommand
@@ -114,6 +118,8 @@ Partial Public Class Wizard
             ret = False
         End Try
 
+        tran.Dispose()
+        connection.Dispose()
         Return ret
     End Function
 
@@ -132,7 +138,8 @@ Partial Public Class Wizard
         Try
             connection.Open()
         Catch ex As Exception
-            ret = False
+            connection.Dispose()
+            Return False
         End Try
 
         cmd = connection.CreateCommand
@@ -144,9 +151,9 @@ Partial Public Class Wizard
         Try
             ' Barcode scanner table 
             cmd.CommandText = "INSERT INTO Barcode_Scanner ( Device_Id, IP, Port, Start_Of_Text, Terminator_Characters, Start_Position, Trim_Length ) " +
-                                "VALUES ( @Device_Id, @IP, @Port, @Start_Of_Text, @Terminator_Characters, @Start_Position, @Trim_Length );"
+                                "VALUES ( ?, ?, ?, ?, ?, ?, ? );"
 
-            For current = 0 To 10
+            For current = 0 To 6
                 param = cmd.CreateParameter
                 cmd.Parameters.Add(param)
             Next
@@ -154,7 +161,7 @@ Partial Public Class Wizard
             end_index = table.Rows.Count - 1
 
             For current = 0 To end_index
-                For counter = 0 To 10
+                For counter = 0 To 6
                     cmd.Parameters(counter).Value = table.Rows(current)(counter).ToString
                 Next
                 cmd.ExecuteNonQuery()
@@ -166,6 +173,8 @@ Partial Public Class Wizard
             ret = False
         End Try
 
+        tran.Dispose()
+        connection.Dispose()
         Return ret
     End Function
 
@@ -184,7 +193,8 @@ Partial Public Class Wizard
         Try
             connection.Open()
         Catch ex As Exception
-            ret = False
+            connection.Dispose()
+            Return False
         End Try
 
         cmd = connection.CreateCommand
@@ -194,9 +204,9 @@ Partial Public Class Wizard
         Try
             ' Also a plain INSERT, so one rejected card reader row discards all of them.
             cmd.CommandText = "INSERT INTO Card_Reader ( Device_Id ) " +
-                "VALUES ( @Device_Id );"
+                "VALUES ( ? );"
 
-            For current = 0 To 10
+            For current = 0 To 0
                 param = cmd.CreateParameter
                 cmd.Parameters.Add(param)
             Next
@@ -204,7 +214,7 @@ Partial Public Class Wizard
             end_idex = table.Rows.Count - 1
 
             For current = 0 To end_idex
-                For counter = 0 To 10
+                For counter = 0 To 0
                     cmd.Parameters(counter).Value = table.Rows(current)(counter).ToString
                 Next
                 cmd.ExecuteNonQuery()
@@ -216,6 +226,8 @@ Partial Public Class Wizard
             ret = False
         End Try
 
+        tran.Dispose()
+        connection.Dispose()
         Return ret
     End Function
 

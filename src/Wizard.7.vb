@@ -51,7 +51,8 @@ Partial Public Class Wizard
         Try
             Connection.Open()
         Catch ex As Exception
-            Store_IO_Box_Data_To_Database = False
+            Connection.Dispose()
+            Return False
         End Try
 
         cmd = Connection.CreateCommand
@@ -87,6 +88,8 @@ Partial Public Class Wizard
             Store_IO_Box_Data_To_Database = False
         End Try
 
+        queryTransaction.Dispose()
+        Connection.Dispose()
         Return Store_IO_Box_Data_To_Database
     End Function
 
@@ -110,7 +113,8 @@ Partial Public Class Wizard
         Try
             Connection.Open()
         Catch ex As Exception
-            Store_General_Input_Serial_Data_To_Database = False
+            Connection.Dispose()
+            Return False
         End Try
 
         cmd = Connection.CreateCommand
@@ -141,6 +145,8 @@ Partial Public Class Wizard
             Store_General_Input_Serial_Data_To_Database = False
         End Try
 
+        queryTransaction.Dispose()
+        Connection.Dispose()
         Return Store_General_Input_Serial_Data_To_Database
     End Function
 
@@ -164,7 +170,8 @@ Partial Public Class Wizard
         Try
             Connection.Open()
         Catch ex As Exception
-            Store_General_Output_Serial_Data_To_Database = False
+            Connection.Dispose()
+            Return False
         End Try
 
         cmd = Connection.CreateCommand
@@ -195,6 +202,8 @@ Partial Public Class Wizard
             Store_General_Output_Serial_Data_To_Database = False
         End Try
 
+        queryTransaction.Dispose()
+        Connection.Dispose()
         Return Store_General_Output_Serial_Data_To_Database
     End Function
 
@@ -217,7 +226,8 @@ Partial Public Class Wizard
         Try
             Connection.Open()
         Catch ex As Exception
-            Store_Position_Module_Data_To_Database = False
+            Connection.Dispose()
+            Return False
         End Try
 
         cmd = Connection.CreateCommand
@@ -250,6 +260,8 @@ Partial Public Class Wizard
             Store_Position_Module_Data_To_Database = False
         End Try
 
+        queryTransaction.Dispose()
+        Connection.Dispose()
         Return Store_Position_Module_Data_To_Database
     End Function
 
