@@ -83,7 +83,7 @@ Public Class Wizard_Language_Selection
     Private Sub Settings_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Settings_Path_ButtonEdit.ButtonClick
         Dim lngBtnEdit As DevExpress.XtraEditors.ButtonEdit
         lngBtnEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
-        Dim FolderBrowserDialog = New FolderBrowserDialog()
+        Using FolderBrowserDialog = New FolderBrowserDialog()
         FolderBrowserDialog.Description = rm.GetString("FolderBrowserDialog_Settings_Path")
         ' Starts the dialog at the folder already shown. The editors block typing, so the text
         ' only changes through this dialog.
@@ -93,29 +93,32 @@ Public Class Wizard_Language_Selection
         Dim tempString = FolderBrowserDialog.SelectedPath
         lngBtnEdit.Text = tempString
         Settings_Path = tempString
+        End Using
     End Sub
 
     Private Sub Data_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Data_Path_ButtonEdit.ButtonClick
         Dim lngBtnEdit As DevExpress.XtraEditors.ButtonEdit
         lngBtnEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
-        Dim FolderBrowserDialog = New FolderBrowserDialog()
+        Using FolderBrowserDialog = New FolderBrowserDialog()
         FolderBrowserDialog.Description = rm.GetString("FolderBrowserDialog_Data_Path")
         FolderBrowserDialog.SelectedPath = CType(lngBtnEdit.Text, String)
         If (Not (FolderBrowserDialog.ShowDialog() = DialogResult.OK)) Then Exit Sub
         Dim tempString = FolderBrowserDialog.SelectedPath
         lngBtnEdit.Text = tempString
         Data_Path = tempString
+        End Using
     End Sub
 
     Private Sub Pic_Path_ButtonEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles Pic_Path_ButtonEdit.ButtonClick
         Dim lngBtnEdit As DevExpress.XtraEditors.ButtonEdit
         lngBtnEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
-        Dim FolderBrowserDialog = New FolderBrowserDialog()
+        Using FolderBrowserDialog = New FolderBrowserDialog()
         FolderBrowserDialog.Description = rm.GetString("FolderBrowserDialog_Pic_Path")
         FolderBrowserDialog.SelectedPath = CType(lngBtnEdit.Text, String)
         If (Not (FolderBrowserDialog.ShowDialog() = DialogResult.OK)) Then Exit Sub
         Dim tempString = FolderBrowserDialog.SelectedPath
         lngBtnEdit.Text = tempString
         Pic_Path = tempString
+        End Using
     End Sub
 End Class
