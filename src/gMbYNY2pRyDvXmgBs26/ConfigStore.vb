@@ -50,8 +50,11 @@ Partial Friend NotInheritable Class ConfigStore
                 ' FileMode.Create truncates an existing file, so no stale bytes remain past the
                 ' new data.
                 stream = New FileStream(path, FileMode.Create, FileAccess.ReadWrite)
-                stream.Write(data, 0, data.Length)
-                stream.Close()
+                Try
+                    stream.Write(data, 0, data.Length)
+                Finally
+                    stream.Close()
+                End Try
             Else
                 BuildDocument(False, False).Save(path)
             End If
