@@ -9,8 +9,8 @@ Partial Friend NotInheritable Class ulfxpD2NATeM6xniLw5
         ' every later call returns the cached value without querying again.
         If Not B5txhX50i7 Then
             B5txhX50i7 = True
-            Dim t As Management.ManagementClass
-            Dim N As Management.ManagementObjectCollection
+            Dim t As Management.ManagementClass = Nothing
+            Dim N As Management.ManagementObjectCollection = Nothing
 
             Dim MD As Management.ManagementObject
             Try
@@ -83,6 +83,9 @@ Partial Friend NotInheritable Class ulfxpD2NATeM6xniLw5
             Catch
                 ' Any failure outside the per-drive block caches an empty string.
                 jrNxDTK8j9 = ""
+            Finally
+                If N IsNot Nothing Then N.Dispose()
+                If t IsNot Nothing Then t.Dispose()
             End Try
         End If
         Return DirectCast(jrNxDTK8j9, String)
@@ -95,8 +98,8 @@ Partial Friend NotInheritable Class ulfxpD2NATeM6xniLw5
         If Not aELxfQRJsp Then
             aELxfQRJsp = True
 
-            Dim disk As Management.ManagementClass
-            Dim diskCollection As Management.ManagementObjectCollection
+            Dim disk As Management.ManagementClass = Nothing
+            Dim diskCollection As Management.ManagementObjectCollection = Nothing
             Dim diskObj As Management.ManagementObject
 
             Try
@@ -148,6 +151,9 @@ Partial Friend NotInheritable Class ulfxpD2NATeM6xniLw5
             Catch
                 ' Any failure outside the per-drive block caches an empty string.
                 z6Cxsueyea = ""
+            Finally
+                If diskCollection IsNot Nothing Then diskCollection.Dispose()
+                If disk IsNot Nothing Then disk.Dispose()
             End Try
         End If
         Return DirectCast(z6Cxsueyea, String)
