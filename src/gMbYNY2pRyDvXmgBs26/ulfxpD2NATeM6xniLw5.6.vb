@@ -17,9 +17,10 @@ Namespace Global.gMbYNY2pRyDvXmgBs26
             yN9xdCoDO9 = True
             Try
                 Dim NetworkInterfaces As New ArrayList()
-                Dim searcher As New ManagementObjectSearcher(dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(1171980))
+                Using searcher As New ManagementObjectSearcher(dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(1171980))
                 Dim CardFlag As Boolean
-                For Each disObj As ManagementObject In searcher.Get()
+                Using firstResults As ManagementObjectCollection = searcher.Get()
+                For Each disObj As ManagementObject In firstResults
                     ' This property must be present because its text is later used as the adapter
                     ' name for the second query.
                     If disObj(dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(1172042)) IsNot Nothing Then
@@ -58,9 +59,11 @@ Namespace Global.gMbYNY2pRyDvXmgBs26
                         End If
                     End If
                 Next
+                End Using
+                End Using
 
-                searcher = New ManagementObjectSearcher(dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(1172124))
-                Dim results As ManagementObjectCollection = searcher.Get()
+                Using searcher As New ManagementObjectSearcher(dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(1172124))
+                Using results As ManagementObjectCollection = searcher.Get()
                 ' Names are tried in the order found, so the first name with a usable value wins.
                 For Each CardName As String In NetworkInterfaces
                     For Each disObj As ManagementObject In results
@@ -87,6 +90,8 @@ Namespace Global.gMbYNY2pRyDvXmgBs26
                         End If
                     Next
                 Next
+                End Using
+                End Using
             Catch
                 ' Any failure leaves an empty cached value, which later calls return.
                 lduxWxXktM = ""
