@@ -11,8 +11,8 @@ Partial Friend NotInheritable Class ulfxpD2NATeM6xniLw5
     Private Shared Function fG90T2WSpl() As String
         Try
             Dim serialNumber As String = String.Empty
-            Dim searcher As ManagementClass = New ManagementClass(CStr(uAxpFSDog1tc0lrH7cPp(1171550)))
-            Dim info As ManagementObjectCollection = searcher.GetInstances()
+            Using searcher As ManagementClass = New ManagementClass(CStr(uAxpFSDog1tc0lrH7cPp(1171550)))
+            Using info As ManagementObjectCollection = searcher.GetInstances()
 
             For Each winMngObj As ManagementObject In info
                 ' An exception on one object is swallowed, so that object is skipped and the loop
@@ -32,8 +32,12 @@ Partial Friend NotInheritable Class ulfxpD2NATeM6xniLw5
                         End If
                     End If
                 Catch
+                Finally
+                    winMngObj.Dispose()
                 End Try
             Next
+            End Using
+            End Using
 
             If serialNumber = String.Empty Then
                 serialNumber = ""
