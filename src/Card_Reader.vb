@@ -365,6 +365,9 @@ Public Class Card_Reader
         Dim result As Boolean
         ' A new SerialPort is made on every open from the stored settings, so the switch to 115200
         ' is not kept.
+        If Card_Reader_Serial IsNot Nothing Then
+            Close_Serial_Port()
+        End If
         Card_Reader_Serial = New SerialPort
         Card_Reader_Serial.PortName = Card_Reader_PortName
         Card_Reader_Serial.BaudRate = Card_Reader_BaudRate

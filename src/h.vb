@@ -63,6 +63,10 @@ Public Class h
     ''' no parity, one stop bit.
     ''' </summary>
     Public Function Open_Port() As Boolean
+        If Mitutoyo IsNot Nothing AndAlso Mitutoyo.IsOpen = True Then
+            Mitutoyo.Close()
+        End If
+
         '实例串口 或者 创建串口对象
         Mitutoyo = New System.IO.Ports.SerialPort
 
