@@ -128,7 +128,7 @@ Partial Public Class Standard_Runtime
 
         ' The view filter hides rows only in DefaultView; Rows below still counts every fetched
         ' row, so the newest Row_ID comes from the whole result.
-        Pset_Data_Table.DefaultView.RowFilter = "Pset_Name='" & Pset_Type & "'"
+        Pset_Data_Table.DefaultView.RowFilter = "Pset_Type='" & If(Pset_Type, "").Replace("'", "''") & "'"
         Has_Row = Pset_Data_Table.Rows.Count > 0
         If Has_Row Then
             ' Rows are ordered by Row_ID, so the last one holds the largest, e.g. 3, 7, 12 gives
