@@ -325,6 +325,9 @@ Public Class Dialogs_Tests
                 Assert.Equal(2, [Get](Dialog, "trackBar1").Maximum)
                 Click(Dialog, "VideoViewer_Control_Pause_Button")
                 Assert.False(CBool(GetType(Video_Viewer).GetField("is_playinig", F).GetValue(Dialog)))
+                ' Stop after the pause stops the player too (a later Pause would resume the old media)
+                Click(Dialog, "VideoViewer_Control_Stop_Button")
+                Assert.Equal("Stopped", GetType(VlcPlayer).GetField("Player", F).GetValue(Player).State.ToString())
             Finally
                 ' The viewer never releases its player, whose threads draw into the viewer's window: its
                 ' clock stops, then the player (Stop returns when libvlc's input and video output have
