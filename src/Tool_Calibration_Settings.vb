@@ -107,7 +107,6 @@ Public Class Tool_Calibration_Settings
             Catch ex As Exception
                 Return_Value = False
             End Try
-            Return_Value = True
             Command.Dispose()
         Else
             Return_Value = False
@@ -142,7 +141,7 @@ Public Class Tool_Calibration_Settings
             Exit Sub
         End If
         System.Threading.Thread.Sleep(100)
-        MyBase.Dispose()
+        Me.BeginInvoke(New MethodInvoker(AddressOf MyBase.Dispose))
     End Sub
     Private Sub Tool_Calibration_Settings_Load(sender As Object, e As EventArgs) Handles Me.Load
         '載入資料
