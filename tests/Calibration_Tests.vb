@@ -78,4 +78,34 @@ Public Class Calibration_Tests
         End Try
     End Sub
 
+    ''' <summary>Searched with the list's own dates (today to tomorrow), a reading stored now is listed.</summary>
+    <Fact>
+    Public Sub Default_Dates_List_A_Reading_Of_Today()
+        Dim Saved As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Try
+            Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Work_Folder, "Data", "tb_Calibration.db3"))
+                Connection.Open()
+                Using Command As New SQLiteCommand("INSERT INTO Calibration_Data (Datetime, Torque) VALUES (@Time, '5.5')", Connection)
+                    Command.Parameters.AddWithValue("@Time", Date.Now.ToString("yyyy-MM-dd HH:mm:ss fff"))
+                    Command.ExecuteNonQuery()
+                End Using
+            End Using
+            Using List As New Tool_Calibration_Data
+                List.GetType().GetField("Data_Path", Flags).SetValue(List, Path.Combine(Work_Folder, "Data"))
+                Try
+                    List.Show()
+                    GetType(Control).GetMethod("OnClick", Flags).Invoke(Member(List, "Search_SimpleButton"), {EventArgs.Empty})
+                    Pump_Until(Function() List.Enabled, "the search's end") ' an empty result binds no table
+                    Assert.Equal(1, If(CType(Member(List, "GridControl").DataSource, DataTable)?.Rows.Count, 0))
+                Finally
+                    List.Close()
+                    Stop_Screen(List)
+                End Try
+            End Using
+        Finally
+            SynchronizationContext.SetSynchronizationContext(Saved)
+        End Try
+    End Sub
+
 End Class
