@@ -304,9 +304,6 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                     End If
                 Catch ex As Exception
                     Current_Job_Excel_Output_Path = ""
-                    If Current_Job_Excel_Output_Path <> "" Then
-                        Directory.CreateDirectory(Current_Job_Excel_Output_Path)
-                    End If
                 End Try
 
                 ' The step start signal is loaded before the position check, so it is already set

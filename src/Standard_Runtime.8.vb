@@ -240,9 +240,6 @@ Partial Public Class Standard_Runtime
                     End If
                 Catch ex As Exception
                     Current_Job_Excel_Output_Path = ""
-                    If Current_Job_Excel_Output_Path <> "" Then
-                        Directory.CreateDirectory(Current_Job_Excel_Output_Path)
-                    End If
                 End Try
 
                 ' The step start signal is read before the in-position check, so it is loaded even
