@@ -1,8 +1,8 @@
 ''' <summary>
-''' The names Measure_Module_Test and Enter_Data use for the Mitutoyo gauge driver, class h.
+''' The names Measure_Module_Test and Enter_Data use for the Mitutoyo gauge driver, class Mitutoyo_Gauge.
 ''' </summary>
 Public Class Mitutoyo
-    Inherits h
+    Inherits Mitutoyo_Gauge
 
     Public Sub New(ByVal PortName As String, ByVal Device_Name As String)
         MyBase.New(PortName, Device_Name)
@@ -11,7 +11,7 @@ End Class
 
 Namespace Devices
     Public Class Mitutoyo_Suface_Profile
-        Inherits h
+        Inherits Mitutoyo_Gauge
 
         Public Sub New(ByVal PortName As String, ByVal Device_Name As String)
             MyBase.New(PortName, Device_Name)

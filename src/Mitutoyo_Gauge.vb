@@ -1,4 +1,4 @@
-Public Class h
+Public Class Mitutoyo_Gauge
     Implements IDisposable
 
     Friend WithEvents Mitutoyo As System.IO.Ports.SerialPort
