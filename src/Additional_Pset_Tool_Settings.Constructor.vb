@@ -1,4 +1,4 @@
-' The constructor of Additional_Pset_Tool_Settings that its caller uses (Main_Pset_Settings.11.vb):
+' The constructor of Additional_Pset_Tool_Settings (opened from Main_Pset_Settings). It takes
 ' the hotspot's extra-tool setting ("mode#type#id") that Load shows and FormClosing writes back.
 Partial Public Class Additional_Pset_Tool_Settings
     Inherits DevExpress.XtraEditors.XtraForm

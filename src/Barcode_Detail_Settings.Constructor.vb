@@ -1,4 +1,4 @@
-' The constructor of Barcode_Detail_Settings: its designer part has InitializeComponent but nothing calls it.
+' The constructor of Barcode_Detail_Settings: it runs the designer's InitializeComponent.
 Partial Class Barcode_Detail_Settings
 
     ''' <summary>Opened from Barcode_Overview_Settings (details button).</summary>

@@ -1,4 +1,4 @@
-' Members of DIO_Pset_Settings that its caller (Main_Pset_Settings, type 05 IO settings) and its code use and that were declared nowhere.
+' The constructor of DIO_Pset_Settings (opened by Main_Pset_Settings for type 05 IO settings), the IO box type it keeps and the answer to its closing question.
 Imports System.IO
 Imports System.Reflection
 Imports System.Resources

@@ -1,4 +1,4 @@
-' The constructor of Job_Excel_Output_Settings, written from its caller (Main_Settings.Job_Excel_Ouput_ComboBoxEdit_ButtonClick).
+' The constructor of Job_Excel_Output_Settings, as Main_Settings.Job_Excel_Ouput_ComboBoxEdit_ButtonClick calls it.
 Partial Public Class Job_Excel_Output_Settings
 
     ''' <summary>Opened with the job's Excel output folder; Job_Excel_Output_Path hands the chosen folder back.</summary>

@@ -1,4 +1,4 @@
-' The constructor of Job_External_Abort_Settings, written from its caller (Main_Settings.Job_External_Abort_ComboBoxEdit_ButtonClick).
+' The constructor of Job_External_Abort_Settings, as Main_Settings.Job_External_Abort_ComboBoxEdit_ButtonClick calls it.
 Partial Public Class Job_External_Abort_Settings
 
     ''' <summary>

@@ -1,4 +1,4 @@
-' The constructor and the small members of Job_Signal_Settings that its code calls and nothing declares.
+' The constructor of Job_Signal_Settings and the small members its code calls.
 Partial Public Class Job_Signal_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 

@@ -1,4 +1,4 @@
-' Members of Pick_Light_Pset_Settings that its code uses and that were declared nowhere.
+' The helper Pick_Light_Pset_Settings calls to take the focus off its editors.
 Partial Public Class Pick_Light_Pset_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 

@@ -1,4 +1,4 @@
-' Members of Pset_Output_Settings that its code uses and that were declared nowhere.
+' The constructor of Pset_Output_Settings, the settings string it hands back and the save that builds it.
 Partial Public Class Pset_Output_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 

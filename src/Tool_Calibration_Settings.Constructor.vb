@@ -1,6 +1,5 @@
-' The constructor of Tool_Calibration_Settings (only the default one existed, so its folders, rm and
-' stored values were never set): written from its caller (Main_Device_Settings.6.vb, no arguments)
-' and from the reader and Load beside it.
+' The constructor of Tool_Calibration_Settings (Main_Device_Settings opens it with no arguments):
+' it sets the folders and rm and reads the stored values that Load shows.
 Partial Public Class Tool_Calibration_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 
