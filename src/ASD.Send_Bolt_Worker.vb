@@ -270,13 +270,13 @@ Partial Public Class ASD
                                         Dim load_value As Integer = 0
                                         Do
                                             Thread.Sleep(1000)
-                                            Dim ading1 = "M" & ((slave_cell - 1) * 10 + 23).ToString
-                                            Dim ading2 = "M" & ((slave_cell - 1) * 10 + 24).ToString
-                                            Dim reading = ASD_PLC.ReadCoil(ading1, 2)
+                                            Dim Coils_Address = "M" & ((slave_cell - 1) * 10 + 23).ToString
+                                            Dim Word_Address = "M" & ((slave_cell - 1) * 10 + 24).ToString
+                                            Dim reading = ASD_PLC.ReadCoil(Coils_Address, 2)
                                             If Not reading.IsSuccess Then Continue Do
-                                            Dim ab As Boolean() = reading.Content
-                                            If ab(0) = False AndAlso ab(1) = False Then
-                                                Dim reading2 = ASD_PLC.ReadUInt16(ading2)
+                                            Dim Coil_States As Boolean() = reading.Content
+                                            If Coil_States(0) = False AndAlso Coil_States(1) = False Then
+                                                Dim reading2 = ASD_PLC.ReadUInt16(Word_Address)
 
                                                 ' A value of 1 marks the next action as already
                                                 ' running, so the done bit is left set, as the

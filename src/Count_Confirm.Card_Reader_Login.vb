@@ -94,14 +94,14 @@ Partial Public Class Count_Confirm
     End Sub
     Private Sub Card_Reader_Done(ByVal sender As Object, ByVal e As EventArgs)
         ' Any code other than 0 or 2 leaves the dialog unchanged.
-        Dim c As Integer = Card_Input_Login(User_Card_No)
-        If c = 0 Then
+        Dim Login_Result As Integer = Card_Input_Login(User_Card_No)
+        If Login_Result = 0 Then
             Me.Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.White
             Me.Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.White
             Me.Permission_Login_Status_SimpleLabelItem.Text = Me.rm.GetString("Card_No_Not_Found")
             Login_Signal = False
             Exit Sub
-        ElseIf c = 2 Then
+        ElseIf Login_Result = 2 Then
             Me.Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.LightGreen
             Me.Permission_Password_TextEdit.Properties.Appearance.BackColor = Color.LightGreen
             Me.Permission_Login_Status_SimpleLabelItem.Text = Me.rm.GetString("Card_Login_Success")

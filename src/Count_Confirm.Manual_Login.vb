@@ -14,15 +14,15 @@ Partial Public Class Count_Confirm
     Private Function Manual_Input_Login(ByVal User_Name As String, ByVal User_Password As String) As Integer
         Manual_Input_Login = 0
         Dim strSql1, Db_Path As String
-        Db_Path = CStr(V("密码表库路径", Settings_Path & "Settings.db"))
+        Db_Path = CStr(Count_Confirm_Setting("密码表库路径", Settings_Path & "Settings.db"))
         Dim dbConnection As New SQLiteConnection("Data Source=" & Db_Path)
         Try
             dbConnection.Open()
         Catch ex As Exception
         End Try
 
-        Dim ar As Boolean = dbConnection.State = ConnectionState.Open
-        If ar Then
+        Dim Is_Open As Boolean = dbConnection.State = ConnectionState.Open
+        If Is_Open Then
             strSql1 = "Select User_Name, User_Password, User_Role FROM Users where User_Name = @User_Name and User_Password = @User_Password"
             Dim dataSet As New DataSet
             Dim dataAdapter As New SQLiteDataAdapter

@@ -20,7 +20,7 @@ Partial Public Class Count_Confirm
     ''' A count-confirm setting by name, from [计数确认] of Settings_Path\Settings.ini (the file
     ''' this form writes its confirm state to); Default_Value when it is not set.
     ''' </summary>
-    Private Function V(Setting_Name As String, Default_Value As String) As String
+    Private Function Count_Confirm_Setting(Setting_Name As String, Default_Value As String) As String
         Return INI.GetStrFromINI("计数确认", Setting_Name, Default_Value, Settings_Path & "Settings.ini")
     End Function
 

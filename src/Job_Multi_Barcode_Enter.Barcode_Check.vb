@@ -203,9 +203,9 @@ Partial Public Class Job_Multi_Barcode_Enter
             Exit Sub
         End If
 
-        Dim xmev As New DevExpress.XtraEditors.XtraMessageBoxArgs
+        Dim Message_Args As New DevExpress.XtraEditors.XtraMessageBoxArgs
 
-        With xmev
+        With Message_Args
             .Caption = rm.GetString("Message_Caption_Warning")
             .Text = rm.GetString("Barcode_Wait_For_Scan")
             .Buttons = {System.Windows.Forms.DialogResult.OK}
@@ -214,7 +214,7 @@ Partial Public Class Job_Multi_Barcode_Enter
             .AutoCloseOptions.Delay = 2000
             .AutoCloseOptions.ShowTimerOnDefaultButton = True
         End With
-        XtraMessageBox.Show(xmev)
+        XtraMessageBox.Show(Message_Args)
         ' The flag is set before Close so that code reading it after the form closes sees the
         ' finished state.
         Finish_Signal = True

@@ -89,9 +89,9 @@ Partial Public Class Job_Signal_Settings
 
     Private Sub Finished_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Finished_Output_Type_ComboBoxEdit.SelectedIndexChanged
 
-        Dim Eco As DevExpress.XtraEditors.ComboBoxEdit = sender
+        Dim Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
         ' Only index 2 shows the bits selector. Any other index, including -1, hides it.
-        Dim User_Choose_Channel As Boolean = (Eco.SelectedIndex = 2)
+        Dim User_Choose_Channel As Boolean = (Type_ComboBoxEdit.SelectedIndex = 2)
 
         If Not User_Choose_Channel Then
             GridControlItemVisible(Finished_Output_Bits_ComboBoxEdit_LayoutControlItem, False)
@@ -103,8 +103,8 @@ Partial Public Class Job_Signal_Settings
 
     Private Sub Unfinished_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Unfinished_Output_Type_ComboBoxEdit.SelectedIndexChanged
 
-        Dim Eco As DevExpress.XtraEditors.ComboBoxEdit = sender
-        Dim User_Choose_Channel As Boolean = (Eco.SelectedIndex = 2)
+        Dim Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
+        Dim User_Choose_Channel As Boolean = (Type_ComboBoxEdit.SelectedIndex = 2)
 
         If Not User_Choose_Channel Then
             GridControlItemVisible(Unfinished_Output_Bits_ComboBoxEdit_LayoutControlItem, False)
@@ -116,8 +116,8 @@ Partial Public Class Job_Signal_Settings
 
     Private Sub Job_Run_Output_Type_ComboBoxEdit_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Run_Output_Type_ComboBoxEdit.SelectedIndexChanged
 
-        Dim Eco As DevExpress.XtraEditors.ComboBoxEdit = sender
-        Dim User_Choose_Channel As Boolean = (Eco.SelectedIndex = 2)
+        Dim Type_ComboBoxEdit As DevExpress.XtraEditors.ComboBoxEdit = sender
+        Dim User_Choose_Channel As Boolean = (Type_ComboBoxEdit.SelectedIndex = 2)
 
         If User_Choose_Channel Then
             GridControlItemVisible(Run_Output_Bits_ComboBoxEdit_LayoutControlItem, True)

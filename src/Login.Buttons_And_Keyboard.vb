@@ -59,8 +59,8 @@ Partial Public Class Login
         If (MySettingVal.User_User_Controller_Enable = True) Then
             ' Monitor mode accepts only the single account from settings. Both name and password
             ' must match exactly.
-            Dim ML As Boolean = (Login_User_Name_ComboBoxEdit.EditValue = MySettingVal.Lan_Setting_Login_Monitor) And (Login_User_Password_TextEdit.EditValue = MySettingVal.Lan_Setting_Login_MonitorPSD)
-            If ML Then
+            Dim Monitor_Login As Boolean = (Login_User_Name_ComboBoxEdit.EditValue = MySettingVal.Lan_Setting_Login_Monitor) And (Login_User_Password_TextEdit.EditValue = MySettingVal.Lan_Setting_Login_MonitorPSD)
+            If Monitor_Login Then
                 Login_Signal = True
                 ' Monitor success goes on to the success entry below.
                 Me.Hide()
@@ -68,7 +68,7 @@ Partial Public Class Login
                 Login_Signal = False
                 Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
 
-                AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
                 Exit Sub
             End If
 
@@ -78,8 +78,8 @@ Partial Public Class Login
                     Select Case Remote_DataBase_Type
                         Case Is = 0
                         Case Else
-                            Dim DBR As Boolean = Remote_DB_Query(Login_User_Name_ComboBoxEdit.EditValue, Login_User_Password_TextEdit.EditValue)
-                            If DBR = True Then
+                            Dim Remote_Login_OK As Boolean = Remote_DB_Query(Login_User_Name_ComboBoxEdit.EditValue, Login_User_Password_TextEdit.EditValue)
+                            If Remote_Login_OK = True Then
 
                                 User_Name = Login_User_Name_ComboBoxEdit.EditValue
 
@@ -93,7 +93,7 @@ Partial Public Class Login
                             Else
                                 Login_Signal = False
                                 Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
-                                AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                                AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
                                 Exit Sub
                             End If
                             Me.Hide()
@@ -102,7 +102,7 @@ Partial Public Class Login
                 Else
                     Select Case Remote_DataBase_Type
                         Case Is = 0
-                            AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                            AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
                             Exit Sub
                         Case Else
                     End Select
@@ -115,7 +115,7 @@ Partial Public Class Login
                 Else
                     Login_Signal = False
                     Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
-                    AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                    AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
                     Exit Sub
                 End If
             End If
@@ -123,7 +123,7 @@ Partial Public Class Login
 
         ' The success entry uses the same name, source tag and store type as failure entries, so
         ' attempts can be matched up in the log.
-        AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+        AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
         ' As the Enter path: hide, and the close timer ends the window, so the start goes on.
         Me.Hide()
         Close_Timer.Enabled = True
@@ -169,14 +169,14 @@ Partial Public Class Login
         If Enter_Flag = True Then
             ' The name is read from the focused control, the name box, a ComboBoxEdit (a TextEdit in
             ' the library, not in the stand-in).
-            Dim ML As Boolean = (CType(Me.ActiveControl, DevExpress.XtraEditors.ComboBoxEdit).Text = MySettingVal.Lan_Setting_Login_Monitor) And (Login_User_Password_TextEdit.Text = MySettingVal.Lan_Setting_Login_MonitorPSD)
+            Dim Monitor_Login As Boolean = (CType(Me.ActiveControl, DevExpress.XtraEditors.ComboBoxEdit).Text = MySettingVal.Lan_Setting_Login_Monitor) And (Login_User_Password_TextEdit.Text = MySettingVal.Lan_Setting_Login_MonitorPSD)
             If (MySettingVal.User_User_Controller_Enable = True) Then
-                If ML Then
+                If Monitor_Login Then
                     Login_Signal = True
                 Else
                     Login_Signal = False
                     Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
-                    AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                    AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
                     Exit Sub
                 End If
             Else
@@ -199,7 +199,7 @@ Partial Public Class Login
                         Else
                             Login_Signal = False
                             Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
-                            AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                            AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
 
                             Exit Sub
                         End If
@@ -207,12 +207,12 @@ Partial Public Class Login
                         If Remote_DB_Query(Login_User_Name_ComboBoxEdit.EditValue, Login_User_Password_TextEdit.EditValue) = False Then
                             Login_Signal = False
                             Login_User_Name_ComboBoxEdit.Properties.AppearanceDisabled.BackColor = ClrInError
-                            AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+                            AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user_Fail, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
                             Exit Sub
                         End If
                 End Select
             End If
-            AddLoggerItem(logger, RPM(MySettingVal.MyM_Logger_Process_user, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
+            AddLoggerItem(logger, Format_Log_Text(MySettingVal.MyM_Logger_Process_user, Login_User_Name_ComboBoxEdit.EditValue(), "LoginWin", Remote_DataBase_Type.ToString()))
 
             Me.Hide()
             Me.Show()

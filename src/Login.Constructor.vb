@@ -49,8 +49,8 @@ Partial Public Class Login
 		Card_Reader_DataTable = Card_Reader_Data_From_DB()
 		' A card reader is used only when the named reader has settings; a blank name or an empty
 		' or unreadable table leaves it off.
-		Dim BL As Boolean = Card_Reader_DataTable.Rows.Count > 0 And Not Card_Reader_Name = ""
-		If (BL) Then
+		Dim Reader_Configured As Boolean = Card_Reader_DataTable.Rows.Count > 0 And Not Card_Reader_Name = ""
+		If (Reader_Configured) Then
 			Card_Reader_Data_Array = Read_Card_Reader_Data_From_DT(Card_Reader_DataTable, Card_Reader_Name)
 			' The lookup returns a single blank element when there is not exactly one match, so a
 			' blank first field means no reader.

@@ -11,7 +11,7 @@ Partial Public Class Main_User_Settings
 
     Private Sub User_Settings_Login_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Login_Name_TextEdit.Leave
         Dim TextEdit As TextEdit = sender
-        Dim xtramassagebox As New XtraMessageBoxArgs
+        Dim Message_Args As New XtraMessageBoxArgs
         ' An unchanged name skips the lookup, so the account's own name is never reported as a
         ' duplicate.
         If TextEdit.Text = User_Name Then Exit Sub
@@ -21,14 +21,14 @@ Partial Public Class Main_User_Settings
         If TextEdit_Text_Exist = True Then
             User_Name = TextEdit.Text
         Else
-            xtramassagebox = New XtraMessageBoxArgs
-            With xtramassagebox
+            Message_Args = New XtraMessageBoxArgs
+            With Message_Args
                 .Buttons = {DialogResult.OK}
                 .Caption = rm.GetString("Warn")
                 .Text = TextEdit.Text & rm.GetString("Account_already_exists")
                 .Icon = System.Drawing.Icon.FromHandle(SystemIcons.Warning.Handle)
             End With
-            XtraMessageBox.Show(xtramassagebox)
+            XtraMessageBox.Show(Message_Args)
             ' Reverts the box to the last accepted name, so User_Name never holds a taken name.
             TextEdit.Text = User_Name
         End If

@@ -29,19 +29,19 @@ Partial Public Class Tower_Light_Test
 
 
     Private Function Read_IO_Box_Data_From_DT(table As DataTable, Name As String) As String()
-        Dim r() As DataRow
+        Dim Matching_Rows() As DataRow
         Dim output() As String
 
         ' Name is inserted into the filter text unchanged, so it must not contain an apostrophe.
-        r = table.Select("[Name]='" & Name & "'")
+        Matching_Rows = table.Select("[Name]='" & Name & "'")
 
         ' Zero or several matching rows both give a one-element array holding the resource text,
         ' not row data.
-        If r.Length = 1 Then
-            ReDim output(r(0).ItemArray.Length - 1)
+        If Matching_Rows.Length = 1 Then
+            ReDim output(Matching_Rows(0).ItemArray.Length - 1)
 
-            For i As Integer = 0 To r(0).ItemArray.Length - 1
-                output(i) = CStr(r(0)(i).ToString)
+            For i As Integer = 0 To Matching_Rows(0).ItemArray.Length - 1
+                output(i) = CStr(Matching_Rows(0)(i).ToString)
             Next
         Else
             ReDim output(0)
