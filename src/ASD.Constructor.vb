@@ -136,15 +136,15 @@ Partial Public Class ASD
                 ASD_PLC_Parity = dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(688912)
                 ' The PLC link uses 7 data bits and 1 stop bit, while the Modbus link below uses 8
                 ' and 1.
-                ASD_PLC_DataBits = CStr(7)
-                ASD_PLC_StopBits = CStr(1)
+                ASD_PLC_DataBits = "7"
+                ASD_PLC_StopBits = "1"
 
             Case 3
                 ASD_485_PortName = Temp_List(0)
                 ASD_485_BaudRate = dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(660414)
                 ASD_485_Parity = dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(18974)
-                ASD_485_DataBits = CStr(8)
-                ASD_485_StopBits = CStr(1)
+                ASD_485_DataBits = "8"
+                ASD_485_StopBits = "1"
 
             Case 4
                 ASD_Ethernet_IPAddress = Temp_List(0)

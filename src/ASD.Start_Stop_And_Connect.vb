@@ -224,7 +224,7 @@ Partial Public Class ASD
                 Try
                     ' Device changes for this type arrive through IO_Box_CodeChangeCatched.
                     ' e.Result is set here only on an exception.
-                    ASD_Ethernet = New IO_Box_8(CStr(0), 0)
+                    ASD_Ethernet = New IO_Box_8("0", 0)
 
                     ASD_Ethernet.AddNewCodeChangeCatchedEvent(AddressOf IO_Box_CodeChangeCatched)
                     ASD_Ethernet.Start_Work(ASD_Ethernet_IPAddress, ASD_Ethernet_Port, 1)

@@ -14,7 +14,7 @@ Partial Public Class Count_Confirm
     Private Function Manual_Input_Login(ByVal User_Name As String, ByVal User_Password As String) As Integer
         Manual_Input_Login = 0
         Dim strSql1, Db_Path As String
-        Db_Path = CStr(Count_Confirm_Setting("密码表库路径", Settings_Path & "Settings.db"))
+        Db_Path = Count_Confirm_Setting("密码表库路径", Settings_Path & "Settings.db")
         Dim dbConnection As New SQLiteConnection("Data Source=" & Db_Path)
         Try
             dbConnection.Open()
@@ -68,7 +68,7 @@ Partial Public Class Count_Confirm
         Dim IsEmpty As Boolean
         Editor = sender
 
-        IsEmpty = (CType(Editor.Text, String)).Trim() = ""
+        IsEmpty = Editor.Text.Trim() = ""
 
         If IsEmpty Then
             Editor.Text = rm.GetString("Permission_User_Name")

@@ -40,7 +40,7 @@ Partial Public Class IO_Box_Test
     Private Sub IO_Box_Test_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Not Close_Signal Then
             ' OK goes on with the shutdown. Cancel only keeps the form open.
-            If DevExpress.XtraEditors.XtraMessageBox.Show(rm.GetString("Closing_Confirm"), CStr(rm.GetString("Delete_Confirm")), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
+            If DevExpress.XtraEditors.XtraMessageBox.Show(rm.GetString("Closing_Confirm"), rm.GetString("Delete_Confirm"), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                 ' Outputs are switched off before Stop_Work, while communication is still running
                 ' to carry the command; a failed switch-off still stops the module.
                 Try

@@ -143,11 +143,9 @@ Partial Public Class Login
 		Return bytes
 	End Function
 	Private Function BytesToImage(Bytes As Byte()) As Image
-		Dim _Image As Image
 		' The stream is not disposed because the returned Image keeps reading from it.
 		Dim Mst As MemoryStream = New MemoryStream(Bytes)
-		_Image = Image.FromStream(Mst)
-		Return _Image
+		Return Image.FromStream(Mst)
 	End Function
 
 	Private Function Card_Reader_Data_From_DB() As DataTable

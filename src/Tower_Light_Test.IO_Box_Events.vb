@@ -41,7 +41,7 @@ Partial Public Class Tower_Light_Test
             ReDim output(Matching_Rows(0).ItemArray.Length - 1)
 
             For i As Integer = 0 To Matching_Rows(0).ItemArray.Length - 1
-                output(i) = CStr(Matching_Rows(0)(i).ToString)
+                output(i) = Matching_Rows(0)(i).ToString
             Next
         Else
             ReDim output(0)
