@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' J16 torque sensor and J18 calibration list: Tool_Calibration stores the readings of the torque
+''' Torque sensor and calibration list: Tool_Calibration stores the readings of the torque
 ''' peer (Device_Peers torque, TCP 10000) in Data_Path\tb_Calibration.db3, and Tool_Calibration_Data
 ''' lists those of the dates chosen, as the program opens both (the data folder set on the form).
 ''' </summary>

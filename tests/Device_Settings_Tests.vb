@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' J13 (notes/settings.md D1-D3): Main_Device_Settings opened as Main_Settings opens it (ID, name,
+''' Main_Device_Settings opened as Main_Settings opens it (ID, name,
 ''' type, the type's table as read from the settings database, the IO box table, the tool drivers,
 ''' the sockets); Confirm hands the edited device back in Device_DataTable; the test buttons reach
 ''' the device peer and, through the driver loading, the stand-in tool driver.
@@ -162,7 +162,7 @@ Public Class Device_Settings_Tests
     End Sub
 
     ''' <summary>
-    ''' J16 position module: type 1 chosen in the window shows its Port box; the test screen reads the
+    ''' Position module: type 1 chosen in the window shows its Port box; the test screen reads the
     ''' peer's two sensors (1000 + 0..99, 2000 + 0..99) and closes after its closing question.
     ''' </summary>
     <Fact>

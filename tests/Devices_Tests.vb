@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
-''' The device jobs (J1 barcode over TCP, J5 UDP IO box, J6 TCP IO box, J15 position module over
+''' The devices (barcode scanner over TCP, UDP IO box, TCP IO box, position module over
 ''' TCP), each through the device class the test screens and runtimes create, talking to its peer
 ''' (Device_Peers.exe, started here on a free port of 127.0.0.1), and the link error a device that
 ''' is absent gives. One class, so the device tests run one after another.
@@ -121,9 +121,9 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
-#Region "J5 IO_Box (UDP)"
+#Region "IO_Box (UDP)"
     ''' <summary>
-    ''' J5: the box's read answer gives the outputs and inputs (code 62); "setr" sets all outputs
+    ''' The box's read answer gives the outputs and inputs (code 62); "setr" sets all outputs
     ''' and the test screen's single toggle (L2) sets one, and the next keep-alive read shows both.
     ''' </summary>
     <Fact>
@@ -159,9 +159,9 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
-#Region "J6 IO_Box_8 (TCP)"
+#Region "IO_Box_8 (TCP)"
     ''' <summary>
-    ''' J6: connected (2); a single output sent as a W frame (others 2 = unchanged) comes back in
+    ''' Connected (2); a single output sent as a W frame (others 2 = unchanged) comes back in
     ''' the T frame (62); the inputs of the A frame are reported after Input_Delay (61).
     ''' </summary>
     <Fact>
@@ -194,7 +194,7 @@ Public Class Devices_Tests
     End Sub
 
     ''' <summary>
-    ''' J6: two output delays set one right after the other each go out with their own time (p frames:
+    ''' Two output delays set one right after the other each go out with their own time (p frames:
     ''' channel 1 for 300 ms = 01 2C, channel 2 for 500 ms = 01 F4).
     ''' </summary>
     <Fact>
@@ -225,9 +225,9 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
-#Region "J1 Barcode_Scanner (TCP client)"
+#Region "Barcode_Scanner (TCP client)"
     ''' <summary>
-    ''' J1, type 4: connected (1), the 'T' trigger brings the scanner's reply, reported as code 10
+    ''' Type 4: connected (1), the 'T' trigger brings the scanner's reply, reported as code 10
     ''' with the code text (CR/LF removed) and written to the device's log.
     ''' </summary>
     <Fact>
@@ -270,7 +270,7 @@ Public Class Devices_Tests
             End Sub)
     End Sub
     ''' <summary>
-    ''' J1, type 4: a scanner that closes its connection is reconnected (1) each time it does, not only the
+    ''' Type 4: a scanner that closes its connection is reconnected (1) each time it does, not only the
     ''' first time (the receive loop ends on the closed link instead of re-arming on it).
     ''' </summary>
     <Fact>
@@ -307,7 +307,7 @@ Public Class Devices_Tests
     End Sub
 
     ''' <summary>
-    ''' J1, type 3: a datagram is reported as its code (10); stopping the scanner reports no further code
+    ''' Type 3: a datagram is reported as its code (10); stopping the scanner reports no further code
     ''' (the ended receive gives no empty buffer as a scan).
     ''' </summary>
     <Fact>
@@ -346,9 +346,9 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
-#Region "J15 Position_Module (TCP)"
+#Region "Position_Module (TCP)"
     ''' <summary>
-    ''' J15, type 1, Run_Mode 0: one socket per sensor at base port + i; each frame of sensor 1
+    ''' Type 1, Run_Mode 0: one socket per sensor at base port + i; each frame of sensor 1
     ''' (AB CD 00 hi lo 00 FF) gives code 61 with the readings less the zero data.
     ''' </summary>
     <Fact>
@@ -398,9 +398,9 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
-#Region "J16 ASD (IO_Box_8)"
+#Region "ASD (IO_Box_8)"
     ''' <summary>
-    ''' J16, type 4: the feeder's IO box (fixed port 1030) connects (1); stopping the feeder resets
+    ''' Type 4: the feeder's IO box (fixed port 1030) connects (1); stopping the feeder resets
     ''' the box (all outputs off, a W frame) and closes it (3). The peer prints what one read brought,
     ''' so the W frame may follow the box's first read request (R) on the same line.
     ''' </summary>

@@ -6,7 +6,7 @@ Public Class Dialogs_Collection
 End Class
 
 ''' <summary>
-''' The runtime screens' dialogs (J04, J06, J08), created as their callers create them, checked for
+''' The runtime screens' dialogs, created as their callers create them, checked for
 ''' what the caller reads back. The start's folders point at the test's; message boxes get answers;
 ''' the timers and links of the dialogs a test opened (Opened) are stopped after it.
 ''' </summary>
@@ -104,7 +104,7 @@ Public Class Dialogs_Tests
         End Using
     End Sub
 
-    ''' <summary>J12: the station's multi barcode list (table Multi_Barcode) shows its names, and Confirm lies on the window.</summary>
+    ''' <summary>The station's multi barcode list (table Multi_Barcode) shows its names, and Confirm lies on the window.</summary>
     <Fact>
     Public Sub Multi_Barcode_Settings_Shows_Its_Names_With_Confirm_On_The_Window()
         Using Dialog As New Multi_Barcode_Settings()

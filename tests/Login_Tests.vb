@@ -10,8 +10,8 @@ Public Class Login_Collection
 End Class
 
 ''' <summary>
-''' J03: the login window as Program.Main opens it (Enter in the password box), the re-login dialog
-''' (Task_Login), the user switch by card (User_Seletion); J01: the start's own end when the result
+''' The login window as Program.Main opens it (Enter in the password box), the re-login dialog
+''' (Task_Login), the user switch by card (User_Seletion); the start's own end when the result
 ''' database is missing.
 ''' </summary>
 <Collection("Login")>

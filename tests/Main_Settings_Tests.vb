@@ -2,7 +2,7 @@ Imports System.Data.SQLite
 Imports System.Reflection
 
 ''' <summary>
-''' J12: the settings window as the runtime screen opens it (New Main_Settings(user, role, 2)), working
+''' The settings window as the runtime screen opens it (New Main_Settings(user, role, 2)), working
 ''' on Settings_Path\Settings.db (docs/DATA_LAYOUT.md 2, the template's tables): the window's add
 ''' handlers, the save (Store_Database_BackgroundWorker_DoWork, run here on the test's thread) and a
 ''' second window that reads the rows back.

@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports System.Threading.Tasks
 
 ''' <summary>
-''' J11: the multi runtime as Program.Main opens it when the station's main view is 1, on the
+''' The multi runtime as Program.Main opens it when the station's main view is 1, on the
 ''' template Settings.db with trial rows, in folders of the test's own (Program's Friend folders).
 ''' </summary>
 <Collection("Login")>

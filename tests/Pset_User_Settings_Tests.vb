@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' J14 and J15 in the settings window: Main_Pset_Settings as Main_Settings' Pset list opens it (type 01
+''' Pset and user settings in the settings window: Main_Pset_Settings as Main_Settings' Pset list opens it (type 01
 ''' with hotspots and Hotspot_Settings, type 03 with its check table and barcode, type 05 with outputs
 ''' through DIO_Pset_Settings) and Main_User_Settings as the user list opens it (module flags, the
 ''' password typed twice). Each dialog is created with the working

@@ -3,7 +3,7 @@ Imports System.Net.Sockets
 Imports System.Reflection
 
 ''' <summary>
-''' J04: the standard runtime as Program.Main opens it after the login, on the template station
+''' The standard runtime as Program.Main opens it after the login, on the template station
 ''' (Template\Settings.db) with trial rows. The runtime reads the start's folders (Program's Friend
 ''' fields, as the start sets them from Data.ini), which the tests point at a folder of their own.
 ''' </summary>
@@ -89,7 +89,7 @@ Public Class Runtime_Open_Tests
         End Using
     End Sub
 
-    ''' <summary>J08: the screen saver time typed on the settings window's station page times the runtime's re-login.</summary>
+    ''' <summary>The screen saver time typed on the settings window's station page times the runtime's re-login.</summary>
     <Fact>
     Public Sub A_Screen_Saver_Time_Typed_On_The_Station_Page_Times_The_Runtimes_Re_Login()
         Try
@@ -156,7 +156,7 @@ Public Class Runtime_Open_Tests
     End Sub
 
     ''' <summary>
-    ''' J12: a tool, a scanner, a card reader, an IO box, a position module, a socket tray and an audio
+    ''' A tool, a scanner, a card reader, an IO box, a position module, a socket tray and an audio
     ''' device added on the settings window's Hardware page and saved start with the runtime's reload after
     ''' Save (New_Start again).
     ''' </summary>
@@ -186,7 +186,7 @@ Public Class Runtime_Open_Tests
         End Using
     End Sub
 
-    ''' <summary>J04: the station's start scanner (TCP, type 4) starts with the screen: it asks for a scan and hands the code to the runtime.</summary>
+    ''' <summary>The station's start scanner (TCP, type 4) starts with the screen: it asks for a scan and hands the code to the runtime.</summary>
     <Fact>
     Public Sub The_Start_Scanner_Starts_And_Hands_Its_Code_To_The_Runtime()
         Dim Scanner As New TcpListener(Net.IPAddress.Loopback, 0)
@@ -214,7 +214,7 @@ Public Class Runtime_Open_Tests
         End Try
     End Sub
 
-    ''' <summary>J08: the device status panel shows each device's status (image bytes) as a picture.</summary>
+    ''' <summary>The device status panel shows each device's status (image bytes) as a picture.</summary>
     <Fact>
     Public Sub The_Device_Status_Grid_Shows_Pictures()
         Using Form As TELVIRIX.Standard_Runtime = Open_Runtime()

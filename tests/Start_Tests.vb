@@ -2,7 +2,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' J01: the program's start, run as the exe runs it, in a process started from the test's output
+''' The program's start, run as the exe runs it, in a process started from the test's output
 ''' folder (Start_Harness runs Program.Main there and reports the forms that open).
 ''' </summary>
 Public Class Start_Tests
@@ -101,7 +101,7 @@ Public Class Start_Tests
     End Sub
 
     ''' <summary>
-    ''' J02: the setup wizard as the first run opens it: the two accounts of its pages, Finish's station
+    ''' The setup wizard as the first run opens it: the two accounts of its pages, Finish's station
     ''' row, and the store (its worker's DoWork, run here on the test's thread) into Settings_Path\Settings.db.
     ''' </summary>
     <Fact>

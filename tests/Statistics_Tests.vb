@@ -3,7 +3,7 @@ Imports System.Data.SQLite
 Imports System.Reflection
 
 ''' <summary>
-''' J17: the statistics window as the runtime opens it (New Statistics) on a Result.db holding two
+''' The statistics window as the runtime opens it (New Statistics) on a Result.db holding two
 ''' jobs' steps and tightenings in the writers' columns; its searches run their workers' DoWork on
 ''' the test's thread.
 ''' </summary>
@@ -171,7 +171,7 @@ Public Class Statistics_Tests
         Assert.Equal("10.5 (0 - 0)", Label("Statistics_View_Torque_Limits_label"))
     End Sub
     ''' <summary>
-    ''' J10 upload: the job synchronizer picks the rows not yet synced; with no SQL Server to take them
+    ''' Upload: the job synchronizer picks the rows not yet synced; with no SQL Server to take them
     ''' the round fails and they stay pending; marking sets exactly the picked rows synced.
     ''' </summary>
     <Fact>
@@ -201,7 +201,7 @@ Public Class Statistics_Tests
         Assert.Equal("1,1,1", Synced())
     End Sub
     ''' <summary>
-    ''' J10 curve upload: a round picks at most its batch of the pending curve rows, with their ErrorId,
+    ''' Curve upload: a round picks at most its batch of the pending curve rows, with their ErrorId,
     ''' turns their integer version into the server's 8-byte row version, and marks exactly the picked
     ''' rows uploaded (SqlRowUpdatedAt = RowUpdatedAt).
     ''' </summary>
