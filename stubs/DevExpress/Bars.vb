@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraBars (part B): BarManager, bars and bar items shown as ToolStrips, PopupControlContainer, Ribbon and AlertControl.
+' Stand-in for DevExpress WinForms XtraBars: BarManager, bars and bar items shown as ToolStrips, PopupControlContainer, Ribbon and AlertControl.
 Namespace DevExpress.XtraBars
 
     Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)

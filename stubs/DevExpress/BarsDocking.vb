@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraBars.Docking2010, Docking and FluentDesignSystem (part B): WindowsUIButtonPanel, DocumentManager with WidgetView hosting documents in a table, FluentDesignForm.
+' Stand-in for DevExpress WinForms XtraBars.Docking2010, Docking and FluentDesignSystem: WindowsUIButtonPanel, DocumentManager with WidgetView hosting documents in a table, FluentDesignForm.
 Imports DevExpress.XtraEditors.ButtonPanel
 
 Namespace DevExpress.XtraBars.Docking2010

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraBars.Navigation (part B): NavigationFrame switching NavigationPages, and AccordionControl with clickable elements.
+' Stand-in for DevExpress WinForms XtraBars.Navigation: NavigationFrame switching NavigationPages, and AccordionControl with clickable elements.
 Imports DevExpress.Utils
 
 Namespace DevExpress.XtraBars.Navigation

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraCharts (part B): ChartControl keeps its series, their data sources and data members, diagram, legends and titles, and draws its titles and its XY series (line views as lines, bar views as bars) in their panes, axes scaled to the points.
+' Stand-in for DevExpress WinForms XtraCharts: ChartControl keeps its series, their data sources and data members, diagram, legends and titles, and draws its titles and its XY series (line views as lines, bar views as bars) in their panes, axes scaled to the points.
 Imports System.IO
 
 Namespace DevExpress.XtraCharts

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraCharts (part B): diagrams, axes, panes, legends, titles, views, labels, palettes and their enums, kept as plain settings.
+' Stand-in for DevExpress WinForms XtraCharts: diagrams, axes, panes, legends, titles, views, labels, palettes and their enums, kept as plain settings.
 Imports DevExpress.Utils
 
 Namespace DevExpress.XtraCharts

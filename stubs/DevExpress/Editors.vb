@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraEditors forms, message box, buttons, labels, panels and shared editor types.
+' Stand-in for DevExpress WinForms: DevExpress.XtraEditors forms, message box, buttons, labels, panels and shared editor types.
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 

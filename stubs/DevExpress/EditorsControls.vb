@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraEditors.Controls (editor buttons, list items, event args, enums), .ButtonPanel, .ButtonsPanelControl, .Mask.
+' Stand-in for DevExpress WinForms: DevExpress.XtraEditors.Controls (editor buttons, list items, event args, enums), .ButtonPanel, .ButtonsPanelControl, .Mask.
 Imports DevExpress.Utils
 
 Namespace DevExpress.XtraEditors.Controls

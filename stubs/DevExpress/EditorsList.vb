@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraEditors list and value editors (ComboBoxEdit, SpinEdit, DateEdit, CheckEdit, ToggleSwitch, PictureEdit, CheckedListBoxControl, ListBoxControl) on their WinForms controls.
+' Stand-in for DevExpress WinForms: DevExpress.XtraEditors list and value editors (ComboBoxEdit, SpinEdit, DateEdit, CheckEdit, ToggleSwitch, PictureEdit, CheckedListBoxControl, ListBoxControl) on their WinForms controls.
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository

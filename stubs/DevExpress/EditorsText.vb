@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraEditors text editors (TextEdit, ButtonEdit, MemoEdit, TimeSpanEdit, ColorEdit, CheckedComboBoxEdit) on TextBox.
+' Stand-in for DevExpress WinForms: DevExpress.XtraEditors text editors (TextEdit, ButtonEdit, MemoEdit, TimeSpanEdit, ColorEdit, CheckedComboBoxEdit) on TextBox.
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository

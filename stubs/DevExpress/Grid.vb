@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraGrid (part B): GridControl on a hosted DataGridView, GridView answering rows, cells and focus from the bound data.
+' Stand-in for DevExpress WinForms XtraGrid: GridControl on a hosted DataGridView, GridView answering rows, cells and focus from the bound data.
 Imports System.IO
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraGrid views (part B): BaseView, ColumnView and GridView answering rows, cells and focus from the grid's data.
+' Stand-in for DevExpress WinForms XtraGrid views: BaseView, ColumnView and GridView answering rows, cells and focus from the grid's data.
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Columns
 

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraLayout, a panel that places its controls from the layout items and paints their captions.
+' Stand-in for DevExpress WinForms: DevExpress.XtraLayout, a panel that places its controls from the layout items and paints their captions.
 Imports DevExpress.Utils
 Imports DevExpress.XtraLayout.Utils
 

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): XtraSplashScreen, XtraWaitForm, XtraNavBar and the tiles of XtraEditors (TileControl, TileGroup, TileItem).
+' Stand-in for DevExpress WinForms: XtraSplashScreen, XtraWaitForm, XtraNavBar and the tiles of XtraEditors (TileControl, TileGroup, TileItem).
 Imports DevExpress.Utils
 
 Namespace DevExpress.XtraSplashScreen

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraPdfViewer (part B): PdfViewer keeps the loaded file's path and draws a blank page area.
+' Stand-in for DevExpress WinForms XtraPdfViewer: PdfViewer keeps the loaded file's path and draws a blank page area.
 Namespace DevExpress.XtraPdfViewer
 
     Public Enum PdfCursorMode

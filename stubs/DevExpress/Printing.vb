@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraPrinting (part B): export options and the writers behind the grid and chart ExportTo* calls.
+' Stand-in for DevExpress WinForms XtraPrinting: export options and the writers behind the grid and chart ExportTo* calls.
 Imports System.IO
 Imports System.Text
 Imports System.Drawing.Printing

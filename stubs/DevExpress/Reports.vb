@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraReports (part B): XtraReport loads the control names of a .repx layout, keeps texts, bindings and data, and prints them as text lines.
+' Stand-in for DevExpress WinForms XtraReports: XtraReport loads the control names of a .repx layout, keeps texts, bindings and data, and prints them as text lines.
 Imports System.IO
 Imports System.Drawing.Printing
 

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraEditors.Repository, the settings objects (Properties) of the editors.
+' Stand-in for DevExpress WinForms: DevExpress.XtraEditors.Repository, the settings objects (Properties) of the editors.
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 

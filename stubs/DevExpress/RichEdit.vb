@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraRichEdit (part B): RichEditControl on a RichTextBox loading RTF or text files, with the document calls src makes.
+' Stand-in for DevExpress WinForms XtraRichEdit: RichEditControl on a RichTextBox loading RTF or text files, with the document calls src makes.
 Imports System.IO
 Imports DevExpress.XtraRichEdit.API.Native
 

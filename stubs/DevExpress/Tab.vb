@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraTab, a TabControl whose TabPages list keeps hidden pages (PageVisible) too.
+' Stand-in for DevExpress WinForms: DevExpress.XtraTab, a TabControl whose TabPages list keeps hidden pages (PageVisible) too.
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 

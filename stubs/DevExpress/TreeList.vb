@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms XtraTreeList (part B): TreeList on a TreeView, nodes holding one value per column, focus events.
+' Stand-in for DevExpress WinForms XtraTreeList: TreeList on a TreeView, nodes holding one value per column, focus events.
 Imports DevExpress.XtraTreeList.Columns
 Imports DevExpress.XtraTreeList.Nodes
 

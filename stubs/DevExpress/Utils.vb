@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.Utils appearance objects, enums, context items, SVG images, LookAndFeel and Skins.
+' Stand-in for DevExpress WinForms: DevExpress.Utils appearance objects, enums, context items, SVG images, LookAndFeel and Skins.
 Imports System.IO
 
 Namespace DevExpress.Utils

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.Utils.FlyoutPanel (a panel shown over its owner control on ShowPopup) and DevExpress.Utils.Layout.TablePanel.
+' Stand-in for DevExpress WinForms: DevExpress.Utils.FlyoutPanel (a panel shown over its owner control on ShowPopup) and DevExpress.Utils.Layout.TablePanel.
 Imports DevExpress.Utils.Win
 Imports DevExpress.XtraEditors.ButtonPanel
 

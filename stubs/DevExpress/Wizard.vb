@@ -1,4 +1,4 @@
-' Stand-in for DevExpress WinForms (part A): DevExpress.XtraWizard, pages shown one at a time above Back / Next / Finish / Cancel buttons.
+' Stand-in for DevExpress WinForms: DevExpress.XtraWizard, pages shown one at a time above Back / Next / Finish / Cancel buttons.
 Imports DevExpress.Utils
 
 Namespace DevExpress.XtraWizard
