@@ -1,4 +1,4 @@
-' The layout of Main_Device_Settings (its InitializeComponent was missing): a page per device type in
+' The layout of Main_Device_Settings: a page per device type in
 ' Device_Settings_NavigationFrame (0 tool ... 11 audio, in that order), the tool's starting-condition and
 ' in-position popups, OK and Cancel, and the two workers; just the controls that the code uses, plainly placed.
 Partial Class Main_Device_Settings

@@ -1,5 +1,5 @@
-' Device calls that only Standard_Runtime makes and the device classes do not declare, written as
-' extensions over the classes' own public members.
+' Device calls that only Standard_Runtime makes, written as extensions over the device classes' own
+' public members.
 Imports System.Runtime.CompilerServices
 
 Friend Module Standard_Runtime_Device_Extensions

@@ -1,5 +1,5 @@
-' Per-tool members of Standard_Runtime (tool places 1 to 8) that the code calls and no file declared;
-' each passes its place to the shared routine in Standard_Runtime.Missing.vb.
+' Per-tool members of Standard_Runtime (tool places 1 to 8): each passes its place to the shared routine
+' that serves every place (Tool_Tightening_Result, Abort_Assembly, Hotspot_Multi_Device_Operation, ...).
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 

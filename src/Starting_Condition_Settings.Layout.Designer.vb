@@ -1,4 +1,4 @@
-' The layout of Starting_Condition_Settings (its InitializeComponent was missing): the IO and socket-tray
+' The layout of Starting_Condition_Settings: the IO and socket-tray
 ' tabs on the first page of NavigationFrame, the input-to-output map on the second; just the controls the code uses.
 Partial Class Starting_Condition_Settings
     Inherits DevExpress.XtraEditors.XtraForm

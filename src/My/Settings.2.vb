@@ -4,7 +4,7 @@ Option Explicit On
 Namespace My
 
     ''' <summary>
-    ''' The settings the code reads that Settings.Designer.vb lacks. Their defaults are here and in
+    ''' More settings the code reads, beside those of Settings.Designer.vb. Their defaults are here and in
     ''' app.config.
     ''' </summary>
     Partial Friend NotInheritable Class MySettings

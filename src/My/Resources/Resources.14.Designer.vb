@@ -1,4 +1,4 @@
-' Part of the strongly-typed My.Resources module: the names that the code reads and the other parts do not declare.
+' Part of the strongly-typed My.Resources module: more images and texts that the code reads, and the resource groups whose entries Resources.resx holds under a prefix.
 Option Strict On
 Option Explicit On
 
