@@ -37,9 +37,9 @@ Public Class BLE_Settings
         BLE = New TELVIRIX_BLE.TELVIRIX_BLE(0)
         BLE.Init()
 
-        Dim b As Boolean = BLE.IsBluetoothOpened()
+        Dim Bluetooth_Opened As Boolean = BLE.IsBluetoothOpened()
 
-        If Not b Then
+        If Not Bluetooth_Opened Then
             XtraMessageBox.Show(rm.GetString("Bluetooth_Tip_1"), _
                                 rm.GetString("Bluetooth_Tip_2"), _
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

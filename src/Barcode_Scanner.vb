@@ -767,7 +767,7 @@ Public Class Barcode_Scanner
 	''' </summary>
 	''' <remarks></remarks>
 	Private Function Open_Serial_Port() As Boolean
-		Dim Serial_123 As String()
+		Dim NewLine_Fields As String()
 		Dim Read_Type As Integer
 		Open_Serial_Port = False
 		If Me.Barcode_Scanner_Serial IsNot Nothing Then
@@ -782,8 +782,8 @@ Public Class Barcode_Scanner
 		' The NewLine setting is "type[,terminator]". Types 1–3 pick CR, LF or CRLF. Type 4 uses
 		' the second field literally; for example, "4,#" ends lines at "#". The first field must
 		' be numeric.
-		Serial_123 = Me.Barcode_Scanner_NewLine.Split(","c)
-		Me.Barcode_Scanner_Read_Type = CInt(Serial_123(0))
+		NewLine_Fields = Me.Barcode_Scanner_NewLine.Split(","c)
+		Me.Barcode_Scanner_Read_Type = CInt(NewLine_Fields(0))
 		Read_Type = Me.Barcode_Scanner_Read_Type
 		Select Case Read_Type
 			Case 0
@@ -795,7 +795,7 @@ Public Class Barcode_Scanner
 			Case 3
 				Me.Barcode_Scanner_Serial.NewLine = vbCrLf
 			Case 4
-				Me.Barcode_Scanner_Serial.NewLine = Serial_123(1)
+				Me.Barcode_Scanner_Serial.NewLine = NewLine_Fields(1)
 			Case Else
 		End Select
 		Try

@@ -169,7 +169,7 @@ Public Class COM_MES
         End Try
     End Function
     Private Sub COM_MES_SerialPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles COM_MES_SerialPort.DataReceived
-        Dim n As Integer
+        Dim Byte_Count As Integer
         Dim time As DateTime
         Dim l_bolLoaded As Boolean
         Dim l_strStations As String
@@ -178,14 +178,14 @@ Public Class COM_MES
         ' byte count is taken.
         Thread.Sleep(50)
         Try
-            n = COM_MES_SerialPort.BytesToRead
+            Byte_Count = COM_MES_SerialPort.BytesToRead
             l_bolLoaded = (COM_MES_SerialPort.BytesToRead > 0)
             If l_bolLoaded = True Then
-                ' The array is sized to exactly n bytes so the event carries only what this
+                ' The array is sized to exactly Byte_Count bytes so the event carries only what this
                 ' read took.
-                ReDim OutputBytes(n - 1)
+                ReDim OutputBytes(Byte_Count - 1)
                 If Read_Type = 0 Then
-                    COM_MES_SerialPort.Read(OutputBytes, 0, n)
+                    COM_MES_SerialPort.Read(OutputBytes, 0, Byte_Count)
                 Else
                     ' Every Read_Type other than 0 blocks here until the port's NewLine
                     ' terminator arrives.
@@ -193,7 +193,7 @@ Public Class COM_MES
                     OutputBytes = System.Text.Encoding.UTF8.GetBytes(Receive_String)
                 End If
                 ' Bytes left after the read, such as a second line or anything that came after
-                ' n was taken, are dropped, so each event reports one read.
+                ' Byte_Count was taken, are dropped, so each event reports one read.
                 COM_MES_SerialPort.DiscardInBuffer()
                 time = DateTime.Now
                 l_strStations = time.ToString("yyyyMMdd")

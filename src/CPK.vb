@@ -25,7 +25,7 @@ Public Class CPK
     Dim CPK_LIMIT As Double
     Sub Calculate(table As DataTable)
         Dim count As Integer = 0
-        Dim tamp As Double
+        Dim Reading As Double
 
         mMin = Double.MaxValue
         mMax = -Double.MaxValue
@@ -38,15 +38,15 @@ Public Class CPK
         Dim x As Double = 0
         Dim x2 As Double = 0
         For count = 0 To mCount - 1
-            tamp = table.Rows(count)(ConstantCS.Current).ToString
-            If tamp > mMax Then
-                mMax = tamp
+            Reading = table.Rows(count)(ConstantCS.Current).ToString
+            If Reading > mMax Then
+                mMax = Reading
             End If
-            If tamp < mMin Then
-                mMin = tamp
+            If Reading < mMin Then
+                mMin = Reading
             End If
-            x += tamp
-            x2 += tamp ^ 2
+            x += Reading
+            x2 += Reading ^ 2
         Next
         If mCount > 0 Then
             mMean = x / mCount

@@ -411,9 +411,9 @@ Public Class Card_Reader
         System.Threading.Thread.Sleep(50)
         i = Card_Reader_Serial.BytesToRead
         Try
-            Dim Man As Boolean
-            Man = Card_Reader_Serial.BytesToRead > 0
-            If Man = True Then
+            Dim Has_Bytes As Boolean
+            Has_Bytes = Card_Reader_Serial.BytesToRead > 0
+            If Has_Bytes = True Then
                 ReDim Card_Reader_BteAccept(i - 1)
                 Card_Reader_Serial.Read(Card_Reader_BteAccept, 0, i)
                 ' A frame whose first seven bytes match this pattern is taken as the reader's

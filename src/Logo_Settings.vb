@@ -202,10 +202,10 @@ Public Class Logo_Settings
     Private Sub Logo_Settings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' Asks on every close, including closes started from code.
-        Dim A = DevExpress.XtraEditors.XtraMessageBox.Show(rm.GetString("Chiudi_Menu_Attenzione"), rm.GetString("Attenzione"),
+        Dim Answer = DevExpress.XtraEditors.XtraMessageBox.Show(rm.GetString("Chiudi_Menu_Attenzione"), rm.GetString("Attenzione"),
              MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
 
-        If A = DialogResult.OK Then
+        If Answer = DialogResult.OK Then
             Me.Dispose()
         Else
             e.Cancel = True

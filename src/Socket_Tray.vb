@@ -449,10 +449,10 @@ Public Class Socket_Tray
     ''' gives 3. Wrong length, other characters, no '1', or more than one '1' all give 0.
     ''' </summary>
     Public Function OneHotStringToIndex(s As String) As Integer
-        Dim stone As Integer
+        Dim Position As Integer
         If String.IsNullOrWhiteSpace(s) OrElse s.Length <> 8 Then
-            stone = 0
-            Return stone
+            Position = 0
+            Return Position
         End If
 
         Dim one As Integer
@@ -470,9 +470,9 @@ Public Class Socket_Tray
             Return 0
         End If
 
-        stone = s.IndexOf("1"c) + 1 ' 返回从 1 开始的索引
+        Position = s.IndexOf("1"c) + 1 ' 返回从 1 开始的索引
 
-        Return stone
+        Return Position
 
     End Function
 

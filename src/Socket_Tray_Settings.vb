@@ -36,8 +36,8 @@ Public Class Socket_Tray_Settings
             data_name = New String(0) {}
         End If
         data_name(0) = ""
-        Dim m As Integer = row.Length - 1
-        For loop1 As Integer = 0 To m
+        Dim Last_Row As Integer = row.Length - 1
+        For loop1 As Integer = 0 To Last_Row
             ' Only the first column of each row is used as the device name.
             data_name(loop1 + 1) = row(loop1).ItemArray(0).ToString
         Next
