@@ -454,16 +454,16 @@ Public Class Barcode_Scanner
 					Try
 						Me.Barcode_Scanner_Properties_Array(0) = CStr(CInt(Properties_Array(0)))
 					Catch ex As Exception
-						Me.Barcode_Scanner_Properties_Array(0) = CStr(6)
+						Me.Barcode_Scanner_Properties_Array(0) = "6"
 					End Try
 					Try
 						Me.Barcode_Scanner_Properties_Array(1) = CStr(CInt(Properties_Array(1)))
 					Catch ex As Exception
-						Me.Barcode_Scanner_Properties_Array(1) = CStr(18)
+						Me.Barcode_Scanner_Properties_Array(1) = "18"
 					End Try
 				Else
-					Me.Barcode_Scanner_Properties_Array(0) = CStr(6)
-					Me.Barcode_Scanner_Properties_Array(1) = CStr(18)
+					Me.Barcode_Scanner_Properties_Array(0) = "6"
+					Me.Barcode_Scanner_Properties_Array(1) = "18"
 				End If
 				If Me.Barcode_Scanner_HF IsNot Nothing Then
 					RemoveHandler Me.Barcode_Scanner_HF.AutoReadHandler, AddressOf Me.HF_AutoReadHandler

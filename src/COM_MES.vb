@@ -138,10 +138,10 @@ Public Class COM_MES
             If COM_MES_SerialPort.IsOpen = True Then
                 COM_MES_SerialPort.Close()
             End If
-            logger.Info("Close " + CStr(Me.PortName) + " close port")
+            logger.Info("Close " + Me.PortName + " close port")
             Close_Port = True
         Catch ex As Exception
-            logger.Info("Close " + CStr(Me.PortName) + " close port error = " + ex.ToString)
+            logger.Info("Close " + Me.PortName + " close port error = " + ex.ToString)
             Close_Port = False
         End Try
     End Function

@@ -31,7 +31,7 @@ Public Class Check_Table_Settings
         Dim kind As Integer = e.Button.Tag
         Select Case kind
             Case 2 '檢視按鈕
-                Dim SMT_Production_ExcelPath As String = CStr(btn.Text)
+                Dim SMT_Production_ExcelPath As String = btn.Text
                 ' The source box is read-only, so its text only comes from the setting or the open
                 ' dialog; the preview still checks the file exists.
                 If System.IO.File.Exists(SMT_Production_ExcelPath) = True Then

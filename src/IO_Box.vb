@@ -351,10 +351,10 @@ Public Class IO_Box
         Dim Byte_Temp() As Byte
         Try
             ReDim Byte_Temp(11)
-            Byte_Temp(0) = CInt(115)
-            Byte_Temp(1) = CInt(101)
-            Byte_Temp(2) = CInt(116)
-            Byte_Temp(3) = CInt(114)
+            Byte_Temp(0) = 115
+            Byte_Temp(1) = 101
+            Byte_Temp(2) = 116
+            Byte_Temp(3) = 114
             Byte_Temp(4) = CInt(Output_Value(0) + 48)
             Byte_Temp(5) = CInt(Output_Value(1) + 48)
             Byte_Temp(6) = CInt(Output_Value(2) + 48)
@@ -403,10 +403,10 @@ Public Class IO_Box
         Try
             ReDim Byte_Temp(1)
 
-            If Send_Para(1) = CInt(1) Then             ''''open DO port
-                Byte_Temp(0) = CInt(76)
-            ElseIf Send_Para(1) = CInt(0) Then        ''''close DO port
-                Byte_Temp(0) = CInt(68)
+            If Send_Para(1) = 1 Then             ''''open DO port
+                Byte_Temp(0) = 76
+            ElseIf Send_Para(1) = 0 Then        ''''close DO port
+                Byte_Temp(0) = 68
             End If
             ' The output number is offset by 48, so output 3 becomes 51. A number outside 0 to 207
             ' overflows the byte and nothing is sent.
@@ -444,11 +444,11 @@ Public Class IO_Box
         Try
             ReDim Byte_Temp(1)
             If On_Signal = 0 Then
-                Byte_Temp(0) = CInt(68)
+                Byte_Temp(0) = 68
             ElseIf On_Signal = 1 Then
-                Byte_Temp(0) = CInt(76)
+                Byte_Temp(0) = 76
             End If
-            Byte_Temp(1) = CInt(65)
+            Byte_Temp(1) = 65
             IO_Box_Udp.BeginSend(Byte_Temp, Byte_Temp.Length, IO_Box_Connect, AddressOf IO_Box_set_all_output_sendEnd, IO_Box_Udp)
 
         Catch ex As Exception
@@ -472,10 +472,10 @@ Public Class IO_Box
         Dim Byte_Temp() As Byte
         Try
             ReDim Byte_Temp(3)
-            Byte_Temp(0) = CInt(90)
-            Byte_Temp(1) = CInt(77)
-            Byte_Temp(2) = CInt(79)
-            Byte_Temp(3) = CInt(75)
+            Byte_Temp(0) = 90
+            Byte_Temp(1) = 77
+            Byte_Temp(2) = 79
+            Byte_Temp(3) = 75
             IO_Box_Udp.BeginSend(Byte_Temp, Byte_Temp.Length, IO_Box_Connect, AddressOf IO_Box_ack_input_sendEnd, IO_Box_Udp)
 
         Catch ex As Exception
@@ -525,10 +525,10 @@ Public Class IO_Box
         Dim Byte_Temp() As Byte
         Try
             ReDim Byte_Temp(3)
-            Byte_Temp(0) = CInt(68)
-            Byte_Temp(1) = CInt(85)
-            Byte_Temp(2) = CInt(77)
-            Byte_Temp(3) = CInt(80)
+            Byte_Temp(0) = 68
+            Byte_Temp(1) = 85
+            Byte_Temp(2) = 77
+            Byte_Temp(3) = 80
             IO_Box_Udp.BeginSend(Byte_Temp, Byte_Temp.Length, IO_Box_Connect, AddressOf IO_Box_start_sendEnd, IO_Box_Udp)
         Catch ex As Exception
 
@@ -549,10 +549,10 @@ Public Class IO_Box
         Dim Byte_Temp() As Byte
         Try
             ReDim Byte_Temp(3)
-            Byte_Temp(0) = CInt(68)
-            Byte_Temp(1) = CInt(85)
-            Byte_Temp(2) = CInt(77)
-            Byte_Temp(3) = CInt(80)
+            Byte_Temp(0) = 68
+            Byte_Temp(1) = 85
+            Byte_Temp(2) = 77
+            Byte_Temp(3) = 80
             IO_Box_Udp.BeginSend(Byte_Temp, Byte_Temp.Length, IO_Box_Connect, AddressOf IO_Box_read_sendEnd, IO_Box_Udp)
         Catch ex As Exception
 
@@ -814,7 +814,7 @@ Public Class IO_Box
                     ElseIf Receive_Length >= 9 Then
                         ReDim Receive_Bytes(Receive_Length - 1)
                         Receive_Bytes = IO_Box_BteAccept
-                        If (Receive_Bytes(Receive_Length - 9) = CInt(90) And Receive_Bytes(Receive_Length - 8) = CInt(77) And Receive_Bytes(Receive_Length - 7) = CInt(73) And Receive_Bytes(Receive_Length - 6) = CInt(80) And Receive_Bytes(Receive_Length - 5) = IP_Address_Array(0) And Receive_Bytes(Receive_Length - 4) = IP_Address_Array(1) And Receive_Bytes(Receive_Length - 3) = IP_Address_Array(2) And Receive_Bytes(Receive_Length - 2) = IP_Address_Array(3)) Then
+                        If (Receive_Bytes(Receive_Length - 9) = 90 And Receive_Bytes(Receive_Length - 8) = 77 And Receive_Bytes(Receive_Length - 7) = 73 And Receive_Bytes(Receive_Length - 6) = 80 And Receive_Bytes(Receive_Length - 5) = IP_Address_Array(0) And Receive_Bytes(Receive_Length - 4) = IP_Address_Array(1) And Receive_Bytes(Receive_Length - 3) = IP_Address_Array(2) And Receive_Bytes(Receive_Length - 2) = IP_Address_Array(3)) Then
                             Input_Delay_Timer.Enabled = False
                             Try
                                 IO_Box_Communication_Ack_Input = New System.Threading.Thread(AddressOf IO_Box_ack_input_sendData)
