@@ -65,7 +65,6 @@ Public Class COM_MES
     End Sub
 
     Public Function Open_Port() As Boolean
-        Dim t As Integer
         Dim time As DateTime
         Dim l_strLogin_Date As String
         Dim Parameters As String() '參數設定陣列
@@ -95,9 +94,8 @@ Public Class COM_MES
         ' caller gets an exception rather than False.
         Parameters = Me.NewLine.Split(","c) '參數設定陣列
         Read_Type = Parameters(0)
-        t = Read_Type
         ' A type outside 0 to 4 leaves the SerialPort default NewLine in place.
-        Select Case t
+        Select Case Read_Type
             Case 0 'DATA
                 COM_MES_SerialPort.NewLine = Parameters(1)
             Case 1 'RS

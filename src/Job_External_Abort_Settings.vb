@@ -56,12 +56,10 @@ Public Class Job_External_Abort_Settings
     End Sub
 
     Private Sub External_Txt_Path_GroupControl_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles External_Txt_Path_GroupControl.CustomButtonClick
-        Dim s As String
         ' The path memo is read-only, so this dialog is how the folder is set.
         Dim fbd As New FolderBrowserDialog
         If fbd.ShowDialog = DialogResult.OK Then
-            s = fbd.SelectedPath
-            External_Txt_Path_MemoEdit.Text = s
+            External_Txt_Path_MemoEdit.Text = fbd.SelectedPath
         End If
         fbd.Dispose()
     End Sub

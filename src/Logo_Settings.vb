@@ -72,8 +72,7 @@ Public Class Logo_Settings
 
         Dim ms As New MemoryStream(Bytes)
         ' The stream stays open because Image.FromStream needs it for the image's whole lifetime.
-        Dim Image As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
-        Return Image
+        Return System.Drawing.Image.FromStream(ms)
 
     End Function
 

@@ -325,8 +325,7 @@ Partial Public Class OpenProtocolVirtualController
         End If
 
         ' Tạo chuỗi ASCII từ các byte đã đọc
-        Dim raw As String = System.Text.Encoding.ASCII.GetString(ms.ToArray())
-        Return raw
+        Return System.Text.Encoding.ASCII.GetString(ms.ToArray())
 
     End Function
 

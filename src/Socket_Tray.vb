@@ -440,8 +440,7 @@ Public Class Socket_Tray
     ''' </summary>
     Private Function ConvertString(ByVal value As String, ByVal fromBase As Integer, ByVal toBase As Integer) As String
         Dim intValue As Integer = Convert.ToInt32(value, fromBase)
-        Dim result As String = Convert.ToString(intValue, toBase)
-        Return result
+        Return Convert.ToString(intValue, toBase)
     End Function
 
     ''' <summary>

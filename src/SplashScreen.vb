@@ -55,8 +55,7 @@ Public Class SplashScreen
     Private Function BytesToImage(ByVal Bytes() As Byte) As System.Drawing.Image
         Dim ms As New System.IO.MemoryStream(Bytes)
         ' The stream stays open because the returned image still reads from it.
-        Dim Image As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
-        Return Image
+        Return System.Drawing.Image.FromStream(ms)
     End Function
 #End Region
 
