@@ -1,4 +1,5 @@
-' Members of Hotspot_Settings that its code uses and that were declared nowhere.
+' Hotspot_Settings: other names of its controls, the kinds of a hotspot row's first field, and
+' helpers for the window width, picture loading and the position value boxes.
 Partial Public Class Hotspot_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 

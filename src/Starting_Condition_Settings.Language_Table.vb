@@ -1,5 +1,5 @@
-' Members of Starting_Condition_Settings that its constructor calls and no file declared: the
-' language of the resource table it loads and the name of that table.
+' Starting_Condition_Settings: the language of the resource table its constructor loads, and
+' the name of that table.
 Partial Public Class Starting_Condition_Settings
     Inherits DevExpress.XtraEditors.XtraForm
 

@@ -183,7 +183,7 @@ Partial Public Class Statistics
     Private ReadOnly m_Language As New Language
 #End Region
 
-#Region "Missing members"
+#Region "Settings, page state and result pages"
 
     ''' <summary>
     ''' Reads a stored setting; a setting whose name is blank (hidden in this code) was never stored

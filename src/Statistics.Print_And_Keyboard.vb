@@ -12,10 +12,6 @@ Imports DevExpress.XtraTab
 Partial Public Class Statistics
     Inherits XtraForm
 
-#Region "Copied form DesignerMainModule.vb"
-
-#End Region
-
 #Region "Export_Data"
 
     Private Sub Export_Data_Format_Cancel_SimpleButton_Click(sender As Object, e As EventArgs) Handles Export_Data_Format_Cancel_SimpleButton.Click

@@ -84,7 +84,7 @@ End Module
 
 Namespace Global.System.Data.SQLite
 
-    ''' <summary>The tool database the wizard stores its default tools in (SQLite.Wizard in Wizard.6.vb).</summary>
+    ''' <summary>The tool database the wizard stores its default tools in (read by Store_Tool_Data_To_Database).</summary>
     Friend NotInheritable Class Wizard
 
         Private Sub New()
