@@ -42,14 +42,14 @@ Partial Public Class Hotspot_Settings
     End Sub
 
     Private Sub Hotspot_Settings_Status_ToggleSwitch_Toggled(sender As Object, e As EventArgs) Handles Hotspot_Settings_Status_ToggleSwitch.Toggled
-        Dim ohow As Boolean
+        Dim Is_Toggle_On As Boolean
 
         Dim switch As DevExpress.XtraEditors.ToggleSwitch
 
         switch = CType(sender, DevExpress.XtraEditors.ToggleSwitch)
-        ohow = switch.IsOn
+        Is_Toggle_On = switch.IsOn
 
-        If ohow Then
+        If Is_Toggle_On Then
             Current_Hotspot_Status = True
             If Not IsNothing(Hotspot_Data_Oval) Then
                 For i As Integer = 0 To Hotspot_Data_Oval.Length - 1

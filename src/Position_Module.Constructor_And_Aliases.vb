@@ -224,14 +224,14 @@ Partial Public Class Position_Module
         Dim second_index As Integer
         Dim result_2 As Boolean
         Dim checked_result_Done As Boolean
-        Dim p As Exception
+        Dim Read_Error As Exception
 
         checked_result_Done = (Close_Signal = False)
         If checked_result_Done = True Then
             Position_Module_Serial_Port_Communication_V3_Bytestoread = 0
             Try
                 Position_Module_Serial_Port_Communication_V3_Bytestoread = Position_Module_Serial_Port_Communication_V3_4.BytesToRead
-            Catch p
+            Catch Read_Error
             End Try
             If Position_Module_Serial_Port_Communication_V3_Bytestoread >= 9 Then
                 Keep_Alive_Timer.Enabled = False

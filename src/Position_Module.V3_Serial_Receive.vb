@@ -33,7 +33,7 @@ Partial Public Class Position_Module
         Dim Position_Module_Serial_Port_Communication_V3_Bytestoread As Integer
         Dim checked_result_OK As Boolean
         Dim checked_result_Done As Boolean
-        Dim p As Exception
+        Dim Read_Error As Exception
 
         ' Once Close_Signal is set, no bytes are read and the keep-alive timer is kept off so
         ' nothing more is sent on a closing link.
@@ -44,7 +44,7 @@ Partial Public Class Position_Module
                 ' If BytesToRead throws, for example because the port is already closed, the count
                 ' stays 0 and the frame is skipped.
                 Position_Module_Serial_Port_Communication_V3_Bytestoread = Position_Module_Serial_Port_Communication_V3_1.BytesToRead
-            Catch p
+            Catch Read_Error
             End Try
             ' Fewer than 9 bytes are left unread, so they pile up in the port buffer until a later
             ' DataReceived event sees 9 or more.
@@ -116,7 +116,7 @@ Partial Public Class Position_Module
         Dim first_index1 As Integer
         Dim second_index1 As Integer
         Dim result As Boolean
-        Dim p As Exception
+        Dim Read_Error As Exception
         Dim checked_result_Done As Boolean
 
         checked_result_Done = (Close_Signal = False)
@@ -124,7 +124,7 @@ Partial Public Class Position_Module
             Position_Module_Serial_Port_Communication_V3_Bytestoread = 0
             Try
                 Position_Module_Serial_Port_Communication_V3_Bytestoread = Position_Module_Serial_Port_Communication_V3_2.BytesToRead
-            Catch p
+            Catch Read_Error
             End Try
 
             If Position_Module_Serial_Port_Communication_V3_Bytestoread >= 9 Then
@@ -177,14 +177,14 @@ Partial Public Class Position_Module
         Dim second_index As Integer
         Dim result_2 As Boolean
         Dim checked_result_Done As Boolean
-        Dim p As Exception
+        Dim Read_Error As Exception
 
         checked_result_Done = (Close_Signal = False)
         If checked_result_Done = True Then
             Position_Module_Serial_Port_Communication_V3_Bytestoread = 0
             Try
                 Position_Module_Serial_Port_Communication_V3_Bytestoread = Position_Module_Serial_Port_Communication_V3_3.BytesToRead
-            Catch p
+            Catch Read_Error
             End Try
             If Position_Module_Serial_Port_Communication_V3_Bytestoread >= 9 Then
                 Keep_Alive_Timer.Enabled = False

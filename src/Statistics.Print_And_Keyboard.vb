@@ -75,9 +75,9 @@ Partial Public Class Statistics
 
                     Statistics_View_Trend_XtraTabPage = Me.Statistics_View_Trend_XtraTabControl.SelectedTabPage
 
-                    Dim t As Control() = Statistics_View_Trend_XtraTabPage.Controls.Find("Yield_Analysis_ChartControl", True)
+                    Dim Found_Charts As Control() = Statistics_View_Trend_XtraTabPage.Controls.Find("Yield_Analysis_ChartControl", True)
 
-                    Dim trendChart As ChartControl = CType(t(0), ChartControl)
+                    Dim trendChart As ChartControl = CType(Found_Charts(0), ChartControl)
 
                     trendChart.Print()
 

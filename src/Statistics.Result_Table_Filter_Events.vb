@@ -112,20 +112,20 @@ Partial Public Class Statistics
 #Region "Data Analysis"
 
     Private Sub Statistics_View_DataTable_XtraTabControl_CloseButtonClick(sender As Object, e As EventArgs) Handles Statistics_View_DataTable_XtraTabControl.CloseButtonClick
-        Dim P As DevExpress.XtraTab.ViewInfo.ClosePageButtonEventArgs = CType(e, DevExpress.XtraTab.ViewInfo.ClosePageButtonEventArgs)
-        Dim xt As DevExpress.XtraTab.XtraTabPage = CType(P.Page, DevExpress.XtraTab.XtraTabPage)
+        Dim Close_Args As DevExpress.XtraTab.ViewInfo.ClosePageButtonEventArgs = CType(e, DevExpress.XtraTab.ViewInfo.ClosePageButtonEventArgs)
+        Dim xt As DevExpress.XtraTab.XtraTabPage = CType(Close_Args.Page, DevExpress.XtraTab.XtraTabPage)
         ' Searches nested controls too. Each closable page must hold a grid with this name, or
         ' temp(0) throws.
         Dim temp() As Control = xt.Controls.Find("Statistics_View_DataTable_GridControl", True)
         Dim temp_grid As DevExpress.XtraGrid.GridControl = CType(temp(0), DevExpress.XtraGrid.GridControl)
 
-        Dim m As New DevExpress.XtraEditors.XtraMessageBoxArgs
-        m.Caption = rm.GetString("Statistics_View_DataTable_Save_Data_Caption")
-        m.Text = rm.GetString("Statistics_View_DataTable_Save_Data_Text_1") + xt.Text + rm.GetString("Statistics_View_DataTable_Save_Data_Text_2")
-        m.Buttons = {DialogResult.Yes, DialogResult.No}
-        m.Icon = System.Drawing.Icon.FromHandle(My.Resources.Save_16x16.Handle)
+        Dim Save_Message As New DevExpress.XtraEditors.XtraMessageBoxArgs
+        Save_Message.Caption = rm.GetString("Statistics_View_DataTable_Save_Data_Caption")
+        Save_Message.Text = rm.GetString("Statistics_View_DataTable_Save_Data_Text_1") + xt.Text + rm.GetString("Statistics_View_DataTable_Save_Data_Text_2")
+        Save_Message.Buttons = {DialogResult.Yes, DialogResult.No}
+        Save_Message.Icon = System.Drawing.Icon.FromHandle(My.Resources.Save_16x16.Handle)
         ' Only Yes disposes the grid and then its page. No leaves the tab open.
-        If DevExpress.XtraEditors.XtraMessageBox.Show(m) = DialogResult.Yes Then
+        If DevExpress.XtraEditors.XtraMessageBox.Show(Save_Message) = DialogResult.Yes Then
             Dispose_GridControl(temp_grid)
             xt.Dispose()
         End If

@@ -17,8 +17,8 @@ Partial Public Class Statistics
 
         Dim selectedRows() As Integer = CType(aGrdView.GetSelectedRows(), Integer())
         Dim Com As String()
-        Dim amultiple As Boolean = selectedRows.Length > 0
-        If amultiple Then
+        Dim Has_Selected_Rows As Boolean = selectedRows.Length > 0
+        If Has_Selected_Rows Then
             Dim count As Short = 0
             ' Only the first ten selected rows are shown. With 14 selected, count is 10 and rows
             ' beyond that are ignored.

@@ -106,11 +106,11 @@ Partial Public Class User_Seletion
     End Function
     Private Sub User_ID_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles User_ID_TextEdit.ButtonClick
         Dim Is_64_Bit As Boolean = Environment.Is64BitOperatingSystem
-        Dim olds As Long
+        Dim Old_Value As Long
         If Is_64_Bit = True Then
-            If Wow64DisableWow64FsRedirection(olds) Then
+            If Wow64DisableWow64FsRedirection(Old_Value) Then
                 Pr = Process.Start(osk)
-                Wow64EnableWow64FsRedirection(olds)
+                Wow64EnableWow64FsRedirection(Old_Value)
             End If
         Else
             Pr = Process.Start(osk)
@@ -119,11 +119,11 @@ Partial Public Class User_Seletion
     End Sub
     Private Sub User_Pwd_TextEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles User_Pwd_TextEdit.ButtonClick
         Dim Is_64_Bit As Boolean = Environment.Is64BitOperatingSystem
-        Dim olds As Long
+        Dim Old_Value As Long
         If Is_64_Bit = True Then
-            If Wow64DisableWow64FsRedirection(olds) Then
+            If Wow64DisableWow64FsRedirection(Old_Value) Then
                 Pr = Process.Start(osk)
-                Wow64EnableWow64FsRedirection(olds)
+                Wow64EnableWow64FsRedirection(Old_Value)
             End If
         Else
             Pr = Process.Start(osk)
