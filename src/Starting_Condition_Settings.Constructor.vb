@@ -17,8 +17,8 @@ Partial Public Class Starting_Condition_Settings
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.IO_Box_DataTable = CType(IO_Box_DataTable.Clone(), DataTable)
-        Me.Socket_Tray_DataTable = CType(Socket_Tray_DataTable.Clone(), DataTable)
+        Me.IO_Box_DataTable = IO_Box_DataTable.Clone()
+        Me.Socket_Tray_DataTable = Socket_Tray_DataTable.Clone()
         Me.Socket_Tray_Properties = CStr(Socket_Tray_Properties.Clone())
         Me.Starting_Condition_Properties = CStr(Starting_Condition_Properties.Clone())
         Me.Starting_Condition_Output_Properties = CStr(Starting_Condition_Output_Properties.Clone())

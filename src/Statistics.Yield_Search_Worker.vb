@@ -15,7 +15,7 @@ Partial Public Class Statistics
     Private Sub Pset01_GridView_DoubleClick(sender As Object, e As EventArgs)
         Dim aGrdView As GridView = CType(sender, GridView)
 
-        Dim selectedRows() As Integer = CType(aGrdView.GetSelectedRows(), Integer())
+        Dim selectedRows() As Integer = aGrdView.GetSelectedRows()
         Dim Com As String()
         Dim Has_Selected_Rows As Boolean = selectedRows.Length > 0
         If Has_Selected_Rows Then
@@ -59,7 +59,7 @@ Partial Public Class Statistics
         Dim totalData As DataTable = Read_Job_Result_Data_From_DB(ID(0))
         totalData.TableName = "Job_Result"
         Dim Torque As DataTable = Read_Job_Result_Data_From_DB(ID(1))
-        Torque.TableName = CType(Con_NAME.TELVIRIX_Torque, String)
+        Torque.TableName = Con_NAME.TELVIRIX_Torque
         Dim result As DataTable
         Dim torqueResult As DataTable
         Dim Equal As Boolean = (totalData.Rows.Count >= 0)

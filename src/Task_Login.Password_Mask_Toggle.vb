@@ -4,7 +4,7 @@ Partial Public Class Task_Login
 
     Private Sub User_Pwd_TextEdit_DoubleClick(sender As Object, e As EventArgs) Handles User_Pwd_TextEdit.DoubleClick
         ' Any mask other than "*", including none, switches back to asterisks.
-        If CType(User_Pwd_TextEdit.Properties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).PasswordChar = "*" Then
+        If User_Pwd_TextEdit.Properties.PasswordChar = "*" Then
             ' Nothing becomes Chr(0), which turns masking off and shows the password as typed.
             User_Pwd_TextEdit.Properties.PasswordChar = Nothing
         Else
