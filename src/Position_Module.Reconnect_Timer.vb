@@ -14,7 +14,7 @@ Partial Public Class Position_Module : Implements IDisposable
         ReconnectTimer.Enabled = False
         ' Type 0 holds no ports or sockets here, so only the connect task is restarted.
         Select Case Position_Module_Type
-            Case 0
+            Case Module_Type.Serial_Port
                 Try
                     ' RunWorkerAsync throws InvalidOperationException while the worker is still
                     ' busy; swallowing it lets a running connection attempt finish instead of
@@ -22,7 +22,7 @@ Partial Public Class Position_Module : Implements IDisposable
                     Position_Module_Connect_BackgroundWorker.RunWorkerAsync()
                 Catch ex As Exception
                 End Try
-            Case 1
+            Case Module_Type.Net_Work
                 ' Polling timers stop before the sockets close, so no tick uses a socket that is
                 ' being torn down.
                 Over1_Timer.Enabled = False
@@ -69,7 +69,7 @@ Partial Public Class Position_Module : Implements IDisposable
                     Position_Module_Connect_BackgroundWorker.RunWorkerAsync()
                 Catch ex As Exception
                 End Try
-            Case 2
+            Case Module_Type.Serial_Port_V3
                 ' Only indexes 0 to 3 map to the four numbered port fields; a Sensor_Count above
                 ' four closes nothing more.
                 For i As Integer = 0 To Sensor_Count - 1
@@ -117,7 +117,7 @@ Partial Public Class Position_Module : Implements IDisposable
                     Position_Module_Connect_BackgroundWorker.RunWorkerAsync()
                 Catch ex As Exception
                 End Try
-            Case 3
+            Case Module_Type.Serial_Port_V4
                 ' The read cycles stop before their ports close, so no cycle reads from a closed
                 ' port.
                 Cycle_Read_1.Enabled = False
@@ -170,7 +170,7 @@ Partial Public Class Position_Module : Implements IDisposable
                     Position_Module_Connect_BackgroundWorker.RunWorkerAsync()
                 Catch ex As Exception
                 End Try
-            Case 4 '【V5通信模式】
+            Case Module_Type.Serial_Port_V5 '【V5通信模式】
                 ' V5 uses a single port, so there is no per-sensor loop.
                 Cycle_Read.Enabled = False
                 Try

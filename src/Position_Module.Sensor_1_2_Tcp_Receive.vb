@@ -17,7 +17,7 @@ Partial Public Class Position_Module
     ''' </summary>
     Private Sub Position_Module_Connect_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Position_Module_Connect_BackgroundWorker.RunWorkerCompleted
         Select Case Position_Module_Type
-            Case 0
+            Case Module_Type.Serial_Port
                 Try
                     ' The keep-alive bytes are sent only when a cancel was requested. Any
                     ' exception here is swallowed.
@@ -28,7 +28,7 @@ Partial Public Class Position_Module
                 Catch ex As Exception
                 End Try
                 Exit Sub
-            Case 1
+            Case Module_Type.Net_Work
                 Try
                     Dim Connect_State As Boolean = True
                     ' The receive threads start only if every configured socket reports Connected;
@@ -75,13 +75,13 @@ Partial Public Class Position_Module
                 Catch ex As Exception
                 End Try
                 Exit Sub
-            Case 2
+            Case Module_Type.Serial_Port_V3
 
                 Exit Sub
-            Case 3
+            Case Module_Type.Serial_Port_V4
 
                 Exit Sub
-            Case 4
+            Case Module_Type.Serial_Port_V5
 
                 Exit Sub
         End Select

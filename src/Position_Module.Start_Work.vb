@@ -28,7 +28,7 @@ Partial Public Class Position_Module
         First_Start = True
 
         Select Case Position_Module_Type
-            Case 0
+            Case Module_Type.Serial_Port
                 Close_Signal = False
                 First_Start = True
                 Position_Module_Serial_Port_Communication = New IO.Ports.SerialPort
@@ -58,7 +58,7 @@ Partial Public Class Position_Module
                 Catch ex As Exception
                 End Try
 
-            Case 1
+            Case Module_Type.Net_Work
                 Try
                     ' An unparsable address raises FormatException, which sets code 1 and ends
                     ' the start, so no endpoints, sockets or keep-alive are started.
@@ -89,7 +89,7 @@ Partial Public Class Position_Module
                 Catch ex As Exception
                 End Try
 
-            Case 2, 3, 4
+            Case Module_Type.Serial_Port_V3, Module_Type.Serial_Port_V4, Module_Type.Serial_Port_V5
                 Close_Signal = False
                 First_Start = True
                 Try

@@ -24,7 +24,7 @@ Partial Public Class Position_Module
         ' A count of zero or less runs no passes and leaves every connection open.
         For i As Integer = 0 To Sensor_Count - 1
             Select Case Position_Module_Type
-                Case 1
+                Case Module_Type.Net_Work
                     Try
                         ' Shutdown and Close have separate Trys, so an exception from Shutdown
                         ' does not skip Close. The reference is still cleared in the next Try.
@@ -41,7 +41,7 @@ Partial Public Class Position_Module
                         Position_Module_Sensor_Socket(i) = Nothing
                     Catch ex As Exception
                     End Try
-                Case 2
+                Case Module_Type.Serial_Port_V3
                     ' Each port is its own field, so the loop index picks which field to close.
                     Select Case i
                         Case 0
@@ -81,7 +81,7 @@ Partial Public Class Position_Module
                             Catch ex As Exception
                             End Try
                     End Select
-                Case 3
+                Case Module_Type.Serial_Port_V4
                     Select Case i
                         Case 0
                             Try
@@ -122,7 +122,7 @@ Partial Public Class Position_Module
                     End Select
                 ' There is one V5 link whatever the index. After the first pass the field is
                 ' Nothing, so Close throws and the empty Catch absorbs it.
-                Case 4
+                Case Module_Type.Serial_Port_V5
                     Try
                         Position_Module_Serial_Port_Communication_V5.Close()
                     Catch ex As Exception
