@@ -96,9 +96,7 @@ Partial Class Hotspot_Settings
     ''' </summary>
     Private Function Read_Hotspot_Count_From_DT(table As DataTable, Pset_ID As Integer) As Integer
         Dim Rows As DataRow() = table.Select("" & Pset_ID.ToString)
-        Dim temp As Integer = Rows.Length
-
-        Return temp
+        Return Rows.Length
     End Function
 
     ''' <summary>
