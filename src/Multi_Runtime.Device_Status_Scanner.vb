@@ -37,7 +37,8 @@ Partial Public Class Multi_Runtime
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     Private Sub Device_Status_Scanner_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Device_Status_Scanner.Elapsed
-        ' The device status table is made by nobody, so its rows are updated only when it exists.
+        ' Nothing in Multi_Runtime calls Create_Device_Status, so the device status table may be
+        ' Nothing; its rows are updated only when it exists.
         If Tool_Name IsNot Nothing AndAlso Tool_Name.Length > 0 AndAlso Device_Status_DataTable IsNot Nothing Then
             ' "無" in the first slot means no tools are configured, and the whole tool section is
             ' skipped.

@@ -1,4 +1,4 @@
-' Members Multi_Runtime calls that were written nowhere: user and table start-up, helpers, the names its device code compares with, and the task handlers AddDocuments joins (where tasks' handlers are the same, every task joins the one that the first commit holds).
+' Multi_Runtime's constants, enums and helper classes (the names its device code compares with), the user and settings-table start-up, shared helpers, and the routines that serve the task panels.
 Imports System.IO
 Imports System.Data.SQLite
 Imports DevExpress.XtraBars.Docking2010.Views
@@ -6,7 +6,7 @@ Imports DevExpress.XtraBars.Docking2010.Views
 Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
-#Region "Missing Names"
+#Region "Constants And Helper Types"
     ' The "no row" answer of every Read_*_From_DT of this form ("EMPTY", as Read_Job_Data_From_DT returns).
     Private Const NumberDisplayName As String = "EMPTY"
     Private Const empty As String = NumberDisplayName
@@ -125,7 +125,7 @@ Partial Public Class Multi_Runtime
         Public Shared ReadOnly Array19() As String = {"", ""}
     End Class
 
-    ' Resource texts and SQL the code reads as Resources.X; absent texts answer Nothing, absent SQL the decided table's SELECT.
+    ' Resource texts and SQL the code reads as Resources.X; absent texts answer Nothing, absent SQL a SELECT of its table.
     Private NotInheritable Class Resources
         Public Shared ReadOnly Property Names As String
             Get
