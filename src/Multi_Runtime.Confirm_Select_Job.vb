@@ -14,7 +14,7 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     Private Sub Select_Job_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Select_Job_GridView.DoubleClick
         Dim Document_Code As String
-        Dim Sta As Integer
+        Dim Start_Select_Mode As Integer
         Dim T_Add As Boolean
         Dim T_Count As Integer
         Dim Barcode_Data() As String
@@ -24,14 +24,14 @@ Partial Public Class Multi_Runtime
         Dim New_Barcode_Temp As String
         Dim Task_Info_Temp() As String
         Dim Task_Info_Temp_UB As Integer
-        Dim HHHH As Integer
+        Dim Info_Index As Integer
 
         HideWindowEx(Select_Job_PopupControlContainer)
 
         New_Barcode_Temp = ""
-        Sta = Station_Start_Select_Mode
+        Start_Select_Mode = Station_Start_Select_Mode
 
-        If Sta = 4 Then
+        If Start_Select_Mode = 4 Then
             '先掃描Barcode
             Temp_Status = Barcode_Receive_Status
             ' The saved status is restored whether or not the dialog finishes, so 103 only holds
@@ -66,8 +66,8 @@ Partial Public Class Multi_Runtime
             If Task_ID_In_Used(T_Count) = False Then
                 ReDim Task_Info_Temp(3)
                 Task_Info_Temp_UB = Task_Info_Temp.Length - 1
-                For HHHH = 0 To Task_Info_Temp_UB
-                    Task_Info_Temp(HHHH) = ""
+                For Info_Index = 0 To Task_Info_Temp_UB
+                    Task_Info_Temp(Info_Index) = ""
                 Next
 
                 If Multi_User_AddDocuments(Station_Multi_User, T_Count + 1, Document_Code, User_Name, Current_Select_Assembly_Temp, New_Barcode_Temp, Task_Info_Temp) Then
@@ -103,7 +103,7 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     Private Sub Confirm_Select_Job_SimpleButton_Click(sender As Object, e As EventArgs) Handles Confirm_Select_Job_SimpleButton.Click
         Dim Document_Code As String
-        Dim Sta As Integer
+        Dim Start_Select_Mode As Integer
         Dim T_Add As Boolean
         Dim T_Count As Integer
         Dim Barcode_Data() As String
@@ -113,7 +113,7 @@ Partial Public Class Multi_Runtime
         Dim New_Barcode_Temp As String
         Dim Task_Info_Temp() As String
         Dim Task_Info_Temp_UB As Integer
-        Dim HHHH As Integer
+        Dim Info_Index As Integer
 
         Try
             ' Any failure here, such as no focused row or a non-numeric value, falls back to
@@ -124,9 +124,9 @@ Partial Public Class Multi_Runtime
         End Try
 
         New_Barcode_Temp = ""
-        Sta = Station_Start_Select_Mode
+        Start_Select_Mode = Station_Start_Select_Mode
 
-        If Sta = 4 Then
+        If Start_Select_Mode = 4 Then
             '先掃描Barcode
             Temp_Status = Barcode_Receive_Status
             Barcode_Receive_Status = 103
@@ -153,8 +153,8 @@ Partial Public Class Multi_Runtime
             If Task_ID_In_Used(T_Count) = False Then
                 ReDim Task_Info_Temp(3)
                 Task_Info_Temp_UB = Task_Info_Temp.Length - 1
-                For HHHH = 0 To Task_Info_Temp_UB
-                    Task_Info_Temp(HHHH) = ""
+                For Info_Index = 0 To Task_Info_Temp_UB
+                    Task_Info_Temp(Info_Index) = ""
                 Next
 
                 If Multi_User_AddDocuments(Station_Multi_User, T_Count + 1, Document_Code, User_Name, Current_Select_Assembly_Temp, New_Barcode_Temp, Task_Info_Temp) Then

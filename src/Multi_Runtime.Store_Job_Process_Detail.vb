@@ -139,7 +139,7 @@ Partial Public Class Multi_Runtime
             Dim Row_Count As Integer
             Dim i As Integer
             Dim j As Integer
-            Dim m As Integer
+            Dim Last_Row As Integer
 
             ' 0 To COLUMN_COUNT is inclusive, so 29 parameters are made and every row must have at
             ' least 29 items.
@@ -149,9 +149,9 @@ Partial Public Class Multi_Runtime
             Next
 
             Row_Count = Job_Process_Detail_DataTable.Rows.Count  'row count
-            m = Row_Count - 1
+            Last_Row = Row_Count - 1
 
-            For i = 0 To m
+            For i = 0 To Last_Row
                 Dim a As Integer
                 For a = 0 To COLUMN_COUNT
                     ' Every value is bound as text. DBNull becomes "" because ToString returns an

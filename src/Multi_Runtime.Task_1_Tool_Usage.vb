@@ -61,8 +61,8 @@ Partial Public Class Multi_Runtime
                                     Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager.View.Documents(I1).Tag.ToString) = 1
                                     If Is_Order_Document Then
                                         'Số Đơn hàng
-                                        Dim Goc_1 As Order_Overview = CType(Me.DocumentManager.View.Documents(I1).Control, Order_Overview)
-                                        Call Goc_1.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), True)
+                                        Dim Order_Ctrl As Order_Overview = CType(Me.DocumentManager.View.Documents(I1).Control, Order_Overview)
+                                        Call Order_Ctrl.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), True)
                                         Exit Do
                                     End If
                                     I1 = I1 + 1
@@ -131,8 +131,8 @@ Partial Public Class Multi_Runtime
                                         Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager.View.Documents(Document_Index).Tag.ToString) = 1
                                         If Is_Order_Document Then
                                             'Số Đơn hàng
-                                            Dim Goc_1 As Order_Overview = CType(Me.DocumentManager.View.Documents(Document_Index).Control, Order_Overview)
-                                            Call Goc_1.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), False)
+                                            Dim Order_Ctrl As Order_Overview = CType(Me.DocumentManager.View.Documents(Document_Index).Control, Order_Overview)
+                                            Call Order_Ctrl.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), False)
                                             Exit Do
                                         End If
                                         Document_Index = Document_Index + 1
@@ -150,8 +150,8 @@ Partial Public Class Multi_Runtime
                                         Dim Is_Order_Document As Boolean = CInt(Me.DocumentManager.View.Documents(Document_Index).Tag.ToString) = 1
                                         If Is_Order_Document Then
                                             'Số Đơn hàng
-                                            Dim Goc_1 As Order_Overview = CType(Me.DocumentManager.View.Documents(Document_Index).Control, Order_Overview)
-                                            Call Goc_1.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), True)
+                                            Dim Order_Ctrl As Order_Overview = CType(Me.DocumentManager.View.Documents(Document_Index).Control, Order_Overview)
+                                            Call Order_Ctrl.Tool_Inpos_Message_Import(Tool_Inpos_Message(Tool_Index), True)
                                             Exit Do
                                         End If
                                         Document_Index = Document_Index + 1

@@ -8,9 +8,9 @@ Partial Public Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub Task_2_Tool_Parameter_Transfer_Event(sender As Object, e As EventArgs)
-        Dim c() As Object
+        Dim Payload() As Object
         Dim case_check As Boolean
-        Dim i As Integer
+        Dim Tool_Slot As Integer
         Dim index_valid As Boolean
         Dim tool_in As Boolean
         Dim parameters() As Object
@@ -34,20 +34,20 @@ Partial Public Class Multi_Runtime
 
         ' The sender carries the payload. Element 1 is the tool slot index and element 2 is an
         ' Object array of 17 step parameters, indexes 0 to 16.
-        c = CType(sender, Object())
-        case_check = c IsNot Nothing And c.Length > 0
+        Payload = CType(sender, Object())
+        case_check = Payload IsNot Nothing And Payload.Length > 0
 
         If case_check Then
-            i = CInt(c(1))
-            index_valid = i > -1
+            Tool_Slot = CInt(Payload(1))
+            index_valid = Tool_Slot > -1
 
             If index_valid Then
                 ' A slot whose Tool_In_Used is zero or less has no active tool, so the command is
                 ' dropped without notice.
-                tool_in = Tool_In_Used(i) > 0
+                tool_in = Tool_In_Used(Tool_Slot) > 0
 
                 If tool_in Then
-                    parameters = CType(c(2), Object())
+                    parameters = CType(Payload(2), Object())
                     ' CInt and CBool throw if an entry cannot be converted, and nothing here
                     ' catches it, so the exception reaches whoever raised the event.
                     param_0 = parameters(0).ToString()
@@ -69,74 +69,74 @@ Partial Public Class Multi_Runtime
                     param_16 = parameters(16).ToString()
 
                     ' Arguments follow Transfer_Parameter's order, not the array's: index 16 goes
-                    ' before 13, 14 and 15, and the slot index i comes last. The call is
+                    ' before 13, 14 and 15, and the slot index Tool_Slot comes last. The call is
                     ' late-bound on Object, so a mismatch only fails at run time.
-                    Tool_Object(i).Transfer_Parameter(param_0, param_1, param_2, param_3, param_4, param_5, param_6, param_7, param_8, param_9, param_10, param_11, param_12, param_16, param_13, param_14, param_15, i)
+                    Tool_Object(Tool_Slot).Transfer_Parameter(param_0, param_1, param_2, param_3, param_4, param_5, param_6, param_7, param_8, param_9, param_10, param_11, param_12, param_16, param_13, param_14, param_15, Tool_Slot)
                 End If
             End If
         End If
     End Sub
 
     Private Sub Task_2_Tool_Abort_Job_Event(sender As Object, e As EventArgs)
-        Dim c() As Integer
+        Dim Payload() As Integer
         Dim case_check As Boolean
-        Dim i As Integer
+        Dim Tool_Slot As Integer
         Dim index_valid As Boolean
         Dim tool_in As Boolean
 
         ' The payload is an Integer array with the tool slot index at element 1.
-        c = CType(sender, Integer())
-        case_check = c IsNot Nothing And c.Length > 0
+        Payload = CType(sender, Integer())
+        case_check = Payload IsNot Nothing And Payload.Length > 0
 
         If Not case_check Then Return
 
-        i = c(1)
-        index_valid = i > -1
+        Tool_Slot = Payload(1)
+        index_valid = Tool_Slot > -1
 
         If Not index_valid Then Return
 
-        tool_in = Tool_In_Used(i) > 0
+        tool_in = Tool_In_Used(Tool_Slot) > 0
 
         If Not tool_in Then Return
 
         ' Any exception from the tool goes to Application_Error_Handler, like the task 1 events.
         Try
-            Tool_Object(i).Abort(Tool_ID(i), i)
+            Tool_Object(Tool_Slot).Abort(Tool_ID(Tool_Slot), Tool_Slot)
         Catch ex As Exception
             Application_Error_Handler("Multi_Runtime", ex.ToString)
         End Try
     End Sub
 
     Private Sub Task_2_Tool_Finish_Job_Event(sender As Object, e As EventArgs)
-        Dim c() As Integer
+        Dim Payload() As Integer
         Dim case_check As Boolean
-        Dim i As Integer
+        Dim Tool_Slot As Integer
         Dim index_valid As Boolean
         Dim tool_in As Boolean
 
-        c = CType(sender, Integer())
-        case_check = c IsNot Nothing And c.Length > 0
+        Payload = CType(sender, Integer())
+        case_check = Payload IsNot Nothing And Payload.Length > 0
 
         If Not case_check Then Return
 
-        i = c(1)
-        index_valid = i > -1
+        Tool_Slot = Payload(1)
+        index_valid = Tool_Slot > -1
 
         If Not index_valid Then Return
 
-        tool_in = Tool_In_Used(i) > 0
+        tool_in = Tool_In_Used(Tool_Slot) > 0
 
         If Not tool_in Then Return
 
         Try
-            Tool_Object(i).Finish(Tool_ID(i), i)
+            Tool_Object(Tool_Slot).Finish(Tool_ID(Tool_Slot), Tool_Slot)
         Catch ex As Exception
             Application_Error_Handler("Multi_Runtime", ex.ToString)
         End Try
     End Sub
 
     Private Sub Task_2_IO_Box_Output_Send_Event(sender As Object, e As EventArgs)
-        Dim c() As Integer
+        Dim Payload() As Integer
         Dim case_check As Boolean
         Dim io_group As Integer
         Dim index As Integer
@@ -145,15 +145,15 @@ Partial Public Class Multi_Runtime
 
         ' Payload layout: element 0 is the group, 1 the output index, 2 the trigger value and 3
         ' the reset value.
-        c = CType(sender, Integer())
-        case_check = c IsNot Nothing And c.Length > 0
+        Payload = CType(sender, Integer())
+        case_check = Payload IsNot Nothing And Payload.Length > 0
 
         If Not case_check Then Return
 
-        io_group = c(0)
-        index = c(1)
-        trigger = c(2)
-        reset = c(3)
+        io_group = Payload(0)
+        index = Payload(1)
+        trigger = Payload(2)
+        reset = Payload(3)
         index_valid = index > -1
 
         If Not index_valid Then Return

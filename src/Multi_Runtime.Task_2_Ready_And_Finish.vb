@@ -54,13 +54,13 @@ Partial Public Class Multi_Runtime
         Dim Documents_Count As Boolean = WidgetView.Documents.Count > 0
         If Documents_Count = True Then
             For Finish_Index = 0 To WidgetView.Documents.Count - 1
-                Dim The_Image_Server_Doc_Single As BaseDocument = WidgetView.Documents(Finish_Index)
+                Dim Task_2_Document As BaseDocument = WidgetView.Documents(Finish_Index)
                 ' The Task 2 tile is the one whose Tag reads as the integer 2. Only the first such
                 ' tile is updated, because of the Exit For.
-                Select Case CInt(The_Image_Server_Doc_Single.Tag.ToString) = 2
+                Select Case CInt(Task_2_Document.Tag.ToString) = 2
                     Case True
-                        Task_2_Name = The_Image_Server_Doc_Single.Caption
-                        The_Image_Server_Doc_Single.Caption = Task_2_Name & " " & Task_2_Finish_Count.ToString & My.Resources.Language_Resource_Value(1264)
+                        Task_2_Name = Task_2_Document.Caption
+                        Task_2_Document.Caption = Task_2_Name & " " & Task_2_Finish_Count.ToString & My.Resources.Language_Resource_Value(1264)
                         ' From here the dispose timer counts the caption down and removes the
                         ' tile.
                         Task_2_Dispose_Delay.Enabled = True
@@ -179,10 +179,10 @@ Partial Public Class Multi_Runtime
         If Documents_Count = True Then
             Dim Documents_Current_Count As Integer = WidgetView.Documents.Count - 1
             For Index = 0 To Documents_Current_Count
-                Dim The_Image_Server_Doc_Single As BaseDocument = WidgetView.Documents(Index)
+                Dim Task_2_Document As BaseDocument = WidgetView.Documents(Index)
                 ' Rows are copied only while a Task 2 tile is present. Otherwise the upload is
                 ' dropped.
-                Select Case CInt(The_Image_Server_Doc_Single.Tag.ToString) = 2
+                Select Case CInt(Task_2_Document.Tag.ToString) = 2
                     Case True
                         Try
                             ' A failed copy is ignored, and DataTable_Standby keeps whatever the

@@ -66,13 +66,13 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Task_2_Tool_Standby_Used_Event(sender As Object, e As System.EventArgs)
-        Dim c() As Object = sender
-        If c IsNot Nothing AndAlso c.Length > 0 Then
-            ' sender must be an Object array of at least three items: c(0) the value to queue and
-            ' c(2) an Integer array of station indexes, where -1 entries are skipped.
-            Dim argument As Integer = c(0)
-            Dim argument2 = c(1)
-            Dim argument3() As Integer = c(2)
+        Dim Payload() As Object = sender
+        If Payload IsNot Nothing AndAlso Payload.Length > 0 Then
+            ' sender must be an Object array of at least three items: Payload(0) the value to queue and
+            ' Payload(2) an Integer array of station indexes, where -1 entries are skipped.
+            Dim argument As Integer = Payload(0)
+            Dim argument2 = Payload(1)
+            Dim argument3() As Integer = Payload(2)
             For Tool = 0 To argument3.Length - 1
 
                 If argument3(Tool) > -1 Then
@@ -85,13 +85,13 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Task_2_Tool_Start_Used_Event(sender As Object, e As System.EventArgs)
-        Dim c() As Integer = sender
-        If c IsNot Nothing AndAlso c.Length > 0 Then
-            Dim argument As Integer = c(0)
-            Dim argument2 = c(1)
+        Dim Payload() As Integer = sender
+        If Payload IsNot Nothing AndAlso Payload.Length > 0 Then
+            Dim argument As Integer = Payload(0)
+            Dim argument2 = Payload(1)
 
             If argument2 > -1 Then
-                ' c(0) becomes the tool's state, and the cycle scanner only acts on state 2. Stop
+                ' Payload(0) becomes the tool's state, and the cycle scanner only acts on state 2. Stop
                 ' resets it to 0.
                 Tool_In_Used(argument2) = argument
 
@@ -134,10 +134,10 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Task_2_Tool_Stop_Used_Event(sender As Object, e As System.EventArgs)
-        Dim c() As Integer = sender
-        If c IsNot Nothing AndAlso c.Length > 0 Then
-            Dim argument As Integer = c(0)
-            Dim argument2 As Integer = c(1)
+        Dim Payload() As Integer = sender
+        If Payload IsNot Nothing AndAlso Payload.Length > 0 Then
+            Dim argument As Integer = Payload(0)
+            Dim argument2 As Integer = Payload(1)
 
             If argument2 > -1 Then
                 Tool_In_Used(argument2) = 0

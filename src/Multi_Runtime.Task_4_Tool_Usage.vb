@@ -57,13 +57,13 @@ Partial Public Class Multi_Runtime
     ''' </summary>
     Private Sub Task_4_DataTable_Upload_Event(sender As Object, e As EventArgs)
         Dim Data() As Object = sender
-        Dim SubBill As BaseDocument
+        Dim Task_4_Document As BaseDocument
         Dim Bypass As Boolean
 
         If WidgetView.Documents.Count > 0 Then
             For Order_Overview_X = 0 To WidgetView.Documents.Count - 1
-                SubBill = WidgetView.Documents(Order_Overview_X)
-                Bypass = CInt(SubBill.Tag.ToString) = 4
+                Task_4_Document = WidgetView.Documents(Order_Overview_X)
+                Bypass = CInt(Task_4_Document.Tag.ToString) = 4
                 If Bypass = True Then
                     Try
                         DataTable_Standby.Add(Data)

@@ -130,8 +130,8 @@ Partial Public Class Multi_Runtime
             temp = e.Document
             ' This throws InvalidCastException if the document hosts anything other than an
             ' Order_Overview.
-            Dim objFalsePositive As Order_Overview = CType(temp.Control, Order_Overview)
-            objFalsePositive.FormClose()
+            Dim Closing_Order As Order_Overview = CType(temp.Control, Order_Overview)
+            Closing_Order.FormClose()
         Else
             e.Cancel = True
             Exit Sub

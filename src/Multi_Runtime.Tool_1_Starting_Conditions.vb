@@ -13,9 +13,9 @@ Partial Public Class Multi_Runtime
     ''' The display handler also reads element 3 as the line strings.
     ''' </summary>
     Private Sub Tool_1_Starting_Conditions_Finished_Event(sender As Object, e As EventArgs)
-        Dim Des As Object() = sender
-        Dim Workstation As Integer = Des(0)
-        Dim Index As Integer = Des(1)
+        Dim Payload As Object() = sender
+        Dim Workstation As Integer = Payload(0)
+        Dim Index As Integer = Payload(1)
         ' Reports for a tool other than the one configured for this workstation are ignored. A
         ' workstation outside 0 to 7 reaches no case.
         Dim reason_found As Boolean = Index = Tool_ID(Workstation)
@@ -83,8 +83,8 @@ Partial Public Class Multi_Runtime
     ''' 0's value in Tool_In_Used.
     ''' </summary>
     Private Sub Tool_1_Starting_Conditions_Finished_Display(sender As Object, e As EventArgs)
-        Dim Des As Object() = sender
-        Dim Order As Integer = Des(0)
+        Dim Payload As Object() = sender
+        Dim Order As Integer = Payload(0)
         Try
             Dim Workstation As Integer = 0
             ' Zero or less in Tool_In_Used means no job is running, so nothing is shown.
@@ -99,7 +99,7 @@ Partial Public Class Multi_Runtime
                         If find_wip = True Then
                             ' Needs at least four payload elements, with a String array at index
                             ' 3.
-                            Dim Lines As String() = Des(3)
+                            Dim Lines As String() = Payload(3)
                             ' If the document does not host an Order_Overview, the exception is
                             ' swallowed and nothing is shown.
                             Dim Order_Doc As Order_Overview = Doc.Control
@@ -122,9 +122,9 @@ Partial Public Class Multi_Runtime
     ''' handlers.
     ''' </summary>
     Private Sub Tool_1_Starting_Conditions_Unfinished_Event(sender As Object, e As EventArgs)
-        Dim Des As Object() = sender
-        Dim Workstation As Integer = Des(0)
-        Dim Index As Integer = Des(1)
+        Dim Payload As Object() = sender
+        Dim Workstation As Integer = Payload(0)
+        Dim Index As Integer = Payload(1)
         Dim reason_found As Boolean = Index = Tool_ID(Workstation)
         If reason_found = True Then
             Select Case Workstation

@@ -101,7 +101,7 @@ Partial Public Class Multi_Runtime
         Dim Tool_index As Integer = CInt(Object_Array(0))
         Dim Run_status As Boolean
         Dim Packing_Run_Status As Boolean
-        Dim tgbs As String = Object_Array(4).ToString()
+        Dim Start_Message As String = Object_Array(4).ToString()
         Dim max_num As Integer
         Dim Order_Document As DevExpress.XtraBars.Docking2010.Views.BaseDocument
         Dim Order_Matched As Boolean
@@ -127,7 +127,7 @@ Partial Public Class Multi_Runtime
                             Order_Ctrl = CType(Order_Document.Control, Order_Overview)
                             ' Only the first matching tab is blocked. No reason list is passed;
                             ' element 4 of the sender goes along as the last argument.
-                            Order_Ctrl.Set_Start_Status(False, Disable_Reason, tgbs)
+                            Order_Ctrl.Set_Start_Status(False, Disable_Reason, Start_Message)
                             Exit For
                         End If
                     Next

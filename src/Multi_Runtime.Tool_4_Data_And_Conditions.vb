@@ -176,14 +176,14 @@ Partial Public Class Multi_Runtime
 
         Dim Parms() As Object = sender
         Dim tool_index As Integer
-        Dim x As Integer
+        Dim Tool_Slot As Integer
 
         tool_index = Parms(0)
 
         Try
 
             ' This is the fixed slot for the fourth tool, whatever tool_index the event carries.
-            x = 3
+            Tool_Slot = 3
 
             For i = 0 To Me.WidgetView.Documents.Count - 1
 
@@ -191,10 +191,10 @@ Partial Public Class Multi_Runtime
                 Dim enabled As Boolean = False
                 Dim Used As Boolean = False
 
-                Used = Tool_In_Used(x) > 0
+                Used = Tool_In_Used(Tool_Slot) > 0
 
                 If Used Then
-                    enabled = Tool_In_Used(x) = doc.Tag.ToString
+                    enabled = Tool_In_Used(Tool_Slot) = doc.Tag.ToString
                     If enabled Then
                         Dim order As Order_Overview = doc.Control
                         ' Parms(3) carries the starting-condition item to add.

@@ -5,14 +5,14 @@ Partial Class Multi_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' sender must be an Object array with k(0) as the slot index and k(1) as the tool ID. The
-    ''' display handlers also read k(3) as a String array.
+    ''' sender must be an Object array with Payload(0) as the slot index and Payload(1) as the tool ID. The
+    ''' display handlers also read Payload(3) as a String array.
     ''' </summary>
     Private Sub Tool_5_Starting_Conditions_Finished_Event(sender As Object, e As EventArgs)
 
-        Dim k = CType(sender, Object())
-        Dim Tool_Index_Update As Integer = CInt(k(0))
-        Dim Tool_ID_Value As Integer = CInt(k(1))
+        Dim Payload = CType(sender, Object())
+        Dim Tool_Index_Update As Integer = CInt(Payload(0))
+        Dim Tool_ID_Value As Integer = CInt(Payload(1))
         Dim Tool_Index_Visible As Boolean
         ' A report whose ID differs from the one stored for its slot is dropped before any screen
         ' work.
@@ -66,8 +66,8 @@ Partial Class Multi_Runtime
     End Sub
 
     Private Sub Tool_5_Starting_Conditions_Finished_Display(sender As Object, e As EventArgs)
-        Dim k = CType(sender, Object())
-        Dim Tool_Index As Integer = CInt(k(0))
+        Dim Payload = CType(sender, Object())
+        Dim Tool_Index As Integer = CInt(Payload(0))
         Dim Tool_Index_Update As Boolean
         Dim i As Integer
         Try
@@ -85,7 +85,7 @@ Partial Class Multi_Runtime
                         ' the catch below ends the update with the screen unchanged.
                         Tool_Index_Update = (Tool_In_Used(Tool_Number) = CInt(doc.Tag.ToString()))
                         If Tool_Index_Update Then
-                            Parameters = CType(k(3), String())
+                            Parameters = CType(Payload(3), String())
                             Overview = CType(doc.Control, Order_Overview)
                             Overview.Update_Starting_Conditions_Finished(True, Parameters, "")
                             Exit For
@@ -103,9 +103,9 @@ Partial Class Multi_Runtime
     ''' the other slots wait with Invoke.
     ''' </summary>
     Private Sub Tool_5_Starting_Conditions_Unfinished_Event(sender As Object, e As EventArgs)
-        Dim k = CType(sender, Object())
-        Dim Tool_Index_Update As Integer = CInt(k(0))
-        Dim Tool_ID_Value As Integer = CInt(k(1))
+        Dim Payload = CType(sender, Object())
+        Dim Tool_Index_Update As Integer = CInt(Payload(0))
+        Dim Tool_ID_Value As Integer = CInt(Payload(1))
         Dim Tool_Index_Visible As Boolean
         Tool_Index_Visible = (Tool_ID_Value = Tool_ID(Tool_Index_Update))
         If Not Tool_Index_Visible Then Exit Sub

@@ -39,7 +39,7 @@ Partial Public Class Multi_Runtime
             Dim TID As Integer = 5
             Dim T_Inused As Boolean = False
             Dim e_index As Integer
-            Dim Equalistation As Boolean = False
+            Dim Tag_Matches As Boolean = False
 
 
             ' This flattens row 0, columns 0 to 33, into the 34-element array the widget expects.
@@ -59,9 +59,9 @@ Partial Public Class Multi_Runtime
                         ' Widgets are matched by Tag, which must parse as an integer equal to this
                         ' tool's in-use mode. A null or non-numeric Tag throws, and the catch
                         ' skips the update. Only the first matching widget is updated.
-                        Equalistation = (Tool_In_Used(TID) = CInt(item.Tag.ToString))
+                        Tag_Matches = (Tool_In_Used(TID) = CInt(item.Tag.ToString))
 
-                        If Equalistation Then
+                        If Tag_Matches Then
                             Dim tool As Order_Overview = CType(item.Control, Order_Overview)
                             tool.Order_Data_Display(objs_data_ary)
                             Exit Sub
@@ -191,10 +191,10 @@ Partial Public Class Multi_Runtime
                     Dim e_index As Integer = WidgetView.Documents.Count - 1
                     For doc_index As Integer = 0 To e_index
                         Dim item As BaseDocument = WidgetView.Documents(doc_index)
-                        Dim equalistation As Boolean = False
-                        equalistation = (Tool_In_Used(tid) = CInt(item.Tag.ToString))
+                        Dim Tag_Matches As Boolean = False
+                        Tag_Matches = (Tool_In_Used(tid) = CInt(item.Tag.ToString))
 
-                        If equalistation Then
+                        If Tag_Matches Then
                             ' Element 3 of the sender array holds the tool name strings shown on
                             ' the widget.
                             Dim t_name() As String = CType(sender_ary(3), String())

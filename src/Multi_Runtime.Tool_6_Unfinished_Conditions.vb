@@ -10,9 +10,9 @@ Partial Public Class Multi_Runtime
     ''' slot outside the arrays throws before any Try.
     ''' </summary>
     Private Sub Tool_6_Starting_Conditions_Unfinished_Event(sender As Object, e As EventArgs)
-        Dim DataParty As Object() = DirectCast(sender, Object())
-        Dim Tool_name_index As Integer = DataParty(0)
-        Dim Tool_ID_value As Integer = CInt(DataParty(1))
+        Dim Payload As Object() = DirectCast(sender, Object())
+        Dim Tool_name_index As Integer = Payload(0)
+        Dim Tool_ID_value As Integer = CInt(Payload(1))
 
         ' Notices whose ID no longer matches the tool in that slot are dropped.
         If Tool_ID_value = Tool_ID(Tool_name_index) Then
@@ -67,12 +67,12 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Tool_6_Starting_Conditions_Unfinished_Display(sender As Object, e As EventArgs)
-        Dim DataParty As Object() = DirectCast(sender, Object())
-        Dim Tool_name_index As Integer = CInt(DataParty(0))
+        Dim Payload As Object() = DirectCast(sender, Object())
+        Dim Tool_name_index As Integer = CInt(Payload(0))
 
         ' Element 4 carries the reply text. It is read outside the Try, so an array shorter than
         ' five elements throws back to the invoker.
-        Dim Tool_reply_result As String = DataParty(4).ToString
+        Dim Tool_reply_result As String = Payload(4).ToString
         Try
             ' Slot 5 of Tool_In_Used is read whatever slot the notice carries. A value of 0 means
             ' no widget.
@@ -99,9 +99,9 @@ Partial Public Class Multi_Runtime
 
     Private Sub Tool_6_Supplier_Code_Error_Event(sender As Object, e As EventArgs)
 
-        Dim DataParty As Object() = DirectCast(sender, Object())
-        Dim Tool_name_index As Integer = CInt(DataParty(0))
-        Dim ToolID As Integer = CInt(DataParty(1))
+        Dim Payload As Object() = DirectCast(sender, Object())
+        Dim Tool_name_index As Integer = CInt(Payload(0))
+        Dim ToolID As Integer = CInt(Payload(1))
         If ToolID = Tool_ID(Tool_name_index) Then
             ' Only the connect status changes, and the enable status keeps its value.
             Tool_Connect_Status(Tool_name_index) = 2
@@ -111,9 +111,9 @@ Partial Public Class Multi_Runtime
 
     Private Sub Tool_7_Connected_Event(sender As Object, e As EventArgs)
 
-        Dim DataParty As Object() = DirectCast(sender, Object())
-        Dim Tool_name_index As Integer = DataParty(0)
-        Dim Tool_Index As Integer = DataParty(1)
+        Dim Payload As Object() = DirectCast(sender, Object())
+        Dim Tool_name_index As Integer = Payload(0)
+        Dim Tool_Index As Integer = Payload(1)
         Dim Same_ToolID As Boolean
         ' The first = assigns and the second compares.
         Same_ToolID = Tool_Index = Tool_ID(Tool_name_index)
@@ -136,9 +136,9 @@ Partial Public Class Multi_Runtime
     End Sub
     Private Sub Tool_7_Disconnected_Event(sender As Object, e As EventArgs)
 
-        Dim DataParty As Object() = DirectCast(sender, Object())
-        Dim Tool_name_index As Integer = DataParty(0)
-        Dim Tool_Index As Integer = DataParty(1)
+        Dim Payload As Object() = DirectCast(sender, Object())
+        Dim Tool_name_index As Integer = Payload(0)
+        Dim Tool_Index As Integer = Payload(1)
         Dim Same_ToolID As Boolean
         Same_ToolID = Tool_Index = Tool_ID(Tool_name_index)
 
@@ -161,9 +161,9 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Tool_7_Enable_Event(sender As Object, e As EventArgs)
-        Dim DataParty As Object() = DirectCast(sender, Object())
-        Dim Tool_name_index As Integer = CInt(DataParty(0))
-        Dim ToolID As Integer = CInt(DataParty(1))
+        Dim Payload As Object() = DirectCast(sender, Object())
+        Dim Tool_name_index As Integer = CInt(Payload(0))
+        Dim ToolID As Integer = CInt(Payload(1))
         Dim Same_ToolID As Boolean
         Same_ToolID = ToolID = Tool_ID(Tool_name_index)
 
@@ -173,9 +173,9 @@ Partial Public Class Multi_Runtime
 
     End Sub
     Private Sub Tool_7_Disable_Event(sender As Object, e As EventArgs)
-        Dim DataParty As Object() = DirectCast(sender, Object())
-        Dim Tool_name_index As Integer = CInt(DataParty(0))
-        Dim ToolID As Integer = CInt(DataParty(1))
+        Dim Payload As Object() = DirectCast(sender, Object())
+        Dim Tool_name_index As Integer = CInt(Payload(0))
+        Dim ToolID As Integer = CInt(Payload(1))
         Dim Same_ToolID As Boolean
         Same_ToolID = ToolID = Tool_ID(Tool_name_index)
 

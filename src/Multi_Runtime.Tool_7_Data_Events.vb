@@ -39,18 +39,18 @@ Partial Public Class Multi_Runtime
     ''' longer in that slot are ignored.
     ''' </summary>
     Private Sub Tool_7_Data_Event(sender As Object, e As EventArgs)
-        Dim o As Integer = Nothing
-        Dim p As Integer = Nothing
-        Dim s As Boolean = False
-        Dim c As Object() = sender
-        o = CInt(c(0))
-        p = CInt(c(1))
-        s = (p = Me.Tool_ID(o))
-        If True = s Then
+        Dim Tool_Index As Integer = Nothing
+        Dim Tool_ID_Value As Integer = Nothing
+        Dim ID_Matches As Boolean = False
+        Dim Payload As Object() = sender
+        Tool_Index = CInt(Payload(0))
+        Tool_ID_Value = CInt(Payload(1))
+        ID_Matches = (Tool_ID_Value = Me.Tool_ID(Tool_Index))
+        If True = ID_Matches Then
             ' Invoke makes the raising thread wait until the display routine has finished, while
             ' BeginInvoke only queues it. Any marshalling failure is swallowed, so that result is
             ' dropped.
-            Select Case o
+            Select Case Tool_Index
                 Case 0
                     Try
                         Me.Invoke(New EventHandler(AddressOf Tool_1_Data_Display), sender)
@@ -96,11 +96,11 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Tool_7_Data_Display(sender As Object, e As EventArgs)
-        Dim o As Integer = Nothing
-        Dim p As Object(,) = Nothing
-        Dim s As Object() = sender
-        o = CInt(s(0))
-        p = CType(s(2), Object(,))
+        Dim Tool_Index As Integer = Nothing
+        Dim Result_Table As Object(,) = Nothing
+        Dim Payload As Object() = sender
+        Tool_Index = CInt(Payload(0))
+        Result_Table = CType(Payload(2), Object(,))
         ' An upper bound of 33 gives 34 elements (0 to 33). Row 0 of the result array must have at
         ' least 34 columns, or the copy throws and nothing is shown.
         Dim datacount As Integer = 33
@@ -108,27 +108,27 @@ Partial Public Class Multi_Runtime
         Try
             Dim count As Integer = 0
             While count <= datacount
-                data(count) = p(0, count)
+                data(count) = Result_Table(0, count)
                 count += 1
             End While
             ' Slot 6 is the seventh tool. Its Tool_In_Used value picks the widget whose Tag has
             ' the same number, and a value of 0 or less shows nothing.
-            Dim pidx As Integer = 6
-            Dim inUse As Boolean = Me.Tool_In_Used(pidx) > 0
+            Dim Tool_Slot As Integer = 6
+            Dim inUse As Boolean = Me.Tool_In_Used(Tool_Slot) > 0
             If True = inUse Then
                 Dim hasDocs As Boolean = WidgetView.Documents.Count > 0
                 If True = hasDocs Then
-                    Dim pman As DevExpress.XtraBars.Docking2010.Views.BaseDocument
+                    Dim Slot_Document As DevExpress.XtraBars.Docking2010.Views.BaseDocument
                     Dim found As Boolean = False
                     Dim cnt As Integer = WidgetView.Documents.Count - 1
                     For counter As Integer = 0 To cnt
-                        pman = WidgetView.Documents(counter)
+                        Slot_Document = WidgetView.Documents(counter)
                         ' A Tag that is null or not an integer throws here and ends the search
                         ' through the catch below.
-                        found = (Me.Tool_In_Used(pidx) = CInt(pman.Tag.ToString))
+                        found = (Me.Tool_In_Used(Tool_Slot) = CInt(Slot_Document.Tag.ToString))
                         If True = found Then
-                            Dim runidx As Order_Overview = CType(pman.Control, Order_Overview)
-                            runidx.DisplayJob(data)
+                            Dim Order_Ctrl As Order_Overview = CType(Slot_Document.Control, Order_Overview)
+                            Order_Ctrl.DisplayJob(data)
                             ' Only the first matching document receives the job.
                             Exit For
                         End If
@@ -142,25 +142,25 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Tool_7_Closed_Event(sender As Object, e As EventArgs)
-        Dim o As Integer = Nothing
-        Dim p As Integer = Nothing
-        Dim s As Boolean = False
-        Dim c As Object() = CType(sender, Object())
-        o = CInt(c(0))
-        p = CInt(c(1))
-        s = (p = Me.Tool_ID(o))
+        Dim Tool_Index As Integer = Nothing
+        Dim Tool_ID_Value As Integer = Nothing
+        Dim ID_Matches As Boolean = False
+        Dim Payload As Object() = CType(sender, Object())
+        Tool_Index = CInt(Payload(0))
+        Tool_ID_Value = CInt(Payload(1))
+        ID_Matches = (Tool_ID_Value = Me.Tool_ID(Tool_Index))
         ' Both flags are cleared on the raising thread, not marshalled to the UI thread.
-        If True = s Then
-            Me.Tool_Connect_Status(o) = 0
-            Me.Tool_Enable_Status(o) = 0
+        If True = ID_Matches Then
+            Me.Tool_Connect_Status(Tool_Index) = 0
+            Me.Tool_Enable_Status(Tool_Index) = 0
         End If
     End Sub
 
     Private Sub Tool_7_Job_Aborted_Event(sender As Object, e As EventArgs)
-        Dim s As Object() = sender
-        Dim tIdx As Integer = CInt(s(0))
-        Dim p As Integer = CInt(s(1))
-        Dim bState As Boolean = p = Me.Tool_ID(tIdx)
+        Dim Payload As Object() = sender
+        Dim tIdx As Integer = CInt(Payload(0))
+        Dim Tool_ID_Value As Integer = CInt(Payload(1))
+        Dim bState As Boolean = Tool_ID_Value = Me.Tool_ID(tIdx)
         ' Only slot 0 starts an abort display. Aborts from other slots are ignored.
         If True = bState AndAlso tIdx = 0 Then
             Try
@@ -171,6 +171,6 @@ Partial Public Class Multi_Runtime
     End Sub
 
     Private Sub Tool_7_Job_Aborted_Display(sender As Object, e As EventArgs)
-        Dim s As Object() = sender
+        Dim Payload As Object() = sender
     End Sub
 End Class

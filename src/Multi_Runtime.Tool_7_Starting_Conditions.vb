@@ -128,9 +128,9 @@ Partial Public Class Multi_Runtime
                         isequal = Tool_In_Used(tool_num) = CInt(Tool_Order_Docs.Tag.ToString)
                         If isequal Then
                             ' Index 3 of the notice must hold a String() with the news lines.
-                            Dim Ara As String() = value(3)
+                            Dim News_Lines As String() = value(3)
                             Dim Order_Display = DirectCast(Tool_Order_Docs.Control, Order_Overview)
-                            Order_Display.Display_News(True, Ara, "")
+                            Order_Display.Display_News(True, News_Lines, "")
                             ' Only the first matching document receives the news.
                             Exit Sub
                         End If

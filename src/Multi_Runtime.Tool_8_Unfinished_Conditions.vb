@@ -111,7 +111,7 @@ Partial Public Class Multi_Runtime
         Try
             Dim Order_Inside_Start As Boolean
             Dim Order_Inside_Idle As Boolean
-            Dim Skip_to_Roll() As String
+            Dim Order_Data() As String
             Dim Waiting_Order As Order_Overview
             ' A value above zero in Tool_In_Used(7) is the order id held by tool 8; zero or less
             ' leaves every widget untouched.
@@ -126,9 +126,9 @@ Partial Public Class Multi_Runtime
                         ' through the Catch, which logs it.
                         Dim Check_Match As Boolean = Tool_In_Used(7) = Integer.Parse(Widget_Document.Tag.ToString)
                         If Check_Match Then
-                            Skip_to_Roll = Nothing
+                            Order_Data = Nothing
                             Waiting_Order = DirectCast(Widget_Document.Control, Order_Overview)
-                            Call Waiting_Order.Reset_Order(False, Skip_to_Roll, Widget_Title)
+                            Call Waiting_Order.Reset_Order(False, Order_Data, Widget_Title)
                             ' Only the first widget whose Tag matches is reset.
                             Exit For
                         End If

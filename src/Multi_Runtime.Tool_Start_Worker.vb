@@ -28,7 +28,7 @@ Partial Public Class Multi_Runtime
 #Region "Start Tool"
     Private Sub Tool_Start_BackgroundWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Tool_Start_BackgroundWorker.DoWork
         Dim u As Integer 'Loop Variable
-        Dim m As Integer
+        Dim Main_Tool_Index As Integer
         Dim param As String
         Dim val() As String
         Dim Inpos_Param() As String
@@ -68,9 +68,9 @@ Partial Public Class Multi_Runtime
             ReDim Tool_Inpos_Signal(Tool_Name.Length - 1)
             ReDim Tool_In_Used(Tool_Name.Length - 1)
 
-            ' Until an owner is found, m stays -1, and that is the value passed to
+            ' Until an owner is found, Main_Tool_Index stays -1, and that is the value passed to
             ' Start_Tool_Work.
-            m = -1
+            Main_Tool_Index = -1
             param = "UNREADABLE_A"
             Channel_1_Opened = False
 
@@ -164,15 +164,15 @@ Partial Public Class Multi_Runtime
                     Channel_1_Ethernet = False
                     ' Channel_1_Opened is shared by the Ethernet and Hotspot branches. The
                     ' first enabled tool of either shared-link type in either branch takes the
-                    ' link, and m is set to its index.
+                    ' link, and Main_Tool_Index is set to its index.
                     If Not Channel_1_Opened Then
                         Select Case Tool_Type(u)
                             Case Tool_Get_Info_Param_Name.Torque_Meter_RS232
                                 Channel_1_Opened = True
-                                m = u
+                                Main_Tool_Index = u
                             Case "UNREADABLE_B"
                                 Channel_1_Opened = True
-                                m = u
+                                Main_Tool_Index = u
                                 param = Tool_Communication_Parameter(u)
                         End Select
                     Else
@@ -183,7 +183,7 @@ Partial Public Class Multi_Runtime
                                 Channel_1_Ethernet = True
                         End Select
                     End If
-                    Start_Tool_Work(u, Channel_1_Ethernet, m)
+                    Start_Tool_Work(u, Channel_1_Ethernet, Main_Tool_Index)
                     ' Each start is paced by 50 ms. The pause runs on the worker thread, not
                     ' on the UI thread.
                     Threading.Thread.Sleep(50)
@@ -193,11 +193,11 @@ Partial Public Class Multi_Runtime
                         Select Case Tool_Type(u)
                             Case Tool_Get_Info_Param_Name.Torque_Meter_RS232
                                 Channel_1_Opened = True
-                                m = u
+                                Main_Tool_Index = u
                                 param = Tool_Communication_Parameter(u)
                             Case "UNREADABLE_B"
                                 Channel_1_Opened = True
-                                m = u
+                                Main_Tool_Index = u
                                 param = Tool_Communication_Parameter(u)
                         End Select
                     Else
@@ -208,7 +208,7 @@ Partial Public Class Multi_Runtime
                                 Channel_1_Hotspot = True
                         End Select
                     End If
-                    Start_Tool_Work(u, Channel_1_Hotspot, m)
+                    Start_Tool_Work(u, Channel_1_Hotspot, Main_Tool_Index)
                     Threading.Thread.Sleep(50)
                 End If
             Next

@@ -88,9 +88,9 @@ Partial Class Order_Overview
             ' Audio is read from field 10; field 9 is not used. It must be "device,mode,volume".
             ' Any other count gives device "ALL", an empty mode and volume 15.
             Dim Audio_Info() As String = Last_Step_Data(10).Split(",")
-            Dim fg As Boolean = Audio_Info.Length = 3
+            Dim Audio_Info_Complete As Boolean = Audio_Info.Length = 3
 
-            If fg Then
+            If Audio_Info_Complete Then
                 Current_Step_Audio_Device = Audio_Info(0)
                 Try
                     Current_Step_Audio_Mode = Audio_Info(1)
@@ -187,9 +187,9 @@ Partial Class Order_Overview
             End If
 
             Dim Audio_Info() As String = Next_Step_Data(10).Split(",")
-            Dim fg As Boolean = Audio_Info.Length = 3
+            Dim Audio_Info_Complete As Boolean = Audio_Info.Length = 3
 
-            If fg Then
+            If Audio_Info_Complete Then
                 Current_Step_Audio_Device = Audio_Info(0)
                 Try
                     Current_Step_Audio_Mode = Audio_Info(1)

@@ -19,8 +19,8 @@ Partial Public Class Order_Overview
         Dim Task_Login_Thd As Task_Login
         Dim Read_Login_Signal As Boolean
 
-        Dim CE As Boolean
-        Dim Section3 As Boolean
+        Dim Step_Read_State As Boolean
+        Dim Step_Read_Check As Boolean
 
         Dim First_Step As Boolean
         Dim Last_Step As Boolean
@@ -59,9 +59,9 @@ Partial Public Class Order_Overview
                     Task_Login_Thd.ShowDialog()
                     Read_Login_Signal = Task_Login_Thd.Login_Signal
                     If Read_Login_Signal = True Then
-                        CE = Step_Read_Signal
-                        Section3 = CE
-                        If Section3 = False Then
+                        Step_Read_State = Step_Read_Signal
+                        Step_Read_Check = Step_Read_State
+                        If Step_Read_Check = False Then
                             First_Step = Current_Step_ID > 1
                             If First_Step = True Then
                                 Try
@@ -75,8 +75,8 @@ Partial Public Class Order_Overview
                     ' This runs whether or not the login succeeded.
                     Dispose_Task_Login(Task_Login_Thd)
                 Case 1
-                    CE = Step_Read_Signal
-                    If CE = False Then
+                    Step_Read_State = Step_Read_Signal
+                    If Step_Read_State = False Then
                         Last_Step = Current_Step_ID > 1
                         If Last_Step = True Then
                             Try
@@ -102,8 +102,8 @@ Partial Public Class Order_Overview
         Dim Task_Login_Thd As Task_Login
         Dim Read_Login_Signal As Boolean
 
-        Dim CE As Boolean
-        Dim Section3 As Boolean
+        Dim Step_Read_State As Boolean
+        Dim Step_Read_Check As Boolean
 
         Dim First_Step As Boolean
         Dim Last_Step As Boolean
@@ -136,9 +136,9 @@ Partial Public Class Order_Overview
                     Task_Login_Thd.ShowDialog()
                     Read_Login_Signal = Task_Login_Thd.Login_Signal
                     If Read_Login_Signal = True Then
-                        CE = Step_Read_Signal
-                        Section3 = CE
-                        If Section3 = False Then
+                        Step_Read_State = Step_Read_Signal
+                        Step_Read_Check = Step_Read_State
+                        If Step_Read_Check = False Then
                             First_Step = Current_Step_ID < Current_Job_Step_Count
                             If First_Step = True Then
                                 Try
@@ -151,8 +151,8 @@ Partial Public Class Order_Overview
                     End If
                     Dispose_Task_Login(Task_Login_Thd)
                 Case 1
-                    CE = Step_Read_Signal
-                    If CE = False Then
+                    Step_Read_State = Step_Read_Signal
+                    If Step_Read_State = False Then
                         Last_Step = Current_Step_ID < Current_Job_Step_Count
                         If Last_Step = True Then
                             Try

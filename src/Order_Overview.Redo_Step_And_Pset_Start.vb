@@ -71,15 +71,15 @@ Partial Public Class Order_Overview
 
             ' Field 6 holds "work time[,over-time action]". "30,2" gives work time "30" and action
             ' 2, and "30" alone gives action 0. Three or more parts leave both fields unchanged.
-            Dim Temp123() As String = txtFinish_Delay(6).Split(",")
-            Dim Temp121 As Integer = Temp123.Length
-            Select Case Temp121
+            Dim Work_Time_Parts() As String = txtFinish_Delay(6).Split(",")
+            Dim Work_Time_Part_Count As Integer = Work_Time_Parts.Length
+            Select Case Work_Time_Part_Count
                 Case 1
-                    Current_Step_Work_Time = Temp123(0)
+                    Current_Step_Work_Time = Work_Time_Parts(0)
                     Current_Step_Over_Time_Action = 0
                 Case 2
-                    Current_Step_Work_Time = Temp123(0)
-                    Current_Step_Over_Time_Action = CInt(Temp123(1))
+                    Current_Step_Work_Time = Work_Time_Parts(0)
+                    Current_Step_Over_Time_Action = CInt(Work_Time_Parts(1))
             End Select
 
             Current_Step_Finish_Delay = txtFinish_Delay(7)
