@@ -148,7 +148,7 @@ Partial Public Class Multi_Runtime
             Last = Rows.Length - 1
             For Counter = 0 To Last
                 ' Expects a "Device_Name" column. Select throws if the table lacks it.
-                Result(Counter) = CStr(Rows(Counter)("Device_Name").ToString.Trim)
+                Result(Counter) = Rows(Counter)("Device_Name").ToString.Trim
             Next
         Else
             ReDim Result(0)

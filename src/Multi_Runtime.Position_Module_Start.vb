@@ -95,7 +95,7 @@ Partial Public Class Multi_Runtime
                 Position_Module_Sensor_Count(Index) = CInt(Temp_String(3))
                 ' Missing or non-numeric parts fall back to 0. For example, "3" gives control
                 ' panel 3 and work mode 0.
-                Temp_Array = CStr(Temp_String(5)).Split(","c)
+                Temp_Array = Temp_String(5).Split(","c)
                 Try
                     Position_Module_ControlPanel(Index) = CInt(Temp_Array(0))
                 Catch ex As Exception
@@ -106,7 +106,7 @@ Partial Public Class Multi_Runtime
                 Catch ex As Exception
                     Position_Module_Work_Mode(Index) = 0
                 End Try
-                Position_Module_Zero_Data(Index) = CStr(Temp_String(6))
+                Position_Module_Zero_Data(Index) = Temp_String(6)
                 ' Only modules that have a Position_Settings row are started. The others stay
                 ' Nothing in Position_Module.
                 Dim Temp_Continue As Boolean = Read_Position_Control_From_DB(Position_Module_Name(Index))

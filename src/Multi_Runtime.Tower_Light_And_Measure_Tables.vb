@@ -107,7 +107,7 @@ Partial Public Class Multi_Runtime
             ReDim Stat(Len)
             For i = 0 To Len
                 ' Every column comes back as trimmed text, so DBNull values become "".
-                Stat(i) = CStr(Row(0).ItemArray(i).ToString.Trim)
+                Stat(i) = Row(0).ItemArray(i).ToString.Trim
             Next
         Else
             ReDim Stat(0)
@@ -132,7 +132,7 @@ Partial Public Class Multi_Runtime
         For i = 0 To Len
             ' Names come from the first column in table order. An empty table gives {"-"}, which
             ' cannot be told apart from a row actually named "-".
-            Stat2(i) = CStr(Row(i).ItemArray(0).ToString.Trim)
+            Stat2(i) = Row(i).ItemArray(0).ToString.Trim
         Next i
         Read_Tower_Light_Name_From_DT = Stat2
     End Function
@@ -198,7 +198,7 @@ Partial Public Class Multi_Runtime
             Len = Row(0).ItemArray.Length - 1
             ReDim Stat(Len)
             For i = 0 To Len
-                Stat(i) = CStr(Row(0).ItemArray(i).ToString.Trim)
+                Stat(i) = Row(0).ItemArray(i).ToString.Trim
             Next
         Else
             ReDim Stat(0)
@@ -224,7 +224,7 @@ Partial Public Class Multi_Runtime
         ReDim Stat(Len)
         For i = 0 To Len
             ' Each entry is the trimmed first column of a row, in table order.
-            Stat(i) = CStr(Row(i).ItemArray(0).ToString.Trim)
+            Stat(i) = Row(i).ItemArray(0).ToString.Trim
         Next i
         Read_Measure_Module_Name_From_DT = Stat
     End Function

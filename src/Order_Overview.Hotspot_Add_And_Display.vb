@@ -215,7 +215,7 @@ Partial Public Class Order_Overview
 
                     ' The spot is shown before recolouring. An unknown Status still shows it and
                     ' sets flashing but keeps its previous colour.
-                    Hotspot(CInt(Hotspot_ID) - 1).Visible = True
+                    Hotspot(Hotspot_ID - 1).Visible = True
 
                     Select Case Status
 
@@ -224,23 +224,23 @@ Partial Public Class Order_Overview
                             ' leaves the colour as it was.
                             Select Case Current_Pset_Position_Control
                                 Case 0
-                                    Hotspot(CInt(Hotspot_ID) - 1).HotspotTrueColor = NS_Common.Set_Colors_for_Visual((Current_Hotspot_Start_Color))
+                                    Hotspot(Hotspot_ID - 1).HotspotTrueColor = NS_Common.Set_Colors_for_Visual((Current_Hotspot_Start_Color))
                                 Case 1
-                                    Hotspot(CInt(Hotspot_ID) - 1).HotspotTrueColor = Color.Gray
+                                    Hotspot(Hotspot_ID - 1).HotspotTrueColor = Color.Gray
                             End Select
 
                         Case 1 'OK
-                            Hotspot(CInt(Hotspot_ID) - 1).HotspotTrueColor = NS_Common.Set_Colors_for_Visual((Current_Hotspot_OK_Color))
+                            Hotspot(Hotspot_ID - 1).HotspotTrueColor = NS_Common.Set_Colors_for_Visual((Current_Hotspot_OK_Color))
 
                         Case 2 'NG
-                            Hotspot(CInt(Hotspot_ID) - 1).HotspotTrueColor = NS_Common.Set_Colors_for_Visual((Current_Hotspot_NG_Color))
+                            Hotspot(Hotspot_ID - 1).HotspotTrueColor = NS_Common.Set_Colors_for_Visual((Current_Hotspot_NG_Color))
 
                         Case 3
-                            Hotspot(CInt(Hotspot_ID) - 1).HotspotTrueColor = Color.Orange
+                            Hotspot(Hotspot_ID - 1).HotspotTrueColor = Color.Orange
 
                     End Select
 
-                    Hotspot(CInt(Hotspot_ID) - 1).HotspotIsFlash = Flash_Signal
+                    Hotspot(Hotspot_ID - 1).HotspotIsFlash = Flash_Signal
 
                     Result = True
                 Else
