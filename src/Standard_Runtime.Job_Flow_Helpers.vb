@@ -1,5 +1,5 @@
-' Members of Standard_Runtime that its code calls and no file declared: names, helpers and the
-' job-flow routines (tightening result, abort, jump), written from their callers.
+' Names, constants and small helpers of Standard_Runtime, and its job-flow routines (tightening
+' result, abort, jump).
 Imports System.ComponentModel
 Imports System.Data.SQLite
 Imports System.IO
