@@ -31,10 +31,10 @@ Partial Public Class Standard_Runtime
 
         ' Tag is an Object, so the comparisons below are late-bound. A Tag that cannot convert to
         ' a number throws here.
-        Dim men As Object = e.Button.Tag
+        Dim Button_Tag As Object = e.Button.Tag
 
-        If men = 1 Then
-        ElseIf men = 2 Then
+        If Button_Tag = 1 Then
+        ElseIf Button_Tag = 2 Then
             ' Sending a program number needs Current_Job_Status to be true. The counter reset in
             ' tag 3 has no such check.
             If Current_Job_Status Then
@@ -126,7 +126,7 @@ Partial Public Class Standard_Runtime
                     End If
                 End If
             End If
-        ElseIf men = 3 Then
+        ElseIf Button_Tag = 3 Then
             ' Unlike tag 2, the confirmation is asked whatever Current_Job_Status is.
             Dim msg_args As New DevExpress.XtraEditors.XtraMessageBoxArgs()
             msg_args.Caption = rm.GetString("", CultureInfo)

@@ -91,14 +91,14 @@ Partial Public Class Standard_Runtime
             Dim Read_Protocol_Character_SQl As String = $"SELECT * FROM IO_Box"
 
             Dim data As DataSet = New DataSet()
-            Dim SD As SQLiteDataAdapter = New SQLiteDataAdapter
+            Dim Data_Adapter As SQLiteDataAdapter = New SQLiteDataAdapter
 
-            SD.SelectCommand = New SQLiteCommand(Read_Protocol_Character_SQl, conn)
-            Fill_Or_Dispose(SD, data, conn)
+            Data_Adapter.SelectCommand = New SQLiteCommand(Read_Protocol_Character_SQl, conn)
+            Fill_Or_Dispose(Data_Adapter, data, conn)
             dt = data.Tables(0)
 
-            SD.SelectCommand.Dispose()
-            SD.Dispose()
+            Data_Adapter.SelectCommand.Dispose()
+            Data_Adapter.Dispose()
             data.Dispose()
         End If
 

@@ -62,8 +62,8 @@ Partial Public Class Standard_Runtime
         ' Only the first matching row is used, even if several rows share one Barcode_Num.
         Dim B1() As System.Data.DataRow = Me.Barcode_DataTable.Select("[Barcode_Num] = '" & Barcode_Index.ToString & "'")
 
-        Dim bh As Boolean = B1.Length > 0
-        If bh Then
+        Dim Has_Barcode_Row As Boolean = B1.Length > 0
+        If Has_Barcode_Row Then
 
             Dim barcode_Check As Integer = CInt(B1(0)("Barcode_Check").ToString)
             Dim barcode_Template As String = B1(0)("Barcode_Template").ToString

@@ -14,7 +14,7 @@ Partial Public Class Standard_Runtime
         Dim A As Integer
         Dim Same_Device As Boolean
         Dim B As Integer
-        Dim Q1 As Boolean
+        Dim Input_Selected As Boolean
 
         Match = False
         ' Inputs are indexed 0 to 15, so Input_Select and Input_Value need at least 16 elements.
@@ -26,8 +26,8 @@ Partial Public Class Standard_Runtime
                 Same_Device = (IO_Box_Name(A) = Device_Name)
                 If (Same_Device = True) Then
                     For B = 0 To 15
-                        Q1 = (Input_Select(B) = 1)
-                        If (Q1 = True) Then
+                        Input_Selected = (Input_Select(B) = 1)
+                        If (Input_Selected = True) Then
                             Input_Result(B) = Me.IO_Box_Input_Value(A, B)
                         Else
                             Input_Result(B) = 0
@@ -135,7 +135,7 @@ Partial Public Class Standard_Runtime
 
         Dim Same_Device As Boolean
         Dim Ok1 As Boolean
-        Dim Ok3 As Boolean
+        Dim Input_Matches As Boolean
         Dim Dt_Exist1 As Boolean
         Dim Dt_Exist2 As Boolean
 
@@ -160,8 +160,8 @@ Partial Public Class Standard_Runtime
                         Ok1 = (Input_Select(B) = 1)
                         If (Ok1 = True) Then
                             Input_Result(B) = IO_Box_Input_Value(A, B)
-                            Ok3 = (Input_Value(B) = Input_Result(B))
-                            If (Ok3 = True) Then
+                            Input_Matches = (Input_Value(B) = Input_Result(B))
+                            If (Input_Matches = True) Then
                                 Dt_Exist1 = Not (Me.IO_Status_Datatable Is Nothing)
                                 If (Dt_Exist1 = True) Then
                                     ' The filter must rebuild the row text from

@@ -195,12 +195,12 @@ Partial Public Class Standard_Runtime
                 ' size and is stretched to the panel when it is shown again.
                 Display_Bitmap = New Bitmap(img.Width, img.Height)
             End Try
-            Dim g As Graphics = Graphics.FromImage(Display_Bitmap)
+            Dim Display_Graphics As Graphics = Graphics.FromImage(Display_Bitmap)
 
             ' Drawing into the full bitmap stretches the picture to the panel, ignoring its
             ' aspect ratio.
-            g.DrawImage(img, 0, 0, Display_Bitmap.Width, Display_Bitmap.Height)
-            g.Dispose()
+            Display_Graphics.DrawImage(img, 0, 0, Display_Bitmap.Width, Display_Bitmap.Height)
+            Display_Graphics.Dispose()
             img.Dispose()
             GC.Collect()
 

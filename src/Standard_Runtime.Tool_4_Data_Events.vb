@@ -74,9 +74,9 @@ Partial Public Class Standard_Runtime
         If Not Current_Pset_Type01_Status Then Exit Sub
         ' sender carries the tool slot index, the tool's ID and, at position 2, the data payload
         ' that the display routine uses.
-        Dim t As Object() = sender
-        Dim tool_index As Integer = CInt(t(0))
-        Dim received_tool_id As Integer = t(1)
+        Dim Event_Data As Object() = sender
+        Dim tool_index As Integer = CInt(Event_Data(0))
+        Dim received_tool_id As Integer = Event_Data(1)
 
         ' An event whose ID differs from the ID stored for its slot is ignored.
         If received_tool_id = Tool_ID(tool_index) Then
@@ -131,23 +131,23 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
     Private Sub Tool_4_Data_Display(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim t As Object() = sender
-        Dim Tool_index As Integer = CInt(t(0))
+        Dim Event_Data As Object() = sender
+        Dim Tool_index As Integer = CInt(Event_Data(0))
         ' Only these two modes produce output. Any other value of the multi-device setting leaves
         ' the display unchanged.
         Dim Pset_Multi_Device As String = Current_Pset_Multi_Device
         If Pset_Multi_Device = Disable_Word Then
-            Tool_4_Multi_Device_Type1_Data_Display(Tool_index, t(2))
+            Tool_4_Multi_Device_Type1_Data_Display(Tool_index, Event_Data(2))
         ElseIf Pset_Multi_Device = "Wait_Key_in(2 Key_in)" Then
-            Tool_4_Multi_Device_Type2_Data_Display(Tool_index, t(2))
+            Tool_4_Multi_Device_Type2_Data_Display(Tool_index, Event_Data(2))
         End If
     End Sub
     Private Sub Tool_4_Closed_Event(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim t As Object() = sender
-        Dim tool_index As Integer = CInt(t(0))
+        Dim Event_Data As Object() = sender
+        Dim tool_index As Integer = CInt(Event_Data(0))
         ' This uses the same ID check and slot routing as the data event, but closed events are
         ' forwarded whether or not the type 01 state is on.
-        Dim received_tool_id As Integer = CInt(t(1))
+        Dim received_tool_id As Integer = CInt(Event_Data(1))
         If received_tool_id = Tool_ID(tool_index) Then
             Select Case tool_index
                 Case 0

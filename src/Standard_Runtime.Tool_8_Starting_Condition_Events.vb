@@ -12,18 +12,18 @@ Partial Public Class Standard_Runtime
 #Region "Starting Conditions Events"
 
     Private Sub Tool_8_Starting_Conditions_Finished_Event(sender As Object, e As EventArgs)
-        ' The sender is an Object array with the tool slot in k(0) and the result ID in k(1). The
-        ' whole array is passed on to the display handler unchanged.
-        Dim k As Object() = CType(sender, Object())
-        Dim Tool_Name_ID As Integer = CInt(k(0))
-        Dim Result_Name_ID As Integer = CInt(k(1))
+        ' The sender is an Object array with the tool slot in Event_Data(0) and the result ID in
+        ' Event_Data(1). The whole array is passed on to the display handler unchanged.
+        Dim Event_Data As Object() = CType(sender, Object())
+        Dim Tool_Name_ID As Integer = CInt(Event_Data(0))
+        Dim Result_Name_ID As Integer = CInt(Event_Data(1))
 
         ' Only a report whose result ID matches this slot's Tool_ID is acted on, and any other
-        ' report is dropped. This lookup comes before the Select and outside any Try, so k(0) must
-        ' be a valid index into Tool_ID.
-        Dim dTest As Boolean = (Result_Name_ID = Tool_ID(Tool_Name_ID))
+        ' report is dropped. This lookup comes before the Select and outside any Try, so
+        ' Event_Data(0) must be a valid index into Tool_ID.
+        Dim Tool_ID_Matches As Boolean = (Result_Name_ID = Tool_ID(Tool_Name_ID))
 
-        If dTest Then
+        If Tool_ID_Matches Then
             ' Slots 0 to 7 map to tools 1 to 8. Any other slot does nothing.
             Select Case Tool_Name_ID
 
@@ -86,15 +86,15 @@ Partial Public Class Standard_Runtime
     End Sub
 
     Private Sub Tool_8_Starting_Conditions_Unfinished_Event(sender As Object, e As EventArgs)
-        Dim k As Object() = CType(sender, Object())
-        Dim Tool_Name_ID As Integer = CInt(k(0))
-        Dim Result_Name_ID As Integer = CInt(k(1))
+        Dim Event_Data As Object() = CType(sender, Object())
+        Dim Tool_Name_ID As Integer = CInt(Event_Data(0))
+        Dim Result_Name_ID As Integer = CInt(Event_Data(1))
 
         ' The same ID match as for finished reports decides whether the unfinished display is
         ' shown.
-        Dim bUnFinishedTest As Boolean = (Result_Name_ID = Tool_ID(Tool_Name_ID))
+        Dim Tool_ID_Matches As Boolean = (Result_Name_ID = Tool_ID(Tool_Name_ID))
 
-        If bUnFinishedTest Then
+        If Tool_ID_Matches Then
             Select Case Tool_Name_ID
 
                 Case 0 '1st tool

@@ -38,12 +38,12 @@ Partial Public Class Standard_Runtime
     '錯誤碼顯示
     Private Sub Tool_8_Supplier_Code_Error_Event(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Array() As Object = sender
-        Dim i As Integer = Array(0)
+        Dim Tool_Index As Integer = Array(0)
         Dim ID As Integer = Array(1)
         ' Events whose tool ID no longer matches the ID stored for that index are ignored.
-        If ID = Tool_ID(i) Then
+        If ID = Tool_ID(Tool_Index) Then
             ' Only indexes 0 to 7 have a display handler; any other index shows nothing.
-            Select Case i
+            Select Case Tool_Index
                 Case 0
                     Try
                         ' This is queued onto the UI thread. The display handler gets the same
@@ -91,9 +91,9 @@ Partial Public Class Standard_Runtime
     End Sub
     Private Sub Tool_8_Supplier_Code_Error_Display(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Array() As Object = sender
-        Dim i As Integer = Array(0)
+        Dim Tool_Index As Integer = Array(0)
         ' The message is the tool name followed by the localized supplier-code error text.
-        LabelControl11.Text = Tool_Name(i) & rm.GetString("TxT_Supplier_Code_Error", CultureInfo)
+        LabelControl11.Text = Tool_Name(Tool_Index) & rm.GetString("TxT_Supplier_Code_Error", CultureInfo)
         LabelControl11.Appearance.BackColor = Alert_No
         Send_To_Barcode_Machine_Status_FlyPanel.ShowPopup()
     End Sub

@@ -20,26 +20,26 @@ Partial Public Class Standard_Runtime
         For j = 0 To Tool_In_Used.Length - 1
             If j <> Tool_Name_In_ACTIVE_Index Then
                 If Tool_Inpos_Input(j) > 0 Then
-                    Dim i As Integer = -1
+                    Dim IO_Box_Index As Integer = -1
                     Try
                         For k = 0 To IO_Box.Length - 1
                             If IO_Box_Name(k) = Tool_Inpos_Module_Name(j) Then
-                                i = k
+                                IO_Box_Index = k
                                 Try
                                     ' Input and output numbers are 1-based, and 0 means not
                                     ' configured. For example, input 3 reads column 2.
-                                    If IO_Box_Input_Value(i, Tool_Inpos_Input(j) - 1) = 1 Then 'Mean The Tool Is Being Detected
+                                    If IO_Box_Input_Value(IO_Box_Index, Tool_Inpos_Input(j) - 1) = 1 Then 'Mean The Tool Is Being Detected
                                         If Tool_Inpos_Error_Output(j) > 0 Then
                                             ' Mode 0 holds the error output on. Mode 1 flips it on
                                             ' each call, so repeated calls make it blink.
                                             Select Case Tool_Inpos_Error_Output_Display(j)
                                                 Case = 0
-                                                    IO_Box_Output_Value(i, Tool_Inpos_Error_Output(j) - 1) = 1
+                                                    IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(j) - 1) = 1
                                                 Case = 1
-                                                    If IO_Box_Output_Value(i, Tool_Inpos_Error_Output(j) - 1) = 1 Then
-                                                        IO_Box_Output_Value(i, Tool_Inpos_Error_Output(j) - 1) = 0
+                                                    If IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(j) - 1) = 1 Then
+                                                        IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(j) - 1) = 0
                                                     Else
-                                                        IO_Box_Output_Value(i, Tool_Inpos_Error_Output(j) - 1) = 1
+                                                        IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(j) - 1) = 1
                                                     End If
                                             End Select
                                             ' A detected tool fails the check only when the
@@ -49,7 +49,7 @@ Partial Public Class Standard_Runtime
 
                                     Else                                            'Condition Invalid Mean The Tool Is Not Being Detected
                                         If Tool_Inpos_Error_Output(j) > 0 Then
-                                            IO_Box_Output_Value(i, Tool_Inpos_Error_Output(j) - 1) = 0
+                                            IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(j) - 1) = 0
                                         End If
                                     End If
 
@@ -67,16 +67,16 @@ Partial Public Class Standard_Runtime
                 ' The active station reads the caller's input and output numbers, not its own
                 ' table entries.
                 Try
-                    Dim i As Integer = -1
+                    Dim IO_Box_Index As Integer = -1
                     For k = 0 To IO_Box.Length - 1
                         If IO_Box_Name(k) = Tool_Inpos_Module_Name(j) Then
-                            i = k
+                            IO_Box_Index = k
                             Try
                                 ' If this read fails, the inner Catch swallows it and Condition(1)
                                 ' keeps its initial False.
-                                If IO_Box_Input_Value(i, Current_Tool_Inpos_Input - 1) = 1 Then 'Mean The Tool Is Being Detected
+                                If IO_Box_Input_Value(IO_Box_Index, Current_Tool_Inpos_Input - 1) = 1 Then 'Mean The Tool Is Being Detected
                                     If Current_Tool_Inpos_Output > 0 Then
-                                        IO_Box_Output_Value(i, Current_Tool_Inpos_Output - 1) = 0
+                                        IO_Box_Output_Value(IO_Box_Index, Current_Tool_Inpos_Output - 1) = 0
                                     End If
                                     Condition(1) = True
 
@@ -86,12 +86,12 @@ Partial Public Class Standard_Runtime
                                         ' output on, 1 flips it on each call.
                                         Select Case Tool_Inpos_Output_Display(j)
                                             Case = 0
-                                                IO_Box_Output_Value(i, Current_Tool_Inpos_Output - 1) = 1
+                                                IO_Box_Output_Value(IO_Box_Index, Current_Tool_Inpos_Output - 1) = 1
                                             Case = 1
-                                                If IO_Box_Output_Value(i, Current_Tool_Inpos_Output - 1) = 1 Then
-                                                    IO_Box_Output_Value(i, Current_Tool_Inpos_Output - 1) = 0
+                                                If IO_Box_Output_Value(IO_Box_Index, Current_Tool_Inpos_Output - 1) = 1 Then
+                                                    IO_Box_Output_Value(IO_Box_Index, Current_Tool_Inpos_Output - 1) = 0
                                                 Else
-                                                    IO_Box_Output_Value(i, Current_Tool_Inpos_Output - 1) = 1
+                                                    IO_Box_Output_Value(IO_Box_Index, Current_Tool_Inpos_Output - 1) = 1
                                                 End If
                                         End Select
                                     End If

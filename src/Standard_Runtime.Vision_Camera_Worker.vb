@@ -53,12 +53,12 @@ reset_process:
                     ' The bitmap is sized to the panel at this moment and the picture is stretched
                     ' to fill it, so its aspect ratio is not kept.
                     Dim bmp As New Bitmap(SidePanelWeidth, SidePanelHeight)
-                    Dim g As Graphics = Graphics.FromImage(bmp)
+                    Dim Bitmap_Graphics As Graphics = Graphics.FromImage(bmp)
                     Dim Old_Background As Image = Me.Picture_Display_NavigationPage_SidePanel.BackgroundImage
                     Me.Picture_Display_NavigationPage_SidePanel.BackgroundImage = bmp
                     If Old_Background IsNot Nothing Then Old_Background.Dispose()
-                    g.DrawImage(File01Picture, main_position_x_axis, main_position_y_axis, bmp.Width, bmp.Height)
-                    g.Dispose()
+                    Bitmap_Graphics.DrawImage(File01Picture, main_position_x_axis, main_position_y_axis, bmp.Width, bmp.Height)
+                    Bitmap_Graphics.Dispose()
                     File01Picture.Dispose()
                     Me.DetailTabNavigationFrame.SelectedPageIndex = 0
                     Me.Picture_Display_NavigationPage_SidePanel.BackgroundImageLayout = ImageLayout.Stretch
