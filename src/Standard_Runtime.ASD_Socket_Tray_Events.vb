@@ -38,8 +38,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function ConvertString(value As String, fromBase As Integer, toBase As Integer) As String
         Dim intValue As Integer = Convert.ToInt32(value, fromBase)
-        Dim result As String = Convert.ToString(intValue, toBase)
-        Return result
+        Return Convert.ToString(intValue, toBase)
     End Function
 #End Region
 #End Region

@@ -146,7 +146,7 @@ Partial Public Class Standard_Runtime
 
                         Dim Signal_Device_Value As String = Job_Data(7)
                         Select Case Signal_Device_Value
-                            Case CStr(0), CStr(1), CStr(2)
+                            Case "0", "1", "2"
                                 Current_Job_Signal_Device = "<none>"
                             Case Else
                                 Current_Job_Signal_Device = Job_Data(7)
@@ -727,9 +727,9 @@ Partial Public Class Standard_Runtime
                                                         ' Only "0" and "1" change the page. Any other value
                                                         ' leaves its visibility as it was.
                                                         Select Case User_Module_Display
-                                                            Case CStr(0)
+                                                            Case "0"
                                                                 Tool_Status_XtraTabPage.PageVisible = False
-                                                            Case CStr(1)
+                                                            Case "1"
                                                                 Bolt_Operation_XtraTabPage.PageVisible = True
                                                         End Select
                                                         Clear_Device_Status()
@@ -889,9 +889,9 @@ Partial Public Class Standard_Runtime
                                                             Job_Detail_XtraTabPage.PageVisible = True
                                                             Dim User_Module_Display As String = User_Module_Display_Array(6)
                                                             Select Case User_Module_Display
-                                                                Case CStr(0)
+                                                                Case "0"
                                                                     Tool_Status_XtraTabPage.PageVisible = False
-                                                                Case CStr(1)
+                                                                Case "1"
                                                                     Tool_Status_XtraTabPage.PageVisible = True
                                                             End Select
                                                             Clear_Device_Status()

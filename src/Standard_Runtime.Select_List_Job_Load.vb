@@ -130,7 +130,7 @@ Partial Public Class Standard_Runtime
                 ' Stored values "0", "1" and "2" all mean no signal device. Any other value is
                 ' used as the device name and matched against IO_Box_Name.
                 Select Case Job_Data(7)
-                    Case CStr(0), CStr(1), CStr(2)
+                    Case "0", "1", "2"
                         Current_Job_Signal_Device = Decode_Text(18974)
                     Case Else
                         Current_Job_Signal_Device = Job_Data(7)
@@ -706,9 +706,9 @@ Partial Public Class Standard_Runtime
                                                 End If
                                                 IO_Status_XtraTabPage.PageVisible = True
                                                 Select Case User_Module_Display_Array(6)
-                                                    Case CStr(0)
+                                                    Case "0"
                                                         Bolt_Operation_XtraTabPage.PageVisible = False
-                                                    Case CStr(1)
+                                                    Case "1"
                                                         Bolt_Operation_XtraTabPage.PageVisible = True
                                                 End Select
                                                 Clear_Device_Status()
@@ -865,9 +865,9 @@ Partial Public Class Standard_Runtime
                                                     End If
                                                     IO_Status_XtraTabPage.PageVisible = True
                                                     Select Case User_Module_Display_Array(6)
-                                                        Case CStr(0)
+                                                        Case "0"
                                                             Bolt_Operation_XtraTabPage.PageVisible = False
-                                                        Case CStr(1)
+                                                        Case "1"
                                                             Bolt_Operation_XtraTabPage.PageVisible = True
                                                     End Select
                                                     Clear_Device_Status()

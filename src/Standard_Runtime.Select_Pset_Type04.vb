@@ -49,7 +49,7 @@ Partial Public Class Standard_Runtime
             For i As Int32 = 0 To Enter_Data.Length - 1 Step 1
                 Dim DD() As String = Enter_Data(i).Trim.Split(";")
                 If DD.Length = 5 Then
-                    Pset_Type03_Data_Input_DataTable.Rows.Add((i + 1).ToString, DD(0), DD(1), DD(2), CInt(0), DD(3), "", DD(4))
+                    Pset_Type03_Data_Input_DataTable.Rows.Add((i + 1).ToString, DD(0), DD(1), DD(2), 0, DD(3), "", DD(4))
                 Else
                     Pset_Type03_Data_Input_DataTable.Rows.Add((i + 1).ToString, "", 0, 0, 0, "", "", "")
                 End If
