@@ -39,9 +39,9 @@ Partial Public Class Standard_Runtime
                 ' count of 0 and a result of False.
                 Dim rowCount As Integer = DB_DataSet.Tables(0).Rows.Count
 
-                Dim BOB As Boolean = (rowCount > 0)
+                Dim Has_Record As Boolean = (rowCount > 0)
 
-                If BOB Then
+                If Has_Record Then
                     Result = True
                 Else
                     Result = False

@@ -104,16 +104,16 @@ Partial Public Class Standard_Runtime
         ' receives 0.
         Tool_Enable_Status(Tool_Location) = 0
 
-        Dim j As Integer
-        ' For example, hotspot slot 2 gives j = 5, the second indicator of that slot's pair.
-        j = location * 2 + 1 '2 indicator different display one for category one is red waitinig icon, the other is the live data icon
+        Dim Display_ID As Integer
+        ' For example, hotspot slot 2 gives Display_ID = 5, the second indicator of that slot's pair.
+        Display_ID = location * 2 + 1 '2 indicator different display one for category one is red waitinig icon, the other is the live data icon
 
         Dim DT_Type As Integer
         DT_Type = Remote_DatabaseType
         ' The indicator is updated only for database type 0, but the status is cleared for every
         ' type.
         If DT_Type = 0 AndAlso location >= 0 Then
-            Change_Device_Status(j, Tool_Enable_Status(Tool_Location))
+            Change_Device_Status(Display_ID, Tool_Enable_Status(Tool_Location))
         End If
     End Sub
     Private Sub Tool_1_Data_Event(sender As Object, e As EventArgs)

@@ -6,14 +6,14 @@ Partial Public Class Standard_Runtime
     Private Sub Tool_1_Disconnected_Event(ByVal sender As Object, ByVal e As EventArgs)
         ' The sender must be an Object array holding the tool's array position at index 0 and its
         ' tool ID at index 1.
-        Dim p() As Object = sender
+        Dim Tool_Event_Data() As Object = sender
         Dim Current_Tool_ID As Integer
         Dim Array_Position As Integer
         Dim Tool_Signal As Boolean
         Dim Tool_Type_Control As String
 
-        Array_Position = p(0)
-        Current_Tool_ID = p(1)
+        Array_Position = Tool_Event_Data(0)
+        Current_Tool_ID = Tool_Event_Data(1)
 
         ' Events whose tool ID no longer matches the slot are ignored, so a stale event cannot
         ' reset a slot now used by another tool.
@@ -72,10 +72,10 @@ Partial Public Class Standard_Runtime
     ''' This resets the slot without checking the tool ID.
     ''' </summary>
     Private Sub Tool_1_Disconnected_Display(ByVal sender As Object, ByVal e As EventArgs)
-        Dim p() As Object = sender
+        Dim Tool_Event_Data() As Object = sender
         Dim Array_Position As Integer
 
-        Array_Position = p(0)
+        Array_Position = Tool_Event_Data(0)
         Tool_Connect_Status(Array_Position) = 0
         Tool_Enable_Status(Array_Position) = 0
 
@@ -83,13 +83,13 @@ Partial Public Class Standard_Runtime
 
 
     Private Sub Tool_1_Enable_Event(ByVal sender As Object, ByVal e As EventArgs)
-        Dim p() As Object
+        Dim Tool_Event_Data() As Object
         Dim Array_Position As Integer
         Dim Current_Tool_ID As Integer
 
-        p = sender
-        Array_Position = p(0)
-        Current_Tool_ID = p(1)
+        Tool_Event_Data = sender
+        Array_Position = Tool_Event_Data(0)
+        Current_Tool_ID = Tool_Event_Data(1)
 
         If Current_Tool_ID = Tool_ID(Array_Position) Then
             Select Case Array_Position
@@ -141,13 +141,13 @@ Partial Public Class Standard_Runtime
     End Sub
 
     Private Sub Tool_1_Enable_Display(ByVal sender As Object, ByVal e As EventArgs)
-        Dim p() As Object
+        Dim Tool_Event_Data() As Object
         Dim Array_Position As Integer
         Dim Current_Device As Integer
         Dim Device_Address As Integer
 
-        p = sender
-        Array_Position = p(0)
+        Tool_Event_Data = sender
+        Array_Position = Tool_Event_Data(0)
         Current_Device = -1
 
         Try

@@ -44,15 +44,15 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Change_Hotspot_Oval_Color_Green_1(ByVal Hotspot_ID As Integer) As Boolean
         Dim Flag As Boolean = False
-        Dim j, ArrayLen, i, LoopIndex As Integer
-        i = 0
-        j = 0
+        Dim Hotspot_Index, ArrayLen, Tool_Index, LoopIndex As Integer
+        Tool_Index = 0
+        Hotspot_Index = 0
         Try
             ' The last entry equal to Tool_Name(0) wins. With no match, or if either array is
-            ' Nothing, j stays 0 and the first tool's colours are used.
+            ' Nothing, Hotspot_Index stays 0 and the first tool's colours are used.
             For LoopIndex = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                If Current_Hotspot_Tool_Name_Array(LoopIndex) = Tool_Name(i) Then
-                    j = LoopIndex
+                If Current_Hotspot_Tool_Name_Array(LoopIndex) = Tool_Name(Tool_Index) Then
+                    Hotspot_Index = LoopIndex
                 End If
             Next
         Catch ex As Exception
@@ -68,20 +68,20 @@ Partial Public Class Standard_Runtime
             If Hotspot_ID > 0 Then
                 If Hotspot_ID <= Hotspot_OvalShape.Length Then
                     Dim Shape_Type As Integer
-                    Shape_Type = Current_Hotspot_Oval_Type(j)
+                    Shape_Type = Current_Hotspot_Oval_Type(Hotspot_Index)
                     Select Case Shape_Type
                         ' Type 0 is outline only, so the fill is left untouched.
                         Case 0
                             Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.Solid
-                            Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.FromName(Current_Hotspot_OK_Color(j))
+                            Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.FromName(Current_Hotspot_OK_Color(Hotspot_Index))
                         ' Type 1 is filled: the border is hidden and the label takes the fill
                         ' colour so its white text sits on the marker.
                         Case 1
                             Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.Solid
                             Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.Transparent
                             Hotspot_OvalShape(Hotspot_ID - 1).FillStyle = FillStyle.Solid
-                            Hotspot_OvalShape(Hotspot_ID - 1).FillColor = System.Drawing.Color.FromName(Current_Hotspot_OK_Color(j))
-                            Hotspot_Oval_Text(Hotspot_ID - 1).BackColor = System.Drawing.Color.FromName(Current_Hotspot_OK_Color(j))
+                            Hotspot_OvalShape(Hotspot_ID - 1).FillColor = System.Drawing.Color.FromName(Current_Hotspot_OK_Color(Hotspot_Index))
+                            Hotspot_Oval_Text(Hotspot_ID - 1).BackColor = System.Drawing.Color.FromName(Current_Hotspot_OK_Color(Hotspot_Index))
                             Hotspot_Oval_Text(Hotspot_ID - 1).ForeColor = System.Drawing.Color.White
                     End Select
                     Flag = True
@@ -100,13 +100,13 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Change_Hotspot_Oval_Color_Red_1(ByVal Hotspot_ID As Integer, ByVal Status As Integer) As Boolean
         Dim Flag As Boolean = False
-        Dim j, ArrayLen, i, LoopIndex As Integer
-        i = 0
-        j = 0
+        Dim Hotspot_Index, ArrayLen, Tool_Index, LoopIndex As Integer
+        Tool_Index = 0
+        Hotspot_Index = 0
         Try
             For LoopIndex = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
-                If Current_Hotspot_Tool_Name_Array(LoopIndex) = Tool_Name(i) Then
-                    j = LoopIndex
+                If Current_Hotspot_Tool_Name_Array(LoopIndex) = Tool_Name(Tool_Index) Then
+                    Hotspot_Index = LoopIndex
                 End If
             Next
         Catch ex As Exception
@@ -124,20 +124,20 @@ Partial Public Class Standard_Runtime
                     Select Case Status
                         Case 0
                             Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.DashDot
-                            Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(j))
+                            Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(Hotspot_Index))
                         Case 1
                             Dim Shape_Type As Integer
-                            Shape_Type = Current_Hotspot_Oval_Type(j)
+                            Shape_Type = Current_Hotspot_Oval_Type(Hotspot_Index)
                             Select Case Shape_Type
                                 Case 0
-                                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(j))
+                                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(Hotspot_Index))
                                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.Solid
                                 Case 1
                                     Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.Color.Transparent
                                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = DashStyle.Solid
                                     Hotspot_OvalShape(Hotspot_ID - 1).FillStyle = FillStyle.Solid
-                                    Hotspot_OvalShape(Hotspot_ID - 1).FillColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(j))
-                                    Hotspot_Oval_Text(Hotspot_ID - 1).BackColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(j))
+                                    Hotspot_OvalShape(Hotspot_ID - 1).FillColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(Hotspot_Index))
+                                    Hotspot_Oval_Text(Hotspot_ID - 1).BackColor = System.Drawing.Color.FromName(Current_Hotspot_NG_Color(Hotspot_Index))
                                     Hotspot_Oval_Text(Hotspot_ID - 1).ForeColor = System.Drawing.Color.White
                                     Flag = True
                             End Select

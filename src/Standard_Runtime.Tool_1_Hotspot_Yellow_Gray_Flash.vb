@@ -12,22 +12,22 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Change_Hotspot_Oval_Color_Yellow_1(ByVal Hotspot_ID As Integer) As Boolean
         Dim i As Integer
-        Dim ii As Integer
+        Dim Last_Name_Index As Integer
         Dim HotspotOvalTextBox As Label
         Dim TextX As Double
         Dim TextY As Double
         Dim Oval_CenterX, Oval_CenterY As Double
         Dim Oval_Type As Integer
-        Dim j As Integer = 0
+        Dim Tool_Index As Integer = 0
         Dim Index As Integer = 0
 
         Try
-            ii = Current_Hotspot_Tool_Name_Array.Length() - 1   '获取当前热点的工具名称数组的长度
-            For i = 0 To ii ' 循环遍历数组，检查是否存在相同的热点名称
+            Last_Name_Index = Current_Hotspot_Tool_Name_Array.Length() - 1   '获取当前热点的工具名称数组的长度
+            For i = 0 To Last_Name_Index ' 循环遍历数组，检查是否存在相同的热点名称
                 ' Only the first entry of Tool_Name is compared, and the last matching position
                 ' wins. With no match, or if either array is Nothing, Index stays 0 and the first
                 ' hotspot's type and colour are used.
-                If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(j) Then
+                If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(Tool_Index) Then
                     Index = i     '热点名称在数组中的索引
                 End If
             Next
@@ -96,14 +96,14 @@ Partial Public Class Standard_Runtime
         Dim Oval_Text_Y As Double
         Dim Oval_CenterX, Oval_CenterY As Double
         Dim Oval_Type As Integer
-        Dim M1 As Integer
-        Dim i As Integer = 0
+        Dim Last_Name_Index As Integer
+        Dim Tool_Index As Integer = 0
         Dim Index As Integer = 0
 
         Try
-            M1 = Current_Hotspot_Tool_Name_Array.Length() - 1
-            For j = 0 To M1  '循环遍历数组，检查是否存在相同的热点名称
-                If Current_Hotspot_Tool_Name_Array(j) = Tool_Name(i) Then
+            Last_Name_Index = Current_Hotspot_Tool_Name_Array.Length() - 1
+            For j = 0 To Last_Name_Index  '循环遍历数组，检查是否存在相同的热点名称
+                If Current_Hotspot_Tool_Name_Array(j) = Tool_Name(Tool_Index) Then
                     Index = j '热点名称在数组中的索引
                 End If
             Next
@@ -157,12 +157,12 @@ Partial Public Class Standard_Runtime
     Private Function Flash_Hotspot_Oval_1(ByVal Hotspot_ID As Integer) As Boolean
         Dim i As Integer
         Dim Oval_Type As Integer
-        Dim j As Integer = 0
+        Dim Tool_Index As Integer = 0
         Dim Index As Integer = 0
 
         Try
             For i = 0 To Current_Hotspot_Tool_Name_Array.Length() - 1    '循环遍历数组，检查是否存在相同的热点名称
-                If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(j) Then
+                If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(Tool_Index) Then
                     Index = i '热点名称在数组中的索引
                 End If
             Next

@@ -16,8 +16,8 @@ Partial Public Class Standard_Runtime
         Dim Tool As Object()
         Tool = sender
 
-        Dim k As Integer
-        k = Tool(0)
+        Dim Tool_Slot As Integer
+        Tool_Slot = Tool(0)
 
         Dim App_Status As String = Tool(4).ToString
 
@@ -26,13 +26,13 @@ Partial Public Class Standard_Runtime
         Tool_Disconnect_Timer.Start()
 
         Current_Pset_Select_Status = False
-        Tool_Parameter_Transfer_Signal(k) = False
-        Tool_Offline_Signal(k) = False
+        Tool_Parameter_Transfer_Signal(Tool_Slot) = False
+        Tool_Offline_Signal(Tool_Slot) = False
 
         ' This is a late-bound call on the slot's tool object. Any failure, including a
         ' missing member, is ignored.
         Try
-            Tool_Object(k).Online_Status_Changed(Tool_ID(k), k)
+            Tool_Object(Tool_Slot).Online_Status_Changed(Tool_ID(Tool_Slot), Tool_Slot)
         Catch ex As Exception
         End Try
     End Sub
@@ -44,14 +44,14 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Sub Tool_1_Supplier_Code_Error_Event(sender As Object, e As EventArgs)
         Dim Tool As Object() = CType(sender, Object())
-        Dim k As Integer = CType(Tool(0), Integer)
-        Dim p As Integer = CType(Tool(1), Integer)
+        Dim Tool_Slot As Integer = CType(Tool(0), Integer)
+        Dim Event_Tool_ID As Integer = CType(Tool(1), Integer)
         ' Drops the event when the slot now holds a different tool ID, so a late event from a
         ' replaced tool changes nothing.
-        Dim Same_ID As Boolean = p = Tool_ID(k)
+        Dim Same_ID As Boolean = Event_Tool_ID = Tool_ID(Tool_Slot)
         If Same_ID = True Then
             ' Only slots 0 to 7 have a display handler. Any other index is ignored.
-            Select Case k
+            Select Case Tool_Slot
                 Case 0
                     Try
                         ' BeginInvoke queues the display on the form's thread and returns
@@ -119,19 +119,19 @@ Partial Public Class Standard_Runtime
 
     Private Sub Tool_2_Connected_Event(sender As Object, e As EventArgs)
         Dim Tool As Object() = CType(sender, Object())
-        Dim k As Integer = CType(Tool(0), Integer)
-        Dim p As Integer = CType(Tool(1), Integer)
+        Dim Tool_Slot As Integer = CType(Tool(0), Integer)
+        Dim Event_Tool_ID As Integer = CType(Tool(1), Integer)
 
-        Dim Same_ID As Boolean = p = Tool_ID(k)
+        Dim Same_ID As Boolean = Event_Tool_ID = Tool_ID(Tool_Slot)
         Dim Array_Limit As Integer
         Dim Loop_index As Integer
         Dim Tool_Type_Match As Boolean
         Dim Current_Tool_Type As String
 
         If Same_ID = True Then
-            Tool_Connect_Status(k) = 1
+            Tool_Connect_Status(Tool_Slot) = 1
 
-            Current_Tool_Type = Tool_Type(k)
+            Current_Tool_Type = Tool_Type(Tool_Slot)
             ' When one SQL_DB_Tool slot connects, every slot of that type is marked connected.
             If Current_Tool_Type = "SQL_DB_Tool" Then
                 ' The loop is bounded by Tool_Name, so Tool_Type must be at least as long.
@@ -159,15 +159,15 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Sub Tool_2_Connected_Display(sender As Object, e As EventArgs)
         Dim Tool As Object() = CType(sender, Object())
-        Dim k As Integer = Tool(0)
-        Tool_Connect_Status(k) = 1
+        Dim Tool_Slot As Integer = Tool(0)
+        Tool_Connect_Status(Tool_Slot) = 1
     End Sub
 
     Private Sub Tool_2_Disconnected_Event(sender As Object, e As EventArgs)
         Dim Tool As Object() = CType(sender, Object())
-        Dim k As Integer = CType(Tool(0), Integer)
-        Dim p As Integer = CType(Tool(1), Integer)
-        Dim Same_ID As Boolean = p = Tool_ID(k)
+        Dim Tool_Slot As Integer = CType(Tool(0), Integer)
+        Dim Event_Tool_ID As Integer = CType(Tool(1), Integer)
+        Dim Same_ID As Boolean = Event_Tool_ID = Tool_ID(Tool_Slot)
         Dim Last_Pset_Status As Boolean
         Dim Current_Tool_Type As String
         Dim Array_Limit As Integer
@@ -178,17 +178,17 @@ Partial Public Class Standard_Runtime
         If Same_ID = True Then
             ' Connect, enable and both final enable flags are reset together, so a reconnect
             ' starts from a clean state.
-            Tool_Connect_Status(k) = 0
-            Tool_Enable_Status(k) = 0
+            Tool_Connect_Status(Tool_Slot) = 0
+            Tool_Enable_Status(Tool_Slot) = 0
 
-            Tool_Final_Enable(k) = False
-            Tool_Final_Disable(k) = False
+            Tool_Final_Enable(Tool_Slot) = False
+            Tool_Final_Disable(Tool_Slot) = False
 
             ' A forced-offline tool gets its cycle scanner re-enabled when it disconnects. The
             ' flag is then cleared, so this happens once per forced disconnect.
-            Force_Offline_Tool = Force_Tool_Signal(k)
+            Force_Offline_Tool = Force_Tool_Signal(Tool_Slot)
             If Force_Offline_Tool = True Then
-                Select Case k
+                Select Case Tool_Slot
                     Case 0
                         Pset_Type01_Cycle_Scanner_1.Enabled = True
                     Case 1
@@ -207,7 +207,7 @@ Partial Public Class Standard_Runtime
                         Pset_Type01_Cycle_Scanner_8.Enabled = True
                 End Select
                 ' This is cleared even for slots above 7, which have no scanner to restart.
-                Force_Tool_Signal(k) = False
+                Force_Tool_Signal(Tool_Slot) = False
             Else
 
             End If
@@ -216,12 +216,12 @@ Partial Public Class Standard_Runtime
             Last_Pset_Status = Current_Pset_Status
 
             If Last_Pset_Status = True Then
-                Tool_Offline_Signal(k) = True
+                Tool_Offline_Signal(Tool_Slot) = True
             Else
 
             End If
 
-            Current_Tool_Type = Tool_Type(k)
+            Current_Tool_Type = Tool_Type(Tool_Slot)
             ' SQL_DB_Tool slots rise and fall together. One disconnect marks every slot of
             ' that type disconnected, matching the connect handler.
             If Current_Tool_Type = "SQL_DB_Tool" Then

@@ -18,10 +18,10 @@ Partial Public Class Standard_Runtime
         Dim Device_Status As Boolean
         Dim Pos_Column As Integer
 
-        Dim M As Object()
-        M = DirectCast(sender, System.Object())
+        Dim Tool_Event_Data As Object()
+        Tool_Event_Data = DirectCast(sender, System.Object())
 
-        Tool_No = CType(M(0), Integer)
+        Tool_No = CType(Tool_Event_Data(0), Integer)
         ' Pos_Column stays -1 when the tool name is not in the list or the lookup throws, so no
         ' column is switched in that case.
         Pos_Column = -1
@@ -60,7 +60,7 @@ Partial Public Class Standard_Runtime
     End Sub
     '*****************************************************************
     Private Sub Tool_2_Data_Event(sender As System.Object, e As System.EventArgs)
-        Dim M As Object()
+        Dim Tool_Event_Data As Object()
 
         Dim Tool_No As Integer
         Dim Data_Pass As Integer
@@ -72,11 +72,11 @@ Partial Public Class Standard_Runtime
         Output_Multi_Device = Current_Pset_Type01_Status
 
         If Output_Multi_Device Then
-            M = DirectCast(sender, System.Object())
-            Tool_No = CType(M(0), Integer)
-            Data_Pass = CType(M(1), Integer)
+            Tool_Event_Data = DirectCast(sender, System.Object())
+            Tool_No = CType(Tool_Event_Data(0), Integer)
+            Data_Pass = CType(Tool_Event_Data(1), Integer)
 
-            ' M(1) must equal the tool's registered ID, so data from a different ID is ignored.
+            ' Tool_Event_Data(1) must equal the tool's registered ID, so data from a different ID is ignored.
             Comparing_Tool_ID = (Data_Pass = Tool_ID(Tool_No))
             If Comparing_Tool_ID Then
                 ' BeginInvoke posts the display call to the form's thread without waiting. The
@@ -134,43 +134,43 @@ Partial Public Class Standard_Runtime
     '************************************************************************************
     Private Sub Tool_2_Data_Display(sender As System.Object, e As System.EventArgs)
 
-        ' Runs on the form's thread. M(2) carries the tool data. Device types other than the two
+        ' Runs on the form's thread. Tool_Event_Data(2) carries the tool data. Device types other than the two
         ' listed show nothing.
-        Dim M As Object()
+        Dim Tool_Event_Data As Object()
 
         Dim Tool_No As Integer
         Dim Customer_Device_Type As String
 
-        M = DirectCast(sender, System.Object())
+        Tool_Event_Data = DirectCast(sender, System.Object())
 
-        Tool_No = CType(M(0), Integer)
+        Tool_No = CType(Tool_Event_Data(0), Integer)
 
 
         Customer_Device_Type = Current_Pset_Multi_Device
         Select Case Customer_Device_Type
 
             Case "Multi_Device_Type1"
-                Tool_2_Multi_Device_Type1_Data_Display(Tool_No, M(2))
+                Tool_2_Multi_Device_Type1_Data_Display(Tool_No, Tool_Event_Data(2))
 
             Case "Multi_Device_Type2"
-                Tool_2_Multi_Device_Type2_Data_Display(Tool_No, M(2))
+                Tool_2_Multi_Device_Type2_Data_Display(Tool_No, Tool_Event_Data(2))
         End Select
 
     End Sub
     ''' <summary>
     ''' Unlike data events, closing events are not gated by Type01 status, only by the tool ID match
-    ''' in M(1).
+    ''' in Tool_Event_Data(1).
     ''' </summary>
     Private Sub Tool_2_Closed_Event(sender As System.Object, e As System.EventArgs)
 
-        Dim M As Object()
-        M = DirectCast(sender, System.Object())
+        Dim Tool_Event_Data As Object()
+        Tool_Event_Data = DirectCast(sender, System.Object())
 
         Dim Tool_No As Integer
         Dim Comparing_Tool_ID As Boolean
         Dim Data_ID As Integer
-        Tool_No = CType(M(0), Integer)
-        Data_ID = CType(M(1), Integer)
+        Tool_No = CType(Tool_Event_Data(0), Integer)
+        Data_ID = CType(Tool_Event_Data(1), Integer)
 
         Comparing_Tool_ID = (Data_ID = Tool_ID(Tool_No))
 

@@ -12,7 +12,7 @@ Partial Public Class Standard_Runtime
     Private Sub Flash_Timer_2_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles Flash_Timer_2.Elapsed
 
         Dim Height_Check As Boolean
-        Dim no As Integer = 1
+        Dim Tool_Index As Integer = 1
         Dim Tool_Name_Index As Integer = 0
 
         Try
@@ -22,7 +22,7 @@ Partial Public Class Standard_Runtime
             ' stays 0.
             For c = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
 
-                If Current_Hotspot_Tool_Name_Array(c) = Tool_Name(no) Then
+                If Current_Hotspot_Tool_Name_Array(c) = Tool_Name(Tool_Index) Then
 
                     Tool_Name_Index = c
 
@@ -105,7 +105,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Sub Deal_Delegate_2(sender As Object, e As EventArgs)
 
-        Dim no As Integer = 1
+        Dim Tool_Index As Integer = 1
         Dim Tool_Name_Index As Integer = 0
         Dim Batch_Check As Boolean
         Dim Oval_Type_Check As Integer
@@ -114,7 +114,7 @@ Partial Public Class Standard_Runtime
 
             For c = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
 
-                If Current_Hotspot_Tool_Name_Array(c) = Tool_Name(no) Then
+                If Current_Hotspot_Tool_Name_Array(c) = Tool_Name(Tool_Index) Then
 
                     Tool_Name_Index = c
 
@@ -194,7 +194,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Stop_Flash_Tool_Oval_2(ByVal Hotspot_ID As Integer) As Boolean
 
-        Dim no As Integer = 1
+        Dim Tool_Index As Integer = 1
         Dim Tool_Name_Index As Integer = 0
         Dim Status As Boolean
         Dim Oval_Type_Temp As Integer
@@ -203,7 +203,7 @@ Partial Public Class Standard_Runtime
 
             For c = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
 
-                If Current_Hotspot_Tool_Name_Array(c) = Tool_Name(no) Then
+                If Current_Hotspot_Tool_Name_Array(c) = Tool_Name(Tool_Index) Then
 
                     Tool_Name_Index = c
 

@@ -26,7 +26,7 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
     ''' or less, an ID past the array end, or any exception while showing or colouring.
     ''' </summary>
     Private Function Display_Hotspot_Oval_2(ByVal Hotspot_ID As Integer) As Boolean
-        Dim bOvalterbit As Boolean = False
+        Dim Oval_Result As Boolean = False
         If Hotspot_ID > 0 Then
             Try
                 If Hotspot_ID <= Hotspot_OvalShape.Length Then
@@ -42,7 +42,7 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
                     ' Set before colouring, so an exception in the colour or flash step below
                     ' turns the result back to False through the catch, even though the oval is
                     ' already visible.
-                    bOvalterbit = True
+                    Oval_Result = True
 
                     ' Positions 0 and 2 colour yellow and position 1 colours gray. Any other value
                     ' shows the oval with its current colours and no flash.
@@ -66,16 +66,16 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
                     End Select
                 End If
             Catch ex As Exception
-                bOvalterbit = False
+                Oval_Result = False
             End Try
         Else
-            bOvalterbit = False
+            Oval_Result = False
         End If
-        Display_Hotspot_Oval_2 = bOvalterbit
+        Display_Hotspot_Oval_2 = Oval_Result
     End Function
 
     Private Function Hide_Hotspot_Oval_2(ByVal Hotspot_ID As Integer) As Boolean
-        Dim bOvalterbit As Boolean = False
+        Dim Oval_Result As Boolean = False
         If Hotspot_ID > 0 Then
             Try
                 If Hotspot_ID <= Hotspot_OvalShape.Length Then
@@ -85,15 +85,15 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
                     ' The oval is only hidden here; it stays in the shape container.
                     OvalShape.Visible = False
 
-                    bOvalterbit = True
+                    Oval_Result = True
                 End If
             Catch ex As Exception
-                bOvalterbit = False
+                Oval_Result = False
             End Try
         Else
-            bOvalterbit = False
+            Oval_Result = False
         End If
-        Hide_Hotspot_Oval_2 = bOvalterbit
+        Hide_Hotspot_Oval_2 = Oval_Result
     End Function
 
     Private Function Change_Hotspot_Oval_Color_Green_2(ByVal Hotspot_ID As Integer) As Boolean
@@ -113,7 +113,7 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
         Catch ex As Exception
         End Try
 
-        Dim bOvalterbit As Boolean = False
+        Dim Oval_Result As Boolean = False
         If Hotspot_ID > 0 Then
             If Hotspot_ID <= Hotspot_OvalShape.Length Then
                 ' Type 0 draws an outline in the OK colour. Type 1 draws a filled oval with a
@@ -135,10 +135,10 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
                         Hotspot_Oval_Text(Hotspot_ID - 1).BackColor = ColorTranslator.FromHtml(Current_Hotspot_OK_Color(Hotspot_idx))
                         Hotspot_Oval_Text(Hotspot_ID - 1).ForeColor = Color.White
                 End Select
-                bOvalterbit = True
+                Oval_Result = True
             End If
         End If
-        Change_Hotspot_Oval_Color_Green_2 = bOvalterbit
+        Change_Hotspot_Oval_Color_Green_2 = Oval_Result
     End Function
 
     Private Function Change_Hotspot_Oval_Color_Red_2(ByVal Hotspot_ID As Integer, ByVal Status As Integer) As Boolean
@@ -157,7 +157,7 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
         Catch ex As Exception
         End Try
 
-        Dim bOvalterbit As Boolean = False
+        Dim Oval_Result As Boolean = False
         If Hotspot_ID > 0 Then
             If Hotspot_ID <= Hotspot_OvalShape.Length Then
                 'If the Current Hotspot Pset Position is still not at Certain Position, then Change the Oval Type to Dash Line
@@ -179,14 +179,14 @@ Partial Public Class Standard_Runtime : Inherits DevExpress.XtraEditors.XtraForm
                                 Hotspot_OvalShape(Hotspot_ID - 1).FillColor = ColorTranslator.FromHtml(Current_Hotspot_NG_Color(Hotspot_idx))
                                 Hotspot_Oval_Text(Hotspot_ID - 1).BackColor = ColorTranslator.FromHtml(Current_Hotspot_NG_Color(Hotspot_idx))
                                 Hotspot_Oval_Text(Hotspot_ID - 1).ForeColor = Color.White
-                                bOvalterbit = True
+                                Oval_Result = True
                         End Select
                 End Select
                 ' Returns True for any ID in range, whatever Status or oval type was given.
-                bOvalterbit = True
+                Oval_Result = True
             End If
         End If
-        Change_Hotspot_Oval_Color_Red_2 = bOvalterbit
+        Change_Hotspot_Oval_Color_Red_2 = Oval_Result
     End Function
 
 End Class

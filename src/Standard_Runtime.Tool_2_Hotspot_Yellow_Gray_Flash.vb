@@ -32,19 +32,19 @@ Partial Public Class Standard_Runtime
         Dim Width_Difference As Double
         Dim X_Position As Double
         Dim Y_Position As Double
-        Dim i As Integer
+        Dim Hotspot_Index As Integer
         Dim Current_Hotspot_Type As Integer
 
         Selected_Hotspot_ID_Label = 1
-        i = 0
+        Hotspot_Index = 0
 
         Try
             ' Always matches against Tool_Name(1), not the passed hotspot, and keeps the last
             ' matching index. If nothing matches, or an array is missing or too short, the
-            ' exception is swallowed and i stays 0, so entry 0's type and colour apply.
+            ' exception is swallowed and Hotspot_Index stays 0, so entry 0's type and colour apply.
             For Traveller = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(Traveller) = Tool_Name(Selected_Hotspot_ID_Label) Then
-                    i = Traveller
+                    Hotspot_Index = Traveller
                 End If
             Next
         Catch Except As Exception
@@ -55,7 +55,7 @@ Partial Public Class Standard_Runtime
         ' An ID outside 1..Length changes nothing and returns False. An in-range ID returns True
         ' even when the type is neither 0 nor 1 and nothing is changed.
         If Hotspot_ID > 0 AndAlso Hotspot_ID <= Hotspot_OvalShape.Length Then
-            Current_Hotspot_Type = Current_Hotspot_Oval_Type(i)
+            Current_Hotspot_Type = Current_Hotspot_Oval_Type(Hotspot_Index)
 
             Select Case Current_Hotspot_Type
                 ' Type 0 is outline-only: only the dash-dot border takes the configured colour.
@@ -63,12 +63,12 @@ Partial Public Class Standard_Runtime
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = Drawing2D.DashStyle.DashDot
                     ' FromHtml throws on an unparseable colour string. That exception is outside
                     ' the Try and reaches the caller.
-                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.ColorTranslator.FromHtml(Current_Hotspot_Start_Color(i))
+                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = System.Drawing.ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Index))
                 Case 1
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = Drawing2D.DashStyle.Solid
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = Color.Yellow
                     Hotspot_OvalShape(Hotspot_ID - 1).FillStyle = FillStyle.Solid
-                    Hotspot_OvalShape(Hotspot_ID - 1).FillColor = System.Drawing.ColorTranslator.FromHtml(Current_Hotspot_Start_Color(i))
+                    Hotspot_OvalShape(Hotspot_ID - 1).FillColor = System.Drawing.ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Index))
 
                     Hotspot_Text_Label = Hotspot_Oval_Text(Hotspot_ID - 1)
 
@@ -87,7 +87,7 @@ Partial Public Class Standard_Runtime
                     Hotspot_Text_Label.BringToFront()
 
                     Hotspot_Text_Label.ForeColor = Color.Black
-                    Hotspot_Text_Label.BackColor = System.Drawing.ColorTranslator.FromHtml(Current_Hotspot_Start_Color(i))
+                    Hotspot_Text_Label.BackColor = System.Drawing.ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Index))
             End Select
 
             Return_Value = True
@@ -108,16 +108,16 @@ Partial Public Class Standard_Runtime
         Dim Y_Position As Double
         Dim Traveller As Integer
         Dim Selected_Hotspot_ID_Label As Integer
-        Dim i As Integer
+        Dim Hotspot_Index As Integer
         Dim Current_Hotspot_Type As Integer
 
         Selected_Hotspot_ID_Label = 1
-        i = 0
+        Hotspot_Index = 0
 
         Try
             For Traveller = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(Traveller) = Tool_Name(Selected_Hotspot_ID_Label) Then
-                    i = Traveller
+                    Hotspot_Index = Traveller
                 End If
             Next
         Catch Except As Exception
@@ -126,7 +126,7 @@ Partial Public Class Standard_Runtime
         Return_Value = False
 
         If Hotspot_ID > 0 AndAlso Hotspot_ID <= Hotspot_OvalShape.Length Then
-            Current_Hotspot_Type = Current_Hotspot_Oval_Type(i)
+            Current_Hotspot_Type = Current_Hotspot_Oval_Type(Hotspot_Index)
 
             Select Case Current_Hotspot_Type
                 Case 0
@@ -166,19 +166,19 @@ Partial Public Class Standard_Runtime
     Private Function Flash_Hotspot_Oval_2(ByVal Hotspot_ID As Integer) As Boolean
 
         Dim Return_Value As Boolean
-        Dim i As Integer
+        Dim Hotspot_Index As Integer
         Dim Current_Hotspot_Type As Integer
         Dim Selected_Hotspot_ID_Label As Integer
 
         Dim Traveller As Integer
 
         Selected_Hotspot_ID_Label = 1
-        i = 0
+        Hotspot_Index = 0
 
         Try
             For Traveller = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(Traveller) = Tool_Name(Selected_Hotspot_ID_Label) Then
-                    i = Traveller
+                    Hotspot_Index = Traveller
                 End If
             Next
         Catch Except As Exception
@@ -202,7 +202,7 @@ Partial Public Class Standard_Runtime
             Origin_Point_X_2 = (Hotspot_Width_Final(Hotspot_ID - 1) / 2) + Hotspot_Left_Final(Hotspot_ID - 1)
             Origin_Point_Y_2 = (Hotspot_Height_Final(Hotspot_ID - 1) / 2) + Hotspot_Top_Final(Hotspot_ID - 1)
 
-            Current_Hotspot_Type = Current_Hotspot_Oval_Type(i)
+            Current_Hotspot_Type = Current_Hotspot_Oval_Type(Hotspot_Index)
 
             ' Type 0 flashes every 50 ms and type 1 every 500 ms. Any other type keeps the
             ' previous interval, yet the timer is still enabled.

@@ -16,18 +16,18 @@ Partial Public Class Standard_Runtime
     ''' lookup throws to the caller.
     ''' </summary>
     Private Sub Tool_2_Starting_Conditions_Finished_Event(sender As Object, e As EventArgs)
-        Dim i As Integer
+        Dim Tool_Slot As Integer
         Dim Tool_ID_Function_Return_Value As Integer
         Dim Sender_Value_0_Integer As Integer
 
         Sender_Value_0_Integer = CInt(CType(sender, Object())(0))
-        i = Sender_Value_0_Integer
+        Tool_Slot = Sender_Value_0_Integer
 
         Tool_ID_Function_Return_Value = CInt(CType(sender, Object())(1))
         ' Only forwards the event when the reported ID still matches the ID stored for that index.
         ' An index outside 0 to 7 passes the check but updates nothing.
-        If Tool_ID_Function_Return_Value = Tool_ID(i) Then
-            Select Case i
+        If Tool_ID_Function_Return_Value = Tool_ID(Tool_Slot) Then
+            Select Case Tool_Slot
                 Case 0
                     Try
                         ' BeginInvoke moves the update onto the UI thread and passes the same
@@ -81,7 +81,7 @@ Partial Public Class Standard_Runtime
     Private Sub Redisplay_Oval_Timer_2_Elapsed(sender As Object, e As ElapsedEventArgs) Handles Redisplay_Oval_Timer_2.Elapsed
         Dim Tool_Index As Integer
         Dim i As Integer
-        Dim j As Integer
+        Dim Hotspot_Index As Integer
         Dim Redisplay_Ovals_Value_Boolean As Boolean
 
         ' The timer stays off while this runs so elapsed calls do not overlap. It is switched back
@@ -91,14 +91,14 @@ Partial Public Class Standard_Runtime
         logger.Info(String_Table_Function(893888))
         ' Always looks up the tool at index 1.
         Tool_Index = 1
-        j = 0
+        Hotspot_Index = 0
 
         Try
-            ' The last matching name wins. With no match, or if the loop throws, j keeps its
+            ' The last matching name wins. With no match, or if the loop throws, Hotspot_Index keeps its
             ' value, and with no match that is 0.
             For i = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(i) = Tool_Name(Tool_Index) Then
-                    j = i
+                    Hotspot_Index = i
                 End If
             Next
         Catch ex As Exception
@@ -106,7 +106,7 @@ Partial Public Class Standard_Runtime
 
         ' A False result re-enables the timer, so the display is retried each interval until it
         ' returns True.
-        Redisplay_Ovals_Value_Boolean = Not Display_Hotspot_Oval_2(Current_Hotspot_ID(j))
+        Redisplay_Ovals_Value_Boolean = Not Display_Hotspot_Oval_2(Current_Hotspot_ID(Hotspot_Index))
 
         If Redisplay_Ovals_Value_Boolean = True Then
             Redisplay_Oval_Timer_2.Enabled = True
@@ -121,18 +121,18 @@ Partial Public Class Standard_Runtime
     ''' check as the finished event.
     ''' </summary>
     Private Sub Tool_2_Starting_Conditions_Unfinished_Event(ByVal sender As Object, ByVal e As EventArgs)
-        Dim i As Integer
+        Dim Tool_Slot As Integer
         Dim j As Integer
         Dim Tool_ID_Function_Return_Value As Integer
         Dim Sender_Value_0_Integer As Integer
 
         Sender_Value_0_Integer = CInt(CType(sender, Object())(0))
-        i = Sender_Value_0_Integer
+        Tool_Slot = Sender_Value_0_Integer
 
         Tool_ID_Function_Return_Value = CInt(CType(sender, Object())(1))
 
-        If Tool_ID_Function_Return_Value = Tool_ID(i) Then
-            Select Case i
+        If Tool_ID_Function_Return_Value = Tool_ID(Tool_Slot) Then
+            Select Case Tool_Slot
                 Case 0
                     Try
                         BeginInvoke(New EventHandler(AddressOf Tool_1_Starting_Conditions_Unfinished_Display), sender)

@@ -31,17 +31,17 @@ Finish_Line:
 
     Private Sub Tool_3_Job_Aborted_Event(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Param() As Object = sender
-        Dim x As Integer = Param(0)
-        Dim xxx As Integer = Param(1)
-        ' Passing needs the second element to equal the Tool_ID stored at index x. An x outside
-        ' the Tool_ID array throws before this check.
-        Dim Add_On As Boolean = (xxx = Tool_ID(x))
+        Dim Tool_Slot As Integer = Param(0)
+        Dim Event_Tool_ID As Integer = Param(1)
+        ' Passing needs the second element to equal the Tool_ID stored at index Tool_Slot. A Tool_Slot
+        ' outside the Tool_ID array throws before this check.
+        Dim Same_ID As Boolean = (Event_Tool_ID = Tool_ID(Tool_Slot))
 
-        If Add_On = False Then GoTo Finish_Line
+        If Same_ID = False Then GoTo Finish_Line
 
-        ' Index x picks the display one number higher, so 0 goes to Tool_1 and 7 to Tool_8. Any
-        ' other x ends with no display.
-        Select Case x '工具ID
+        ' Tool_Slot picks the display one number higher, so 0 goes to Tool_1 and 7 to Tool_8. Any
+        ' other Tool_Slot ends with no display.
+        Select Case Tool_Slot '工具ID
             Case 0
                 GoTo SHIMADZU_HPLC
             Case 1

@@ -28,23 +28,23 @@ Partial Public Class Standard_Runtime
         Dim Parameter As Object() = CType(sender, Object())
 
         Dim Enable_Status As Boolean
-        Dim i As Integer
+        Dim Hotspot_Index As Integer
         Dim Count As Integer
 
         Dim Device_ID = CInt(Parameter(0))
 
-        i = -1
+        Hotspot_Index = -1
 
         Try
 
             ' Finds the hotspot slot whose name equals this tool's name. If several match, the
-            ' last one wins. If none match, or the array throws, i stays -1 and no slot is
+            ' last one wins. If none match, or the array throws, Hotspot_Index stays -1 and no slot is
             ' refreshed.
             For Count = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 Enable_Status = (Current_Hotspot_Tool_Name_Array(Count) = Tool_Name(Device_ID))
 
                 If Enable_Status = True Then
-                    i = Count
+                    Hotspot_Index = Count
                 End If
             Next
 
@@ -73,12 +73,12 @@ Partial Public Class Standard_Runtime
 
         ' Each hotspot slot maps to an odd display ID. For example, slot 0 gives 1 and slot 2
         ' gives 5.
-        Dim Display_ID = (i * 2) + 1
+        Dim Display_ID = (Hotspot_Index * 2) + 1
 
         Dim Remote_Database_Type_1 = Remote_DatabaseType
 
         ' The light is refreshed only for database type 0.
-        If Remote_Database_Type_1 = 0 AndAlso i >= 0 Then
+        If Remote_Database_Type_1 = 0 AndAlso Hotspot_Index >= 0 Then
             Change_Device_Status(Display_ID, Tool_Enable_Status(Device_ID))
         End If
     End Sub

@@ -31,9 +31,9 @@ Partial Public Class Standard_Runtime
         Dim Value As Integer = CInt(arg(1))
 
         ' A mismatched ID drops the event. The index must lie within Tool_ID, or this line throws.
-        Dim means As Boolean = (Value = Tool_ID(ID))
+        Dim Same_ID As Boolean = (Value = Tool_ID(ID))
 
-        If means = False Then
+        If Same_ID = False Then
             Exit Sub
         End If
 
@@ -185,9 +185,9 @@ Partial Public Class Standard_Runtime
 
         ' Same payload rules and ID check as the enable event. A mismatch or an index outside 0 to
         ' 7 does nothing.
-        Dim means As Boolean = (Value = Tool_ID(ID))
+        Dim Same_ID As Boolean = (Value = Tool_ID(ID))
 
-        If means = False Then
+        If Same_ID = False Then
             Exit Sub
         End If
 

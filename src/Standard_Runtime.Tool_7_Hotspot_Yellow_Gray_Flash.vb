@@ -10,25 +10,26 @@ Partial Public Class Standard_Runtime
 
 #Region "Hotspot Toggling"
     Private Function Change_Hotspot_Oval_Color_Yellow_7(Hotspot_ID As Integer) As Boolean
-        Dim R As Boolean
+        Dim Result As Boolean
         Dim Tool_Name_Index As Integer
         Dim I As Integer
-        Dim X As Integer
+        Dim Hotspot_Index As Integer
 
-        ' Index 6 selects the seventh entry of Tool_Name, the tool this spot belongs to. X ends on
-        ' the last matching slot. With no match it stays 0, so slot 0's colour and type are used.
+        ' Index 6 selects the seventh entry of Tool_Name, the tool this spot belongs to.
+        ' Hotspot_Index ends on the last matching slot. With no match it stays 0, so slot 0's colour
+        ' and type are used.
         Tool_Name_Index = 6
-        X = 0
+        Hotspot_Index = 0
         Try
             For I = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(I) = Tool_Name(Tool_Name_Index) Then
-                    X = I
+                    Hotspot_Index = I
                 End If
             Next
         Catch ex As Exception
         End Try
 
-        R = False
+        Result = False
 
         Dim Hotspot_Oval_Text_Temp As Label
 
@@ -50,18 +51,18 @@ Partial Public Class Standard_Runtime
             Hotspot_ID_Index_Length_Signal = Hotspot_ID <= Hotspot_OvalShape.Length
 
             If Hotspot_ID_Index_Length_Signal = True Then
-                Hotspot_Oval_Type_Temp = Current_Hotspot_Oval_Type(X)
+                Hotspot_Oval_Type_Temp = Current_Hotspot_Oval_Type(Hotspot_Index)
 
                 ' Type 0 draws only a dash-dot outline in the configured colour. Type 1 draws a
                 ' solid filled oval with a transparent border and a label over it.
                 If Hotspot_Oval_Type_Temp = 0 Then
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = System.Drawing.Drawing2D.DashStyle.DashDot
-                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(X))
+                    Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Index))
                 ElseIf Hotspot_Oval_Type_Temp = 1 Then
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = System.Drawing.Drawing2D.DashStyle.Solid
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderColor = Color.Transparent
                     Hotspot_OvalShape(Hotspot_ID - 1).FillStyle = Microsoft.VisualBasic.PowerPacks.FillStyle.Solid
-                    Hotspot_OvalShape(Hotspot_ID - 1).FillColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(X))
+                    Hotspot_OvalShape(Hotspot_ID - 1).FillColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Index))
 
                     Hotspot_Oval_Text_Temp = Hotspot_Oval_Text(Hotspot_ID - 1)
 
@@ -87,36 +88,36 @@ Partial Public Class Standard_Runtime
                     ' With transparent text and a back colour equal to the fill, the label blends
                     ' into the oval.
                     Hotspot_Oval_Text_Temp.ForeColor = Color.Transparent
-                    Hotspot_Oval_Text_Temp.BackColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(X))
+                    Hotspot_Oval_Text_Temp.BackColor = ColorTranslator.FromHtml(Current_Hotspot_Start_Color(Hotspot_Index))
                 End If
 
                 ' True means only that the ID was in range. It is also returned when the type is
                 ' neither 0 nor 1 and nothing was changed.
-                R = True
+                Result = True
             End If
         End If
 
-        Return R
+        Return Result
     End Function
 
     Private Function Change_Hotspot_Oval_Color_Gray_7(Hotspot_ID As Integer) As Boolean
-        Dim R As Boolean
+        Dim Result As Boolean
         Dim Tool_Name_Index As Integer
         Dim I As Integer
-        Dim X As Integer
+        Dim Hotspot_Index As Integer
 
         Tool_Name_Index = 6
-        X = 0
+        Hotspot_Index = 0
         Try
             For I = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(I) = Tool_Name(Tool_Name_Index) Then
-                    X = I
+                    Hotspot_Index = I
                 End If
             Next
         Catch ex As Exception
         End Try
 
-        R = False
+        Result = False
 
         Dim Hotspot_Oval_Text_Temp As Label
 
@@ -136,7 +137,7 @@ Partial Public Class Standard_Runtime
             Hotspot_ID_Index_Length_Signal = Hotspot_ID <= Hotspot_OvalShape.Length
 
             If Hotspot_ID_Index_Length_Signal = True Then
-                Hotspot_Oval_Type_Temp = Current_Hotspot_Oval_Type(X)
+                Hotspot_Oval_Type_Temp = Current_Hotspot_Oval_Type(Hotspot_Index)
 
                 If Hotspot_Oval_Type_Temp = 0 Then
                     Hotspot_OvalShape(Hotspot_ID - 1).BorderStyle = System.Drawing.Drawing2D.DashStyle.DashDot
@@ -168,32 +169,32 @@ Partial Public Class Standard_Runtime
                     Hotspot_Oval_Text_Temp.BackColor = Color.Gray
                 End If
 
-                R = True
+                Result = True
             End If
         End If
 
-        Return R
+        Return Result
     End Function
 
 
     Private Function Flash_Hotspot_Oval_7(Hotspot_ID As Integer) As Boolean
-        Dim R As Boolean
+        Dim Result As Boolean
         Dim Tool_Name_Index As Integer
         Dim Tool_Name_Temp As Integer
-        Dim X As Integer
+        Dim Hotspot_Index As Integer
 
         Tool_Name_Index = 6
-        X = 0
+        Hotspot_Index = 0
         Try
             For Tool_Name_Temp = 0 To Current_Hotspot_Tool_Name_Array.Length - 1
                 If Current_Hotspot_Tool_Name_Array(Tool_Name_Temp) = Tool_Name(Tool_Name_Index) Then
-                    X = Tool_Name_Temp
+                    Hotspot_Index = Tool_Name_Temp
                 End If
             Next
         Catch ex As Exception
         End Try
 
-        R = False
+        Result = False
 
         ' Both signals are cleared so each flash starts from the same state.
         Add_Signal_7 = False
@@ -216,7 +217,7 @@ Partial Public Class Standard_Runtime
             Origin_Point_X_7 = ((Hotspot_Width_Final(Hotspot_ID - 1) / 2) + Hotspot_Left_Final(Hotspot_ID - 1))
             Origin_Point_Y_7 = ((Hotspot_Height_Final(Hotspot_ID - 1) / 2) + Hotspot_Top_Final(Hotspot_ID - 1))
 
-            Hotspot_Oval_Type_Temp = Current_Hotspot_Oval_Type(X)
+            Hotspot_Oval_Type_Temp = Current_Hotspot_Oval_Type(Hotspot_Index)
 
             ' Type 0 flashes every 50 ms and type 1 every 500 ms. Any other type keeps the
             ' previous interval.
@@ -229,7 +230,7 @@ Partial Public Class Standard_Runtime
             Flash_Timer_7.Enabled = True
         End If
 
-        Return R
+        Return Result
     End Function
 #End Region
 
