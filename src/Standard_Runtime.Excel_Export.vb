@@ -11,9 +11,7 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     Private Function Save_Excel(table As DataTable, Model As Short) As Boolean
         Save_Excel = False
-        ' This call sits outside the Try, so if it throws, the exception reaches the caller
-        ' instead of the function returning False.
-        ' EPPlus 4.5 (the version used here) needs no licence context; the EPPlus 8 licence call is left out.
+        ' EPPlus 4.5 needs no licence context, so none is set before the workbook opens.
         Try
             Dim ExcelFile_Exit As Boolean = System.IO.File.Exists(Current_Job_Excel_Output_Path & "\" & Current_Job_Excel_FileName & ".xlsx")
             If Not ExcelFile_Exit Then
