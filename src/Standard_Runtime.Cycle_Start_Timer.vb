@@ -141,7 +141,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                         ' Store gets the 1-based slot number, for example slot 4 → 5.
                         For Selection_Clear_Index = 4 To 9
                             Current_Job_Barcode_Selection(Selection_Clear_Index) = 0
-                            Current_Job_Barcode_Selection_Store(Selection_Clear_Index) = CInt((Selection_Clear_Index + 1).ToString)
+                            Current_Job_Barcode_Selection_Store(Selection_Clear_Index) = Selection_Clear_Index + 1
                             Current_Job_Barcode_Selection_Desc(Selection_Clear_Index) = ""
                         Next
                     Case 12
@@ -199,7 +199,7 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                 ' Device codes "0", "1" and "2" mean no signal device. An empty
                 ' Current_Job_Signal_Device skips both the position check and every output write
                 ' below.
-                If Signal_Device_Code = CStr(0) OrElse Signal_Device_Code = CStr(1) OrElse Signal_Device_Code = CStr(2) Then
+                If Signal_Device_Code = "0" OrElse Signal_Device_Code = "1" OrElse Signal_Device_Code = "2" Then
                     Current_Job_Signal_Device = ""
                 Else
                     Current_Job_Signal_Device = Job_Data(7)
@@ -764,9 +764,9 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                 End If
                                                 IO_Status_XtraTabPage.PageVisible = True
                                                 User_Module_Display = User_Module_Display_Array(6)
-                                                If User_Module_Display = CStr(0) Then
+                                                If User_Module_Display = "0" Then
                                                     Bolt_Operation_XtraTabPage.PageVisible = False
-                                                ElseIf User_Module_Display = CStr(1) Then
+                                                ElseIf User_Module_Display = "1" Then
                                                     Bolt_Operation_XtraTabPage.PageVisible = True
                                                 End If
                                                 Clear_Device_Status()
@@ -922,9 +922,9 @@ Partial Public Class Standard_Runtime 'Runtime_流程
                                                     End If
                                                     IO_Status_XtraTabPage.PageVisible = True
                                                     User_Module_Display_Temp = User_Module_Display_Array(6)
-                                                    If User_Module_Display_Temp = CStr(0) Then
+                                                    If User_Module_Display_Temp = "0" Then
                                                         Bolt_Operation_XtraTabPage.PageVisible = False
-                                                    ElseIf User_Module_Display_Temp = CStr(1) Then
+                                                    ElseIf User_Module_Display_Temp = "1" Then
                                                         Bolt_Operation_XtraTabPage.PageVisible = True
                                                     End If
                                                     Clear_Device_Status()

@@ -15,7 +15,6 @@ Imports System.IO
 Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
     Private Function Read_Bolt_OK_Count_From_DB() As Integer
-        Dim Bolt_OK_Count As Integer
         Dim DatabaseConnection As SQLiteConnection
         Dim Data_File_Missing As Boolean
         Dim Connection_Open As Boolean
@@ -69,8 +68,7 @@ Partial Public Class Standard_Runtime
             DatabaseConnection.Dispose()
         Catch ex As Exception
         End Try
-        Bolt_OK_Count = Row_OK_Count
-        Return Bolt_OK_Count
+        Return Row_OK_Count
     End Function
     Private Sub Create_Device_Status()
         Dim Device_Status_Exists As Boolean
@@ -145,7 +143,6 @@ Partial Public Class Standard_Runtime
         End If
     End Sub
     Private Function Read_User_Data_From_DB() As DataTable
-        Dim Read_User_Return_DataTable As DataTable
         Dim Local_User_DataTable As DataTable
         Dim DB_Connection As SQLite.SQLiteConnection
         Dim Data_Adaptive As SQLiteDataAdapter
@@ -179,8 +176,7 @@ Partial Public Class Standard_Runtime
             DB_Connection.Dispose()
         Catch ex As Exception
         End Try
-        Read_User_Return_DataTable = Local_User_DataTable
-        Return Read_User_Return_DataTable
+        Return Local_User_DataTable
     End Function
     Private Sub Create_User_DataTable()
         Dim User_DataTable_Exists As Boolean

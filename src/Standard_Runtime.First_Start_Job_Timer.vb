@@ -70,7 +70,7 @@ Partial Public Class Standard_Runtime
                         ' loaded job survive. This needs arrays of at least 10 entries.
                         For Barcode_Index As Integer = 4 To 9
                             Current_Job_Barcode_Selection(Barcode_Index) = 0
-                            Current_Job_Barcode_Selection_Store(Barcode_Index) = CInt((Barcode_Index + 1).ToString())
+                            Current_Job_Barcode_Selection_Store(Barcode_Index) = Barcode_Index + 1
                             Current_Job_Barcode_Selection_Desc(Barcode_Index) = ""
                         Next
                     Case 12

@@ -8,7 +8,6 @@ Partial Public Class Standard_Runtime
     ''' Add Hotspot Oval Control
     ''' </summary>
     Private Function Add_Hotspot_Oval(ByVal Pic_Width_Origin As Integer, ByVal Pic_Height_Origin As Integer, ByVal Hotspot_Size() As String) As Boolean
-        Dim RETURN_BOOL As Boolean
 
         Dim Hotspot_Item_Length As Integer = Hotspot_Size.Length
 
@@ -154,9 +153,7 @@ Partial Public Class Standard_Runtime
             End If
         Next
 
-        ' Return BOOL
-        RETURN_BOOL = True
-        Return RETURN_BOOL
+        Return True
     End Function
 
     ''' <summary>
@@ -164,7 +161,6 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     ''' <param name="Hotspot_ID">Số thứ tự Hotspot (bắt đầu từ 1)</param>
     Private Function Display_Hotspot_Oval_1(ByVal Hotspot_ID As Integer) As Boolean
-        Dim Return_BOOL As Boolean
         Dim Data_Exist_BOOL As Boolean
         Dim Max_Hotspot_EA As Integer
         Dim Is_Within_Hotspot_Max_Range As Boolean
@@ -239,8 +235,7 @@ Partial Public Class Standard_Runtime
             Data_Exist_BOOL = False
         End If
 
-        Return_BOOL = Data_Exist_BOOL
-        Return Return_BOOL
+        Return Data_Exist_BOOL
     End Function
 
     ''' <summary>
@@ -248,7 +243,6 @@ Partial Public Class Standard_Runtime
     ''' </summary>
     ''' <param name="Hotspot_ID">Số thứ tự Hotspot (bắt đầu từ 1)</param>
     Private Function Hide_Hotspot_Oval_1(ByVal Hotspot_ID As Integer) As Boolean
-        Dim Return_BOOL As Boolean
         Dim Data_Exist_BOOL As Boolean
         Dim Is_Within_Hotspot_Max_Range As Boolean
         Dim Is_Valid_Hotspot_ID As Boolean
@@ -283,8 +277,7 @@ Partial Public Class Standard_Runtime
             Data_Exist_BOOL = False
         End If
 
-        Return_BOOL = Data_Exist_BOOL
-        Return Return_BOOL
+        Return Data_Exist_BOOL
     End Function
 
 End Class

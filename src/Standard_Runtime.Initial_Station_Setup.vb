@@ -257,7 +257,7 @@ Partial Public Class Standard_Runtime
 
             ' The SQL connection, upload timer and synchronizers are created only for type 1. For
             ' other types they stay unset.
-            If Local_DatabaseType = CStr(1) Then
+            If Local_DatabaseType = "1" Then
                 Local_conn_Sql = New SqlConnection
                 Local_conn_Sql.ConnectionString = "Data Source=" & Local_DataSource & ";Initial Catalog=" & Local_InitialCatalog & ";User ID=" & Local_UserID & ";Password=" & Local_Password & ";"
 
@@ -755,13 +755,13 @@ Partial Public Class Standard_Runtime
                     ' Zero quantities become 1, so "0.0" is stored as "1". CDbl throws on
                     ' non-numeric text, because this block has no Try.
                     If CDbl(Trim(Barcode_Data(6))) = 0 Then
-                        Barcode_Data(6) = CStr(1)
+                        Barcode_Data(6) = "1"
                     End If
                     If CDbl(Barcode_Data(7).Trim()) = 0 Then
-                        Barcode_Data(7) = CStr(1)
+                        Barcode_Data(7) = "1"
                     End If
                     If CDbl(Trim(Barcode_Data(9))) = 0 Then
-                        Barcode_Data(9) = CStr(1)
+                        Barcode_Data(9) = "1"
                     End If
                     Job_Barcode_Select_DataTable.Rows.Add(New Object() {Barcode_Data(0), Barcode_Data(1), Barcode_Data(2), Barcode_Data(3), Barcode_Data(4), Barcode_Data(5), Barcode_Data(6), Barcode_Data(7), Barcode_Data(8), Barcode_Data(9)})
                 End If

@@ -75,7 +75,6 @@ Partial Public Class Standard_Runtime
     Private Function Read_Job_Data_From_DT(table As DataTable, Job_ID As Integer) As String()
         Dim Temp_Select() As DataRow
         Dim Temp_string() As String
-        Dim Back_Temp_string() As String
         Dim If_One_Row As Boolean
 
 
@@ -104,16 +103,13 @@ Partial Public Class Standard_Runtime
 
         End If
 
-        Back_Temp_string = Temp_string
-
-        Return Back_Temp_string
+        Return Temp_string
 
     End Function
 
     Private Function Read_Job_Barcode_Select_From_DT(table As DataTable) As String()
         Dim Temp_Select() As DataRow
         Dim Temp_string() As String
-        Dim Back_Temp_string() As String
         Dim If_Some_Row As Boolean
 
         ' Select with no filter returns every row.
@@ -141,9 +137,7 @@ Partial Public Class Standard_Runtime
             Temp_string(0) = ""
         End If
 
-        Back_Temp_string = Temp_string
-
-        Return Back_Temp_string
+        Return Temp_string
 
     End Function
 

@@ -47,7 +47,6 @@ Partial Public Class Standard_Runtime
         Protocol_Module_DataTable.Columns.Add("Properties", GetType(String))
     End Sub
     Private Function Read_Position_Module_Data_From_DB() As DataTable
-        Dim ReturnDataTable As DataTable
         Dim dbconnectionstr As String
         Dim conn As SQLiteConnection
         Dim Query As String
@@ -92,8 +91,7 @@ Partial Public Class Standard_Runtime
         Catch ex As Exception
         End Try
 
-        ReturnDataTable = dt
-        Return ReturnDataTable
+        Return dt
     End Function
     Private Function Read_Position_Module_Data_From_DT(ByVal table As DataTable, ByVal Name As String) As String()
         Dim foundRows() As DataRow
@@ -168,7 +166,6 @@ Partial Public Class Standard_Runtime
 
     End Sub
     Private Function Read_Tower_Light_Data_From_DB() As DataTable
-        Dim ReturnDataTable As DataTable
         Dim dbconnectionstr As String
         Dim conn As SQLiteConnection
         Dim Query As String
@@ -208,8 +205,7 @@ Partial Public Class Standard_Runtime
         Catch ex As Exception
         End Try
 
-        ReturnDataTable = dt
-        Return ReturnDataTable
+        Return dt
     End Function
     Private Function Read_Tower_Light_Data_From_DT(ByVal table As DataTable, ByVal Name As String) As String()
         Dim foundRows() As DataRow

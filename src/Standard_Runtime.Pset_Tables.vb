@@ -161,14 +161,11 @@ Partial Public Class Standard_Runtime
     End Function
 
     Private Function Read_Pset_Data_Length(ByVal table As DataTable) As Integer
-        Dim result As Integer
         Dim Rows() As DataRow
 
         Rows = table.Select
-        result = 0
-        result = Rows.Length
 
-        Return result
+        Return Rows.Length
 
     End Function
 

@@ -124,7 +124,6 @@ Partial Public Class Standard_Runtime
     End Function
 
     Private Function Read_Step_Data_Length(ByVal table As DataTable, ByVal Job_ID As Integer) As Integer
-        Dim value As Integer
         Dim Job_Found_Row As DataRow()
         Dim Job_Found, Job_Found_Row_Index_Max As Integer
 
@@ -134,8 +133,7 @@ Partial Public Class Standard_Runtime
         Job_Found_Row_Index_Max = Job_Found_Row.Length
         Job_Found = Job_Found_Row_Index_Max
 
-        value = Job_Found
-        Return value
+        Return Job_Found
 
     End Function
 

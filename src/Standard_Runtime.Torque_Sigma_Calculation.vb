@@ -101,7 +101,6 @@ Partial Public Class Standard_Runtime
             Value_Table.Rows.Add(newRow)
         Next
 
-        Dim STDEV_Result As Single
         Dim Result As Single = 0
 
         Try
@@ -111,9 +110,7 @@ Partial Public Class Standard_Runtime
         Catch ex As Exception
         End Try
 
-        STDEV_Result = Result
-
-        Return STDEV_Result
+        Return Result
 
     End Function
 
@@ -126,7 +123,6 @@ Partial Public Class Standard_Runtime
             newRow("Torque_Data") = CSng(row("Torque_Data"))
             Value_Table.Rows.Add(newRow)
         Next
-        Dim AVG_Value As Single
         Dim Sum As Single = 0
 
         Try
@@ -134,9 +130,7 @@ Partial Public Class Standard_Runtime
         Catch ex As Exception
         End Try
 
-        AVG_Value = Sum
-
-        Return AVG_Value
+        Return Sum
 
     End Function
 

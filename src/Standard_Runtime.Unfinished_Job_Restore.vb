@@ -112,7 +112,7 @@ Partial Public Class Standard_Runtime
                     ' over. For example, slot 4 gets store 5.
                     For Barcode_Fill_Index = 4 To 9
                         Current_Job_Barcode_Selection(Barcode_Fill_Index) = 0
-                        Current_Job_Barcode_Selection_Store(Barcode_Fill_Index) = CInt((Barcode_Fill_Index + 1).ToString)
+                        Current_Job_Barcode_Selection_Store(Barcode_Fill_Index) = Barcode_Fill_Index + 1
                         Current_Job_Barcode_Selection_Desc(Barcode_Fill_Index) = ""
                     Next
 
