@@ -1,6 +1,5 @@
-' Members of Main_Device_Settings that its code calls and no file declared: the constructor its
-' callers use (Main_Settings.36.vb and .40.vb), the separators and names the transfer routines
-' join with, and the tool connection test's DoWork, written from the code beside them.
+' Main_Device_Settings' constructor, the separator and name-column helpers that the transfer
+' routines filter and join with, and the tool connection test's DoWork with the stop on close.
 Imports System.ComponentModel
 Imports System.Reflection
 

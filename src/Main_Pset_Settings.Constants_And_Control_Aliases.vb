@@ -1,4 +1,5 @@
-' Members of Main_Pset_Settings that its code uses and that were declared nowhere.
+' Main_Pset_Settings' field separator, Pset column names, other names for its controls, resource
+' keys, message boxes and small control classes, and a TreeList extension.
 Imports DevExpress.XtraEditors
 
 Partial Public Class Main_Pset_Settings
