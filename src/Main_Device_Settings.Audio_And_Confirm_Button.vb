@@ -31,10 +31,10 @@ Partial Public Class Main_Device_Settings
 
     Private Sub Audio_Type_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Audio_Type_ComboBoxEdit.TextChanged
         Dim Tmp_ComboBoxEdit As ComboBoxEdit
-        Dim SelectI As Integer
+        Dim Selected_Index As Integer
         If Initial_Signal Then
             Tmp_ComboBoxEdit = sender
-            SelectI = Tmp_ComboBoxEdit.SelectedIndex
+            Selected_Index = Tmp_ComboBoxEdit.SelectedIndex
         End If
     End Sub
 

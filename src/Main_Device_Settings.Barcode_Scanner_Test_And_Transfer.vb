@@ -6,17 +6,17 @@ Partial Public Class Main_Device_Settings
     Inherits XtraForm
 
     Private Sub Barcode_Scanner_Custom_ReadLine_TextEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Custom_ReadLine_TextEdit.Leave
-        Dim sd As TextEdit = CType(sender, TextEdit)
+        Dim Editor As TextEdit = CType(sender, TextEdit)
         ' The custom text is captured only when the editor loses focus, so a value still being
         ' typed is not yet stored.
-        Serial_Input_Temp(1) = sd.Text
+        Serial_Input_Temp(1) = Editor.Text
     End Sub
 
     Private Sub Barcode_Scanner_ReadLine_ComboBoxEdit_TextChanged(sender As Object, e As EventArgs) Handles Barcode_Scanner_ReadLine_ComboBoxEdit.TextChanged
-        Dim sd As ComboBoxEdit = CType(sender, ComboBoxEdit)
+        Dim Editor As ComboBoxEdit = CType(sender, ComboBoxEdit)
         ' Only choice index 4 shows the custom read-line box; every other index, including -1 for
         ' no selection, hides it.
-        Dim Readline_Check As Boolean = sd.SelectedIndex = 4
+        Dim Readline_Check As Boolean = Editor.SelectedIndex = 4
         Select Case Readline_Check
             Case True
                 Barcode_Scanner_Custom_ReadLine_TextEdit_LayoutControlItem.Visibility = LayoutVisibility.Always
@@ -26,23 +26,23 @@ Partial Public Class Main_Device_Settings
     End Sub
 
     Private Sub Barcode_Scanner_IP_TextEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_IP_TextEdit.Leave
-        Dim sd As TextEdit = CType(sender, TextEdit)
-        Barcode_Scanner_IP = sd.Text
+        Dim Editor As TextEdit = CType(sender, TextEdit)
+        Barcode_Scanner_IP = Editor.Text
     End Sub
 
     Private Sub Barcode_Scanner_Port_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Port_SpinEdit.Leave
-        Dim sd As SpinEdit = CType(sender, SpinEdit)
-        Barcode_Scanner_Port = sd.Value.ToString
+        Dim Editor As SpinEdit = CType(sender, SpinEdit)
+        Barcode_Scanner_Port = Editor.Value.ToString
     End Sub
 
     Private Sub Barcode_Scanner_Read_Start_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Read_Start_SpinEdit.Leave
-        Dim sd As SpinEdit = CType(sender, SpinEdit)
-        Barcode_Scanner_Properties_Array(0) = sd.Value.ToString
+        Dim Editor As SpinEdit = CType(sender, SpinEdit)
+        Barcode_Scanner_Properties_Array(0) = Editor.Value.ToString
     End Sub
 
     Private Sub Barcode_Scanner_Read_Length_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Barcode_Scanner_Read_Length_SpinEdit.Leave
-        Dim sd As SpinEdit = CType(sender, SpinEdit)
-        Barcode_Scanner_Properties_Array(1) = sd.Value.ToString
+        Dim Editor As SpinEdit = CType(sender, SpinEdit)
+        Barcode_Scanner_Properties_Array(1) = Editor.Value.ToString
     End Sub
 
     Private Sub Barcode_Scanner_Test_SimpleButton_Click(sender As Object, e As EventArgs) Handles Barcode_Scanner_Test_SimpleButton.Click

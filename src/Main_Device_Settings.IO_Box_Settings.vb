@@ -234,18 +234,18 @@ Partial Public Class Main_Device_Settings
                     ' fields: IP, Port, PortName, BaudRate, Parity, DataBits, StopBits. Any other
                     ' count, including a field that itself holds a comma, falls back to the
                     ' defaults.
-                    Dim P_A As String() = Protocol_Module_Communication_Parameter.Split(","c)
-                    Dim Y As Integer = P_A.Length
+                    Dim Parameter_Parts As String() = Protocol_Module_Communication_Parameter.Split(","c)
+                    Dim Part_Count As Integer = Parameter_Parts.Length
 
-                    Select Case Y
+                    Select Case Part_Count
                         Case 7
-                            Protocol_Module_IP = P_A(0)
-                            Protocol_Module_Port = P_A(1)
-                            Protocol_Module_PortName = P_A(2)
-                            Protocol_Module_BaudRate = P_A(3)
-                            Protocol_Module_Parity = P_A(4)
-                            Protocol_Module_DataBits = P_A(5)
-                            Protocol_Module_StopBits = P_A(6)
+                            Protocol_Module_IP = Parameter_Parts(0)
+                            Protocol_Module_Port = Parameter_Parts(1)
+                            Protocol_Module_PortName = Parameter_Parts(2)
+                            Protocol_Module_BaudRate = Parameter_Parts(3)
+                            Protocol_Module_Parity = Parameter_Parts(4)
+                            Protocol_Module_DataBits = Parameter_Parts(5)
+                            Protocol_Module_StopBits = Parameter_Parts(6)
 
                         Case Else
                             'Incomplete parameters - set to default

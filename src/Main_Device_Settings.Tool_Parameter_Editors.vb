@@ -40,14 +40,14 @@ Partial Public Class Main_Device_Settings
         ' row. Val reads a non-numeric entry (such as the placeholder a blank value is replaced
         ' with) as 0. Codes other than 1 and 2 add no row, so "1,,2" gives rows 1 Star_X, 2 blank,
         ' 3 Q_X, but "1,3" gives only one row.
-        Dim SP() As String = Tool_Starting_Conditions.Split(","c)
+        Dim Condition_Codes() As String = Tool_Starting_Conditions.Split(","c)
         Dim T_Add As Boolean
 
-        For i = 0 To SP.Length - 1
-            T_Add = Trim(SP(i)) <> ""
+        For i = 0 To Condition_Codes.Length - 1
+            T_Add = Trim(Condition_Codes(i)) <> ""
 
             If T_Add Then
-                Select Case Val(SP(i))
+                Select Case Val(Condition_Codes(i))
                     Case 1
                         Tool_Starting_Conditions_DataTable.Rows.Add(Tool_Starting_Conditions_DataTable.Rows.Count + 1, rm.GetString("Star_X"))
                     Case 2

@@ -19,7 +19,7 @@ Partial Public Class Main_Pset_Settings
     '***** 熱點設定 *****
     '最小力矩
     Private Sub Hotspot_Min_Torque_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Min_Torque_SpinEdit.Leave
-        Dim SC As DevExpress.XtraEditors.SpinEdit = sender
+        Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -32,14 +32,14 @@ Partial Public Class Main_Pset_Settings
 
         ' Only slot 4 is overwritten here. The other slots keep whatever was last loaded or
         ' edited, and all of them are resent.
-        Hotspot_Properties(4) = SC.Value.ToString
+        Hotspot_Properties(4) = GET_sender.Value.ToString
 
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
 
     End Sub
 
     Private Sub Hotspot_Angle_Control_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Angle_Control_ComboBoxEdit.Leave
-        Dim BE As DevExpress.XtraEditors.ComboBoxEdit = sender
+        Dim GET_sender As DevExpress.XtraEditors.ComboBoxEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -49,7 +49,7 @@ Partial Public Class Main_Pset_Settings
         Hotspot_ID = TreeList.GetNodeIndex(Node) + 1
 
         ' SelectedIndex is -1 when nothing is selected, and that -1 is stored and sent as-is.
-        Hotspot_Properties(5) = BE.SelectedIndex.ToString
+        Hotspot_Properties(5) = GET_sender.SelectedIndex.ToString
 
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
 
@@ -57,7 +57,7 @@ Partial Public Class Main_Pset_Settings
 
     '目標角度
     Private Sub Hotspot_Target_Angle_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Target_Angle_SpinEdit.Leave
-        Dim SC As DevExpress.XtraEditors.SpinEdit = sender
+        Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -67,14 +67,14 @@ Partial Public Class Main_Pset_Settings
 
         Hotspot_ID = TreeList.GetNodeIndex(Node) + 1
 
-        Hotspot_Properties(6) = SC.Value.ToString
+        Hotspot_Properties(6) = GET_sender.Value.ToString
 
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
 
     End Sub
     '最大角度
     Private Sub Hotspot_Max_Angle_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Max_Angle_SpinEdit.Leave
-        Dim SC As DevExpress.XtraEditors.SpinEdit = sender
+        Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -83,13 +83,13 @@ Partial Public Class Main_Pset_Settings
         Dim Hotspot_ID As Integer
         Hotspot_ID = TreeList.GetNodeIndex(Node) + 1
 
-        Hotspot_Properties(7) = SC.Value.ToString
+        Hotspot_Properties(7) = GET_sender.Value.ToString
 
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
     End Sub
     '最小角度
     Private Sub Hotspot_Min_Angle_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Min_Angle_SpinEdit.Leave
-        Dim SC As DevExpress.XtraEditors.SpinEdit = sender
+        Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -98,14 +98,14 @@ Partial Public Class Main_Pset_Settings
         Dim Hotspot_ID As Integer
         Hotspot_ID = TreeList.GetNodeIndex(Node) + 1
 
-        Hotspot_Properties(8) = SC.Value.ToString
+        Hotspot_Properties(8) = GET_sender.Value.ToString
 
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
 
     End Sub
 
     Private Sub Hotspot_Torque_Rate_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Torque_Rate_SpinEdit.Leave
-        Dim SC As DevExpress.XtraEditors.SpinEdit = sender
+        Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -114,13 +114,13 @@ Partial Public Class Main_Pset_Settings
         Dim Hotspot_ID As Integer
         Hotspot_ID = TreeList.GetNodeIndex(Node) + 1
 
-        Hotspot_Properties(9) = SC.Value.ToString
+        Hotspot_Properties(9) = GET_sender.Value.ToString
 
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
     End Sub
     '轉速
     Private Sub Hotspot_Angle_Rate_SpinEdit_Leave(sender As Object, e As EventArgs) Handles Hotspot_Angle_Rate_SpinEdit.Leave
-        Dim SC As DevExpress.XtraEditors.SpinEdit = sender
+        Dim GET_sender As DevExpress.XtraEditors.SpinEdit = sender
         Dim TreeList As DevExpress.XtraTreeList.TreeList = Me.Pset_Type01_Overview_TreeList
         Dim Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
@@ -129,7 +129,7 @@ Partial Public Class Main_Pset_Settings
         Dim Hotspot_ID As Integer
         Hotspot_ID = TreeList.GetNodeIndex(Node) + 1
 
-        Hotspot_Properties(10) = SC.Value.ToString
+        Hotspot_Properties(10) = GET_sender.Value.ToString
 
         Hotspot_Properties_Transfer(Pset_ID, Hotspot_ID)
 

@@ -251,13 +251,13 @@ Partial Public Class Main_Pset_Settings
                     Pdf_Document.Dispose()
 
                 Else
-                    Dim Message_DoghnuXtraMessage As New DevExpress.XtraEditors.XtraMessageBoxArgs
-                    Message_DoghnuXtraMessage.Caption = rm.GetString("System_Os_Title")
+                    Dim Message_Args As New DevExpress.XtraEditors.XtraMessageBoxArgs
+                    Message_Args.Caption = rm.GetString("System_Os_Title")
 
-                    Message_DoghnuXtraMessage.Text = rm.GetString("System_Os_Pdf_Hand_Help")
-                    Message_DoghnuXtraMessage.Buttons = {DialogResult.OK}
-                    Message_DoghnuXtraMessage.Icon = Icon.FromHandle(SystemIcons.Warning.Handle)
-                    DevExpress.XtraEditors.XtraMessageBox.Show(Message_DoghnuXtraMessage)
+                    Message_Args.Text = rm.GetString("System_Os_Pdf_Hand_Help")
+                    Message_Args.Buttons = {DialogResult.OK}
+                    Message_Args.Icon = Icon.FromHandle(SystemIcons.Warning.Handle)
+                    DevExpress.XtraEditors.XtraMessageBox.Show(Message_Args)
 
                 End If
         End Select
@@ -290,13 +290,13 @@ Partial Public Class Main_Pset_Settings
 
                     VideoForm.ShowDialog()
                 Else
-                    Dim Message_DoghnuXtraMessage As New DevExpress.XtraEditors.XtraMessageBoxArgs
-                    Message_DoghnuXtraMessage.Caption = rm.GetString("System_Os_Title")
+                    Dim Message_Args As New DevExpress.XtraEditors.XtraMessageBoxArgs
+                    Message_Args.Caption = rm.GetString("System_Os_Title")
 
-                    Message_DoghnuXtraMessage.Text = rm.GetString("System_Os_Video_Hand_Help")
-                    Message_DoghnuXtraMessage.Buttons = {DialogResult.OK}
-                    Message_DoghnuXtraMessage.Icon = Icon.FromHandle(SystemIcons.Warning.Handle)
-                    DevExpress.XtraEditors.XtraMessageBox.Show(Message_DoghnuXtraMessage)
+                    Message_Args.Text = rm.GetString("System_Os_Video_Hand_Help")
+                    Message_Args.Buttons = {DialogResult.OK}
+                    Message_Args.Icon = Icon.FromHandle(SystemIcons.Warning.Handle)
+                    DevExpress.XtraEditors.XtraMessageBox.Show(Message_Args)
                 End If
         End Select
 
