@@ -115,7 +115,7 @@ Partial Public Class Main_Device_Settings
 
         Initial_Value = Device_Type
         ' Any nonzero device type skips the count and IP checks and saves directly.
-        If Initial_Value <> 0 Then
+        If Initial_Value <> TELVIRIX.Device_Type.Tool Then
             Try
                 ' RunWorkerAsync throws while the worker is still busy. Swallowing the error means
                 ' a repeat click during a save is ignored.

@@ -91,7 +91,7 @@ Partial Public Class Main_Device_Settings
 
         ' A tool's stored parameters, split as the DoWork joins them, so fields left untouched
         ' are saved as they were.
-        If Type = 0 AndAlso Device_DataTable IsNot Nothing Then
+        If Type = TELVIRIX.Device_Type.Tool AndAlso Device_DataTable IsNot Nothing Then
             Dim Tool_Row As String() = Read_Device_Data_From_DT(Device_DataTable, Name)
             If Tool_Row.Length > 4 AndAlso Tool_Row(4) <> "" Then
                 Dim Parts As String() = Tool_Row(4).Split(New String() {Configuration_Seperate_String}, StringSplitOptions.None)
@@ -103,7 +103,7 @@ Partial Public Class Main_Device_Settings
         ' A scanner's stored values, for the same reason (Display_Barcode_Scanner_Data loads none
         ' for type 0): Name, Type, Port, BaudRate, Parity, DataBits, StopBits, NewLine,
         ' Ethernet_IP, Ethernet_Port, Properties.
-        If Type = 1 AndAlso Device_DataTable IsNot Nothing Then
+        If Type = TELVIRIX.Device_Type.Barcode_Scanner AndAlso Device_DataTable IsNot Nothing Then
             Dim Scanner_Row As String() = Read_Device_Data_From_DT(Device_DataTable, Name)
             If Scanner_Row.Length >= 11 Then
                 Barcode_Scanner_PortName = Scanner_Row(2)

@@ -8,29 +8,29 @@ Partial Public Class Main_Device_Settings
         ' Types outside 0–11 display nothing, yet the form is still marked as displayed below.
         Select Case Device_Type
 
-            Case 0
+            Case TELVIRIX.Device_Type.Tool
                 Display_Tool_Data(Device_DataTable, Device_Name)
-            Case 1
+            Case TELVIRIX.Device_Type.Barcode_Scanner
                 Display_Barcode_Scanner_Data(Device_DataTable, Device_Name)
-            Case 2
+            Case TELVIRIX.Device_Type.Card_Reader
                 Display_Card_Reader_Data(Device_DataTable, Device_Name)
-            Case 3
+            Case TELVIRIX.Device_Type.IO_Box
                 Display_IO_Box_Data(Device_DataTable, Device_Name)
-            Case 4
+            Case TELVIRIX.Device_Type.Protocol_Module
                 Display_Protocol_Module_Data(Device_DataTable, Device_Name)
-            Case 5
+            Case TELVIRIX.Device_Type.Position_Module
                 Display_Position_Module_Data(Device_DataTable, Device_Name)
-            Case 6
+            Case TELVIRIX.Device_Type.Tower_Light
                 Display_Tower_Light_Data(Device_DataTable, Device_Name)
-            Case 7
+            Case TELVIRIX.Device_Type.Measure_Module
                 Display_Measure_Module_Data(Device_DataTable, Device_Name)
-            Case 8
+            Case TELVIRIX.Device_Type.Socket_Tray
                 Display_Socket_Tray_Data(Device_DataTable, Device_Name)
-            Case 9
+            Case TELVIRIX.Device_Type.ASD
                 Display_ASD_Data(Device_DataTable, Device_Name)
-            Case 10
+            Case TELVIRIX.Device_Type.Vision
                 Display_Vision_Data(Device_DataTable, Device_Name)
-            Case 11
+            Case TELVIRIX.Device_Type.AudioReader
                 Display_Audio_Data(Device_DataTable, Device_Name)
 
         End Select

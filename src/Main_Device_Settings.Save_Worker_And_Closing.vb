@@ -13,7 +13,7 @@ Partial Public Class Main_Device_Settings
 
         '先更新配置文件到數據表 根據設備類型來匹配對應的設備執行對應操作 區分為當前作業設備 不選擇不匹配
         Select Case Device_Type
-            Case 0
+            Case TELVIRIX.Device_Type.Tool
                 Tool_Communication_Final_Parameter = Tool_Communication_Parameter(0)
 
                 ' Element 0 is always kept, even when blank, and later elements are appended only
@@ -29,7 +29,7 @@ Partial Public Class Main_Device_Settings
                     End If
                 Next
                 Tool_Data_Transfer(Device_DataTable, Device_Name, Tool_ID, Tool_Type, Tool_Serial, Tool_Communication_Final_Parameter, Tool_Tightening_Mode, Tool_Torque_Curve_Mode, Tool_Enable_Mode, Tool_Starting_Conditions, Tool_Last_Tightening_ID, Tool_Inpos_Properties)
-            Case 1
+            Case TELVIRIX.Device_Type.Barcode_Scanner
                 ' Only the first two entries of Serial_Input_Temp are joined, so the array must
                 ' hold at least two elements. Otherwise an index exception ends the background
                 ' work.
@@ -38,12 +38,12 @@ Partial Public Class Main_Device_Settings
                 ' further entries are not saved.
                 Barcode_Scanner_Properties = Barcode_Scanner_Properties_Array(0) & Configuration_Seperate_String & Barcode_Scanner_Properties_Array(1)
                 Barcode_Scanner_Data_Transfer(Device_DataTable, Device_Name, Barcode_Scanner_Type, Barcode_Scanner_PortName, Barcode_Scanner_BaudRate, Barcode_Scanner_Parity, Barcode_Scanner_DataBits, Barcode_Scanner_StopBits, Barcode_Scanner_ReadLine, Barcode_Scanner_IP, Barcode_Scanner_Port, Barcode_Scanner_Properties)
-            Case 2 '讀卡機
+            Case TELVIRIX.Device_Type.Card_Reader '讀卡機
                 Card_Reader_ReadLine = Serial_Input_Temp(0) & Configuration_Seperate_String & Serial_Input_Temp(1)
                 Card_Reader_Data_Transfer(Device_DataTable, Device_Name, Card_Reader_Type, Card_Reader_PortName, Card_Reader_BaudRate, Card_Reader_Parity, Card_Reader_DataBits, Card_Reader_StopBits, Card_Reader_ReadLine, Card_Reader_IP, Card_Reader_Port, Card_Reader_Properties)
-            Case 3 'IOBox
+            Case TELVIRIX.Device_Type.IO_Box 'IOBox
                 IO_Box_Data_Transfer(Device_DataTable, Device_Name, IO_Box_Input_Delay, IO_Box_Module_Type, IO_Box_IP, IO_Box_Port, IO_Box_Input_Type, IO_Box_PortName)
-            Case 4
+            Case TELVIRIX.Device_Type.Protocol_Module
                 ' A type other than these three leaves the communication parameter at whatever
                 ' value it already held.
                 Select Case Protocol_Module_Type
@@ -55,7 +55,7 @@ Partial Public Class Main_Device_Settings
                         Protocol_Module_Communication_Parameter = Protocol_Module_PortName & Configuration_Seperate_String & Protocol_Module_BaudRate & Configuration_Seperate_String & Protocol_Module_Parity & Configuration_Seperate_String & Protocol_Module_DataBits & Configuration_Seperate_String & Protocol_Module_StopBits
                 End Select
                 Protocol_Module_Data_Transfer(Device_DataTable, Device_Name, Protocol_Module_Type, Protocol_Module_Communication_Parameter, Protocol_Module_Properties)
-            Case 5 'Controller
+            Case TELVIRIX.Device_Type.Position_Module 'Controller
                 Position_Module_Communication_Final_Parameter = Position_Module_Communication_Parameter(0)
 
                 ' This works the same way as the tool parameters: element 0 is always kept, and
@@ -76,7 +76,7 @@ Partial Public Class Main_Device_Settings
                 ' work mode, joined by the separator.
                 Position_Module_Properties = Position_Module_ControlPanel_Mode.ToString & Configuration_Seperate_String & Position_Module_Work_Mode.ToString
                 Position_Module_Data_Transfer(Device_DataTable, Device_Name, Position_Module_Type, Position_Module_Communication_Final_Parameter, Position_Module_Sensor_Count, Transfer_Error_Display_Mode, Position_Module_Properties, Position_Module_Zero_Data)
-            Case 6 '警報燈
+            Case TELVIRIX.Device_Type.Tower_Light '警報燈
                 ' Only light types 1, 2 and 3 rebuild the properties from the array. Every other
                 ' type saves Tower_Light_Properties unchanged.
                 Select Case Tower_Light_Type
@@ -84,15 +84,15 @@ Partial Public Class Main_Device_Settings
                         Tower_Light_Properties = Tower_Light_Properties_Array(0) & Configuration_Seperate_String & Tower_Light_Properties_Array(1)
                 End Select
                 Tower_Light_Data_Transfer(Device_DataTable, Device_Name, Tower_Light_Type, Tower_Light_Properties)
-            Case 7 'Measure Module
+            Case TELVIRIX.Device_Type.Measure_Module 'Measure Module
                 Measure_Module_Data_Transfer(Device_DataTable, Device_Name, Measure_Module_Type, Measure_Module_Properties)
-            Case 8 'Socket Tray
+            Case TELVIRIX.Device_Type.Socket_Tray 'Socket Tray
                 Socket_Tray_Data_Transfer(Device_DataTable, Device_Name, Socket_Tray_Type, Socket_Tray_Properties)
-            Case 9 'ASD Module
+            Case TELVIRIX.Device_Type.ASD 'ASD Module
                 ASD_Data_Transfer(Device_DataTable, Device_Name, ASD_Type, ASD_Properties)
-            Case 10 'Vision
+            Case TELVIRIX.Device_Type.Vision 'Vision
                 Vision_Data_Transfer(Device_DataTable, Device_Name, Vision_Type, Vision_Properties)
-            Case 11 'Audio
+            Case TELVIRIX.Device_Type.AudioReader 'Audio
                 Audio_Data_Transfer(Device_DataTable, Device_Name, Audio_Type, Audio_Properties)
         End Select
 
