@@ -36,7 +36,7 @@ Partial Public Class Main_Device_Settings
                     ' Type 0 loads no port, network or window values. It only resets the cached
                     ' read-line and window arrays, so values from a previously shown scanner do
                     ' not carry over.
-                    Serial_Input_Temp(0) = CStr(0)
+                    Serial_Input_Temp(0) = "0"
                     Serial_Input_Temp(1) = ""
                     Barcode_Scanner_Properties_Array(0) = "0"
                     Barcode_Scanner_Properties_Array(1) = "0"
@@ -88,7 +88,7 @@ Partial Public Class Main_Device_Settings
                     Else
                         Barcode_Scanner_ReadLine_ComboBoxEdit.SelectedIndex = 0
                         Barcode_Scanner_Custom_ReadLine_TextEdit.Text = ""
-                        Serial_Input_Temp(0) = CStr(0)
+                        Serial_Input_Temp(0) = "0"
                         Serial_Input_Temp(1) = ""
                     End If
 
@@ -142,7 +142,7 @@ Partial Public Class Main_Device_Settings
                     Else
                         Barcode_Scanner_ReadLine_ComboBoxEdit.SelectedIndex = 0
                         Barcode_Scanner_Custom_ReadLine_TextEdit.Text = ""
-                        Serial_Input_Temp(0) = CStr(0)
+                        Serial_Input_Temp(0) = "0"
                         Serial_Input_Temp(1) = ""
                     End If
 
@@ -191,7 +191,7 @@ Partial Public Class Main_Device_Settings
                     Else
                         Barcode_Scanner_ReadLine_ComboBoxEdit.SelectedIndex = 0
                         Barcode_Scanner_Custom_ReadLine_TextEdit.Text = ""
-                        Serial_Input_Temp(0) = CStr(0)
+                        Serial_Input_Temp(0) = "0"
                         Serial_Input_Temp(1) = ""
                     End If
 
@@ -240,7 +240,7 @@ Partial Public Class Main_Device_Settings
                     Else
                         Barcode_Scanner_ReadLine_ComboBoxEdit.SelectedIndex = 0
                         Barcode_Scanner_Custom_ReadLine_TextEdit.Text = ""
-                        Serial_Input_Temp(0) = CStr(0)
+                        Serial_Input_Temp(0) = "0"
                         Serial_Input_Temp(1) = ""
                     End If
 

@@ -129,7 +129,7 @@ Partial Public Class Main_Device_Settings
     Private Sub Tool_Connect_BackgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Tool_Connect_BackgroundWorker.RunWorkerCompleted
 
         If Tool_Object Is Nothing = True Then
-            MessageBox.Show(System.Convert.ToString(rm.GetString("No_Hardware")), System.Convert.ToString(rm.GetString("Info")), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(rm.GetString("No_Hardware"), rm.GetString("Info"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Tool_Test_Connect_SimpleButton.Enabled = True
             Me.Tool_Type_ComboBoxEdit.Properties.Buttons(1).Enabled = True
         End If
@@ -151,7 +151,7 @@ Partial Public Class Main_Device_Settings
             Catch ex As Exception
             End Try
 
-            MessageBox.Show(System.Convert.ToString(rm.GetString("device_connection")), System.Convert.ToString(rm.GetString("Info")), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(rm.GetString("device_connection"), rm.GetString("Info"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         Tool_Test_Connect_SimpleButton.Enabled = True
         Me.Tool_Type_ComboBoxEdit.Properties.Buttons(1).Enabled = True

@@ -31,7 +31,7 @@ Partial Public Class Main_Pset_Settings
                 ' Cancelling the dialog leaves both the box text and the stored path as they were.
                 FileselectResult = Pset_Type04_Help_Video_OpenFileDialog.ShowDialog() = DialogResult.OK
                 If FileselectResult = True Then
-                    Help_Filepath = CStr(Pset_Type04_Help_Video_OpenFileDialog.FileName)
+                    Help_Filepath = Pset_Type04_Help_Video_OpenFileDialog.FileName
                     ' Both the box and the field are set, because the Leave handler runs only when
                     ' focus leaves the box.
                     Pset_Type04_Help_Video_ButtonEdit.Text = Help_Filepath
@@ -40,8 +40,8 @@ Partial Public Class Main_Pset_Settings
             Case "View"
                 ' The viewer opens the text in the box, so a path typed but not yet saved on Leave
                 ' is still used.
-                If Not String.IsNullOrEmpty(CStr(ButtonEdit.Text)) Then
-                    Dim view As New Video_Viewer(CStr(ButtonEdit.Text))
+                If Not String.IsNullOrEmpty(ButtonEdit.Text) Then
+                    Dim view As New Video_Viewer(ButtonEdit.Text)
                     view.ShowDialog()
                 Else
                     Dim arg As XtraMessageBoxArgs = New XtraMessageBoxArgs()
@@ -72,17 +72,17 @@ Partial Public Class Main_Pset_Settings
         Valid_Pset = data(0) <> Msg_NO_DATA 'IF Msg_No_Data return= No search at Database IN PD_Part
         If Valid_Pset = True Then
             'Global Properties
-            Pset_Name = CStr(data(1))
+            Pset_Name = data(1)
             Pset_Barcode_Select = CInt(data(3))
-            Pset_Device_Name = CStr(data(4))
+            Pset_Device_Name = data(4)
             Pset_Hotspot_Count = CInt(data(5))
-            Pset_Properties = CStr(data(6))
-            Pset_Screen_Background_Image = CStr(data(7))
+            Pset_Properties = data(6)
+            Pset_Screen_Background_Image = data(7)
             Pset_Screen_Background_Width = CInt(data(8))
             Pset_Screen_Background_Height = CInt(data(9))
-            Pset_Help_Document = CStr(data(10))
-            Pset_Help_Video = CStr(data(11))
-            Pset_Display_Message = CStr(data(12))
+            Pset_Help_Document = data(10)
+            Pset_Help_Video = data(11)
+            Pset_Display_Message = data(12)
 
             Pset_Type05_Name_TextEdit.Text = Pset_Name
             Pset_Type05_Device_Type_ComboBoxEdit.Text = Pset_Device_Name
@@ -148,12 +148,12 @@ Partial Public Class Main_Pset_Settings
 
     Private Sub Pset_Type05_Name_TextEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Name_TextEdit.Leave
         Dim name_TextEdit As DevExpress.XtraEditors.TextEdit = CType(sender, DevExpress.XtraEditors.TextEdit)
-        Pset_Name = CStr(name_TextEdit.Text)
+        Pset_Name = name_TextEdit.Text
     End Sub
 
     Private Sub Pset_Type05_Device_Type_ComboBoxEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Device_Type_ComboBoxEdit.Leave
         Dim DeviceType_ComboBox As DevExpress.XtraEditors.ComboBoxEdit = CType(sender, DevExpress.XtraEditors.ComboBoxEdit)
-        Pset_Device_Name = CStr(DeviceType_ComboBox.Text)
+        Pset_Device_Name = DeviceType_ComboBox.Text
     End Sub
 
     Private Sub Pset_Type05_Background_Settings_SimpleButton_Click(sender As Object, e As EventArgs) Handles Pset_Type05_Background_Settings_SimpleButton.Click
@@ -215,12 +215,12 @@ Partial Public Class Main_Pset_Settings
 
     Private Sub Pset_Type05_Help_Document_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Help_Document_ButtonEdit.Leave
         Dim Help_Document_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
-        Pset_Help_Document = CStr(Help_Document_ButtonEdit.Text)
+        Pset_Help_Document = Help_Document_ButtonEdit.Text
     End Sub
 
     Private Sub Pset_Type05_Help_Video_ButtonEdit_Leave(sender As Object, e As EventArgs) Handles Pset_Type05_Help_Video_ButtonEdit.Leave
         Dim Help_Video_ButtonEdit As DevExpress.XtraEditors.ButtonEdit = CType(sender, DevExpress.XtraEditors.ButtonEdit)
-        Pset_Help_Video = CStr(Help_Video_ButtonEdit.Text)
+        Pset_Help_Video = Help_Video_ButtonEdit.Text
     End Sub
 
     Private Sub Pset_Type05_Help_Document_ButtonEdit_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Pset_Type05_Help_Document_ButtonEdit.ButtonClick
@@ -234,7 +234,7 @@ Partial Public Class Main_Pset_Settings
                 Dim FileselectResult As Boolean
                 FileselectResult = Pset_Help_Document_OpenFileDialog.ShowDialog() = DialogResult.OK
                 If FileselectResult = True Then
-                    Help_Filepath = CStr(Pset_Help_Document_OpenFileDialog.FileName)
+                    Help_Filepath = Pset_Help_Document_OpenFileDialog.FileName
                     Pset_Type05_Help_Document_ButtonEdit.Text = Help_Filepath
                     Pset_Help_Document = Help_Filepath
                 End If
