@@ -44,8 +44,6 @@ Partial Public Class Main_Device_Settings
     ''' </summary>
     Private Function Read_Device_Data_From_DT(table As DataTable, Name As String) As String()
 
-        Dim result As String()
-
         Dim rows As DataRow()
 
         Dim name_contains_quote As Boolean = Name.Contains("'")
@@ -78,14 +76,11 @@ Partial Public Class Main_Device_Settings
 
         End If
 
-        result = List
-
-        Return result
+        Return List
 
     End Function
     Private Function Read_IO_Box_Data_From_DT(table As DataTable) As String()
 
-        Dim result As String()
         Dim rows As DataRow() = table.Select()
 
         Dim rows_found As Boolean = rows.Length > 0
@@ -108,13 +103,11 @@ Partial Public Class Main_Device_Settings
 
         End If
 
-        result = List
-        Return result
+        Return List
 
     End Function
     Private Function Read_IO_Box_Type_From_DT(table As DataTable, Name As String) As Integer
 
-        Dim result As Integer
         Dim port_type As Integer = 0
         Dim rows As DataRow()
 
@@ -136,9 +129,7 @@ Partial Public Class Main_Device_Settings
             ' No match or several matches give port type 0.
             port_type = 0
         End If
-        result = port_type
-
-        Return result
+        Return port_type
 
     End Function
 
