@@ -86,7 +86,7 @@ Partial Public Class Main_Settings
 #End Region
 
 
-#End Region 'barcode done
+#End Region 'barcode
 #Region "hot spot"
     ''' <summary>
     ''' Loads the whole Hotspot table from DB\data.db under Settings_Path. If the connection does

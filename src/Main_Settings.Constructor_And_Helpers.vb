@@ -3,9 +3,9 @@ Imports System.Data.SQLite
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
 
-' Members of the settings window that the code calls and nothing declares: the (user, role, mode)
-' constructor, the names the code gives to controls declared under another name, the column and
-' table name constants, and the small UI and DB helpers used only by this form.
+' The settings window's (user, role, mode) constructor, the other names its code uses for its
+' controls, the column and table name constants, the store of one settings table, and the small
+' UI and DB helpers used only by this form.
 Partial Public Class Main_Settings
     Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
 
@@ -475,8 +475,8 @@ Partial Public Class Main_Settings
 
 #Region "Settings store"
     ''' <summary>
-    ''' The save of one working table (docs/DATA_LAYOUT.md 2), in place of the store routines of
-    ''' Main_Settings.61-69: in After_Settings_Path\Settings.db the table's rows are deleted and every
+    ''' The save of one working table (docs/DATA_LAYOUT.md 2), used in place of the per-table
+    ''' Store_..._To_Database routines: in After_Settings_Path\Settings.db the table's rows are deleted and every
     ''' row of the working table is inserted, the working table's columns as parameters, in one
     ''' transaction. Working columns the table lacks (grid helpers such as RowID) are left out. The
     ''' table's marker file, which the runtime screen looks for before it reads the table, is written.

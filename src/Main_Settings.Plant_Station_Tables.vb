@@ -203,7 +203,7 @@ Partial Public Class Main_Settings
 
         TMP_DataTable = Settings_Station_DataTable
         Dim DT_Select_Arrar() As DataRow = TMP_DataTable.Select
-        ' Going by the code, this check passes for any non-empty table, not only a single row.
+        ' Despite its name, HasOnlyOneRow is True for any non-empty table, not only a single row.
         Dim HasOnlyOneRow As Boolean = DT_Select_Arrar.Length > 0
 
         If HasOnlyOneRow = False Then
