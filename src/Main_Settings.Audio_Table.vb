@@ -57,9 +57,9 @@ Partial Public Class Main_Settings
         selectedRows = table.Select($"Name = '{Name}'")
         ' Values come back only for exactly one match; no match or duplicate names give the
         ' single-element array {"none"}.
-        Dim b As Boolean = selectedRows.Length = 1
+        Dim Is_Single_Match As Boolean = selectedRows.Length = 1
         Dim lastColumnIndex As Integer
-        If b Then
+        If Is_Single_Match Then
             ReDim str(selectedRows(0).ItemArray.Length - 1)
             lastColumnIndex = selectedRows(0).ItemArray.Length - 1
             Dim i As Integer = 0
@@ -116,8 +116,8 @@ Partial Public Class Main_Settings
         ' containing apostrophes match exactly.
         Dim filterName As String = Old_Name.Replace("'", "''")
         selectedRows = table.Select($"音频提示 = '{filterName}'")
-        Dim b As Boolean = selectedRows.Length > 0
-        If b Then
+        Dim Has_Match As Boolean = selectedRows.Length > 0
+        If Has_Match Then
             Dim fault_number As Integer = selectedRows.Length - 1
             Dim row As Integer = 0
             Do While row <= fault_number
@@ -131,16 +131,16 @@ Partial Public Class Main_Settings
 
     Private Sub Audio_Single_Data_Transfer(index As Integer, Change_Value As String, Name As String)
         Dim table As DataTable = Settings_Audio_DataTable
-        Dim i As Boolean = Name.Contains("'")
-        If i Then
+        Dim Has_Quote As Boolean = Name.Contains("'")
+        If Has_Quote Then
             Name = Name.Replace("'", "")
         End If
         Dim selectedRows() As DataRow
         selectedRows = table.Select($"Name = '{Name}'")
         ' With duplicate names only the first match is changed; index must be a valid column
         ' position.
-        Dim b As Boolean = selectedRows.Length > 0
-        If b Then
+        Dim Has_Match As Boolean = selectedRows.Length > 0
+        If Has_Match Then
             selectedRows(0)(index) = Change_Value
         End If
     End Sub
@@ -148,13 +148,13 @@ Partial Public Class Main_Settings
         Dim table As DataTable = Settings_Audio_DataTable
         Dim selectedRows() As DataRow
         Dim NameValue As String = Name
-        Dim i As Boolean = NameValue.Contains("'")
-        If i Then
+        Dim Has_Quote As Boolean = NameValue.Contains("'")
+        If Has_Quote Then
             NameValue = NameValue.Replace("'", "")
         End If
         selectedRows = table.Select($"Name = '{NameValue}'")
-        Dim B2 As Boolean = selectedRows.Length > 0
-        If B2 Then
+        Dim Has_Match As Boolean = selectedRows.Length > 0
+        If Has_Match Then
             ' The unstripped name is written back, so a quote removed for the lookup is kept in
             ' the stored value.
             selectedRows(0)(0) = Name

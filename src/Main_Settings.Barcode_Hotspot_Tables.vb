@@ -215,15 +215,15 @@ Partial Public Class Main_Settings
         checker = Row.Length > 0
         If checker Then
             ' The clone keeps the schema, so DefaultView.ToTable can read the copied rows.
-            Dim oddtt As DataTable = table.Clone
+            Dim Matched_Rows_Table As DataTable = table.Clone
             For i = 0 To row.Length - 1
-                oddtt.ImportRow(row(i))
+                Matched_Rows_Table.ImportRow(row(i))
             Next
-            Dim OddTtTvw As DataView = oddtt.DefaultView
+            Dim Matched_Rows_View As DataView = Matched_Rows_Table.DefaultView
             Dim ColNames() As String = {"Hotspot_Name"}
             ' Distinct happens before trimming, so names A, B, A give A, B, but " A" and "A" both
             ' come back as "A".
-            Name_Table = OddTtTvw.ToTable(True, ColNames)
+            Name_Table = Matched_Rows_View.ToTable(True, ColNames)
         Else
             name = New String() {Work_Station_Name}
             Return name

@@ -581,12 +581,12 @@ Partial Public Class Main_Settings
     End Function
 
     ''' <summary>A number kept as text, as an Integer (0 when it is not a number).</summary>
-    Private Shared Function W(Value As Object) As Integer
+    Private Shared Function Text_To_Integer(Value As Object) As Integer
         Dim Result As Integer
         If Value Is Nothing Then Return 0
         If Integer.TryParse(Value.ToString.Trim, Result) Then Return Result
-        Dim D As Double
-        If Double.TryParse(Value.ToString.Trim, D) Then Return CInt(D)
+        Dim Double_Value As Double
+        If Double.TryParse(Value.ToString.Trim, Double_Value) Then Return CInt(Double_Value)
         Return 0
     End Function
 

@@ -40,7 +40,7 @@ Partial Public Class Main_Settings
         Try
 
             With com
-                Dim p1 As Data.Common.DbParameter
+                Dim New_Parameter As Data.Common.DbParameter
                 ' INSERT OR REPLACE deletes any existing row that clashes on a unique key before
                 ' inserting, so saving again overwrites settings instead of duplicating them.
                 .CommandText = "INSERT OR REPLACE INTO Device_Info(Device_Name,GRR_Evalu,ALLMSG_1,ALLMSG_2,EQmessage,Program_Number,Lot_Number) VALUES (@Device_Name,@GRR_Evalu,@ALLMSG_1,@ALLMSG_2,@EQmessage,@Program_Number,@Lot_Number)"
@@ -48,8 +48,8 @@ Partial Public Class Main_Settings
                 ' Parameters are created once and reused for every row; each row overwrites their
                 ' values before it runs.
                 For c As Integer = 0 To 2
-                    p1 = com.CreateParameter()
-                    .Parameters.Add(p1)
+                    New_Parameter = com.CreateParameter()
+                    .Parameters.Add(New_Parameter)
                 Next
 
                 For i As Integer = 0 To table.Rows.Count - 1
@@ -135,12 +135,12 @@ Partial Public Class Main_Settings
 
             With com
                 Dim i As Integer
-                Dim p0 As Data.Common.DbParameter
+                Dim New_Parameter As Data.Common.DbParameter
                 .CommandText = "REPLACE INTO Store_RFID_Tool_Info(Tool_No,Tool_Name_EN,Tool_Name_CH,IP,Port) VALUES (@Tool_No,@Tool_Name_EN,@Tool_Name_CH,@IP,@Port)"
 
                 For m As Integer = 0 To 10
-                    p0 = com.CreateParameter()
-                    .Parameters.Add(p0)
+                    New_Parameter = com.CreateParameter()
+                    .Parameters.Add(New_Parameter)
                 Next
 
                 For i = 0 To table.Rows.Count - 1
@@ -189,7 +189,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     Private Function Store_Socket_Data_To_Database(table As DataTable) As Boolean
         Dim flag As Boolean = False
-        Dim p0 As Data.Common.DbParameter
+        Dim New_Parameter As Data.Common.DbParameter
         Dim SQLconnectionstringbuilder As String
         SQLconnectionstringbuilder = LoginForm.config_db.GetValue(RW_DB_Path, After_Settings_Path)
 
@@ -216,8 +216,8 @@ Partial Public Class Main_Settings
                 .CommandText = "REPLACE INTO Socket_Info_Settings(No_Number,IP_Address,Port,EN_Name,CH_Name) VALUES (@No_Number,@IP_Address,@Port,@EN_Name,@CH_Name)"
 
                 For m = 0 To 5
-                    p0 = com.CreateParameter()
-                    .Parameters.Add(p0)
+                    New_Parameter = com.CreateParameter()
+                    .Parameters.Add(New_Parameter)
                 Next
 
                 For i = 0 To table.Rows.Count - 1

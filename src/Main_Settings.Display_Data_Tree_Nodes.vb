@@ -115,7 +115,7 @@ Partial Public Class Main_Settings
 
         Remote_Database_Table_TextEdit.Text = Remote_Data_Array(7)
 
-        Remote_DBase_Type = W(Remote_Data_Array(1))
+        Remote_DBase_Type = Text_To_Integer(Remote_Data_Array(1))
 
         Select Case Remote_DBase_Type
 
@@ -153,9 +153,9 @@ Partial Public Class Main_Settings
 
                         Remote_Barcode_Substring_ComboBoxEdit.SelectedIndex = Remote_Addition_Data_Array(0)
 
-                        Remote_Barcode_Substring_Start_SpinEdit.Value = W(Remote_Addition_Data_Array(1))
+                        Remote_Barcode_Substring_Start_SpinEdit.Value = Text_To_Integer(Remote_Addition_Data_Array(1))
 
-                        Remote_Barcode_Substring_Length_SpinEdit.Value = W(Remote_Addition_Data_Array(2))
+                        Remote_Barcode_Substring_Length_SpinEdit.Value = Text_To_Integer(Remote_Addition_Data_Array(2))
 
                     Catch ex As Exception
 
@@ -169,9 +169,9 @@ Partial Public Class Main_Settings
 
                         Remote_Barcode_Substring_ComboBoxEdit.SelectedIndex = CInt(Remote_Addition_Data_Array(0))
 
-                        Remote_Barcode_Substring_Start_SpinEdit.Value = W(Remote_Addition_Data_Array(1))
+                        Remote_Barcode_Substring_Start_SpinEdit.Value = Text_To_Integer(Remote_Addition_Data_Array(1))
 
-                        Remote_Barcode_Substring_Length_SpinEdit.Value = W(Remote_Addition_Data_Array(2))
+                        Remote_Barcode_Substring_Length_SpinEdit.Value = Text_To_Integer(Remote_Addition_Data_Array(2))
 
                     End Try
 
@@ -185,11 +185,11 @@ Partial Public Class Main_Settings
 
                     Remote_Addition_Data_Array(2) = CStr(1)
 
-                    Remote_Barcode_Substring_ComboBoxEdit.SelectedIndex = W(Remote_Addition_Data_Array(0))
+                    Remote_Barcode_Substring_ComboBoxEdit.SelectedIndex = Text_To_Integer(Remote_Addition_Data_Array(0))
 
                     Remote_Barcode_Substring_Start_SpinEdit.Value = CInt(Remote_Addition_Data_Array(1))
 
-                    Remote_Barcode_Substring_Length_SpinEdit.Value = W(Remote_Addition_Data_Array(2))
+                    Remote_Barcode_Substring_Length_SpinEdit.Value = Text_To_Integer(Remote_Addition_Data_Array(2))
 
                 End If
 
@@ -213,7 +213,7 @@ Partial Public Class Main_Settings
 
                 Remote_Vision_Inspection_ComboBoxEdit_LayoutControlItem.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
 
-                Remote_Vision_Inspection_ComboBoxEdit.SelectedIndex = W(INI.GetStrFromINI(C_Vision_Inspection_System_Software_Title, C_Remote_Vision_Inspection_Verification_Enabled, "", Application.StartupPath & INI.IniPath))
+                Remote_Vision_Inspection_ComboBoxEdit.SelectedIndex = Text_To_Integer(INI.GetStrFromINI(C_Vision_Inspection_System_Software_Title, C_Remote_Vision_Inspection_Verification_Enabled, "", Application.StartupPath & INI.IniPath))
 
             Case Else
 
@@ -245,18 +245,18 @@ Partial Public Class Main_Settings
 
         Dim JobNode As DevExpress.XtraTreeList.Nodes.TreeListNode
 
-        Dim N0 As DevExpress.XtraTreeList.Nodes.TreeListNode
+        Dim No_Parent_Node As DevExpress.XtraTreeList.Nodes.TreeListNode
 
         ' BeginUpdate and EndUpdate bracket the change so the tree redraws once.
         tl.BeginUpdate()
 
         Job_Record = Read_Job_Data_From_DT(Settings_Job_DataTable, Job_ID)
 
-        N0 = Nothing
+        No_Parent_Node = Nothing
 
         ' A Nothing parent makes the job a root node; column 0 holds the job ID and column 1 the
         ' job name from Job_Record(1).
-        JobNode = tl.AppendNode(New Object() {Job_ID, Job_Record(1)}, N0, Settings_Job_Node_Level)
+        JobNode = tl.AppendNode(New Object() {Job_ID, Job_Record(1)}, No_Parent_Node, Settings_Job_Node_Level)
 
         If Focus_Signal Then
 

@@ -41,39 +41,39 @@ Partial Public Class Main_Settings
 
             ' The upper bound 12 gives 13 slots, 0 to 12. Each index always carries the same
             ' device table, so keep this order when adding a table.
-            Dim s(12) As DataTable
+            Dim Device_Tables(12) As DataTable
 
-            s(0) = Settings_Tool_DataTable
-            s(1) = Settings_Barcode_Scanner_DataTable
-            s(2) = Settings_Card_Reader_DataTable
-            s(3) = Settings_IO_Box_DataTable
-            s(4) = Settings_Protocol_Module_DataTable
-            s(5) = Settings_Position_Module_DataTable
-            s(6) = Settings_Tower_Light_DataTable
-            s(7) = Settings_Measure_Module_DataTable
-            s(8) = Settings_Socket_Tray_DataTable
-            s(9) = Settings_ASD_DataTable
-            s(10) = Settings_Vision_DataTable
-            s(11) = Settings_Audio_DataTable
-            s(12) = Settings_Device_DataTable
+            Device_Tables(0) = Settings_Tool_DataTable
+            Device_Tables(1) = Settings_Barcode_Scanner_DataTable
+            Device_Tables(2) = Settings_Card_Reader_DataTable
+            Device_Tables(3) = Settings_IO_Box_DataTable
+            Device_Tables(4) = Settings_Protocol_Module_DataTable
+            Device_Tables(5) = Settings_Position_Module_DataTable
+            Device_Tables(6) = Settings_Tower_Light_DataTable
+            Device_Tables(7) = Settings_Measure_Module_DataTable
+            Device_Tables(8) = Settings_Socket_Tray_DataTable
+            Device_Tables(9) = Settings_ASD_DataTable
+            Device_Tables(10) = Settings_Vision_DataTable
+            Device_Tables(11) = Settings_Audio_DataTable
+            Device_Tables(12) = Settings_Device_DataTable
 
             ' A type outside 0 to 6 matches no case, so no dialog opens and nothing changes.
             Select Case Settings_Current_Pset_Type
                 Case 0
-                    Dim f As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, s, 0, 0, Settings_Socket_DataTable)
-                    f.ShowDialog()
+                    Dim Pset_Form As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, Device_Tables, 0, 0, Settings_Socket_DataTable)
+                    Pset_Form.ShowDialog()
                     ' Only result 1 copies tables back and rebinds the grid. Results 0 and 2 keep
                     ' the tables held before the dialog opened.
-                    Select Case f.Device_Result
+                    Select Case Pset_Form.Device_Result
                         Case 0
                         Case 1
                             ' Type 0 takes back the pset, hotspot, barcode and socket tables.
                             ' Types 1 to 4 take back pset and barcode. Types 5 and 6 take back
                             ' only the pset table.
-                            Settings_Pset_DataTable = f.Pset_DataTable
-                            Settings_Hotspot_DataTable = f.Hotspot_DataTable
-                            Settings_Barcode_DataTable = f.Barcode_DataTable
-                            Settings_Socket_DataTable = f.Socket_DataTable
+                            Settings_Pset_DataTable = Pset_Form.Pset_DataTable
+                            Settings_Hotspot_DataTable = Pset_Form.Hotspot_DataTable
+                            Settings_Barcode_DataTable = Pset_Form.Barcode_DataTable
+                            Settings_Socket_DataTable = Pset_Form.Socket_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
                             ' The edited set is refocused by its ID value, whatever its row handle
                             ' in the current sort order.
@@ -82,89 +82,89 @@ Partial Public Class Main_Settings
                     End Select
                     ' A form shown with ShowDialog is not disposed when it closes. Device_Result
                     ' and the tables are read before this call.
-                    f.Dispose()
+                    Pset_Form.Dispose()
 
                 Case 1
-                    Dim f As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, s, 0, 0, Settings_Socket_DataTable)
-                    f.ShowDialog()
-                    Select Case f.Device_Result
+                    Dim Pset_Form As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, Device_Tables, 0, 0, Settings_Socket_DataTable)
+                    Pset_Form.ShowDialog()
+                    Select Case Pset_Form.Device_Result
                         Case 0
                         Case 1
-                            Settings_Pset_DataTable = f.Pset_DataTable
-                            Settings_Barcode_DataTable = f.Barcode_DataTable
+                            Settings_Pset_DataTable = Pset_Form.Pset_DataTable
+                            Settings_Barcode_DataTable = Pset_Form.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
                             view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
-                    f.Dispose()
+                    Pset_Form.Dispose()
 
                 Case 2
-                    Dim f As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, s, 0, 0, Settings_Socket_DataTable)
-                    f.ShowDialog()
-                    Select Case f.Device_Result
+                    Dim Pset_Form As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, Device_Tables, 0, 0, Settings_Socket_DataTable)
+                    Pset_Form.ShowDialog()
+                    Select Case Pset_Form.Device_Result
                         Case 0
                         Case 1
-                            Settings_Pset_DataTable = f.Pset_DataTable
-                            Settings_Barcode_DataTable = f.Barcode_DataTable
+                            Settings_Pset_DataTable = Pset_Form.Pset_DataTable
+                            Settings_Barcode_DataTable = Pset_Form.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
                             view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
-                    f.Dispose()
+                    Pset_Form.Dispose()
 
                 Case 3
-                    Dim f As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, s, 0, 0, Settings_Socket_DataTable)
-                    f.ShowDialog()
-                    Select Case f.Device_Result
+                    Dim Pset_Form As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, Device_Tables, 0, 0, Settings_Socket_DataTable)
+                    Pset_Form.ShowDialog()
+                    Select Case Pset_Form.Device_Result
                         Case 0
                         Case 1
-                            Settings_Pset_DataTable = f.Pset_DataTable
-                            Settings_Barcode_DataTable = f.Barcode_DataTable
+                            Settings_Pset_DataTable = Pset_Form.Pset_DataTable
+                            Settings_Barcode_DataTable = Pset_Form.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
                             view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
-                    f.Dispose()
+                    Pset_Form.Dispose()
 
                 Case 4
-                    Dim f As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, s, 0, 0, Settings_Socket_DataTable)
-                    f.ShowDialog()
-                    Select Case f.Device_Result
+                    Dim Pset_Form As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, Device_Tables, 0, 0, Settings_Socket_DataTable)
+                    Pset_Form.ShowDialog()
+                    Select Case Pset_Form.Device_Result
                         Case 0
                         Case 1
-                            Settings_Pset_DataTable = f.Pset_DataTable
-                            Settings_Barcode_DataTable = f.Barcode_DataTable
+                            Settings_Pset_DataTable = Pset_Form.Pset_DataTable
+                            Settings_Barcode_DataTable = Pset_Form.Barcode_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
                             view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
-                    f.Dispose()
+                    Pset_Form.Dispose()
 
                 Case 5
-                    Dim f As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, s, 0, 0, Settings_Socket_DataTable)
-                    f.ShowDialog()
-                    Select Case f.Device_Result
+                    Dim Pset_Form As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, Device_Tables, 0, 0, Settings_Socket_DataTable)
+                    Pset_Form.ShowDialog()
+                    Select Case Pset_Form.Device_Result
                         Case 0
                         Case 1
-                            Settings_Pset_DataTable = f.Pset_DataTable
+                            Settings_Pset_DataTable = Pset_Form.Pset_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
                             view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
-                    f.Dispose()
+                    Pset_Form.Dispose()
 
                 Case 6
-                    Dim f As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, s, 0, 0, Settings_Socket_DataTable)
-                    f.ShowDialog()
-                    Select Case f.Device_Result
+                    Dim Pset_Form As New Main_Pset_Settings(Settings_Current_Pset_ID, Settings_Current_Pset_Name, Settings_Current_Pset_Type, Settings_Pset_DataTable, Settings_Barcode_DataTable, Settings_Hotspot_DataTable, Device_Tables, 0, 0, Settings_Socket_DataTable)
+                    Pset_Form.ShowDialog()
+                    Select Case Pset_Form.Device_Result
                         Case 0
                         Case 1
-                            Settings_Pset_DataTable = f.Pset_DataTable
+                            Settings_Pset_DataTable = Pset_Form.Pset_DataTable
                             Pset_Data_GridControl.DataSource = Settings_Pset_DataTable
                             view.FocusedRowHandle = view.LocateByValue("Pset_ID", Convert.ChangeType(Selected_Pset_ID, Settings_Pset_DataTable.Columns("Pset_ID").DataType))
                         Case 2
                     End Select
-                    f.Dispose()
+                    Pset_Form.Dispose()
 
             End Select
         Else

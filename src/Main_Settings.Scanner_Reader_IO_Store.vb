@@ -31,9 +31,9 @@ Partial Public Class Main_Settings
         End Try
 
         Dim cmd As DbCommand = conn.CreateCommand
-        Dim t As SQLiteTransaction
+        Dim Save_Transaction As SQLiteTransaction
 
-        t = conn.BeginTransaction()
+        Save_Transaction = conn.BeginTransaction()
 
         Try
             Dim sql As String
@@ -42,24 +42,24 @@ Partial Public Class Main_Settings
 
             cmd.CommandText = sql
 
-            Dim p As DbParameter
+            Dim New_Parameter As DbParameter
 
             ' Creates eleven parameters once and reuses them for every row. Column c of each row
             ' fills parameter c, so the table's column order must match the command's parameter
             ' order.
             For x As Integer = 0 To 10
-                p = cmd.CreateParameter
-                cmd.Parameters.Add(p)
+                New_Parameter = cmd.CreateParameter
+                cmd.Parameters.Add(New_Parameter)
             Next
 
-            ' With 3 rows, c1x is 2 and the insert runs three times. With an empty table, nothing
-            ' runs, the empty commit succeeds, and the function returns True.
-            Dim c1x As Integer = table.Rows.Count - 1
+            ' With 3 rows, Last_Row_Index is 2 and the insert runs three times. With an empty table,
+            ' nothing runs, the empty commit succeeds, and the function returns True.
+            Dim Last_Row_Index As Integer = table.Rows.Count - 1
 
             Dim r As Integer = 0
             Dim c As Integer = 0
 
-            For r = 0 To c1x
+            For r = 0 To Last_Row_Index
 
                 For c = 0 To 10
                     ' Every value is saved as encrypted text, whatever its column type. A table
@@ -71,20 +71,20 @@ Partial Public Class Main_Settings
                 cmd.ExecuteNonQuery()
             Next
 
-            t.Commit()
+            Save_Transaction.Commit()
 
             completedWOErrors = True
 
         Catch ex As Exception
             ' Undoes any rows already written, so a failed save leaves the file as it was.
-            t.Rollback()
+            Save_Transaction.Rollback()
             completedWOErrors = False
         End Try
 
         ' Cleanup errors are swallowed, so the result reflects only the save.
         Try
             cmd.Dispose()
-            t.Dispose()
+            Save_Transaction.Dispose()
         Catch ex As Exception
         End Try
 
@@ -119,9 +119,9 @@ Partial Public Class Main_Settings
         End Try
 
         Dim cmd As DbCommand = conn.CreateCommand
-        Dim t As SQLiteTransaction
+        Dim Save_Transaction As SQLiteTransaction
 
-        t = conn.BeginTransaction()
+        Save_Transaction = conn.BeginTransaction()
 
         Try
             Dim sql As String
@@ -130,19 +130,19 @@ Partial Public Class Main_Settings
 
             cmd.CommandText = sql
 
-            Dim p As DbParameter
+            Dim New_Parameter As DbParameter
 
             For x As Integer = 0 To 10
-                p = cmd.CreateParameter
-                cmd.Parameters.Add(p)
+                New_Parameter = cmd.CreateParameter
+                cmd.Parameters.Add(New_Parameter)
             Next
 
-            Dim c1x As Integer = table.Rows.Count - 1
+            Dim Last_Row_Index As Integer = table.Rows.Count - 1
 
             Dim r As Integer = 0
             Dim c As Integer = 0
 
-            For r = 0 To c1x
+            For r = 0 To Last_Row_Index
 
                 For c = 0 To 10
                     cmd.Parameters(c).Value = Str_Encrypt(table.Rows(r).ItemArray(c).ToString())
@@ -151,18 +151,18 @@ Partial Public Class Main_Settings
                 cmd.ExecuteNonQuery()
             Next
 
-            t.Commit()
+            Save_Transaction.Commit()
 
             completedWOErrors = True
 
         Catch ex As Exception
-            t.Rollback()
+            Save_Transaction.Rollback()
             completedWOErrors = False
         End Try
 
         Try
             cmd.Dispose()
-            t.Dispose()
+            Save_Transaction.Dispose()
         Catch ex As Exception
         End Try
 
@@ -214,24 +214,24 @@ Partial Public Class Main_Settings
 
             Dim param As DbParameter
 
-            Dim rowPrr As Integer
+            Dim Param_Index As Integer
 
             ' Seven parameters, matching columns 0 through 6 of each row.
-            For rowPrr = 0 To 6
+            For Param_Index = 0 To 6
 
                 param = cmd.CreateParameter
                 cmd.Parameters.Add(param)
 
             Next
 
-            Dim rowz As Integer
+            Dim Row_Total As Integer
 
-            rowz = table.Rows.Count 'exact number of elements
+            Row_Total = table.Rows.Count 'exact number of elements
 
-            Dim x1xr As Integer
-            x1xr = rowz - 1
+            Dim Last_Row_Index As Integer
+            Last_Row_Index = Row_Total - 1
 
-            For x = 0 To x1xr
+            For x = 0 To Last_Row_Index
 
                 For z As Integer = 0 To 6
                     cmd.Parameters(z).Value = Str_Encrypt(table.Rows(x).ItemArray(z).ToString())

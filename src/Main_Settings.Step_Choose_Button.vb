@@ -21,12 +21,12 @@ Partial Public Class Main_Settings
                     If step_result = True Then
                         ' A non-numeric prefix makes CInt throw, and the Catch below then falls
                         ' back to the first item.
-                        Dim first_aa As Integer = CInt(Paste_Step_List(0))
-                        Dim cz_windex As Integer = Pset_List_Select_CheckedListBoxControl.Items.Count - 1
-                        For n As Integer = 0 To cz_windex
+                        Dim Chosen_Step_ID As Integer = CInt(Paste_Step_List(0))
+                        Dim Last_Item_Index As Integer = Pset_List_Select_CheckedListBoxControl.Items.Count - 1
+                        For n As Integer = 0 To Last_Item_Index
                             ' Only the first item whose value equals the ID is ticked; later
                             ' duplicates are left unchecked because of Exit For.
-                            If CInt(Pset_List_Select_CheckedListBoxControl.Items(n).Value) = first_aa Then
+                            If CInt(Pset_List_Select_CheckedListBoxControl.Items(n).Value) = Chosen_Step_ID Then
                                 Pset_List_Select_CheckedListBoxControl.Items(n).CheckState = CheckState.Checked
                                 ' Setting the selection as well as the check state moves the
                                 ' list's highlight onto the ticked step.
