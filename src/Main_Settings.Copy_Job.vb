@@ -98,20 +98,20 @@ Partial Public Class Main_Settings
                     Dim Job_ID As Integer = CInt(Copy_Job_ID_ComboBoxEdit.Text)
                     Dim Job_Name As String = Copy_Job_Name_TextEdit.Text
 
-                    Dim job_description = CStr(NewJobRowValues(2))
+                    Dim job_description = NewJobRowValues(2)
                     Dim step_count = CInt(NewJobRowValues(3))
                     Dim cassette_height = CInt(NewJobRowValues(4))
-                    Dim image_count = CStr(NewJobRowValues(5))
-                    Dim logstyle = CStr(NewJobRowValues(6))
-                    Dim scanning_direction = CStr(NewJobRowValues(7))
+                    Dim image_count = NewJobRowValues(5)
+                    Dim logstyle = NewJobRowValues(6)
+                    Dim scanning_direction = NewJobRowValues(7)
                     Dim Image_Size_Index = CInt(NewJobRowValues(8))
-                    Dim Tracking_Quality_Index = CStr(NewJobRowValues(9))
-                    Dim Focus_Speed_Index = CStr(NewJobRowValues(10))
-                    Dim Camera_Focus_Mode_Index = CStr(NewJobRowValues(11))
-                    Dim Exposure_Mode_Index = CStr(NewJobRowValues(12))
-                    Dim LED_Lighting_Index = CStr(NewJobRowValues(13))
+                    Dim Tracking_Quality_Index = NewJobRowValues(9)
+                    Dim Focus_Speed_Index = NewJobRowValues(10)
+                    Dim Camera_Focus_Mode_Index = NewJobRowValues(11)
+                    Dim Exposure_Mode_Index = NewJobRowValues(12)
+                    Dim LED_Lighting_Index = NewJobRowValues(13)
                     Dim Matrix_Index = CInt(NewJobRowValues(14))
-                    Dim CCD_SORTFILE = CStr(NewJobRowValues(15))
+                    Dim CCD_SORTFILE = NewJobRowValues(15)
 
                     'Add to Main setting dt
                     Add_Job_Data_Transfer(Job_ID, Job_Name, job_description, step_count, cassette_height, image_count, logstyle, scanning_direction,
@@ -143,15 +143,15 @@ Partial Public Class Main_Settings
                         If step_check_row Then
                             Dim New_Step_Row As Integer = Settings_Step_DataTable.Rows.Count + 1
                             Dim step_index As Integer = counter + 1
-                            Dim inspection_name As String = CStr(NewStepRowValues(2))
-                            Dim enable_inspection = CStr(NewStepRowValues(3))
-                            Dim selected_machine = CStr(NewStepRowValues(4))
+                            Dim inspection_name As String = NewStepRowValues(2)
+                            Dim enable_inspection = NewStepRowValues(3)
+                            Dim selected_machine = NewStepRowValues(4)
                             Dim z_offset = CInt(NewStepRowValues(5))
-                            Dim window_offset = CStr(NewStepRowValues(6))
-                            Dim exposure = CStr(NewStepRowValues(7))
+                            Dim window_offset = NewStepRowValues(6)
+                            Dim exposure = NewStepRowValues(7)
                             Dim Zoom = CInt(NewStepRowValues(8))
-                            Dim Focus_Mode = CStr(NewStepRowValues(9))
-                            Dim Focus_Zoom = CStr(NewStepRowValues(10))
+                            Dim Focus_Mode = NewStepRowValues(9)
+                            Dim Focus_Zoom = NewStepRowValues(10)
 
                             ' Each step is stored under the new Job_ID, so the source job's steps
                             ' are left untouched.
@@ -183,20 +183,20 @@ Partial Public Class Main_Settings
                     Dim Job_ID As Integer = CInt(Copy_Job_ID_ComboBoxEdit.Text)
                     Dim Job_Name As String = Copy_Job_Name_TextEdit.Text
 
-                    Dim job_description = CStr(NewJobRowValues(2))
+                    Dim job_description = NewJobRowValues(2)
                     Dim step_count = CInt(NewJobRowValues(3))
                     Dim cassette_height = CInt(NewJobRowValues(4))
-                    Dim image_count = CStr(NewJobRowValues(5))
-                    Dim logstyle = CStr(NewJobRowValues(6))
-                    Dim scanning_direction = CStr(NewJobRowValues(7))
+                    Dim image_count = NewJobRowValues(5)
+                    Dim logstyle = NewJobRowValues(6)
+                    Dim scanning_direction = NewJobRowValues(7)
                     Dim Image_Size_Index = CInt(NewJobRowValues(8))
-                    Dim Tracking_Quality_Index = CStr(NewJobRowValues(9))
-                    Dim Focus_Speed_Index = CStr(NewJobRowValues(10))
-                    Dim Camera_Focus_Mode_Index = CStr(NewJobRowValues(11))
-                    Dim Exposure_Mode_Index = CStr(NewJobRowValues(12))
-                    Dim LED_Lighting_Index = CStr(NewJobRowValues(13))
+                    Dim Tracking_Quality_Index = NewJobRowValues(9)
+                    Dim Focus_Speed_Index = NewJobRowValues(10)
+                    Dim Camera_Focus_Mode_Index = NewJobRowValues(11)
+                    Dim Exposure_Mode_Index = NewJobRowValues(12)
+                    Dim LED_Lighting_Index = NewJobRowValues(13)
                     Dim Matrix_Index = CInt(NewJobRowValues(14))
-                    Dim CCD_SORTFILE = CStr(NewJobRowValues(15))
+                    Dim CCD_SORTFILE = NewJobRowValues(15)
 
                     'Add to Main setting dt
                     Add_Job_Data_Transfer(Job_ID, Job_Name, job_description, step_count, cassette_height, image_count, logstyle, scanning_direction,
@@ -221,15 +221,15 @@ Partial Public Class Main_Settings
                         If step_check_row Then
                             Dim New_Step_Row As Integer = Settings_Step_DataTable.Rows.Count + 1
                             Dim step_index As Integer = counter + 1
-                            Dim inspection_name As String = CStr(NewStepRowValues(2))
-                            Dim enable_inspection = CStr(NewStepRowValues(3))
-                            Dim selected_machine = CStr(NewStepRowValues(4))
+                            Dim inspection_name As String = NewStepRowValues(2)
+                            Dim enable_inspection = NewStepRowValues(3)
+                            Dim selected_machine = NewStepRowValues(4)
                             Dim z_offset = CInt(NewStepRowValues(5))
-                            Dim window_offset = CStr(NewStepRowValues(6))
-                            Dim exposure = CStr(NewStepRowValues(7))
+                            Dim window_offset = NewStepRowValues(6)
+                            Dim exposure = NewStepRowValues(7)
                             Dim Zoom = CInt(NewStepRowValues(8))
-                            Dim Focus_Mode = CStr(NewStepRowValues(9))
-                            Dim Focus_Zoom = CStr(NewStepRowValues(10))
+                            Dim Focus_Mode = NewStepRowValues(9)
+                            Dim Focus_Zoom = NewStepRowValues(10)
 
                             Add_Step_Data_Transfer(Job_ID, step_index, inspection_name, enable_inspection, selected_machine, z_offset, window_offset, exposure, Zoom, Focus_Mode, Focus_Zoom)
 

@@ -82,11 +82,11 @@ Partial Public Class Main_Settings
                         Job_Data_Reserve_SpinEdit.Value = 0D
                         Job_Cycle_Mode_ComboBoxEdit.SelectedIndex = 0
                         Job_Barcode_Scan_Count_SpinEdit.Value = 1D
-                        Settings_Job_Barcode_Scan_Count = CStr(1)
+                        Settings_Job_Barcode_Scan_Count = "1"
                         Job_Identification_Code_ComboBoxEdit.SelectedIndex = 0
                         Job_Identification_Code_Store_ComboBoxEdit.SelectedIndex = 0
-                        Settings_Job_Identification_Code = CStr(0)
-                        Settings_Job_Identification_Code_Store = CStr(0)
+                        Settings_Job_Identification_Code = "0"
+                        Settings_Job_Identification_Code_Store = "0"
                         ' The selection field array sets the loop bound. The two combo arrays and
                         ' the store and description arrays must each be at least this long.
                         For B = 0 To Settings_Job_Barcode_Selection.Length - 1
@@ -94,7 +94,7 @@ Partial Public Class Main_Settings
                             ' Store slots are numbered from 1: slot 0 gets index 1, slot 1 gets
                             ' index 2. The text kept in the store field below matches this.
                             Job_Barcode_Selection_Store_ComboBoxEdit(B).SelectedIndex = B + 1
-                            Settings_Job_Barcode_Selection(B) = CStr(0)
+                            Settings_Job_Barcode_Selection(B) = "0"
                             Settings_Job_Barcode_Selection_Store(B) = (B + 1).ToString()
                             Settings_Job_Barcode_Selection_Desc(B) = ""
                         Next B
@@ -160,15 +160,15 @@ Partial Public Class Main_Settings
                         Job_Data_Reserve_SpinEdit.Value = 0D
                         Job_Cycle_Mode_ComboBoxEdit.SelectedIndex = 0
                         Job_Barcode_Scan_Count_SpinEdit.Value = 1D
-                        Settings_Job_Barcode_Scan_Count = CStr(1)
+                        Settings_Job_Barcode_Scan_Count = "1"
                         Job_Identification_Code_ComboBoxEdit.SelectedIndex = 0
                         Job_Identification_Code_Store_ComboBoxEdit.SelectedIndex = 0
-                        Settings_Job_Identification_Code = CStr(0)
-                        Settings_Job_Identification_Code_Store = CStr(0)
+                        Settings_Job_Identification_Code = "0"
+                        Settings_Job_Identification_Code_Store = "0"
                         For B = 0 To Settings_Job_Barcode_Selection.Length - 1
                             Job_Barcode_Selection_ComboBoxEdit(B).SelectedIndex = 0
                             Job_Barcode_Selection_Store_ComboBoxEdit(B).SelectedIndex = B + 1
-                            Settings_Job_Barcode_Selection(B) = CStr(0)
+                            Settings_Job_Barcode_Selection(B) = "0"
                             Settings_Job_Barcode_Selection_Store(B) = (B + 1).ToString()
                             Settings_Job_Barcode_Selection_Desc(B) = ""
                         Next B

@@ -161,11 +161,11 @@ Partial Public Class Main_Settings
 
                         Remote_Addition_Data_Array = New String(2) {}
 
-                        Remote_Addition_Data_Array(0) = CStr(0)
+                        Remote_Addition_Data_Array(0) = "0"
 
-                        Remote_Addition_Data_Array(1) = CStr(1)
+                        Remote_Addition_Data_Array(1) = "1"
 
-                        Remote_Addition_Data_Array(2) = CStr(1)
+                        Remote_Addition_Data_Array(2) = "1"
 
                         Remote_Barcode_Substring_ComboBoxEdit.SelectedIndex = CInt(Remote_Addition_Data_Array(0))
 
@@ -179,11 +179,11 @@ Partial Public Class Main_Settings
 
                     Remote_Addition_Data_Array = New String(2) {}
 
-                    Remote_Addition_Data_Array(0) = CStr(0)
+                    Remote_Addition_Data_Array(0) = "0"
 
-                    Remote_Addition_Data_Array(1) = CStr(1)
+                    Remote_Addition_Data_Array(1) = "1"
 
-                    Remote_Addition_Data_Array(2) = CStr(1)
+                    Remote_Addition_Data_Array(2) = "1"
 
                     Remote_Barcode_Substring_ComboBoxEdit.SelectedIndex = Text_To_Integer(Remote_Addition_Data_Array(0))
 

@@ -290,7 +290,7 @@ Partial Public Class Main_Settings
             x = 0
 
             Do Until x > maxx
-                result(x) = CType(datasrow(x).ItemArray(0).ToString, String) & " - " & Space_Remove(CType(datasrow(x).ItemArray(1).ToString, String))
+                result(x) = datasrow(x).ItemArray(0).ToString & " - " & Space_Remove(datasrow(x).ItemArray(1).ToString)
                 x = x + 1
             Loop
         End If

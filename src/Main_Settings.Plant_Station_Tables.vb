@@ -149,7 +149,7 @@ Partial Public Class Main_Settings
         ' DBNull values become empty strings through ToString.
         ReDim Data(Rows(0).ItemArray.Length - 1)
         For J = 0 To Rows(0).ItemArray.Length - 1
-            Data(J) = CType(Rows(0).ItemArray(J).ToString, String)
+            Data(J) = Rows(0).ItemArray(J).ToString
         Next
 
         Return Data
@@ -212,7 +212,7 @@ Partial Public Class Main_Settings
 
         ' Only the first row is changed. An unknown Column_Name throws, and the string is
         ' converted to the column's type when it is stored.
-        DT_Select_Arrar(0)(Column_Name) = CStr(Change_Value)
+        DT_Select_Arrar(0)(Column_Name) = Change_Value
     End Sub
 #End Region
 End Class

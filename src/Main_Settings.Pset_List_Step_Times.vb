@@ -123,13 +123,13 @@ Partial Public Class Main_Settings
             Else
                 varPsetNameEdit.Text = varSelectStep.Description
 
-                Step_Name_TextEdit.Text = CStr(Step_Choose_ButtonEdit.Text).Trim
+                Step_Name_TextEdit.Text = Step_Choose_ButtonEdit.Text.Trim
 
                 ' Both the stored step name and the tree's Name cell take the trimmed Description
                 ' just placed in the button edit, not the Value.
-                Step_Single_Data_Transfer(varProfileIndex, varStepIndex, "Step_Name", CStr(Step_Choose_ButtonEdit.Text).Trim)
+                Step_Single_Data_Transfer(varProfileIndex, varStepIndex, "Step_Name", Step_Choose_ButtonEdit.Text.Trim)
 
-                varSelectTreeListView.SetFocusedNodeCellValue("Name", CStr(Step_Choose_ButtonEdit.Text).Trim)
+                varSelectTreeListView.SetFocusedNodeCellValue("Name", Step_Choose_ButtonEdit.Text.Trim)
             End If
 
             Step_Single_Data_Transfer(varProfileIndex, varStepIndex, "Step_Properties",

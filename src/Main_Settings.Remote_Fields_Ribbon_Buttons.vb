@@ -116,7 +116,7 @@ Partial Public Class Main_Settings
     Private Sub Remote_Web_Address_TextEdit_Leave(sender As Object, e As EventArgs) Handles Remote_Web_Address_TextEdit.Leave
         Dim Spedit As DevExpress.XtraEditors.TextEdit = sender
 
-        Remote_Database_Single_Data_Transfer(0, db_Settings_Table_Data_Col(204), CStr(Spedit.Text))
+        Remote_Database_Single_Data_Transfer(0, db_Settings_Table_Data_Col(204), Spedit.Text)
     End Sub
 
     ' Vision Inspection on Settings
