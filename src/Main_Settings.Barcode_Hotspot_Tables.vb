@@ -93,7 +93,6 @@ Partial Public Class Main_Settings
     ''' not open, an empty table with no columns is returned.
     ''' </summary>
     Private Function Read_Hotspot_Data_From_DB() As DataTable
-        Dim Cvs As DataTable
         Dim hotspot As DataTable
         Dim cn As SQLiteConnection
         Dim da As SQLiteDataAdapter
@@ -136,8 +135,7 @@ Partial Public Class Main_Settings
         End Try
         End Try
 
-        Cvs = hotspot
-        Return Cvs
+        Return hotspot
     End Function
     ''' <summary>
     ''' Needs exactly one row for the Pset_ID and Hotspot_ID pair. Otherwise the one-entry
@@ -199,9 +197,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     Private Function Read_Hotspot_Data_Length(table As DataTable, Pset_ID As Integer) As Integer
         Dim row() As DataRow = table.Select("Pset_ID = " & Pset_ID.ToString)
-        Dim line As Integer
-        line = row.Length
-        Return line
+        Return row.Length
     End Function
     Private Function Read_Hotspot_Tool_Name_From_DT(table As DataTable, Pset_ID As Integer) As String()
         Dim row() As DataRow

@@ -281,7 +281,6 @@ Partial Public Class Main_Settings
         Dim Dataset As DataSet
         Dim Data_Table As DataTable
         Dim Is_Connected As Boolean
-        Dim Table As DataTable
 
         Data_Table = New DataTable
         Connection_String = "Data Source=" & Settings_Path & "Settings.db"
@@ -317,8 +316,7 @@ Partial Public Class Main_Settings
         Catch ex As Exception
         End Try
 
-        Table = Data_Table
-        Return Table
+        Return Data_Table
 
     End Function
 

@@ -13,8 +13,6 @@ Partial Public Class Main_Settings
     ''' </summary>
     Private Function Store_Barcode_Scanner_Data_To_Database(ByVal table As DataTable) As Boolean
 
-        Dim retval As Boolean
-
         Dim completedWOErrors As Boolean
 
         Dim sqliteDatabasLocation As String =
@@ -94,14 +92,10 @@ Partial Public Class Main_Settings
         Catch ex As Exception
         End Try
 
-        retval = completedWOErrors
-
-        Return retval
+        Return completedWOErrors
 
     End Function
     Private Function Store_Card_Reader_Data_To_Database(ByVal table As DataTable) As Boolean
-
-        Dim retval As Boolean
 
         Dim completedWOErrors As Boolean
 
@@ -172,17 +166,13 @@ Partial Public Class Main_Settings
         Catch ex As Exception
         End Try
 
-        retval = completedWOErrors
-
-        Return retval
+        Return completedWOErrors
 
     End Function
     ''' <summary>
     ''' Same pattern as the other saves, but with seven columns (0 to 6).
     ''' </summary>
     Private Function Store_IO_Box_Data_To_Database(ByVal table As DataTable) As Boolean
-
-        Dim retval As Boolean
 
         Dim completedWOErrors As Boolean = False
 
@@ -259,9 +249,7 @@ Partial Public Class Main_Settings
         Catch ex As Exception
         End Try
 
-        retval = completedWOErrors
-
-        Return retval
+        Return completedWOErrors
 
     End Function
 #End Region
