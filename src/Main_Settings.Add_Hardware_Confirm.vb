@@ -41,7 +41,7 @@ Partial Public Class Main_Settings
         ' The twelve branches repeat the same checks and steps. A change to the flow has to be
         ' made in each of them, or the types will behave differently.
         Select Case Device_Sequence
-            Case 0
+            Case Device_Type.Tool
                 'Tool
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 ' The name is looked up in the shared device table, not the per-type table, so a
@@ -99,7 +99,7 @@ Partial Public Class Main_Settings
                 ' The ribbon is re-enabled only on this success path; the early exits above leave
                 ' it as it was. No selection list is rebuilt for this type here.
                 RibbonControl.Enabled = True
-            Case 1
+            Case Device_Type.Barcode_Scanner
                 'Barcode Scanner
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -149,7 +149,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 2
+            Case Device_Type.Card_Reader
                 'Card Reader
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -197,7 +197,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 3
+            Case Device_Type.IO_Box
                 'IO Box
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -247,7 +247,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 4
+            Case Device_Type.Protocol_Module
                 'Protocol Module
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -285,7 +285,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 5
+            Case Device_Type.Position_Module
                 '位置模组
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -325,7 +325,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 6
+            Case Device_Type.Tower_Light
                 'Tower Light
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -372,7 +372,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 7
+            Case Device_Type.Measure_Module
                 'Measure Module
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -410,7 +410,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 8
+            Case Device_Type.Socket_Tray
                 'Socket Tray
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -450,7 +450,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 9
+            Case Device_Type.ASD
                 'ASD
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -488,7 +488,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 10
+            Case Device_Type.Vision
                 'Vision
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then
@@ -526,7 +526,7 @@ Partial Public Class Main_Settings
                 '隐藏FlyoutPanel
                 Add_Hardware_FlyoutPanel.HidePopup()
                 RibbonControl.Enabled = True
-            Case 11
+            Case Device_Type.AudioReader
                 '播放器
                 Find_Same_Name = Check_Device_Name(Settings_Device_DataTable, Add_Hardware_Name_TextEdit.Text.Trim)
                 If Find_Same_Name = True Then

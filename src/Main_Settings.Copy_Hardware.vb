@@ -53,7 +53,7 @@ Partial Public Class Main_Settings
                 ' Only types 0 to 11 are handled. Any other type value ends here with no row added
                 ' and no message, even though the user confirmed.
                 Select Case newtype  '依照不同的設備類型，安排設定檔案
-                    Case 0 'Tool
+                    Case Device_Type.Tool 'Tool
                         ' The copy is refused only when the count returned is above 7. A return of
                         ' exactly 7 still lets this copy through.
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 7 Then
@@ -74,7 +74,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 1 '條碼掃描器
+                    Case Device_Type.Barcode_Scanner '條碼掃描器
                         ' This type, and types 2, 4, 5 and 6, use the lower threshold of 3 instead
                         ' of 7.
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 3 Then
@@ -90,7 +90,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 2 'Card Reader
+                    Case Device_Type.Card_Reader 'Card Reader
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 3 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -104,7 +104,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 3 'IO Box
+                    Case Device_Type.IO_Box 'IO Box
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 7 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -120,7 +120,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 4 'Protocol Module
+                    Case Device_Type.Protocol_Module 'Protocol Module
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 3 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -135,7 +135,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 5 'Position Module
+                    Case Device_Type.Position_Module 'Position Module
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 3 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -151,7 +151,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 6 'Tower Light
+                    Case Device_Type.Tower_Light 'Tower Light
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 3 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -166,7 +166,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 7 'Measure Module
+                    Case Device_Type.Measure_Module 'Measure Module
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 7 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -182,7 +182,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 8 'Socket Tray
+                    Case Device_Type.Socket_Tray 'Socket Tray
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 7 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -199,7 +199,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 9 'ASD
+                    Case Device_Type.ASD 'ASD
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 7 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -213,7 +213,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 10 'Vision
+                    Case Device_Type.Vision 'Vision
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 7 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")
@@ -227,7 +227,7 @@ Partial Public Class Main_Settings
                             Add_Device_Data_Transfer(newID, newtype, new_name)
                         End If
 
-                    Case 11 'audio
+                    Case Device_Type.AudioReader 'audio
                         If Check_Device_Count(Settings_Device_DataTable, newtype) > 7 Then
                             Dim msg_args As New XtraMessageBoxArgs()
                             msg_args.Caption = rm.GetString("")

@@ -23,7 +23,7 @@ Partial Class Main_Settings
             ' Each type number selects which Settings_ table the dialog edits and which field
             ' takes the result.
             Select Case Settings_Current_Device_Type
-                Case 0
+                Case Device_Type.Tool
                     ' Type 0 is the only case that passes the socket table. Every other type
                     ' passes Nothing in that place.
                     Dim Tool_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Tool_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Settings_Socket_DataTable)
@@ -42,7 +42,7 @@ Partial Class Main_Settings
                     ' tables are read above, before this call.
                     Tool_Settings.Dispose()
 
-                Case 1
+                Case Device_Type.Barcode_Scanner
                     Dim Barcode_Scanner_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Barcode_Scanner_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Barcode_Scanner_Settings.ShowDialog()
                     Select Case Barcode_Scanner_Settings.Device_Result
@@ -53,7 +53,7 @@ Partial Class Main_Settings
                     End Select
                     Barcode_Scanner_Settings.Dispose()
 
-                Case 2
+                Case Device_Type.Card_Reader
                     Dim Card_Reader_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Card_Reader_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Card_Reader_Settings.ShowDialog()
                     Select Case Card_Reader_Settings.Device_Result
@@ -64,7 +64,7 @@ Partial Class Main_Settings
                     End Select
                     Card_Reader_Settings.Dispose()
 
-                Case 3
+                Case Device_Type.IO_Box
                     ' For an IO box, the IO box table is both the table being edited and the IO
                     ' box table passed alongside it.
                     Dim IO_Box_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_IO_Box_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
@@ -79,7 +79,7 @@ Partial Class Main_Settings
                     End Select
                     IO_Box_Settings.Dispose()
 
-                Case 4
+                Case Device_Type.Protocol_Module
                     Dim Protocol_Module_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Protocol_Module_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Protocol_Module_Settings.ShowDialog()
                     Select Case Protocol_Module_Settings.Device_Result
@@ -90,7 +90,7 @@ Partial Class Main_Settings
                     End Select
                     Protocol_Module_Settings.Dispose()
 
-                Case 5
+                Case Device_Type.Position_Module
                     Dim Position_Module_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Position_Module_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Position_Module_Settings.ShowDialog()
                     Select Case Position_Module_Settings.Device_Result
@@ -101,7 +101,7 @@ Partial Class Main_Settings
                     End Select
                     Position_Module_Settings.Dispose()
 
-                Case 6
+                Case Device_Type.Tower_Light
                     Dim Tower_Light_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Tower_Light_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Tower_Light_Settings.ShowDialog()
                     Select Case Tower_Light_Settings.Device_Result
@@ -112,7 +112,7 @@ Partial Class Main_Settings
                     End Select
                     Tower_Light_Settings.Dispose()
 
-                Case 7
+                Case Device_Type.Measure_Module
                     Dim Measure_Module_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Measure_Module_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Measure_Module_Settings.ShowDialog()
                     Select Case Measure_Module_Settings.Device_Result
@@ -123,7 +123,7 @@ Partial Class Main_Settings
                     End Select
                     Measure_Module_Settings.Dispose()
 
-                Case 8
+                Case Device_Type.Socket_Tray
                     Dim Socket_Tray_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Socket_Tray_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Socket_Tray_Settings.ShowDialog()
                     Select Case Socket_Tray_Settings.Device_Result
@@ -134,7 +134,7 @@ Partial Class Main_Settings
                     End Select
                     Socket_Tray_Settings.Dispose()
 
-                Case 9
+                Case Device_Type.ASD
                     Dim ASD_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_ASD_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     ASD_Settings.ShowDialog()
                     Select Case ASD_Settings.Device_Result
@@ -145,7 +145,7 @@ Partial Class Main_Settings
                     End Select
                     ASD_Settings.Dispose()
 
-                Case 10
+                Case Device_Type.Vision
                     Dim Vision_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Vision_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Vision_Settings.ShowDialog()
                     Select Case Vision_Settings.Device_Result
@@ -156,7 +156,7 @@ Partial Class Main_Settings
                     End Select
                     Vision_Settings.Dispose()
 
-                Case 11
+                Case Device_Type.AudioReader
                     Dim Audio_Settings As New Main_Device_Settings(Settings_Current_Device_ID, Settings_Current_Device_Name, Settings_Current_Device_Type, Settings_Audio_DataTable, Settings_IO_Box_DataTable, Tool_Driver_Name, Nothing)
                     Audio_Settings.ShowDialog()
                     Select Case Audio_Settings.Device_Result
