@@ -1,4 +1,0 @@
-Partial Class ASD_Statistics
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class Main_Device_Settings
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

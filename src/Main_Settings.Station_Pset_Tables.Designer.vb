@@ -1,6 +1,0 @@
-Partial Class Main_Settings
-    Inherits DevExpress.XtraBars.FluentDesignSystem.FluentDesignForm
-
-
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class Multi_Runtime
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class Order_Overview
-    Inherits DevExpress.XtraEditors.XtraUserControl
-
-End Class

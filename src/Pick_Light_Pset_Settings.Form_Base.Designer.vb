@@ -1,4 +1,0 @@
-Partial Class Pick_Light_Pset_Settings
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

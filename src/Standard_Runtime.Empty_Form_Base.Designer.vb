@@ -1,4 +1,0 @@
-Partial Class Standard_Runtime
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class Statistics
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

@@ -1,3 +1,0 @@
-Partial Public Class Task_Login
-    Inherits DevExpress.XtraEditors.XtraForm
-End Class

@@ -1,4 +1,0 @@
-Partial Public Class Tower_Light_Test
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class

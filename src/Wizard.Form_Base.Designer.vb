@@ -1,4 +1,0 @@
-Partial Class Wizard
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
