@@ -17,7 +17,7 @@ Public Class Enter_Data
 
         InitializeComponent()
         Me.Enter_Data_DataTable = Enter_Data_DataTable.Copy
-        ' The caller's columns (Step, ID, X, Y, Z, Variable, Value, Qty: src/Standard_Runtime.179.vb)
+        ' The caller's columns (Step, ID, X, Y, Z, Variable, Value, Qty: src/Standard_Runtime.Select_Pset_Type04.vb)
         ' are the grid's columns in order: number, name, upper and lower limit, value, unit, result,
         ' formula. They take the grid's names here and get theirs back on closing.
         Caller_Column_Names = Me.Enter_Data_DataTable.Columns.Cast(Of DataColumn).Select(Function(Column) Column.ColumnName).ToArray

@@ -1417,7 +1417,7 @@ Partial Class Standard_Runtime
         Me.Pset_Type_Result_View_NavigationFrame.Dock = System.Windows.Forms.DockStyle.Fill
         ' One frame holds the step pages at the Pset type's index (1 confirm, 2 data input, 3 data output,
         ' 5 pick-to-light, 6 vision); each step selects it under its own name. The IO step's page is 0, where
-        ' its start ends (Runtime_NavigationFrame, Standard_Runtime.146.vb) after selecting 4.
+        ' its start ends (Runtime_NavigationFrame, Standard_Runtime.Pset_Type04_Confirm_Export.vb) after selecting 4.
         Me.Pset_Type_Result_View_NavigationFrame.Pages.AddRange(New DevExpress.XtraBars.Navigation.NavigationPageBase() {Me.Pset_Type05_Result_View_NavigationPage, Me.Pset_Type02_Result_View_NavigationPage, Me.Pset_Type03_Result_View_NavigationPage, Me.Pset_Type04_Result_View_NavigationPage, Me.Pset_Empty_Result_View_NavigationPage, Me.Pset_Type06_Result_View_NavigationPage, Me.Pset_Type07_Result_View_NavigationPage, Me.Pset_Type01_Result_View_NavigationPage})
         Me.XtraTabbed_Panel = Me.Pset_Type_Result_View_NavigationFrame
         Me.Pset_Type_NavigationFrame = Me.Pset_Type_Result_View_NavigationFrame

@@ -193,7 +193,7 @@ Public Class Dialogs_Tests
 #Region "Step dialogs"
     <Fact>
     Public Sub Enter_Data_Judges_The_Runtime_Table_With_A_Gauge_Reading()
-        ' As Standard_Runtime.179 builds it: X upper, Y lower limit, Z value, Value result
+        ' As Standard_Runtime.Select_Pset_Type04 builds it: X upper, Y lower limit, Z value, Value result
         Dim Table As DataTable = Table_Of("Step:Int16,ID,X,Y,Z,Variable,Value,Qty", {1, "Gap", "0.6", "0.4", "0", "mm", "", ""}, {2, "Height", "12.5", "12.1", "0", "mm", "", ""})
         Dim Back As DataTable
         Using Dialog As New Enter_Data(Table, "Gauge", Table_Of("Name,Type,Properties", {"Gauge", "1", "/dev/ttyS99"}))
