@@ -1,4 +1,4 @@
-' Multi_Runtime's Start_Tool_Work, through the shared tool driver loader in Start_Tool_Work.vb.
+' Multi_Runtime's Start_Tool_Work, through the shared tool driver loader in Tool_Driver_Loader.vb.
 Partial Public Class Multi_Runtime
 
     ''' <summary>
