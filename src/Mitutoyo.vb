@@ -1,4 +1,4 @@
-Public Class Mitutoyo_Gauge
+Public Class Mitutoyo
     Implements IDisposable
 
     Friend WithEvents Mitutoyo As System.IO.Ports.SerialPort
