@@ -55,12 +55,12 @@ Partial Public Class Count_Confirm
         Dim Result As Integer
         Dim User_Permission_Flag As Boolean
 
-        If Trim(Permission_User_Name_TextEdit.Text) = "Manager" And Permission_Password_TextEdit.Text = "Great@123" Then
+        If Trim(Permission_User_Name_TextEdit.Text) = My.Settings.Count_Confirm_Account_Name And Permission_Password_TextEdit.Text = My.Settings.Count_Confirm_Account_Password Then
             User_Permission_Flag = True
         End If
 
         If User_Permission_Flag Then
-            User_Name = "Manager"
+            User_Name = My.Settings.Count_Confirm_Account_Name
         Else
             Result = Manual_Input_Login(Permission_User_Name_TextEdit.Text, Permission_Password_TextEdit.Text)
         End If

@@ -6,7 +6,7 @@ Partial Public Class Login
         Dim IsEnterKey As Boolean = (e.KeyChar = Chr(13))
 
         If IsEnterKey Then
-            Dim Ck_Flag As Boolean = (Login_User_Name_ComboBoxEdit.Text.ToLower = "administrator") And (Login_User_Password_TextEdit.Text = "1234")
+            Dim Ck_Flag As Boolean = (Login_User_Name_ComboBoxEdit.Text.ToLower = My.Settings.Login_Account_Name.ToLower) And (Login_User_Password_TextEdit.Text = My.Settings.Login_Account_Password)
 
             If Ck_Flag Then
                 User_Name = ""

@@ -3,10 +3,10 @@ Partial Public Class Task_Login
 
     Private Sub OK_SimpleButton_Click(sender As Object, e As EventArgs) Handles OK_SimpleButton.Click
         OK_SimpleButton.Enabled = False
-        Dim Login_Permission As Boolean = User_ID_TextEdit.Text.Trim = "admin" And User_Pwd_TextEdit.Text = "admin"
+        Dim Login_Permission As Boolean = User_ID_TextEdit.Text.Trim = My.Settings.Task_Login_Account_Name And User_Pwd_TextEdit.Text = My.Settings.Task_Login_Account_Password
         If Login_Permission Then
-            User_Name = "admin"
-            User_Password = "admin"
+            User_Name = My.Settings.Task_Login_Account_Name
+            User_Password = My.Settings.Task_Login_Account_Password
             User_Role = ""
             User_Level = ""
             User_CN_Name = rm.GetString("")

@@ -135,6 +135,62 @@ Namespace My
         End Property
 #End Region
 
+#Region "Built-in accounts"
+        ''' <summary>The built-in account of the login window (its name, any case).</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("administrator")>
+        Public ReadOnly Property Login_Account_Name() As String
+            Get
+                Return CType(Me("Login_Account_Name"), String)
+            End Get
+        End Property
+
+        ''' <summary>The password of the login window's built-in account.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("1234")>
+        Public ReadOnly Property Login_Account_Password() As String
+            Get
+                Return CType(Me("Login_Account_Password"), String)
+            End Get
+        End Property
+
+        ''' <summary>The built-in account of the task login.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("admin")>
+        Public ReadOnly Property Task_Login_Account_Name() As String
+            Get
+                Return CType(Me("Task_Login_Account_Name"), String)
+            End Get
+        End Property
+
+        ''' <summary>The password of the task login's built-in account.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("admin")>
+        Public ReadOnly Property Task_Login_Account_Password() As String
+            Get
+                Return CType(Me("Task_Login_Account_Password"), String)
+            End Get
+        End Property
+
+        ''' <summary>The built-in account of the count confirmation's permission check.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Manager")>
+        Public ReadOnly Property Count_Confirm_Account_Name() As String
+            Get
+                Return CType(Me("Count_Confirm_Account_Name"), String)
+            End Get
+        End Property
+
+        ''' <summary>The password of the count confirmation's built-in account.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Great@123")>
+        Public ReadOnly Property Count_Confirm_Account_Password() As String
+            Get
+                Return CType(Me("Count_Confirm_Account_Password"), String)
+            End Get
+        End Property
+#End Region
+
     End Class
 
 End Namespace
