@@ -132,12 +132,12 @@ Partial Public Class Main_Settings
 
     End Sub
     ''' <summary>
-    ''' Values go in column order. Every text value except WebAddress goes through Crypto.
-    ''' WebAddress is only trimmed, so Nothing there would throw.
+    ''' Values go in column order. Every text value goes through Crypto, WebAddress too, as the
+    ''' single and full updates store it.
     ''' </summary>
     Private Sub Add_Remote_Database_Data_Transfer(ID As Integer, DatabaseType As Integer, DataSource As String, InitialCatalog As String, UserID As String, Password As String, Addition_Data As String, WebAddress As String)
 
-        Settings_Remote_DataBase_DataTable.Rows.Add(ID, DatabaseType, Crypto(DataSource), Crypto(InitialCatalog), Crypto(UserID), Crypto(Password), Crypto(Addition_Data), WebAddress.Trim())
+        Settings_Remote_DataBase_DataTable.Rows.Add(ID, DatabaseType, Crypto(DataSource), Crypto(InitialCatalog), Crypto(UserID), Crypto(Password), Crypto(Addition_Data), Crypto(WebAddress))
 
     End Sub
     ''' <summary>
