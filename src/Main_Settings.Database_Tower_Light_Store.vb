@@ -152,15 +152,18 @@ Partial Public Class Main_Settings
         a_s_TL_Transaction = a_s_TL_Connection.BeginTransaction
         Try
             a_s_TL_Command.CommandText = "INSERT INTO TL_Color_Change_Record_Table (Ip_Address,User_Name,Supply_Name,Enable_Red,Enable_Yellow,Enable_Green,Enable_Buzzer,Init_Red,Init_Yellow,Init_Green,Working_Red,Working_Yellow,Working_Green,Pause_Red,Pause_Yellow,Pause_Green,NoProduct_Red,NoProduct_Yellow,NoProduct_Green,Alarm_Red,Alarm_Yellow,Alarm_Green,StandBy_Red,StandBy_Yellow,StandBy_Green,ModifyTime,Modify_Mode,status,historyID)VALUES(@Ip_Address,@User_Name,@Supply_Name,@Enable_Red,@Enable_Yellow,@Enable_Green,@Enable_Buzzer,@Init_Red,@Init_Yellow,@Init_Green,@Working_Red,@Working_Yellow,@Working_Green,@Pause_Red,@Pause_Yellow,@Pause_Green,@NoProduct_Red,@NoProduct_Yellow,@NoProduct_Green,@Alarm_Red,@Alarm_Yellow,@Alarm_Green,@StandBy_Red,@StandBy_Yellow,@StandBy_Green,@ModifyTime,@Modify_Mode,@status,@historyID)"
-            For Acount = 0 To 2
+            ' One parameter per placeholder, named as the statement names it (@Ip_Address to @historyID).
+            Dim TL_Names As String() = Split(Split(Split(a_s_TL_Command.CommandText, "VALUES(")(1), ")")(0), ",")
+            For Acount = 0 To TL_Names.Length - 1
                 TL_Parameter = a_s_TL_Command.CreateParameter
+                TL_Parameter.ParameterName = TL_Names(Acount)
                 a_s_TL_Command.Parameters.Add(TL_Parameter)
             Next
             Count = table.Rows.Count
-            ' Values are taken from the first three columns of each row only, trimmed and sent as
-            ' text.
+            ' Values are taken by position from columns 0 to 28 of each row, in the column order of
+            ' the INSERT, trimmed and sent as text.
             For Arow = 0 To Count - 1
-                For Bcount = 0 To 2
+                For Bcount = 0 To TL_Names.Length - 1
                     a_s_TL_Command.Parameters(Bcount).Value = Trim(table.Rows(Arow).ItemArray(Bcount).ToString)
                 Next
                 a_s_TL_Command.ExecuteNonQuery()

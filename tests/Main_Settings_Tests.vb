@@ -179,6 +179,34 @@ Public Class Main_Settings_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Tower_Light_Change_Is_Stored_With_All_Its_Values()
+        ' The record table of the store's INSERT, in the folder's CopyDB.db (Pub_Log.ReadString without a Parameters.ini).
+        Dim Names As New List(Of String) From {"Ip_Address", "User_Name", "Supply_Name", "Enable_Red", "Enable_Yellow", "Enable_Green", "Enable_Buzzer"}
+        For Each State In {"Init", "Working", "Pause", "NoProduct", "Alarm", "StandBy"}
+            Names.AddRange({State & "_Red", State & "_Yellow", State & "_Green"})
+        Next
+        Names.AddRange({"ModifyTime", "Modify_Mode", "status", "historyID"})
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_Folder & "CopyDB.db")
+            Connection.Open()
+            Call New SQLiteCommand("CREATE TABLE TL_Color_Change_Record_Table (" & String.Join(",", Names) & ")", Connection).ExecuteNonQuery()
+        End Using
+        Dim Change As New DataTable
+        Names.ForEach(Sub(Name) Change.Columns.Add(Name))
+        Change.Rows.Add(Names.Select(Function(Name, i) CObj(i.ToString)).ToArray())
+        Using Form = Open_Settings()
+            GetType(TELVIRIX.Main_Settings).GetField("After_Settings_Path", Flags).SetValue(Form, Settings_Folder)
+            Assert.True(CBool(Call_Member(Form, "Store_Tower_Light_Data_To_Database", Change)))
+        End Using
+        Using Connection As New SQLiteConnection("Data Source=" & Settings_Folder & "CopyDB.db")
+            Connection.Open()
+            Using Reader = New SQLiteCommand("SELECT * FROM TL_Color_Change_Record_Table", Connection).ExecuteReader()
+                Assert.True(Reader.Read())
+                Assert.Equal(Enumerable.Range(0, 29).Select(Function(i) i.ToString), Enumerable.Range(0, Reader.FieldCount).Select(Function(i) Reader(i).ToString))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_Barcode_Rule_Added_In_The_Job_Barcode_Window_Is_Saved()
         Using Form = Open_Settings()
             ' As Job_Barcode_Settings_SimpleButton_Click opens it, with the window's rule table.
