@@ -190,7 +190,42 @@ Partial Public Class Multi_Runtime
             Select Case Tool_Index
                 Case 0
                     Try
+                        BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
+                    Catch ex As Exception
+                    End Try
+                Case 1
+                    Try
+                        BeginInvoke(New EventHandler(AddressOf Tool_2_Job_Aborted_Display), New Object() {sender})
+                    Catch ex As Exception
+                    End Try
+                Case 2
+                    Try
+                        BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), New Object() {sender})
+                    Catch ex As Exception
+                    End Try
+                Case 3
+                    Try
+                        BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), New Object() {sender})
+                    Catch ex As Exception
+                    End Try
+                Case 4
+                    Try
                         BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), New Object() {sender})
+                    Catch ex As Exception
+                    End Try
+                Case 5
+                    Try
+                        BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), New Object() {sender})
+                    Catch ex As Exception
+                    End Try
+                Case 6
+                    Try
+                        BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), New Object() {sender})
+                    Catch ex As Exception
+                    End Try
+                Case 7
+                    Try
+                        BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), New Object() {sender})
                     Catch ex As Exception
                     End Try
             End Select
