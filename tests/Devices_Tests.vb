@@ -159,7 +159,7 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
-#Region "IO_Box_8 (TCP)"
+#Region "IO_Box_8 and IO_Box_16 (TCP)"
     ''' <summary>
     ''' Connected (2); a single output sent as a W frame (others 2 = unchanged) comes back in
     ''' the T frame (62); the inputs of the A frame are reported after Input_Delay (61).
@@ -216,6 +216,32 @@ Public Class Devices_Tests
                         Wait_Peer(Box_Peer, "48 3A 01 70 01 01")
                         Assert.Contains("48 3A 01 70 01 01 01 2C 45 44", Box_Peer.ToString())
                         Assert.Contains("48 3A 01 70 02 01 01 F4 45 44", Box_Peer.ToString())
+                    Finally
+                        Box.Stop_Work()
+                        Wait_Socket_Shut(Box)
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' IO_Box_16 reads its box's A frame (16 inputs, two a byte) and reports the inputs (61); the
+    ''' text the receive makes of each reply first does not end the run.
+    ''' </summary>
+    <Fact>
+    Public Sub IO_Box_16_Tcp_Reports_The_Inputs_Of_Its_Reply()
+        Without_Sync_Context(
+            Sub()
+                Dim Port As Integer = Free_Tcp_Port()
+                Using Box_Peer As New Peer("iobox16", Port)
+                    Wait_Tcp_Ready(Port, Box_Peer)
+                    Dim Log As New Code_Log
+                    Dim Box As New IO_Box_16("100", 0)
+                    AddHandler Box.CodeChanged, Sub(c, Inputs, Outputs, Id) Log.Add(c, Inputs)
+                    Try
+                        Box.Start_Work("127.0.0.1", Port, 1)
+                        Assert.True(Log.Wait_For(Function(c, v) c = 61 AndAlso v.Sum() = 1, Ceiling_ms),
+                                    "inputs not reported: " & Log.ToString() & " " & Box_Peer.ToString())
                     Finally
                         Box.Stop_Work()
                         Wait_Socket_Shut(Box)
