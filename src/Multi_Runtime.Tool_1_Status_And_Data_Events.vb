@@ -213,11 +213,67 @@ Partial Public Class Multi_Runtime
 
         If tool = Tool_ID(ToolIndex) Then
 
-            ' Aborts are displayed only for slot 0.
+            ' Each slot 0 to 7 goes to its tool's abort display, as the data events do.
             If ToolIndex = 0 Then
 
                 Try
                     Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+
+                End Try
+
+            ElseIf ToolIndex = 1 Then
+
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_2_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+
+                End Try
+
+            ElseIf ToolIndex = 2 Then
+
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+
+                End Try
+
+            ElseIf ToolIndex = 3 Then
+
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+
+                End Try
+
+            ElseIf ToolIndex = 4 Then
+
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+
+                End Try
+
+            ElseIf ToolIndex = 5 Then
+
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+
+                End Try
+
+            ElseIf ToolIndex = 6 Then
+
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+
+                End Try
+
+            ElseIf ToolIndex = 7 Then
+
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), New Object() {sender})
                 Catch ex As Exception
 
                 End Try

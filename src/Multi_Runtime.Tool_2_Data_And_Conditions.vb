@@ -80,15 +80,49 @@ Partial Public Class Multi_Runtime
         Dim Job_aborted_Tool_ID As Integer = CType(inputArgs(1), Integer) 'real tool ID
         Dim check_is_tool_n As Boolean = Job_aborted_Tool_ID = Me.Tool_ID(Tool_ID)
         If check_is_tool_n = False Then Exit Sub '若比較的Tool ID不一樣則離開
-        ' Only slot 0 has an abort display routed here. Other slots return without any screen
-        ' update.
+        ' Each slot 0 to 7 goes to its tool's abort display, as the data events do.
         If Tool_ID = 0 Then
             Try
                 ' Invoke waits until the screen thread has run the handler. Control.Invoke passes
                 ' the single argument as sender with EventArgs.Empty, so the handler receives the
                 ' original payload array. Exceptions, such as those from a form without a window
                 ' handle, are dropped.
+                Me.Invoke(New System.EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
+            Catch ex As Exception
+            End Try
+        ElseIf Tool_ID = 1 Then
+            Try
                 Me.Invoke(New System.EventHandler(AddressOf Tool_2_Job_Aborted_Display), New Object() {sender})
+            Catch ex As Exception
+            End Try
+        ElseIf Tool_ID = 2 Then
+            Try
+                Me.Invoke(New System.EventHandler(AddressOf Tool_3_Job_Aborted_Display), New Object() {sender})
+            Catch ex As Exception
+            End Try
+        ElseIf Tool_ID = 3 Then
+            Try
+                Me.Invoke(New System.EventHandler(AddressOf Tool_4_Job_Aborted_Display), New Object() {sender})
+            Catch ex As Exception
+            End Try
+        ElseIf Tool_ID = 4 Then
+            Try
+                Me.Invoke(New System.EventHandler(AddressOf Tool_5_Job_Aborted_Display), New Object() {sender})
+            Catch ex As Exception
+            End Try
+        ElseIf Tool_ID = 5 Then
+            Try
+                Me.Invoke(New System.EventHandler(AddressOf Tool_6_Job_Aborted_Display), New Object() {sender})
+            Catch ex As Exception
+            End Try
+        ElseIf Tool_ID = 6 Then
+            Try
+                Me.Invoke(New System.EventHandler(AddressOf Tool_7_Job_Aborted_Display), New Object() {sender})
+            Catch ex As Exception
+            End Try
+        ElseIf Tool_ID = 7 Then
+            Try
+                Me.Invoke(New System.EventHandler(AddressOf Tool_8_Job_Aborted_Display), New Object() {sender})
             Catch ex As Exception
             End Try
         End If

@@ -160,12 +160,54 @@ Partial Public Class Multi_Runtime
         Dim Part_Status As Boolean = CBool(Part_ID = Tool_ID(Tool))
 
         If Part_Status Then
-            ' Only slot 0 has an abort display. Aborts from other slots are ignored.
+            ' Each slot 0 to 7 goes to its tool's abort display, as the data events do.
             Select Case Tool
                 Case 0
 
                     Try
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+                    Catch ex As Exception
+                    End Try
+                Case 1
+
+                    Try
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_2_Job_Aborted_Display), sender)
+                    Catch ex As Exception
+                    End Try
+                Case 2
+
+                    Try
                         Me.BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), sender)
+                    Catch ex As Exception
+                    End Try
+                Case 3
+
+                    Try
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), sender)
+                    Catch ex As Exception
+                    End Try
+                Case 4
+
+                    Try
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), sender)
+                    Catch ex As Exception
+                    End Try
+                Case 5
+
+                    Try
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), sender)
+                    Catch ex As Exception
+                    End Try
+                Case 6
+
+                    Try
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), sender)
+                    Catch ex As Exception
+                    End Try
+                Case 7
+
+                    Try
+                        Me.BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), sender)
                     Catch ex As Exception
                     End Try
             End Select

@@ -94,12 +94,26 @@ Partial Public Class Multi_Runtime
             Return
         End If
 
-        If tool_index <> 0 Then
-            Return
-        End If
-
+        ' Each slot 0 to 7 goes to its tool's abort display, as the data events do.
         Try
-            Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), sender)
+            Select Case tool_index
+                Case 0
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+                Case 1
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_2_Job_Aborted_Display), sender)
+                Case 2
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), sender)
+                Case 3
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), sender)
+                Case 4
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), sender)
+                Case 5
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), sender)
+                Case 6
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), sender)
+                Case 7
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), sender)
+            End Select
 
         Catch ex As Exception
         End Try

@@ -101,9 +101,45 @@ Partial Public Class Multi_Runtime
 
         If rec_tid = Tool_ID(index) Then
 
+            ' Each slot 0 to 7 goes to its tool's abort display, as the data events do.
             If index = 0 Then
                 Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+                End Try
+            ElseIf index = 1 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_2_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+                End Try
+            ElseIf index = 2 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+                End Try
+            ElseIf index = 3 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+                End Try
+            ElseIf index = 4 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+                End Try
+            ElseIf index = 5 Then
+                Try
                     Me.BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+                End Try
+            ElseIf index = 6 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), New Object() {sender})
+                Catch ex As Exception
+                End Try
+            ElseIf index = 7 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), New Object() {sender})
                 Catch ex As Exception
                 End Try
             End If

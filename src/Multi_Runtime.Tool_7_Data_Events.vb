@@ -161,10 +161,45 @@ Partial Public Class Multi_Runtime
         Dim tIdx As Integer = CInt(Payload(0))
         Dim Tool_ID_Value As Integer = CInt(Payload(1))
         Dim bState As Boolean = Tool_ID_Value = Me.Tool_ID(tIdx)
-        ' Only slot 0 starts an abort display. Aborts from other slots are ignored.
+        ' Each slot 0 to 7 goes to its tool's abort display, as the data events do.
         If True = bState AndAlso tIdx = 0 Then
             Try
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+            Catch err As Exception
+            End Try
+        ElseIf True = bState AndAlso tIdx = 1 Then
+            Try
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_2_Job_Aborted_Display), sender)
+            Catch err As Exception
+            End Try
+        ElseIf True = bState AndAlso tIdx = 2 Then
+            Try
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), sender)
+            Catch err As Exception
+            End Try
+        ElseIf True = bState AndAlso tIdx = 3 Then
+            Try
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), sender)
+            Catch err As Exception
+            End Try
+        ElseIf True = bState AndAlso tIdx = 4 Then
+            Try
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), sender)
+            Catch err As Exception
+            End Try
+        ElseIf True = bState AndAlso tIdx = 5 Then
+            Try
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), sender)
+            Catch err As Exception
+            End Try
+        ElseIf True = bState AndAlso tIdx = 6 Then
+            Try
                 Me.BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), sender)
+            Catch err As Exception
+            End Try
+        ElseIf True = bState AndAlso tIdx = 7 Then
+            Try
+                Me.BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), sender)
             Catch err As Exception
             End Try
         End If

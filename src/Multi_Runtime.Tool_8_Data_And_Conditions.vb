@@ -93,11 +93,54 @@ Partial Public Class Multi_Runtime
 
         Dim Widget_Assign As Boolean = (ID = Tool_ID(Index))
         If (Widget_Assign) Then
+            ' Each slot 0 to 7 goes to its tool's abort display, as the data events do.
             If Index = 0 Then
                 Try
                     ' BeginInvoke queues the handler on the UI thread and returns at once; the
                     ' payload is passed through as sender. If the call fails, the notice is
                     ' dropped.
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_1_Job_Aborted_Display), sender)
+                Catch ex As Exception
+
+                End Try
+            ElseIf Index = 1 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_2_Job_Aborted_Display), sender)
+                Catch ex As Exception
+
+                End Try
+            ElseIf Index = 2 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_3_Job_Aborted_Display), sender)
+                Catch ex As Exception
+
+                End Try
+            ElseIf Index = 3 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_4_Job_Aborted_Display), sender)
+                Catch ex As Exception
+
+                End Try
+            ElseIf Index = 4 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_5_Job_Aborted_Display), sender)
+                Catch ex As Exception
+
+                End Try
+            ElseIf Index = 5 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_6_Job_Aborted_Display), sender)
+                Catch ex As Exception
+
+                End Try
+            ElseIf Index = 6 Then
+                Try
+                    Me.BeginInvoke(New EventHandler(AddressOf Tool_7_Job_Aborted_Display), sender)
+                Catch ex As Exception
+
+                End Try
+            ElseIf Index = 7 Then
+                Try
                     Me.BeginInvoke(New EventHandler(AddressOf Tool_8_Job_Aborted_Display), sender)
                 Catch ex As Exception
 
