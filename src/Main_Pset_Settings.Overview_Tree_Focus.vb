@@ -27,7 +27,7 @@ Partial Public Class Main_Pset_Settings
                 'Change to Pset screen
                 Pset_Properties = Pset_Properties_Array(0)
                 For i = 1 To Pset_Properties_Array.Length - 1
-                    Pset_Properties = Pset_Properties + "|" + Pset_Properties_Array(i)
+                    Pset_Properties = Pset_Properties + ctrl + Pset_Properties_Array(i)
                 Next
                 Pset_Data_Transfer(Pset_ID, Pset_Name, Pset_Type, Pset_Barcode_Select, Pset_Device_Name, Pset_Hotspot_Count, Pset_Properties, Pset_Screen_Background_Image, Pset_Screen_Background_Width, Pset_Screen_Background_Height, Pset_Help_Document, Pset_Help_Video, Pset_Display_Message, Pset_Multi_Device)
 
@@ -38,9 +38,9 @@ Partial Public Class Main_Pset_Settings
                 FocusedRowIndex = TreeFocus.GetNodeIndex(TreeFocusNode) + 1
 
                 Dim Hotspot_Tool_Settings As String
-                ' Twelve fields in a fixed order, separated by "|". A field added or moved here
+                ' Twelve fields in a fixed order, separated by ctrl. A field added or moved here
                 ' shifts every later position for whoever splits the string.
-                Hotspot_Tool_Settings = Hotspot_Torque_Settings_SpinEdit.Value.ToString + "|" + Hotspot_Torque_Settings_Unit_ComboBoxEdit.SelectedIndex.ToString + "|" + Hotspot_Torque_Arm_Value_SpinEdit.Value.ToString + "|" + Hotspot_Angle_Arm_Value_SpinEdit.Value.ToString + "|" + Soft_Guidance_Armed_Delay_Time_SpinEdit.Value.ToString + "|" + Hotspot_Angle_Direction_ComboBoxEdit.SelectedIndex.ToString + "|" + Hotspot_Target_Angle_SpinEdit.Value.ToString + "|" + Hotspot_Min_Angle_SpinEdit.Value.ToString + "|" + Hotspot_Max_Angle_SpinEdit.Value.ToString + "|" + Hotspot_Torque_Rate_SpinEdit.Value.ToString + "|" + Hotspot_Torque_Tolerance_SpinEdit.Value.ToString + "|" + Hotspot_Additional_Pset_Tool_Settings
+                Hotspot_Tool_Settings = Hotspot_Torque_Settings_SpinEdit.Value.ToString + ctrl + Hotspot_Torque_Settings_Unit_ComboBoxEdit.SelectedIndex.ToString + ctrl + Hotspot_Torque_Arm_Value_SpinEdit.Value.ToString + ctrl + Hotspot_Angle_Arm_Value_SpinEdit.Value.ToString + ctrl + Soft_Guidance_Armed_Delay_Time_SpinEdit.Value.ToString + ctrl + Hotspot_Angle_Direction_ComboBoxEdit.SelectedIndex.ToString + ctrl + Hotspot_Target_Angle_SpinEdit.Value.ToString + ctrl + Hotspot_Min_Angle_SpinEdit.Value.ToString + ctrl + Hotspot_Max_Angle_SpinEdit.Value.ToString + ctrl + Hotspot_Torque_Rate_SpinEdit.Value.ToString + ctrl + Hotspot_Torque_Tolerance_SpinEdit.Value.ToString + ctrl + Hotspot_Additional_Pset_Tool_Settings
 
                 Dim FieldIndex() As String
                 FieldIndex = Read_Hotspot_Data(Hotspot_DataTable, Pset_ID, FocusedRowIndex)
