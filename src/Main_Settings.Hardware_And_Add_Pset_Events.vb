@@ -44,10 +44,10 @@ Partial Public Class Main_Settings
                             ' Only barcode scanners, card readers, IO boxes and tower lights
                             ' rebuild a station or job combo box. The list is cleared and refilled
                             ' after the rename calls so it shows the new name.
-                            Station_Barcode_Device_ComboBoxEdit.Properties.Items.Clear()
+                            Station_Start_Select_Device_ComboBoxEdit.Properties.Items.Clear()
                             Dim Barcode_Scanner_List As String() = Read_Device_Name(Settings_Barcode_Scanner_DataTable)
                             For i As Integer = 0 To Barcode_Scanner_List.Length - 1
-                                Station_Barcode_Device_ComboBoxEdit.Properties.Items.Add(Barcode_Scanner_List(i))
+                                Station_Start_Select_Device_ComboBoxEdit.Properties.Items.Add(Barcode_Scanner_List(i))
                             Next
                         Case 2
                             Card_Reader_Name_Change(Settings_Current_Device_Old_Name, Settings_Current_Device_Name)
