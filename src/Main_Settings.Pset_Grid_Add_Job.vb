@@ -54,7 +54,7 @@ Partial Public Class Main_Settings
             If TMP_Name_Result AndAlso empty_pset_name Then
 
                 'Write Settings to default xml file.
-                Change_Pset_Name(Settings_Pset_DataTable, Settings_Current_Pset_ID, Settings_Current_Pset_Old_Name)
+                Change_Pset_Name(Settings_Pset_DataTable, Settings_Current_Pset_ID, CType(e.Value, String))
 
             Else
 
