@@ -286,11 +286,13 @@ Partial Public Class Standard_Runtime
 
         If Is_Db_Open = True Then
 
-            sCmd = dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(886196) & Name & vF1TUh2Ga6vMEy2WHEGg(338688)
+            ' The name is bound as a parameter; the quotes that enclosed the pasted value are dropped.
+            sCmd = dg3ypDAonQcOidMs0w.WP6RZJql8gZrNhVA9v.L3hoFlcqP6(886196).TrimEnd("'"c) & "@Name" & vF1TUh2Ga6vMEy2WHEGg(338688).TrimStart("'"c)
 
             Ds_Work = New DataSet()
             SqlDataAdapter_Work = New SQLiteDataAdapter()
             SqlDataAdapter_Work.SelectCommand = New SQLiteCommand(sCmd, SqlDb_Work)
+            SqlDataAdapter_Work.SelectCommand.Parameters.AddWithValue("@Name", Name)
 
             Fill_Or_Dispose(SqlDataAdapter_Work, Ds_Work, SqlDb_Work)
 
