@@ -8,7 +8,7 @@ Partial Public Class Main_Settings
     ''' </summary>
     Private Function Read_Measure_Module_Data_From_DT(ByVal table As DataTable, ByVal Name As String) As String()
         Dim data_array() As String
-        Dim isID_Request As Boolean = Name Like "ID#*"
+        Dim isID_Request As Boolean = Name Like "ID[#]*"
 
         If isID_Request Then
             Name = Name.Replace("ID#", "")
@@ -83,7 +83,7 @@ Partial Public Class Main_Settings
     Private Sub Delete_Measure_Module_Data(ByVal table As DataTable, ByVal Name As String)
 
 
-        Dim Is_ID_Name As Boolean = Name Like "ID#*"
+        Dim Is_ID_Name As Boolean = Name Like "ID[#]*"
         If Is_ID_Name Then
             Name = Name.Replace("ID#", "")
         End If
@@ -102,7 +102,7 @@ Partial Public Class Main_Settings
 
     Private Sub Measure_Module_Name_Change(ByVal Old_Name As String, ByVal Name As String)
         Dim table As DataTable = Settings_Measure_Module_DataTable
-        Dim ID_Name As Boolean = Old_Name Like "ID#*"
+        Dim ID_Name As Boolean = Old_Name Like "ID[#]*"
         If ID_Name Then
             Old_Name = Old_Name.Replace("ID#", "")
 
@@ -146,7 +146,7 @@ Partial Public Class Main_Settings
     Private Sub Measure_Module_Single_Data_Transfer(ByVal index As Integer, ByVal Change_Value As String, ByVal Name As String)
         Dim table As DataTable = Settings_Measure_Module_DataTable
         Dim rows() As DataRow
-        Dim Is_ID_Name As Boolean = Name Like "ID#*"
+        Dim Is_ID_Name As Boolean = Name Like "ID[#]*"
         If Is_ID_Name Then
             Name = Name.Replace("ID#", "")
 
@@ -169,7 +169,7 @@ Partial Public Class Main_Settings
         Dim table As DataTable = Settings_Measure_Module_DataTable
         Dim origin_name As String = Name
         Dim rows() As DataRow
-        Dim Is_ID_Name As Boolean = Name Like "ID#*"
+        Dim Is_ID_Name As Boolean = Name Like "ID[#]*"
         If Is_ID_Name Then
             origin_name = Name.Replace("ID#", "")
 
@@ -226,7 +226,7 @@ Partial Public Class Main_Settings
 
     Private Function Read_Socket_Tray_Data_From_DT(ByVal table As DataTable, ByVal Name As String) As String()
         Dim data_array() As String
-        Dim isID_Request As Boolean = Name Like "ID#*"
+        Dim isID_Request As Boolean = Name Like "ID[#]*"
 
         If isID_Request Then
             Name = Name.Replace("ID#", "")

@@ -379,6 +379,17 @@ Public Class Main_Settings_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Measure_Module_Asked_For_With_The_ID_Prefix_Is_Found_By_Its_Name()
+        Using Form = Open_Settings()
+            Dim Table As New DataTable
+            Table.Columns.Add("Name")
+            Table.Columns.Add("Properties")
+            Table.Rows.Add("Gauge", "COM3")
+            Assert.Equal({"Gauge", "COM3"}, Call_Member(Form, "Read_Measure_Module_Data_From_DT", Table, "ID#Gauge"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub An_Add_Job_Without_A_Number_Stores_Nothing()
         Using Form = Open_Settings()
             CType(Member(Form, "Add_Job_Number_TextEdit"), Control).Text = ""
