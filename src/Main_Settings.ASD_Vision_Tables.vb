@@ -206,7 +206,7 @@ Partial Class Main_Settings
     End Sub
     Private Sub Pset_Vision_Name_Change(ByVal Old_Name As String, ByVal Name As String)
         Dim table1 As DataTable = Settings_Pset_DataTable
-        Dim Filter_String As String = "Name" & " = '" & Old_Name & "'"
+        Dim Filter_String As String = "Handling_Device" & " = '" & Old_Name.Replace("'", "''") & "'"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
         If Filter.Length > 0 Then
@@ -223,7 +223,7 @@ Partial Class Main_Settings
         Dim i As Integer = 0
         Do While i <= rows
             ' The same substring replace as the ASD rename, here in column 4 of rows whose
-            ' Objective_Name equals Old_Name.
+            ' Handling_Device equals Old_Name.
             Filter(i).Item(4) = Filter(i).Item(4).ToString.Replace(Old_Name, Name)
             i = i + 1
         Loop

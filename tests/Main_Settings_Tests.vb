@@ -390,6 +390,19 @@ Public Class Main_Settings_Tests
     End Sub
 
     <Fact>
+    Public Sub Renaming_A_Camera_Named_With_An_Apostrophe_Renames_It_In_Its_Parameter_Sets()
+        Using Form = Open_Settings()
+            Dim Psets = CType(Member(Form, "Settings_Pset_DataTable"), DataTable)
+            Dim Pset = Psets.NewRow()
+            Pset("Pset_ID") = 1
+            Pset("Handling_Device") = "Line's camera"
+            Psets.Rows.Add(Pset)
+            Call_Member(Form, "Pset_Vision_Name_Change", "Line's camera", "Camera_B")
+            Assert.Equal("Camera_B", Pset("Handling_Device"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub An_Add_Job_Without_A_Number_Stores_Nothing()
         Using Form = Open_Settings()
             CType(Member(Form, "Add_Job_Number_TextEdit"), Control).Text = ""
