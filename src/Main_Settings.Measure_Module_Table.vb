@@ -124,16 +124,16 @@ Partial Public Class Main_Settings
 
     Private Sub Pset_Measure_Module_Name_Change(ByVal Old_Name As String, ByVal Name As String)
         Dim table As DataTable = Settings_Pset_DataTable
-        ' Type is compared against the text '26', and every matching row is updated, not just the
-        ' first.
-        Dim rows() As DataRow = table.Select("Type" & "=" & "'" & "26" & "'")
+        ' A data input parameter set names its measure module in Handling_Device (column 4), and
+        ' every matching row is updated, not just the first.
+        Dim rows() As DataRow = table.Select("Handling_Device" & "=" & "'" & Old_Name.Replace("'", "''") & "'")
         Dim good_one As Boolean = rows.Length > 0
         Dim k As Integer
         If good_one Then
             For k = 0 To rows.Length - 1
-                ' Replace works on any substring, so each occurrence of Old_Name inside column 6
+                ' Replace works on any substring, so each occurrence of Old_Name inside column 4
                 ' changes.
-                rows(k).Item(6) = rows(k).Item(6).ToString.Replace(Old_Name, Name)
+                rows(k).Item(4) = rows(k).Item(4).ToString.Replace(Old_Name, Name)
 
             Next
         Else
