@@ -16,7 +16,7 @@ Partial Public Class Main_Settings
 
         ' The filter compares the whole Name column with the text, so the comparison is exact, not
         ' a prefix match.
-        Dim search As DataRow() = table.Select("Name" & "=" & "'" & Name & "'")
+        Dim search As DataRow() = table.Select("Name" & "=" & "'" & Name.Replace("'", "''") & "'")
         Dim Is_One_Line As Boolean = search.Length = 1
         If Is_One_Line Then
             Dim array_length As Integer = search(0).ItemArray.Length - 1
@@ -88,7 +88,7 @@ Partial Public Class Main_Settings
             Name = Name.Replace("ID#", "")
         End If
 
-        Dim rows() As DataRow = table.Select("Name" & "=" & "'" & Name & "'")
+        Dim rows() As DataRow = table.Select("Name" & "=" & "'" & Name.Replace("'", "''") & "'")
         ' A row is removed only when exactly one row matches; with none or duplicates the table is
         ' left as it is.
         Dim good_one As Boolean = rows.Length = 1
@@ -107,7 +107,7 @@ Partial Public Class Main_Settings
             Old_Name = Old_Name.Replace("ID#", "")
 
         End If
-        Dim rows() As DataRow = table.Select("Name" & "=" & "'" & Old_Name & "'")
+        Dim rows() As DataRow = table.Select("Name" & "=" & "'" & Old_Name.Replace("'", "''") & "'")
         Dim good_one As Boolean = rows.Length = 1
         If good_one Then
 
@@ -152,7 +152,7 @@ Partial Public Class Main_Settings
 
         End If
 
-        rows = table.Select("Name" & "=" & "'" & Name & "'")
+        rows = table.Select("Name" & "=" & "'" & Name.Replace("'", "''") & "'")
         ' Unlike rename and delete, this writes to the first match even when several rows share
         ' the name. index is a column position, 0 to 2.
         Dim notEmpty As Boolean = rows.Length > 0
@@ -175,7 +175,7 @@ Partial Public Class Main_Settings
 
         End If
 
-        rows = table.Select("Name" & "=" & "'" & origin_name & "'")
+        rows = table.Select("Name" & "=" & "'" & origin_name.Replace("'", "''") & "'")
         Dim notEmpty As Boolean = rows.Length > 0
         If notEmpty Then
 
@@ -234,7 +234,7 @@ Partial Public Class Main_Settings
 
         ' The same lookup rule as for measure modules applies: exactly one match, or the single
         ' entry "Tag".
-        Dim rows() As DataRow = table.Select("Name" & "=" & "'" & Name & "'")
+        Dim rows() As DataRow = table.Select("Name" & "=" & "'" & Name.Replace("'", "''") & "'")
         Dim Is_One_Line As Boolean = rows.Length = 1
         If Is_One_Line Then
             Dim array_length As Integer = rows(0).ItemArray.Length - 1
