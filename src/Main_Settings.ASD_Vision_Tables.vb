@@ -11,11 +11,12 @@ Partial Class Main_Settings
     Implements IDisposable
 
     ''' <summary>
-    ''' Renames inside the Type = 1 parameter-set rows only. With no such rows, nothing changes.
+    ''' Renames inside the tightening (Pset_Type = 0) parameter-set rows only, whose properties
+    ''' hold the ASD module. With no such rows, nothing changes.
     ''' </summary>
     Private Sub Pset_ASD_Name_Change(ByVal Old_Name As String, ByVal Name As String)
         Dim table1 As DataTable = Settings_Pset_DataTable
-        Dim Filter_String As String = "Type = 1"
+        Dim Filter_String As String = "Pset_Type = 0"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
         If Filter.Length > 0 Then
