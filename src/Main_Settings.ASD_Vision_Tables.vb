@@ -42,13 +42,12 @@ Partial Class Main_Settings
     Private Sub ASD_Single_Data_Transfer(ByVal index As Integer, ByVal Change_Value As String, ByVal Name As String)
         Dim table1 As DataTable = Settings_ASD_DataTable
         ' A raw apostrophe would end the quoted literal in the Select expression, so each one
-        ' becomes "down". A row is found only if its stored Properties holds "down" in those
-        ' places.
+        ' is doubled.
         Dim Nav As Boolean = Name.Contains("'")
         If Nav Then
-            Name = Name.Replace("'", "down")
+            Name = Name.Replace("'", "''")
         End If
-        Dim Filter_String As String = "Properties" & " = '" & Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Name & "'"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
         If Filter.Length > 0 Then
@@ -64,15 +63,15 @@ Partial Class Main_Settings
     End Sub
     ''' <summary>
     ''' Both the lookup and the write go to the ASD table. Column 0 gets the name with its
-    ''' apostrophes kept, while the lookup used the "down" form.
+    ''' apostrophes kept, while the lookup used the doubled form.
     ''' </summary>
     Private Sub ASD_Data_Transfer(ByVal Name As String, ByVal Type As Integer, ByVal Properties As String)
         Dim table1 As DataTable = Settings_ASD_DataTable
         Dim Filter_Name As String = Name
         If Filter_Name.Contains("'") Then
-            Filter_Name = Filter_Name.Replace("'", "down")
+            Filter_Name = Filter_Name.Replace("'", "''")
         End If
-        Dim Filter_String As String = "Properties" & " = '" & Filter_Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Filter_Name & "'"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
         If Filter.Length > 0 Then
@@ -120,9 +119,9 @@ Partial Class Main_Settings
     Private Function Read_Vision_Data_From_DT(ByVal table As DataTable, ByVal Name As String) As String()
         Dim Data_Read() As String
         If Name.Contains("'") Then
-            Name = Name.Replace("'", "down")
+            Name = Name.Replace("'", "''")
         End If
-        Dim Filter_String As String = "Properties" & " = '" & Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Name & "'"
         Dim Filter As DataRow() = table.Select(Filter_String)
         Dim Has_Rows As Boolean
         ' Exactly one match is required. None or duplicates both give the single-element result
@@ -168,9 +167,9 @@ Partial Class Main_Settings
     End Sub
     Private Sub Delete_Vision_Data(ByVal table As DataTable, ByVal Name As String)
         If Name.Contains("'") Then
-            Name = Name.Replace("'", "down")
+            Name = Name.Replace("'", "''")
         End If
-        Dim Filter_String As String = "Properties" & " = '" & Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Name & "'"
         Dim Filter As DataRow() = table.Select(Filter_String)
         Dim Has_Rows As Boolean
         ' A row is removed only when exactly one row matches, so duplicate names are left
@@ -188,13 +187,13 @@ Partial Class Main_Settings
         Dim table1 As DataTable = Settings_Vision_DataTable
         Dim Classic As Boolean = Old_Name.Contains("'")
         If Classic Then
-            Old_Name = Old_Name.Replace("'", "down")
+            Old_Name = Old_Name.Replace("'", "''")
         End If
-        Dim Filter_String As String = "Properties" & " = '" & Old_Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Old_Name & "'"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
 
-        ' The lookup is by Properties, but the new name is written to column 0. With zero or
+        ' The lookup is by the old name, and the new name is written to column 0. With zero or
         ' several matches, nothing changes.
         If Filter.Length = 1 Then
             Has_Rows = True
@@ -233,9 +232,9 @@ Partial Class Main_Settings
         Dim table1 As DataTable = Settings_Vision_DataTable
         Dim Nav As Boolean = Name.Contains("'")
         If Nav Then
-            Name = Name.Replace("'", "down")
+            Name = Name.Replace("'", "''")
         End If
-        Dim Filter_String As String = "Properties" & " = '" & Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Name & "'"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
         If Filter.Length > 0 Then
@@ -254,9 +253,9 @@ Partial Class Main_Settings
         Dim table1 As DataTable = Settings_Vision_DataTable
         Dim Filter_Name As String = Name
         If Filter_Name.Contains("'") Then
-            Filter_Name = Filter_Name.Replace("'", "down")
+            Filter_Name = Filter_Name.Replace("'", "''")
         End If
-        Dim Filter_String As String = "Properties" & " = '" & Filter_Name & "'"
+        Dim Filter_String As String = "Name" & " = '" & Filter_Name & "'"
         Dim Filter As DataRow() = table1.Select(Filter_String)
         Dim Has_Rows As Boolean
         If Filter.Length > 0 Then

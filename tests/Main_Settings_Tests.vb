@@ -451,6 +451,22 @@ Public Class Main_Settings_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Camera_Is_Deleted_With_Its_Device()
+        Using Form = Open_Settings()
+            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 10
+            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "Camera"
+            Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
+            CType(Member(Form, "Hardware_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+            Using Answer_Yes()
+                Call_Member(Form, "Delete_Hardware_BarButtonItem_ItemClick", Nothing, Nothing)
+            End Using
+            Assert.Equal(1, Save(Form))
+        End Using
+        Assert.Empty(Rows("SELECT * FROM Device"))
+        Assert.Empty(Rows("SELECT Name FROM Vision"))
+    End Sub
+
+    <Fact>
     Public Sub An_Add_Job_Without_A_Number_Stores_Nothing()
         Using Form = Open_Settings()
             CType(Member(Form, "Add_Job_Number_TextEdit"), Control).Text = ""
