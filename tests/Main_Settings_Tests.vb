@@ -341,11 +341,11 @@ Public Class Main_Settings_Tests
         Assert.Equal({"4,30,秒,-1"}, Rows("SELECT Job_External_Abort_Properties FROM Job"))
     End Sub
 
-    <Fact>
-    Public Sub A_Protocol_Module_Named_With_An_Apostrophe_Is_Deleted_With_Its_Device()
+    ''' <summary>Adds a device of the add panel's type Type_Index, deletes it from the hardware grid, saves, and checks the Device table is empty.</summary>
+    Private Sub Add_And_Delete_Device(Type_Index As Integer, Name As String)
         Using Form = Open_Settings()
-            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 4
-            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "Line's PLC"
+            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = Type_Index
+            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = Name
             Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
             CType(Member(Form, "Hardware_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
             Using Answer_Yes()
@@ -354,6 +354,11 @@ Public Class Main_Settings_Tests
             Assert.Equal(1, Save(Form))
         End Using
         Assert.Empty(Rows("SELECT * FROM Device"))
+    End Sub
+
+    <Fact>
+    Public Sub A_Protocol_Module_Named_With_An_Apostrophe_Is_Deleted_With_Its_Device()
+        Add_And_Delete_Device(4, "Line's PLC")
         Assert.Empty(Rows("SELECT Name FROM Protocol"))
     End Sub
 
@@ -404,65 +409,25 @@ Public Class Main_Settings_Tests
 
     <Fact>
     Public Sub A_Measure_Module_Is_Deleted_With_Its_Device()
-        Using Form = Open_Settings()
-            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 7
-            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "Gauge"
-            Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
-            CType(Member(Form, "Hardware_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-            Using Answer_Yes()
-                Call_Member(Form, "Delete_Hardware_BarButtonItem_ItemClick", Nothing, Nothing)
-            End Using
-            Assert.Equal(1, Save(Form))
-        End Using
-        Assert.Empty(Rows("SELECT * FROM Device"))
+        Add_And_Delete_Device(7, "Gauge")
         Assert.Empty(Rows("SELECT Name FROM Measure_Module"))
     End Sub
 
     <Fact>
     Public Sub A_Measure_Module_Named_With_An_Apostrophe_Is_Deleted_With_Its_Device()
-        Using Form = Open_Settings()
-            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 7
-            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "Line's gauge"
-            Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
-            CType(Member(Form, "Hardware_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-            Using Answer_Yes()
-                Call_Member(Form, "Delete_Hardware_BarButtonItem_ItemClick", Nothing, Nothing)
-            End Using
-            Assert.Equal(1, Save(Form))
-        End Using
-        Assert.Empty(Rows("SELECT * FROM Device"))
+        Add_And_Delete_Device(7, "Line's gauge")
         Assert.Empty(Rows("SELECT Name FROM Measure_Module"))
     End Sub
 
     <Fact>
     Public Sub An_Asd_Module_Is_Deleted_With_Its_Device()
-        Using Form = Open_Settings()
-            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 9
-            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "Driver"
-            Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
-            CType(Member(Form, "Hardware_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-            Using Answer_Yes()
-                Call_Member(Form, "Delete_Hardware_BarButtonItem_ItemClick", Nothing, Nothing)
-            End Using
-            Assert.Equal(1, Save(Form))
-        End Using
-        Assert.Empty(Rows("SELECT * FROM Device"))
+        Add_And_Delete_Device(9, "Driver")
         Assert.Empty(Rows("SELECT Name FROM ASD"))
     End Sub
 
     <Fact>
     Public Sub A_Camera_Is_Deleted_With_Its_Device()
-        Using Form = Open_Settings()
-            CType(Member(Form, "Add_Hardware_Type_ComboBoxEdit"), DevExpress.XtraEditors.ComboBoxEdit).SelectedIndex = 10
-            CType(Member(Form, "Add_Hardware_Name_TextEdit"), Control).Text = "Camera"
-            Call_Member(Form, "Add_Hardware_Confirm_SimpleButton_Click", Nothing, EventArgs.Empty)
-            CType(Member(Form, "Hardware_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-            Using Answer_Yes()
-                Call_Member(Form, "Delete_Hardware_BarButtonItem_ItemClick", Nothing, Nothing)
-            End Using
-            Assert.Equal(1, Save(Form))
-        End Using
-        Assert.Empty(Rows("SELECT * FROM Device"))
+        Add_And_Delete_Device(10, "Camera")
         Assert.Empty(Rows("SELECT Name FROM Vision"))
     End Sub
 
