@@ -143,15 +143,15 @@ Partial Public Class Multi_Runtime
                         Case 1
                             ' RunWorkerAsync throws if the worker is still busy. The exception is
                             ' swallowed, so a second request during a run does nothing. Only modes
-                            ' 1 and 3 restart the worker.
+                            ' 1 and 3 search the entered code.
                             Try
-                                Barcode_Scanner_Start_BackgroundWorker.RunWorkerAsync()
+                                Search_Barcode_BackgroundWorker.RunWorkerAsync()
                             Catch ex As Exception
                             End Try
                         Case 2
                         Case 3
                             Try
-                                Barcode_Scanner_Start_BackgroundWorker.RunWorkerAsync()
+                                Search_Barcode_BackgroundWorker.RunWorkerAsync()
                             Catch ex As Exception
                             End Try
                     End Select

@@ -240,6 +240,22 @@ Public Class Multi_Runtime_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Code_Entered_By_Hand_In_The_Barcode_Box_Opens_Its_Job()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            ' Double-click on the barcode box, the code typed and confirmed: start mode 1 searches it.
+            Using New Dialog_Answerer(Sub(Box)
+                                          If TypeOf Box IsNot TELVIRIX.Manual_Barcode Then Return
+                                          Member(Box, "Barcoder_MemoEdit").Text = "AA1234"
+                                          Box.GetType().GetMethod("Confirm_Barcode_SimpleButton_Click", Flags).Invoke(Box, {Nothing, EventArgs.Empty})
+                                      End Sub)
+                Form.GetType().GetMethod("Barcode_ButtonEdit_DoubleClick", Flags).Invoke(Form, {Nothing, EventArgs.Empty})
+            End Using
+            Assert.True(Wait(Function() Member(Form, "WidgetView").Documents.Count = 1))
+            Assert.Equal(1, CInt(Member(Form, "WidgetView").Documents(0).Tag))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Tool_3_Starting_Conditions_Reach_The_Panel_Of_Its_Place()
         Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
             Assert.Equal(1, CInt(Scan(Form, "AA1234")))
