@@ -8,16 +8,16 @@ Partial Public Class Multi_Runtime
         Dim Tag_Value = e.Button.Tag
 
         If Tag_Value = 1 Then
-            Dim User_Name = If(CStr(Me.Change_User_GridView.GetFocusedRowCellValue("姓名")), String.Empty)
+            Dim User_Name = If(CStr(Me.Change_User_GridView.GetFocusedRowCellValue("User_Name")), String.Empty)
             If User_Name.Contains("'") Then
                 User_Name = User_Name.Replace("'", "''")
             End If
 
-            Dim User_Role = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("角色"))
+            Dim User_Role = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("Role"))
 
-            Dim User_DataRow = User_DataTable.Select("姓名='" & User_Name & "'")
+            Dim User_DataRow = User_DataTable.Select("User_Name='" & User_Name & "'")
 
-            Dim User_Select_DataRow = User_List_DataTable.Select("工號='admin'")
+            Dim User_Select_DataRow = User_List_DataTable.Select("User_Name='admin'")
 
             Dim User_Equal = (User_Name.ToLower = "管理員")
             If User_Equal = True Then
@@ -33,21 +33,21 @@ Partial Public Class Multi_Runtime
                 If User_DataRow.Length = 1 Then
                     Dim Select_Count = User_Select_DataRow.Length - 1
                     For i As Integer = 0 To Select_Count
-                        User_Select_DataRow(i)("帳號啟用狀態") = False
+                        User_Select_DataRow(i)("User_List_Master") = False
                     Next
 
-                    Dim Select_Name = User_DataRow(0)("姓名").ToString
+                    Dim Select_Name = User_DataRow(0)("User_Name").ToString
                     If Select_Name.Contains("'") Then
                         Select_Name = Select_Name.Replace("'", "''")
                     End If
 
-                    Dim Name_Select_DataRow = User_List_DataTable.Select("姓名='" & Select_Name & "'")
+                    Dim Name_Select_DataRow = User_List_DataTable.Select("User_Name='" & Select_Name & "'")
                     If Name_Select_DataRow.Length = 1 Then
-                        Name_Select_DataRow(0)("帳號啟用狀態") = True
+                        Name_Select_DataRow(0)("User_List_Master") = True
                     End If
 
-                    Initial_User(User_DataRow(0)("姓名").ToString, User_DataRow(0)("頭像").ToString, User_DataRow(0)("職銜").ToString, CInt(User_DataRow(0)("工號").ToString),
-                                 User_DataRow(0)("角色").ToString, User_DataRow(0)("密碼").ToString, User_DataRow(0)("隨機碼").ToString, User_DataRow(0)("登入模式").ToString, True)
+                    Initial_User(User_DataRow(0)("User_Name").ToString, User_DataRow(0)("User_Role").ToString, User_DataRow(0)("User_Card_No").ToString, CInt(User_DataRow(0)("User_Level").ToString),
+                                 User_DataRow(0)("User_Password").ToString, User_DataRow(0)("User_CN_Name").ToString, User_DataRow(0)("User_Module_Enable").ToString, User_DataRow(0)("User_Module_Display").ToString, True)
 
                     Me.Message_AlertControl.AutoFormDelay = 2000
 
@@ -72,16 +72,16 @@ Partial Public Class Multi_Runtime
 
         If Select_Row > -1 Then
 
-            Dim User_Name = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("姓名"))
+            Dim User_Name = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("User_Name"))
             If User_Name.Contains("'") Then
                 User_Name = User_Name.Replace("'", "''")
             End If
 
-            Dim User_Role = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("角色"))
+            Dim User_Role = CStr(Me.Change_User_GridView.GetFocusedRowCellValue("Role"))
 
-            Dim User_DataRow = User_DataTable.Select("姓名='" & User_Name & "'")
+            Dim User_DataRow = User_DataTable.Select("User_Name='" & User_Name & "'")
 
-            Dim User_Select_DataRow = User_List_DataTable.Select("工號='admin'")
+            Dim User_Select_DataRow = User_List_DataTable.Select("User_Name='admin'")
 
             Dim User_Equal = (User_Name.ToLower = "管理員")
 
@@ -99,21 +99,21 @@ Partial Public Class Multi_Runtime
                 If User_DataRow.Length = 1 Then
                     Dim Select_Count = User_Select_DataRow.Length - 1
                     For i As Integer = 0 To Select_Count
-                        User_Select_DataRow(i)("帳號啟用狀態") = False
+                        User_Select_DataRow(i)("User_List_Master") = False
                     Next
 
-                    Dim Select_Name = User_DataRow(0)("姓名").ToString
+                    Dim Select_Name = User_DataRow(0)("User_Name").ToString
                     If Select_Name.Contains("'") Then
                         Select_Name = Select_Name.Replace("'", "''")
                     End If
 
-                    Dim Name_Select_DataRow = User_List_DataTable.Select("姓名='" & Select_Name & "'")
+                    Dim Name_Select_DataRow = User_List_DataTable.Select("User_Name='" & Select_Name & "'")
                     If Name_Select_DataRow.Length = 1 Then
-                        Name_Select_DataRow(0)("帳號啟用狀態") = True
+                        Name_Select_DataRow(0)("User_List_Master") = True
                     End If
 
-                    Initial_User(User_DataRow(0)("姓名").ToString, User_DataRow(0)("頭像").ToString, User_DataRow(0)("職銜").ToString, CInt(User_DataRow(0)("工號").ToString),
-                                 User_DataRow(0)("角色").ToString, User_DataRow(0)("密碼").ToString, User_DataRow(0)("隨機碼").ToString, User_DataRow(0)("登入模式").ToString, True)
+                    Initial_User(User_DataRow(0)("User_Name").ToString, User_DataRow(0)("User_Role").ToString, User_DataRow(0)("User_Card_No").ToString, CInt(User_DataRow(0)("User_Level").ToString),
+                                 User_DataRow(0)("User_Password").ToString, User_DataRow(0)("User_CN_Name").ToString, User_DataRow(0)("User_Module_Enable").ToString, User_DataRow(0)("User_Module_Display").ToString, True)
 
                     Me.Message_AlertControl.AutoFormDelay = 2000
 

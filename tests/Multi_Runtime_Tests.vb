@@ -256,6 +256,23 @@ Public Class Multi_Runtime_Tests
     End Sub
 
     <Fact>
+    Public Sub A_User_Confirmed_In_The_Change_User_Flyout_Becomes_The_Screens_User()
+        Execute("INSERT INTO Users VALUES (1, 'worker', '5678', 'C001', 'Operator', 1, 'Worker One', '1,1', '1,1');")
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            ' The flyout's grid shows the user list (its fields); worker is listed, picked and confirmed (button tag 1).
+            Form.GetType().GetMethod("Add_User_List_Transfer", Flags).Invoke(Form, {False, "worker", "Worker One", "Operator", "C001"})
+            Member(Form, "Change_User_GridControl").DataSource = Member(Form, "User_List_DataTable")
+            Member(Form, "Change_User_GridView").FocusedRowHandle = 0
+            Dim Confirm As New DevExpress.Utils.FlyoutPanelButtonClickEventArgs(New DevExpress.Utils.PeekFormButton("OK", 1))
+            Form.GetType().GetMethod("Change_User_FlyoutPanel_ButtonClick", Flags).Invoke(Form, {Nothing, Confirm})
+            Assert.Equal("worker", CStr(Member(Form, "User_Name")))
+            Assert.Equal("Operator", CStr(Member(Form, "User_Role")))
+            ' The switch's alert closes itself after its 2 s.
+            Assert.True(Wait(Function() Not Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Any(Function(Open) Open.GetType() Is GetType(System.Windows.Forms.Form))))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Tool_3_Starting_Conditions_Reach_The_Panel_Of_Its_Place()
         Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
             Assert.Equal(1, CInt(Scan(Form, "AA1234")))
