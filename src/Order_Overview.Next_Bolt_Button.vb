@@ -185,7 +185,7 @@ Partial Public Class Order_Overview
             e.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         End If
         If e.CellValue.ToString() = "Pass" Then
-            e.Appearance.BackColor = Color.Red
+            e.Appearance.BackColor = Color.GreenYellow
             e.Appearance.ForeColor = Color.Green
             e.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         End If
@@ -200,7 +200,7 @@ Partial Public Class Order_Overview
             e.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         End If
         If e.CellValue.ToString() = "Pass" Then
-            e.Appearance.BackColor = Color.Red
+            e.Appearance.BackColor = Color.GreenYellow
             e.Appearance.ForeColor = Color.Green
             e.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         End If

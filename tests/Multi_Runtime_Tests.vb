@@ -273,6 +273,19 @@ Public Class Multi_Runtime_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Passed_Result_Cell_Is_Not_Painted_As_A_Failure()
+        Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
+            Assert.Equal(1, CInt(Scan(Form, "AA1234")))
+            Dim Panel As Object = Member(Form, "WidgetView").Documents(0).Control
+            For Each Handler As String In {"Pset_Type01_Result_GridView_RowCellStyle", "Show_Job_Result_Pset_Type01_GridView_RowCellStyle"}
+                Dim Cell As New DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs(0, Nothing, "Pass")
+                Panel.GetType().GetMethod(Handler, Flags).Invoke(Panel, {Nothing, Cell})
+                Assert.Equal(Color.GreenYellow, Cell.Appearance.BackColor)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Tool_3_Starting_Conditions_Reach_The_Panel_Of_Its_Place()
         Using Form As TELVIRIX.Multi_Runtime = Open_Runtime()
             Assert.Equal(1, CInt(Scan(Form, "AA1234")))
