@@ -58,7 +58,7 @@ Partial Public Class Order_Overview
                 ' A bound of 25 gives 26 slots, indices 0 to 25.
                 Dim Next_Job_Bolt_Info(25) As String
 
-                Next_Job_Bolt_Info(0) = Format(Now, "yyyy/MM/dd hh:mm:ss").ToString
+                Next_Job_Bolt_Info(0) = Format(Now, "yyyy/MM/dd HH:mm:ss").ToString
                 Next_Job_Bolt_Info(1) = Controller_Serial_Output
                 Next_Job_Bolt_Info(2) = Controller_Name_Output
                 Next_Job_Bolt_Info(3) = Tool_Serial_Output
@@ -109,7 +109,7 @@ Partial Public Class Order_Overview
                     If Login_Signal = True Then
                         Dim Login_Job_Bolt_Info(25) As String
 
-                        Login_Job_Bolt_Info(0) = Format(Now, "yyyy/MM/dd hh:mm:ss").ToString
+                        Login_Job_Bolt_Info(0) = Format(Now, "yyyy/MM/dd HH:mm:ss").ToString
                         Login_Job_Bolt_Info(1) = Controller_Serial_Output
                         Login_Job_Bolt_Info(2) = Controller_Name_Output
                         Login_Job_Bolt_Info(3) = Tool_Serial_Output
@@ -143,7 +143,7 @@ Partial Public Class Order_Overview
                     ' A user with direct access records the bolt without a login prompt.
                     Dim Access_Job_Bolt_Info(25) As String
 
-                    Access_Job_Bolt_Info(0) = Format(Now, "yyyy/MM/dd hh:mm:ss").ToString
+                    Access_Job_Bolt_Info(0) = Format(Now, "yyyy/MM/dd HH:mm:ss").ToString
                     Access_Job_Bolt_Info(1) = Controller_Serial_Output
                     Access_Job_Bolt_Info(2) = Controller_Name_Output
                     Access_Job_Bolt_Info(3) = Tool_Serial_Output
