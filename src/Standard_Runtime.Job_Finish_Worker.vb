@@ -187,9 +187,8 @@ Partial Public Class Standard_Runtime
 
                 Case 1
                     If File.Exists(Data_Path & "") Then
-                        ' File.Copy does not overwrite here: if a file with this order name
-                        ' already exists, it throws and the rest of this method does not run.
-                        File.Copy(Data_Path & "", Data_Path & "" & Current_Order_Name)
+                        ' A copy left by an earlier abort of the same order is overwritten.
+                        File.Copy(Data_Path & "", Data_Path & "" & Current_Order_Name, True)
                     End If
             End Select
 
