@@ -11,9 +11,8 @@ Partial Public Class Standard_Runtime
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Returns True only when tool 0 is in position and no other tool with an error lamp reports in
-    ''' position. Exceptions are swallowed, so a bad mapping fails quietly instead of stopping the
-    ''' scan.
+    ''' Returns True only when tool 0 is in position and no other wired tool reports in position.
+    ''' Exceptions are swallowed, so a bad mapping fails quietly instead of stopping the scan.
     ''' </summary>
     Private Function Tool_Inpos_Detect_1(ByVal Current_Tool_Inpos_Input As Integer, ByVal Current_Tool_Inpos_Output As Integer) As Boolean
         Dim Inpos_Out As Boolean
@@ -22,7 +21,7 @@ Partial Public Class Standard_Runtime
         ' Index 0 is always the current tool, and its input and lamp numbers come from the
         ' parameters, not the arrays.
         Dim Current_Tool_Index As Integer = 0
-        ' Element 0 stays True unless another tool raises its error lamp. Element 1 becomes True
+        ' Element 0 stays True unless another tool reports in position. Element 1 becomes True
         ' only when the current tool is in position.
         Dim Cell_Used_Flag(1) As Boolean
 
@@ -42,8 +41,6 @@ Partial Public Class Standard_Runtime
                                     ' Input and output numbers are 1-based, with 0 meaning none,
                                     ' so input 3 reads column 2.
                                     If IO_Box_Input_Value(Error_IO_Box_Index, Tool_Inpos_Input(Tool_Index) - 1) = 1 Then
-                                        ' A tool with no error lamp is ignored even when it is in
-                                        ' position, so it never blocks the result.
                                         If Tool_Inpos_Error_Output(Tool_Index) > 0 Then
                                             Select Case Tool_Inpos_Error_Output_Display(Tool_Index)
                                                 Case 0
@@ -58,8 +55,8 @@ Partial Public Class Standard_Runtime
                                                         IO_Box_Output_Value(Error_IO_Box_Index, Tool_Inpos_Error_Output(Tool_Index) - 1) = 1
                                                     End If
                                             End Select
-                                            Cell_Used_Flag(0) = False
                                         End If
+                                        Cell_Used_Flag(0) = False
                                     Else
                                         If Tool_Inpos_Error_Output(Tool_Index) > 0 Then
                                             IO_Box_Output_Value(Error_IO_Box_Index, Tool_Inpos_Error_Output(Tool_Index) - 1) = 0
@@ -118,8 +115,8 @@ Partial Public Class Standard_Runtime
             End If
         Next
 
-        ' For example, if the current tool is in position but tool 2 is also in position with an
-        ' error lamp, the result is False.
+        ' For example, if the current tool is in position but tool 2 is also in position, the
+        ' result is False.
         If Cell_Used_Flag(0) And Cell_Used_Flag(1) Then
             Inpos_Out = True
         Else

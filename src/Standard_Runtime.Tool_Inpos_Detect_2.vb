@@ -54,11 +54,8 @@ Partial Public Class Standard_Runtime
                                                         IO_Box_Output_Value(Module_Index, Tool_Inpos_Error_Output(tool_select_index) - 1) = 1
                                                     End If
                                             End Select
-                                            ' A seated tool fails the check only when it has an
-                                            ' error output set. A seated tool with no error
-                                            ' output passes unnoticed.
-                                            Tool_Selected(0) = False
                                         End If
+                                        Tool_Selected(0) = False
                                     Else
                                         If Tool_Inpos_Error_Output(tool_select_index) > 0 Then
                                             IO_Box_Output_Value(Module_Index, Tool_Inpos_Error_Output(tool_select_index) - 1) = 0

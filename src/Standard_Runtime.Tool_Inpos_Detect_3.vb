@@ -39,8 +39,8 @@ Partial Public Class Standard_Runtime
                                                     IO_Box_Output_Value(Other_IO_Box_Num, Tool_Inpos_Error_Output(Tool) - 1) = 1
                                                 End If
                                             End If
-                                            Check_Tool_Inpos(0) = False
                                         End If
+                                        Check_Tool_Inpos(0) = False
                                     Else
                                         If Tool_Inpos_Error_Output(Tool) > 0 Then
                                             IO_Box_Output_Value(Other_IO_Box_Num, Tool_Inpos_Error_Output(Tool) - 1) = 0

@@ -50,8 +50,8 @@ Partial Public Class Standard_Runtime
                                                         IO_Box_Output_Value(Current_IO_Box_Get_ID, Tool_Inpos_Error_Output(Tool_Inpos_Module_ID) - 1) = 1
                                                     End If
                                             End Select
-                                            Tool_Inpos_Status(0) = False
                                         End If
+                                        Tool_Inpos_Status(0) = False
                                     Else
                                         If Tool_Inpos_Error_Output(Tool_Inpos_Module_ID) > 0 Then
                                             IO_Box_Output_Value(Current_IO_Box_Get_ID, Tool_Inpos_Error_Output(Tool_Inpos_Module_ID) - 1) = 0

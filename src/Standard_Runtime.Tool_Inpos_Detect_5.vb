@@ -42,10 +42,8 @@ Partial Public Class Standard_Runtime
                                                         IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(j) - 1) = 1
                                                     End If
                                             End Select
-                                            ' A detected tool fails the check only when the
-                                            ' station has an error output configured.
-                                            Condition(0) = False
                                         End If
+                                        Condition(0) = False
 
                                     Else                                            'Condition Invalid Mean The Tool Is Not Being Detected
                                         If Tool_Inpos_Error_Output(j) > 0 Then

@@ -55,8 +55,8 @@ Partial Public Class Standard_Runtime
                                                         Me.IO_Box_Output_Value(Tool_Board_No, Me.Tool_Inpos_Error_Output(j) - 1) = 1
                                                     End If
                                             End Select
-                                            Reading_Rst_Output(0) = False
                                         End If
+                                        Reading_Rst_Output(0) = False
                                     Else
                                         If Me.Tool_Inpos_Error_Output(j) > 0 Then
                                             Me.IO_Box_Output_Value(Tool_Board_No, Me.Tool_Inpos_Error_Output(j) - 1) = 0

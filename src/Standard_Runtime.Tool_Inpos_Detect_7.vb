@@ -58,8 +58,8 @@ Partial Public Class Standard_Runtime
                                                         IO_Box_Output_Value(Current_Box, Tool_Inpos_Error_Output(Input_Loop) - 1) = 1
                                                     End If
                                             End Select
-                                            Tool_Inpos_Result(0) = False
                                         End If
+                                        Tool_Inpos_Result(0) = False
                                     Else
                                         If Tool_Inpos_Error_Output(Input_Loop) > 0 Then
                                             IO_Box_Output_Value(Current_Box, Tool_Inpos_Error_Output(Input_Loop) - 1) = 0

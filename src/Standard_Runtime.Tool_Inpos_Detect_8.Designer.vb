@@ -54,8 +54,8 @@ Partial Class Standard_Runtime
                                                         IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(Tool_Inuse_No) - 1) = 1
                                                     End If
                                             End Select
-                                            Check_Different_Stop(0) = False
                                         End If
+                                        Check_Different_Stop(0) = False
                                     Else
                                         If Tool_Inpos_Error_Output(Tool_Inuse_No) > 0 Then
                                             IO_Box_Output_Value(IO_Box_Index, Tool_Inpos_Error_Output(Tool_Inuse_No) - 1) = 0
