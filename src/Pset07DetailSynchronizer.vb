@@ -102,6 +102,12 @@ Public Class Pset07DetailSynchronizer
         dtForSql.Columns.Add("Employee", GetType(String))
         dtForSql.Columns.Add("ProductName", GetType(String))
         dtForSql.Columns.Add("IEESN", GetType(String))
+        ' The measurement columns go as loaded, with their own types and names.
+        Dim measureCols As String() = {"PTSN", "OCV", "RVCO2", "IAC", "FregVac", "FregIAC", "CurrentPF", "CurrentTHD", "PowerQ", "StarDate", "FinishDate",
+                                       "InphaseCurrentSensor", "QuadratureCurrentSensor", "AcceHLen", "AcceLLen", "CoAcceHLen", "CoAcceLLen"}
+        For Each c As String In measureCols
+            dtForSql.Columns.Add(c, dtFromSqlite.Columns(c).DataType)
+        Next
 
         '  把來源 rows 轉成我們要送的格式
         For Each r As DataRow In dtFromSqlite.Rows
@@ -137,6 +143,9 @@ Public Class Pset07DetailSynchronizer
             ' Always set to "PSET07", whatever the source ProductName holds.
             newRow("ProductName") = "PSET07"
             newRow("IEESN") = GetStr(r, "IEESN", 50)
+            For Each c As String In measureCols
+                newRow(c) = r(c)
+            Next
 
             dtForSql.Rows.Add(newRow)
         Next
@@ -160,6 +169,9 @@ Public Class Pset07DetailSynchronizer
             bulk.ColumnMappings.Add("Employee", "Employee")
             bulk.ColumnMappings.Add("ProductName", "ProductName")
             bulk.ColumnMappings.Add("IEESN", "IEESN")
+            For Each c As String In measureCols
+                bulk.ColumnMappings.Add(c, c)
+            Next
 
             ' 開始寫入
             bulk.WriteToServer(dtForSql)
