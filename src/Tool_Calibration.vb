@@ -182,7 +182,7 @@ Public Class Tool_Calibration
         Dim No_Data As Boolean = read = 0
         If No_Data Then
             ' QQ counts zero-length reads. Only when it reaches exactly 1 is the reconnect worker
-            ' started, so later empty reads do not start it again.
+            ' started, so later empty reads of the same socket do not start it again.
             QQ += 1
             Dim ar_Receive As Boolean = QQ = 1
             If ar_Receive Then
@@ -259,6 +259,10 @@ Public Class Tool_Calibration
             Me.Sensor_TCP.Dispose() '釋放Socket所占有的通訊資源！
         Catch ex As Exception
         End Try
+        ' A closed socket cannot connect again, so the next attempt gets a new one, whose empty
+        ' reads are counted from 0.
+        Me.Sensor_TCP = New Socket(Sensor_Connect.AddressFamily, SocketType.Stream, ProtocolType.Tcp)
+        QQ = 0
     End Sub
 
     Private Sub Reconnect_BackgroundWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Reconnect_BackgroundWorker.RunWorkerCompleted

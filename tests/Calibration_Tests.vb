@@ -78,6 +78,42 @@ Public Class Calibration_Tests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Each time the sensor drops the link (a reset: the test, as the sensor on TCP 10000, closes it at once), the
+    ''' dialog connects again and stores the sensor's next reading.
+    ''' </summary>
+    <Fact>
+    Public Sub A_Dropped_Sensor_Link_Is_Connected_Again()
+        Dim Saved As SynchronizationContext = SynchronizationContext.Current
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim Sensor_Link As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 10000)
+        Sensor_Link.Server.SetSocketOption(Net.Sockets.SocketOptionLevel.Socket, Net.Sockets.SocketOptionName.ReuseAddress, True)
+        Sensor_Link.Start()
+        Try
+            Using Sensor As New Tool_Calibration(0)
+                Sensor.GetType().GetField("Data_Path", Flags).SetValue(Sensor, Path.Combine(Work_Folder, "Data"))
+                Try
+                    Sensor.Show()
+                    For Link As Integer = 1 To 3
+                        Pump_Until(Function() Sensor_Link.Pending(), "connection " & Link)
+                        Dim Before As Integer = Stored_Count()
+                        Using Client As Net.Sockets.TcpClient = Sensor_Link.AcceptTcpClient()
+                            Client.GetStream().Write(Text.Encoding.ASCII.GetBytes("T 1 Nm 2.500" & vbCrLf), 0, 14)
+                            Pump_Until(Function() Stored_Count() > Before, "a reading on connection " & Link)
+                            Client.LingerState = New Net.Sockets.LingerOption(True, 0)
+                        End Using
+                    Next
+                Finally
+                    Sensor.Close() ' shuts its socket
+                    Stop_Screen(Sensor)
+                End Try
+            End Using
+        Finally
+            Sensor_Link.Stop()
+            SynchronizationContext.SetSynchronizationContext(Saved)
+        End Try
+    End Sub
+
     ''' <summary>Searched with the list's own dates (today to tomorrow), a reading stored now is listed.</summary>
     <Fact>
     Public Sub Default_Dates_List_A_Reading_Of_Today()
