@@ -59,8 +59,8 @@ Partial Public Class Tower_Light_Settings
     End Sub
     Private Sub Display_Tower_Light_Data()
         Dim Buff() As String
-        ' Field order: 0 device, 1 buzzer type, 2–4 green/yellow/red type, 5 buzzer output, 6 blue
-        ' type, 7–9 green/yellow/red output, 10 blue output.
+        ' Field order, as FormClosing saves it: 0 device, then the output index and the mode index
+        ' of red (1, 2), yellow (3, 4), blue (5, 6), green (7, 8) and buzzer (9, 10).
         Buff = Tower_Light_Properties.Split(","c)
         ' With fewer than 11 fields every control keeps its default. Fields past index 10 are
         ' ignored.
@@ -69,19 +69,19 @@ Partial Public Class Tower_Light_Settings
         ' The device name is used as given, without trimming.
         Tower_Light_Device_Name_ComboBoxEdit.Text = Buff(0)
 
-        Buzzer_Type_ComboBoxEdit.EditValue = Trim(Buff(1))
-        Green_Light_Type_ComboBoxEdit.EditValue = Trim(Buff(2))
-        Yellow_Light_Type_ComboBoxEdit.EditValue = Trim(Buff(3))
-        Red_Light_Type_ComboBoxEdit.EditValue = Trim(Buff(4))
-        Buzzer_ComboBoxEdit.EditValue = Trim(Buff(5))
-        Blue_Light_Type_ComboBoxEdit.EditValue = Trim(Buff(6))
-
         ' CInt throws if a field is not numeric, and that exception surfaces from the Load
         ' handler.
-        Green_Light_ComboBoxEdit.EditValue = CInt(Buff(7))
-        Yellow_Light_ComboBoxEdit.EditValue = CInt(Buff(8))
-        Red_Light_ComboBoxEdit.EditValue = CInt(Buff(9))
+        Buzzer_Type_ComboBoxEdit.SelectedIndex = CInt(Buff(10))
+        Green_Light_Type_ComboBoxEdit.SelectedIndex = CInt(Buff(8))
+        Yellow_Light_Type_ComboBoxEdit.SelectedIndex = CInt(Buff(4))
+        Red_Light_Type_ComboBoxEdit.SelectedIndex = CInt(Buff(2))
+        Buzzer_ComboBoxEdit.SelectedIndex = CInt(Buff(9))
+        Blue_Light_Type_ComboBoxEdit.SelectedIndex = CInt(Buff(6))
 
-        Blue_Light_ComboBoxEdit.EditValue = Trim(Buff(10))
+        Green_Light_ComboBoxEdit.SelectedIndex = CInt(Buff(7))
+        Yellow_Light_ComboBoxEdit.SelectedIndex = CInt(Buff(3))
+        Red_Light_ComboBoxEdit.SelectedIndex = CInt(Buff(1))
+
+        Blue_Light_ComboBoxEdit.SelectedIndex = CInt(Buff(5))
     End Sub
 End Class

@@ -21,19 +21,20 @@ Partial Public Class Tower_Light_Settings
 
         Dim dialog_result As Boolean
 
-        ' Fields are positional and '|'-separated: device name, then an output index and a mode
-        ' index for red, yellow, blue, green and buzzer, in that order. Any combo with nothing
-        ' selected writes -1, e.g. "T1|0|1|2|0|-1|-1|1|1|3|0".
-        Tower_Light_Properties = Me.Tower_Light_Device_Name_ComboBoxEdit.Text() & "|"c &
-                                Me.Red_Light_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Red_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Yellow_Light_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Yellow_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Blue_Light_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Blue_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Green_Light_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Green_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
-                                Me.Buzzer_ComboBoxEdit.SelectedIndex().ToString() & "|"c &
+        ' Fields are positional and ','-separated, as the runtime and the test screen read them:
+        ' device name, then an output index and a mode index for red, yellow, blue, green and
+        ' buzzer, in that order. Any combo with nothing selected writes -1, e.g.
+        ' "T1,0,1,2,0,-1,-1,1,1,3,0".
+        Tower_Light_Properties = Me.Tower_Light_Device_Name_ComboBoxEdit.Text() & ","c &
+                                Me.Red_Light_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Red_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Yellow_Light_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Yellow_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Blue_Light_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Blue_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Green_Light_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Green_Light_Type_ComboBoxEdit.SelectedIndex().ToString() & ","c &
+                                Me.Buzzer_ComboBoxEdit.SelectedIndex().ToString() & ","c &
                                 Me.Buzzer_Type_ComboBoxEdit.SelectedIndex().ToString()
 
         ' The string is rebuilt before asking, so it holds the current choices even if the user

@@ -388,4 +388,30 @@ Public Class Device_Settings_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Tower_Light_Settings_Save_The_Outputs_As_The_Runtime_Reads_Them_And_Show_Them_Again()
+        Dim Boxes As DataTable = Layout_Table("IO_Box")
+        Boxes.Rows.Add("Box1", 100, 0, "127.0.0.1", "9100", 0, "COM1")
+        Dim Combos As String() = {"Red_Light", "Red_Light_Type", "Yellow_Light", "Yellow_Light_Type", "Blue_Light", "Blue_Light_Type",
+                                  "Green_Light", "Green_Light_Type", "Buzzer", "Buzzer_Type"}
+        Dim Chosen As Integer() = {2, 1, 3, 0, 4, 1, 5, 0, 6, 1}
+        Dim Saved As String
+        Using Dialog As New Tower_Light_Settings("", Boxes)
+            Dialog.Show()
+            Member(Dialog, "Tower_Light_Device_Name_ComboBoxEdit").Text = "Box1"
+            For i As Integer = 0 To Combos.Length - 1
+                Member(Dialog, Combos(i) & "_ComboBoxEdit").SelectedIndex = Chosen(i)
+            Next
+            Using Step_Answerer(Sub(Box) Box.DialogResult = DialogResult.OK)
+                Dialog.Close()
+            End Using
+            Saved = CStr(Member(Dialog, "Tower_Light_Properties"))
+        End Using
+        Assert.Equal("Box1,2,1,3,0,4,1,5,0,6,1", Saved)
+        Using Dialog As New Tower_Light_Settings(Saved, Boxes)
+            Dialog.Show()
+            Assert.Equal(Chosen, Combos.Select(Function(Name) CInt(Member(Dialog, Name & "_ComboBoxEdit").SelectedIndex)).ToArray())
+        End Using
+    End Sub
+
 End Class
