@@ -94,9 +94,13 @@ Partial Public Class Wizard
             Dim ColumnCount As Integer
             Dim RowCount As Integer
             Dim Parameter As Common.DbParameter
-            ColumnCount = 10
+            ' An upper bound: 0 To 5 makes the six parameters of the INSERT column list, named as
+            ' its VALUES list names them (an unnamed parameter fills no named place).
+            ColumnCount = 5
+            Dim Parameter_Names() As String = {"@DateTime", "@Test_Result", "@Job_Number", "@Step_Name", "@Sequence", "@Description"}
             For i = 0 To ColumnCount
                 Parameter = objSQLiteCommand.CreateParameter()
+                Parameter.ParameterName = Parameter_Names(i)
                 objSQLiteCommand.Parameters.Add(Parameter)
             Next
             RowCount = table.Rows.Count - 1
