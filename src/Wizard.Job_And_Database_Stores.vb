@@ -38,10 +38,14 @@ Partial Public Class Wizard
             ' never runs, an empty transaction commits and the method returns True.
             RowCount = table.Rows.Count - 1
             ' This is an upper bound, not a count. 0 To 15 makes 16 parameters, one for each
-            ' column in the INSERT list.
+            ' column in the INSERT list, named as its VALUES list names them (an unnamed parameter
+            ' fills no named place).
             ColumnCount = 15
+            Dim Parameter_Names() As String = {"@DateTime", "@Test_Name", "@Test_Program_Name", "@Type_Of_Test", "@Date", "@Time", "@Unit_Part_Number",
+                                               "@Sw_Version", "@Notes", "@Barcode", "@Login", "@Site", "@Test_Result", "@Channels", "@Location", "@Comments"}
             For i = 0 To ColumnCount
                 Parameter = objSQLiteCommand.CreateParameter()
+                Parameter.ParameterName = Parameter_Names(i)
                 objSQLiteCommand.Parameters.Add(Parameter)
             Next
             For i As Integer = 0 To RowCount Step 1
