@@ -62,21 +62,13 @@ Public Class Socket_Management
         If Save_Signal Then
             Select Case Settings_Form_Signal
                 Case 0
-                    Dim Delete_Signal As Boolean
-                    ' The delete runs on its own connection and finishes before the store starts.
-                    ' The store's transaction covers only the inserts. The store runs only if the
-                    ' delete reported success.
-                    Delete_Signal = Delete_Socket_Data_To_Database()
-                    If Delete_Signal Then
-                        Dim Store_Signal As Boolean = Store_Socket_Data_To_Database(Socket_DataTable)
-                        If Store_Signal = True Then
-                            ' Every branch that accepts saving disposes the form, including after
-                            ' a failure message. Only Cancel keeps it open.
-                            Me.Dispose()
-                        Else
-                            XtraMessageBox.Show(rm.GetString("Register_Remove_Failed_Key"), rm.GetString("Form_Failed_Text_Key"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Me.Dispose()
-                        End If
+                    ' The store deletes the stored rows and inserts the table's rows in one
+                    ' transaction, so a failed insert leaves the stored rows as they were.
+                    Dim Store_Signal As Boolean = Store_Socket_Data_To_Database(Socket_DataTable)
+                    If Store_Signal = True Then
+                        ' Every branch that accepts saving disposes the form, including after
+                        ' a failure message. Only Cancel keeps it open.
+                        Me.Dispose()
                     Else
                         XtraMessageBox.Show(rm.GetString("Register_Remove_Failed_Key"), rm.GetString("Form_Failed_Text_Key"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Me.Dispose()
@@ -362,7 +354,8 @@ Public Class Socket_Management
         Try
             Connection.Open()
         Catch ex As Exception
-            Result = False
+            Connection.Dispose()
+            Return False
         End Try
 
         Dim cmd As DbCommand
@@ -370,6 +363,9 @@ Public Class Socket_Management
         Dim Transaction As SQLiteTransaction = Connection.BeginTransaction()
 
         Try
+            ' The stored rows are deleted in this transaction, so a failed insert keeps them.
+            cmd.CommandText = cc.ByteToString(New Byte() {48, 30, 31, 24, 95, 66}) & cc.ByteToString(New Byte() {80, 31, 26, 26, 23, 17, 66, 17, 0, 19, 17})
+            cmd.ExecuteNonQuery()
 
             cmd.CommandText = cc.ByteToString(New Byte() {48, 30, 31, 5, 6, 103, 72, 86, 2})
 
