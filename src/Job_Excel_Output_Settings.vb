@@ -27,9 +27,10 @@ Public Class Job_Excel_Output_Settings
             e.Cancel = True
             Exit Sub
         End If
-        Dim isOk As Boolean = XtraMessageBox.Show(rm.GetString("Label_FolderPathNotExist"), rm.GetString("Label_Error"), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK
+        Dim isOk As Boolean = IO.Directory.Exists(Excel_Path_MemoEdit.Text.Trim()) OrElse XtraMessageBox.Show(rm.GetString("Label_FolderPathNotExist"), rm.GetString("Label_Error"), MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = DialogResult.OK
         If Not isOk Then e.Cancel = True : Exit Sub
-        ' This is set only after the user confirms with OK. Otherwise the field is left unchanged.
+        ' This is set only for an existing folder, or after the user confirms a missing one with OK.
+        ' Otherwise the field is left unchanged.
         Job_Excel_Output_Path = Excel_Path_MemoEdit.Text.Trim()
         Me.Dispose()
     End Sub

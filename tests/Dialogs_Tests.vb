@@ -271,6 +271,20 @@ Public Class Dialogs_Tests
         End Using
     End Sub
 
+    ''' <summary>The job's Excel output folder dialog (Main_Settings opens it with the stored folder) closes on an existing folder and hands it back.</summary>
+    <Fact>
+    Public Sub Job_Excel_Output_Settings_Hands_Back_An_Existing_Folder()
+        Using Dialog As New Job_Excel_Output_Settings("")
+            Dialog.Show()
+            [Get](Dialog, "Excel_Path_MemoEdit").Text = Work_Folder
+            ' A question that the folder is missing is cancelled, which keeps the dialog open
+            Using Answer(DialogResult.Cancel)
+                Dialog.Close()
+            End Using
+            Assert.Equal(Work_Folder, Dialog.Job_Excel_Output_Path)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Count_Confirm_Confirms_A_User_Of_The_Users_Table()
         Execute("INSERT INTO Users (User_ID, User_Name, User_Password) VALUES (1, 'Lead', 'pw-1')")
