@@ -165,9 +165,9 @@ Partial Public Class Main_Pset_Settings
         Select Case True
             Case True
                 Dim This_TimeSpanEdit As TimeSpanEdit = sender
-                ' The delay is stored as the editor value's text, in the second slot that loading
-                ' reads back.
-                Pset_Properties_Array(1) = This_TimeSpanEdit.EditValue.ToString
+                ' The delay is stored as the editor's time span text (00:00:00 when cleared), in
+                ' the second slot that loading reads back.
+                Pset_Properties_Array(1) = This_TimeSpanEdit.TimeSpan.ToString
                 Exit Sub
         End Select
 

@@ -268,6 +268,17 @@ Public Class Pset_User_Settings_Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Type02_Delay_Cleared_And_Left_Is_Handed_Back_As_No_Delay()
+        Using F As Main_Pset_Settings = Open_Pset(1, "-1,00:00:05")
+            Dim Delay As DevExpress.XtraEditors.TimeSpanEdit = Member_Of(F, "Pset_Type02_Delay_TimeSpanEdit")
+            Delay.EditValue = Nothing ' what the editor holds once the user clears it
+            Raise(F, "Pset_Type02_Delay_TimeSpanEdit_Leave", Delay)
+            Raise(F, "Confirm_SimpleButton_Click")
+            Assert.Equal("-1,00:00:00", F.Pset_DataTable.Rows(0)(Main_Pset_Settings.Pset_Columns(6)))
+        End Using
+    End Sub
+
     Private Shared Function Open_User() As Main_User_Settings
         Dim Users As New DataTable
         For Each Name As String In {"User_ID", "User_Name", "User_Password", "User_Card_No", "User_Role", "User_Level", "User_CN_Name", "User_Module_Enable", "User_Module_Display"}
