@@ -41,8 +41,7 @@ Partial Public Class Wizard
             ' column in the INSERT list, named as its VALUES list names them (an unnamed parameter
             ' fills no named place).
             ColumnCount = 15
-            Dim Parameter_Names() As String = {"@DateTime", "@Test_Name", "@Test_Program_Name", "@Type_Of_Test", "@Date", "@Time", "@Unit_Part_Number",
-                                               "@Sw_Version", "@Notes", "@Barcode", "@Login", "@Site", "@Test_Result", "@Channels", "@Location", "@Comments"}
+            Dim Parameter_Names() As String = Split(Split(Split(objSQLiteCommand.CommandText, "VALUES(")(1), ")")(0), ",")
             For i = 0 To ColumnCount
                 Parameter = objSQLiteCommand.CreateParameter()
                 Parameter.ParameterName = Parameter_Names(i)
@@ -101,7 +100,7 @@ Partial Public Class Wizard
             ' An upper bound: 0 To 5 makes the six parameters of the INSERT column list, named as
             ' its VALUES list names them (an unnamed parameter fills no named place).
             ColumnCount = 5
-            Dim Parameter_Names() As String = {"@DateTime", "@Test_Result", "@Job_Number", "@Step_Name", "@Sequence", "@Description"}
+            Dim Parameter_Names() As String = Split(Split(Split(objSQLiteCommand.CommandText, "VALUES(")(1), ")")(0), ",")
             For i = 0 To ColumnCount
                 Parameter = objSQLiteCommand.CreateParameter()
                 Parameter.ParameterName = Parameter_Names(i)
