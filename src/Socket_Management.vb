@@ -301,49 +301,6 @@ Public Class Socket_Management
     End Function
 
 
-    Private Function Delete_Socket_Data_To_Database() As Boolean
-        Dim Result As Boolean = False
-        Dim ConnectionString As String = cc.ByteToString(New Byte() {60, 18, 24, 10, 6, 104, 0, 28, 23, 12, 100, 22, 10, 28, 30, 107, 16, 23, 29, 0, 19, 26, 100, 19, 22, 26, 93, 87, 87, 91}) & Settings_Path & cc.ByteToString(New Byte() {119, 100, 30, 17, 19, 28, 29, 28, 87, 31, 30, 23, 11})
-
-        Dim Connection = New SQLiteConnection(ConnectionString)
-        Try
-            Connection.Open()
-        Catch ex As Exception
-            Result = False
-        End Try
-
-        ' This array holds the statements to run. Result reflects only the last one executed.
-        Dim CountString(0) As String
-        CountString(0) = cc.ByteToString(New Byte() {80, 31, 26, 26, 23, 17, 66, 17, 0, 19, 17})
-        Dim ActionString As String = ""
-
-        If Connection.State = ConnectionState.Open Then
-            For U As Integer = 0 To CountString.Length - 1
-                Dim DeleteString As String = cc.ByteToString(New Byte() {48, 30, 31, 24, 95, 66}) & CountString(U)
-                ActionString = DeleteString
-                Dim sqlWDeleteMode As SQLiteCommand = New SQLiteCommand(ActionString, Connection)
-                Try
-                    sqlWDeleteMode.ExecuteNonQuery()
-                    Result = True
-                Catch ex As Exception
-                    Result = False
-                End Try
-                sqlWDeleteMode.Dispose()
-                ' The loop pauses 20 ms between statements.
-                Threading.Thread.Sleep(20)
-            Next
-        Else
-            Result = False
-        End If
-
-        Try
-            Connection.Close()
-            Connection.Dispose()
-        Catch ex As Exception
-        End Try
-        Return Result
-    End Function
-
     Private Function Store_Socket_Data_To_Database(ByVal table As DataTable) As Boolean
         Dim Result As Boolean = False
         Dim Connection As SQLiteConnection
