@@ -68,13 +68,11 @@ Partial Public Class Statistics
             ' Column types can only change while the clone has no rows, so this must come before
             ' the copy loop.
             result.Columns(0).DataType = GetType(String)
-            result.Columns(1).DataType = GetType(Short)
+            result.Columns(1).DataType = GetType(Integer)
             For Each tableRow As DataRow In totalData.Rows
                 Dim collectionRow As DataRow = result.NewRow()
                 collectionRow("Date") = tableRow("Date")
-                ' CShort throws OverflowException for counts above 32767, which ends the worker
-                ' with an error.
-                collectionRow("Count") = CShort(tableRow("Count"))
+                collectionRow("Count") = CInt(tableRow("Count"))
                 result.Rows.Add(collectionRow)
             Next
         End If
@@ -82,11 +80,11 @@ Partial Public Class Statistics
         If hasTorque Then
             torqueResult = Torque.Clone()
             torqueResult.Columns(0).DataType = GetType(String)
-            torqueResult.Columns(1).DataType = GetType(Short)
+            torqueResult.Columns(1).DataType = GetType(Integer)
             For Each torqueRow As DataRow In Torque.Rows
                 Dim collectionRow As DataRow = torqueResult.NewRow()
                 collectionRow("Date") = torqueRow("Date")
-                collectionRow("Count") = CShort(torqueRow("Count"))
+                collectionRow("Count") = CInt(torqueRow("Count"))
                 torqueResult.Rows.Add(collectionRow)
             Next
         End If

@@ -252,9 +252,22 @@ Public Class Statistics_Tests
             Assert.Equal({"0:0", "10:4.5", "20:9.6"}, Points.Rows.Cast(Of DataRow).Select(Function(r) r("Angle").ToString() & ":" & CDbl(r("Torque")).ToString(Globalization.CultureInfo.InvariantCulture)).ToArray())
         End Using
     End Sub
-    ''' <summary>Yield analysis: the passed and failed steps by day go to the yield chart's two series.</summary>
-    <Fact>
-    Public Sub Yield_Analysis_Counts_Passed_And_Failed_Steps_By_Day()
+    ''' <summary>
+    ''' Yield analysis: the passed and failed steps by day go to the yield chart's two series; with
+    ''' 32767 more passed steps today, a count past a Short's range.
+    ''' </summary>
+    <Theory>
+    <InlineData(0)>
+    <InlineData(32767)>
+    Public Sub Yield_Analysis_Counts_Passed_And_Failed_Steps_By_Day(More_Passed As Integer)
+        Using Connection As New SQLiteConnection("Data Source=" & Path.Combine(Folder, "Result", "Result.db"))
+            Connection.Open()
+            Using Command As New SQLiteCommand("WITH RECURSIVE N(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM N WHERE i < @n) " &
+                                               "INSERT INTO Job_Process_Detail (UPDATE_TIME, PROCESS_STATUS) SELECT @t, 'PASS' FROM N WHERE @n > 0", Connection)
+                Command.Parameters.AddWithValue("@n", More_Passed) : Command.Parameters.AddWithValue("@t", Today & "-09:00:00")
+                Command.ExecuteNonQuery()
+            End Using
+        End Using
         Field(Of DevExpress.XtraTab.XtraTabControl)("Statistics_View_XtraTabControl").SelectedTabPageIndex = 1
         Call_Private("New_Page", 1)
         Dim Queries As Array = Array.CreateInstance(Call_Private("Yield_Analysis_Query", True).GetType(), 2)
@@ -263,7 +276,7 @@ Public Class Statistics_Tests
         Application.DoEvents()
         Dim Chart = CType(Form.Controls.Find("Yield_Analysis_ChartControl", True)(0), DevExpress.XtraCharts.ChartControl)
         Dim Counts = Function(Series As Integer) String.Join(" ", CType(Chart.Series(Series).DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Date").ToString() & "=" & r("Count").ToString()))
-        Assert.Equal(Format(Now.AddDays(-1), "yyyy/MM/dd") & "=1 " & Today & "=1", Counts(1))
+        Assert.Equal(Format(Now.AddDays(-1), "yyyy/MM/dd") & "=1 " & Today & "=" & (1 + More_Passed), Counts(1))
         Assert.Equal(Today & "=1", Counts(0))
     End Sub
     ''' <summary>The tightening search (the runtime's button) lists the stored tightenings of its date range.</summary>
