@@ -96,9 +96,9 @@ Partial Public Class Task_Login
                 Close_Timer.Enabled = True
                 logger.Info("User login - Granted ! User: " & User_Name & ", Card: " & User_Card_No)
             Else
-                ' Any row already allocated to this user name gives Transferred instead of
+                ' A row of the signed-in list with this user name gives Transferred instead of
                 ' Granted.
-                Dim Row_0() As DataRow = User_List.Select("Allocated_User='" & Replace(User_Name, "'", "''") & "'")
+                Dim Row_0() As DataRow = User_List.Select("User_Name='" & Replace(User_Name, "'", "''") & "'")
                 check = Row_0.Length = 0
                 If Not check Then
                     Login_Signal = False

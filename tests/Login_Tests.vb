@@ -154,19 +154,25 @@ Public Class Login_Tests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Task_Login_Card_Signs_In_The_Card_Owner()
+    ''' <summary>The card owner signs in, unless the signed-in list (by User_Name, as Multi_Runtime keeps it) holds them already.</summary>
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub Task_Login_Card_Signs_In_The_Card_Owner(Signed_In As Boolean)
         Dim Users As New DataTable
         For Each Column As String In {"User_Name", "User_Password", "User_Role", "User_Level", "User_CN_Name", "User_Module_Enable", "User_Module_Display", "User_Card_No"}
             Users.Columns.Add(Column, GetType(String))
         Next
         Users.Rows.Add("Operator_B", "pw-B", "Operator", "2", "B CN", "1,1", "1,0", "C-88")
+        Dim Signed_In_List As New DataTable
+        Signed_In_List.Columns.Add("User_Name", GetType(String))
+        If Signed_In Then Signed_In_List.Rows.Add("Operator_B")
 
-        Using Form As Task_Login = Opened(New Task_Login(Nothing, Users, "", New DataTable, -1, Nothing))
+        Using Form As Task_Login = Opened(New Task_Login(Nothing, Users, "", New DataTable, -1, Signed_In_List))
             ' The read card number, as Card_Reader_CodeChangeCatched hands it on.
             GetType(Task_Login).GetMethod("Card_Reader_Done", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Form, {"C-88", EventArgs.Empty})
 
-            Assert.True(Form.Login_Signal)
+            Assert.Equal(Not Signed_In, Form.Login_Signal)
             Assert.Equal({"Operator_B", "C-88"}, {Form.User_Name, Form.User_Card_No})
         End Using
     End Sub
