@@ -27,11 +27,10 @@ Partial Public Class Position_Module
         If Close_Signal = False Then
             Try
                 Socket1.Write(Send_Bytes, 0, Send_Count)
+                ' Only a write that went through marks the command confirmed.
+                Thread_Method_Set(CMD_Confirm, True)
             Catch ex As System.Exception
             End Try
-            ' Runs whether or not the write threw, so the command is marked confirmed even when
-            ' the send failed.
-            Thread_Method_Set(CMD_Confirm, True)
         Else
             Exit Sub
         End If
