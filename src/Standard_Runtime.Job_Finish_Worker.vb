@@ -32,7 +32,11 @@ Partial Public Class Standard_Runtime
         ' open: a step whose state on its row (Read_Step_Status) is still 0, neither PASS nor FAIL.
         Dim Unfinish_DataRow() As DataRow = Temp_DataTable.Select("").Where(Function(Row) Read_Step_Status(CInt(Row("JOB_ID")), CInt(Row("PROCESS_NO"))) = 0).ToArray()
 
-        If Abort_Signal = True Then
+        ' Abort_Signal is read once, so both halves take the same path even when another thread
+        ' sets or clears it while this runs.
+        Dim Job_Aborted As Boolean = Abort_Signal
+
+        If Job_Aborted = True Then
 
             ' With no temp rows there is nothing to store, but the state reset below still runs.
             If Temp_DataTable.Rows.Count > 0 Then
@@ -166,9 +170,9 @@ Partial Public Class Standard_Runtime
 
         End If
 
-        ' Abort_Signal is read a second time here, so a change made while the first half ran
-        ' decides this half.
-        If Abort_Signal = True Then
+        ' The abort read above decides this half too, so temp rows that the first half left
+        ' unstored are not deleted here.
+        If Job_Aborted = True Then
 
             ' An aborted job is never counted as fully finished, whatever the first half decided.
             Job_All_Finish = False
