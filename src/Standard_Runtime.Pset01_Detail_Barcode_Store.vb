@@ -132,7 +132,8 @@ Partial Public Class Standard_Runtime
             Try
                 command.CommandText = "insert into order_data (fid, fnr, gtin, yearweek) Values (?, ?, ?, ?)"
 
-                For i = 0 To 1
+                ' One parameter a placeholder; only fid and fnr are given, so gtin and yearweek stay NULL.
+                For i = 0 To 3
                     parameter = command.CreateParameter
                     command.Parameters.Add(parameter)
                 Next
@@ -187,7 +188,7 @@ Partial Public Class Standard_Runtime
                     Try
                         command.CommandText = "insert into order_data (fid, fnr, gtin, yearweek) Values (?, ?, ?, ?)"
 
-                        For i = 0 To 1
+                        For i = 0 To 3
                             parameter = command.CreateParameter
                             command.Parameters.Add(parameter)
                         Next
