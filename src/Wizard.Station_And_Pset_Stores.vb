@@ -40,17 +40,20 @@ Partial Public Class Wizard
             command.CommandText = "INSERT INTO PSet(PSet_ID, PSet_Label, Current_Version, Vision_Task_ID01, Vision_Task_ID02, Vision_Task_ID03, Vision_Task_ID04, Vision_Task_ID05, Vision_Task_ID06, Vision_Task_ID07, Vision_Task_ID08, Vision_Task_ID09, Vision_Task_ID10, Vision_Task_ID11, Vision_Task_ID12) VALUES (@PSet_ID, @PSet_Label, @Current_Version, @Vision_Task_ID01, @Vision_Task_ID02, @Vision_Task_ID03, @Vision_Task_ID04, @Vision_Task_ID05, @Vision_Task_ID06, @Vision_Task_ID07, @Vision_Task_ID08, @Vision_Task_ID09, @Vision_Task_ID10, @Vision_Task_ID11, @Vision_Task_ID12);"
             Dim param As Data.Common.DbParameter
 
-            ' This creates 14 unnamed parameters, filled from columns 0 to 13 of each row in
+            ' This creates the 15 parameters of the INSERT, named as its VALUES list names them (an
+            ' unnamed parameter fills no named place), filled from columns 0 to 14 of each row in
             ' order.
-            For i = 0 To 13
+            Dim Parameter_Names() As String = Split(Split(Split(command.CommandText, "VALUES (")(1), ")")(0), ", ")
+            For i = 0 To 14
                 param = command.CreateParameter
+                param.ParameterName = Parameter_Names(i)
                 command.Parameters.Add(param)
             Next
 
             rowCount = table.Rows.Count
             For k = 0 To rowCount - 1
-                For j = 0 To 13
-                    ' The table needs at least 14 columns. Otherwise the index throws and the
+                For j = 0 To 14
+                    ' The table needs at least 15 columns. Otherwise the index throws and the
                     ' whole batch is rolled back.
                     command.Parameters(j).Value = table.Rows(k).ItemArray(j).ToString
                 Next
