@@ -101,15 +101,18 @@ Partial Public Class Wizard
             command.CommandText = "INSERT INTO Codes(Code_ID, Code_Algorithm, Code_Format, Code_PSet_ID, Code_Version) VALUES (@Code_ID, @Code_Algorithm, @Code_Format, @Code_PSet_ID, @Code_Version);"
             Dim param As Data.Common.DbParameter
 
-            ' This creates 10 unnamed parameters, filled from columns 0 to 9 of each row.
-            For i = 0 To 9
+            ' This creates the 5 parameters of the INSERT, named as its VALUES list names them,
+            ' filled from columns 0 to 4 of each row.
+            Dim Parameter_Names() As String = Split(Split(Split(command.CommandText, "VALUES (")(1), ")")(0), ", ")
+            For i = 0 To 4
                 param = command.CreateParameter
+                param.ParameterName = Parameter_Names(i)
                 command.Parameters.Add(param)
             Next
 
             rowCount = table.Rows.Count
             For k = 0 To rowCount - 1
-                For j = 0 To 9
+                For j = 0 To 4
                     command.Parameters(j).Value = table.Rows(k).ItemArray(j).ToString
                 Next
                 command.ExecuteNonQuery()
@@ -157,10 +160,12 @@ Partial Public Class Wizard
             command.CommandText = "INSERT INTO Hotspot(Hotspot_ID, Hotspot_Label, Hotspot_PSet_ID, Hotspot_Version, Hotspot_Type, Hotspot_Active, Hotspot_X_Coordinate, Hotspot_Y_Coordinate, Hotspot_Width, Hotspot_Height, Hotspot_X_Tolerance, Hotspot_Y_Tolerance, Hotspot_Template_Label, Hotspot_Lower_Threshold, Hotspot_Upper_Threshold, Hotspot_Color_Chanel, Hotspot_Color, Hotspot_Color_Diff_Th, Hotspot_Color_Dist_Th) VALUES (@Hotspot_ID, @Hotspot_Label, @Hotspot_PSet_ID, @Hotspot_Version, @Hotspot_Type, @Hotspot_Active, @Hotspot_X_Coordinate, @Hotspot_Y_Coordinate, @Hotspot_Width, @Hotspot_Height, @Hotspot_X_Tolerance, @Hotspot_Y_Tolerance, @Hotspot_Template_Label, @Hotspot_Lower_Threshold, @Hotspot_Upper_Threshold, @Hotspot_Color_Chanel, @Hotspot_Color, @Hotspot_Color_Diff_Th, @Hotspot_Color_Dist_Th);"
             Dim param As Data.Common.DbParameter
 
-            ' This creates 19 parameters, one for each placeholder in the INSERT, in the same
-            ' order as the table's columns 0 to 18.
+            ' This creates 19 parameters, one for each placeholder in the INSERT and named as its
+            ' VALUES list names them, in the same order as the table's columns 0 to 18.
+            Dim Parameter_Names() As String = Split(Split(Split(command.CommandText, "VALUES (")(1), ")")(0), ", ")
             For i = 0 To 18
                 param = command.CreateParameter
+                param.ParameterName = Parameter_Names(i)
                 command.Parameters.Add(param)
             Next
 
