@@ -474,7 +474,7 @@ Partial Public Class Standard_Runtime
 
                             Else
 
-                                If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
+                                If Not Job_Finish_BackgroundWorker.IsBusy Then
                                     Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
                                 End If
 
@@ -620,7 +620,7 @@ Partial Public Class Standard_Runtime
 
                             Else
 
-                                If Not Job_Finish_BackgroundWorker.IsBusy Then
+                                If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
                                     Job_Step_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
                                 End If
 
@@ -644,7 +644,7 @@ Partial Public Class Standard_Runtime
 
                                     Job_Step_Select_Timer.Enabled = False
 
-                                    If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
+                                    If Not Job_Finish_BackgroundWorker.IsBusy Then
                                         Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
                                     End If
 
@@ -684,7 +684,7 @@ Partial Public Class Standard_Runtime
 
                             Else
 
-                                If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
+                                If Not Job_Finish_BackgroundWorker.IsBusy Then
 
                                     Dim end_Barcode As String = ""
 
@@ -764,7 +764,7 @@ Partial Public Class Standard_Runtime
 
                             Else
 
-                                If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
+                                If Not Job_Finish_BackgroundWorker.IsBusy Then
                                     Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
                                 End If
 
@@ -788,7 +788,7 @@ Partial Public Class Standard_Runtime
 
                                     Job_Cycle_Scanner.Enabled = False
 
-                                    If Not Job_Step_Finish_BackgroundWorker.IsBusy Then
+                                    If Not Job_Finish_BackgroundWorker.IsBusy Then
                                         Job_Finish_BackgroundWorker.RunWorkerAsync(Current_Job_Code)
                                     End If
 
