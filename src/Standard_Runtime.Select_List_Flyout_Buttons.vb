@@ -36,9 +36,9 @@ Partial Public Class Standard_Runtime
                 ' While Enter_Signal is set, both selecting and closing are ignored. The order
                 ' import below has no such guard.
                 If Not Enter_Signal Then
-                    ' A focused row is needed here, because its id cell value is converted
-                    ' straight to an Integer.
-                    Current_Select_Assembly_Temp = CInt(Job_List_GridView.GetFocusedRowCellValue("<id_column>").ToString())
+                    ' The focused row's id cell value is converted straight to an Integer. With
+                    ' no focused row (an empty list) it is Nothing, which CInt reads as 0.
+                    Current_Select_Assembly_Temp = CInt(Job_List_GridView.GetFocusedRowCellValue("<id_column>"))
                     Dim Job_Data As String() = Read_Job_Data_From_DT(Job_DataTable, Current_Select_Assembly_Temp)
                     If Job_Data(0) <> "<none>" Then
                         Current_Job_ID = CInt(Job_Data(0))

@@ -12,8 +12,9 @@ Partial Public Class Standard_Runtime
     Private Sub Select_List_GridView_DoubleClick(sender As Object, e As EventArgs) Handles Job_List_GridView.DoubleClick
         ' Double-clicks are ignored while Enter_Signal is set.
         If Not Enter_Signal Then
-            ' The focused row's cell must hold an integer job number, or CInt throws.
-            Current_Select_Assembly_Temp = CInt(Job_List_GridView.GetFocusedRowCellValue(Decode_Text(160202)).ToString())
+            ' The focused row's cell must hold an integer job number, or CInt throws. With no
+            ' focused row (an empty list) the cell value is Nothing, which CInt reads as 0.
+            Current_Select_Assembly_Temp = CInt(Job_List_GridView.GetFocusedRowCellValue(Decode_Text(160202)))
             Dim Job_Data As String() = Read_Job_Data_From_DT(Job_DataTable, Current_Select_Assembly_Temp)
             ' Decode_Text(18974) serves as the "none" value throughout this method. Device
             ' fields are set to it when nothing is configured, and reads are compared against
