@@ -22,6 +22,9 @@ Partial Public Class Main_Settings
             ' FocusedNode is still the node being left, so the values gathered here belong to the
             ' old selection, before the new job or step is displayed over the editors.
             Dim Settings_Focus As DevExpress.XtraTreeList.Nodes.TreeListNode = Settings_Job_Tree_List.FocusedNode
+            ' FocusedNode is Nothing when no node was focused before, for example when the cleared
+            ' tree focuses its first node again; nothing is left then, so nothing is gathered.
+            If (Settings_Focus Is Nothing) Then Exit Sub
             Dim Settings_Job_Node_Value As String = Settings_Focus.Tag.ToString
             If (Settings_Job_Node_Value = "Job") Then
                 Dim Settings_Job_ID As Integer = CInt(Settings_Focus.GetValue("UniqueIdentifier"))

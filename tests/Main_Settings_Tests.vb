@@ -98,6 +98,17 @@ Public Class Main_Settings_Tests
     End Sub
 
     <Fact>
+    Public Sub The_Job_Tree_Is_Built_Again_While_A_Job_Is_Shown()
+        Using Form = Open_Settings()
+            Dim Tree = Add_Job(Form, 1)
+            ' As the reload builds it: the tree is cleared and the first job appended takes the focus from no node.
+            Call_Member(Form, "Display_Job_Data")
+            Assert.Same(Tree.Nodes(0), Tree.FocusedNode)
+            Assert.Single(Tree.Nodes(0).Nodes)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_Job_Saved_From_The_Window_Is_Found_By_The_Runtime_Under_Its_Barcode_Rule_ID()
         Rows("INSERT INTO Barcode_Rule (ID, Name) VALUES (1, 'QR')")
         Using Form = Open_Settings()
