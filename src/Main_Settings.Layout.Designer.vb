@@ -1067,6 +1067,8 @@ Partial Class Main_Settings
         Me.Pset_Name_GridColumn.Name = "Pset_Name_GridColumn"
         Me.Pset_Name_GridColumn.Visible = True
         Me.Pset_Name_GridColumn.VisibleIndex = 2
+        ' Tag 2 marks the name column for Pset_Data_GridView_CellValueChanging, which keeps the old name.
+        Me.Pset_Name_GridColumn.Tag = 2
         Me.Pset_Data_GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Pset_ID_GridColumn, Me.Pset_Type_GridColumn, Me.Pset_Name_GridColumn})
         Me.User_Settings_GroupControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.User_Settings_GroupControl.Name = "User_Settings_GroupControl"

@@ -47,7 +47,7 @@ Partial Public Class Main_Settings
             Dim TMP_Name_Result As Boolean = Check_Pset_Name(Settings_Pset_DataTable, CType(e.Value, String))
 
             'Check if the Pset Name is not empty.
-            Dim empty_pset_name As Boolean = (CType(e.Value, String) <> Settings_Current_Pset_Old_Name)
+            Dim empty_pset_name As Boolean = (CType(e.Value, String) <> "")
 
             'Check if there is no duplicated Pset Name.
             'And the new Pset Name is not empty.

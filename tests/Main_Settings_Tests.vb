@@ -395,6 +395,28 @@ Public Class Main_Settings_Tests
     End Sub
 
     <Fact>
+    Public Sub A_Pset_Name_Cleared_In_The_Grid_Is_Refused_And_An_Unchanged_One_Is_Kept()
+        Rows("INSERT INTO Pset (Pset_ID, Pset_Name, Pset_Type) VALUES (1, 'Tighten M6', 1)")
+        Using Form = Open_Settings()
+            Dim View = CType(Member(Form, "Pset_Data_GridView"), DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim Alerts As Integer = 0
+            Dim Seen As New List(Of String)
+            Using New Dialog_Answerer(Sub(Box)
+                                          If Box.Modal AndAlso Is_Message_Box(Box) Then Alerts += 1 : Box.DialogResult = DialogResult.OK
+                                      End Sub, Every_Turn:=True)
+                ' The operator edits the focused row's name cell (CellValueChanging), then leaves it with Value.
+                For Each Value In {"", "Tighten M6"}
+                    Call_Member(Form, "Pset_Data_GridView_CellValueChanging", View, New DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs(0, View.Columns(2), Value))
+                    View.SetRowCellValue(0, "Pset_Name", Value)
+                    Seen.Add(Alerts & " " & View.GetRowCellValue(0, "Pset_Name").ToString)
+                Next
+            End Using
+            ' The cleared name gets the alert and the old name back; the unchanged one is kept without one.
+            Assert.Equal({"1 Tighten M6", "1 Tighten M6"}, Seen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_Measure_Module_Asked_For_With_The_ID_Prefix_Is_Found_By_Its_Name()
         Using Form = Open_Settings()
             Dim Table As New DataTable
