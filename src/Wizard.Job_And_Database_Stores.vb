@@ -7,6 +7,14 @@ Partial Public Class Wizard
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
+    ''' The parameter names of an INSERT's VALUES list, in their order, with or without spaces
+    ''' around them (an unnamed parameter fills no named place).
+    ''' </summary>
+    Private Shared Function Values_Parameter_Names(Command_Text As String) As String()
+        Return Split(Split(Split(Command_Text, "VALUES")(1), "(")(1), ")")(0).Split(","c).Select(Function(Name) Name.Trim()).ToArray()
+    End Function
+
+    ''' <summary>
     ''' Writes every row of table into Log in one transaction and returns True only after that
     ''' transaction commits.
     ''' </summary>
@@ -41,7 +49,7 @@ Partial Public Class Wizard
             ' column in the INSERT list, named as its VALUES list names them (an unnamed parameter
             ' fills no named place).
             ColumnCount = 15
-            Dim Parameter_Names() As String = Split(Split(Split(objSQLiteCommand.CommandText, "VALUES(")(1), ")")(0), ",")
+            Dim Parameter_Names() As String = Values_Parameter_Names(objSQLiteCommand.CommandText)
             For i = 0 To ColumnCount
                 Parameter = objSQLiteCommand.CreateParameter()
                 Parameter.ParameterName = Parameter_Names(i)
@@ -100,7 +108,7 @@ Partial Public Class Wizard
             ' An upper bound: 0 To 5 makes the six parameters of the INSERT column list, named as
             ' its VALUES list names them (an unnamed parameter fills no named place).
             ColumnCount = 5
-            Dim Parameter_Names() As String = Split(Split(Split(objSQLiteCommand.CommandText, "VALUES(")(1), ")")(0), ",")
+            Dim Parameter_Names() As String = Values_Parameter_Names(objSQLiteCommand.CommandText)
             For i = 0 To ColumnCount
                 Parameter = objSQLiteCommand.CreateParameter()
                 Parameter.ParameterName = Parameter_Names(i)

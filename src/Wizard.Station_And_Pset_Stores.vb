@@ -43,7 +43,7 @@ Partial Public Class Wizard
             ' This creates the 15 parameters of the INSERT, named as its VALUES list names them (an
             ' unnamed parameter fills no named place), filled from columns 0 to 14 of each row in
             ' order.
-            Dim Parameter_Names() As String = Split(Split(Split(command.CommandText, "VALUES (")(1), ")")(0), ", ")
+            Dim Parameter_Names() As String = Values_Parameter_Names(command.CommandText)
             For i = 0 To 14
                 param = command.CreateParameter
                 param.ParameterName = Parameter_Names(i)
@@ -103,7 +103,7 @@ Partial Public Class Wizard
 
             ' This creates the 5 parameters of the INSERT, named as its VALUES list names them,
             ' filled from columns 0 to 4 of each row.
-            Dim Parameter_Names() As String = Split(Split(Split(command.CommandText, "VALUES (")(1), ")")(0), ", ")
+            Dim Parameter_Names() As String = Values_Parameter_Names(command.CommandText)
             For i = 0 To 4
                 param = command.CreateParameter
                 param.ParameterName = Parameter_Names(i)
@@ -162,7 +162,7 @@ Partial Public Class Wizard
 
             ' This creates 19 parameters, one for each placeholder in the INSERT and named as its
             ' VALUES list names them, in the same order as the table's columns 0 to 18.
-            Dim Parameter_Names() As String = Split(Split(Split(command.CommandText, "VALUES (")(1), ")")(0), ", ")
+            Dim Parameter_Names() As String = Values_Parameter_Names(command.CommandText)
             For i = 0 To 18
                 param = command.CreateParameter
                 param.ParameterName = Parameter_Names(i)
