@@ -31,6 +31,7 @@ Partial Public Class Wizard
         Catch ex As Exception
             Store_Job_Data_To_Database = False
             Err.Clear()
+            Exit Function
         End Try
         objSQLiteCommand = objSQLiteConnection.CreateCommand()
         objSQLiteTransaction = objSQLiteConnection.BeginTransaction()
@@ -96,6 +97,7 @@ Partial Public Class Wizard
         Catch ex As Exception
             Store_Step_Data_To_Database = False
             Err.Clear()
+            Exit Function
         End Try
         objSQLiteCommand = objSQLiteConnection.CreateCommand()
         objSQLiteTransaction = objSQLiteConnection.BeginTransaction()
