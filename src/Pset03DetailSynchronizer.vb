@@ -181,11 +181,11 @@ WHERE Number = @Number AND Day = @Day" '@對抗sql注入
     End Sub
 
     ''' <summary>
-    ''' Returns "" for NULL and never returns Nothing, so callers can use Length safely.
+    ''' Returns "" for NULL or a missing column and never returns Nothing, so callers can use Length safely.
     ''' </summary>
     Private Function GetStr(row As DataRow, colName As String, maxLen As Integer) As String
         Dim s As String = ""
-        If Not row.IsNull(colName) Then
+        If row.Table.Columns.Contains(colName) AndAlso Not row.IsNull(colName) Then
             s = row(colName)
         End If
 
