@@ -72,6 +72,7 @@ Public Class Multi_Barcode_Settings
             SQLiteConn.Open()
         Catch ex As Exception
             success = False
+            Return success
         End Try
 
         Dim cmd As Common.DbCommand = SQLiteConn.CreateCommand()

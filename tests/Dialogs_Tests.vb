@@ -118,6 +118,18 @@ Public Class Dialogs_Tests
         End Using
     End Sub
 
+    ''' <summary>Confirm with a settings folder whose Settings.db cannot be opened (the folder is missing) alerts and keeps the dialog open, instead of throwing.</summary>
+    <Fact>
+    Public Sub Multi_Barcode_Settings_Confirm_Without_Its_Database_Alerts_And_Stays_Open()
+        Using Dialog As New Multi_Barcode_Settings()
+            GetType(Multi_Barcode_Settings).GetField("Settings_Path", F).SetValue(Dialog, Path.Combine(Work_Folder, "Missing"))
+            Using Answer(DialogResult.OK)
+                Click(Dialog, "Confirm_SimpleButton")
+            End Using
+            Assert.False(Dialog.IsDisposed)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Multi_Barcode_Enter_Hands_Back_The_Barcodes_And_The_Job()
         Dim Rows As DataTable = Table_Of("ID:Int32,Name,Initial_Value", {1, "Part ID", ""}, {2, "Colour", "Red;Blue"})
