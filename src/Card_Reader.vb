@@ -409,8 +409,8 @@ Public Class Card_Reader
         ' Gives the rest of the frame 50 ms to arrive so one read takes it whole; i is the count
         ' after this pause.
         System.Threading.Thread.Sleep(50)
-        i = Card_Reader_Serial.BytesToRead
         Try
+            i = Card_Reader_Serial.BytesToRead
             Dim Has_Bytes As Boolean
             Has_Bytes = Card_Reader_Serial.BytesToRead > 0
             If Has_Bytes = True Then

@@ -516,4 +516,27 @@ Public Class Devices_Tests
     End Sub
 #End Region
 
+#Region "Card reader"
+    ''' <summary>
+    ''' A receive event on a closed port (Stop_Work closing it, or the old port's event after a restart
+    ''' made the new, not yet open one) is only logged; it ends no serial thread (and with it the program).
+    ''' </summary>
+    <Fact>
+    Public Sub Card_Reader_Receive_On_A_Closed_Port_Is_Only_Logged()
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "telvirix-card-" & Guid.NewGuid().ToString("N"))
+        Dim Reader As New Card_Reader("Reader", 2, "COM3", 9600, "0", "8", "1", "", "", 0, "", True)
+        GetType(Card_Reader).GetField("Log_Path", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Reader, Folder)
+        Reader.Change_Logger_Name()
+        Try
+            Using Closed_Port As New IO.Ports.SerialPort("COM3")
+                GetType(Card_Reader).GetProperty("Card_Reader_Serial", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Reader, Closed_Port)
+                GetType(Card_Reader).GetMethod("Card_Reader_Serial_DataReceived", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Reader, {Closed_Port, Nothing})
+            End Using
+            Assert.Contains("InvalidOperationException", String.Join("", Directory.GetFiles(Folder, "*.log").Select(Function(f) File.ReadAllText(f))))
+        Finally
+            If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+        End Try
+    End Sub
+#End Region
+
 End Class
