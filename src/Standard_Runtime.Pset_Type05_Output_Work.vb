@@ -15,8 +15,8 @@ Partial Public Class Standard_Runtime
 
 
         Try
-            ' A missing argument, fewer than 32 fields or a non-numeric field throws, and the
-            ' catch ends the run with no channel switched.
+            ' A missing argument, fewer than 32 fields or a non-numeric field throws before any
+            ' channel is switched, and the catch passes the error on to the completed handler.
             IO_Box_Output_Data_String = e.Argument.ToString
             Input_Data_Array = Split(IO_Box_Output_Data_String, "#")
 
@@ -40,6 +40,7 @@ Partial Public Class Standard_Runtime
 
 
         Catch ex As Exception
+            Throw
         End Try
 
 
@@ -55,8 +56,8 @@ Partial Public Class Standard_Runtime
 
 
         ' This only builds a result and finishes the step when the finish worker is free, because
-        ' RunWorkerAsync on a busy worker throws.
-        If Pset_Finish_BackgroundWorker.IsBusy <> True Then
+        ' RunWorkerAsync on a busy worker throws, and when the output work did not fail.
+        If Pset_Finish_BackgroundWorker.IsBusy <> True AndAlso e.Error Is Nothing Then
 
             ReDim Input_Data_Array(7)
 
