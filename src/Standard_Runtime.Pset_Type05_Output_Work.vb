@@ -197,7 +197,11 @@ Partial Public Class Standard_Runtime
                                 Case 2
                                     CType(IO_Box(IO_Index), IO_Box_16).IO_Box_Pulse_Single_Output(i + 1, Output_Delay(i))
                                 Case 3
+                                    ' The serial box has no delayed-output command, so the pulse is
+                                    ' timed here: on, Output_Delay(i) ms, off.
                                     CType(IO_Box(IO_Index), IO_Box_Com).IO_Box_Set_Single_Output(CShort(i + 1), 1)
+                                    Thread.Sleep(Output_Delay(i))
+                                    CType(IO_Box(IO_Index), IO_Box_Com).IO_Box_Set_Single_Output(CShort(i + 1), 0)
                             End Select
                         Case 3 ' switch off
                             Select Case IO_Box_Type(IO_Index)
